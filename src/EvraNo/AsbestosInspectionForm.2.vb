@@ -1,0 +1,800 @@
+Namespace EvraNo
+Partial Public Class AsbestosInspectionForm
+    Inherits System.Windows.Forms.Form
+
+    'UWAGA: następująca procedura jest wymagana przez Projektanta formularzy systemu Windows
+    'Możesz to modyfikować, używając Projektanta formularzy systemu Windows.  
+    'Nie należy modyfikować za pomocą edytora kodu.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me._components = New System.ComponentModel.Container
+        Me._mainMenu = New System.Windows.Forms.MainMenu
+        Me.SaveMenuItem = New System.Windows.Forms.MenuItem
+        Me.ExitMenuItem = New System.Windows.Forms.MenuItem
+        Me.HeaderPanel = New System.Windows.Forms.Panel
+        Me.MainTabs = New System.Windows.Forms.TabControl
+        Me.FirstTab = New System.Windows.Forms.TabPage
+        Me.FooterPanel = New System.Windows.Forms.Panel
+        Me.SidePanel = New System.Windows.Forms.Panel
+        Me.ContentPanel = New System.Windows.Forms.Panel
+        Me.GetEtagePlusMinButton = New System.Windows.Forms.Button
+        Me.AddressBox = New System.Windows.Forms.TextBox
+        Me.PhoneBox = New System.Windows.Forms.TextBox
+        Me.PhoneLabel = New System.Windows.Forms.Label
+        Me.EmailLabel = New System.Windows.Forms.Label
+        Me.RegionBox = New System.Windows.Forms.ComboBox
+        Me.RegionLabel = New System.Windows.Forms.Label
+        Me.EmailBox = New System.Windows.Forms.TextBox
+        Me.NoteLabel = New System.Windows.Forms.Label
+        Me.SubmitButton = New System.Windows.Forms.Button
+        Me.CancelButton = New System.Windows.Forms.Button
+        Me.ItemList = New System.Windows.Forms.ListBox
+        Me.CaptionLabel = New System.Windows.Forms.Label
+        Me.CategoryBox = New System.Windows.Forms.ComboBox
+        Me.NameBox = New System.Windows.Forms.TextBox
+        Me.TitleLabel = New System.Windows.Forms.Label
+        Me.StatusLabel = New System.Windows.Forms.Label
+        Me.SecondTab = New System.Windows.Forms.TabPage
+        Me.DetailPanel = New System.Windows.Forms.Panel
+        Me.GetDiversenButton = New System.Windows.Forms.Button
+        Me.GetMateriaalIdComboBox = New System.Windows.Forms.ComboBox
+        Me.GetTab2MateriaalNaamTextBox = New System.Windows.Forms.TextBox
+        Me.GetLabel11 = New System.Windows.Forms.Label
+        Me.GetLabel12 = New System.Windows.Forms.Label
+        Me.GetDiversenComboBox = New System.Windows.Forms.ComboBox
+        Me.GetButtonSlot1 = New System.Windows.Forms.Button
+        Me.GetButtonSlot2 = New System.Windows.Forms.Button
+        Me.GetTab2ToonMateriaalDetailsCheckBox = New System.Windows.Forms.CheckBox
+        Me.GetToelichtingTextBox = New System.Windows.Forms.TextBox
+        Me.GetAfmetingPerStukEenheidTextBox = New System.Windows.Forms.TextBox
+        Me.GetAfmetingPerStukEenheidComboBox = New System.Windows.Forms.ComboBox
+        Me.GetAfmetingPerStukTextBox = New System.Windows.Forms.TextBox
+        Me.GetMeetmethodeComboBox = New System.Windows.Forms.ComboBox
+        Me.GetConditieComboBox = New System.Windows.Forms.ComboBox
+        Me.TypeBox = New System.Windows.Forms.ComboBox
+        Me.GetComboBoxSlot2 = New System.Windows.Forms.ComboBox
+        Me.GetComboBoxSlot3 = New System.Windows.Forms.ComboBox
+        Me.GetTextBoxSlot3 = New System.Windows.Forms.TextBox
+        Me.GetTextBoxSlot1 = New System.Windows.Forms.TextBox
+        Me.GetTextBoxSlot2 = New System.Windows.Forms.TextBox
+        Me.GetComboBoxSlot4 = New System.Windows.Forms.ComboBox
+        Me.GetComboBoxSlot5 = New System.Windows.Forms.ComboBox
+        Me.GetListBoxSlot1 = New System.Windows.Forms.ListBox
+        Me.GetTextBoxSlot4 = New System.Windows.Forms.TextBox
+        Me.GetTextBoxSlot5 = New System.Windows.Forms.TextBox
+        Me.GetLabelSlot1 = New System.Windows.Forms.Label
+        Me.GetLabelSlot2 = New System.Windows.Forms.Label
+        Me.GetLabelSlot3 = New System.Windows.Forms.Label
+        Me.GetLabelSlot4 = New System.Windows.Forms.Label
+        Me.GetLabel51 = New System.Windows.Forms.Label
+        Me.GetTextFromTab1Label = New System.Windows.Forms.Label
+        Me.ThirdTab = New System.Windows.Forms.TabPage
+        Me.ButtonPanel = New System.Windows.Forms.Panel
+        Me.GetListBoxSlot2 = New System.Windows.Forms.ListBox
+        Me.GetLabelSlot5 = New System.Windows.Forms.Label
+        Me.GetListBoxSlot3 = New System.Windows.Forms.ListBox
+        Me.GetTextBoxSlot6 = New System.Windows.Forms.TextBox
+        Me.GetButtonSlot3 = New System.Windows.Forms.Button
+        Me.GetButtonSlot4 = New System.Windows.Forms.Button
+        Me.GetListBoxSlot4 = New System.Windows.Forms.ListBox
+        Me.GetTextBoxSlot7 = New System.Windows.Forms.TextBox
+        Me.GetLabelSlot6 = New System.Windows.Forms.Label
+        Me.GetComboBoxSlot6 = New System.Windows.Forms.ComboBox
+        Me.GetLabelSlot7 = New System.Windows.Forms.Label
+        Me.GetLabelSlot8 = New System.Windows.Forms.Label
+        Me.GetLabelSlot9 = New System.Windows.Forms.Label
+        Me.GetLabelSlot10 = New System.Windows.Forms.Label
+        Me.GetLabelSlot11 = New System.Windows.Forms.Label
+        Me.FourthTab = New System.Windows.Forms.TabPage
+        Me.StatusPanel = New System.Windows.Forms.Panel
+        Me.SoftInput = New Microsoft.WindowsCE.Forms.InputPanel(Me._components)
+        Me.BarcodeScanCompletedTimer = New System.Windows.Forms.Timer
+        Me.HeaderPanel.SuspendLayout()
+        Me.MainTabs.SuspendLayout()
+        Me.FirstTab.SuspendLayout()
+        Me.FooterPanel.SuspendLayout()
+        Me.SidePanel.SuspendLayout()
+        Me.ContentPanel.SuspendLayout()
+        Me.SecondTab.SuspendLayout()
+        Me.DetailPanel.SuspendLayout()
+        Me.ThirdTab.SuspendLayout()
+        Me.ButtonPanel.SuspendLayout()
+        Me.FourthTab.SuspendLayout()
+        Me.StatusPanel.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        '_mainMenu
+        '
+        Me._mainMenu.MenuItems.Add(Me.SaveMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.ExitMenuItem)
+        '
+        'SaveMenuItem
+        '
+        Me.SaveMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223483)
+        '
+        'ExitMenuItem
+        '
+        Me.ExitMenuItem.Text = Global.Resources.CharTable.Decrypt(1261223123)
+        '
+        'HeaderPanel
+        '
+        Me.HeaderPanel.Controls.Add(Me.MainTabs)
+        Me.HeaderPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.HeaderPanel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderPanel.Name = Global.[Shared].StringDecoder2.DecodeString(490695044)
+        Me.HeaderPanel.Size = New System.Drawing.Size(240, 268)
+        '
+        'MainTabs
+        '
+        Me.MainTabs.Controls.Add(Me.FirstTab)
+        Me.MainTabs.Controls.Add(Me.SecondTab)
+        Me.MainTabs.Controls.Add(Me.ThirdTab)
+        Me.MainTabs.Controls.Add(Me.FourthTab)
+        Me.MainTabs.Location = New System.Drawing.Point(0, 0)
+        Me.MainTabs.Name = Global.Resources.StringDecoder.GetString(1261223111)
+        Me.MainTabs.SelectedIndex = 0
+        Me.MainTabs.Size = New System.Drawing.Size(240, 268)
+        Me.MainTabs.TabIndex = 1
+        '
+        'FirstTab
+        '
+        Me.FirstTab.Controls.Add(Me.FooterPanel)
+        Me.FirstTab.Location = New System.Drawing.Point(0, 0)
+        Me.FirstTab.Name = Global.Resources.StringDecoder.GetString(1261223110)
+        Me.FirstTab.Size = New System.Drawing.Size(240, 245)
+        Me.FirstTab.Text = Global.Resources.StringDecoder.GetString(1261223482)
+        '
+        'FooterPanel
+        '
+        Me.FooterPanel.Controls.Add(Me.SidePanel)
+        Me.FooterPanel.Location = New System.Drawing.Point(0, 0)
+        Me.FooterPanel.Name = Global.Resources.StringDecoder3.GetString(1261223482)
+        Me.FooterPanel.Size = New System.Drawing.Size(240, 245)
+        '
+        'SidePanel
+        '
+        Me.SidePanel.Controls.Add(Me.ContentPanel)
+        Me.SidePanel.Location = New System.Drawing.Point(0, 0)
+        Me.SidePanel.Name = Global.[Shared].StringDecoder2.DecodeString(490695657)
+        Me.SidePanel.Size = New System.Drawing.Size(240, 245)
+        '
+        'ContentPanel
+        '
+        Me.ContentPanel.Controls.Add(Me.GetEtagePlusMinButton)
+        Me.ContentPanel.Controls.Add(Me.AddressBox)
+        Me.ContentPanel.Controls.Add(Me.PhoneBox)
+        Me.ContentPanel.Controls.Add(Me.PhoneLabel)
+        Me.ContentPanel.Controls.Add(Me.EmailLabel)
+        Me.ContentPanel.Controls.Add(Me.RegionBox)
+        Me.ContentPanel.Controls.Add(Me.RegionLabel)
+        Me.ContentPanel.Controls.Add(Me.EmailBox)
+        Me.ContentPanel.Controls.Add(Me.NoteLabel)
+        Me.ContentPanel.Controls.Add(Me.SubmitButton)
+        Me.ContentPanel.Controls.Add(Me.CancelButton)
+        Me.ContentPanel.Controls.Add(Me.ItemList)
+        Me.ContentPanel.Controls.Add(Me.CaptionLabel)
+        Me.ContentPanel.Controls.Add(Me.CategoryBox)
+        Me.ContentPanel.Controls.Add(Me.NameBox)
+        Me.ContentPanel.Controls.Add(Me.TitleLabel)
+        Me.ContentPanel.Controls.Add(Me.StatusLabel)
+        Me.ContentPanel.Location = New System.Drawing.Point(0, 0)
+        Me.ContentPanel.Name = Global.[Shared].StringDecoder3.DecodeString(490694749)
+        Me.ContentPanel.Size = New System.Drawing.Size(240, 245)
+        '
+        'GetEtagePlusMinButton
+        '
+        Me.GetEtagePlusMinButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.GetEtagePlusMinButton.Location = New System.Drawing.Point(100, 85)
+        Me.GetEtagePlusMinButton.Name = Global.Resources.StringDecoder.GetString(1261223621)
+        Me.GetEtagePlusMinButton.Size = New System.Drawing.Size(15, 21)
+        Me.GetEtagePlusMinButton.TabIndex = 1022
+        Me.GetEtagePlusMinButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694700)
+        '
+        'AddressBox
+        '
+        Me.AddressBox.Location = New System.Drawing.Point(114, 85)
+        Me.AddressBox.MaxLength = 3
+        Me.AddressBox.Name = Global.Resources.StringDecoder2.Decode(1261223641)
+        Me.AddressBox.Size = New System.Drawing.Size(34, 21)
+        Me.AddressBox.TabIndex = 1013
+        '
+        'PhoneBox
+        '
+        Me.PhoneBox.Location = New System.Drawing.Point(100, 65)
+        Me.PhoneBox.MaxLength = 100
+        Me.PhoneBox.Name = Global.[Shared].StringDecoder.Decode(490695449)
+        Me.PhoneBox.Size = New System.Drawing.Size(133, 21)
+        Me.PhoneBox.TabIndex = 1012
+        '
+        'PhoneLabel
+        '
+        Me.PhoneLabel.Location = New System.Drawing.Point(3, 68)
+        Me.PhoneLabel.Name = Global.Resources.StringDecoder2.Decode(1261223126)
+        Me.PhoneLabel.Size = New System.Drawing.Size(147, 20)
+        Me.PhoneLabel.Text = Global.Resources.StringDecoder3.GetString(1261223621)
+        '
+        'EmailLabel
+        '
+        Me.EmailLabel.Location = New System.Drawing.Point(3, 88)
+        Me.EmailLabel.Name = Global.Resources.StringDecoder.GetString(1261223018)
+        Me.EmailLabel.Size = New System.Drawing.Size(91, 21)
+        Me.EmailLabel.Text = Global.Resources.StringDecoder2.Decode(1261223640)
+        '
+        'RegionBox
+        '
+        Me.RegionBox.Location = New System.Drawing.Point(100, 46)
+        Me.RegionBox.Name = Global.[Shared].StringDecoder.Decode(490695448)
+        Me.RegionBox.Size = New System.Drawing.Size(133, 22)
+        Me.RegionBox.TabIndex = 1011
+        '
+        'RegionLabel
+        '
+        Me.RegionLabel.Font = New System.Drawing.Font(Global.Resources.StringDecoder2.Decode(1261222988), 9.0!, System.Drawing.FontStyle.Bold)
+        Me.RegionLabel.Location = New System.Drawing.Point(3, 26)
+        Me.RegionLabel.Name = Global.[Shared].StringDecryptor.DecodeString(1261223088)
+        Me.RegionLabel.Size = New System.Drawing.Size(210, 20)
+        Me.RegionLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695453)
+        '
+        'EmailBox
+        '
+        Me.EmailBox.Location = New System.Drawing.Point(100, 46)
+        Me.EmailBox.MaxLength = 100
+        Me.EmailBox.Name = Global.[Shared].StringDecoder3.DecodeString(490695452)
+        Me.EmailBox.Size = New System.Drawing.Size(133, 21)
+        Me.EmailBox.TabIndex = 1017
+        '
+        'NoteLabel
+        '
+        Me.NoteLabel.Location = New System.Drawing.Point(3, 47)
+        Me.NoteLabel.Name = Global.Resources.CharTable.Decrypt(1261223022)
+        Me.NoteLabel.Size = New System.Drawing.Size(112, 21)
+        Me.NoteLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695455)
+        '
+        'SubmitButton
+        '
+        Me.SubmitButton.Location = New System.Drawing.Point(125, 223)
+        Me.SubmitButton.Name = Global.Resources.StringDecoder.GetString(1261223620)
+        Me.SubmitButton.Size = New System.Drawing.Size(112, 19)
+        Me.SubmitButton.TabIndex = 12
+        Me.SubmitButton.Text = Global.Resources.StringDecoder.GetString(1261223194)
+        '
+        'CancelButton
+        '
+        Me.CancelButton.Location = New System.Drawing.Point(3, 223)
+        Me.CancelButton.Name = Global.[Shared].StringDecoder.Decode(490695451)
+        Me.CancelButton.Size = New System.Drawing.Size(112, 19)
+        Me.CancelButton.TabIndex = 11
+        Me.CancelButton.Text = Global.[Shared].StringDecoder.Decode(490694889)
+        '
+        'ItemList
+        '
+        Me.ItemList.Location = New System.Drawing.Point(3, 133)
+        Me.ItemList.Name = Global.Resources.StringDecoder.GetString(1261223623)
+        Me.ItemList.Size = New System.Drawing.Size(234, 86)
+        Me.ItemList.TabIndex = 10
+        '
+        'CaptionLabel
+        '
+        Me.CaptionLabel.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Bold)
+        Me.CaptionLabel.Location = New System.Drawing.Point(3, 117)
+        Me.CaptionLabel.Name = Global.Resources.StringDecoder3.GetString(1261223620)
+        Me.CaptionLabel.Size = New System.Drawing.Size(160, 21)
+        Me.CaptionLabel.Text = Global.[Shared].StringDecoder.Decode(490695450)
+        '
+        'CategoryBox
+        '
+        Me.CategoryBox.Location = New System.Drawing.Point(18, 3)
+        Me.CategoryBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695656)
+        Me.CategoryBox.Size = New System.Drawing.Size(93, 22)
+        Me.CategoryBox.TabIndex = 5
+        '
+        'NameBox
+        '
+        Me.NameBox.Location = New System.Drawing.Point(154, 3)
+        Me.NameBox.MaxLength = 100
+        Me.NameBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694896)
+        Me.NameBox.Size = New System.Drawing.Size(82, 21)
+        Me.NameBox.TabIndex = 6
+        Me.NameBox.Text = Global.[Shared].StringDecoder.Decode(490695445)
+        '
+        'TitleLabel
+        '
+        Me.TitleLabel.Location = New System.Drawing.Point(114, 5)
+        Me.TitleLabel.Name = Global.[Shared].StringDecoder2.DecodeString(490695659)
+        Me.TitleLabel.Size = New System.Drawing.Size(49, 21)
+        Me.TitleLabel.Text = Global.Resources.StringDecoder3.GetString(1261222994)
+        '
+        'StatusLabel
+        '
+        Me.StatusLabel.Location = New System.Drawing.Point(3, 4)
+        Me.StatusLabel.Name = Global.Resources.StringDecoder3.GetString(1261223092)
+        Me.StatusLabel.Size = New System.Drawing.Size(61, 21)
+        Me.StatusLabel.Text = Global.Resources.CharTable.Decrypt(1261223623)
+        '
+        'SecondTab
+        '
+        Me.SecondTab.Controls.Add(Me.DetailPanel)
+        Me.SecondTab.Location = New System.Drawing.Point(0, 0)
+        Me.SecondTab.Name = Global.Resources.StringDecoder.GetString(1261223622)
+        Me.SecondTab.Size = New System.Drawing.Size(232, 242)
+        Me.SecondTab.Text = Global.Resources.StringDecoder.GetString(1261223617)
+        '
+        'DetailPanel
+        '
+        Me.DetailPanel.Controls.Add(Me.GetDiversenButton)
+        Me.DetailPanel.Controls.Add(Me.GetMateriaalIdComboBox)
+        Me.DetailPanel.Controls.Add(Me.GetTab2MateriaalNaamTextBox)
+        Me.DetailPanel.Controls.Add(Me.GetLabel11)
+        Me.DetailPanel.Controls.Add(Me.GetLabel12)
+        Me.DetailPanel.Controls.Add(Me.GetDiversenComboBox)
+        Me.DetailPanel.Controls.Add(Me.GetButtonSlot1)
+        Me.DetailPanel.Controls.Add(Me.GetButtonSlot2)
+        Me.DetailPanel.Controls.Add(Me.GetTab2ToonMateriaalDetailsCheckBox)
+        Me.DetailPanel.Controls.Add(Me.GetToelichtingTextBox)
+        Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukEenheidTextBox)
+        Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukEenheidComboBox)
+        Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukTextBox)
+        Me.DetailPanel.Controls.Add(Me.GetMeetmethodeComboBox)
+        Me.DetailPanel.Controls.Add(Me.GetConditieComboBox)
+        Me.DetailPanel.Controls.Add(Me.TypeBox)
+        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot2)
+        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot3)
+        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot3)
+        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot1)
+        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot2)
+        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot4)
+        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot5)
+        Me.DetailPanel.Controls.Add(Me.GetListBoxSlot1)
+        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot4)
+        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot5)
+        Me.DetailPanel.Controls.Add(Me.GetLabelSlot1)
+        Me.DetailPanel.Controls.Add(Me.GetLabelSlot2)
+        Me.DetailPanel.Controls.Add(Me.GetLabelSlot3)
+        Me.DetailPanel.Controls.Add(Me.GetLabelSlot4)
+        Me.DetailPanel.Controls.Add(Me.GetLabel51)
+        Me.DetailPanel.Controls.Add(Me.GetTextFromTab1Label)
+        Me.DetailPanel.Location = New System.Drawing.Point(0, 0)
+        Me.DetailPanel.Name = Global.Resources.StringDecoder.GetString(1261223616)
+        Me.DetailPanel.Size = New System.Drawing.Size(240, 245)
+        '
+        'GetDiversenButton
+        '
+        Me.GetDiversenButton.Location = New System.Drawing.Point(7, 59)
+        Me.GetDiversenButton.Name = Global.Resources.StringDecoder.GetString(1261223619)
+        Me.GetDiversenButton.Size = New System.Drawing.Size(75, 17)
+        Me.GetDiversenButton.TabIndex = 1080
+        Me.GetDiversenButton.Text = Global.[Shared].StringDecoder3.DecodeString(490695454)
+        '
+        'GetMateriaalIdComboBox
+        '
+        Me.GetMateriaalIdComboBox.Location = New System.Drawing.Point(64, 36)
+        Me.GetMateriaalIdComboBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695658)
+        Me.GetMateriaalIdComboBox.Size = New System.Drawing.Size(46, 22)
+        Me.GetMateriaalIdComboBox.TabIndex = 1114
+        '
+        'GetTab2MateriaalNaamTextBox
+        '
+        Me.GetTab2MateriaalNaamTextBox.Location = New System.Drawing.Point(160, 36)
+        Me.GetTab2MateriaalNaamTextBox.MaxLength = 100
+        Me.GetTab2MateriaalNaamTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223643)
+        Me.GetTab2MateriaalNaamTextBox.Size = New System.Drawing.Size(72, 21)
+        Me.GetTab2MateriaalNaamTextBox.TabIndex = 1105
+        '
+        'GetLabel11
+        '
+        Me.GetLabel11.Location = New System.Drawing.Point(3, 40)
+        Me.GetLabel11.Name = Global.[Shared].StringDecoder2.DecodeString(490695155)
+        Me.GetLabel11.Size = New System.Drawing.Size(67, 21)
+        Me.GetLabel11.Text = Global.Resources.StringDecoder3.GetString(1261223623)
+        '
+        'GetLabel12
+        '
+        Me.GetLabel12.Font = New System.Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GetLabel12.Location = New System.Drawing.Point(4, 19)
+        Me.GetLabel12.Name = Global.[Shared].StringDecoder.Decode(490694935)
+        Me.GetLabel12.Size = New System.Drawing.Size(204, 21)
+        Me.GetLabel12.Text = Global.Resources.CharTable.Decrypt(1261223622)
+        '
+        'GetDiversenComboBox
+        '
+        Me.GetDiversenComboBox.Location = New System.Drawing.Point(111, 56)
+        Me.GetDiversenComboBox.Name = Global.[Shared].StringDecoder3.DecodeString(490695449)
+        Me.GetDiversenComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.GetDiversenComboBox.TabIndex = 1081
+        '
+        'GetButtonSlot1
+        '
+        Me.GetButtonSlot1.Location = New System.Drawing.Point(124, 223)
+        Me.GetButtonSlot1.Name = Global.Resources.StringDecoder2.Decode(1261223642)
+        Me.GetButtonSlot1.Size = New System.Drawing.Size(112, 19)
+        Me.GetButtonSlot1.TabIndex = 1056
+        Me.GetButtonSlot1.Text = Global.[Shared].StringDecoder2.DecodeString(490694904)
+        '
+        'GetButtonSlot2
+        '
+        Me.GetButtonSlot2.Location = New System.Drawing.Point(2, 223)
+        Me.GetButtonSlot2.Name = Global.Resources.CharTable.Decrypt(1261223617)
+        Me.GetButtonSlot2.Size = New System.Drawing.Size(112, 19)
+        Me.GetButtonSlot2.TabIndex = 1055
+        Me.GetButtonSlot2.Text = Global.[Shared].StringDecoder.Decode(490694889)
+        '
+        'GetTab2ToonMateriaalDetailsCheckBox
+        '
+        Me.GetTab2ToonMateriaalDetailsCheckBox.Location = New System.Drawing.Point(8, 223)
+        Me.GetTab2ToonMateriaalDetailsCheckBox.Name = Global.Resources.StringDecoder.GetString(1261223618)
+        Me.GetTab2ToonMateriaalDetailsCheckBox.Size = New System.Drawing.Size(225, 20)
+        Me.GetTab2ToonMateriaalDetailsCheckBox.TabIndex = 1100
+        Me.GetTab2ToonMateriaalDetailsCheckBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261223471)
+        Me.GetTab2ToonMateriaalDetailsCheckBox.Visible = False
+        '
+        'GetToelichtingTextBox
+        '
+        Me.GetToelichtingTextBox.Location = New System.Drawing.Point(3, 107)
+        Me.GetToelichtingTextBox.MaxLength = 1000
+        Me.GetToelichtingTextBox.Multiline = True
+        Me.GetToelichtingTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223653)
+        Me.GetToelichtingTextBox.Size = New System.Drawing.Size(233, 114)
+        Me.GetToelichtingTextBox.TabIndex = 1099
+        Me.GetToelichtingTextBox.Visible = False
+        '
+        'GetAfmetingPerStukEenheidTextBox
+        '
+        Me.GetAfmetingPerStukEenheidTextBox.Location = New System.Drawing.Point(176, 78)
+        Me.GetAfmetingPerStukEenheidTextBox.Multiline = True
+        Me.GetAfmetingPerStukEenheidTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223470)
+        Me.GetAfmetingPerStukEenheidTextBox.Size = New System.Drawing.Size(56, 20)
+        Me.GetAfmetingPerStukEenheidTextBox.TabIndex = 1092
+        Me.GetAfmetingPerStukEenheidTextBox.Visible = False
+        '
+        'GetAfmetingPerStukEenheidComboBox
+        '
+        Me.GetAfmetingPerStukEenheidComboBox.Location = New System.Drawing.Point(176, 78)
+        Me.GetAfmetingPerStukEenheidComboBox.Name = Global.Resources.StringDecoder2.Decode(1261223652)
+        Me.GetAfmetingPerStukEenheidComboBox.Size = New System.Drawing.Size(56, 22)
+        Me.GetAfmetingPerStukEenheidComboBox.TabIndex = 1091
+        Me.GetAfmetingPerStukEenheidComboBox.Visible = False
+        '
+        'GetAfmetingPerStukTextBox
+        '
+        Me.GetAfmetingPerStukTextBox.Location = New System.Drawing.Point(111, 75)
+        Me.GetAfmetingPerStukTextBox.Multiline = True
+        Me.GetAfmetingPerStukTextBox.Name = Global.Resources.StringDecoder.GetString(1261223629)
+        Me.GetAfmetingPerStukTextBox.Size = New System.Drawing.Size(61, 20)
+        Me.GetAfmetingPerStukTextBox.TabIndex = 1090
+        Me.GetAfmetingPerStukTextBox.Visible = False
+        '
+        'GetMeetmethodeComboBox
+        '
+        Me.GetMeetmethodeComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.GetMeetmethodeComboBox.Name = Global.Resources.CharTable.Decrypt(1261223616)
+        Me.GetMeetmethodeComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.GetMeetmethodeComboBox.TabIndex = 1089
+        Me.GetMeetmethodeComboBox.Visible = False
+        '
+        'GetConditieComboBox
+        '
+        Me.GetConditieComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.GetConditieComboBox.Name = Global.Resources.StringDecoder2.Decode(1261223655)
+        Me.GetConditieComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.GetConditieComboBox.TabIndex = 1073
+        Me.GetConditieComboBox.Visible = False
+        '
+        'TypeBox
+        '
+        Me.TypeBox.Location = New System.Drawing.Point(111, 75)
+        Me.TypeBox.Name = Global.[Shared].StringDecoder3.DecodeString(490695448)
+        Me.TypeBox.Size = New System.Drawing.Size(121, 22)
+        Me.TypeBox.TabIndex = 1054
+        Me.TypeBox.Visible = False
+        '
+        'GetComboBoxSlot2
+        '
+        Me.GetComboBoxSlot2.Location = New System.Drawing.Point(111, 75)
+        Me.GetComboBoxSlot2.Name = Global.[Shared].StringDecoder.Decode(490695444)
+        Me.GetComboBoxSlot2.Size = New System.Drawing.Size(121, 22)
+        Me.GetComboBoxSlot2.TabIndex = 1053
+        Me.GetComboBoxSlot2.Visible = False
+        '
+        'GetComboBoxSlot3
+        '
+        Me.GetComboBoxSlot3.Location = New System.Drawing.Point(176, 75)
+        Me.GetComboBoxSlot3.Name = Global.Resources.StringDecoder.GetString(1261223628)
+        Me.GetComboBoxSlot3.Size = New System.Drawing.Size(56, 22)
+        Me.GetComboBoxSlot3.TabIndex = 1051
+        Me.GetComboBoxSlot3.Visible = False
+        '
+        'GetTextBoxSlot3
+        '
+        Me.GetTextBoxSlot3.Location = New System.Drawing.Point(111, 75)
+        Me.GetTextBoxSlot3.Multiline = True
+        Me.GetTextBoxSlot3.Name = Global.[Shared].StringDecryptor.DecodeString(1261223465)
+        Me.GetTextBoxSlot3.Size = New System.Drawing.Size(61, 20)
+        Me.GetTextBoxSlot3.TabIndex = 1052
+        Me.GetTextBoxSlot3.Visible = False
+        '
+        'GetTextBoxSlot1
+        '
+        Me.GetTextBoxSlot1.Location = New System.Drawing.Point(111, 78)
+        Me.GetTextBoxSlot1.Multiline = True
+        Me.GetTextBoxSlot1.Name = Global.[Shared].StringDecoder.Decode(490695447)
+        Me.GetTextBoxSlot1.Size = New System.Drawing.Size(121, 20)
+        Me.GetTextBoxSlot1.TabIndex = 1061
+        Me.GetTextBoxSlot1.Visible = False
+        '
+        'GetTextBoxSlot2
+        '
+        Me.GetTextBoxSlot2.Location = New System.Drawing.Point(176, 75)
+        Me.GetTextBoxSlot2.Multiline = True
+        Me.GetTextBoxSlot2.Name = Global.[Shared].StringDecoder2.DecodeString(490695653)
+        Me.GetTextBoxSlot2.Size = New System.Drawing.Size(56, 20)
+        Me.GetTextBoxSlot2.TabIndex = 1060
+        Me.GetTextBoxSlot2.Visible = False
+        '
+        'GetComboBoxSlot4
+        '
+        Me.GetComboBoxSlot4.Location = New System.Drawing.Point(111, 75)
+        Me.GetComboBoxSlot4.Name = Global.[Shared].StringDecryptor.DecodeString(1261223416)
+        Me.GetComboBoxSlot4.Size = New System.Drawing.Size(121, 22)
+        Me.GetComboBoxSlot4.TabIndex = 1050
+        Me.GetComboBoxSlot4.Visible = False
+        '
+        'GetComboBoxSlot5
+        '
+        Me.GetComboBoxSlot5.Location = New System.Drawing.Point(111, 75)
+        Me.GetComboBoxSlot5.Name = Global.Resources.StringDecoder3.GetString(1261223622)
+        Me.GetComboBoxSlot5.Size = New System.Drawing.Size(121, 22)
+        Me.GetComboBoxSlot5.TabIndex = 1049
+        Me.GetComboBoxSlot5.Visible = False
+        '
+        'GetListBoxSlot1
+        '
+        Me.GetListBoxSlot1.Location = New System.Drawing.Point(3, 105)
+        Me.GetListBoxSlot1.Name = Global.Resources.StringDecoder3.GetString(1261223617)
+        Me.GetListBoxSlot1.Size = New System.Drawing.Size(232, 114)
+        Me.GetListBoxSlot1.TabIndex = 1057
+        '
+        'GetTextBoxSlot4
+        '
+        Me.GetTextBoxSlot4.Location = New System.Drawing.Point(111, 77)
+        Me.GetTextBoxSlot4.Multiline = True
+        Me.GetTextBoxSlot4.Name = Global.[Shared].StringDecoder3.DecodeString(490694743)
+        Me.GetTextBoxSlot4.Size = New System.Drawing.Size(121, 20)
+        Me.GetTextBoxSlot4.TabIndex = 1059
+        Me.GetTextBoxSlot4.Visible = False
+        '
+        'GetTextBoxSlot5
+        '
+        Me.GetTextBoxSlot5.Location = New System.Drawing.Point(111, 59)
+        Me.GetTextBoxSlot5.Multiline = True
+        Me.GetTextBoxSlot5.Name = Global.Resources.CharTable.Decrypt(1261223619)
+        Me.GetTextBoxSlot5.Size = New System.Drawing.Size(121, 20)
+        Me.GetTextBoxSlot5.TabIndex = 1058
+        Me.GetTextBoxSlot5.Visible = False
+        '
+        'GetLabelSlot1
+        '
+        Me.GetLabelSlot1.Location = New System.Drawing.Point(114, 2)
+        Me.GetLabelSlot1.Name = Global.Resources.CharTable.Decrypt(1261223618)
+        Me.GetLabelSlot1.Size = New System.Drawing.Size(122, 21)
+        Me.GetLabelSlot1.Text = Global.[Shared].StringDecoder3.DecodeString(490695451)
+        '
+        'GetLabelSlot2
+        '
+        Me.GetLabelSlot2.Location = New System.Drawing.Point(39, 2)
+        Me.GetLabelSlot2.Name = Global.[Shared].StringDecoder.Decode(490695446)
+        Me.GetLabelSlot2.Size = New System.Drawing.Size(23, 21)
+        Me.GetLabelSlot2.Text = Global.[Shared].StringDecryptor.DecodeString(1261223232)
+        '
+        'GetLabelSlot3
+        '
+        Me.GetLabelSlot3.Location = New System.Drawing.Point(65, 2)
+        Me.GetLabelSlot3.Name = Global.Resources.StringDecoder3.GetString(1261223175)
+        Me.GetLabelSlot3.Size = New System.Drawing.Size(50, 21)
+        Me.GetLabelSlot3.Text = Global.Resources.CharTable.Decrypt(1261223629)
+        '
+        'GetLabelSlot4
+        '
+        Me.GetLabelSlot4.Location = New System.Drawing.Point(3, 2)
+        Me.GetLabelSlot4.Name = Global.Resources.CharTable.Decrypt(1261223272)
+        Me.GetLabelSlot4.Size = New System.Drawing.Size(67, 21)
+        Me.GetLabelSlot4.Text = Global.[Shared].StringDecoder3.DecodeString(490695450)
+        '
+        'GetLabel51
+        '
+        Me.GetLabel51.Location = New System.Drawing.Point(118, 39)
+        Me.GetLabel51.Name = Global.[Shared].StringDecoder2.DecodeString(490695652)
+        Me.GetLabel51.Size = New System.Drawing.Size(49, 21)
+        Me.GetLabel51.Text = Global.Resources.StringDecoder3.GetString(1261222994)
+        '
+        'GetTextFromTab1Label
+        '
+        Me.GetTextFromTab1Label.Font = New System.Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 7.0!, System.Drawing.FontStyle.Bold)
+        Me.GetTextFromTab1Label.Location = New System.Drawing.Point(3, 95)
+        Me.GetTextFromTab1Label.Name = Global.[Shared].StringDecoder.Decode(490695441)
+        Me.GetTextFromTab1Label.Size = New System.Drawing.Size(224, 21)
+        Me.GetTextFromTab1Label.Text = Global.Resources.CharTable.Decrypt(1261223628)
+        '
+        'ThirdTab
+        '
+        Me.ThirdTab.Controls.Add(Me.ButtonPanel)
+        Me.ThirdTab.Location = New System.Drawing.Point(0, 0)
+        Me.ThirdTab.Name = Global.Resources.StringDecoder.GetString(1261223201)
+        Me.ThirdTab.Size = New System.Drawing.Size(240, 245)
+        Me.ThirdTab.Text = Global.Resources.StringDecoder.GetString(1261223200)
+        '
+        'ButtonPanel
+        '
+        Me.ButtonPanel.Controls.Add(Me.GetListBoxSlot2)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot5)
+        Me.ButtonPanel.Controls.Add(Me.GetListBoxSlot3)
+        Me.ButtonPanel.Controls.Add(Me.GetTextBoxSlot6)
+        Me.ButtonPanel.Controls.Add(Me.GetButtonSlot3)
+        Me.ButtonPanel.Controls.Add(Me.GetButtonSlot4)
+        Me.ButtonPanel.Controls.Add(Me.GetListBoxSlot4)
+        Me.ButtonPanel.Controls.Add(Me.GetTextBoxSlot7)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot6)
+        Me.ButtonPanel.Controls.Add(Me.GetComboBoxSlot6)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot7)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot8)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot9)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot10)
+        Me.ButtonPanel.Controls.Add(Me.GetLabelSlot11)
+        Me.ButtonPanel.Location = New System.Drawing.Point(0, 0)
+        Me.ButtonPanel.Name = Global.Resources.CharTable.Decrypt(1261223177)
+        Me.ButtonPanel.Size = New System.Drawing.Size(240, 245)
+        '
+        'GetListBoxSlot2
+        '
+        Me.GetListBoxSlot2.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223464))
+        Me.GetListBoxSlot2.Location = New System.Drawing.Point(3, 32)
+        Me.GetListBoxSlot2.Name = Global.Resources.StringDecoder3.GetString(1261223616)
+        Me.GetListBoxSlot2.Size = New System.Drawing.Size(233, 72)
+        Me.GetListBoxSlot2.TabIndex = 2007
+        '
+        'GetLabelSlot5
+        '
+        Me.GetLabelSlot5.Location = New System.Drawing.Point(3, 17)
+        Me.GetLabelSlot5.Name = Global.[Shared].StringDecoder2.DecodeString(490694794)
+        Me.GetLabelSlot5.Size = New System.Drawing.Size(144, 20)
+        Me.GetLabelSlot5.Text = Global.Resources.StringDecoder2.Decode(1261223654)
+        '
+        'GetListBoxSlot3
+        '
+        Me.GetListBoxSlot3.Location = New System.Drawing.Point(126, 175)
+        Me.GetListBoxSlot3.Name = Global.Resources.StringDecoder3.GetString(1261223619)
+        Me.GetListBoxSlot3.Size = New System.Drawing.Size(109, 44)
+        Me.GetListBoxSlot3.TabIndex = 2013
+        '
+        'GetTextBoxSlot6
+        '
+        Me.GetTextBoxSlot6.Location = New System.Drawing.Point(40, 222)
+        Me.GetTextBoxSlot6.MaxLength = 100
+        Me.GetTextBoxSlot6.Name = Global.[Shared].StringDecoder.Decode(490694885)
+        Me.GetTextBoxSlot6.Size = New System.Drawing.Size(180, 21)
+        Me.GetTextBoxSlot6.TabIndex = 2015
+        Me.GetTextBoxSlot6.Visible = False
+        '
+        'GetButtonSlot3
+        '
+        Me.GetButtonSlot3.Location = New System.Drawing.Point(126, 152)
+        Me.GetButtonSlot3.Name = Global.[Shared].StringDecoder3.DecodeString(490695012)
+        Me.GetButtonSlot3.Size = New System.Drawing.Size(109, 20)
+        Me.GetButtonSlot3.TabIndex = 2011
+        Me.GetButtonSlot3.Text = Global.[Shared].StringDecryptor.DecodeString(1261223537)
+        '
+        'GetButtonSlot4
+        '
+        Me.GetButtonSlot4.Location = New System.Drawing.Point(6, 152)
+        Me.GetButtonSlot4.Name = Global.Resources.StringDecoder2.Decode(1261223177)
+        Me.GetButtonSlot4.Size = New System.Drawing.Size(109, 20)
+        Me.GetButtonSlot4.TabIndex = 2010
+        Me.GetButtonSlot4.Text = Global.[Shared].StringDecoder2.DecodeString(490694834)
+        '
+        'GetListBoxSlot4
+        '
+        Me.GetListBoxSlot4.Location = New System.Drawing.Point(6, 175)
+        Me.GetListBoxSlot4.Name = Global.Resources.CharTable.Decrypt(1261223631)
+        Me.GetListBoxSlot4.Size = New System.Drawing.Size(109, 44)
+        Me.GetListBoxSlot4.TabIndex = 2012
+        '
+        'GetTextBoxSlot7
+        '
+        Me.GetTextBoxSlot7.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490695658), 14.0!, System.Drawing.FontStyle.Bold)
+        Me.GetTextBoxSlot7.Location = New System.Drawing.Point(5, 121)
+        Me.GetTextBoxSlot7.MaxLength = 100
+        Me.GetTextBoxSlot7.Name = Global.[Shared].StringDecryptor.DecodeString(1261223467)
+        Me.GetTextBoxSlot7.Size = New System.Drawing.Size(229, 28)
+        Me.GetTextBoxSlot7.TabIndex = 2008
+        '
+        'GetLabelSlot6
+        '
+        Me.GetLabelSlot6.Location = New System.Drawing.Point(5, 105)
+        Me.GetLabelSlot6.Name = Global.[Shared].StringDecoder.Decode(490694740)
+        Me.GetLabelSlot6.Size = New System.Drawing.Size(152, 21)
+        Me.GetLabelSlot6.Text = Global.Resources.CharTable.Decrypt(1261223179)
+        '
+        'GetComboBoxSlot6
+        '
+        Me.GetComboBoxSlot6.Location = New System.Drawing.Point(40, 222)
+        Me.GetComboBoxSlot6.Name = Global.[Shared].StringDecryptor.DecodeString(1261223196)
+        Me.GetComboBoxSlot6.Size = New System.Drawing.Size(180, 22)
+        Me.GetComboBoxSlot6.TabIndex = 2014
+        '
+        'GetLabelSlot7
+        '
+        Me.GetLabelSlot7.Location = New System.Drawing.Point(5, 223)
+        Me.GetLabelSlot7.Name = Global.Resources.StringDecoder3.GetString(1261222987)
+        Me.GetLabelSlot7.Size = New System.Drawing.Size(43, 21)
+        Me.GetLabelSlot7.Text = Global.Resources.CharTable.Decrypt(1261223630)
+        '
+        'GetLabelSlot8
+        '
+        Me.GetLabelSlot8.Location = New System.Drawing.Point(159, 1)
+        Me.GetLabelSlot8.Name = Global.[Shared].StringDecoder2.DecodeString(490695655)
+        Me.GetLabelSlot8.Size = New System.Drawing.Size(79, 21)
+        Me.GetLabelSlot8.Text = Global.Resources.StringDecoder3.GetString(1261223166)
+        '
+        'GetLabelSlot9
+        '
+        Me.GetLabelSlot9.Location = New System.Drawing.Point(116, 1)
+        Me.GetLabelSlot9.Name = Global.Resources.StringDecoder.GetString(1261223079)
+        Me.GetLabelSlot9.Size = New System.Drawing.Size(59, 21)
+        Me.GetLabelSlot9.Text = Global.Resources.StringDecoder2.Decode(1261223007)
+        '
+        'GetLabelSlot10
+        '
+        Me.GetLabelSlot10.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GetLabelSlot10.Location = New System.Drawing.Point(58, 1)
+        Me.GetLabelSlot10.Name = Global.Resources.StringDecoder3.GetString(1261223618)
+        Me.GetLabelSlot10.Size = New System.Drawing.Size(23, 21)
+        Me.GetLabelSlot10.Text = Global.Resources.CharTable.Decrypt(1261223164)
+        '
+        'GetLabelSlot11
+        '
+        Me.GetLabelSlot11.Location = New System.Drawing.Point(3, 1)
+        Me.GetLabelSlot11.Name = Global.Resources.CharTable.Decrypt(1261223625)
+        Me.GetLabelSlot11.Size = New System.Drawing.Size(70, 21)
+        Me.GetLabelSlot11.Text = Global.[Shared].StringDecoder3.DecodeString(490695445)
+        '
+        'FourthTab
+        '
+        Me.FourthTab.Controls.Add(Me.StatusPanel)
+        Me.FourthTab.Location = New System.Drawing.Point(0, 0)
+        Me.FourthTab.Name = Global.Resources.StringDecoder2.Decode(1261222947)
+        Me.FourthTab.Size = New System.Drawing.Size(232, 242)
+        Me.FourthTab.Text = Global.Resources.StringDecoder2.Decode(1261223649)
+        '
+        'StatusPanel
+        '
+        Me.StatusPanel.Location = New System.Drawing.Point(0, 0)
+        Me.StatusPanel.Name = Global.Resources.StringDecoder2.Decode(1261223648)
+        Me.StatusPanel.Size = New System.Drawing.Size(240, 245)
+        '
+        'AsbestosInspectionForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.AutoScroll = True
+        Me.ClientSize = New System.Drawing.Size(240, 268)
+        Me.Controls.Add(Me.HeaderPanel)
+        Me.KeyPreview = True
+        Me.Menu = Me._mainMenu
+        Me.Name = Global.Resources.StringDecoder.GetString(1261223631)
+        Me.Text = Global.[Shared].StringDecoder.Decode(490695440)
+        Me.HeaderPanel.ResumeLayout(False)
+        Me.MainTabs.ResumeLayout(False)
+        Me.FirstTab.ResumeLayout(False)
+        Me.FooterPanel.ResumeLayout(False)
+        Me.SidePanel.ResumeLayout(False)
+        Me.ContentPanel.ResumeLayout(False)
+        Me.SecondTab.ResumeLayout(False)
+        Me.DetailPanel.ResumeLayout(False)
+        Me.ThirdTab.ResumeLayout(False)
+        Me.ButtonPanel.ResumeLayout(False)
+        Me.FourthTab.ResumeLayout(False)
+        Me.StatusPanel.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,4 @@
+Namespace EvraNo
+    Public Class AssemblyInfo
+    End Class
+End Namespace

@@ -1,0 +1,6 @@
+Namespace EvraNo
+Public Class BarcodeSamples
+    Inherits List(Of BarcodeSamples)
+
+End Class
+End Namespace

@@ -1,0 +1,357 @@
+Namespace EvraNo
+Partial Class BatchPlanForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' The form and this panel are passed together to CollapseSipPanel. The panel also takes focus
+    ''' briefly before a change handler focuses a combo or its text box.
+    ''' </summary>
+    Friend WithEvents ContentPanel As System.Windows.Forms.Panel
+    ''' <summary>
+    ''' Each combo is paired with a text box that stands in for it while a new value is typed:
+    ''' FirstCombo with SecondTextBox, ThirdCombo with FirstTextBox, SecondCombo with FourthTextBox,
+    ''' SelectionComboBox with ThirdTextBox, PlanCombo with CountText and CountryComboBox with
+    ''' NameTextBox. The handlers always show one control of a pair and hide the other.
+    ''' </summary>
+    Friend WithEvents FirstCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents SecondTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ThirdCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents FirstTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents FourthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SelectionComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents ThirdTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CountryComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+
+    ''' <summary>
+    ''' Puts FirstCombo back in place of SecondTextBox and, when needed, turns the typed text into a
+    ''' new list item. For example, with items A, B, X and typed text C, the list becomes A, B, C
+    ''' plus the re-added entry, and C is selected.
+    ''' </summary>
+    Private Sub OnOptionOneChanged(sender As Object, e As EventArgs)
+        ' Clearing the shared flag makes any handler that tests it, such as the combo handlers
+        ' here, ignore the item and selection changes made below. The flag is set again at the
+        ' end.
+        [Shared].SharedState.blnComboBoxChanged = False
+        [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        Dim found As Boolean = False
+        ' Compares every item's ToString with the typed text. Because of this, a value already in
+        ' the list is only selected and never added a second time. With an empty list, found stays
+        ' False.
+        For Each item As Object In FirstCombo.Items
+            If item.ToString() = SecondTextBox.Text Then found = True
+        Next
+        SecondTextBox.Visible = False
+        FirstCombo.Visible = True
+        ' Adds nothing when the text matches an existing item or equals the decoded value. Both
+        ' sides of And are always evaluated.
+        If Not found And SecondTextBox.Text <> Resources.StringDecoder2.Decode(1261222983) Then
+            ' The removal comes before the Add calls so that the entry added back on the next line
+            ' but one follows the new value. If the removed and added texts match, that entry ends
+            ' up last.
+            FirstCombo.Items.Remove(Resources.CharTable.Decrypt(1261223109))
+            FirstCombo.Items.Add(SecondTextBox.Text)
+            FirstCombo.Items.Add([Shared].StringDecoder3.DecodeString(490695142))
+            FirstCombo.SelectedItem = SecondTextBox.Text
+        End If
+        ' The combo takes back the text box's tab slot and the hidden text box is parked at 1001.
+        ' For example, if SecondTextBox held 5, FirstCombo returns to 5.
+        FirstCombo.TabIndex = SecondTextBox.TabIndex
+        SecondTextBox.TabIndex = 1001
+        ' Resets the text box so the next time it is shown it does not carry the previous typed
+        ' value.
+        SecondTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+        If FirstCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then FirstCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979)
+        [Shared].SharedState.blnComboBoxChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' When ThirdCombo's text equals one decoded value, hides the combo and shows FirstTextBox in
+    ''' its tab slot so a new value can be typed. It then focuses the text box or the combo,
+    ''' depending on the text.
+    ''' </summary>
+    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs)
+        Cursor.Current = Cursors.WaitCursor
+        ' Skipped while the flag is False, which is the case while a fold-back handler is
+        ' rewriting the combo's items.
+        If [Shared].SharedState.blnComboBoxChanged Then
+            If ThirdCombo.Text = Resources.StringDecoder3.GetString(1261223005) Then
+                FirstTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+                ThirdCombo.Visible = False
+                ' Tab order swap. If ThirdCombo held 5, FirstTextBox gets 5 and the hidden combo
+                ' is parked at 1000. OnOptionThreeChanged later reverses this.
+                FirstTextBox.TabIndex = ThirdCombo.TabIndex
+                ThirdCombo.TabIndex = 1000
+                FirstTextBox.Visible = True
+            End If
+            If ThirdCombo.Text = [Shared].StringDecoder.Decode(490695054) Then
+                FirstTextBox.Text = Resources.StringDecoder.GetString(1261222976)
+            End If
+            ' Focus passes through the panel before it lands on one of the pair. The target is
+            ' chosen by a separate comparison of the combo's text.
+            ContentPanel.Focus()
+            If ThirdCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then
+                FirstTextBox.Focus()
+            Else
+                ThirdCombo.Focus()
+            End If
+        End If
+        Cursor.Current = Cursors.Default
+        Me.Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
+    ''' Fold-back for ThirdCombo and FirstTextBox, following the same steps as OnOptionOneChanged.
+    ''' The text box is parked at tab index 1002.
+    ''' </summary>
+    Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs)
+        [Shared].SharedState.blnComboBoxChanged = False
+        [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        Dim found As Boolean = False
+        For Each item As Object In ThirdCombo.Items
+            If item.ToString() = FirstTextBox.Text Then found = True
+        Next
+        FirstTextBox.Visible = False
+        ThirdCombo.Visible = True
+        If Not found And FirstTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+            ThirdCombo.Items.Remove([Shared].StringDecoder3.DecodeString(490695142))
+            ThirdCombo.Items.Add(FirstTextBox.Text)
+            ThirdCombo.Items.Add([Shared].StringDecoder2.DecodeString(490694915))
+            ThirdCombo.SelectedItem = FirstTextBox.Text
+        End If
+        ThirdCombo.TabIndex = FirstTextBox.TabIndex
+        FirstTextBox.TabIndex = 1002
+        FirstTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979)
+        If ThirdCombo.Text = [Shared].StringDecoder.Decode(490695074) Then ThirdCombo.Text = Resources.StringDecoder.GetString(1261222976)
+        [Shared].SharedState.blnComboBoxChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' Show-text-box handler for SecondCombo and FourthTextBox. Unlike its siblings, it also calls
+    ''' UpdateControlVisibility on every change, whatever the state of the flag.
+    ''' </summary>
+    Private Sub OnOptionFourChanged(sender As Object, e As EventArgs)
+        Cursor.Current = Cursors.WaitCursor
+        If [Shared].SharedState.blnComboBoxChanged Then
+            If SecondCombo.Text = Resources.CharTable.Decrypt(1261223109) Then
+                FourthTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
+                SecondCombo.Visible = False
+                FourthTextBox.TabIndex = SecondCombo.TabIndex
+                SecondCombo.TabIndex = 1000
+                FourthTextBox.Visible = True
+            End If
+            If SecondCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
+                FourthTextBox.Text = Resources.StringDecoder2.Decode(1261222983)
+            End If
+            ContentPanel.Focus()
+            If SecondCombo.Text = [Shared].StringDecoder.Decode(490695074) Then
+                FourthTextBox.Focus()
+            Else
+                SecondCombo.Focus()
+            End If
+        End If
+        ' Runs outside the flag test, so it still happens while a fold-back handler has the flag
+        ' cleared.
+        UpdateControlVisibility()
+        Cursor.Current = Cursors.Default
+        Me.Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
+    ''' Fold-back for SecondCombo and FourthTextBox. The text box is parked at tab index 1003.
+    ''' </summary>
+    Private Sub OnOptionFiveChanged(sender As Object, e As EventArgs)
+        [Shared].SharedState.blnComboBoxChanged = False
+        [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        Dim found As Boolean = False
+        For Each item As Object In SecondCombo.Items
+            If item.ToString() = FourthTextBox.Text Then found = True
+        Next
+        FourthTextBox.Visible = False
+        SecondCombo.Visible = True
+        If Not found And FourthTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+            SecondCombo.Items.Remove([Shared].StringDecoder2.DecodeString(490694915))
+            SecondCombo.Items.Add(FourthTextBox.Text)
+            SecondCombo.Items.Add(Resources.StringDecoder3.GetString(1261223005))
+            SecondCombo.SelectedItem = FourthTextBox.Text
+        End If
+        SecondCombo.TabIndex = FourthTextBox.TabIndex
+        FourthTextBox.TabIndex = 1003
+        FourthTextBox.Text = Resources.StringDecoder.GetString(1261222976)
+        If SecondCombo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then SecondCombo.Text = Resources.StringDecoder2.Decode(1261222983)
+        [Shared].SharedState.blnComboBoxChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' Show-text-box handler for SelectionComboBox and ThirdTextBox. SaveBatchSettings reads the
+    ''' text this combo ends up with.
+    ''' </summary>
+    Private Sub OnOptionSixChanged(sender As Object, e As EventArgs)
+        Cursor.Current = Cursors.WaitCursor
+        If [Shared].SharedState.blnComboBoxChanged Then
+            If SelectionComboBox.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
+                ThirdTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
+                SelectionComboBox.Visible = False
+                ThirdTextBox.TabIndex = SelectionComboBox.TabIndex
+                SelectionComboBox.TabIndex = 1000
+                ThirdTextBox.Visible = True
+            End If
+            If SelectionComboBox.Text = Resources.StringDecoder.GetString(1261222976) Then
+                ThirdTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+            End If
+            ContentPanel.Focus()
+            If SelectionComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
+                ThirdTextBox.Focus()
+            Else
+                SelectionComboBox.Focus()
+            End If
+        End If
+        Cursor.Current = Cursors.Default
+        Me.Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
+    ''' Clears the batch's sub-sections when the flag is set, the selected unit passes
+    ''' IsSupportedUnit and, if a definition exists, its Method equals the decoded value. Any failed
+    ''' check leaves the sub-sections untouched.
+    ''' </summary>
+    Private Sub SaveBatchSettings(sender As Object, e As EventArgs)
+        Dim isValid As Boolean
+        ' Does nothing while a fold-back handler is rewriting a combo, so a selection changed by
+        ' code cannot clear the sub-sections.
+        If [Shared].SharedState.blnComboBoxChanged Then
+            isValid = True
+            If Not [Shared].DrillingHelpers.IsSupportedUnit(SelectionComboBox.Text) Then
+                isValid = False
+            End If
+            If isValid Then
+                ' With no definition, only the unit check decides the result.
+                If _batchFormDefinition IsNot Nothing Then
+                    If _batchFormDefinition.Method <> [Shared].StringDecoder.Decode(490695054) Then
+                        isValid = False
+                    End If
+                End If
+            End If
+            If isValid Then
+                ' The result is the same whether or not the sub-sections were already Nothing. The
+                ' test only avoids a needless assignment.
+                If _batchForm.BatchSubSections IsNot Nothing Then
+                    _batchForm.BatchSubSections = Nothing
+                End If
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Fold-back for SelectionComboBox and ThirdTextBox. The text box is parked at tab index 1004.
+    ''' </summary>
+    Private Sub OnOptionEightChanged(sender As Object, e As EventArgs)
+        [Shared].SharedState.blnComboBoxChanged = False
+        [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        Dim found As Boolean = False
+        For Each item As Object In SelectionComboBox.Items
+            If item.ToString() = ThirdTextBox.Text Then found = True
+        Next
+        ThirdTextBox.Visible = False
+        SelectionComboBox.Visible = True
+        If Not found And ThirdTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
+            SelectionComboBox.Items.Remove(Resources.StringDecoder.GetString(1261223135))
+            SelectionComboBox.Items.Add(ThirdTextBox.Text)
+            SelectionComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223113))
+            SelectionComboBox.SelectedItem = ThirdTextBox.Text
+        End If
+        SelectionComboBox.TabIndex = ThirdTextBox.TabIndex
+        ' The parked indexes differ from pair to pair here (1001 to 1004), while hidden combos are
+        ' all parked at 1000.
+        ThirdTextBox.TabIndex = 1004
+        ThirdTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+        If SelectionComboBox.Text = Resources.CharTable.Decrypt(1261223109) Then SelectionComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
+        [Shared].SharedState.blnComboBoxChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' Show-text-box handler for PlanCombo and CountText, with the same steps as
+    ''' OnOptionTwoChanged. It restores the cursor and menu even when the flag makes it skip.
+    ''' </summary>
+    Private Sub ReturnFocusToSelector(sender As Object, e As EventArgs)
+        Cursor.Current = Cursors.WaitCursor
+        If [Shared].SharedState.blnComboBoxChanged Then
+            If PlanCombo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
+                CountText.Text = Resources.StringDecoder2.Decode(1261222983)
+                PlanCombo.Visible = False
+                CountText.TabIndex = PlanCombo.TabIndex
+                PlanCombo.TabIndex = 1000
+                CountText.Visible = True
+            End If
+            If PlanCombo.Text = [Shared].StringDecoder3.DecodeString(490695052) Then
+                CountText.Text = Resources.StringDecoder3.GetString(1261222982)
+            End If
+            ContentPanel.Focus()
+            If PlanCombo.Text = Resources.CharTable.Decrypt(1261223109) Then
+                CountText.Focus()
+            Else
+                PlanCombo.Focus()
+            End If
+        End If
+        Cursor.Current = Cursors.Default
+        Me.Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
+    ''' Fold-back for PlanCombo and CountText.
+    ''' </summary>
+    Private Sub OnOptionTenChanged(sender As Object, e As EventArgs)
+        [Shared].SharedState.blnComboBoxChanged = False
+        [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        Dim found As Boolean = False
+        For Each item As Object In PlanCombo.Items
+            If item.ToString() = CountText.Text Then found = True
+        Next
+        CountText.Visible = False
+        PlanCombo.Visible = True
+        If Not found And CountText.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
+            PlanCombo.Items.Remove(Resources.StringDecoder2.Decode(1261223113))
+            PlanCombo.Items.Add(CountText.Text)
+            PlanCombo.Items.Add([Shared].StringDecoder.Decode(490695074))
+            PlanCombo.SelectedItem = CountText.Text
+        End If
+        PlanCombo.TabIndex = CountText.TabIndex
+        ' Parked at 1001, the same slot that OnOptionOneChanged uses for SecondTextBox.
+        CountText.TabIndex = 1001
+        CountText.Text = [Shared].StringDecoder2.DecodeString(490695055)
+        If PlanCombo.Text = [Shared].StringDecoder3.DecodeString(490695142) Then PlanCombo.Text = Resources.StringDecoder3.GetString(1261222982)
+        [Shared].SharedState.blnComboBoxChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' Show-text-box handler for CountryComboBox and NameTextBox. NameTextBox takes the combo's tab
+    ''' slot and the combo is parked at 1000.
+    ''' </summary>
+    Private Sub OnOptionElevenChanged(sender As Object, e As EventArgs)
+        Cursor.Current = Cursors.WaitCursor
+        If [Shared].SharedState.blnComboBoxChanged Then
+            If CountryComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then
+                NameTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+                CountryComboBox.Visible = False
+                NameTextBox.TabIndex = CountryComboBox.TabIndex
+                CountryComboBox.TabIndex = 1000
+                NameTextBox.Visible = True
+            End If
+            If CountryComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055) Then
+                NameTextBox.Text = Resources.CharTable.Decrypt(1261222980)
+            End If
+            ContentPanel.Focus()
+            If CountryComboBox.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
+                NameTextBox.Focus()
+            Else
+                CountryComboBox.Focus()
+            End If
+        End If
+        Cursor.Current = Cursors.Default
+        ' Runs on every call, so the form's menu is set again after each selection change of this
+        ' combo.
+        Me.Menu = _mainMenu
+    End Sub
+End Class
+End Namespace

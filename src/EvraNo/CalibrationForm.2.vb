@@ -1,0 +1,6 @@
+Namespace EvraNo
+Partial Public Class CalibrationForm
+    Inherits System.Windows.Forms.Form
+
+End Class
+End Namespace

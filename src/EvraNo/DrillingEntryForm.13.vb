@@ -1,0 +1,302 @@
+Imports [Shared]
+
+Namespace EvraNo
+Partial Public Class DrillingEntryForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Adds the name typed in NameTextBox, when it differs from the decoded constant, as a new type
+    ''' at position 1 of both the shared type array and the combo, then hides the text box and puts
+    ''' the combo back in its place. blnComboBoxChanged stays False for the whole run and is set
+    ''' back to True at the end.
+    ''' </summary>
+    Private Sub OnMaaiveldTypeSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Dim i As Integer
+
+        SharedState.blnComboBoxChanged = False
+
+        DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+
+        If NameTextBox.Text <> StringDecoder2.DecodeString(490695055) Then
+
+            ' Grows the array by one while keeping its contents. The loop then runs from the old
+            ' last index down to 1, so each entry is moved before it is overwritten; index 0 is
+            ' never moved. For example, entries 0..3 become 0..4, with 3→4, 2→3 and 1→2, which
+            ' frees slot 1.
+            ReDim Preserve SharedState.strMaaiveldTypenArr(UBound(SharedState.strMaaiveldTypenArr) + 1)
+            For i = UBound(SharedState.strMaaiveldTypenArr) - 1 To 1 Step -1
+                SharedState.strMaaiveldTypenArr(i + 1) = SharedState.strMaaiveldTypenArr(i)
+            Next
+
+            SharedState.strMaaiveldTypenArr(1) = NameTextBox.Text
+            ' Inserting at combo position 1 mirrors array slot 1, so the list and the array stay
+            ' in the same order if they matched before.
+            StatusComboBox.Items.Insert(1, NameTextBox.Text)
+            SharedState.strMaaiveldType = NameTextBox.Text
+            StatusComboBox.Text = NameTextBox.Text
+
+        End If
+
+        ' Swaps one decoded combo text for another decoded value.
+        If StatusComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then
+            StatusComboBox.Text = StringDecoder.Decode(490695054)
+        End If
+
+        ' Clears the name box and hands its tab position to the combo; parking the text box at
+        ' 1002 keeps the two controls from sharing a tab index.
+        NameTextBox.Text = StringDecoder2.DecodeString(490695055)
+        NameTextBox.Visible = False
+        StatusComboBox.Visible = True
+        StatusComboBox.TabIndex = NameTextBox.TabIndex
+        NameTextBox.TabIndex = 1002
+
+        SharedState.blnComboBoxChanged = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Edits count only while blnTextBoxChanged is True. OnEcValueChanged clears that flag while it
+    ''' writes the boxes, so its own writes are not counted.
+    ''' </summary>
+    Private Sub MarkFirstFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SharedState.blnTextBoxChanged = False Then
+            Exit Sub
+        End If
+
+        _firstFieldEdited = True
+        _gpsMeasuringTime = Now
+        ' A regular font marks the fields as edited by hand; italic is the other state
+        ' SetFieldFontStyle can set.
+        SetFieldFontStyle(False)
+
+    End Sub
+
+    Private Sub MarkFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SharedState.blnTextBoxChanged = False Then
+            Exit Sub
+        End If
+
+        _firstFieldEdited = True
+        _gpsMeasuringTime = Now
+        SetFieldFontStyle(False)
+
+    End Sub
+
+    Private Sub MarkSecondFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SharedState.blnTextBoxChanged = False Then
+            Exit Sub
+        End If
+
+        _isDirty = True
+        _gpsMeasuringTime = Now
+        SetFieldFontStyle(False)
+
+    End Sub
+
+    Private Sub MarkThirdFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SharedState.blnTextBoxChanged = False Then
+            Exit Sub
+        End If
+
+        _isDirty = True
+        _gpsMeasuringTime = Now
+        SetFieldFontStyle(False)
+
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the fonts of the four boxes at size 8, keeping each face name and choosing italic
+    ''' or regular.
+    ''' </summary>
+    Private Sub SetFieldFontStyle(ByVal italic As Boolean)
+
+        If italic Then
+            ZipTextBox.Font = New Font(ZipTextBox.Font.Name, 8, FontStyle.Italic)
+            SearchTextBox2.Font = New Font(SearchTextBox2.Font.Name, 8, FontStyle.Italic)
+            PhoneTextBox.Font = New Font(PhoneTextBox.Font.Name, 8, FontStyle.Italic)
+            AddressTextBox.Font = New Font(AddressTextBox.Font.Name, 8, FontStyle.Italic)
+        Else
+            ZipTextBox.Font = New Font(ZipTextBox.Font.Name, 8, FontStyle.Regular)
+            SearchTextBox2.Font = New Font(SearchTextBox2.Font.Name, 8, FontStyle.Regular)
+            PhoneTextBox.Font = New Font(PhoneTextBox.Font.Name, 8, FontStyle.Regular)
+            AddressTextBox.Font = New Font(AddressTextBox.Font.Name, 8, FontStyle.Regular)
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' OkButton.Text acts as the current EC unit label. Each branch scales the parsed EC value by
+    ''' its factor, stores it back in EC, fills SearchTextBox and FilterTextBox from
+    ''' ExtractIdentifier and ExtractSegment, and sets the next label and ECUnit.
+    ''' </summary>
+    Private Sub OnEcValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Dim value As Double
+
+        ' Blocks the edit and commit handlers while this method writes the boxes itself.
+        SharedState.blnTextBoxChanged = False
+
+        If curDrilling.EC = StringDecryptor.DecodeString(1261222979) Then
+            value = 0
+        Else
+            ' Rebuilds a number string from EC's ExtractIdentifier part and its last segment; CDbl
+            ' throws if that string cannot be parsed.
+            value = CDbl(DrillingHelpers.JoinParts(StringDecoder.Decode(490695054), DrillingHelpers.ExtractIdentifier(curDrilling.EC), DrillingHelpers.ExtractSegment(curDrilling.EC, -1), Resources.StringDecoder2.Decode(1261223283)))
+        End If
+
+        If OkButton.Text = Resources.StringDecoder2.Decode(1261223267) Then
+
+            ' Picks the divisor from the length of the ExtractIdentifier part of value / 10. This
+            ' branch divides by 1000 (2500 becomes 2.5), and the other branch divides by 10 (25
+            ' becomes 2.5).
+            If Len(DrillingHelpers.ExtractIdentifier(CStr(value / 10))) > 3 Then
+
+                If Not value = 0 Then
+                    value = value / 1000
+                End If
+
+                ' Replaces one decoded substring of the formatted number with another before
+                ' storing it in EC.
+                curDrilling.EC = CStr(value).Replace(Resources.StringDecoder.GetString(1261223246), StringDecoder2.DecodeString(490695034))
+                SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                OkButton.Text = Resources.StringDecoder2.Decode(1261223266)
+                curDrilling.ECUnit = StringDecoder3.DecodeString(490694825)
+                ' Every branch except the last keeps a 3-character box 30 pixels wide, scaled by
+                ' the pixel factor.
+                SearchTextBox.Width = 30 * SharedState.intPixelFactor
+                SearchTextBox.MaxLength = 3
+
+            Else
+
+                If Not value = 0 Then
+                    value = value / 10
+                End If
+
+                curDrilling.EC = CStr(value).Replace(Resources.StringDecoder3.GetString(1261223239), StringDecoder.Decode(490694846))
+                SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                OkButton.Text = Resources.CharTable.Decrypt(1261223277)
+                curDrilling.ECUnit = Resources.StringDecoder2.Decode(1261223282)
+                SearchTextBox.Width = 30 * SharedState.intPixelFactor
+                SearchTextBox.MaxLength = 3
+
+            End If
+
+        ElseIf OkButton.Text = Resources.CharTable.Decrypt(1261223277) Then
+
+            ' The middle branch always divides by 100, for example 250 becomes 2.5.
+            If Not value = 0 Then
+                value = value / 100
+            End If
+
+            curDrilling.EC = CStr(value).Replace(StringDecryptor.DecodeString(1261223278), StringDecoder3.DecodeString(490695027))
+            SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+            FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+            OkButton.Text = Resources.StringDecoder.GetString(1261223168)
+            curDrilling.ECUnit = Resources.CharTable.Decrypt(1261223276)
+            SearchTextBox.Width = 30 * SharedState.intPixelFactor
+            SearchTextBox.MaxLength = 3
+
+        ElseIf OkButton.Text = StringDecryptor.DecodeString(1261223289) Then
+
+            ' Prefers multiplying by 1000 unless the ExtractIdentifier part of the result would
+            ' pass 6 characters; it then tries ×100, and only if that part fits in 3. When neither
+            ' fits, EC, ECUnit and the label all stay unchanged.
+            If Len(DrillingHelpers.ExtractIdentifier(CStr(value * 1000))) > 6 Then
+
+                If Len(DrillingHelpers.ExtractIdentifier(CStr(value * 100))) <= 3 Then
+
+                    If Not value = 0 Then
+                        value = value * 100
+                    End If
+
+                    curDrilling.EC = CStr(value).Replace(StringDecoder.Decode(490694820), Resources.CharTable.Decrypt(1261223140))
+                    SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                    FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                    OkButton.Text = StringDecryptor.DecodeString(1261223276)
+                    curDrilling.ECUnit = Resources.StringDecoder3.GetString(1261223288)
+                    SearchTextBox.Width = 30 * SharedState.intPixelFactor
+                    SearchTextBox.MaxLength = 3
+
+                End If
+
+            Else
+
+                If Not value = 0 Then
+                    value = value * 1000
+                End If
+
+                curDrilling.EC = CStr(value).Replace(StringDecoder3.DecodeString(490694824), Resources.StringDecoder.GetString(1261223273))
+                SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                OkButton.Text = StringDecoder2.DecodeString(490694801)
+                curDrilling.ECUnit = StringDecryptor.DecodeString(1261223288)
+                ' After ×1000 the whole part can be longer, so the box widens to 53 and accepts 6
+                ' characters.
+                SearchTextBox.Width = 53 * SharedState.intPixelFactor
+                SearchTextBox.MaxLength = 6
+
+            End If
+
+        End If
+
+        ' Two decoded EC results are normalised to a third, and both boxes are reset to match.
+        If curDrilling.EC = StringDecoder3.DecodeString(490694827) Or curDrilling.EC = StringDecoder.Decode(490695067) Then
+            curDrilling.EC = StringDecoder3.DecodeString(490695052)
+            SearchTextBox.Text = StringDecoder.Decode(490695054)
+            FilterTextBox.Text = StringDecoder2.DecodeString(490695055)
+        End If
+
+        ' Remembers the unit label in shared state, so the last unit used is available after this
+        ' form.
+        SharedState.strECLastUsedUnit = OkButton.Text
+
+        ' Turns the edit and commit handlers back on once every programmatic write is done.
+        SharedState.blnTextBoxChanged = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds EC from the typed SearchTextBox text and EC's current last segment, joined by a
+    ''' decoded separator. One decoded combination is stored as a different decoded value instead.
+    ''' </summary>
+    Private Sub OnEcTextCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SharedState.blnTextBoxChanged = False Then
+            Exit Sub
+        End If
+
+        If SearchTextBox.Text & Resources.StringDecoder.GetString(1261223273) & DrillingHelpers.ExtractSegment(curDrilling.EC, -1) = StringDecoder3.DecodeString(490695027) Then
+            curDrilling.EC = StringDecoder.Decode(490695054)
+        Else
+            curDrilling.EC = SearchTextBox.Text & Resources.StringDecoder2.Decode(1261223163) & DrillingHelpers.ExtractSegment(curDrilling.EC, -1)
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Mirrors OnEcTextCommitted for the other part: it keeps EC's ExtractIdentifier part and
+    ''' replaces the rest with FilterTextBox, with the same special case.
+    ''' </summary>
+    Private Sub OnEcUnitCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If SharedState.blnTextBoxChanged = False Then
+            Exit Sub
+        End If
+
+        If DrillingHelpers.ExtractIdentifier(curDrilling.EC) & StringDecryptor.DecodeString(1261223154) & FilterTextBox.Text = StringDecoder3.DecodeString(490695027) Then
+            curDrilling.EC = StringDecoder3.DecodeString(490695052)
+        Else
+            curDrilling.EC = DrillingHelpers.ExtractIdentifier(curDrilling.EC) & Resources.StringDecoder3.GetString(1261223240) & FilterTextBox.Text
+        End If
+
+    End Sub
+
+End Class
+End Namespace

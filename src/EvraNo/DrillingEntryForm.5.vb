@@ -1,0 +1,289 @@
+Namespace EvraNo
+Partial Public Class DrillingEntryForm
+    Inherits System.Windows.Forms.Form
+
+
+    ''' <summary>
+    ''' Toggles the list between a tall layout (Close and Reset hidden) and a short one (buttons
+    ''' shown), then steers the scroll position. The list box scrolls to keep the selected row
+    ''' visible, so the method selects a far row first and steps back toward the current one,
+    ''' leaving nearby rows in view.
+    ''' </summary>
+    Private Sub NavigateItemList(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim intCurIndex As Integer
+        ' Saved first because the resize branch below is followed by clearing the selection.
+        intCurIndex = ItemsListBox.SelectedIndex
+        ' The menu caption holds the toggle state: each branch writes the other caption, so the
+        ' next call takes the other branch.
+        Select Case ActionMenuItem.Text
+            Case Is = Global.Resources.CharTable.Decrypt(1261223251)
+                ItemsListBox.Top = 20
+                ActionMenuItem.Text = Global.[Shared].StringDecoder3.DecodeString(490694804)
+                ' Height is scaled by the shared pixel factor while Top is not; with a factor of 2
+                ' the list becomes 506 pixels tall.
+                ItemsListBox.Height = 253 * Global.[Shared].SharedState.intPixelFactor
+                CloseButton.Visible = False
+                ResetButton2.Visible = False
+            Case Else
+                ActionMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223259)
+                ItemsListBox.Top = 169
+                ItemsListBox.Height = 72 * Global.[Shared].SharedState.intPixelFactor
+                CloseButton.Visible = True
+                ResetButton2.Visible = True
+        End Select
+        ' Clearing here makes every assignment below a real change of selection, so each one can
+        ' move the scroll position.
+        ItemsListBox.SelectedIndex = -1
+        ' With no row selected there is nothing to keep in view, so only the resize takes effect.
+        If intCurIndex = -1 Then Exit Sub
+
+        ' Rows matching this marker keep up to four following rows in view. Each step is skipped
+        ' if it runs past the end. With 10 items and index 7, +4 and +3 are skipped, 9 and then 8
+        ' are selected, and the final assignment returns to 7.
+        If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.Resources.StringDecoder3.GetString(1261223271), ItemsListBox.Items.Item(intCurIndex).ToString) Then
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 4 Then ItemsListBox.SelectedIndex = intCurIndex + 4
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 3 Then ItemsListBox.SelectedIndex = intCurIndex + 3
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 2 Then ItemsListBox.SelectedIndex = intCurIndex + 2
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 1 Then ItemsListBox.SelectedIndex = intCurIndex + 1
+        End If
+
+        ' This marker keeps up to three rows below and one above in view. The last step selects
+        ' the row above. For index 0 that is -1, which only clears the selection before the final
+        ' assignment restores it.
+        If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.[Shared].StringDecoder2.DecodeString(490694784), ItemsListBox.Items.Item(intCurIndex).ToString) Then
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 3 Then ItemsListBox.SelectedIndex = intCurIndex + 3
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 2 Then ItemsListBox.SelectedIndex = intCurIndex + 2
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 1 Then ItemsListBox.SelectedIndex = intCurIndex + 1
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 0 Then ItemsListBox.SelectedIndex = intCurIndex
+            If ItemsListBox.Items.Count - 1 >= intCurIndex - 1 Then ItemsListBox.SelectedIndex = intCurIndex - 1
+        End If
+
+        ' This marker centres the row: two below are selected first, then the row itself, then one
+        ' and two above, so the view ends scrolled to show rows on both sides.
+        If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.Resources.StringDecoder3.GetString(1261223277), ItemsListBox.Items.Item(intCurIndex).ToString) Then
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 2 Then ItemsListBox.SelectedIndex = intCurIndex + 2
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 1 Then ItemsListBox.SelectedIndex = intCurIndex + 1
+            If ItemsListBox.Items.Count - 1 >= intCurIndex + 0 Then ItemsListBox.SelectedIndex = intCurIndex
+            If ItemsListBox.Items.Count - 1 >= intCurIndex - 1 Then ItemsListBox.SelectedIndex = intCurIndex - 1
+            If ItemsListBox.Items.Count - 1 >= intCurIndex - 2 Then ItemsListBox.SelectedIndex = intCurIndex - 2
+        End If
+
+        ' The user's own row ends selected. The assignments above only changed where the list is
+        ' scrolled.
+        ItemsListBox.SelectedIndex = intCurIndex
+    End Sub
+
+    ''' <summary>
+    ''' When AgeTextBox holds the one value tested here, the label shows fixed text. Otherwise it
+    ''' shows a prefix followed by the current StatusComboBox text, so the label follows the chosen
+    ''' status.
+    ''' </summary>
+    Private Sub UpdateCaption(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If AgeTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
+            AgeLabel.Text = Global.Resources.StringDecoder2.Decode(1261223258)
+        Else
+            AgeLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261223268) & StatusComboBox.Text
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Returns every entry field and button caption to its starting text. This also empties
+    ''' StatusComboBox's item list, which stays empty until PopulateLists adds the shared array's
+    ''' entries again.
+    ''' </summary>
+    Private Sub ResetControlTexts()
+        RegionLabel.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        WebsiteLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        AgeTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        CityTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        SubmitButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223271)
+        NotesTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        CityTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        CancelButton2.Text = Global.Resources.CharTable.Decrypt(1261223250)
+        TaxTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        TotalTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        LastNameTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        FirstNameTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        MiddleNameTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        CommentTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        AddressTextBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        NameTextBox2.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        StatusComboBox.Items.Clear()
+        StatusComboBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        ' Focus goes to AgeTextBox last, so entry restarts at that field once the texts are reset.
+        AgeTextBox.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the choice lists by appending without clearing, so it expects the combo boxes to start
+    ''' empty. A second call would duplicate the fixed entries.
+    ''' </summary>
+    Private Sub PopulateLists()
+
+        Dim intLoop As Integer
+
+        CategoryComboBox2.Items.Add(Global.Resources.StringDecoder.GetString(1261223282))
+        CategoryComboBox2.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223270))
+        CategoryComboBox2.Items.Add(Global.[Shared].StringDecoder.Decode(490694836))
+        CategoryComboBox2.Items.Add(Global.Resources.StringDecoder2.Decode(1261223269))
+        CategoryComboBox2.Items.Add(Global.Resources.StringDecoder.GetString(1261223293))
+        CategoryComboBox2.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223265))
+        CategoryComboBox2.Items.Add(Global.[Shared].StringDecoder.Decode(490695074))
+        CategoryComboBox2.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+
+        'In order to avoid missing data in twin projects, the current reference surface is added to the list if it is missing
+        Dim blnTypeExist As Boolean = False
+        ' Only a surface that is set is checked. Nothing leaves the seven fixed entries unchanged.
+        If Not curDrilling.ReferenceSurface Is Nothing Then
+            Dim strType As String
+            ' Each item is read as a String, which holds because only strings are added to this
+            ' list above.
+            For Each strType In CategoryComboBox2.Items
+                If strType = curDrilling.ReferenceSurface Then blnTypeExist = True
+            Next
+            ' A surface missing from the list is inserted at index 1, right after the first fixed
+            ' entry. For example, an unknown surface turns seven entries into eight, with it
+            ' second, so the stored value can still be shown and kept.
+            If blnTypeExist = False Then CategoryComboBox2.Items.Insert(1, curDrilling.ReferenceSurface)
+        End If
+
+        ' UBound gives the last index, so every element of the shared array is added. An empty
+        ' array (UBound -1) adds nothing.
+        For intLoop = 0 To UBound(Global.[Shared].SharedState.strMaaiveldTypenArr)
+            StatusComboBox.Items.Add(Global.[Shared].SharedState.strMaaiveldTypenArr(intLoop))
+        Next
+
+        ' Hidden from the start. Nothing in this class shows it again.
+        NameTextBox.Visible = False
+
+        CategoryComboBox.Items.Add(Global.[Shared].StringDecoder.Decode(490694837))
+        CategoryComboBox.Items.Add(Global.Resources.StringDecoder2.Decode(1261223268))
+        CategoryComboBox.Items.Add(Global.Resources.StringDecoder.GetString(1261223292))
+        CategoryComboBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223256))
+        CategoryComboBox.Items.Add(Global.[Shared].StringDecoder.Decode(490694842))
+        CategoryComboBox.Items.Add(Global.Resources.StringDecoder2.Decode(1261223271))
+        CategoryComboBox.Items.Add(Global.Resources.StringDecoder.GetString(1261223272))
+        ' Sets the initial text without selecting an item, so SelectedIndex stays as the list had
+        ' it.
+        CategoryComboBox.Text = Global.Resources.CharTable.Decrypt(1261223261)
+
+        MiddleNameLabel.Text = Global.Resources.StringDecoder2.Decode(1261223270)
+
+    End Sub
+
+    ''' <summary>
+    ''' First resets the text of every mode-dependent input, then adjusts visibility for the given
+    ''' mode. The other modes' branches only switch controls on, never off, so the visible set
+    ''' builds up across calls until the first mode's branch hides everything again. An unmatched
+    ''' mode leaves visibility unchanged.
+    ''' </summary>
+    Private Sub ApplyModeVisibility(ByVal strMode As String)
+
+        NotesTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        DiscountTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        CancelButton2.Text = Global.[Shared].StringDecryptor.DecodeString(1261223271)
+        MiddleNameTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        CommentTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        TaxTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        TotalTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        AddressTextBox2.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        NameTextBox2.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        LastNameTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        FirstNameTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        EmailTextBox2.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        FaxTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+
+        ' This mode hides every mode-dependent input and label and blanks the caption, returning
+        ' the form to its bare layout.
+        If strMode = Global.[Shared].StringDecoder.Decode(490694839) Then
+            MiddleNameLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+            CancelButton2.Visible = False
+            NotesTextBox.Visible = False
+            TaxLabel.Visible = False
+            DiscountTextBox.Visible = False
+            TotalLabel.Visible = False
+            CommentLabel.Visible = False
+            AddressLabel.Visible = False
+            MiddleNameTextBox.Visible = False
+            CommentTextBox.Visible = False
+            TaxTextBox.Visible = False
+            TotalTextBox.Visible = False
+            AddressTextBox2.Visible = False
+            NameTextBox2.Visible = False
+            LastNameTextBox.Visible = False
+            FirstNameTextBox.Visible = False
+            EmailTextBox2.Visible = False
+            FaxTextBox.Visible = False
+        End If
+
+        ' Caption is the mode text plus a suffix. This mode shows CancelButton2, NotesTextBox,
+        ' DiscountTextBox and their labels, and focuses the first input so typing can start at
+        ' once.
+        If strMode = Global.[Shared].StringDecoder2.DecodeString(490694784) Then
+            MiddleNameLabel.Text = strMode & Global.Resources.StringDecoder2.Decode(1261223265)
+            CancelButton2.Visible = True
+            NotesTextBox.Visible = True
+            TaxLabel.Visible = True
+            DiscountTextBox.Visible = True
+            TotalLabel.Visible = True
+            NotesTextBox.Focus()
+        End If
+
+        ' Shows MiddleNameTextBox and CommentTextBox with CommentLabel and AddressLabel. Those two
+        ' labels are shared with the next three modes.
+        If strMode = Global.Resources.CharTable.Decrypt(1261223260) Then
+            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecryptor.DecodeString(1261223264)
+            MiddleNameTextBox.Visible = True
+            CommentLabel.Visible = True
+            CommentTextBox.Visible = True
+            AddressLabel.Visible = True
+            MiddleNameTextBox.Focus()
+        End If
+
+        ' Shows TaxTextBox and TotalTextBox with the shared labels and focuses TaxTextBox.
+        If strMode = Global.Resources.StringDecoder.GetString(1261223275) Then
+            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecoder2.DecodeString(490694813)
+            TaxTextBox.Visible = True
+            CommentLabel.Visible = True
+            TotalTextBox.Visible = True
+            AddressLabel.Visible = True
+            TaxTextBox.Focus()
+        End If
+
+        ' Shows AddressTextBox2 and NameTextBox2 with the shared labels and focuses
+        ' AddressTextBox2.
+        If strMode = Global.Resources.StringDecoder3.GetString(1261223267) Then
+            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecoder.Decode(490694838)
+            AddressTextBox2.Visible = True
+            CommentLabel.Visible = True
+            NameTextBox2.Visible = True
+            AddressLabel.Visible = True
+            AddressTextBox2.Focus()
+        End If
+
+        ' Shows LastNameTextBox and FirstNameTextBox with the shared labels and focuses
+        ' LastNameTextBox.
+        If strMode = Global.[Shared].StringDecryptor.DecodeString(1261223267) Then
+            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecoder3.DecodeString(490695165)
+            LastNameTextBox.Visible = True
+            CommentLabel.Visible = True
+            FirstNameTextBox.Visible = True
+            AddressLabel.Visible = True
+            LastNameTextBox.Focus()
+        End If
+
+        ' Uses the same caption suffix as the second mode and shares TaxLabel with it. Shows
+        ' EmailTextBox2 and FaxTextBox and focuses EmailTextBox2.
+        If strMode = Global.[Shared].StringDecoder2.DecodeString(490694812) Then
+            MiddleNameLabel.Text = strMode & Global.Resources.StringDecoder2.Decode(1261223265)
+            EmailTextBox2.Visible = True
+            TaxLabel.Visible = True
+            FaxTextBox.Visible = True
+            AddressLabel.Visible = True
+            EmailTextBox2.Focus()
+        End If
+
+    End Sub
+
+End Class
+End Namespace

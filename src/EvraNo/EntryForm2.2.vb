@@ -1,0 +1,740 @@
+Namespace EvraNo
+Partial Public Class EntryForm2
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me._components = New System.ComponentModel.Container
+        Me._mainMenu = New System.Windows.Forms.MainMenu
+        Me.SecondaryMenuItem = New System.Windows.Forms.MenuItem
+        Me.PrimaryMenuItem = New System.Windows.Forms.MenuItem
+        Me.SaveMenuItem = New System.Windows.Forms.MenuItem
+        Me.ExitMenuItem = New System.Windows.Forms.MenuItem
+        Me.ContentPanel = New System.Windows.Forms.Panel
+        Me.NameTextBox = New System.Windows.Forms.TextBox
+        Me.QuantityTextBox = New System.Windows.Forms.TextBox
+        Me.UnitComboBox = New System.Windows.Forms.ComboBox
+        Me.PriceTextBox = New System.Windows.Forms.TextBox
+        Me.StateComboBox = New System.Windows.Forms.ComboBox
+        Me.CategoryComboBox = New System.Windows.Forms.ComboBox
+        Me.LocationTextBox = New System.Windows.Forms.TextBox
+        Me.CodeTextBox = New System.Windows.Forms.TextBox
+        Me.DistanceTextBox = New System.Windows.Forms.TextBox
+        Me.DistanceUnitLabel = New System.Windows.Forms.Label
+        Me.DistanceLabel = New System.Windows.Forms.Label
+        Me.ValueTextBox = New System.Windows.Forms.TextBox
+        Me.DateTextBox = New System.Windows.Forms.TextBox
+        Me.SuffixTextBox = New System.Windows.Forms.TextBox
+        Me.SlashLabel = New System.Windows.Forms.Label
+        Me.KmButton = New System.Windows.Forms.Button
+        Me.NotesTextBox = New System.Windows.Forms.TextBox
+        Me.CancelButton = New System.Windows.Forms.Button
+        Me.SearchTextBox = New System.Windows.Forms.TextBox
+        Me.FilterTextBox = New System.Windows.Forms.TextBox
+        Me.TotalTextBox = New System.Windows.Forms.TextBox
+        Me.TotalLabel = New System.Windows.Forms.Label
+        Me.ReadingTextBox = New System.Windows.Forms.TextBox
+        Me.LabelA = New System.Windows.Forms.Label
+        Me.Road2Label = New System.Windows.Forms.Label
+        Me.DistrictCodeTextBox = New System.Windows.Forms.TextBox
+        Me.SubDistrictCodeTextBox = New System.Windows.Forms.TextBox
+        Me.RoadTextBox = New System.Windows.Forms.TextBox
+        Me.RoadLabel = New System.Windows.Forms.Label
+        Me.RoadHashLabel = New System.Windows.Forms.Label
+        Me.OkButton = New System.Windows.Forms.Button
+        Me.NumberLabel = New System.Windows.Forms.Label
+        Me.DistrictCheckTextBox = New System.Windows.Forms.TextBox
+        Me.DistrictHashLabel = New System.Windows.Forms.Label
+        Me.SubDistrictCheckTextBox = New System.Windows.Forms.TextBox
+        Me.SubDistrictHashLabel = New System.Windows.Forms.Label
+        Me.VillageLabel = New System.Windows.Forms.Label
+        Me.DistrictLabel = New System.Windows.Forms.Label
+        Me.FindButton = New System.Windows.Forms.Button
+        Me.SubDistrictLabel = New System.Windows.Forms.Label
+        Me.SaveButton = New System.Windows.Forms.Button
+        Me.PriceLabel = New System.Windows.Forms.Label
+        Me.DateLabel = New System.Windows.Forms.Label
+        Me.StateLabel = New System.Windows.Forms.Label
+        Me.UnitLabel = New System.Windows.Forms.Label
+        Me.DescriptionLabel = New System.Windows.Forms.Label
+        Me.CodeLabel = New System.Windows.Forms.Label
+        Me.ValueLabel = New System.Windows.Forms.Label
+        Me.DescriptionTextBox = New System.Windows.Forms.TextBox
+        Me.TypeComboBox = New System.Windows.Forms.ComboBox
+        Me.CategoryLabel = New System.Windows.Forms.Label
+        Me.StatusLabel = New System.Windows.Forms.Label
+        Me.TitleLabel = New System.Windows.Forms.Label
+        Me.TypeLabel = New System.Windows.Forms.Label
+        Me.FooterLabel = New System.Windows.Forms.Label
+        Me.NameLabel = New System.Windows.Forms.Label
+        Me.KeyboardInputPanel = New Microsoft.WindowsCE.Forms.InputPanel(Me._components)
+        Me.ContentPanel.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        '_mainMenu
+        '
+        Me._mainMenu.MenuItems.Add(Me.SecondaryMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.PrimaryMenuItem)
+        '
+        'SecondaryMenuItem
+        '
+        Me.SecondaryMenuItem.Text = "Help"
+        '
+        'PrimaryMenuItem
+        '
+        Me.PrimaryMenuItem.MenuItems.Add(Me.SaveMenuItem)
+        Me.PrimaryMenuItem.Text = "Translation"
+        '
+        'SaveMenuItem
+        '
+        Me.SaveMenuItem.MenuItems.Add(Me.ExitMenuItem)
+        Me.SaveMenuItem.Text = "Help"
+        '
+        'ExitMenuItem
+        '
+        Me.ExitMenuItem.Text = "Print Invoice"
+        '
+        'ContentPanel
+        '
+        Me.ContentPanel.Controls.Add(Me.NameTextBox)
+        Me.ContentPanel.Controls.Add(Me.QuantityTextBox)
+        Me.ContentPanel.Controls.Add(Me.CategoryComboBox)
+        Me.ContentPanel.Controls.Add(Me.LocationTextBox)
+        Me.ContentPanel.Controls.Add(Me.UnitComboBox)
+        Me.ContentPanel.Controls.Add(Me.PriceTextBox)
+        Me.ContentPanel.Controls.Add(Me.StateComboBox)
+        Me.ContentPanel.Controls.Add(Me.CodeTextBox)
+        Me.ContentPanel.Controls.Add(Me.DistanceTextBox)
+        Me.ContentPanel.Controls.Add(Me.DistanceUnitLabel)
+        Me.ContentPanel.Controls.Add(Me.DistanceLabel)
+        Me.ContentPanel.Controls.Add(Me.ValueTextBox)
+        Me.ContentPanel.Controls.Add(Me.DateTextBox)
+        Me.ContentPanel.Controls.Add(Me.SuffixTextBox)
+        Me.ContentPanel.Controls.Add(Me.SlashLabel)
+        Me.ContentPanel.Controls.Add(Me.KmButton)
+        Me.ContentPanel.Controls.Add(Me.NotesTextBox)
+        Me.ContentPanel.Controls.Add(Me.CancelButton)
+        Me.ContentPanel.Controls.Add(Me.SearchTextBox)
+        Me.ContentPanel.Controls.Add(Me.FilterTextBox)
+        Me.ContentPanel.Controls.Add(Me.TotalTextBox)
+        Me.ContentPanel.Controls.Add(Me.TotalLabel)
+        Me.ContentPanel.Controls.Add(Me.ReadingTextBox)
+        Me.ContentPanel.Controls.Add(Me.LabelA)
+        Me.ContentPanel.Controls.Add(Me.Road2Label)
+        Me.ContentPanel.Controls.Add(Me.DistrictCodeTextBox)
+        Me.ContentPanel.Controls.Add(Me.SubDistrictCodeTextBox)
+        Me.ContentPanel.Controls.Add(Me.RoadTextBox)
+        Me.ContentPanel.Controls.Add(Me.RoadLabel)
+        Me.ContentPanel.Controls.Add(Me.RoadHashLabel)
+        Me.ContentPanel.Controls.Add(Me.OkButton)
+        Me.ContentPanel.Controls.Add(Me.NumberLabel)
+        Me.ContentPanel.Controls.Add(Me.DistrictCheckTextBox)
+        Me.ContentPanel.Controls.Add(Me.DistrictHashLabel)
+        Me.ContentPanel.Controls.Add(Me.SubDistrictCheckTextBox)
+        Me.ContentPanel.Controls.Add(Me.SubDistrictHashLabel)
+        Me.ContentPanel.Controls.Add(Me.VillageLabel)
+        Me.ContentPanel.Controls.Add(Me.DistrictLabel)
+        Me.ContentPanel.Controls.Add(Me.FindButton)
+        Me.ContentPanel.Controls.Add(Me.SubDistrictLabel)
+        Me.ContentPanel.Controls.Add(Me.SaveButton)
+        Me.ContentPanel.Controls.Add(Me.PriceLabel)
+        Me.ContentPanel.Controls.Add(Me.DateLabel)
+        Me.ContentPanel.Controls.Add(Me.StateLabel)
+        Me.ContentPanel.Controls.Add(Me.UnitLabel)
+        Me.ContentPanel.Controls.Add(Me.DescriptionLabel)
+        Me.ContentPanel.Controls.Add(Me.CodeLabel)
+        Me.ContentPanel.Controls.Add(Me.ValueLabel)
+        Me.ContentPanel.Controls.Add(Me.DescriptionTextBox)
+        Me.ContentPanel.Controls.Add(Me.TypeComboBox)
+        Me.ContentPanel.Controls.Add(Me.CategoryLabel)
+        Me.ContentPanel.Controls.Add(Me.StatusLabel)
+        Me.ContentPanel.Controls.Add(Me.TitleLabel)
+        Me.ContentPanel.Controls.Add(Me.TypeLabel)
+        Me.ContentPanel.Controls.Add(Me.FooterLabel)
+        Me.ContentPanel.Controls.Add(Me.NameLabel)
+        Me.ContentPanel.Location = New System.Drawing.Point(0, 0)
+        Me.ContentPanel.Name = "Panel1"
+        Me.ContentPanel.Size = New System.Drawing.Size(240, 268)
+        '
+        'NameTextBox
+        '
+        Me.NameTextBox.Location = New System.Drawing.Point(111, 97)
+        Me.NameTextBox.MaxLength = 100
+        Me.NameTextBox.Name = "TextBox6"
+        Me.NameTextBox.Size = New System.Drawing.Size(114, 21)
+        Me.NameTextBox.TabIndex = 6
+        '
+        'QuantityTextBox
+        '
+        Me.QuantityTextBox.Location = New System.Drawing.Point(111, 78)
+        Me.QuantityTextBox.MaxLength = 100
+        Me.QuantityTextBox.Name = "TextBox14"
+        Me.QuantityTextBox.Size = New System.Drawing.Size(114, 21)
+        Me.QuantityTextBox.TabIndex = 1002
+        Me.QuantityTextBox.Visible = False
+        '
+        'UnitComboBox
+        '
+        Me.UnitComboBox.Location = New System.Drawing.Point(111, 59)
+        Me.UnitComboBox.Name = "ComboBox5"
+        Me.UnitComboBox.Size = New System.Drawing.Size(114, 22)
+        Me.UnitComboBox.TabIndex = 3
+        '
+        'PriceTextBox
+        '
+        Me.PriceTextBox.Location = New System.Drawing.Point(111, 40)
+        Me.PriceTextBox.MaxLength = 100
+        Me.PriceTextBox.Name = "cbparentcat"
+        Me.PriceTextBox.Size = New System.Drawing.Size(114, 21)
+        Me.PriceTextBox.TabIndex = 1001
+        Me.PriceTextBox.Visible = False
+        '
+        'StateComboBox
+        '
+        Me.StateComboBox.Location = New System.Drawing.Point(111, 21)
+        Me.StateComboBox.Name = "ComboBox1"
+        Me.StateComboBox.Size = New System.Drawing.Size(114, 22)
+        Me.StateComboBox.TabIndex = 1
+        '
+        'CategoryComboBox
+        '
+        Me.CategoryComboBox.Location = New System.Drawing.Point(111, 78)
+        Me.CategoryComboBox.Name = "ComboBox2"
+        Me.CategoryComboBox.Size = New System.Drawing.Size(114, 22)
+        Me.CategoryComboBox.TabIndex = 5
+        '
+        'LocationTextBox
+        '
+        Me.LocationTextBox.Location = New System.Drawing.Point(111, 59)
+        Me.LocationTextBox.MaxLength = 100
+        Me.LocationTextBox.Name = "txtrootcat"
+        Me.LocationTextBox.Size = New System.Drawing.Size(99, 21)
+        Me.LocationTextBox.TabIndex = 4
+        '
+        'CodeTextBox
+        '
+        Me.CodeTextBox.Location = New System.Drawing.Point(170, 161)
+        Me.CodeTextBox.MaxLength = 5
+        Me.CodeTextBox.Multiline = True
+        Me.CodeTextBox.Name = "TextBox25"
+        Me.CodeTextBox.Size = New System.Drawing.Size(44, 21)
+        Me.CodeTextBox.TabIndex = 11
+        Me.CodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'DistanceTextBox
+        '
+        Me.DistanceTextBox.Location = New System.Drawing.Point(120, 141)
+        Me.DistanceTextBox.MaxLength = 5
+        Me.DistanceTextBox.Multiline = True
+        Me.DistanceTextBox.Name = "TextBox4"
+        Me.DistanceTextBox.Size = New System.Drawing.Size(44, 21)
+        Me.DistanceTextBox.TabIndex = 9
+        Me.DistanceTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'DistanceUnitLabel
+        '
+        Me.DistanceUnitLabel.Location = New System.Drawing.Point(165, 143)
+        Me.DistanceUnitLabel.Name = "TextBox5"
+        Me.DistanceUnitLabel.Size = New System.Drawing.Size(25, 22)
+        Me.DistanceUnitLabel.Text = "กม."
+        '
+        'DistanceLabel
+        '
+        Me.DistanceLabel.Location = New System.Drawing.Point(1, 143)
+        Me.DistanceLabel.Name = "TextBox13"
+        Me.DistanceLabel.Size = New System.Drawing.Size(112, 21)
+        Me.DistanceLabel.Text = "ถ.บนเส้นชน:"
+        '
+        'ValueTextBox
+        '
+        Me.ValueTextBox.Location = New System.Drawing.Point(120, 161)
+        Me.ValueTextBox.MaxLength = 5
+        Me.ValueTextBox.Multiline = True
+        Me.ValueTextBox.Name = "TextBox20"
+        Me.ValueTextBox.Size = New System.Drawing.Size(44, 21)
+        Me.ValueTextBox.TabIndex = 10
+        Me.ValueTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'DateTextBox
+        '
+        Me.DateTextBox.Location = New System.Drawing.Point(100, 181)
+        Me.DateTextBox.MaxLength = 5
+        Me.DateTextBox.Multiline = True
+        Me.DateTextBox.Name = "TextBox15"
+        Me.DateTextBox.Size = New System.Drawing.Size(43, 21)
+        Me.DateTextBox.TabIndex = 12
+        Me.DateTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'SuffixTextBox
+        '
+        Me.SuffixTextBox.Location = New System.Drawing.Point(147, 181)
+        Me.SuffixTextBox.MaxLength = 1
+        Me.SuffixTextBox.Multiline = True
+        Me.SuffixTextBox.Name = "TextBox21"
+        Me.SuffixTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.SuffixTextBox.TabIndex = 13
+        '
+        'SlashLabel
+        '
+        Me.SlashLabel.Location = New System.Drawing.Point(142, 183)
+        Me.SlashLabel.Name = "TextBox30"
+        Me.SlashLabel.Size = New System.Drawing.Size(10, 20)
+        Me.SlashLabel.Text = "/"
+        '
+        'KmButton
+        '
+        Me.KmButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.KmButton.Location = New System.Drawing.Point(163, 121)
+        Me.KmButton.Name = "Button2"
+        Me.KmButton.Size = New System.Drawing.Size(27, 21)
+        Me.KmButton.TabIndex = 8
+        Me.KmButton.Text = "กม."
+        '
+        'NotesTextBox
+        '
+        Me.NotesTextBox.Location = New System.Drawing.Point(53, 206)
+        Me.NotesTextBox.MaxLength = 1
+        Me.NotesTextBox.Multiline = True
+        Me.NotesTextBox.Name = "TextBox26"
+        Me.NotesTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.NotesTextBox.TabIndex = 16
+        '
+        'CancelButton
+        '
+        Me.CancelButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.CancelButton.Location = New System.Drawing.Point(69, 226)
+        Me.CancelButton.Name = "Button3"
+        Me.CancelButton.Size = New System.Drawing.Size(44, 21)
+        Me.CancelButton.TabIndex = 21
+        Me.CancelButton.Text = "Button3"
+        '
+        'SearchTextBox
+        '
+        Me.SearchTextBox.Location = New System.Drawing.Point(18, 226)
+        Me.SearchTextBox.MaxLength = 6
+        Me.SearchTextBox.Multiline = True
+        Me.SearchTextBox.Name = "TextBox27"
+        Me.SearchTextBox.Size = New System.Drawing.Size(53, 21)
+        Me.SearchTextBox.TabIndex = 19
+        Me.SearchTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'FilterTextBox
+        '
+        Me.FilterTextBox.Location = New System.Drawing.Point(18, 246)
+        Me.FilterTextBox.MaxLength = 3
+        Me.FilterTextBox.Multiline = True
+        Me.FilterTextBox.Name = "TextBox31"
+        Me.FilterTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.FilterTextBox.TabIndex = 26
+        Me.FilterTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.FilterTextBox.WordWrap = False
+        '
+        'TotalTextBox
+        '
+        Me.TotalTextBox.Location = New System.Drawing.Point(53, 246)
+        Me.TotalTextBox.MaxLength = 1
+        Me.TotalTextBox.Multiline = True
+        Me.TotalTextBox.Name = "TextBox10"
+        Me.TotalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.TotalTextBox.TabIndex = 27
+        '
+        'TotalLabel
+        '
+        Me.TotalLabel.Location = New System.Drawing.Point(48, 248)
+        Me.TotalLabel.Name = "Label2"
+        Me.TotalLabel.Size = New System.Drawing.Size(10, 19)
+        Me.TotalLabel.Text = "/"
+        '
+        'ReadingTextBox
+        '
+        Me.ReadingTextBox.Location = New System.Drawing.Point(53, 226)
+        Me.ReadingTextBox.MaxLength = 1
+        Me.ReadingTextBox.Multiline = True
+        Me.ReadingTextBox.Name = "TextBox33"
+        Me.ReadingTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.ReadingTextBox.TabIndex = 20
+        '
+        'LabelA
+        '
+        Me.LabelA.Location = New System.Drawing.Point(48, 228)
+        Me.LabelA.Name = "Label1"
+        Me.LabelA.Size = New System.Drawing.Size(10, 20)
+        Me.LabelA.Text = "#"
+        '
+        'Road2Label
+        '
+        Me.Road2Label.Location = New System.Drawing.Point(69, 247)
+        Me.Road2Label.Name = "Label31"
+        Me.Road2Label.Size = New System.Drawing.Size(26, 20)
+        Me.Road2Label.Text = "ถ.2"
+        '
+        'DistrictCodeTextBox
+        '
+        Me.DistrictCodeTextBox.Location = New System.Drawing.Point(160, 226)
+        Me.DistrictCodeTextBox.MaxLength = 3
+        Me.DistrictCodeTextBox.Multiline = True
+        Me.DistrictCodeTextBox.Name = "TextBox3"
+        Me.DistrictCodeTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.DistrictCodeTextBox.TabIndex = 23
+        Me.DistrictCodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'SubDistrictCodeTextBox
+        '
+        Me.SubDistrictCodeTextBox.Location = New System.Drawing.Point(160, 206)
+        Me.SubDistrictCodeTextBox.MaxLength = 3
+        Me.SubDistrictCodeTextBox.Multiline = True
+        Me.SubDistrictCodeTextBox.Name = "TextBox28"
+        Me.SubDistrictCodeTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.SubDistrictCodeTextBox.TabIndex = 17
+        Me.SubDistrictCodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'RoadTextBox
+        '
+        Me.RoadTextBox.Location = New System.Drawing.Point(18, 206)
+        Me.RoadTextBox.MaxLength = 2
+        Me.RoadTextBox.Multiline = True
+        Me.RoadTextBox.Name = "TextBox29"
+        Me.RoadTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.RoadTextBox.TabIndex = 15
+        Me.RoadTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'RoadLabel
+        '
+        Me.RoadLabel.Location = New System.Drawing.Point(1, 207)
+        Me.RoadLabel.Name = "Label27"
+        Me.RoadLabel.Size = New System.Drawing.Size(25, 21)
+        Me.RoadLabel.Text = "ถ."
+        '
+        'RoadHashLabel
+        '
+        Me.RoadHashLabel.Location = New System.Drawing.Point(48, 208)
+        Me.RoadHashLabel.Name = "Label28"
+        Me.RoadHashLabel.Size = New System.Drawing.Size(10, 20)
+        Me.RoadHashLabel.Text = "#"
+        '
+        'OkButton
+        '
+        Me.OkButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.OkButton.Location = New System.Drawing.Point(0, 246)
+        Me.OkButton.Name = "Button5"
+        Me.OkButton.Size = New System.Drawing.Size(23, 21)
+        Me.OkButton.TabIndex = 25
+        Me.OkButton.Text = "..."
+        '
+        'NumberLabel
+        '
+        Me.NumberLabel.Location = New System.Drawing.Point(1, 227)
+        Me.NumberLabel.Name = "Label29"
+        Me.NumberLabel.Size = New System.Drawing.Size(25, 21)
+        Me.NumberLabel.Text = "เลขที่"
+        '
+        'DistrictCheckTextBox
+        '
+        Me.DistrictCheckTextBox.Location = New System.Drawing.Point(194, 226)
+        Me.DistrictCheckTextBox.MaxLength = 1
+        Me.DistrictCheckTextBox.Multiline = True
+        Me.DistrictCheckTextBox.Name = "TextBox35"
+        Me.DistrictCheckTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.DistrictCheckTextBox.TabIndex = 24
+        '
+        'DistrictHashLabel
+        '
+        Me.DistrictHashLabel.Location = New System.Drawing.Point(189, 228)
+        Me.DistrictHashLabel.Name = "Label30"
+        Me.DistrictHashLabel.Size = New System.Drawing.Size(10, 20)
+        Me.DistrictHashLabel.Text = "#"
+        '
+        'SubDistrictCheckTextBox
+        '
+        Me.SubDistrictCheckTextBox.Location = New System.Drawing.Point(194, 206)
+        Me.SubDistrictCheckTextBox.MaxLength = 1
+        Me.SubDistrictCheckTextBox.Multiline = True
+        Me.SubDistrictCheckTextBox.Name = "TextBox22"
+        Me.SubDistrictCheckTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.SubDistrictCheckTextBox.TabIndex = 18
+        '
+        'SubDistrictHashLabel
+        '
+        Me.SubDistrictHashLabel.Location = New System.Drawing.Point(189, 208)
+        Me.SubDistrictHashLabel.Name = "Label22"
+        Me.SubDistrictHashLabel.Size = New System.Drawing.Size(10, 20)
+        Me.SubDistrictHashLabel.Text = "#"
+        '
+        'VillageLabel
+        '
+        Me.VillageLabel.Location = New System.Drawing.Point(211, 207)
+        Me.VillageLabel.Name = "Label26"
+        Me.VillageLabel.Size = New System.Drawing.Size(29, 20)
+        Me.VillageLabel.Text = "หมู่บ้าน"
+        '
+        'DistrictLabel
+        '
+        Me.DistrictLabel.Location = New System.Drawing.Point(211, 227)
+        Me.DistrictLabel.Name = "Label16"
+        Me.DistrictLabel.Size = New System.Drawing.Size(25, 21)
+        Me.DistrictLabel.Text = "อำเภอ"
+        '
+        'FindButton
+        '
+        Me.FindButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.FindButton.Location = New System.Drawing.Point(114, 226)
+        Me.FindButton.Name = "Button1"
+        Me.FindButton.Size = New System.Drawing.Size(53, 21)
+        Me.FindButton.TabIndex = 22
+        Me.FindButton.Text = "ค้นหา"
+        '
+        'SubDistrictLabel
+        '
+        Me.SubDistrictLabel.Location = New System.Drawing.Point(129, 207)
+        Me.SubDistrictLabel.Name = "Label14"
+        Me.SubDistrictLabel.Size = New System.Drawing.Size(25, 21)
+        Me.SubDistrictLabel.Text = "ตำบล"
+        '
+        'SaveButton
+        '
+        Me.SaveButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.SaveButton.Location = New System.Drawing.Point(190, 181)
+        Me.SaveButton.Name = "Label18"
+        Me.SaveButton.Size = New System.Drawing.Size(34, 19)
+        Me.SaveButton.TabIndex = 14
+        Me.SaveButton.Text = "ถนน"
+        '
+        'PriceLabel
+        '
+        Me.PriceLabel.Location = New System.Drawing.Point(166, 183)
+        Me.PriceLabel.Name = "Label9"
+        Me.PriceLabel.Size = New System.Drawing.Size(52, 21)
+        Me.PriceLabel.Text = "รหัสไปรษณีย์"
+        '
+        'DateLabel
+        '
+        Me.DateLabel.Location = New System.Drawing.Point(0, 183)
+        Me.DateLabel.Name = "Label3"
+        Me.DateLabel.Size = New System.Drawing.Size(113, 21)
+        Me.DateLabel.Text = "เขต/แขวง: อำเภอ-ตำบล"
+        '
+        'StateLabel
+        '
+        Me.StateLabel.Location = New System.Drawing.Point(1, 24)
+        Me.StateLabel.Name = "Label21"
+        Me.StateLabel.Size = New System.Drawing.Size(93, 21)
+        Me.StateLabel.Text = "รหัสตำแหน่ง/ประจำ"
+        '
+        'UnitLabel
+        '
+        Me.UnitLabel.Location = New System.Drawing.Point(1, 63)
+        Me.UnitLabel.Name = "Label32"
+        Me.UnitLabel.Size = New System.Drawing.Size(77, 20)
+        Me.UnitLabel.Text = "ตำแหน่งรอง"
+        '
+        'DescriptionLabel
+        '
+        Me.DescriptionLabel.Location = New System.Drawing.Point(164, 163)
+        Me.DescriptionLabel.Name = "Label33"
+        Me.DescriptionLabel.Size = New System.Drawing.Size(25, 22)
+        Me.DescriptionLabel.Text = "ซอย"
+        '
+        'CodeLabel
+        '
+        Me.CodeLabel.Location = New System.Drawing.Point(215, 164)
+        Me.CodeLabel.Name = "txttotal"
+        Me.CodeLabel.Size = New System.Drawing.Size(25, 22)
+        Me.CodeLabel.Text = "ม."
+        '
+        'ValueLabel
+        '
+        Me.ValueLabel.Location = New System.Drawing.Point(1, 163)
+        Me.ValueLabel.Name = "Label36"
+        Me.ValueLabel.Size = New System.Drawing.Size(112, 21)
+        Me.ValueLabel.Text = "หมู่ที่"
+        '
+        'DescriptionTextBox
+        '
+        Me.DescriptionTextBox.Location = New System.Drawing.Point(120, 121)
+        Me.DescriptionTextBox.MaxLength = 5
+        Me.DescriptionTextBox.Multiline = True
+        Me.DescriptionTextBox.Name = ""
+        Me.DescriptionTextBox.Size = New System.Drawing.Size(44, 21)
+        Me.DescriptionTextBox.TabIndex = 7
+        Me.DescriptionTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TypeComboBox
+        '
+        Me.TypeComboBox.Location = New System.Drawing.Point(111, 40)
+        Me.TypeComboBox.Name = ""
+        Me.TypeComboBox.Size = New System.Drawing.Size(114, 22)
+        Me.TypeComboBox.TabIndex = 2
+        '
+        'CategoryLabel
+        '
+        Me.CategoryLabel.Location = New System.Drawing.Point(1, 103)
+        Me.CategoryLabel.Name = ""
+        Me.CategoryLabel.Size = New System.Drawing.Size(112, 21)
+        Me.CategoryLabel.Text = ""
+        '
+        'StatusLabel
+        '
+        Me.StatusLabel.Location = New System.Drawing.Point(1, 83)
+        Me.StatusLabel.Name = "Label37"
+        Me.StatusLabel.Size = New System.Drawing.Size(112, 21)
+        Me.StatusLabel.Text = "รหัสจังหวัด"
+        '
+        'TitleLabel
+        '
+        Me.TitleLabel.Location = New System.Drawing.Point(1, 3)
+        Me.TitleLabel.Name = "lbltitle"
+        Me.TitleLabel.Size = New System.Drawing.Size(235, 18)
+        Me.TitleLabel.Text = "สินค้าเลือก เขตการขายของผู้ปกครอง"
+        '
+        'TypeLabel
+        '
+        Me.TypeLabel.Location = New System.Drawing.Point(1, 123)
+        Me.TypeLabel.Name = "Label17"
+        Me.TypeLabel.Size = New System.Drawing.Size(137, 21)
+        Me.TypeLabel.Text = "ถ.บนเส้น/ถนนบน"
+        '
+        'FooterLabel
+        '
+        Me.FooterLabel.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.FooterLabel.Location = New System.Drawing.Point(89, 252)
+        Me.FooterLabel.Name = "cbtocat"
+        Me.FooterLabel.Size = New System.Drawing.Size(148, 15)
+        Me.FooterLabel.Text = "สถานที่อ่านมิเตอร์เดิม"
+        Me.FooterLabel.TextAlign = System.Drawing.ContentAlignment.TopRight
+        '
+        'NameLabel
+        '
+        Me.NameLabel.Location = New System.Drawing.Point(1, 43)
+        Me.NameLabel.Name = ""
+        Me.NameLabel.Size = New System.Drawing.Size(112, 21)
+        Me.NameLabel.Text = ""
+        '
+        'EntryForm2
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.AutoScroll = True
+        Me.ClientSize = New System.Drawing.Size(240, 268)
+        Me.Controls.Add(Me.ContentPanel)
+        Me.KeyPreview = True
+        Me.Menu = Me._mainMenu
+        Me.Name = "frm32"
+        Me.Text = "นัดหมาย"
+        Me.ContentPanel.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Top-level menu entry with no child items, so a Click handler on it would fire directly when
+    ''' tapped.
+    ''' </summary>
+    Friend WithEvents SecondaryMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents PrimaryMenuItem As System.Windows.Forms.MenuItem
+    ''' <summary>
+    ''' Nested menu chain: PrimaryMenuItem holds this item, which in turn holds ExitMenuItem, giving
+    ''' three levels; handlers must go by these fields, not by the captions, which do not match the
+    ''' names.
+    ''' </summary>
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
+    ''' <summary>
+    ''' Every input control is added to this 240 by 268 panel, which fills the client area;
+    ''' AutoScroll on the form lets the panel scroll when the keyboard covers part of the screen.
+    ''' </summary>
+    Friend WithEvents ContentPanel As System.Windows.Forms.Panel
+    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' Starts hidden with TabIndex 1002 and sits at the same position as CategoryComboBox, so
+    ''' showing it places it over that combo box.
+    ''' </summary>
+    Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents UnitComboBox As System.Windows.Forms.ComboBox
+    ''' <summary>
+    ''' Also hidden at start (TabIndex 1001), placed at the same point as TypeComboBox.
+    ''' </summary>
+    Friend WithEvents PriceTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents StateComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents LocationTextBox As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' The numeric-style boxes from here to DateTextBox allow at most 5 characters, are
+    ''' right-aligned and set to Multiline.
+    ''' </summary>
+    Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DistanceTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DistanceUnitLabel As System.Windows.Forms.Label
+    Friend WithEvents DistanceLabel As System.Windows.Forms.Label
+    Friend WithEvents ValueTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DateTextBox As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' Single-character box after the "/" of SlashLabel, so DateTextBox and this box form a value
+    ''' of the form 12345/X.
+    ''' </summary>
+    Friend WithEvents SuffixTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SlashLabel As System.Windows.Forms.Label
+    Friend WithEvents KmButton As System.Windows.Forms.Button
+    Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    ''' <summary>
+    ''' Longest of the small entry boxes, capped at 6 characters.
+    ''' </summary>
+    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' Capped at 3 characters with WordWrap off, so a short entry stays on one line.
+    ''' </summary>
+    Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TotalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TotalLabel As System.Windows.Forms.Label
+    Friend WithEvents ReadingTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LabelA As System.Windows.Forms.Label
+    Friend WithEvents Road2Label As System.Windows.Forms.Label
+    ''' <summary>
+    ''' District and sub-district code boxes take 3 characters each, and each is followed by a
+    ''' 1-character box after a "#" label.
+    ''' </summary>
+    Friend WithEvents DistrictCodeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SubDistrictCodeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents RoadTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents RoadLabel As System.Windows.Forms.Label
+    Friend WithEvents RoadHashLabel As System.Windows.Forms.Label
+    Friend WithEvents OkButton As System.Windows.Forms.Button
+    Friend WithEvents NumberLabel As System.Windows.Forms.Label
+    Friend WithEvents DistrictCheckTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DistrictHashLabel As System.Windows.Forms.Label
+    Friend WithEvents SubDistrictCheckTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SubDistrictHashLabel As System.Windows.Forms.Label
+    Friend WithEvents VillageLabel As System.Windows.Forms.Label
+    Friend WithEvents DistrictLabel As System.Windows.Forms.Label
+    Friend WithEvents FindButton As System.Windows.Forms.Button
+    Friend WithEvents SubDistrictLabel As System.Windows.Forms.Label
+    Friend WithEvents SaveButton As System.Windows.Forms.Button
+    Friend WithEvents PriceLabel As System.Windows.Forms.Label
+    Friend WithEvents DateLabel As System.Windows.Forms.Label
+    Friend WithEvents StateLabel As System.Windows.Forms.Label
+    Friend WithEvents UnitLabel As System.Windows.Forms.Label
+    Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
+    Friend WithEvents CodeLabel As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel As System.Windows.Forms.Label
+    Friend WithEvents DescriptionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TypeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents CategoryLabel As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents TypeLabel As System.Windows.Forms.Label
+    Friend WithEvents FooterLabel As System.Windows.Forms.Label
+    Friend WithEvents NameLabel As System.Windows.Forms.Label
+    ''' <summary>
+    ''' Soft input panel tied to _components; with KeyPreview set on the form, key presses reach the
+    ''' form before the focused control.
+    ''' </summary>
+    Friend WithEvents KeyboardInputPanel As Microsoft.WindowsCE.Forms.InputPanel
+
+End Class
+End Namespace

@@ -1,0 +1,259 @@
+Imports [Shared]
+
+Namespace EvraNo
+Partial Public Class EntryForm2
+    Inherits Form
+
+    ''' <summary>
+    ''' Each stored field is compared with the value built from its controls and is written, with
+    ''' MarkDataChanged called, only when they differ, so committing an untouched form marks nothing
+    ''' as changed.
+    ''' </summary>
+    Private Sub CommitSampleEdits()
+
+        'Pouring
+        StateComboBox.Focus()
+        If _groundWaterSample.Pouring <> StateComboBox.Text Then
+            _groundWaterSample.Pouring = StateComboBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Farbe
+        If _groundWaterSample.Colour <> TypeComboBox.Text Then
+            _groundWaterSample.Colour = TypeComboBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Klarheit
+        If _groundWaterSample.Clarity <> txtClarity.Text Then
+            _groundWaterSample.Clarity = txtClarity.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Abweichung
+        If _groundWaterSample.Deviation <> CategoryComboBox.Text Then
+            _groundWaterSample.Deviation = CategoryComboBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Eigengeruch
+        If _groundWaterSample.Smell <> NameTextBox.Text Then
+            _groundWaterSample.Smell = NameTextBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Geleerte Wassermenge
+        If txtPumpedVolumeMode.Text = "UT" Then
+            ' The mode text picks the stored form: with "UT" the volume is stored as typed, and
+            ' with an empty mode " l" is appended, so "12" becomes "12 l". Any other mode text
+            ' leaves PumpedVolume untouched.
+            If _groundWaterSample.PumpedVolume <> DescriptionTextBox.Text Then
+                _groundWaterSample.PumpedVolume = DescriptionTextBox.Text
+                DrillingHelpers.MarkDataChanged()
+            End If
+        End If
+        If txtPumpedVolumeMode.Text = "" Then
+            If _groundWaterSample.PumpedVolume <> DescriptionTextBox.Text & " l" Then
+                _groundWaterSample.PumpedVolume = DescriptionTextBox.Text & " l"
+                DrillingHelpers.MarkDataChanged()
+            End If
+        End If
+
+        'Entleerzeit
+        If _groundWaterSample.PumpingDuration <> txtPumpingDuration.Text Then
+            _groundWaterSample.PumpingDuration = txtPumpingDuration.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Aufschwimmende Schicht
+        If _groundWaterSample.FlotingLayer <> ValueTextBox.Text Then
+            _groundWaterSample.FlotingLayer = ValueTextBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Sinkende Schicht
+        If _groundWaterSample.SinkLayer <> CodeTextBox.Text Then
+            _groundWaterSample.SinkLayer = CodeTextBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Tiefe des Grundwasserspiegels
+        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "," & txtDepthGroundWaterLevel1.Text, SaveButton.Text, PriceLabel.Text) Then
+            _groundWaterSample.DepthGroundWaterLevel = ComputeGroundWaterDepth(DateTextBox.Text & "." & txtDepthGroundWaterLevel1.Text, SaveButton.Text, PriceLabel.Text)
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'pH-Wert
+        If _groundWaterSample.pH <> txtPHFull.Text & IIf(NotesTextBox.Text <> "", ",", "").ToString & NotesTextBox.Text Then
+            _groundWaterSample.pH = txtPHFull.Text & IIf(NotesTextBox.Text <> "UT", ".", "").ToString & NotesTextBox.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Einheit der Leitfähigkeit
+        If _groundWaterSample.ECUnit <> CancelButton.Text And (SearchTextBox.Text <> "" Or ReadingTextBox.Text <> "UT") Then
+            _groundWaterSample.ECUnit = CancelButton.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Leitfähigkeit
+        If CancelButton.Text = "UT" Then
+            ReadingTextBox.Text = ""
+        End If
+        ' EC is the JoinParts result of SearchTextBox and ReadingTextBox.
+        If _groundWaterSample.EC <> DrillingHelpers.JoinParts("", SearchTextBox.Text, ReadingTextBox.Text, "UT") Then
+            _groundWaterSample.EC = DrillingHelpers.JoinParts("", SearchTextBox.Text, ReadingTextBox.Text, "")
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Temperatur
+        If _groundWaterSample.Temperature <> IIf(Mid(txtTemperature.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "", ".", "").ToString & TotalTextBox.Text).ToString Then
+            _groundWaterSample.Temperature = IIf(Mid(txtTemperature.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ".", "").ToString & TotalTextBox.Text).ToString
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'O2-Gehalt
+        If _groundWaterSample.O2 <> txtO2Full.Text & IIf(txtO2Inc.Text <> "UT", ",", "").ToString & txtO2Inc.Text Then
+            _groundWaterSample.O2 = txtO2Full.Text & IIf(txtO2Inc.Text <> "UT", ",", "").ToString & txtO2Inc.Text
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+        'Redoxpotential
+        If _groundWaterSample.Redox <> IIf(Mid(txtRedox.Text, 6, 1) = ",", "UT" & txtRedoxFull.Text & IIf(txtRedox1.Text <> "UT", ",", "").ToString & txtRedox1.Text, txtRedoxFull.Text & IIf(txtRedox1.Text <> "", ".", "").ToString & txtRedox1.Text).ToString Then
+            _groundWaterSample.Redox = IIf(Mid(txtRedox.Text, 6, 1) = ",", "UT" & txtRedoxFull.Text & IIf(txtRedox1.Text <> "UT", ",", "").ToString & txtRedox1.Text, txtRedoxFull.Text & IIf(txtRedox1.Text <> "UT", ".", "").ToString & txtRedox1.Text).ToString
+            DrillingHelpers.MarkDataChanged()
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' The result starts as "UT". When EC is not "UT", SaveButton.Text decides: empty keeps EC as
+    ''' is, and "UT" subtracts the tube top from the parsed EC, so "3.5" with a top of "0.5" gives
+    ''' "3". Any other text keeps "UT". If EC1 is empty, "0." is then put in front of whatever was
+    ''' built.
+    ''' </summary>
+    Private Function ComputeGroundWaterDepth(ByVal EC As String, ByVal ECFULL As String, ByVal EC1 As String) As String
+        Dim tmp As String = "UT"
+
+        If EC <> "UT" Then
+            If SaveButton.Text = "" Then
+                tmp = EC
+            End If
+            If SaveButton.Text = "UT" Then
+                tmp = CStr(DrillingHelpers.ParseNumber(EC, -1) - DrillingHelpers.ParseNumber(curGaugetube.GaugeTubeTopRelatedToSurfaceLevel, 0))
+            End If
+        End If
+
+        If EC1 = "" Then
+            tmp = "0." & tmp
+        End If
+
+        Return tmp
+    End Function
+
+    ''' <summary>
+    ''' Focus moves to NameTextBox only when PriceTextBox or CategoryComboBox holds it; otherwise
+    ''' focus is left alone.
+    ''' </summary>
+    Private Sub RestoreFocus()
+        If PriceTextBox.Focused Or CategoryComboBox.Focused Then
+            NameTextBox.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A warning appears only when the water depth lies below both the filter bottom and the
+    ''' drilling depth. With a filter bottom of 10 and a drilling depth of 12, a depth of 12.5 is
+    ''' rejected, while 11 passes because it is not below 12.
+    ''' </summary>
+    Private Function ValidateDepthRange() As Boolean
+        Dim result As Boolean = True
+
+        If Not (result) Then
+            Return False
+        End If
+
+        ' The two depth fields are joined with SharedState.Rds between them before parsing, the
+        ' same pair of fields that CommitSampleEdits stores.
+        Dim comma As Double = DrillingHelpers.ParseDoubleSafe(DateTextBox.Text & SharedState.Rds & txtDepthGroundWaterLevel1.Text)
+
+        Dim filterBottom As Integer = DrillingHelpers.ParseIntegerSafe(curGaugetube.DepthFilterBottom)
+
+        Dim drillingDepth As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.GetLastLevelDepthBottom(curDrilling))
+
+
+        If comma > filterBottom And comma > drillingDepth Then
+            MsgBox("Achtung Tiefe des Grundwassers liegt unterhalb der Filteroberkante und der Bohrtiefe!" & vbNewLine & "GW: " & comma & "m << Filter Bottom: " & filterBottom & "m > Drilling Depth: " & drillingDepth & "m", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+            ' Focusing and selecting DateTextBox lets the user type over the rejected depth
+            ' straight away.
+            DateTextBox.Focus()
+            DateTextBox.SelectAll()
+            Return False
+        Else
+            Return True
+        End If
+
+    End Function
+
+    Private Sub RefreshSampleView(ByVal sender As Object, ByVal e As System.EventArgs)
+        DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+    End Sub
+
+    ''' <summary>
+    ''' The flag is cleared around the layout change, so if UpdateSampleState runs meanwhile it only
+    ''' mirrors the panel state and does not disable the panel; the same pattern is used in the next
+    ''' three handlers.
+    ''' </summary>
+    Private Sub HandleFieldValidated(ByVal sender As Object, ByVal e As System.EventArgs)
+        SharedState.blnLocalSIPChanged = False
+        DrillingHelpers.EnableSipLayout(Me, ContentPanel)
+        SharedState.blnLocalSIPChanged = True
+    End Sub
+
+    Private Sub HandleEnterPressed(ByVal sender As Object, ByVal e As System.EventArgs)
+        SharedState.blnLocalSIPChanged = False
+        DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        SharedState.blnLocalSIPChanged = True
+    End Sub
+
+    Private Sub HandleLeaveField(ByVal sender As Object, ByVal e As System.EventArgs)
+        SharedState.blnLocalSIPChanged = False
+        DrillingHelpers.EnableSipLayout(Me, ContentPanel)
+        SharedState.blnLocalSIPChanged = True
+    End Sub
+
+    Private Sub HandleGotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        SharedState.blnLocalSIPChanged = False
+        DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+        SharedState.blnLocalSIPChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' With the flag set, both branches disable KeyboardInputPanel. An enabled panel is answered
+    ''' with EnableSipLayout and a disabled one with CollapseSipPanel. The flag is cleared during
+    ''' that change, so a nested call takes the else branch. With the flag clear, the layout simply
+    ''' follows the panel's current Enabled state.
+    ''' </summary>
+    Private Sub UpdateSampleState(ByVal sender As Object, ByVal e As System.EventArgs)
+        If SharedState.blnLocalSIPChanged Then
+            If KeyboardInputPanel.Enabled Then
+                SharedState.blnLocalSIPChanged = False
+                KeyboardInputPanel.Enabled = False
+                DrillingHelpers.EnableSipLayout(Me, ContentPanel)
+                SharedState.blnLocalSIPChanged = True
+            ElseIf Not KeyboardInputPanel.Enabled Then
+                SharedState.blnLocalSIPChanged = False
+                KeyboardInputPanel.Enabled = False
+                DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+                SharedState.blnLocalSIPChanged = True
+            End If
+        Else
+            If KeyboardInputPanel.Enabled Then
+                DrillingHelpers.EnableSipLayout(Me, ContentPanel)
+            Else
+                DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
+            End If
+        End If
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,101 @@
+Namespace EvraNo
+Partial Public Class MainForm3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents _label17 As System.Windows.Forms.Label
+    Friend WithEvents _label11 As System.Windows.Forms.Label
+    Friend WithEvents _lowerWireTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _heightReferencePointComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents _label2 As System.Windows.Forms.Label
+    Friend WithEvents _label1 As System.Windows.Forms.Label
+    Friend WithEvents _distanceToBacksightTextLabel As System.Windows.Forms.Label
+    Friend WithEvents _distanceAndHeightLabel As System.Windows.Forms.Label
+    Friend WithEvents _menuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents _editHeightReferencePointMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _changeLastRowForesightToSideSightMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _changeLastRowSideSightToForesightMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _deleteAllRowsMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _deleteLastRowMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _positionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _label3 As System.Windows.Forms.Label
+    Friend WithEvents _menuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents _calculateHeightMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _calculateDistanceMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _calculateClosingErrorMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _editLastRowMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _measureItemComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents _allFixedPositionsComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents _showFullRowTextMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _summaryMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents _graphicalViewMenuItem As System.Windows.Forms.MenuItem
+
+    ''' <summary>
+    ''' Load handler that prepares the screen: it pauses the shared change flags, adds a first level
+    ''' list and reference point if none exist, binds and selects data, then turns the flags back on
+    ''' and attaches the menu.
+    ''' </summary>
+    Private Sub RefreshLevelData(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+        HookFocusEvents()
+        ' All three shared change flags stay False while the form fills its own controls, and go
+        ' back to True only after loading has finished.
+        Global.[Shared].SharedState.blnTextBoxChanged = False
+        Global.[Shared].SharedState.blnComboBoxChanged = False
+        Global.[Shared].SharedState.blnCheckBoxChanged = False
+        ' The fields are reset before the TextChanged handlers are hooked, so the reset never
+        ' reaches those handlers.
+        ResetFormFields()
+        HookTextChangedEvents()
+
+        ' With no level lists in the project, a first list with ID 1 is built from stored strings
+        ' and added. Its angle unit is picked by comparing the save button's current text, which
+        ' is overwritten with strGradenGons only near the end of this handler.
+        If curProject.LevelLists Is Nothing Then
+            _levelList.ID = 1
+            _levelList.LevelListName = Global.Resources.StringDecoder.GetString(1261223682)
+            _levelList.AngleUnit = If(GetSaveButton().Text = Global.[Shared].StringDecoder.Decode(490695391), Global.Resources.CharTable.Decrypt(1261223763), Global.Resources.StringDecoder2.Decode(1261223722))
+            ' The new list's name starts out marked as not validated.
+            blnWaterpasStaatNaamIsValidated = False
+            curProject.AddLevelList(_levelList, False)
+        End If
+
+        ' With no height reference points, the user sees a message and a default point with ID 1
+        ' is added to the shared data. The position box then copies the combo text and is locked.
+        If Global.[Shared].SharedState.myB2B6Data.HeightReferencePoints Is Nothing Then
+            MsgBox(Global.[Shared].StringDecoder3.DecodeString(490695365), MsgBoxStyle.Information, Global.[Shared].SharedState.strDialogTitle)
+            _heightReferencePoint.ID = 1
+            _heightReferencePoint.ReferencePointName = Global.Resources.StringDecoder.GetString(1261223693)
+            _heightReferencePoint.FixedPointHeight = Global.Resources.CharTable.Decrypt(1261223762)
+            Global.[Shared].SharedState.myB2B6Data.AddHeightReferencePoint(_heightReferencePoint, False)
+            _positionTextBox.Text = _heightReferencePointComboBox.Text
+            _positionTextBox.Enabled = False
+        End If
+
+        ' Reference points and combo items are loaded before the level lists are bound and
+        ' selected. SelectLevelList needs the item selector's text to be numeric, because CInt
+        ' throws on text such as an empty string.
+        LoadReferencePoints()
+        FillComboItems()
+        BindLevelLists(0)
+        SelectLevelList2(intcboWaterpasStaatIndex)
+        SelectLevelList(CInt(GetItemSelector().Text))
+        RefreshControls()
+
+        ' If the selected list has no measurements yet, the batch label and position box get
+        ' stored default texts.
+        If _levelList.IndividualMeasurings Is Nothing Then
+            GetBatchLabel().Text = Global.Resources.StringDecoder3.GetString(1261222997)
+            _positionTextBox.Text = Global.Resources.StringDecoder.GetString(1261223565)
+        End If
+
+        ' The save button text is replaced only after the angle-unit check above has read its old
+        ' value.
+        GetSaveButton().Text = Global.[Shared].SharedState.strGradenGons
+        Global.[Shared].SharedState.blnTextBoxChanged = True
+        Global.[Shared].SharedState.blnComboBoxChanged = True
+        Global.[Shared].SharedState.blnCheckBoxChanged = True
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        Menu = GetMenuBar()
+    End Sub
+End Class
+End Namespace

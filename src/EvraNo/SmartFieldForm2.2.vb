@@ -1,0 +1,292 @@
+#Region " Imports "
+
+Imports [Shared].SharedState
+Imports [Shared].DrillingHelpers
+
+#End Region
+
+Namespace EvraNo
+Partial Public Class SmartFieldForm2
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    Friend WithEvents SponsorAddress2TextBox As System.Windows.Forms.TextBox
+
+#End Region
+
+#Region " Global Declarations "
+
+#End Region
+
+#Region " Load Form "
+
+    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' While both flags are False, OnProjectChangedReset leaves _isInitialized alone, so
+        ' filling the form does not count as a user edit.
+        blnTextBoxChanged = False
+        blnComboBoxChanged = False
+
+        ' PopulateComboBoxes must run first so the lists, including the project's own research
+        ' type and phase, exist before DisplayProjectInfo sets the combo texts. The "Onbekend"
+        ' default it leaves in ChoiceComboBox is then overwritten with SecurityLevel.
+        PopulateComboBoxes()
+        DisplayProjectInfo()
+
+        blnComboBoxChanged = True
+        blnTextBoxChanged = True
+
+        Me.Menu = _mainMenu
+    End Sub
+
+#End Region
+
+#Region " Close Form "
+
+    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        FocusFallbackControl()
+        ' When validation fails the close is cancelled and nothing is saved; the cursor reset
+        ' below runs on both paths.
+        If ValidateFields() = False Then
+            e.Cancel = True
+        Else
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+            SaveProjectInfo()
+            ' Runs after SaveProjectInfo, so the saved values are read before this call runs.
+            ClearPlaceholderValues()
+        End If
+
+        ' Restores the cursor after the wait cursor set on the success path; on the failure path
+        ' it simply resets the cursor.
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        Me.Menu = _mainMenu
+    End Sub
+
+#End Region
+
+#Region " Changed Fields "
+
+    ''' <summary>
+    ''' Has no Handles clause, so it runs only for events it is attached to with AddHandler.
+    ''' </summary>
+    Private Sub OnProjectChangedReset(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If blnTextBoxChanged = True Then
+            _isInitialized = False
+        End If
+
+        Me.Menu = _mainMenu
+    End Sub
+
+#End Region
+
+#Region " Save "
+
+    ''' <summary>
+    ''' Has no Handles clause either; if validation fails, nothing is saved and frm202 is not
+    ''' called.
+    ''' </summary>
+    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ValidateFields() = True Then
+            SaveProjectInfo()
+
+            ' Runs frm202's save handler through its My.Forms default instance, passing this
+            ' form's sender and e, after SaveProjectInfo has run.
+            Call My.Forms.frm202.cmdSave_Click(sender, e)
+        End If
+
+        Me.Menu = _mainMenu
+    End Sub
+
+#End Region
+
+#Region " Research Type Changed "
+
+    Private Sub OnResearchTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Compares the displayed text, so typing "---" hides the button just as choosing the "---"
+        ' list entry does.
+        If Me.SecondaryComboBox.Text = "---" Then
+            Me.ActionButton.Visible = False
+        Else
+            Me.ActionButton.Visible = True
+        End If
+    End Sub
+
+#End Region
+
+#Region " Show Info "
+
+    Private Sub OnShowInfoClick(ByVal sender As System.Object, ByVal e As EventArgs)
+        ' Shows the current research type text in an information box titled with strDialogTitle.
+        MsgBox(Me.SecondaryComboBox.Text, MsgBoxStyle.Information, strDialogTitle)
+    End Sub
+
+#End Region
+
+#Region " Load Project Info "
+
+    Public Sub DisplayProjectInfo()
+        Me.TitleLabel2.Text = strFilename
+        Me.StatusLabel2.Text = curProject.ID.ToString
+        Me.txtProjectNr.Text = curProject.ProjectNumber
+        ' An empty project number puts focus on that field so it is filled in first.
+        If Me.txtProjectNr.Text = "" Then
+            Me.txtProjectNr.Focus()
+        End If
+
+        Me.SecondaryComboBox.Text = curProject.ResearchType
+        Me.PrimaryComboBox.Text = curProject.Phase
+        Me.txtProjectFieldWorkOffice.Text = curProject.FieldWorkOffice
+        Me.StateTextBox.Text = curProject.SponsorCompany
+        Me.FirstTextBox.Text = curProject.SponsorProjectNumber
+        Me.CountryTextBox.Text = curProject.SponsorContactPerson
+        Me.ZipTextBox.Text = curProject.SponsorContactPersonMobileNumber
+        Me.CityTextBox.Text = curProject.ProjectLeader
+        Me.txtProjectLeaderMobNr.Text = curProject.ProjectLeaderMobileNumber
+        Me.ZipBox.Text = curProject.LocationContactPerson
+        Me.CityBox.Text = curProject.LocationContactPersonMobileNumber
+        ' The sponsor company appears twice, in the editable StateTextBox and in this label.
+        Me.lblOpdrachtgever1.Text = curProject.SponsorCompany
+        Me.ReferenceTextBox.Text = curProject.SponsorAddress1
+        Me.NameTextBox.Text = curProject.SponsorAddress1Nr
+        Me.NotesTextBox.Text = curProject.SponsorAddress1HousLetter
+        Me.CodeTextBox.Text = curProject.SponsorAddress1LetterAddition
+        Me.SponsorAddress2TextBox.Text = curProject.SponsorAddress2
+        Me.QuantityTextBox.Text = curProject.SponsorAddress1ZipCode
+        Me.AmountTextBox.Text = curProject.SponsorAddress1City
+        Me.SearchTextBox.Text = curProject.SponsorAddress1Country
+        Me.PhoneBox.Text = curProject.LocationName
+        Me.EmailBox.Text = curProject.LocationAddress1
+        Me.CommentBox.Text = curProject.LocationAddress1Nr
+        Me.StateBox.Text = curProject.LocationAddress1HouseLetter
+        Me.CountryBox.Text = curProject.LocationAddress1LetterAddition
+        Me.NotesBox.Text = curProject.LocationAddress2
+        Me.LastNameBox.Text = curProject.LocationZipCode
+        Me.NoteTextBox.Text = curProject.LocationCity
+        Me.EntryTextBox.Text = curProject.LocationGemCode
+        Me.ValueTextBox.Text = curProject.LocationCountry
+        Me.ChoiceComboBox.Text = curProject.SecurityLevel
+
+        ' The match is exact, so any other value, including Nothing, takes the Else branch and
+        ' enables all four panels. For example, "voluit" in lower case leaves the form editable.
+        If curProject.HandheldEditLock = "Voluit" Then
+            Call DisableInputControls(Me.ActionPanel)
+            Call DisableInputControls(Me.FooterPanel)
+            Call DisableInputControls(Me.ToolbarPanel)
+            Call DisableInputControls(Me.ContentPanel)
+        Else
+            Call EnableInputControls(Me.ActionPanel)
+            Call EnableInputControls(Me.FooterPanel)
+            Call EnableInputControls(Me.ToolbarPanel)
+            Call EnableInputControls(Me.ContentPanel)
+        End If
+    End Sub
+
+#End Region
+
+#Region " Load ComboBox Items "
+
+    Private Sub PopulateComboBoxes()
+        ' Each list is cleared before it is filled, so a repeated call does not add the entries a
+        ' second time.
+        Me.ChoiceComboBox.Items.Clear()
+        Me.ChoiceComboBox.Text = "aaa"
+        Me.ChoiceComboBox.Items.Add("A.B.C.")
+        Me.ChoiceComboBox.Items.Add("A.P.A.")
+        Me.ChoiceComboBox.Items.Add("APX")
+        Me.ChoiceComboBox.Items.Add("aaa")
+        Me.ChoiceComboBox.Items.Add("ABC")
+        Me.ChoiceComboBox.Items.Add("APA")
+        Me.ChoiceComboBox.Items.Add("BlK")
+        Me.ChoiceComboBox.Items.Add("aab")
+        Me.ChoiceComboBox.Items.Add("A/m")
+        Me.ChoiceComboBox.Items.Add("AAC")
+        Me.ChoiceComboBox.Items.Add("CRM")
+        Me.ChoiceComboBox.Items.Add("aac")
+        Me.ChoiceComboBox.Items.Add("APe")
+        Me.ChoiceComboBox.Items.Add("aad")
+        Me.ChoiceComboBox.Items.Add("PAA")
+        Me.ChoiceComboBox.Items.Add("aae")
+        Me.ChoiceComboBox.Items.Add("AMA")
+        ' Receives the list and curProject after the fixed entries, so anything it adds falls
+        ' between "AMA" and "Anders naar film".
+        Call FillSecurityLevelList(Me.ChoiceComboBox, curProject)
+        Me.ChoiceComboBox.Items.Add("Anders naar film")
+        ' Replaces the earlier "aaa" text; DisplayProjectInfo later overwrites it with the
+        ' project's SecurityLevel.
+        Me.ChoiceComboBox.Text = "Onbekend"
+
+
+        Me.SecondaryComboBox.Items.Clear()
+        Me.SecondaryComboBox.Text = "---"
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        Me.SecondaryComboBox.Items.Add("Vooronderzoek")
+        Me.SecondaryComboBox.Items.Add("---")
+        Me.SecondaryComboBox.Items.Add("Onderzoek")
+        Me.SecondaryComboBox.Items.Add("Prospectie")
+        ' Adds the project's research type only when the list lacks it, so a stored value outside
+        ' the fixed entries can still be shown. When ResearchType is Nothing, the search uses
+        ' "aaa" instead. For example, "Onderzoek" is found and not added, while an unlisted type
+        ' is added just before "Bureau".
+        If ComboContainsItem(Me.SecondaryComboBox, If(curProject.ResearchType, "aaa"), False) = False Then
+            Me.SecondaryComboBox.Items.Add(curProject.ResearchType)
+        End If
+        ' Always added after the fixed entries and any research type that was added.
+        Me.SecondaryComboBox.Items.Add("Bureau")
+
+
+        Me.PrimaryComboBox.Items.Clear()
+        Me.PrimaryComboBox.Text = "Onderzoek"
+        Me.PrimaryComboBox.Items.Add("Archeologie")
+        Me.PrimaryComboBox.Items.Add("Monumentenzorg")
+        Me.PrimaryComboBox.Items.Add("Aardwetenschappen")
+        Me.PrimaryComboBox.Items.Add("Onderzoek")
+        Me.PrimaryComboBox.Items.Add("Archeologie")
+        Me.PrimaryComboBox.Items.Add("Monumentenzorg")
+        Me.PrimaryComboBox.Items.Add("Aardwetenschappen")
+        Me.PrimaryComboBox.Items.Add("Onderzoek")
+        Me.PrimaryComboBox.Items.Add("Archeologie")
+        Me.PrimaryComboBox.Items.Add("Monumentenzorg")
+        Me.PrimaryComboBox.Items.Add("Aardwetenschappen")
+
+        ' Same check for the phase; a Nothing phase is searched as an empty string.
+        If ComboContainsItem(Me.PrimaryComboBox, If(curProject.Phase, ""), False) = False Then
+            Me.PrimaryComboBox.Items.Add(curProject.Phase)
+        End If
+        ' Always placed after any phase that was added, as the last entry of PrimaryComboBox.
+        Me.PrimaryComboBox.Items.Add("Onderzoek")
+
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,70 @@
+Namespace EvraNo
+Partial Public Class SmartFieldForm4
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Commits the custom deviation typed into GetOtherDeviation2Text into all three combos, then
+    ''' swaps the text box back out for GetOtherDeviation2Combo.
+    ''' </summary>
+    Private Sub OnDeviationChanged(ByVal sender As System.Object, _
+                    ByVal e As System.EventArgs)
+
+        ' blnComboBoxChanged stays False while the controls are being changed and is set True
+        ' again only after the combo is visible.
+        Global.[Shared].SharedState.blnComboBoxChanged = False
+        Call Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)
+        ' Text equal to the decoded value is neither added nor selected, but the box is still
+        ' reset and hidden.
+        If Me.GetOtherDeviation2Text.Text <> Global.[Shared].StringDecoder.Decode(490695054) Then
+            Call AddDeviationItem(Me.GetOtherDeviation2Text.Text)
+            Me.GetOtherDeviation2Combo.Text = Me.GetOtherDeviation2Text.Text
+        End If
+
+        Me.GetOtherDeviation2Text.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        Me.GetOtherDeviation2Text.Visible = False
+        Me.GetOtherDeviation2Combo.Visible = True
+        Global.[Shared].SharedState.blnComboBoxChanged = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Same steps as OnDeviationChanged, but for GetOtherDeviation3Text and
+    ''' GetOtherDeviation3Combo.
+    ''' </summary>
+    Private Sub OnAltDeviationChanged(ByVal sender As System.Object, _
+                    ByVal e As System.EventArgs)
+
+        Global.[Shared].SharedState.blnComboBoxChanged = False
+        Call Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)
+        If Me.GetOtherDeviation3Text.Text <> Global.[Shared].StringDecoder2.DecodeString(490695055) Then
+            Call AddDeviationItem(Me.GetOtherDeviation3Text.Text)
+            Me.GetOtherDeviation3Combo.Text = Me.GetOtherDeviation3Text.Text
+        End If
+
+        Me.GetOtherDeviation3Text.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        Me.GetOtherDeviation3Text.Visible = False
+        Me.GetOtherDeviation3Combo.Visible = True
+        Global.[Shared].SharedState.blnComboBoxChanged = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Duplicates are not checked, so the same text can be inserted more than once.
+    ''' </summary>
+    Private Sub AddDeviationItem(ByVal s As String)
+
+        ' Inserting at index 1 keeps the existing first entry at index 0 in each combo.
+        Me.GetOtherDeviation1Combo.Items.Insert(1, s)
+        Me.GetOtherDeviation2Combo.Items.Insert(1, s)
+        Me.GetOtherDeviation3Combo.Items.Insert(1, s)
+        ' Rebuilt from GetOtherDeviation1Combo only; with 3 items before the insert, Count becomes
+        ' 4, and an upper bound of 3 gives four elements.
+        Global.[Shared].SharedState.strAfwijkingenAndersArr = New String(Me.GetOtherDeviation1Combo.Items.Count - 1) {}
+        For i As Integer = 0 To Me.GetOtherDeviation1Combo.Items.Count - 1
+            Global.[Shared].SharedState.strAfwijkingenAndersArr(i) = Me.GetOtherDeviation1Combo.Items(i).ToString()
+        Next
+
+    End Sub
+
+End Class
+End Namespace

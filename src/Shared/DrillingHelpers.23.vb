@@ -1,0 +1,436 @@
+Imports System.IO.Ports
+Imports System.Threading
+Namespace [Shared]
+Partial Module DrillingHelpers
+#Region "Commands"
+
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    '* WaitForAcknowledge
+    '* Clears the port, reads the reply and returns True if it holds the expected code
+    Function WaitForAcknowledge() As Boolean
+
+        ' CheckPicc ends up as the result: it stays False when the port is closed, and otherwise
+        ' it is set from CheckPiccOk once the reply has been scanned.
+        Dim CheckPicc As Boolean
+        Dim CheckPiccOk As Boolean
+        Dim OutRes As String
+
+        If My.Forms.GpsTest.Com6.IsOpen Then
+            CheckPicc = False
+            CheckPiccOk = False
+            ' The pause and the four ReadExisting calls drain whatever is already buffered, so
+            ' only bytes that arrive during the following two-second wait are judged as the reply.
+            System.Threading.Thread.Sleep(200)
+
+            Dim discard1 As String = My.Forms.GpsTest.Com6.ReadExisting()
+            Dim discard2 As String = My.Forms.GpsTest.Com6.ReadExisting()
+            Dim discard3 As String = My.Forms.GpsTest.Com6.ReadExisting()
+            Dim discard4 As String = My.Forms.GpsTest.Com6.ReadExisting()
+            Threading.Thread.Sleep(2000)
+
+            OutRes = My.Forms.GpsTest.Com6.ReadExisting()
+
+            ' A reply shorter than three characters cannot hold a code, so the scan is skipped and
+            ' False is returned.
+            If Len(OutRes) >= 3 Then
+                CheckPicc = True
+                Dim i As Integer
+                ' The reply is checked in three-character slices starting at positions 1, 4, 7 and
+                ' so on. A code only matches when it starts on one of those positions, so one
+                ' shifted by a stray byte is missed.
+                For i = 1 To Len(OutRes) Step 3
+                    If Mid(OutRes, i, 3) = Resources.StringDecoder2.Decode(1261223864) Then
+                        CheckPiccOk = True
+                        Exit For
+                    End If
+                Next
+            End If
+
+            ' This overwrites the True set above, so the result depends only on whether a matching
+            ' slice was found.
+            If CheckPiccOk Then
+                CheckPicc = True
+                Debug.WriteLine(Resources.StringDecoder.GetString(1261223837))
+            Else
+                CheckPicc = False
+                Debug.WriteLine(Resources.StringDecoder.GetString(1261223836))
+            End If
+        End If
+
+        Return CheckPicc
+    End Function
+
+    Sub SendCommand()
+        If My.Forms.GpsTest.Com6.IsOpen Then
+            Dim tmp As String = StringDecoder.Decode(490695054)
+            tmp = Resources.StringDecoder2.Decode(1261223866)
+            ' The second IsOpen test repeats the outer one just before writing the string.
+            If My.Forms.GpsTest.Com6.IsOpen Then
+                My.Forms.GpsTest.Com6.Write(tmp)
+            End If
+        End If
+    End Sub
+
+    Sub HandleCommand(command As String)
+        ' Nothing is sent unless InitializeGpsPort returns True for Com6. On failure, the debug
+        ' line records the command text.
+        If InitializeGpsPort(My.Forms.GpsTest.Com6) Then
+            System.Threading.Thread.Sleep(200)
+            ' The two comparisons are independent, so a command matching neither sends no channel
+            ' frame. The baud-rate frame below is still sent either way.
+            If command = Resources.CharTable.Decrypt(1261223148) Then
+                SendChannelFrame(Resources.StringDecoder3.GetString(1261223135))
+                Debug.WriteLine(Resources.StringDecoder2.Decode(1261221957))
+            End If
+            If command = Resources.StringDecoder3.GetString(1261223829) Then
+                SendChannelFrame(StringDecoder2.DecodeString(490695528))
+                Debug.WriteLine(Resources.StringDecoder.GetString(1261223839))
+            End If
+            System.Threading.Thread.Sleep(200)
+            SendBaudRateConfig()
+            System.Threading.Thread.Sleep(200)
+        Else
+            Debug.WriteLine(StringDecoder3.DecodeString(490695293) + command + Resources.CharTable.Decrypt(1261223840))
+        End If
+    End Sub
+
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    '* SendChannelFrame
+    '* Sends a frame whose status byte is set to 1 or 0 depending on PowerStatus
+    Sub SendChannelFrame(PowerStatus As String)
+        Debug.WriteLine(Resources.StringDecoder.GetString(1261223838) + PowerStatus)
+        ' The frame is laid out as four header bytes (&HA0 &HA2, then length 0 and 2), two payload
+        ' bytes, a two-byte sum of the payload, and the trailer &HB0 &HB3. That makes ten bytes in
+        ' all.
+        Dim buf1(3) As Byte
+        Dim buf2(1) As Byte
+        Dim LengthBuf2(1) As Byte
+        Dim buf3(1) As Byte
+        buf1(0) = &HA0
+        buf1(1) = &HA2
+        buf1(2) = &H0
+        buf1(3) = &H2
+        buf2(0) = &H8F
+        ' If PowerStatus matches neither value, buf2(1) keeps its default of 0, so the frame is
+        ' the same as the one for the second value.
+        If PowerStatus = Resources.StringDecoder3.GetString(1261223135) Then buf2(1) = 1
+        If PowerStatus = Resources.StringDecoder2.Decode(1261223166) Then buf2(1) = 0
+        ' The payload sum for status 1 is &H8F + 1 = &H90, and for status 0 it is &H8F.
+        ' SumToHexBytes returns it as two bytes with the high byte first.
+        LengthBuf2 = SumToHexBytes(buf2, 2)
+        buf3(0) = &HB0
+        buf3(1) = &HB3
+        Dim tmp As Byte()
+        ReDim tmp(9)
+        tmp(0) = buf1(0)
+        tmp(1) = buf1(1)
+        tmp(2) = buf1(2)
+        tmp(3) = buf1(3)
+        tmp(4) = buf2(0)
+        tmp(5) = buf2(1)
+        tmp(6) = LengthBuf2(0)
+        tmp(7) = LengthBuf2(1)
+        tmp(8) = buf3(0)
+        tmp(9) = buf3(1)
+        If My.Forms.GpsTest.Com6.IsOpen Then
+            Try
+                Dim Vachangtrong As String
+
+                ' Any pending input is read and discarded before the write, so a later reply read
+                ' does not mix with old data.
+                Vachangtrong = My.Forms.GpsTest.Com6.ReadExisting()
+                Threading.Thread.Sleep(200)
+                My.Forms.GpsTest.Com6.Write(tmp, 0, 10)
+            Catch ex As Exception
+                Debug.WriteLine(Resources.CharTable.Decrypt(1261223843) & PowerStatus & Resources.StringDecoder3.GetString(1261223828))
+            End Try
+        End If
+        Threading.Thread.Sleep(200)
+    End Sub
+
+    Sub SendTextCommand(cmd As String)
+        Dim tmp As String
+        If My.Forms.GpsTest.Com6.IsOpen Then
+            ' The first string is the default. A cmd matching both comparisons ends up with the
+            ' second replacement, because that test runs last.
+            tmp = Resources.StringDecoder3.GetString(1261222982)
+            If cmd = StringDecryptor.DecodeString(1261223155) Then
+                tmp = StringDecoder.Decode(490695277)
+            End If
+            If cmd = StringDecoder3.DecodeString(490695322) Then
+                tmp = Resources.CharTable.Decrypt(1261223842)
+            End If
+            If My.Forms.GpsTest.Com6.IsOpen Then
+                My.Forms.GpsTest.Com6.Write(tmp)
+            End If
+        End If
+    End Sub
+
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    '* SendBaudRateConfig
+    '* Sends the current UART baud rate setting to the device
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    Function SendBaudRateConfig() As Boolean
+        Dim b0(3) As Byte
+        Dim b1(23) As Byte
+        Dim Lenb1(1) As Byte
+        Dim b2(1) As Byte
+        Dim baudrate As Integer
+        baudrate = My.Forms.GpsTest.Com6.BaudRate
+        ' Baud rates above 65535 need three hex bytes instead of two. b1 is enlarged to 25 bytes,
+        ' and the length byte in b0(3) is raised to match.
+        If baudrate > 65535 Then ReDim b1(24)
+        b0(0) = &HA0
+        b0(1) = &HA2
+        b0(2) = 0
+        If baudrate > 65535 Then
+            b0(3) = 25
+        Else
+            b0(3) = 24
+        End If
+        b1(0) = &H81
+        b1(1) = 2
+        b1(2) = 1
+        b1(3) = 1
+        b1(4) = 1
+        b1(5) = 1
+        b1(6) = 5
+        b1(7) = 1
+        b1(8) = 5
+        b1(9) = 1
+        b1(10) = 0
+        b1(11) = 1
+        b1(12) = 0
+        b1(13) = 1
+        b1(14) = 0
+        b1(15) = 1
+        b1(16) = 0
+        b1(17) = 1
+        b1(18) = 0
+        b1(19) = 1
+        b1(20) = 0
+        b1(21) = 1
+        Dim baudstr As String
+        ' For 9600, Hex gives "2580", so b1(22) = &H25 and b1(23) = &H80. For 115200, Hex gives
+        ' the five digits "1C200", which HexStringToBytes pads to an even length and splits into
+        ' three bytes.
+        baudstr = Hex(baudrate)
+        If baudrate > 65535 Then
+            b1(22) = HexStringToBytes(baudstr)(0)
+            b1(23) = HexStringToBytes(baudstr)(1)
+            b1(24) = HexStringToBytes(baudstr)(2)
+
+        Else
+            b1(22) = HexStringToBytes(baudstr)(0)
+            b1(23) = HexStringToBytes(baudstr)(1)
+        End If
+        ' The checksum is the plain sum of every byte in b1. With 9600, the fixed bytes add to
+        ' 153, and &H25 + &H80 adds 165, for a total of 318 (&H13E), sent as two bytes.
+        Lenb1 = SumToHexBytes(b1, 2)
+        b2(0) = &HB0
+        b2(1) = &HB3
+        Try
+            ' The header, payload, sum and trailer go out as four separate writes in frame order.
+            ' If one of them throws, the frame is left partly sent and only a debug line is
+            ' written.
+            My.Forms.GpsTest.Com6.Write(b0, 0, 4)
+            My.Forms.GpsTest.Com6.Write(b1, 0, b1.Length)
+            My.Forms.GpsTest.Com6.Write(Lenb1, 0, 2)
+            My.Forms.GpsTest.Com6.Write(b2, 0, 2)
+        Catch ex As Exception
+            Debug.WriteLine(StringDecoder3.DecodeString(490695292))
+        End Try
+    End Function
+
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    '* ComputeChecksum
+    '* XORs the character codes of FrameCode, skipping two given characters,
+    '* and returns the result as two hex digits
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    Function ComputeChecksum(ByVal FrameCode As String) As String
+        Dim CheckSum As String
+        Dim CheckSumInt As Integer
+        CheckSumInt = 0
+        Dim frameLen As Integer
+        frameLen = Len(FrameCode)
+        Dim ihx As Integer
+        For ihx = 1 To frameLen
+            ' Characters equal to either of the two excluded strings are skipped. Every other
+            ' character code is XORed into the running value, so "A" (65) XOR "B" (66) gives 3.
+            If Mid(FrameCode, ihx, 1) <> Resources.StringDecoder.GetString(1261223833) And Mid(FrameCode, ihx, 1) <> Resources.CharTable.Decrypt(1261223853) Then CheckSumInt = (CheckSumInt Xor Asc(Mid(FrameCode, ihx, 1)))
+        Next
+        CheckSum = Hex(CheckSumInt)
+        ' A single hex digit such as "3" gets a prefix, so the usual result is two characters.
+        If Len(CheckSum) = 1 Then CheckSum = Resources.StringDecoder3.GetString(1261222996) + CheckSum
+        Return CheckSum
+    End Function
+
+    Function SumToHexBytes(data() As Byte, byteCount As Integer) As Byte()
+        Dim str As String
+        Dim total As Integer
+        total = 0
+        str = StringDecryptor.DecodeString(1261222979)
+        Dim i As Integer
+        ' All bytes of data are added into an Integer, and no byte is dropped or wrapped.
+        For i = &H0 To UBound(data)
+            total = total + data(i)
+        Next
+
+        str = Hex(total)
+
+        If Len(str) Mod 2 <> 0 Then
+            str = StringDecoder3.DecodeString(490695042) + str
+        End If
+
+        ' The hex text is prefixed until it is exactly 2 * byteCount characters long. With
+        ' byteCount 2 and a total of 144 ("90"), the four-character text becomes two bytes, the
+        ' last of which is &H90.
+        Do While Len(str) <> (2 * byteCount)
+            str = Resources.CharTable.Decrypt(1261222986) + str
+        Loop
+
+        Return HexStringToBytes(str)
+    End Function
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    '* HexStringToBytes(ByVal hexText As String) As Byte()
+    '* Taking number from Hexa string and convert it to
+    '* byte
+    '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+    Function HexStringToBytes(ByVal hexText As String) As Byte()
+
+        ' Odd-length text gets a leading character, so the pairs line up from the right. This
+        ' keeps the last byte equal to the last two digits.
+        If Len(hexText) Mod 2 <> 0 Then
+            hexText = Resources.StringDecoder.GetString(1261223003) & hexText
+        End If
+
+        ' The length is even at this point, so the division is exact. Empty text gives an empty
+        ' array.
+        Dim sob As Integer = Len(hexText) / 2
+        Dim result() As Byte
+        ReDim result(sob - 1)
+        Dim i As Integer
+        i = -1
+        Dim j As Integer
+        For j = &H1 To Len(hexText) Step 2
+            i = i + &H1
+            ' Each two-character slice is parsed as hexadecimal, so its value always fits in a
+            ' byte. A non-hex character makes Long.Parse throw a FormatException.
+            result(i) = CByte(Long.Parse(Mid(hexText, j, 2), System.Globalization.NumberStyles.HexNumber))
+        Next
+
+        Return result
+    End Function
+
+#End Region
+    Sub ResetReceiver()
+        Debug.WriteLine(StringDecryptor.DecodeString(1261223899))
+        ' The checkbox is disabled and then enabled again before StartThreadCleaningComportData is
+        ' started on the form.
+        My.Forms.GpsTest.CheckBoxIDCell.Enabled = False
+        My.Forms.GpsTest.CheckBoxIDCell.Enabled = True
+        My.Forms.GpsTest.StartThreadCleaningComportData()
+    End Sub
+
+    Sub StopReceiver()
+        Debug.WriteLine(Resources.StringDecoder3.GetString(1261223831))
+        My.Forms.GpsTest.CheckBoxIDCell.Enabled = False
+    End Sub
+
+    Sub ClosePort()
+        My.Forms.GpsTest.Com6.Close()
+        ' After closing, the code waits 200 ms before writing the debug line.
+        System.Threading.Thread.Sleep(200)
+        Debug.WriteLine(Resources.StringDecoder.GetString(1261223832))
+    End Sub
+
+    Sub ScanComPorts()
+        Dim dem As Integer
+        Dim aPort As String
+
+        ' The list is built only while the first slot still holds the comparison value, so later
+        ' calls leave a filled list alone.
+        If SharedState.arrComports(0, 0) = StringDecoder2.DecodeString(490695055) Then
+            dem = 0
+            For Each aPort In SerialPort.GetPortNames()
+                If ContainsSubstring(aPort, Resources.StringDecoder2.Decode(1261221959)) Then
+                    If dem > 0 Then
+                        ' Only the second dimension can grow under ReDim Preserve. Each port is
+                        ' one column: row 0 holds the port name and row 1 its display name.
+                        ReDim Preserve SharedState.arrComports(1, UBound(SharedState.arrComports, 2) + 1)
+                    End If
+                    SharedState.arrComports(0, UBound(SharedState.arrComports, 2)) = aPort
+                    SharedState.arrComports(1, UBound(SharedState.arrComports, 2)) = TrimToLastSeparator(aPort)
+                End If
+                ' dem counts every port returned, whether or not it passed the ContainsSubstring
+                ' test.
+                dem = dem + 1
+            Next
+        End If
+    End Sub
+
+    Function TrimToLastSeparator(ByVal portName As String) As String
+        Dim result As String = portName
+        Dim i As Integer
+        ' The scan runs backwards, so the cut is made at the last separator. A name with no
+        ' separator is returned unchanged.
+        For i = Len(portName) To 1 Step -1
+            If Mid(portName, i, 1) = StringDecoder2.DecodeString(490695368) Then
+                result = Mid(result, i + 1, Len(result))
+                Exit For
+            End If
+        Next
+        Return result
+    End Function
+
+    Function FindPortName(ByVal displayName As String) As String
+        Dim result As String = displayName
+        Dim i As Integer
+        ' The first column whose display name equals the argument supplies the port name. With no
+        ' match, the argument itself is returned.
+        For i = 0 To UBound(SharedState.arrComports, 2)
+            If SharedState.arrComports(1, i) = displayName Then
+                result = SharedState.arrComports(0, i)
+                Exit For
+            End If
+        Next
+        Return result
+    End Function
+
+    Function CheckDeviceResponse(ByVal text As String, value As Integer) As Boolean
+
+        Dim isInside As Boolean = False
+        If My.Forms.GpsTest.Com6.IsOpen Then
+            ' The reply is read once after a two-second wait, then split into records, and each
+            ' record is split into fields.
+            Thread.Sleep(2000)
+            Try
+                Dim as1 As String = My.Forms.GpsTest.Com6.ReadExisting()
+                Dim as2() As String = Split(as1, Resources.CharTable.Decrypt(1261223701))
+                Dim i As Integer = 0
+                ' A reply with no record separator is not examined, and the result is False.
+                If as2.Length > 1 Then
+                    Try
+                        For i = 0 To as2.Length Step 1
+                            Dim as3 As String = as2(i)
+                            Dim as4() As String = Split(as3, Resources.StringDecoder3.GetString(1261223239))
+                            ' Only the first field of each record is compared. The first match
+                            ' ends the loop with True, and any exception while scanning is
+                            ' swallowed, leaving the result as it stood.
+                            If as4(0) = Resources.CharTable.Decrypt(1261223803) Then
+                                isInside = True
+                                Exit For
+                            End If
+                        Next
+                    Catch ex As Exception
+                    End Try
+                End If
+            Catch ex As Exception
+
+            End Try
+        End If
+        Return isInside
+    End Function
+
+End Module
+End Namespace

@@ -1,0 +1,455 @@
+Imports EvraNo
+
+Namespace [Shared]
+Partial Module DrillingHelpers
+
+#Region "Fields"
+#Region "Sorting of Entries"
+
+    ''' <summary>
+    ''' Renumbers the batch drillings 1, 2, 3… in the order the collection enumerates them, so after
+    ''' a removal the IDs are contiguous again. An ID read before this call may name a different
+    ''' entry afterwards. A Nothing collection is left untouched.
+    ''' </summary>
+    Sub RebuildSIKB1000BatchIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+        Dim i As Integer
+        i = 1
+
+        If Not Batch.BatchDrillings Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchDrilling In Batch.BatchDrillings
+                Element.ID = i
+                i = i + 1
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Looks up a level by ID. ID 0 takes the first list entry instead of searching, so the list
+    ''' must hold at least one entry in that case. When nothing matches, or the list is Nothing, the
+    ''' freshly constructed empty level is returned rather than Nothing, so callers cannot test the
+    ''' result against Nothing to detect a miss.
+    ''' </summary>
+    Function FindSIKB1000BatchLevel(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchLevelList
+        Dim ElementRtn As New B2B6DataProjectSIKB1000BatchFormBatchLevelList
+
+        If Not Batch.BatchLevelLists Is Nothing Then
+            If ID <> 0 Then
+                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
+                    If Element.ID = ID Then
+                        ElementRtn = Element
+                        ' Exit For keeps the first match if two entries share an ID, for example
+                        ' before RebuildSIKB1000BatchLevelIDs has run.
+                        Exit For
+                    End If
+                Next
+            Else
+                ElementRtn = Batch.BatchLevelLists(0)
+            End If
+        End If
+
+        Return ElementRtn
+    End Function
+
+    ''' <summary>
+    ''' Returns the highest level ID, or 0 for a Nothing or empty list, so adding 1 gives an unused
+    ''' ID. For IDs 1, 4, 2 the result is 4, not the count 3.
+    ''' </summary>
+    Function GetBatchMaxLevelID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
+        Dim i As Integer = 0
+
+        If Not Batch.BatchLevelLists Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
+                If Element.ID > i Then
+                    i = Element.ID
+                End If
+            Next
+        End If
+
+        Return i
+    End Function
+
+    ''' <summary>
+    ''' Compacts level-list IDs to 1..n in list order, after which GetBatchMaxLevelID equals the
+    ''' entry count.
+    ''' </summary>
+    Sub RebuildSIKB1000BatchLevelIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+        Dim i As Integer
+        i = 1
+
+        If Not Batch.BatchLevelLists Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
+                Element.ID = i
+                i = i + 1
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Follows the same lookup rules as FindSIKB1000BatchLevel: ID 0 takes the first measurement,
+    ''' and a miss yields a new empty measurement that is not attached to the batch.
+    ''' </summary>
+    Function FindSIKB1000BatchVolumeMeasurement(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
+        Dim ElementRtn As New B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
+
+        If Not Batch.BatchVolumeMeasurements Is Nothing Then
+            If Not ID = 0 Then
+                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
+                    If Element.ID = ID Then
+                        ElementRtn = Element
+                        Exit For
+                    End If
+                Next
+            Else
+                ElementRtn = Batch.BatchVolumeMeasurements(0)
+            End If
+        End If
+
+        Return ElementRtn
+    End Function
+
+    ''' <summary>
+    ''' Returns the highest volume-measurement ID, or 0 when there are none, as the base for the
+    ''' next ID.
+    ''' </summary>
+    Function GetSIKB1000BatchVolumeMeasurementMaxID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
+        Dim ID As Integer = 0
+
+        If Not Batch.BatchVolumeMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
+                If Element.ID > ID Then
+                    ID = Element.ID
+                End If
+            Next
+        End If
+
+        Return ID
+    End Function
+
+    ''' <summary>
+    ''' Compacts volume-measurement IDs to 1..n in list order.
+    ''' </summary>
+    Sub RebuildSIKB1000BatchVolumeMeasurementIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+        Dim i As Integer
+        i = 1
+
+        If Not Batch.BatchVolumeMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
+                Element.ID = i
+                i = i + 1
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' GPS series lookup with the same rules: ID 0 means the first entry, and a miss returns a new
+    ''' unattached instance.
+    ''' </summary>
+    Function FindSIKB1000BatchGpsSeriesMeasurement(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
+        Dim ElementRtn As New B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
+
+        If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
+            If ID <> 0 Then
+                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
+                    If Element.ID = ID Then
+                        ElementRtn = Element
+                        Exit For
+                    End If
+                Next
+            Else
+                ElementRtn = Batch.BatchGpsSeriesMeasurements(0)
+            End If
+        End If
+
+        Return ElementRtn
+    End Function
+
+    Function GetBatchGpsSeriesMeasurementMaxID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
+        ' There is no initializer, but an Integer local starts at 0 in Visual Basic, so an empty
+        ' or Nothing list yields 0 like the other max-ID helpers.
+        Dim i As Integer
+
+        If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
+                If Element.ID > i Then
+                    i = Element.ID
+                End If
+            Next
+        End If
+
+        Return i
+    End Function
+
+    ''' <summary>
+    ''' Compacts GPS series measurement IDs to 1..n in list order.
+    ''' </summary>
+    Sub RebuildBatchGpsSeriesMeasurementIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+        Dim i As Integer
+        i = 1
+
+        If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
+                Element.ID = i
+                i = i + 1
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' When the batch has no Tools, a new instance is returned without being assigned to
+    ''' Batch.Tools, so changes made to it are not kept in the batch.
+    ''' </summary>
+    Function GetBatchTools(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormTools
+        Dim Ele As B2B6DataProjectSIKB1000BatchFormTools
+
+        If Batch.Tools Is Nothing Then
+            Ele = New B2B6DataProjectSIKB1000BatchFormTools
+        Else
+            Ele = Batch.Tools
+        End If
+
+        Return Ele
+    End Function
+
+    ''' <summary>
+    ''' Returns False when a sample with this name already exists and True otherwise, including when
+    ''' Samples is Nothing, so True means the name is still free.
+    ''' </summary>
+    Function ContainsSample(ByVal SampleName As String, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Boolean
+        Dim f As Boolean = True
+
+        If Not Batch.Samples Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormSample In Batch.Samples
+                If Element.SampleName = SampleName Then
+                    f = False
+                    Exit For
+                End If
+            Next
+        End If
+
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Resolves the batch material. The form definition's Material is used when it is not Nothing
+    ''' and differs from the decoded comparison value; otherwise the plan's Material is used. For
+    ''' example, a definition Material that is Nothing, or equal to that value, falls through to
+    ''' dp.Material.
+    ''' </summary>
+    Function GetSIKB1000BatchDesign(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Dim re As String = Global.Resources.CharTable.Decrypt(1261222980)
+        Dim dp As B2B6DataProjectSIKB1000BatchPlan
+        Dim sf As B2B6DataProjectSIKB1000BatchForm
+        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+
+        ' The plan, form and definition are all fetched before the checks, so the plan is ready as
+        ' the fallback on every branch.
+        dp = GetOrCreatePlan(Batch)
+        sf = GetOrCreateForm(Batch)
+        sd = GetOrCreateDefinition(sf)
+
+        If Not sd Is Nothing Then
+            If Not sd.Material Is Nothing Then
+                If Not sd.Material = Global.Resources.CharTable.Decrypt(1261222980) Then
+                    re = sd.Material
+                Else
+                    re = dp.Material
+                End If
+            Else
+                re = dp.Material
+            End If
+        Else
+            re = dp.Material
+        End If
+
+        Return re
+    End Function
+
+    ''' <summary>
+    ''' Uses the same precedence as GetSIKB1000BatchDesign, for VolumeSituation, compared against a
+    ''' StringDecoder2 value.
+    ''' </summary>
+    Function GetSIKB1000BatchVolumeSituation(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Dim re As String = Global.Resources.StringDecoder2.Decode(1261222983)
+        Dim dp As B2B6DataProjectSIKB1000BatchPlan
+        Dim sf As B2B6DataProjectSIKB1000BatchForm
+        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+
+        dp = GetOrCreatePlan(Batch)
+        sf = GetOrCreateForm(Batch)
+        sd = GetOrCreateDefinition(sf)
+
+        If Not sd Is Nothing Then
+            If Not sd.VolumeSituation Is Nothing Then
+                If Not sd.VolumeSituation = Global.Resources.StringDecoder2.Decode(1261222983) Then
+                    re = sd.VolumeSituation
+                Else
+                    re = dp.VolumeSituation
+                End If
+            Else
+                re = dp.VolumeSituation
+            End If
+        Else
+            re = dp.VolumeSituation
+        End If
+
+        Return re
+    End Function
+
+    ''' <summary>
+    ''' Uses the same precedence for Protocol: the definition wins unless it is Nothing or equal to
+    ''' the decoded value, and then the plan's Protocol is returned.
+    ''' </summary>
+    Function GetSIKB1000BatchProtocol(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Dim re As String = StringDecoder3.DecodeString(490695052)
+        Dim dp As B2B6DataProjectSIKB1000BatchPlan
+        Dim sf As B2B6DataProjectSIKB1000BatchForm
+        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+
+        dp = GetOrCreatePlan(Batch)
+        sf = GetOrCreateForm(Batch)
+        sd = GetOrCreateDefinition(sf)
+
+        If Not sd Is Nothing Then
+            If Not sd.Protocol Is Nothing Then
+                If Not sd.Protocol = StringDecoder3.DecodeString(490695052) Then
+                    re = sd.Protocol
+                Else
+                    re = dp.Protocol
+                End If
+            Else
+                re = dp.Protocol
+            End If
+        Else
+            re = dp.Protocol
+        End If
+
+        Return re
+    End Function
+
+    ''' <summary>
+    ''' Uses the same precedence for Method, compared against the value from StringDecoder.
+    ''' </summary>
+    Function GetSIKB1000BatchMethod(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Dim re As String = StringDecoder.Decode(490695054)
+        Dim dp As B2B6DataProjectSIKB1000BatchPlan
+        Dim sf As B2B6DataProjectSIKB1000BatchForm
+        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+
+        dp = GetOrCreatePlan(Batch)
+        sf = GetOrCreateForm(Batch)
+        sd = GetOrCreateDefinition(sf)
+
+        If Not sd Is Nothing Then
+            If Not sd.Method Is Nothing Then
+                If Not sd.Method = StringDecoder.Decode(490695054) Then
+                    re = sd.Method
+                Else
+                    re = dp.Method
+                End If
+            Else
+                re = dp.Method
+            End If
+        Else
+            re = dp.Method
+        End If
+
+        Return re
+    End Function
+
+    ''' <summary>
+    ''' Returns the number of activities, or 0 for Nothing, by counting them without reading their
+    ''' IDs. For example, three activities give 3 whatever their IDs are.
+    ''' </summary>
+    Function GetSIKB1000BatchPlanActivityMaxID(ByVal Plan As B2B6DataProjectSIKB1000BatchPlan) As Integer
+        Dim ID As Integer = 0
+
+        If Not Plan.Activities Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchPlanActivity In Plan.Activities
+                ID = ID + 1
+            Next
+        End If
+
+        Return ID
+    End Function
+
+    ''' <summary>
+    ''' Searches the project's drillings linearly by ID. Unlike the batch lookups there is no ID 0
+    ''' shortcut, and a miss returns a new drilling that is not in the project.
+    ''' </summary>
+    Function FindSIKB2000Drilling(ByVal ID As Integer, ByVal Project As B2B6DataProject) As B2B6DataProjectSIKB2000Drilling
+        Dim ReturnElement As New B2B6DataProjectSIKB2000Drilling
+
+        If Not Project.SIKB2000Drillings Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB2000Drilling In Project.SIKB2000Drillings
+                If Element.ID = ID Then
+                    ReturnElement = Element
+                    Exit For
+                End If
+            Next
+        End If
+
+        Return ReturnElement
+    End Function
+
+    'Add a new Drilling with a free Drilling Name to the Project
+    'Returns the Drilling ID of the new Drilling
+    Function GetFreeDrillingName(ByVal DrillingName As String, ByVal Project As B2B6DataProject) As Integer
+        'Drilling ID of the new Drilling
+        Dim DrillingID As Integer = 0
+
+        ' Counter for the uniqueness suffix. Attempt 1 uses the first decoded suffix, and attempts
+        ' 2, 3… use a second decoded value followed by the counter.
+        Dim i As Integer
+
+        Dim NewDrillingName As String
+
+        Dim NewDrilling As New B2B6DataProjectSIKB2000Drilling
+
+        'Get the Drilling ID for the Drilling
+        If Project.SIKB2000Drillings Is Nothing Then
+            DrillingID = 1
+        Else
+            ' The new ID is one above the current maximum, so it cannot collide with an existing
+            ' drilling ID; a maximum of 7 gives 8.
+            DrillingID = GetMaximumDrillingId(Project) + 1
+        End If
+        ' The ID is set before the name checks because NewDrilling itself is passed to
+        ' IsDrillingNameUnique together with each candidate name.
+        NewDrilling.ID = DrillingID
+
+        ' If the last two characters of the name equal the decoded two-character value, they are
+        ' replaced with the new ID. The length check keeps Mid's start position at 1 or more. For
+        ' example, a five-character name with ID 12 becomes its first three characters followed by
+        ' "12".
+        If Len(DrillingName) >= 2 AndAlso Mid(DrillingName, Len(DrillingName) - 1, 2) = Global.Resources.CharTable.Decrypt(1261223865) Then
+            DrillingName = Mid(DrillingName, 1, Len(DrillingName) - 2) & CStr(DrillingID)
+        End If
+
+        NewDrilling.DrillingName = DrillingName
+
+        'Test if the Drilling Name is already in use
+        i = 1
+        NewDrillingName = StringDecoder2.DecodeString(490695055)
+        ' Keeps trying candidates until IsDrillingNameUnique accepts DrillingName plus the current
+        ' suffix. The base name is not changed inside the loop.
+        Do While Not IsDrillingNameUnique(DrillingName & NewDrillingName, NewDrilling, Project)
+            i = i + 1
+            NewDrillingName = StringDecoder2.DecodeString(490695330) & i.ToString
+        Loop
+
+        'Add the Drilling
+        NewDrilling.DrillingName = DrillingName & NewDrillingName
+        ' Only the final unique name is stored before the drilling is added. The result is the ID,
+        ' not the name, so callers look the drilling up by ID, for example with
+        ' FindSIKB2000Drilling, to read the name it got.
+        Project.AddSIKB2000Drilling(NewDrilling, False)
+
+        Return DrillingID
+    End Function
+
+#End Region
+
+#End Region
+
+End Module
+End Namespace
