@@ -30,7 +30,7 @@ Partial Public Class CalibrationForm
         ' CInt conversions of the combo text below have a number to parse.
         If SharedState.myB2B6Data.GPSCalibrationPoints Is Nothing Then
             _calibrationPoint.CalibrationPointId = 1
-            _calibrationPoint.CalibrationPointName = StringDecoder.GetString(1261223611)
+            _calibrationPoint.CalibrationPointName = Resources.StringDecoder.GetString(1261223611)
             _isFlagOne = False
             SharedState.myB2B6Data.AddGpsCalibrationPoint(_calibrationPoint, False)
         End If
@@ -47,7 +47,7 @@ Partial Public Class CalibrationForm
 
         Call LoadPointDetails(CInt(GetCategoryComboBox.Text))
 
-        If GetNameTextBox.Text = StringDecoder.GetString(1261222976) Then
+        If GetNameTextBox.Text = Resources.StringDecoder.GetString(1261222976) Then
             GetNameTextBox.Text = _originalText
         End If
 
@@ -67,7 +67,7 @@ Partial Public Class CalibrationForm
             Cursor.Current = Cursors.WaitCursor
 
             If (DrillingHelpers.IsBracketedText(GetNameTextBox) = True) Then
-                GetNameTextBox.Text = StringDecoder3.GetString(1261222982)
+                GetNameTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
             End If
 
             ' The fields are copied into _calibrationPoint first, so the store update by id below

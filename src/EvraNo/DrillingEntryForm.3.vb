@@ -7,7 +7,6 @@ Namespace EvraNo
 
 #Region "Main menu & DataItems"
 
-        Friend WithEvents groundWaterLevelBox As System.Windows.Forms.TextBox
 
 #End Region
 

@@ -5,11 +5,6 @@ Partial Public Class DrillingForm
     Inherits System.Windows.Forms.Form
 
 #Region " Declarations "
-    Friend WithEvents GroundCodeMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents GroundCodeLabel As System.Windows.Forms.Label
-    Friend WithEvents DrillingSummaryMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents MiscDrillingSettingsMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents CopyDrillingMenuItem As System.Windows.Forms.MenuItem
 
 #End Region
 

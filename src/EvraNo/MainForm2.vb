@@ -6,63 +6,6 @@ Partial Public Class MainForm2
     'Required by the Windows Form Designer
     Private _components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Every control from here on is declared WithEvents, so a method in another part of this
-    ''' partial class can handle its events with a Handles clause. Friend access also lets other
-    ''' code in the same assembly reach these controls directly.
-    ''' </summary>
-    Friend WithEvents _backgroundPanel As System.Windows.Forms.Panel
-    ''' <summary>
-    ''' Its pages _generalTab, _locationTab, _clientTab and _tab4 hold the panels whose labels show
-    ''' the project details.
-    ''' </summary>
-    Friend WithEvents _tabControl As System.Windows.Forms.TabControl
-    Friend WithEvents _generalTab As System.Windows.Forms.TabPage
-    Friend WithEvents _locationTab As System.Windows.Forms.TabPage
-    Friend WithEvents _clientTab As System.Windows.Forms.TabPage
-    Friend WithEvents _fileMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _newMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _openMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _closeMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _saveMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _saveAsMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _menuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _addSamplerMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _editSamplerMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _selectSamplersMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _exitMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _addProjectMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _editProjectInfoMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _projectPanel As System.Windows.Forms.Panel
-    Friend WithEvents _projectComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _routineSelectButton As System.Windows.Forms.Button
-    Friend WithEvents _samplerLabel2 As System.Windows.Forms.Label
-    Friend WithEvents _samplerLabel1 As System.Windows.Forms.Label
-    Friend WithEvents _fieldworkOfficeLabel As System.Windows.Forms.Label
-    Friend WithEvents _projectNumberLabel As System.Windows.Forms.Label
-    Friend WithEvents _fileNameLabel As System.Windows.Forms.Label
-    ''' <summary>
-    ''' The numbered _infoLabel fields skip many values, so no loop over an index can reach them
-    ''' all. Each one is addressed through its own field.
-    ''' </summary>
-    Friend WithEvents _infoLabel10 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel9 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel8 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel7 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel6 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel5 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel2 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel1 As System.Windows.Forms.Label
-    Friend WithEvents _panel2 As System.Windows.Forms.Panel
-    Friend WithEvents _mobilePhoneLabel As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel17 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel40 As System.Windows.Forms.Label
-    Friend WithEvents _client1Label As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel42 As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel43 As System.Windows.Forms.Label
-    Friend WithEvents _clientProjectNumberLabel As System.Windows.Forms.Label
-    Friend WithEvents _infoLabel27 As System.Windows.Forms.Label
-    Friend WithEvents _cmdVerzendenPerEmailField As System.Windows.Forms.MenuItem
 
 #Region "Variables"
 

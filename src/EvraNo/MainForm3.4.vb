@@ -2,32 +2,6 @@ Namespace EvraNo
 Partial Public Class MainForm3
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents _label17 As System.Windows.Forms.Label
-    Friend WithEvents _label11 As System.Windows.Forms.Label
-    Friend WithEvents _lowerWireTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _heightReferencePointComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _label2 As System.Windows.Forms.Label
-    Friend WithEvents _label1 As System.Windows.Forms.Label
-    Friend WithEvents _distanceToBacksightTextLabel As System.Windows.Forms.Label
-    Friend WithEvents _distanceAndHeightLabel As System.Windows.Forms.Label
-    Friend WithEvents _menuItem4 As System.Windows.Forms.MenuItem
-    Friend WithEvents _editHeightReferencePointMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _changeLastRowForesightToSideSightMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _changeLastRowSideSightToForesightMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _deleteAllRowsMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _deleteLastRowMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _positionTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _label3 As System.Windows.Forms.Label
-    Friend WithEvents _menuItem5 As System.Windows.Forms.MenuItem
-    Friend WithEvents _calculateHeightMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _calculateDistanceMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _calculateClosingErrorMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _editLastRowMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _measureItemComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _allFixedPositionsComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _showFullRowTextMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _summaryMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents _graphicalViewMenuItem As System.Windows.Forms.MenuItem
 
     ''' <summary>
     ''' Load handler that prepares the screen: it pauses the shared change flags, adds a first level

@@ -68,10 +68,10 @@ Partial Public Class SampleEntryForm2
         Menu = _mainMenu
     End Sub
 
-    Private Sub SaveGpsSettings(ByVal sender As Object, ByVal e As EventArgs) Handles CmdConvertCurrentGpsLocation.Click
+    Private Sub SaveGpsSettings(ByVal sender As Object, ByVal e As EventArgs) Handles CmdConverteerHuidigeGpsLocatie.Click
         ' Converts the coordinates held in the latitude and longitude text boxes and hemisphere
         ' buttons through the shared helper.
-        DrillingHelpers.OnConvertClick(CmdLatitudeNS, _txtLatitude, _txtLatitudeDec, CmdLongitudeEW, _txtLongitude, _txtLongitudeDec)
+        DrillingHelpers.OnConvertClick(CmdLattitudeNS, TxtLattitude, TxtLattitudeDec, CmdLongitudeEW, TxtLongitude, TxtLongitudeDec)
         Menu = _mainMenu
     End Sub
 

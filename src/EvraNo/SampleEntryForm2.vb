@@ -8,34 +8,6 @@ Partial Public Class SampleEntryForm2
 
     'Required by the Windows Form Designer
 
-    Friend WithEvents _txtViewDepth As System.Windows.Forms.TextBox
-    Friend WithEvents _cboHardness As System.Windows.Forms.ComboBox
-    Friend WithEvents _lblDepth As System.Windows.Forms.Label
-    Friend WithEvents _txtName As System.Windows.Forms.TextBox
-    Friend WithEvents _txtDescription As System.Windows.Forms.TextBox
-    Friend WithEvents _cboMatrix As System.Windows.Forms.ComboBox
-    Friend WithEvents _cboIndividualSampleId As System.Windows.Forms.ComboBox
-    Friend WithEvents _cboWindDirection As System.Windows.Forms.ComboBox
-    Friend WithEvents _cboWindStrength As System.Windows.Forms.ComboBox
-    Friend WithEvents _cboView As System.Windows.Forms.ComboBox
-    Friend WithEvents _txtPhDec As System.Windows.Forms.TextBox
-    Friend WithEvents _txtECDec As System.Windows.Forms.TextBox
-    Friend WithEvents _txtEC As System.Windows.Forms.TextBox
-    Friend WithEvents _txtTDec As System.Windows.Forms.TextBox
-    Friend WithEvents _txtT As System.Windows.Forms.TextBox
-    Friend WithEvents _txtMatrix As System.Windows.Forms.TextBox
-    Friend WithEvents _txtLatitudeDec As System.Windows.Forms.TextBox
-    Friend WithEvents _txtLatitude As System.Windows.Forms.TextBox
-    Friend WithEvents _pnlAchtergrond As System.Windows.Forms.Panel
-    Friend WithEvents _txtLongitude As System.Windows.Forms.TextBox
-    Friend WithEvents _txtLongitudeDec As System.Windows.Forms.TextBox
-    Friend WithEvents CmdLatitudeNS As System.Windows.Forms.Button
-    ''' <summary>
-    ''' _localSip is the Windows CE InputPanel, which is the on-screen keyboard. Being WithEvents,
-    ''' its EnabledChanged event can be handled to react when the keyboard opens or closes.
-    ''' </summary>
-    Friend WithEvents _localSip As Microsoft.WindowsCE.Forms.InputPanel
-    Friend WithEvents CmdConvertCurrentGpsLocation As System.Windows.Forms.MenuItem
 
     ''' <summary>
     ''' curProject is Public and starts as a new B2B6DataProject rather than Nothing, so member

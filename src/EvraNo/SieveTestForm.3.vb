@@ -235,7 +235,7 @@ Partial Public Class SieveTestForm
 
         Dim intAftellen As Integer = 0
 
-        lblBoringNaam.Text = StringDecoder2.DecodeString(490695055)
+        lblBoringNaam.Text = [Shared].StringDecoder2.DecodeString(490695055)
         ' The new ID is the highest existing ID plus one, or 1 when there are no drillings yet.
         ' For example, IDs 1, 2 and 4 give 5, so removed IDs are never reused.
         If Not _batchForm.BatchDrillings Is Nothing Then
@@ -252,7 +252,7 @@ Partial Public Class SieveTestForm
         ' The linked drilling ID is looked up or created from the batch name joined to the new ID,
         ' and it is stored as a string. frm3fast later parses it back to an integer to pick its
         ' starting drilling.
-        curBatchDrilling.SIKB2000DrillingID = CStr(DrillingHelpers.GetOrCreateDrillingId(curPartijkeuring.BatchName & StringDecoder3.DecodeString(490695592) & CStr(intBoringID), curProject))
+        curBatchDrilling.SIKB2000DrillingID = CStr(DrillingHelpers.GetOrCreateDrillingId(curPartijkeuring.BatchName & [Shared].StringDecoder3.DecodeString(490695592) & CStr(intBoringID), curProject))
 
 
         _isLoaded = False
@@ -380,7 +380,7 @@ Partial Public Class SieveTestForm
                     .Text = CharTable.Decrypt(1261223515)
                     .curProject = curProject
                     .curPartijkeuring = curPartijkeuring
-                    .strMeetitems = StringDecoder2.DecodeString(490694971)
+                    .strMeetitems = [Shared].StringDecoder2.DecodeString(490694971)
                     .ShowDialog()
                     Cursor.Current = Cursors.Default
                 End With

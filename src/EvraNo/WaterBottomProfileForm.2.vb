@@ -92,7 +92,7 @@ Partial Public Class WaterBottomProfileForm
     ' Purpose: Open the GPS settings Form
     '***************************************************************************
     Private Sub ShowGpsHelp(ByVal sender As System.Object, _
-                            ByVal e As System.EventArgs) Handles _gpsSettingsMenuItem.Click
+                            ByVal e As System.EventArgs) Handles GpsSettingsMenuItem.Click
 
         ' The dialog is modal and is disposed by the Using block once ShowDialog returns.
         Using FRM = New GpsSettingsForm()
@@ -107,7 +107,7 @@ Partial Public Class WaterBottomProfileForm
     '           Degree Minutes Seconds for Location 1
     '***************************************************************************
     Private Sub ConvertGpsLocation1Click(ByVal sender As System.Object, _
-                ByVal e As System.EventArgs) Handles _convertGpsLocation1MenuItem.Click
+                ByVal e As System.EventArgs) Handles ConvertGpsLocation1MenuItem.Click
 
         'Convert the position format
         [Shared].DrillingHelpers.OnConvertClick(FirstButton, ThirdTextBox, _
@@ -126,7 +126,7 @@ Partial Public Class WaterBottomProfileForm
     '           Degree Minutes Seconds for Location 2
     '***************************************************************************
     Private Sub ConvertGpsLocation2Click(ByVal sender As System.Object, _
-                ByVal e As System.EventArgs) Handles _convertGpsLocation2MenuItem.Click
+                ByVal e As System.EventArgs) Handles ConvertGpsLocation2MenuItem.Click
 
         'Convert the position format
         [Shared].DrillingHelpers.OnConvertClick(FourthButton, _latitude2TextBox, _
@@ -168,7 +168,7 @@ Partial Public Class WaterBottomProfileForm
     ' Purpose: Get location 2
     '***************************************************************************
     Private Sub ReadGpsLocation2Click(ByVal sender As System.Object, _
-                                      ByVal e As System.EventArgs) Handles _gps2Button.Click
+                                      ByVal e As System.EventArgs) Handles GpsButton.Click
 
         If [Shared].DrillingHelpers.CheckRequiredFilesExist() Then
 

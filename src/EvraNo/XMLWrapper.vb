@@ -951,7 +951,7 @@ Public Class B2B6DataProjectLevelList
             ' If the first sampler still equals the value StringDecoder3 returns for this key, the
             ' whole first trio is replaced from row 1 of SharedState.strMonsternemersArray.
             ' Columns 1, 2 and 3 feed the name, company and certificates.
-            If IndMeas.Sampletaker1 = StringDecoder3.DecodeString(490695052) Then
+            If IndMeas.Sampletaker1 = [Shared].StringDecoder3.DecodeString(490695052) Then
                 IndMeas.Sampletaker1 = SharedState.strMonsternemersArray(1, 1)
                 IndMeas.CompanySampletaker1 = SharedState.strMonsternemersArray(1, 2)
                 IndMeas.CertificatesSampletaker1 = SharedState.strMonsternemersArray(1, 3)
@@ -960,7 +960,7 @@ Public Class B2B6DataProjectLevelList
             ' the CharTable value, and the entry at row 11, column 1 equals the StringDecoder
             ' value. If either test fails, the reading keeps its own second sampler. And evaluates
             ' both sides, so row 11 is read even when the first test fails.
-            If IndMeas.Sampletaker2 = CharTable.Decrypt(1261222980) And SharedState.strMonsternemersArray(11, 1) = StringDecoder.Decode(490695049) Then
+            If IndMeas.Sampletaker2 = CharTable.Decrypt(1261222980) And SharedState.strMonsternemersArray(11, 1) = [Shared].StringDecoder.Decode(490695049) Then
                 IndMeas.Sampletaker2 = SharedState.strMonsternemersArray(2, 1)
                 IndMeas.CompanySampletaker2 = SharedState.strMonsternemersArray(2, 2)
                 IndMeas.CertificatesSampletaker2 = SharedState.strMonsternemersArray(2, 3)

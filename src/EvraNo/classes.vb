@@ -360,7 +360,7 @@ Public Class B2B6DataProjectSC540AsbestosInspectionSpaceMaterial
 
             ' Sample taker 1 details are replaced only when the current name equals this decoded
             ' value. Any other name, including one the user typed, is left as is.
-            If BCsmpl.Sampletaker1 = StringDecoder3.DecodeString(490695052) Then
+            If BCsmpl.Sampletaker1 = [Shared].StringDecoder3.DecodeString(490695052) Then
                 BCsmpl.Sampletaker1 = SharedState.strMonsternemersArray(1, 1)
                 BCsmpl.CompanySampletaker1 = SharedState.strMonsternemersArray(1, 2)
                 BCsmpl.CertificatesSampletaker1 = SharedState.strMonsternemersArray(1, 3)
@@ -368,7 +368,7 @@ Public Class B2B6DataProjectSC540AsbestosInspectionSpaceMaterial
             ' Both conditions must hold: the name matches the decoded value and row 11, column 1
             ' of the array matches another decoded value. Because this uses And rather than
             ' AndAlso, the row 11 lookup runs even when the first test fails.
-            If BCsmpl.Sampletaker2 = CharTable.Decrypt(1261222980) And SharedState.strMonsternemersArray(11, 1) = StringDecoder.Decode(490695049) Then
+            If BCsmpl.Sampletaker2 = CharTable.Decrypt(1261222980) And SharedState.strMonsternemersArray(11, 1) = [Shared].StringDecoder.Decode(490695049) Then
                 BCsmpl.Sampletaker2 = SharedState.strMonsternemersArray(2, 1)
                 BCsmpl.CompanySampletaker2 = SharedState.strMonsternemersArray(2, 2)
                 BCsmpl.CertificatesSampletaker2 = SharedState.strMonsternemersArray(2, 3)

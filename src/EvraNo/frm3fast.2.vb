@@ -4,21 +4,6 @@ Namespace EvraNo
 Partial Public Class frm3fast
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents Label14 As System.Windows.Forms.Label
-    Friend WithEvents BarcodeScanTimer As System.Windows.Forms.Timer
-    Friend WithEvents ItemWidthTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ItemSmallTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents MiscButton As System.Windows.Forms.Button
-    Friend WithEvents ShowAllMiscCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents ShowLayerTextButton As System.Windows.Forms.Button
-    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
-    Friend WithEvents SecondarySubstance2ComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents SecondarySubstance1ComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents MainSubstanceComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents NatGroundCodeLabel As System.Windows.Forms.Label
-    Friend WithEvents ItemIntensityTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents MedianComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents SandGravelMedianLabel As System.Windows.Forms.Label
 
     ''' <summary>
     ''' The shared change flags stay False while the lists and boxes are filled in code, so the

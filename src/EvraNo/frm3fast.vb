@@ -5,29 +5,6 @@ Partial Public Class frm3fast
 
     'Required by the Windows Form Designer
 
-    Friend WithEvents txtVeen As System.Windows.Forms.TextBox
-    ''' <summary>
-    ''' This is a Windows Forms timer, so its Tick runs on the UI thread, and handlers may touch
-    ''' controls directly without marshalling.
-    ''' </summary>
-    Friend WithEvents _barcodeScanTimer As System.Windows.Forms.Timer
-    Friend WithEvents _itemWidthTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _itemSmallTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _miscButton As System.Windows.Forms.Button
-    ''' <summary>
-    ''' On Windows CE this is the on-screen keyboard, and raising it covers part of the screen.
-    ''' </summary>
-    Friend WithEvents _inputPanel As Microsoft.WindowsCE.Forms.InputPanel
-    Friend WithEvents _showAllMiscCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _showLayerTextButton As System.Windows.Forms.Button
-    Friend WithEvents _tabPage4 As System.Windows.Forms.TabPage
-    Friend WithEvents _secondarySubstance2ComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _secondarySubstance1ComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _mainSubstanceComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _natGroundCodeLabel As System.Windows.Forms.Label
-    Friend WithEvents _itemIntensityTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _medianComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _sandGravelMedianLabel As System.Windows.Forms.Label
 
 #Region " Windows Form Designer generated code "
 

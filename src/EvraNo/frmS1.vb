@@ -13,7 +13,7 @@ Public Class frmS1
   ''' </summary>
   Public strBase64SignatureString As String
 
-  Dim strPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+  Dim strPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
   ''' <summary>
   ''' Temporary PNG beside the executable, used to round-trip images through the file system; each
   ''' use deletes it afterwards.
@@ -42,7 +42,7 @@ Public Class frmS1
   Private Sub frmS1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
     [Shared].SharedState.blnSignatureStarted = False
-    ' CodeBase is a URI string, so the path is rebuilt through Uri.LocalPath to get a plain file
+    ' The path is rebuilt through Uri.LocalPath to get a plain file
     ' path.
     FILE_NAME = New System.Uri(strPath & "\Handtekening.png").LocalPath
 

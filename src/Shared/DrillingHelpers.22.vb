@@ -211,7 +211,7 @@ Partial Module DrillingHelpers
         Dim blnReturn As Boolean = True
         ' The file names below are joined to this directory with plain string concatenation, and
         ' no separator is added by the code.
-        Dim strPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+        Dim strPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
         If Not File.Exists(strPath & StringDecryptor.DecodeString(1261223903)) Then
             MsgBox(Resources.StringDecoder3.GetString(1261223817), MsgBoxStyle.Critical, SharedState.strDialogTitle)

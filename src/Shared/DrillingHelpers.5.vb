@@ -323,8 +323,8 @@ Partial Module DrillingHelpers
         Dim configExists As Boolean = False
 
         ' Exit While makes this loop run at most once, so it acts as an If. The file name constant
-        ' is appended to the directory of the executing assembly's CodeBase.
-        While System.IO.File.Exists(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) & [Shared].StringDecryptor.DecodeString(1261223802))
+        ' is appended to the directory of the executing assembly's location.
+        While System.IO.File.Exists(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & [Shared].StringDecryptor.DecodeString(1261223802))
 
             configExists = True
 

@@ -8,11 +8,6 @@ Partial Module DrillingHelpers
 
 #Region "Beep"
 
-    ''' <summary>
-    ''' Declares the Windows CE MessageBeep function from coredll.dll so other code can sound a
-    ''' system beep, passing the beep type as a 32-bit integer.
-    ''' </summary>
-    Public Declare Sub MessageBeep Lib "coredll.dll" Alias "MessageBeep" (ByVal beepType As Int32)
 
 #End Region
 

@@ -200,7 +200,7 @@ Module SharedState
             '=======================================================================
             ' ==== Set the file pathname  ========
             '=======================================================================
-            Dim strPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+            Dim strPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
             ' Path.GetTempFileName creates an empty temporary file and returns its name. Only four
             ' characters of that name are kept below.
@@ -432,11 +432,11 @@ Module SharedState
         Dim blnDelete As Boolean
 
         ' One fixed-name file in the application folder is removed when it is present.
-        If File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) & StringDecoder.Decode(490695284)) Then
-            File.Delete(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) & Resources.CharTable.Decrypt(1261221967))
+        If File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & StringDecoder.Decode(490695284)) Then
+            File.Delete(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & Resources.CharTable.Decrypt(1261221967))
         End If
 
-        strPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+        strPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         ' A Nothing result means there is nothing to scan, and the routine exits on the next
         ' lines.
         strFiles = DrillingHelpers.GetMatchingFiles(strPath, Resources.StringDecoder.GetString(1261223851))
