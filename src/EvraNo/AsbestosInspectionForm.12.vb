@@ -4,6 +4,47 @@ Namespace EvraNo
 Partial Public Class AsbestosInspectionForm
     Inherits Form
 
+    ''' <summary>
+    ''' The checks and swaps below reach the controls InitializeComponent creates under their
+    ''' names without the Get prefix.
+    ''' </summary>
+    Friend Function ComboBoxSlot2() As ComboBox
+        Return GetComboBoxSlot2
+    End Function
+    Friend Function ComboBoxSlot3() As ComboBox
+        Return GetComboBoxSlot3
+    End Function
+    Friend Function ComboBoxSlot4() As ComboBox
+        Return GetComboBoxSlot4
+    End Function
+    Friend Function ComboBoxSlot5() As ComboBox
+        Return GetComboBoxSlot5
+    End Function
+    Friend Function TextBoxSlot1() As TextBox
+        Return GetTextBoxSlot1
+    End Function
+    Friend Function TextBoxSlot2() As TextBox
+        Return GetTextBoxSlot2
+    End Function
+    Friend Function TextBoxSlot3() As TextBox
+        Return GetTextBoxSlot3
+    End Function
+    Friend Function TextBoxSlot4() As TextBox
+        Return GetTextBoxSlot4
+    End Function
+    Friend Function TextBoxSlot5() As TextBox
+        Return GetTextBoxSlot5
+    End Function
+    Friend Function ConditieComboBox() As ComboBox
+        Return GetConditieComboBox
+    End Function
+    Friend Function MeetmethodeComboBox() As ComboBox
+        Return GetMeetmethodeComboBox
+    End Function
+    Friend Function Tab2MateriaalNaamTextBox() As TextBox
+        Return GetTab2MateriaalNaamTextBox
+    End Function
+
         ''' <summary>
         ''' Compares the Text of each visible control against a fixed decoded value, and any visible
         ''' control whose text differs marks the form invalid; hidden controls are skipped, so a
@@ -212,7 +253,7 @@ Partial Public Class AsbestosInspectionForm
         ''' 4 leaves TextBoxSlot5 at 4 and itself at 1001. EnableSipLayout then receives the form
         ''' and HeaderPanel.
         ''' </summary>
-        Private Sub SwapToPanelC(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub SwapToPanelC(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot5.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
             If ComboBoxSlot5.Text = "Closed" Then
                 ComboBoxSlot5.Visible = False
@@ -227,7 +268,7 @@ Partial Public Class AsbestosInspectionForm
         ''' <summary>
         ''' Same swap as SwapToPanelC, for ComboBoxSlot4 with "OpenedAt", revealing TextBoxSlot4.
         ''' </summary>
-        Private Sub SwapToPanelB(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub SwapToPanelB(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot4.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
             If ComboBoxSlot4.Text = "OpenedAt" Then
                 ComboBoxSlot4.Visible = False
@@ -243,7 +284,7 @@ Partial Public Class AsbestosInspectionForm
         ''' Same swap for TypeBox with "Keys", revealing TextBoxSlot1, so TypeBox drops out of the
         ''' Visible checks in ValidateInputs.
         ''' </summary>
-        Private Sub SwapToPanelD(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub SwapToPanelD(ByVal sender As Object, ByVal e As System.EventArgs) Handles TypeBox.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
             If TypeBox.Text = "Keys" Then
                 TypeBox.Visible = False
@@ -259,7 +300,7 @@ Partial Public Class AsbestosInspectionForm
         ''' Same swap for ComboBoxSlot3 with "Smoke", revealing TextBoxSlot2; the literal must match
         ''' the combo text exactly for the swap to happen.
         ''' </summary>
-        Private Sub SwapToPanelE(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub SwapToPanelE(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot3.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
             If ComboBoxSlot3.Text = "Smoke" Then
                 ComboBoxSlot3.Visible = False

@@ -6,11 +6,18 @@ Partial Public Class AsbestosInspectionForm
     Inherits Form
 
     ''' <summary>
+    ''' The key handling and the SIP switches below reach the scan timer under this name.
+    ''' </summary>
+    Friend Function GetBarcodeScanCompletedTimer() As Timer
+        Return BarcodeScanCompletedTimer
+    End Function
+
+    ''' <summary>
     ''' Switches back from the free-text box to its dropdown and keeps what was typed:
     ''' GetTextBoxSlot5 text other than the placeholder "Altra compagnia" becomes a new list entry,
     ''' then the box is cleared and hidden and the combo takes its tab slot.
     ''' </summary>
-    Private Sub ShowComboBoxOnTab1(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowComboBoxOnTab1(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot5.LostFocus
 
         ' The flag is held False for the whole swap and set back to True at the end, so the item
         ' insert and selection changes below all happen while it is down.
@@ -50,7 +57,7 @@ Partial Public Class AsbestosInspectionForm
     ''' Same swap as ShowComboBoxOnTab1, for GetTextBoxSlot4 and GetComboBoxSlot4, but the
     ''' placeholder here is "Altro".
     ''' </summary>
-    Private Sub ShowComboBoxOnTab2(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowComboBoxOnTab2(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot4.LostFocus
 
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
@@ -81,7 +88,7 @@ Partial Public Class AsbestosInspectionForm
     ''' Same swap, pairing GetTextBoxSlot1 with TypeBox and using "Altra compagnia" as the
     ''' placeholder.
     ''' </summary>
-    Private Sub ShowComboBoxOnTab3(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowComboBoxOnTab3(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot1.LostFocus
 
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
@@ -109,7 +116,7 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Same swap, pairing GetTextBoxSlot2 with GetComboBoxSlot3.
     ''' </summary>
-    Private Sub ShowComboBoxOnTab4(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowComboBoxOnTab4(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot2.LostFocus
 
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
@@ -135,26 +142,26 @@ Partial Public Class AsbestosInspectionForm
     End Sub
 
 
-    Private Sub RefreshPanelLayoutOnLoad(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshPanelLayoutOnLoad(sender As System.Object, e As System.EventArgs) Handles HeaderPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
     End Sub
 
     ''' <summary>
     ''' Applies the keyboard layout to HeaderPanel first, then scrolls it to the focused text box.
     ''' </summary>
-    Private Sub OnTab1Activated(sender As System.Object, e As System.EventArgs)
+    Private Sub OnTab1Activated(sender As System.Object, e As System.EventArgs) Handles AddressBox.GotFocus, PhoneBox.GotFocus, EmailBox.GotFocus, NameBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
         PanelTab1PositionManagement()
 
     End Sub
 
-    Private Sub OnTab2Activated(sender As System.Object, e As System.EventArgs)
+    Private Sub OnTab2Activated(sender As System.Object, e As System.EventArgs) Handles GetTab2MateriaalNaamTextBox.GotFocus, GetToelichtingTextBox.GotFocus, GetAfmetingPerStukTextBox.GotFocus, GetAfmetingPerStukEenheidTextBox.GotFocus, GetTextBoxSlot1.GotFocus, GetTextBoxSlot2.GotFocus, GetTextBoxSlot3.GotFocus, GetTextBoxSlot4.GotFocus, GetTextBoxSlot5.GotFocus
         DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
         PanelTab2PositionManagement()
 
     End Sub
 
-    Private Sub OnTab3Activated(sender As System.Object, e As System.EventArgs)
+    Private Sub OnTab3Activated(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot6.GotFocus, GetTextBoxSlot7.GotFocus
         DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
         PanelTab3PositionManagement()
 
@@ -215,22 +222,22 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Each tab change collapses the keyboard layout of HeaderPanel.
     ''' </summary>
-    Private Sub RefreshPanelOnTab1Change(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshPanelOnTab1Change(sender As System.Object, e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
     End Sub
 
-    Private Sub RefreshPanelOnTab2Change(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshPanelOnTab2Change(sender As System.Object, e As System.EventArgs) Handles DetailPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
     End Sub
 
-    Private Sub RefreshPanelOnTab3Change(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshPanelOnTab3Change(sender As System.Object, e As System.EventArgs) Handles ButtonPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
     End Sub
 
     ''' <summary>
     ''' Does nothing unless blnLocalSIPChanged is True.
     ''' </summary>
-    Private Sub UpdateSipState(sender As System.Object, e As System.EventArgs)
+    Private Sub UpdateSipState(sender As System.Object, e As System.EventArgs) Handles SoftInput.EnabledChanged
 
         If SharedState.blnLocalSIPChanged Then
 
@@ -308,7 +315,7 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Starts the timer that gates the Enter handling in HandleKeyPressFocus.
     ''' </summary>
-    Private Sub EnableSipInput(sender As System.Object, e As System.EventArgs)
+    Private Sub EnableSipInput(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot7.TextChanged
         GetBarcodeScanCompletedTimer.Enabled = True
     End Sub
 
@@ -316,7 +323,7 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Stops that timer, so Enter no longer moves focus between GetTextBoxSlot7 and GetButtonSlot4.
     ''' </summary>
-    Private Sub DisableSipInput(sender As System.Object, e As System.EventArgs)
+    Private Sub DisableSipInput(sender As System.Object, e As System.EventArgs) Handles BarcodeScanCompletedTimer.Tick
         GetBarcodeScanCompletedTimer.Enabled = False
     End Sub
 

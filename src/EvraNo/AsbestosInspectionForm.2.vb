@@ -796,5 +796,90 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents HeaderPanel As System.Windows.Forms.Panel
+    Friend WithEvents MainTabs As System.Windows.Forms.TabControl
+    Friend WithEvents FirstTab As System.Windows.Forms.TabPage
+    Friend WithEvents FooterPanel As System.Windows.Forms.Panel
+    Friend WithEvents SidePanel As System.Windows.Forms.Panel
+    Friend WithEvents ContentPanel As System.Windows.Forms.Panel
+    Friend WithEvents GetEtagePlusMinButton As System.Windows.Forms.Button
+    Friend WithEvents AddressBox As System.Windows.Forms.TextBox
+    Friend WithEvents PhoneBox As System.Windows.Forms.TextBox
+    Friend WithEvents PhoneLabel As System.Windows.Forms.Label
+    Friend WithEvents EmailLabel As System.Windows.Forms.Label
+    Friend WithEvents RegionBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RegionLabel As System.Windows.Forms.Label
+    Friend WithEvents EmailBox As System.Windows.Forms.TextBox
+    Friend WithEvents NoteLabel As System.Windows.Forms.Label
+    Friend WithEvents SubmitButton As System.Windows.Forms.Button
+    Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents ItemList As System.Windows.Forms.ListBox
+    Friend WithEvents CaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents CategoryBox As System.Windows.Forms.ComboBox
+    Friend WithEvents NameBox As System.Windows.Forms.TextBox
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents SecondTab As System.Windows.Forms.TabPage
+    Friend WithEvents DetailPanel As System.Windows.Forms.Panel
+    Friend WithEvents GetDiversenButton As System.Windows.Forms.Button
+    Friend WithEvents GetMateriaalIdComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetTab2MateriaalNaamTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetLabel11 As System.Windows.Forms.Label
+    Friend WithEvents GetLabel12 As System.Windows.Forms.Label
+    Friend WithEvents GetDiversenComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetButtonSlot1 As System.Windows.Forms.Button
+    Friend WithEvents GetButtonSlot2 As System.Windows.Forms.Button
+    Friend WithEvents GetTab2ToonMateriaalDetailsCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GetToelichtingTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetAfmetingPerStukEenheidTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetAfmetingPerStukEenheidComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetAfmetingPerStukTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetMeetmethodeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetConditieComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents TypeBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetComboBoxSlot2 As System.Windows.Forms.ComboBox
+    Friend WithEvents GetComboBoxSlot3 As System.Windows.Forms.ComboBox
+    Friend WithEvents GetTextBoxSlot3 As System.Windows.Forms.TextBox
+    Friend WithEvents GetTextBoxSlot1 As System.Windows.Forms.TextBox
+    Friend WithEvents GetTextBoxSlot2 As System.Windows.Forms.TextBox
+    Friend WithEvents GetComboBoxSlot4 As System.Windows.Forms.ComboBox
+    Friend WithEvents GetComboBoxSlot5 As System.Windows.Forms.ComboBox
+    Friend WithEvents GetListBoxSlot1 As System.Windows.Forms.ListBox
+    Friend WithEvents GetTextBoxSlot4 As System.Windows.Forms.TextBox
+    Friend WithEvents GetTextBoxSlot5 As System.Windows.Forms.TextBox
+    Friend WithEvents GetLabelSlot1 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot2 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot3 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot4 As System.Windows.Forms.Label
+    Friend WithEvents GetLabel51 As System.Windows.Forms.Label
+    Friend WithEvents GetTextFromTab1Label As System.Windows.Forms.Label
+    Friend WithEvents ThirdTab As System.Windows.Forms.TabPage
+    Friend WithEvents ButtonPanel As System.Windows.Forms.Panel
+    Friend WithEvents GetListBoxSlot2 As System.Windows.Forms.ListBox
+    Friend WithEvents GetLabelSlot5 As System.Windows.Forms.Label
+    Friend WithEvents GetListBoxSlot3 As System.Windows.Forms.ListBox
+    Friend WithEvents GetTextBoxSlot6 As System.Windows.Forms.TextBox
+    Friend WithEvents GetButtonSlot3 As System.Windows.Forms.Button
+    Friend WithEvents GetButtonSlot4 As System.Windows.Forms.Button
+    Friend WithEvents GetListBoxSlot4 As System.Windows.Forms.ListBox
+    Friend WithEvents GetTextBoxSlot7 As System.Windows.Forms.TextBox
+    Friend WithEvents GetLabelSlot6 As System.Windows.Forms.Label
+    Friend WithEvents GetComboBoxSlot6 As System.Windows.Forms.ComboBox
+    Friend WithEvents GetLabelSlot7 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot8 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot9 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot10 As System.Windows.Forms.Label
+    Friend WithEvents GetLabelSlot11 As System.Windows.Forms.Label
+    Friend WithEvents FourthTab As System.Windows.Forms.TabPage
+    Friend WithEvents StatusPanel As System.Windows.Forms.Panel
+    Friend WithEvents SoftInput As Microsoft.WindowsCE.Forms.InputPanel
+    ''' <summary>
+    ''' A Windows Forms timer raises Tick on the UI thread, so its handler can update the list
+    ''' boxes and text boxes directly without marshalling.
+    ''' </summary>
+    Friend WithEvents BarcodeScanCompletedTimer As System.Windows.Forms.Timer
+
 End Class
 End Namespace

@@ -9,7 +9,7 @@ Partial Public Class AsbestosInspectionForm
     ''' the target tab, and only then commits the switch. If any step fails, the user stays on the
     ''' old tab.
     ''' </summary>
-    Private Sub TabSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTabs.SelectedIndexChanged
         Dim blnRet As Boolean
         Dim intNewTabIndex As Integer
 
@@ -156,7 +156,7 @@ Partial Public Class AsbestosInspectionForm
     ''' Rewrites the selected CategoryBox entry as lab code, " - ", then the NameBox text. For
     ''' example, entry "3 - Old" with name "Hall" becomes "3 - Hall".
     ''' </summary>
-    Private Sub RenameInspectionItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RenameInspectionItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NameBox.LostFocus
         Dim intCurCBAIIndex As Integer
 
         ' Nothing is rewritten while the text-change flag is off.
@@ -189,7 +189,7 @@ Partial Public Class AsbestosInspectionForm
     ''' Saves the name, then opens the details dialog modally with the project, the inspection and
     ''' its ID parsed from CategoryBox. The Using block disposes the dialog after it closes.
     ''' </summary>
-    Private Sub OpenInspectionDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenInspectionDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         If ValidateFieldsVisibility() Then
             If ValidateInput() Then
                 SaveInspectionName()
@@ -212,7 +212,7 @@ Partial Public Class AsbestosInspectionForm
         If ValidateFieldsVisibility() Then
             If ValidateInput() Then
                 SaveInspectionName()
-                My.Forms.frmA.cmdSave_Click(sender, e)
+                My.Forms.MainForm2.cmdSave_Click(sender, e)
             End If
         End If
         Me.Menu = _mainMenu
@@ -222,7 +222,7 @@ Partial Public Class AsbestosInspectionForm
     ''' Runs when the RegionBox choice changes. For one particular entry, the combo is hidden and
     ''' EmailBox takes its place and tab position so a new name can be typed.
     ''' </summary>
-    Private Sub ToggleInspectionNameEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleInspectionNameEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegionBox.SelectedIndexChanged
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
@@ -258,7 +258,7 @@ Partial Public Class AsbestosInspectionForm
     ''' just after the first entry, and selected. The combo is then shown again and EmailBox is
     ''' reset.
     ''' </summary>
-    Private Sub AddInspectionNameToList(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddInspectionNameToList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailBox.LostFocus
         ' The flag is lowered so the selection changes made here do not re-run
         ' ToggleInspectionNameEditor.
         SharedState.blnComboBoxChanged = False
@@ -286,7 +286,7 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Flips the button caption between two fixed texts on each click.
     ''' </summary>
-    Private Sub ToggleEditButtonText(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleEditButtonText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetEtagePlusMinButton.Click
         If GetEtagePlusMinButton.Text = "Inspection Name" Then
             GetEtagePlusMinButton.Text = "test"
         Else
@@ -310,7 +310,7 @@ Partial Public Class AsbestosInspectionForm
     ''' valid input, the old inspection's name is saved first, then the newly selected inspection is
     ''' loaded by lab code.
     ''' </summary>
-    Private Sub LoadInspection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadInspection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryBox.SelectedIndexChanged
         Dim blnCBC As Boolean
 
         'if in the middle of loading, ignore sel index changed event
@@ -356,7 +356,7 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Keeps the tab titles in step with the space list.
     ''' </summary>
-    Private Sub HandleSpaceListChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSpaceListChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemList.SelectedIndexChanged
         UpdateTabTitles()
     End Sub
 

@@ -192,7 +192,7 @@ ControlHandling:
     ''' AddressBox (story), appends it to the current inspection, clears the boxes and selects the
     ''' new last list entry.
     ''' </summary>
-    Private Sub OnSpaceNameChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSpaceNameChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Dim intSpaceId As Integer
         Dim objNewSpace As B2B6DataProjectSC540AsbestosInspectionSpace
 
@@ -245,7 +245,7 @@ ControlHandlingActivities:
 
     End Sub
 
-    Private Sub OnDeleteSpaceClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDeleteSpaceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
         DeleteSpace(sender, e)
     End Sub
 
@@ -446,7 +446,7 @@ EndProcess:
 
     End Sub
 
-    Private Sub OnShowHelpClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles GetDiversenButton.Click
         MsgBox([Shared].StringDecoder3.DecodeString(490695446), MsgBoxStyle.OkOnly, Nothing)
     End Sub
 
@@ -456,7 +456,7 @@ EndProcess:
     ''' the combo is set back to _barcodeCount, with the flag off so that change does not re-enter
     ''' this handler. Example: accepted index 2, user picks 4, validation fails, combo returns to 2.
     ''' </summary>
-    Private Sub OnMaterialSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMaterialSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMateriaalIdComboBox.SelectedIndexChanged
         Dim blnComboBoxTemp As Boolean
         If Not SharedState.blnComboBoxChanged Then GoTo EndHandler
 VerifyData:
@@ -488,7 +488,7 @@ ResetSelectedIndex:
     ''' copies the parsed number into the material combo, loads that material and refreshes at the
     ''' selected row.
     ''' </summary>
-    Private Sub OnSpaceSelected(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSpaceSelected(ByVal sender As Object, ByVal e As EventArgs) Handles GetListBoxSlot1.SelectedIndexChanged
         ' Set False first so writing the combo text below does not run OnMaterialSelected's
         ' validation; EndHandler sets it True on every path.
         SharedState.blnComboBoxChanged = False
@@ -510,7 +510,7 @@ EndHandler:
     ''' Writes the name box straight into the selected material; refills done while
     ''' blnTextBoxChanged is False are skipped.
     ''' </summary>
-    Private Sub OnMaterialNameChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnMaterialNameChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GetTab2MateriaalNaamTextBox.TextChanged
         If Not SharedState.blnTextBoxChanged Then GoTo EndHandler
 SaveRecord:
         _selectedMaterial.MaterialName = GetTab2MateriaalNaamTextBox.Text

@@ -93,7 +93,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnSpaceSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSpaceSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot5.SelectedIndexChanged
 
         ' Only user changes reload the type options; handlers that repopulate combos clear
         ' blnComboBoxChanged first.
@@ -105,7 +105,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub CommitMaterialFields(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitMaterialFields(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot2.Click
 
         Dim intCount As Integer
 
@@ -220,7 +220,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetDiversenComboBox.SelectedIndexChanged
 
         ' The blnComboBoxChanged guard makes the handler ignore changes made while another handler
         ' is rebuilding the controls.
@@ -273,7 +273,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnNewRecordToggled(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNewRecordToggled(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetTab2ToonMateriaalDetailsCheckBox.CheckStateChanged
 
         ' When checked, the selected material's fields are listed. When unchecked, all materials
         ' of the space are listed again, passing -1 to LoadSpaceMaterials, and the caption is
@@ -292,7 +292,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot1.Click
 
         GetDiversenComboBox.Text = [Shared].StringDecoder2.DecodeString(490695648)
         ' The field labels are cleared after the category is reset, and focus is returned so the
@@ -302,7 +302,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnTransportClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTransportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot4.Click
 
         blnComboBoxChanged = False
 
@@ -351,7 +351,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnSaveSampleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveSampleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot3.Click
 
         blnComboBoxChanged = False
         blnListBoxChanged = False

@@ -104,11 +104,6 @@ Namespace EvraNo
         Friend WithEvents _label12 As System.Windows.Forms.Label
         Friend WithEvents _materiaalIdComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents _tab1TextLabel As System.Windows.Forms.Label
-        ''' <summary>
-        ''' A Windows Forms timer raises Tick on the UI thread, so its handler can update the list
-        ''' boxes and text boxes directly without marshalling.
-        ''' </summary>
-        Friend WithEvents _barcodeScanCompletedTimer As System.Windows.Forms.Timer
 
     #Region "1 Allround declarations & structures"
         ''' <summary>

@@ -294,7 +294,7 @@ Partial Public Class LabTransferForm
     Private Sub SaveFileMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click
         ' Saving is delegated to the project form's save handler, so this screen has no file logic
         ' of its own.
-        My.Forms.frmProject.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = MainMenu1
     End Sub
 

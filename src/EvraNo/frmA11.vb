@@ -113,14 +113,14 @@ Public Class frmA11
 #Region "MenuItem"
 
     ''' <summary>
-    ''' Saves into the in-memory record first and then asks frmHolder to write the project. It does
+    ''' Saves into the in-memory record first and then asks MainForm2 to write the project. It does
     ''' not convert empty fields to Nothing, unlike closing.
     ''' </summary>
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
         If FormValidationA11() = True Then
             SaveActiveRecord()
             ''formopslaan
-            Call My.Forms.frmHolder.cmdSave_Click(sender, e)
+            Call My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
 
         Me.Menu = MainMenu1
