@@ -212,7 +212,7 @@ Namespace EvraNo
         End Sub
 
         Private Sub RefreshDebietText()
-            If DrillingHelpers.IsSupportedUnit(_pendingMessage) Then
+            If DrillingHelpers.IsSupportedUnit(FourthComboBox.Text) Then
                 ' Debiet falls back in order: the definition's own value if not the fixed default,
                 ' then the plan's value if not its default, then a third fixed value.
                 SecondTextBox.Text = If(_definition.Debiet <> Resources.StringDecoder.GetString(1261222976), _definition.Debiet, If(curPartijkeuringPlan.Debiet <> Resources.CharTable.Decrypt(1261222980), curPartijkeuringPlan.Debiet, Resources.StringDecoder3.GetString(1261222982)))
@@ -264,21 +264,22 @@ Namespace EvraNo
         End Function
 
         ''' <summary>
-        ''' When the form is first shown, the panel is collapsed to fit, using _focusIndex.
+        ''' A tap on the panel's background closes the keyboard and collapses the panel to its
+        ''' designed height (_focusIndex).
         ''' </summary>
-        Private Sub ApplyLayoutOnShown(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ApplyLayoutOnShown(ByVal sender As Object, ByVal e As EventArgs) Handles MainPanel.Click
             DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _focusIndex)
         End Sub
 
-        Private Sub OnFormResized(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub OnFormResized(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumberTextBox.GotFocus, HeightTextBox.GotFocus, WidthTextBox.GotFocus, LengthTextBox.GotFocus, QuantityTextBox.GotFocus
             DrillingHelpers.EnableSipLayout(Me, MainPanel)
         End Sub
 
-        Private Sub OnFormActivated(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub OnFormActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles InspectorComboBox.GotFocus, FirstComboBox.GotFocus, SecondComboBox.GotFocus, ThirdComboBox.GotFocus, FourthComboBox.GotFocus
             DrillingHelpers.CollapseSipPanel(Me, MainPanel)
         End Sub
 
-        Private Sub OnSipToggle(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub OnSipToggle(ByVal sender As Object, ByVal e As System.EventArgs) Handles SoftInputPanel.EnabledChanged
             ' While blnLocalSIPChanged is set, it is cleared during each keyboard-disable and
             ' relayout step and set back to True afterwards.
             If SharedState.blnLocalSIPChanged Then

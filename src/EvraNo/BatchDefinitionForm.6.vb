@@ -9,7 +9,7 @@ Partial Public Class BatchDefinitionForm
     ''' then places focus; the body runs only while the shared blnComboBoxChanged flag is set, and
     ''' the wait cursor is shown just for its duration.
     ''' </summary>
-    Private Sub ShowFieldOneEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFieldOneEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles InspectorComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         ' The Commit methods clear this flag while they rewrite their lists, and the cancel path
@@ -50,7 +50,7 @@ Partial Public Class BatchDefinitionForm
     ''' adds the typed value as a new item unless it is already listed or equals a decoded excluded
     ''' value.
     ''' </summary>
-    Private Sub CommitFieldOneEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitFieldOneEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumberTextBox.LostFocus
         ' Cleared first and set again only at the very end, so the Show and validate handlers skip
         ' their bodies while Items and SelectedItem change below.
         SharedState.blnComboBoxChanged = False
@@ -74,7 +74,7 @@ Partial Public Class BatchDefinitionForm
             Me.InspectorComboBox.SelectedItem = Me.NumberTextBox.Text
         End If
         Me.InspectorComboBox.TabIndex = Me.NumberTextBox.TabIndex
-        Me.InspectorComboBox.TabIndex = 1001
+        Me.NumberTextBox.TabIndex = 1001
         Me.NumberTextBox.Text = StringDecoder.Decode(490695054)
         ' After the text box is reset, a combo still showing one decoded value has its text
         ' replaced by another decoded value.
@@ -86,7 +86,7 @@ Partial Public Class BatchDefinitionForm
     ''' Same swap as ShowFieldOneEditor, applied to FirstComboBox and HeightTextBox with their own
     ''' decoded comparison values.
     ''' </summary>
-    Private Sub ShowFieldTwoEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFieldTwoEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
@@ -116,7 +116,7 @@ Partial Public Class BatchDefinitionForm
     ''' Commits HeightTextBox back into FirstComboBox using the same duplicate check,
     ''' insert-and-select steps and flag handling as CommitFieldOneEdit.
     ''' </summary>
-    Private Sub CommitFieldTwoEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitFieldTwoEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles HeightTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         Call DrillingHelpers.CollapseSipPanel(Me, MainPanel)
         Dim bDefined As Boolean = False
@@ -133,7 +133,7 @@ Partial Public Class BatchDefinitionForm
             Me.FirstComboBox.SelectedItem = Me.HeightTextBox.Text
         End If
         Me.FirstComboBox.TabIndex = Me.HeightTextBox.TabIndex
-        Me.FirstComboBox.TabIndex = 1001
+        Me.HeightTextBox.TabIndex = 1001
         Me.HeightTextBox.Text = StringDecryptor.DecodeString(1261222979)
         If Me.FirstComboBox.Text = StringDecoder.Decode(490695074) Then Me.FirstComboBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
         SharedState.blnComboBoxChanged = True
@@ -143,7 +143,7 @@ Partial Public Class BatchDefinitionForm
     ''' Swap for SecondComboBox and WidthTextBox, following the same flag-guarded steps as the other
     ''' Show handlers.
     ''' </summary>
-    Private Sub ShowFieldThreeEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFieldThreeEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
@@ -173,7 +173,7 @@ Partial Public Class BatchDefinitionForm
     ''' Commits WidthTextBox into SecondComboBox; a value matching an existing item is not added
     ''' again, so each text appears only once in the list.
     ''' </summary>
-    Private Sub CommitFieldThreeEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitFieldThreeEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles WidthTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         Call DrillingHelpers.CollapseSipPanel(Me, MainPanel)
         Dim bDefined As Boolean = False
@@ -190,7 +190,7 @@ Partial Public Class BatchDefinitionForm
             Me.SecondComboBox.SelectedItem = Me.WidthTextBox.Text
         End If
         Me.SecondComboBox.TabIndex = Me.WidthTextBox.TabIndex
-        Me.SecondComboBox.TabIndex = 1002
+        Me.WidthTextBox.TabIndex = 1002
         Me.WidthTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
         If Me.SecondComboBox.Text = StringDecryptor.DecodeString(1261223109) Then Me.SecondComboBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         SharedState.blnComboBoxChanged = True
@@ -200,7 +200,7 @@ Partial Public Class BatchDefinitionForm
     ''' Swap for ThirdComboBox and LengthTextBox; unlike the other editors it ends by showing an
     ''' information message box every time the flag is set.
     ''' </summary>
-    Private Sub ShowFieldFourEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFieldFourEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
@@ -233,7 +233,7 @@ Partial Public Class BatchDefinitionForm
     ''' Commits LengthTextBox into ThirdComboBox with the same duplicate check and flag handling as
     ''' the other commit methods.
     ''' </summary>
-    Private Sub CommitFieldFourEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitFieldFourEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles LengthTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         Call DrillingHelpers.CollapseSipPanel(Me, MainPanel)
         Dim bDefined As Boolean = False
@@ -250,7 +250,7 @@ Partial Public Class BatchDefinitionForm
             Me.ThirdComboBox.SelectedItem = Me.LengthTextBox.Text
         End If
         Me.ThirdComboBox.TabIndex = Me.LengthTextBox.TabIndex
-        Me.ThirdComboBox.TabIndex = 1003
+        Me.LengthTextBox.TabIndex = 1003
         Me.LengthTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         If Me.ThirdComboBox.Text = Global.Resources.StringDecoder.GetString(1261223135) Then Me.ThirdComboBox.Text = StringDecoder.Decode(490695054)
         SharedState.blnComboBoxChanged = True
@@ -260,7 +260,7 @@ Partial Public Class BatchDefinitionForm
     ''' Swap for FourthComboBox and QuantityTextBox; it also records the index that
     ''' ValidateBatchSelection falls back to.
     ''' </summary>
-    Private Sub ShowFieldFiveEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFieldFiveEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
@@ -292,9 +292,10 @@ Partial Public Class BatchDefinitionForm
     ''' <summary>
     ''' Guards a FourthComboBox change: the question is asked only when the flag is set,
     ''' DrillingHelpers.IsSupportedUnit accepts the new text and the parent batch already holds
-    ''' sub-sections.
+    ''' sub-sections. It handles SelectedValueChanged, which the combo raises before
+    ''' SelectedIndexChanged, so it runs before ShowFieldFiveEditor records the new index.
     ''' </summary>
-    Private Sub ValidateBatchSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateBatchSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthComboBox.SelectedValueChanged
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
@@ -333,7 +334,7 @@ Partial Public Class BatchDefinitionForm
     ''' Commits QuantityTextBox into FourthComboBox; if the resulting selection change reaches
     ''' ValidateBatchSelection, it finds the flag cleared and asks nothing.
     ''' </summary>
-    Private Sub CommitFieldSixEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitFieldSixEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuantityTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         Call DrillingHelpers.CollapseSipPanel(Me, MainPanel)
         Dim bDefined As Boolean = False
@@ -350,7 +351,7 @@ Partial Public Class BatchDefinitionForm
             Me.FourthComboBox.SelectedItem = Me.QuantityTextBox.Text
         End If
         Me.FourthComboBox.TabIndex = Me.QuantityTextBox.TabIndex
-        Me.FourthComboBox.TabIndex = 1004
+        Me.QuantityTextBox.TabIndex = 1004
         Me.QuantityTextBox.Text = StringDecoder2.DecodeString(490695055)
         If Me.FourthComboBox.Text = StringDecoder3.DecodeString(490695142) Then Me.FourthComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
         SharedState.blnComboBoxChanged = True

@@ -9,8 +9,8 @@ Partial Class BatchPlanForm
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
     ''' <summary>
     ''' Each combo is paired with a text box that stands in for it while a new value is typed:
-    ''' FirstCombo with SecondTextBox, ThirdCombo with FirstTextBox, SecondCombo with FourthTextBox,
-    ''' SelectionComboBox with ThirdTextBox, PlanCombo with CountText and CountryComboBox with
+    ''' FirstCombo with SecondHiddenTextBox, ThirdCombo with FirstHiddenTextBox, SecondCombo with FourthTextBox,
+    ''' SelectionComboBox with ThirdHiddenTextBox, PlanCombo with CountText and CountryComboBox with
     ''' NameTextBox. The handlers always show one control of a pair and hide the other.
     ''' </summary>
     Friend WithEvents FirstCombo As System.Windows.Forms.ComboBox
@@ -25,11 +25,11 @@ Partial Class BatchPlanForm
     Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Puts FirstCombo back in place of SecondTextBox and, when needed, turns the typed text into a
+    ''' Puts FirstCombo back in place of SecondHiddenTextBox and, when needed, turns the typed text into a
     ''' new list item. For example, with items A, B, X and typed text C, the list becomes A, B, C
     ''' plus the re-added entry, and C is selected.
     ''' </summary>
-    Private Sub OnOptionOneChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionOneChanged(sender As Object, e As EventArgs) Handles SecondHiddenTextBox.LostFocus
         ' Clearing the shared flag makes any handler that tests it, such as the combo handlers
         ' here, ignore the item and selection changes made below. The flag is set again at the
         ' end.
@@ -40,59 +40,59 @@ Partial Class BatchPlanForm
         ' the list is only selected and never added a second time. With an empty list, found stays
         ' False.
         For Each item As Object In FirstCombo.Items
-            If item.ToString() = SecondTextBox.Text Then found = True
+            If item.ToString() = SecondHiddenTextBox.Text Then found = True
         Next
-        SecondTextBox.Visible = False
+        SecondHiddenTextBox.Visible = False
         FirstCombo.Visible = True
         ' Adds nothing when the text matches an existing item or equals the decoded value. Both
         ' sides of And are always evaluated.
-        If Not found And SecondTextBox.Text <> Resources.StringDecoder2.Decode(1261222983) Then
+        If Not found And SecondHiddenTextBox.Text <> Resources.StringDecoder2.Decode(1261222983) Then
             ' The removal comes before the Add calls so that the entry added back on the next line
             ' but one follows the new value. If the removed and added texts match, that entry ends
             ' up last.
             FirstCombo.Items.Remove(Resources.CharTable.Decrypt(1261223109))
-            FirstCombo.Items.Add(SecondTextBox.Text)
+            FirstCombo.Items.Add(SecondHiddenTextBox.Text)
             FirstCombo.Items.Add([Shared].StringDecoder3.DecodeString(490695142))
-            FirstCombo.SelectedItem = SecondTextBox.Text
+            FirstCombo.SelectedItem = SecondHiddenTextBox.Text
         End If
         ' The combo takes back the text box's tab slot and the hidden text box is parked at 1001.
-        ' For example, if SecondTextBox held 5, FirstCombo returns to 5.
-        FirstCombo.TabIndex = SecondTextBox.TabIndex
-        SecondTextBox.TabIndex = 1001
+        ' For example, if SecondHiddenTextBox held 5, FirstCombo returns to 5.
+        FirstCombo.TabIndex = SecondHiddenTextBox.TabIndex
+        SecondHiddenTextBox.TabIndex = 1001
         ' Resets the text box so the next time it is shown it does not carry the previous typed
         ' value.
-        SecondTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+        SecondHiddenTextBox.Text = [Shared].StringDecoder.Decode(490695054)
         If FirstCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then FirstCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979)
         [Shared].SharedState.blnComboBoxChanged = True
     End Sub
 
     ''' <summary>
-    ''' When ThirdCombo's text equals one decoded value, hides the combo and shows FirstTextBox in
+    ''' When ThirdCombo's text equals one decoded value, hides the combo and shows FirstHiddenTextBox in
     ''' its tab slot so a new value can be typed. It then focuses the text box or the combo,
     ''' depending on the text.
     ''' </summary>
-    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs) Handles ThirdCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         ' Skipped while the flag is False, which is the case while a fold-back handler is
         ' rewriting the combo's items.
         If [Shared].SharedState.blnComboBoxChanged Then
             If ThirdCombo.Text = Resources.StringDecoder3.GetString(1261223005) Then
-                FirstTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+                FirstHiddenTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
                 ThirdCombo.Visible = False
-                ' Tab order swap. If ThirdCombo held 5, FirstTextBox gets 5 and the hidden combo
+                ' Tab order swap. If ThirdCombo held 5, FirstHiddenTextBox gets 5 and the hidden combo
                 ' is parked at 1000. OnOptionThreeChanged later reverses this.
-                FirstTextBox.TabIndex = ThirdCombo.TabIndex
+                FirstHiddenTextBox.TabIndex = ThirdCombo.TabIndex
                 ThirdCombo.TabIndex = 1000
-                FirstTextBox.Visible = True
+                FirstHiddenTextBox.Visible = True
             End If
             If ThirdCombo.Text = [Shared].StringDecoder.Decode(490695054) Then
-                FirstTextBox.Text = Resources.StringDecoder.GetString(1261222976)
+                FirstHiddenTextBox.Text = Resources.StringDecoder.GetString(1261222976)
             End If
             ' Focus passes through the panel before it lands on one of the pair. The target is
             ' chosen by a separate comparison of the combo's text.
             ContentPanel.Focus()
             If ThirdCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then
-                FirstTextBox.Focus()
+                FirstHiddenTextBox.Focus()
             Else
                 ThirdCombo.Focus()
             End If
@@ -102,27 +102,27 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Fold-back for ThirdCombo and FirstTextBox, following the same steps as OnOptionOneChanged.
+    ''' Fold-back for ThirdCombo and FirstHiddenTextBox, following the same steps as OnOptionOneChanged.
     ''' The text box is parked at tab index 1002.
     ''' </summary>
-    Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs) Handles FirstHiddenTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
         For Each item As Object In ThirdCombo.Items
-            If item.ToString() = FirstTextBox.Text Then found = True
+            If item.ToString() = FirstHiddenTextBox.Text Then found = True
         Next
-        FirstTextBox.Visible = False
+        FirstHiddenTextBox.Visible = False
         ThirdCombo.Visible = True
-        If Not found And FirstTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+        If Not found And FirstHiddenTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
             ThirdCombo.Items.Remove([Shared].StringDecoder3.DecodeString(490695142))
-            ThirdCombo.Items.Add(FirstTextBox.Text)
+            ThirdCombo.Items.Add(FirstHiddenTextBox.Text)
             ThirdCombo.Items.Add([Shared].StringDecoder2.DecodeString(490694915))
-            ThirdCombo.SelectedItem = FirstTextBox.Text
+            ThirdCombo.SelectedItem = FirstHiddenTextBox.Text
         End If
-        ThirdCombo.TabIndex = FirstTextBox.TabIndex
-        FirstTextBox.TabIndex = 1002
-        FirstTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979)
+        ThirdCombo.TabIndex = FirstHiddenTextBox.TabIndex
+        FirstHiddenTextBox.TabIndex = 1002
+        FirstHiddenTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979)
         If ThirdCombo.Text = [Shared].StringDecoder.Decode(490695074) Then ThirdCombo.Text = Resources.StringDecoder.GetString(1261222976)
         [Shared].SharedState.blnComboBoxChanged = True
     End Sub
@@ -131,7 +131,7 @@ Partial Class BatchPlanForm
     ''' Show-text-box handler for SecondCombo and FourthTextBox. Unlike its siblings, it also calls
     ''' UpdateControlVisibility on every change, whatever the state of the flag.
     ''' </summary>
-    Private Sub OnOptionFourChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionFourChanged(sender As Object, e As EventArgs) Handles SecondCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If SecondCombo.Text = Resources.CharTable.Decrypt(1261223109) Then
@@ -161,7 +161,7 @@ Partial Class BatchPlanForm
     ''' <summary>
     ''' Fold-back for SecondCombo and FourthTextBox. The text box is parked at tab index 1003.
     ''' </summary>
-    Private Sub OnOptionFiveChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionFiveChanged(sender As Object, e As EventArgs) Handles FourthTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
@@ -184,25 +184,25 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Show-text-box handler for SelectionComboBox and ThirdTextBox. SaveBatchSettings reads the
+    ''' Show-text-box handler for SelectionComboBox and ThirdHiddenTextBox. SaveBatchSettings reads the
     ''' text this combo ends up with.
     ''' </summary>
-    Private Sub OnOptionSixChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionSixChanged(sender As Object, e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If SelectionComboBox.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
-                ThirdTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
+                ThirdHiddenTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
                 SelectionComboBox.Visible = False
-                ThirdTextBox.TabIndex = SelectionComboBox.TabIndex
+                ThirdHiddenTextBox.TabIndex = SelectionComboBox.TabIndex
                 SelectionComboBox.TabIndex = 1000
-                ThirdTextBox.Visible = True
+                ThirdHiddenTextBox.Visible = True
             End If
             If SelectionComboBox.Text = Resources.StringDecoder.GetString(1261222976) Then
-                ThirdTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+                ThirdHiddenTextBox.Text = [Shared].StringDecoder.Decode(490695054)
             End If
             ContentPanel.Focus()
             If SelectionComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
-                ThirdTextBox.Focus()
+                ThirdHiddenTextBox.Focus()
             Else
                 SelectionComboBox.Focus()
             End If
@@ -216,7 +216,7 @@ Partial Class BatchPlanForm
     ''' IsSupportedUnit and, if a definition exists, its Method equals the decoded value. Any failed
     ''' check leaves the sub-sections untouched.
     ''' </summary>
-    Private Sub SaveBatchSettings(sender As Object, e As EventArgs)
+    Private Sub SaveBatchSettings(sender As Object, e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
         Dim isValid As Boolean
         ' Does nothing while a fold-back handler is rewriting a combo, so a selection changed by
         ' code cannot clear the sub-sections.
@@ -244,28 +244,28 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Fold-back for SelectionComboBox and ThirdTextBox. The text box is parked at tab index 1004.
+    ''' Fold-back for SelectionComboBox and ThirdHiddenTextBox. The text box is parked at tab index 1004.
     ''' </summary>
-    Private Sub OnOptionEightChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionEightChanged(sender As Object, e As EventArgs) Handles ThirdHiddenTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
         For Each item As Object In SelectionComboBox.Items
-            If item.ToString() = ThirdTextBox.Text Then found = True
+            If item.ToString() = ThirdHiddenTextBox.Text Then found = True
         Next
-        ThirdTextBox.Visible = False
+        ThirdHiddenTextBox.Visible = False
         SelectionComboBox.Visible = True
-        If Not found And ThirdTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
+        If Not found And ThirdHiddenTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
             SelectionComboBox.Items.Remove(Resources.StringDecoder.GetString(1261223135))
-            SelectionComboBox.Items.Add(ThirdTextBox.Text)
+            SelectionComboBox.Items.Add(ThirdHiddenTextBox.Text)
             SelectionComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223113))
-            SelectionComboBox.SelectedItem = ThirdTextBox.Text
+            SelectionComboBox.SelectedItem = ThirdHiddenTextBox.Text
         End If
-        SelectionComboBox.TabIndex = ThirdTextBox.TabIndex
+        SelectionComboBox.TabIndex = ThirdHiddenTextBox.TabIndex
         ' The parked indexes differ from pair to pair here (1001 to 1004), while hidden combos are
         ' all parked at 1000.
-        ThirdTextBox.TabIndex = 1004
-        ThirdTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+        ThirdHiddenTextBox.TabIndex = 1004
+        ThirdHiddenTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
         If SelectionComboBox.Text = Resources.CharTable.Decrypt(1261223109) Then SelectionComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
         [Shared].SharedState.blnComboBoxChanged = True
     End Sub
@@ -274,7 +274,7 @@ Partial Class BatchPlanForm
     ''' Show-text-box handler for PlanCombo and CountText, with the same steps as
     ''' OnOptionTwoChanged. It restores the cursor and menu even when the flag makes it skip.
     ''' </summary>
-    Private Sub ReturnFocusToSelector(sender As Object, e As EventArgs)
+    Private Sub ReturnFocusToSelector(sender As Object, e As EventArgs) Handles PlanCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If PlanCombo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
@@ -301,7 +301,7 @@ Partial Class BatchPlanForm
     ''' <summary>
     ''' Fold-back for PlanCombo and CountText.
     ''' </summary>
-    Private Sub OnOptionTenChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionTenChanged(sender As Object, e As EventArgs) Handles CountText.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
@@ -317,7 +317,7 @@ Partial Class BatchPlanForm
             PlanCombo.SelectedItem = CountText.Text
         End If
         PlanCombo.TabIndex = CountText.TabIndex
-        ' Parked at 1001, the same slot that OnOptionOneChanged uses for SecondTextBox.
+        ' Parked at 1001, the same slot that OnOptionOneChanged uses for SecondHiddenTextBox.
         CountText.TabIndex = 1001
         CountText.Text = [Shared].StringDecoder2.DecodeString(490695055)
         If PlanCombo.Text = [Shared].StringDecoder3.DecodeString(490695142) Then PlanCombo.Text = Resources.StringDecoder3.GetString(1261222982)
@@ -328,7 +328,7 @@ Partial Class BatchPlanForm
     ''' Show-text-box handler for CountryComboBox and NameTextBox. NameTextBox takes the combo's tab
     ''' slot and the combo is parked at 1000.
     ''' </summary>
-    Private Sub OnOptionElevenChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionElevenChanged(sender As Object, e As EventArgs) Handles CountryComboBox.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If CountryComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then

@@ -12,7 +12,7 @@ Partial Public Class BatchPlanForm
     ''' is false, so handlers that test that flag, such as ShowLabPicker, do nothing for these
     ''' changes.
     ''' </summary>
-    Private Sub CommitLabEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitLabEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
 
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
@@ -38,10 +38,9 @@ Partial Public Class BatchPlanForm
             CountryComboBox.Items.Add("Other")
             CountryComboBox.SelectedItem = NameTextBox.Text
         End If
-        ' The second assignment wins, so the combo ends with TabIndex 1005 whatever NameTextBox
-        ' had.
+        ' The combo takes back the text box's tab slot and the hidden text box is parked at 1005.
         CountryComboBox.TabIndex = NameTextBox.TabIndex
-        CountryComboBox.TabIndex = 1005
+        NameTextBox.TabIndex = 1005
         ' Resets the text box to its prompt text, ready for the next time it is shown.
         NameTextBox.Text = "(Bill Recipient if shipper is other than"
         ' If the combo still shows its choose prompt, that prompt is replaced by the same text now
@@ -57,8 +56,7 @@ Partial Public Class BatchPlanForm
     ''' CommitLabEntry and ShowLabEditor are ignored. Picking "Other" swaps RegionComboBox for
     ''' PhoneTextBox so a new lab name can be typed. Any other pick is stored in SharedState.strLab.
     ''' </summary>
-    Private Sub ShowLabPicker(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub ShowLabPicker(ByVal sender As Object, ByVal e As System.EventArgs) Handles RegionComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             Cursor.Current = Cursors.WaitCursor
 
@@ -89,11 +87,10 @@ Partial Public Class BatchPlanForm
     ''' updated lab list. The flag stays false throughout, so any handler call triggered by the
     ''' rebinding or by setting the text does nothing.
     ''' </summary>
-    Private Sub ShowLabEditor(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub ShowLabEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles PhoneTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
 
-        If Not PhoneTextBox.Text = "     Type Lab Name if Lab is not listed.....     " Then
+        If Not PhoneTextBox.Text = "     Type lab name if lab is not listed..... " Then
             AddAdditionalLab()
             DrillingHelpers.SaveLabToRegistry(PhoneTextBox.Text)
         End If
@@ -159,7 +156,7 @@ Partial Public Class BatchPlanForm
     ''' If any of the listed text inputs has focus, focus is moved to FirstTextBox.
     ''' </summary>
     Private Sub EnsureControlFocus()
-        If SecondTextBox.Focused Or FirstEntryTextBox.Focused Or FourthTextBox.Focused Or ThirdTextBox.Focused Or NameTextBox.Focused Or CountText.Focused Or PhoneTextBox.Focused Then
+        If SecondHiddenTextBox.Focused Or FirstHiddenTextBox.Focused Or FourthTextBox.Focused Or ThirdHiddenTextBox.Focused Or NameTextBox.Focused Or CountText.Focused Or PhoneTextBox.Focused Then
             FirstTextBox.Focus()
         End If
     End Sub

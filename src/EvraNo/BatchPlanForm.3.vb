@@ -69,7 +69,7 @@ Partial Public Class BatchPlanForm
         curPartijkeuringPlan = DrillingHelpers.GetOrCreatePlan(curPartijkeuring)
         _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
         _batchFormDefinition = DrillingHelpers.GetOrCreateDefinition(_batchForm)
-        _batchFormTools = DrillingHelpers.GetOrCreateTools(_batchForm)
+        _batchFormTools = DrillingHelpers.GetBatchTools(_batchForm)
 
         ' Lists are filled, default activities added and plan fields loaded in this order, all
         ' while the change flags are still False.
@@ -154,7 +154,7 @@ Partial Public Class BatchPlanForm
     ''' <summary>
     ''' Skipped while OnFormLoad holds blnTabIndexChanged False.
     ''' </summary>
-    Private Sub OnTabIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTabIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MainTabs.SelectedIndexChanged
         If SharedState.blnTabIndexChanged Then
             BuildMenu()
         End If
@@ -162,14 +162,13 @@ Partial Public Class BatchPlanForm
 
     ''' <summary>
     ''' Unlike closing, this path checks only ValidateFields, not ValidateFirstField. After saving
-    ''' the plan it passes the same sender and arguments to frmMeting's save handler. The menu is
+    ''' the plan it passes the same sender and arguments to MainForm2's save handler. The menu is
     ''' reattached whether or not validation passed.
     ''' </summary>
-    Private Sub OnSaveClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub OnSaveClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpMenuItem.Click
         If ValidateFields() Then
             SaveExaminationPlan()
-            My.Forms.frmMeting.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
 
         Me.Menu = _mainMenu

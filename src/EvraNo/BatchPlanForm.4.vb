@@ -115,7 +115,7 @@ Partial Public Class BatchPlanForm
     ''' the placeholder, while SharedState.MessagePanel is not disposed, or when
     ''' IsActivityLimitReached returns True.
     ''' </summary>
-    Private Sub AddActivityClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddActivityClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearButton.Click
         ' Cleared during the update and set back to True at the end, so other code can tell that
         ' the text and list changes here are not user edits.
         SharedState.blnComboBoxChanged = False

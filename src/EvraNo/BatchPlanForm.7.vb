@@ -161,7 +161,7 @@ Partial Public Class BatchPlanForm
     Private Function IsActivityLimitReached() As Boolean
         IsActivityLimitReached = False
 
-        If DrillingHelpers.CountPlanActivities(curPartijkeuringPlan) < 16 Then
+        If DrillingHelpers.CountActivities(curPartijkeuringPlan) < 16 Then
             Return IsActivityLimitReached
         End If
 

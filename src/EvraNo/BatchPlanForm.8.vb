@@ -267,14 +267,14 @@ Partial Public Class BatchPlanForm
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnLeaderSignatureConfirm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLeaderSignatureConfirm(ByVal sender As Object, ByVal e As EventArgs) Handles ApproveButton.Click
         ' Shows the stored project leader signature along with NotesLabel and SampleDate. It does
         ' not write back to the plan.
         Call DrillingHelpers.ShowSignatureForm(Resources.StringDecoder2.Decode(1261223346), NotesLabel.Text, Resources.StringDecoder2.Decode(1261223357), SampleDate.Text, curPartijkeuringPlan.SignatureProjectLeader)
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnSampleTakerSignatureConfirm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSampleTakerSignatureConfirm(ByVal sender As Object, ByVal e As EventArgs) Handles RejectButton.Click
         ' Shows the stored sample taker signature along with SupplierText and DeliveryDate, then
         ' restores the main menu.
         Call DrillingHelpers.ShowSignatureForm(StringDecoder3.DecodeString(490694778), SupplierText.Text, StringDecoder3.DecodeString(490694773), DeliveryDate.Text, curPartijkeuringPlan.SignatureSampleTaker1)

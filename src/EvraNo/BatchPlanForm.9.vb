@@ -189,11 +189,11 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnTab4Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTab4Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
-    Private Sub OnTab5Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTab5Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommentTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
     End Sub
 
@@ -201,7 +201,7 @@ Partial Public Class BatchPlanForm
     ''' The keyboard layout is enabled first, so the scroll step below works on the rearranged
     ''' panel.
     ''' </summary>
-    Private Sub OnTab3Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTab3Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SupplierText.GotFocus, NotesText.GotFocus, CountText.GotFocus
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         PanelTab3PositionManagement()
     End Sub
@@ -245,7 +245,7 @@ Partial Public Class BatchPlanForm
         Next
     End Sub
 
-    Private Sub OnTab6Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTab6Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
@@ -253,7 +253,7 @@ Partial Public Class BatchPlanForm
     ''' When the shared flag is set, all six panels are re-laid out; otherwise only DetailPanel and
     ''' ActionPanel follow EntryInputPanel.Enabled.
     ''' </summary>
-    Private Sub OnSipStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSipStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EntryInputPanel.EnabledChanged
         If SharedState.blnLocalSIPChanged Then
             If EntryInputPanel.Enabled Then
                 ' The flag is cleared while the panels are rearranged and set again afterwards, so
@@ -296,32 +296,32 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstCombo.SelectedIndexChanged
         ' The wait cursor is reset at the end of the handler on every path, including when the
         ' flag is off.
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         If SharedState.blnComboBoxChanged Then
-            ' Replaces the combo with SecondTextBox. The text box takes the combo's tab position
+            ' Replaces the combo with SecondHiddenTextBox. The text box takes the combo's tab position
             ' and the combo moves to tab index 1000, so tabbing reaches the text box where the
             ' combo was.
             If FirstCombo.Text = StringDecoder2.DecodeString(490694915) Then
-                SecondTextBox.Text = Resources.CharTable.Decrypt(1261222980)
+                SecondHiddenTextBox.Text = Resources.CharTable.Decrypt(1261222980)
                 FirstCombo.Visible = False
-                SecondTextBox.TabIndex = FirstCombo.TabIndex
+                SecondHiddenTextBox.TabIndex = FirstCombo.TabIndex
                 FirstCombo.TabIndex = 1000
-                SecondTextBox.Visible = True
+                SecondHiddenTextBox.Visible = True
             End If
 
             If FirstCombo.Text = Resources.StringDecoder2.Decode(1261222983) Then
-                SecondTextBox.Text = StringDecryptor.DecodeString(1261222979)
+                SecondHiddenTextBox.Text = StringDecryptor.DecodeString(1261222979)
             End If
 
             ' Focus passes through ContentPanel before landing on one of the two fields.
             ContentPanel.Focus()
 
             If FirstCombo.Text = Resources.StringDecoder.GetString(1261223135) Then
-                SecondTextBox.Focus()
+                SecondHiddenTextBox.Focus()
             Else
                 FirstCombo.Focus()
             End If

@@ -169,6 +169,15 @@ Public Class BatchSignatureForm
         curPartijkeuringForm.SignatureSampleTaker1 = ""
     End Sub
 
+    ''' <summary>
+    ''' The signatures on screen are stored in the batch first, so the saved file holds them.
+    ''' </summary>
+    Private Sub SaveFileMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click
+        SavePartijkeuringCurrentForm()
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
+        Me.Menu = Me.MainMenu1
+    End Sub
+
 #End Region
 
 

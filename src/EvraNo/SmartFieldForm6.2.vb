@@ -3,6 +3,48 @@ Partial Public Class SmartFieldForm6
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Works on the batch's own form data, so the edits land in curPartijkeuring.Form. The change
+    ''' flags stay off while the lists and rows are filled, and the change handlers are attached
+    ''' only after the load.
+    ''' </summary>
+    Private Sub SmartFieldForm6_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        AttachFocusHandlers()
+        [Shared].SharedState.blnTextBoxChanged = False : [Shared].SharedState.blnComboBoxChanged = False
+        _batchForm = [Shared].DrillingHelpers.GetOrCreateForm(curPartijkeuring)
+        _asbestosInfo = [Shared].DrillingHelpers.GetOrCreateAsbestosInformation(_batchForm)
+        FillFieldLists()
+        ' The drilling list is bound before RefreshAll shows the selected drilling's name.
+        SelectDrillingIndex(0)
+        RefreshAll()
+        AttachTextChangedHandlers()
+        [Shared].SharedState.blnTextBoxChanged = True : [Shared].SharedState.blnComboBoxChanged = True
+        System.Windows.Forms.Cursor.Current = Cursors.Default
+        Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
+    ''' The close is cancelled while ValidateInputs finds a fault. Otherwise the seven rows and the
+    ''' asbestos information are written into the batch's form data, and sections left empty are
+    ''' dropped.
+    ''' </summary>
+    Private Sub SmartFieldForm6_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' Moving focus off a free-text box commits its text to the combo box before validation.
+        ManageFocusRedirect()
+        If ValidateInputs() Then
+            System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+            RefreshView()
+            ClearMixedInAdditions()
+            ClearEmptyAsbestosInformation()
+        Else
+            e.Cancel = True
+        End If
+        GetInputPanel().Enabled = False
+        System.Windows.Forms.Cursor.Current = Cursors.Default
+        Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
     ''' Gives all five admixture combo boxes the same 34 shared options. Each box then gets the
     ''' stored name for its own criterion (ids 3, 4, 5, 6, 7), one trailing extra item and a
     ''' starting text. Run before RefreshFieldStatuses, this means the name that method later puts
@@ -165,67 +207,67 @@ Partial Public Class SmartFieldForm6
     ''' RefreshFieldStatuses, switches it to the first. Only the button text changes here;
     ''' _batchForm is not touched.
     ''' </summary>
-    Private Sub ToggleField1Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging1Button().Text = [Shared].StringDecoder3.DecodeString(490695052) Then
-            get_KdPercBijmenging1Button().Text = Resources.StringDecoder3.GetString(1261223537)
+    Private Sub ToggleField1Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging1Button.Click
+        If KdPercBijmenging1Button().Text = [Shared].StringDecoder3.DecodeString(490695052) Then
+            KdPercBijmenging1Button().Text = Resources.StringDecoder3.GetString(1261223537)
             Exit Sub
         End If
-        get_KdPercBijmenging1Button().Text = [Shared].StringDecoder3.DecodeString(490695052)
+        KdPercBijmenging1Button().Text = [Shared].StringDecoder3.DecodeString(490695052)
     End Sub
 
     ''' <summary>
     ''' Same two-way flip for row 2. The other five handlers follow this pattern, each with its own
     ''' pair of texts.
     ''' </summary>
-    Private Sub ToggleField2Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging2Button().Text = [Shared].StringDecoder.Decode(490695054) Then
-            get_KdPercBijmenging2Button().Text = Resources.StringDecoder.GetString(1261223141)
+    Private Sub ToggleField2Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging2Button.Click
+        If KdPercBijmenging2Button().Text = [Shared].StringDecoder.Decode(490695054) Then
+            KdPercBijmenging2Button().Text = Resources.StringDecoder.GetString(1261223141)
             Exit Sub
         End If
-        get_KdPercBijmenging2Button().Text = [Shared].StringDecoder.Decode(490695054)
+        KdPercBijmenging2Button().Text = [Shared].StringDecoder.Decode(490695054)
     End Sub
 
-    Private Sub ToggleField3Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging3Button().Text = [Shared].StringDecoder2.DecodeString(490695055) Then
-            get_KdPercBijmenging3Button().Text = Resources.CharTable.Decrypt(1261223425)
+    Private Sub ToggleField3Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging3Button.Click
+        If KdPercBijmenging3Button().Text = [Shared].StringDecoder2.DecodeString(490695055) Then
+            KdPercBijmenging3Button().Text = Resources.CharTable.Decrypt(1261223425)
             Exit Sub
         End If
-        get_KdPercBijmenging3Button().Text = [Shared].StringDecoder2.DecodeString(490695055)
+        KdPercBijmenging3Button().Text = [Shared].StringDecoder2.DecodeString(490695055)
     End Sub
 
-    Private Sub ToggleField4Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging4Button().Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
-            get_KdPercBijmenging4Button().Text = Resources.StringDecoder2.Decode(1261223430)
+    Private Sub ToggleField4Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging4Button.Click
+        If KdPercBijmenging4Button().Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
+            KdPercBijmenging4Button().Text = Resources.StringDecoder2.Decode(1261223430)
             Exit Sub
         End If
-        get_KdPercBijmenging4Button().Text = [Shared].StringDecryptor.DecodeString(1261222979)
+        KdPercBijmenging4Button().Text = [Shared].StringDecryptor.DecodeString(1261222979)
     End Sub
 
-    Private Sub ToggleField5Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging5Button().Text = Resources.StringDecoder3.GetString(1261222982) Then
-            get_KdPercBijmenging5Button().Text = [Shared].StringDecoder3.DecodeString(490695620)
+    Private Sub ToggleField5Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging5Button.Click
+        If KdPercBijmenging5Button().Text = Resources.StringDecoder3.GetString(1261222982) Then
+            KdPercBijmenging5Button().Text = [Shared].StringDecoder3.DecodeString(490695620)
             Exit Sub
         End If
-        get_KdPercBijmenging5Button().Text = Resources.StringDecoder3.GetString(1261222982)
+        KdPercBijmenging5Button().Text = Resources.StringDecoder3.GetString(1261222982)
     End Sub
 
-    Private Sub ToggleField6Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging6Button().Text = Resources.StringDecoder.GetString(1261222976) Then
-            get_KdPercBijmenging6Button().Text = [Shared].StringDecoder.Decode(490695641)
+    Private Sub ToggleField6Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging6Button.Click
+        If KdPercBijmenging6Button().Text = Resources.StringDecoder.GetString(1261222976) Then
+            KdPercBijmenging6Button().Text = [Shared].StringDecoder.Decode(490695641)
             Exit Sub
         End If
-        get_KdPercBijmenging6Button().Text = Resources.StringDecoder.GetString(1261222976)
+        KdPercBijmenging6Button().Text = Resources.StringDecoder.GetString(1261222976)
     End Sub
 
     ''' <summary>
     ''' Row 7 flips the same way, between its own two texts.
     ''' </summary>
-    Private Sub ToggleField7Status(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_KdPercBijmenging7Button().Text = Resources.CharTable.Decrypt(1261222980) Then
-            get_KdPercBijmenging7Button().Text = [Shared].StringDecoder2.DecodeString(490695594)
+    Private Sub ToggleField7Status(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KdPercBijmenging7Button.Click
+        If KdPercBijmenging7Button().Text = Resources.CharTable.Decrypt(1261222980) Then
+            KdPercBijmenging7Button().Text = [Shared].StringDecoder2.DecodeString(490695594)
             Exit Sub
         End If
-        get_KdPercBijmenging7Button().Text = Resources.CharTable.Decrypt(1261222980)
+        KdPercBijmenging7Button().Text = Resources.CharTable.Decrypt(1261222980)
     End Sub
 
     ''' <summary>
@@ -237,14 +279,14 @@ Partial Public Class SmartFieldForm6
         ' Row 1 has no combo box, so only its status button and percentage boxes are set. The
         ' button gets the first text when LowerLimit equals the compared string and the second
         ' text otherwise.
-        get_KdPercBijmenging1Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(1, _batchForm).LowerLimit = [Shared].StringDecryptor.DecodeString(1261222982), [Shared].StringDecoder3.DecodeString(490695620), [Shared].StringDecoder.Decode(490695054))
+        KdPercBijmenging1Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(1, _batchForm).LowerLimit = [Shared].StringDecryptor.DecodeString(1261222982), [Shared].StringDecoder3.DecodeString(490695620), [Shared].StringDecoder.Decode(490695054))
         ' A single percentage variable is reused for every row and reassigned from the next id
         ' before it is split.
         Dim percentage As String = [Shared].DrillingHelpers.FindMixedInAdditionById(1, _batchForm).Percentage
         GetFirstTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         TenthTextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
-        get_KdPercBijmenging2Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(2, _batchForm).LowerLimit = [Shared].StringDecoder.Decode(490695049), Resources.CharTable.Decrypt(1261223425), Resources.StringDecoder2.Decode(1261222983))
+        KdPercBijmenging2Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(2, _batchForm).LowerLimit = [Shared].StringDecoder.Decode(490695049), Resources.CharTable.Decrypt(1261223425), Resources.StringDecoder2.Decode(1261222983))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(2, _batchForm).Percentage
         GetSecondTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         get_Perc2TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
@@ -253,25 +295,25 @@ Partial Public Class SmartFieldForm6
         ' FindMixedInAdditionById is called again for each property read rather than being held in
         ' a variable.
         GetFirstComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(3, _batchForm).MixedInAdditionName
-        get_KdPercBijmenging3Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(3, _batchForm).LowerLimit = Resources.StringDecoder3.GetString(1261223134), [Shared].StringDecoder.Decode(490695641), [Shared].StringDecoder2.DecodeString(490695055))
+        KdPercBijmenging3Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(3, _batchForm).LowerLimit = Resources.StringDecoder3.GetString(1261223134), [Shared].StringDecoder.Decode(490695641), [Shared].StringDecoder2.DecodeString(490695055))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(3, _batchForm).Percentage
         GetThirdTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         get_Perc3TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         GetSecondComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).MixedInAdditionName
-        get_KdPercBijmenging4Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).LowerLimit = Resources.StringDecoder2.Decode(1261222982), Resources.StringDecoder3.GetString(1261223537), Resources.StringDecoder.GetString(1261222976))
+        KdPercBijmenging4Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).LowerLimit = Resources.StringDecoder2.Decode(1261222982), Resources.StringDecoder3.GetString(1261223537), Resources.StringDecoder.GetString(1261222976))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).Percentage
         GetFourthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         get_Perc4TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         FirstComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).MixedInAdditionName
-        get_KdPercBijmenging5Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).LowerLimit = [Shared].StringDecoder2.DecodeString(490695054), Resources.StringDecoder2.Decode(1261223430), [Shared].StringDecoder3.DecodeString(490695052))
+        KdPercBijmenging5Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).LowerLimit = [Shared].StringDecoder2.DecodeString(490695054), Resources.StringDecoder2.Decode(1261223430), [Shared].StringDecoder3.DecodeString(490695052))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).Percentage
         FourthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         get_Perc5TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         SecondComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).MixedInAdditionName
-        get_KdPercBijmenging6Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).LowerLimit = Resources.StringDecoder.GetString(1261222979), [Shared].StringDecoder2.DecodeString(490695594), [Shared].StringDecryptor.DecodeString(1261222979))
+        KdPercBijmenging6Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).LowerLimit = Resources.StringDecoder.GetString(1261222979), [Shared].StringDecoder2.DecodeString(490695594), [Shared].StringDecryptor.DecodeString(1261222979))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).Percentage
         SixthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         get_Perc6TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
@@ -279,7 +321,7 @@ Partial Public Class SmartFieldForm6
         ThirdComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(7, _batchForm).MixedInAdditionName
         ' The last row, id 7, writes its combo text to ThirdComboBox and its percentage parts to
         ' NinthTextBox and EleventhTextBox.
-        get_KdPercBijmenging7Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(7, _batchForm).LowerLimit = [Shared].StringDecoder3.DecodeString(490695055), Resources.StringDecoder.GetString(1261223141), Resources.CharTable.Decrypt(1261222980))
+        KdPercBijmenging7Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(7, _batchForm).LowerLimit = [Shared].StringDecoder3.DecodeString(490695055), Resources.StringDecoder.GetString(1261223141), Resources.CharTable.Decrypt(1261222980))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(7, _batchForm).Percentage
         NinthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
         EleventhTextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)

@@ -65,8 +65,9 @@ Partial Public Class SmartFieldForm6
 
     Private Sub ShowAsbestosInformation()
 
-        ' The box is ticked only when the stored flag equals SimpleBooleanNo.
-        If (_asbestosInfo.AstbestosSuspectedMaterialFound = SimpleBooleanNo) Then
+        ' The box is ticked only when the stored flag is the "Ja" that SaveAsbestosInformation
+        ' writes for a ticked box.
+        If (_asbestosInfo.AstbestosSuspectedMaterialFound = "Ja") Then
             GetFirstCheckBox.Checked = True
         Else
             GetFirstCheckBox.Checked = False
@@ -143,7 +144,7 @@ Partial Public Class SmartFieldForm6
         ' selected index outside that list throws ArgumentOutOfRangeException.
         GetThirdComboBox.DataSource = Nothing
         GetThirdComboBox.DataSource = _batchForm.BatchDrillings
-        GetThirdComboBox.DisplayMember = ""
+        GetThirdComboBox.DisplayMember = "ID"
 
         If Not _batchForm.BatchDrillings Is Nothing Then
             GetThirdComboBox.SelectedIndex = index

@@ -36,7 +36,7 @@ Partial Public Class SmartFieldForm6
     ''' Makes the same CollapseSipPanel call as ReapplyPrimaryLayout, so either handler gives the
     ''' same collapsed layout of this form and its panel.
     ''' </summary>
-    Private Sub ApplyPrimaryLayout(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyPrimaryLayout(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetPanel.Click
         [Shared].DrillingHelpers.CollapseSipPanel(Me, GetPanel())
     End Sub
 
@@ -44,11 +44,11 @@ Partial Public Class SmartFieldForm6
     ''' The counterpart of the two collapse handlers: it lays out the form and panel for an enabled
     ''' input panel.
     ''' </summary>
-    Private Sub ApplySecondaryLayout(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplySecondaryLayout(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondTextBox.GotFocus, GetSixthTextBox.GotFocus, FifthTextBox.GotFocus, SeventhTextBox.GotFocus, EighthTextBox.GotFocus
         [Shared].DrillingHelpers.EnableSipLayout(Me, GetPanel())
     End Sub
 
-    Private Sub ReapplyPrimaryLayout(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReapplyPrimaryLayout(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetFirstComboBox.GotFocus, GetSecondComboBox.GotFocus, FirstComboBox.GotFocus, SecondComboBox.GotFocus, ThirdComboBox.GotFocus
         [Shared].DrillingHelpers.CollapseSipPanel(Me, GetPanel())
     End Sub
 
@@ -58,7 +58,7 @@ Partial Public Class SmartFieldForm6
     ''' block sets Enabled to False, so the second block then also runs. Whichever state the panel
     ''' starts in, the True branch ends with the panel disabled and the collapsed layout applied.
     ''' </summary>
-    Private Sub ToggleLocalSip(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleLocalSip(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetInputPanel.EnabledChanged
         If [Shared].SharedState.blnLocalSIPChanged Then
             If GetInputPanel().Enabled Then
                 [Shared].SharedState.blnLocalSIPChanged = False
@@ -122,7 +122,7 @@ Partial Public Class SmartFieldForm6
     ''' the hidden combo is parked at 1000, so the visible control keeps the same place in tab
     ''' order. CommitComboBoxEntry swaps them back.
     ''' </summary>
-    Private Sub SwitchToComboBox(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SwitchToComboBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetFirstComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         ' blnComboBoxChanged is False while a commit handler rewrites a combo box. If this runs
         ' during one, it only restores the cursor and menu and leaves.
@@ -162,7 +162,7 @@ Partial Public Class SmartFieldForm6
     ''' Ends free-text entry for the first pair. Clearing blnComboBoxChanged first keeps the switch
     ''' handlers from reacting to the item and selection changes made below.
     ''' </summary>
-    Private Sub CommitComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, GetPanel())
 
@@ -206,7 +206,7 @@ Partial Public Class SmartFieldForm6
     ''' Runs the same swap as SwitchToComboBox, for the second combo box and the sixth text box.
     ''' CommitSecondComboBoxEntry reverses it.
     ''' </summary>
-    Private Sub ResetComboBoxView(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetComboBoxView(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetSecondComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If Not [Shared].SharedState.blnComboBoxChanged Then
             System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -241,7 +241,7 @@ Partial Public Class SmartFieldForm6
     ''' Commit for the second-combo and sixth-text-box pair. It follows the same duplicate check,
     ''' item rewrite and tab restore as CommitComboBoxEntry, with the text box parked at 1002.
     ''' </summary>
-    Private Sub CommitSecondComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitSecondComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetSixthTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, GetPanel())
 
@@ -272,7 +272,7 @@ Partial Public Class SmartFieldForm6
     ''' Runs the swap for FirstComboBox and FifthTextBox. Unlike the two handlers above, it leaves
     ''' the form's Menu unchanged on both exit paths.
     ''' </summary>
-    Private Sub SwitchToSecondComboBox(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SwitchToSecondComboBox(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If Not [Shared].SharedState.blnComboBoxChanged Then
             System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -305,7 +305,7 @@ Partial Public Class SmartFieldForm6
     ''' Reverses SwitchToSecondComboBox with the same duplicate check and item rewrite. It does not
     ''' call CollapseSipPanel, so the layout stays as it was, and FifthTextBox is parked at 1003.
     ''' </summary>
-    Private Sub CommitThirdComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitThirdComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
 
         Dim bln As Boolean = False
@@ -334,7 +334,7 @@ Partial Public Class SmartFieldForm6
     ''' <summary>
     ''' Runs the swap for SecondComboBox and SeventhTextBox. CommitFourthComboBoxEntry reverses it.
     ''' </summary>
-    Private Sub ResetThirdComboBoxView(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetThirdComboBoxView(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If Not [Shared].SharedState.blnComboBoxChanged Then
             System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -367,7 +367,7 @@ Partial Public Class SmartFieldForm6
     ''' Commit for the SecondComboBox and SeventhTextBox pair. The layout is left unchanged, and the
     ''' text box is parked at 1004.
     ''' </summary>
-    Private Sub CommitFourthComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommitFourthComboBoxEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeventhTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
 
         Dim bln As Boolean = False
@@ -399,7 +399,7 @@ Partial Public Class SmartFieldForm6
     ''' Runs the swap for ThirdComboBox and EighthTextBox. Focus goes to EighthTextBox only when the
     ''' combo text matches the key-1261223109 comparison.
     ''' </summary>
-    Private Sub ResetFourthComboBoxView(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetFourthComboBoxView(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdComboBox.SelectedIndexChanged
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If Not [Shared].SharedState.blnComboBoxChanged Then
             System.Windows.Forms.Cursor.Current = Cursors.Default

@@ -2,7 +2,7 @@ Namespace EvraNo
 Partial Public Class SmartFieldForm6
     Inherits Form
 
-    Private Sub OnComboTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnComboTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EighthTextBox.LostFocus
         ' The flag stays False while the list and controls are rewritten below and becomes True
         ' again at the end.
         [Shared].SharedState.blnComboBoxChanged = False

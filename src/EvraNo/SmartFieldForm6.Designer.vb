@@ -2,6 +2,96 @@ Namespace EvraNo
 Partial Class SmartFieldForm6
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents GetFirstMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents GetSecondMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ThirdMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents FourthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents FirstMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents FifthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents SecondMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents GetThirdMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents GetFourthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents GetFirstLabel As System.Windows.Forms.Label
+    Friend WithEvents GetSecondLabel As System.Windows.Forms.Label
+    Friend WithEvents GetThirdLabel As System.Windows.Forms.Label
+    Friend WithEvents GetFirstTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetFourthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetSecondTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetFifthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetThirdTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetSixthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetFourthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetFirstCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GetSeventhLabel As System.Windows.Forms.Label
+    Friend WithEvents GetEighthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetNinthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetFifthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GetFirstComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetSecondComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetTenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetEleventhLabel As System.Windows.Forms.Label
+    Friend WithEvents GetTwelfthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetThirteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetFourteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetFifteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetFirstButton As System.Windows.Forms.Button
+    Friend WithEvents GetSixteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetThirdComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetSecondButton As System.Windows.Forms.Button
+    Friend WithEvents GetSeventeenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetEighteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetPanel As System.Windows.Forms.Panel
+    Friend WithEvents KdPercBijmenging7Button As System.Windows.Forms.Button
+    Friend WithEvents KdPercBijmenging6Button As System.Windows.Forms.Button
+    Friend WithEvents KdPercBijmenging5Button As System.Windows.Forms.Button
+    Friend WithEvents KdPercBijmenging4Button As System.Windows.Forms.Button
+    Friend WithEvents KdPercBijmenging3Button As System.Windows.Forms.Button
+    Friend WithEvents KdPercBijmenging2Button As System.Windows.Forms.Button
+    Friend WithEvents KdPercBijmenging1Button As System.Windows.Forms.Button
+    Friend WithEvents EleventhTextBox As System.Windows.Forms.TextBox
+    Friend Perc6TextBox As System.Windows.Forms.TextBox
+    Friend Perc5TextBox As System.Windows.Forms.TextBox
+    Friend Perc4TextBox As System.Windows.Forms.TextBox
+    Friend Perc3TextBox As System.Windows.Forms.TextBox
+    Friend Perc2TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TenthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents EighthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ThirdComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents SeventhTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents FifthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GetSixthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TwelfthLabel As System.Windows.Forms.Label
+    Friend WithEvents NinthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ThirteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents TenthLabel As System.Windows.Forms.Label
+    Friend WithEvents SixthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents EleventhLabel As System.Windows.Forms.Label
+    Friend WithEvents NinthLabel As System.Windows.Forms.Label
+    Friend WithEvents FourthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FourthLabel As System.Windows.Forms.Label
+    Friend WithEvents FifthLabel As System.Windows.Forms.Label
+    Friend WithEvents SixthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetNineteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents SeventhLabel As System.Windows.Forms.Label
+    Friend WithEvents GetTwentiethLabel As System.Windows.Forms.Label
+    Friend WithEvents EighthLabel As System.Windows.Forms.Label
+    Friend WithEvents GetThirdButton As System.Windows.Forms.Button
+    Friend WithEvents ThirdTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstLabel As System.Windows.Forms.Label
+    Friend WithEvents SecondLabel As System.Windows.Forms.Label
+    Friend WithEvents ThirdLabel As System.Windows.Forms.Label
+    Friend WithEvents FourteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents SeventeenthLabel As System.Windows.Forms.Label
+    Friend WithEvents FifteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents SixteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents EighteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents NineteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents TwentiethLabel As System.Windows.Forms.Label
+    Friend WithEvents GetInputPanel As Microsoft.WindowsCE.Forms.InputPanel
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.

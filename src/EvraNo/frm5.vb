@@ -453,7 +453,7 @@ Public Class frm5
     Private Sub SaveFileItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveFileItem.Click
         If Check_Save_SUCCESFUL() Then
             Save_input_to_Object()
-            My.Forms.MainForm.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
             Me.Menu = mnuMain
         End If
         Me.Menu = mnuMain

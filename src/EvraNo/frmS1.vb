@@ -3,8 +3,10 @@ Imports System.IO
 Namespace EvraNo
 Public Class frmS1
   ''' <summary>
-  ''' Mode switch set by the caller before the form loads: "Customer" saves the drawing when the
-  ''' form closes, "EvraNo" only shows a stored signature, and any other value does neither.
+  ''' Mode switch set by the caller before the form loads: the capture mode that
+  ''' DrillingHelpers.PromptForSignature passes ("Customer") saves the drawing when the form
+  ''' closes, the display mode that ShowSignatureForm passes ("EvraNo") only shows a stored
+  ''' signature, and any other value does neither.
   ''' </summary>
   Public strFormFunction As String
   ''' <summary>
@@ -18,7 +20,7 @@ Public Class frmS1
   ''' Temporary PNG beside the executable, used to round-trip images through the file system; each
   ''' use deletes it afterwards.
   ''' </summary>
-  Dim FILE_NAME As String = strPath & "\Handtekening.png"
+  Dim FILE_NAME As String = System.IO.Path.Combine(strPath, "Handtekening.png")
 
 
   ''' <summary>
@@ -42,14 +44,14 @@ Public Class frmS1
   Private Sub frmS1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
     [Shared].SharedState.blnSignatureStarted = False
-    ' The path is rebuilt through Uri.LocalPath to get a plain file
-    ' path.
-    FILE_NAME = New System.Uri(strPath & "\Handtekening.png").LocalPath
+    ' The path is rebuilt with the platform's own directory separator, because the image calls
+    ' below hand it to the native image library as it is.
+    FILE_NAME = System.IO.Path.Combine(strPath, "Handtekening.png")
 
    
-    If strFormFunction = "Customer" Then
+    If strFormFunction = Global.Resources.StringDecoder.GetString(1261223877) Then
       ' Valid
-    ElseIf strFormFunction = "EvraNo" Then
+    ElseIf strFormFunction = Global.Resources.CharTable.Decrypt(1261223700) Then
       ' Signature
       LoadSignatureInPictureBox()
       ' End Signature
@@ -62,13 +64,13 @@ Public Class frmS1
 
   Private Sub frmS1_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
-    If strFormFunction = "Customer" Then
+    If strFormFunction = Global.Resources.StringDecoder.GetString(1261223877) Then
       If Not blnFormClosedInProces Then
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         SaveSignature()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
       End If
-    ElseIf strFormFunction = "EvraNo" Then
+    ElseIf strFormFunction = Global.Resources.CharTable.Decrypt(1261223700) Then
       ' nothing
     Else
     End If
