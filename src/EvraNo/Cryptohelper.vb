@@ -5,6 +5,20 @@ Public Class Cryptohelper
     Private key As Byte()
     Private IV() As Byte
 
+    ''' <summary>
+    ''' Derives the Rijndael key (256 bits) and initialisation vector (128 bits) from the key text,
+    ''' so helpers made with the same text encrypt and decrypt each other's data.
+    ''' </summary>
+    Public Sub New(ByVal strSleutel As String)
+        Dim bytSleutel() As Byte = System.Text.Encoding.UTF8.GetBytes(strSleutel)
+        Using sha As SHA256 = SHA256.Create()
+            key = sha.ComputeHash(bytSleutel)
+        End Using
+        Using md As MD5 = MD5.Create()
+            IV = md.ComputeHash(bytSleutel)
+        End Using
+    End Sub
+
     Public Sub VersleutelBestand(ByVal strBestandIn As String, ByVal strBestandUit As String)
 
         ' Versleutelt het opgegeven bestand, opslaan als het opgegeven uitvoer bestand

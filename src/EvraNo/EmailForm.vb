@@ -174,8 +174,8 @@ Public Class EmailForm
 
   Private Sub Do_OtherInits()
     '
-    FromNameLabel.Text = DrillingHelpers.ReadRegistryValue("EmailFromName")
-    FromEmailLabel.Text = DrillingHelpers.ReadRegistryValue("EmailFromAddress")
+    FromNameLabel.Text = ReadEmailSetting("MyName")
+    FromEmailLabel.Text = ReadEmailSetting("POP3Server")
     '
     ToComboBox.SelectedItem = DrillingHelpers.ReadRegistryValue("EmailTo")
     CcComboBox.SelectedItem = DrillingHelpers.ReadRegistryValue("EmailCc")
@@ -213,39 +213,39 @@ Public Class EmailForm
   ''' <summary>
   ''' The checks run in a fixed order and stop at the first failure, so the user sees one message at
   ''' a time. The sender name, sender address and server must be set. User and password are required
-  ''' only when SmtpAuthentication parses as True, and the password is checked after decryption. To
-  ''' must be non-empty, while Cc may be empty.
+  ''' only when SMTPServerRequiresAuthentication parses as True, and the password is checked after
+  ''' decryption. To must be non-empty, while Cc may be empty.
   ''' </summary>
   Private Function ControleerVerplichteVelden() As Boolean
     Dim bCommandResult As Boolean = True
     Dim answer As Double
 
-    If DrillingHelpers.ReadRegistryValue("EmailFromName") = "" Then
+    If ReadEmailSetting("MyName") = "" Then
       MsgBox("Uw naam is nog niet ingevuld", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
       bCommandResult = False
     End If
     If bCommandResult Then
-      If DrillingHelpers.ReadRegistryValue("EmailFromAddress") = "" Then
+      If ReadEmailSetting("POP3Server") = "" Then
         MsgBox("U email adres is nog niet ingevuld", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         bCommandResult = False
       End If
     End If
     If bCommandResult Then
-      If DrillingHelpers.ReadRegistryValue("SmtpServer") = "" Then
+      If ReadEmailSetting("SMTPServer") = "" Then
         MsgBox("De SMTP server is nog niet ingevuld", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         bCommandResult = False
       End If
     End If
     If bCommandResult Then
-      If DrillingHelpers.ParseBooleanSafe(DrillingHelpers.ReadRegistryValue("SmtpAuthentication")) And _
-         DrillingHelpers.ReadRegistryValue("SmtpUser") = "" Then
+      If DrillingHelpers.ParseBooleanSafe(ReadEmailSetting("SMTPServerRequiresAuthentication")) And _
+         ReadEmailSetting("POP3ServerPort") = "" Then
         MsgBox("De SMTP gebruikersnaam is nog niet ingevuld", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         bCommandResult = False
       End If
     End If
     If bCommandResult Then
-      If DrillingHelpers.ParseBooleanSafe(DrillingHelpers.ReadRegistryValue("SmtpAuthentication")) And _
-         DrillingHelpers.DecryptText(DrillingHelpers.ReadRegistryValue("SmtpPassword")) = "" Then
+      If DrillingHelpers.ParseBooleanSafe(ReadEmailSetting("SMTPServerRequiresAuthentication")) And _
+         DrillingHelpers.DecryptText(ReadEmailSetting("POP3ServerPassword")) = "" Then
         MsgBox("Het SMTP wachtwoord is nog niet ingevuld", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         bCommandResult = False
       End If
@@ -271,6 +271,16 @@ Public Class EmailForm
       End If
     End If
     Return bCommandResult
+  End Function
+
+  ''' <summary>
+  ''' Reads one e-mail setting from the key SettingsForm saves them under, by the value name
+  ''' SettingsForm gives it. A value not yet saved reads as "".
+  ''' </summary>
+  Private Function ReadEmailSetting(ByVal strName As String) As String
+    Dim objSubKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\OpenNETCF\Desktop", True).CreateSubKey("Email")
+    ReadEmailSetting = CStr(objSubKey.GetValue(strName, ""))
+    objSubKey.Close()
   End Function
 
   Private Function IsCloseConfirmed() As Boolean
@@ -322,7 +332,7 @@ Public Class EmailForm
       ' it follows the stored settings rather than user input.
       oMail.From = New MailAddress(FromNameLabel.Text & My.Resources.Translations.LeftParenthesis & FromEmailLabel.Text & My.Resources.Translations.RightParenthesisLeftAngle)
       oMail.To = New AddressCollection(ToComboBox.Text)
-      oMail.Cc = New AddressCollection(CcTextBox.Text)
+      oMail.Cc = New AddressCollection(CcComboBox.Text)
       oMail.Subject = SubjectTextBox.Text
       oMail.TextBody = BodyTextBox.Text
       '
@@ -337,20 +347,20 @@ Public Class EmailForm
       Next
 
       ' Your smtp server address
-      oServer = New SmtpServer(DrillingHelpers.ReadRegistryValue("SmtpServer"))
-      ' The connection defaults to plain. The port is set only when SmtpPort is non-empty, and SSL
-      ' replaces this connection type only when SmtpSsl parses as True.
+      oServer = New SmtpServer(ReadEmailSetting("SMTPServer"))
+      ' The connection defaults to plain. The port is set only when EMailAccountConfig is non-empty,
+      ' and SSL replaces this connection type only when SMTPServerAuthentication parses as True.
       oServer.ConnectType = SmtpConnectType.ConnectNormal
 
       ' The port is changed only when the value is non-empty, so the library's default port
       ' applies when it is not set.
-      If DrillingHelpers.ReadRegistryValue("SmtpPort") <> "" Then oServer.Port = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.ReadRegistryValue("SmtpPort"))
-      If DrillingHelpers.ParseBooleanSafe(DrillingHelpers.ReadRegistryValue("SmtpAuthentication")) Then
-        oServer.User = DrillingHelpers.ReadRegistryValue("SmtpUser")
-        oServer.Password = DrillingHelpers.DecryptText(DrillingHelpers.ReadRegistryValue("SmtpPassword"))
+      If ReadEmailSetting("EMailAccountConfig") <> "" Then oServer.Port = DrillingHelpers.ParseIntegerSafe(ReadEmailSetting("EMailAccountConfig"))
+      If DrillingHelpers.ParseBooleanSafe(ReadEmailSetting("SMTPServerRequiresAuthentication")) Then
+        oServer.User = ReadEmailSetting("POP3ServerPort")
+        oServer.Password = DrillingHelpers.DecryptText(ReadEmailSetting("POP3ServerPassword"))
       End If
 
-      If DrillingHelpers.ParseBooleanSafe(DrillingHelpers.ReadRegistryValue("SmtpSsl")) Then oServer.ConnectType = SmtpConnectType.ConnectSSLAuto
+      If DrillingHelpers.ParseBooleanSafe(ReadEmailSetting("SMTPServerAuthentication")) Then oServer.ConnectType = SmtpConnectType.ConnectSSLAuto
 
       ' Hook the events of the SmtpClient class
       AddHandler oSmtp.OnIdle, AddressOf OnIdle
@@ -370,7 +380,7 @@ Public Class EmailForm
       Cursor.Current = System.Windows.Forms.Cursors.Default    'Terug naar de pijl
 
       MsgBox(My.Resources.Translations.Email_Succesvol_verzonden_naar & AttachmentsLabel.Text & My.Resources.Translations.Comma & ToComboBox.Text & _
-             If(CcTextBox.Text <> "", My.Resources.Translations.en & CcTextBox.Text, ""))
+             If(CcComboBox.Text <> "", My.Resources.Translations.en & CcComboBox.Text, ""))
       '
       StatusBar.Text = My.Resources.Translations.gereed
       bCommandResult = True
@@ -387,15 +397,15 @@ Public Class EmailForm
       ' An error text longer than 100 characters is replaced by a short refusal message, but only
       ' when the configured server name contains the server name held in resources. Every other
       ' server error gets the resource message with the error text and the server name.
-      If Len(strError) > 100 And DrillingHelpers.ReadRegistryValue("SmtpServer").Contains(My.Resources.Translations.Smtp_Server_Ziggo) Then
-        strError = String.Format("De SMTP server " & DrillingHelpers.ReadRegistryValue("SmtpServer") & " weigert de verbinding.")
+      If Len(strError) > 100 And ReadEmailSetting("SMTPServer").Contains(My.Resources.Translations.Smtp_Server_Ziggo) Then
+        strError = String.Format("De SMTP server " & ReadEmailSetting("SMTPServer") & " weigert de verbinding.")
       Else
-        strError = String.Format(My.Resources.Translations.verbinding_geweigerd, eo.ErrorMessage & vbCrLf & DrillingHelpers.ReadRegistryValue("SmtpServer"))
+        strError = String.Format(My.Resources.Translations.verbinding_geweigerd, eo.ErrorMessage & vbCrLf & ReadEmailSetting("SMTPServer"))
       End If
 
       ' Catch connection socket exception
     Catch eonc As System.Net.Sockets.SocketException
-      strError = String.Format(My.Resources.Translations.onderwater_werk & DrillingHelpers.ReadRegistryValue("SmtpServer") & _
+      strError = String.Format(My.Resources.Translations.onderwater_werk & ReadEmailSetting("SMTPServer") & _
                                My.Resources.Translations.overbelading_op_netwerk_operation, eonc.ErrorCode, eonc.Message)
 
     Catch ev As System.ComponentModel.Win32Exception
@@ -656,7 +666,7 @@ Public Class EmailForm
         CcTextBox.Visible = True
       End If
 
-      StrEmailDB_UpdateDate(ToComboBox.Text)
+      StrEmailDB_UpdateDate(CcComboBox.Text)
 
       If CcComboBox.Text = "" Then
         CcTextBox.Text = ""
@@ -883,8 +893,8 @@ Public Class EmailForm
           CcComboBox.Items.Add(strEmailDB(ii + 1, 0))
         End If
       Next ii
-      ToComboBox.Items.Add(My.Resources.Translations.blank)
-      CcComboBox.Items.Add(My.Resources.Translations.strTxtC_Text_A)
+      ToComboBox.Items.Add(My.Resources.Translations.strTxtC_Text_A)
+      CcComboBox.Items.Add(My.Resources.Translations.blank)
 
       ToComboBox.SelectedItem = strLaatstgebruikt
       ' The new address becomes the Cc selection while the flag is still cleared.

@@ -336,7 +336,7 @@ Public Class FileSaveForm
 
         If blnRequiredFieldsValidated Then
 
-            If FolderComboBox.Text = "< Select location >" Then
+            If FolderComboBox.Text = "< Select folder >" Then
 
                 MsgBox("Please select a folder!", MsgBoxStyle.Exclamation, strDialogTitle)
 
@@ -350,7 +350,7 @@ Public Class FileSaveForm
 
         If blnRequiredFieldsValidated Then
 
-            If NameTextBox.Text = "< Select folder >" Then
+            If NameTextBox.Text = "" Then
 
                 MsgBox("Please specify a filename!", MsgBoxStyle.Exclamation, strDialogTitle)
 

@@ -89,8 +89,9 @@ Public Class MainForm
 
             ' MainForm2 is created before the questions so that the answers can be set on its
             ' RecoveryRequestByUser and SetMonsternemersRequestByUser flags before ShowDialog.
+            ' It is the default instance, so My.Forms.MainForm2 is the work screen on display.
             ' Using disposes it once the dialog returns.
-            Using newMain As New MainForm2
+            Using newMain As MainForm2 = My.Forms.MainForm2
 
                 ' Check if a recovery file is present
                 If DrillingHelpers.IsRecoveryPending() And File.Exists(SharedState.strBestandEnc) Then
@@ -141,7 +142,7 @@ Public Class MainForm
                 End If
 
                 'Disable GPS COMPORT watchdog Timer
-                newMain.GetTimer1.Enabled = False
+                newMain.Timer1.Enabled = False
 
             End Using
 
@@ -554,7 +555,7 @@ Public Class MainForm
 
         Else
 
-            Call DrillingHelpers.EnableMenuItems(cmdMenu, cmdMenu)
+            Call DrillingHelpers.EnableMenuItems(cmdExit, cmdMenu)
             Exit Sub
 
         End If

@@ -157,8 +157,8 @@ Partial Public Class MainForm2
 
         DrillingHelpers.ClosePort()
 
-        ' The thread is stopped through the default instance of MainMenuForm.
-        My.Forms.MainMenuForm.StopComportCleaningThread()
+        ' The thread is stopped through the default instance of MainForm, the start screen.
+        My.Forms.MainForm.StopComportCleaningThread()
 
         Cursor.Current = Cursors.Default
 
@@ -169,7 +169,7 @@ Partial Public Class MainForm2
     ''' Re-reads the project id from the combo text and repaints the project and status labels.
     ''' Unlike LoadFileIntoForm, it does not rebind the list.
     ''' </summary>
-    Private Sub RefreshProjectSelection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshProjectSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectionComboBox.SelectedIndexChanged
         SelectProjectById(CInt(SelectionComboBox.Text))
         FillFormFromProject()
         RefreshStatusLabels()
@@ -182,7 +182,7 @@ Partial Public Class MainForm2
     ''' only if the number differs from the second resource string. A prompt answer of 7 opens the
     ''' detail dialog, and 6 opens ShowProjectEditor.
     ''' </summary>
-    Private Sub EditProject(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditProject(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton.Click
         DataRepairRunner.RunRepairSteps(6)
 
         Dim dModalReturnValue As Double
@@ -214,38 +214,38 @@ Partial Public Class MainForm2
     Private Sub FillFormFromProject()
 
         FourthLabel.Text = curProject.ProjectNumber
-        GetLabel32.Text = curProject.ResearchType
-        GetLabel30.Text = curProject.Phase
+        Label32.Text = curProject.ResearchType
+        Label30.Text = curProject.Phase
 
         ThirdLabel.Text = curProject.FieldWorkOffice
-        GetLabel7.Text = curProject.SponsorCompany
+        Label7.Text = curProject.SponsorCompany
         lblOpdrachtgeverProjectNummer.Text = curProject.SponsorProjectNumber
-        GetLabel5.Text = curProject.SponsorContactPerson
-        GetLabel3.Text = curProject.SponsorContactPersonMobileNumber
+        Label5.Text = curProject.SponsorContactPerson
+        Label3.Text = curProject.SponsorContactPersonMobileNumber
 
         SixteenthLabel.Text = curProject.ProjectLeader
         FourteenthLabel.Text = curProject.ProjectLeaderMobileNumber
-        GetLabel26.Text = curProject.LocationContactPerson
-        GetLabel25.Text = curProject.LocationContactPersonMobileNumber
+        Label26.Text = curProject.LocationContactPerson
+        Label25.Text = curProject.LocationContactPersonMobileNumber
 
         lblOpdrachtgever1.Text = curProject.SponsorCompany
         ' Builds street + separator + number + house letter. The addition, with its own prefix, is
         ' appended only when it differs from the resource string; otherwise a fixed resource
         ' string is appended. For example, street "Main", number "12", letter "B" and addition "2"
         ' give "Main", separator, "12B", prefix, "2".
-        GetLabel43.Text = curProject.SponsorAddress1 + Global.[Shared].StringDecoder3.DecodeString(490695132) + curProject.SponsorAddress1Nr + curProject.SponsorAddress1HousLetter + If(curProject.SponsorAddress1LetterAddition <> Global.[Shared].StringDecoder2.DecodeString(490695055), Global.Resources.StringDecoder2.Decode(1261222967) + curProject.SponsorAddress1LetterAddition, Global.[Shared].StringDecoder3.DecodeString(490695052))
-        GetLabel42.Text = curProject.LocationAddress2
-        GetLabel40.Text = curProject.SponsorAddress1ZipCode
-        GetLabel38.Text = curProject.SponsorAddress1City
-        GetLabel36.Text = curProject.SponsorAddress1Country
-        GetLabel22.Text = curProject.LocationName
-        GetLabel20.Text = curProject.LocationAddress1 + Global.[Shared].StringDecryptor.DecodeString(1261222949) + curProject.LocationAddress1Nr + curProject.LocationAddress1HouseLetter + If(curProject.LocationAddress1LetterAddition <> Global.Resources.StringDecoder.GetString(1261222976), Global.[Shared].StringDecoder2.DecodeString(490695136) + curProject.LocationAddress1LetterAddition, Global.[Shared].StringDecryptor.DecodeString(1261222979))
-        GetLabel19.Text = curProject.LocationAddress2
-        GetLabel17.Text = curProject.LocationZipCode
-        GetLabel15.Text = curProject.LocationCity
-        GetLabel34.Text = curProject.LocationGemCode
-        GetLabel13.Text = curProject.LocationCountry
-        GetLabel10.Text = curProject.SecurityLevel
+        Label43.Text = curProject.SponsorAddress1 + Global.[Shared].StringDecoder3.DecodeString(490695132) + curProject.SponsorAddress1Nr + curProject.SponsorAddress1HousLetter + If(curProject.SponsorAddress1LetterAddition <> Global.[Shared].StringDecoder2.DecodeString(490695055), Global.Resources.StringDecoder2.Decode(1261222967) + curProject.SponsorAddress1LetterAddition, Global.[Shared].StringDecoder3.DecodeString(490695052))
+        Label42.Text = curProject.SponsorAddress2
+        Label40.Text = curProject.SponsorAddress1ZipCode
+        Label38.Text = curProject.SponsorAddress1City
+        Label36.Text = curProject.SponsorAddress1Country
+        Label22.Text = curProject.LocationName
+        Label20.Text = curProject.LocationAddress1 + Global.[Shared].StringDecryptor.DecodeString(1261222949) + curProject.LocationAddress1Nr + curProject.LocationAddress1HouseLetter + If(curProject.LocationAddress1LetterAddition <> Global.Resources.StringDecoder.GetString(1261222976), Global.[Shared].StringDecoder2.DecodeString(490695136) + curProject.LocationAddress1LetterAddition, Global.[Shared].StringDecryptor.DecodeString(1261222979))
+        Label19.Text = curProject.LocationAddress2
+        Label17.Text = curProject.LocationZipCode
+        Label15.Text = curProject.LocationCity
+        Label34.Text = curProject.LocationGemCode
+        Label13.Text = curProject.LocationCountry
+        Label10.Text = curProject.SecurityLevel
 
         Me.Menu = _mainMenu
 
@@ -273,8 +273,10 @@ Partial Public Class MainForm2
     End Sub
 
     Private Sub SelectProjectIndex(ByVal intProjectIndex As Integer)
-        SelectionComboBox.DataSource = myB2B6Data.Projects
+        ' The display member is set first, so the text the binding shows (and RefreshProjectSelection
+        ' reads) is already the project's own field.
         SelectionComboBox.DisplayMember = Global.Resources.StringDecoder.GetString(1261222969)
+        SelectionComboBox.DataSource = myB2B6Data.Projects
         ' Callers pass 0, so myB2B6Data.Projects must hold at least one entry. Otherwise setting
         ' SelectedIndex throws.
         SelectionComboBox.SelectedIndex = intProjectIndex
@@ -297,48 +299,48 @@ Partial Public Class MainForm2
         ActionButton.Visible = True
 
 
-        GetLabel7.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        GetLabel5.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        GetLabel3.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        Label7.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        Label5.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        Label3.Text = Global.[Shared].StringDecoder.Decode(490695054)
 
         SixteenthLabel.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
         FourteenthLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        GetLabel26.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-        GetLabel25.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        Label26.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        Label25.Text = Global.Resources.StringDecoder.GetString(1261222976)
 
-        GetLabel22.Text = Global.Resources.CharTable.Decrypt(1261222980)
-        GetLabel20.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        GetLabel19.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        GetLabel17.Text = Global.[Shared].StringDecoder.Decode(490695054)
-        GetLabel15.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
-        GetLabel13.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        Label22.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        Label20.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        Label19.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        Label17.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        Label15.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        Label13.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
 
-        GetLabel10.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        Label10.Text = Global.Resources.StringDecoder3.GetString(1261222982)
 
     End Sub
 
     ''' <summary>
-    ''' GetButton1 is hidden only when the research-type label equals this resource string.
+    ''' Button1 is hidden only when the research-type label equals this resource string.
     ''' </summary>
-    Private Sub ToggleSecondaryPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSecondaryPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label32.TextChanged
 
-        If GetLabel32.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
-            GetButton1.Visible = False
+        If Label32.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
+            Button1.Visible = False
         Else
-            GetButton1.Visible = True
+            Button1.Visible = True
         End If
 
     End Sub
 
-    Private Sub ShowFieldValue(ByVal sender As Object, ByVal e As System.EventArgs)
-        MsgBox(GetLabel32.Text, MsgBoxStyle.Information, strDialogTitle)
+    Private Sub ShowFieldValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        MsgBox(Label32.Text, MsgBoxStyle.Information, strDialogTitle)
     End Sub
 
     ''' <summary>
     ''' The second dialog opens only if blnCloseCallingForm is still False after the first dialog
     ''' closes. The flag is reset afterwards so the next call starts from False.
     ''' </summary>
-    Private Sub OpenFormsAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenFormsAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeventhMenuItem.Click
 
         Using frmMonsternemersOvernemen As New EntryForm
 
@@ -359,7 +361,7 @@ Partial Public Class MainForm2
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub OpenMonsternemersForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenMonsternemersForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EighthMenuItem.Click
 
         ' The first sampler entry chooses the form. SmartFieldForm opens when the entry differs
         ' from the resource string, and EntryForm opens otherwise.
@@ -385,7 +387,7 @@ Partial Public Class MainForm2
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub OpenOtherForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenOtherForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NinthMenuItem.Click
 
         If strMonsternemersArray(1, 1) <> Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
             Using frmProjectleider As New MonsterNameForm
@@ -431,7 +433,7 @@ Partial Public Class MainForm2
     ''' method only resets the data. If both comparisons on strFilespec hold, both prompts appear
     ''' and only the second answer counts.
     ''' </summary>
-    Private Sub RunSaveWorkflow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RunSaveWorkflow(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
 
         Dim dModalReturnValue As Double
 

@@ -14,7 +14,7 @@ Partial Public Class MainForm2
     '=========================================================================
     ' Menu events
     '=========================================================================
-    Private Sub OnSaveChangesClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveChangesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdMenuItem.Click
 
         ' iBtn stays at its default of zero when no prompt is shown, so the blnCurrentDataChanged
         ' checks further down decide the path in that case.
@@ -55,7 +55,7 @@ Partial Public Class MainForm2
 
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenthMenuItem.Click
         Close()
         Menu = _mainMenu
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class MainForm2
     ''' PickProject runs first. TrySaveData is called only if the spec then differs from the second
     ''' compared value.
     ''' </summary>
-    Public Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
 
         If SharedState.strFilespec = [Shared].StringDecoder.Decode(490695054) Then
             PickProject()
@@ -86,7 +86,7 @@ Partial Public Class MainForm2
     ''' Always asks for a name through PickProject. It then saves only if that dialog set
     ''' blnSaveDataFile and the spec differs from the compared value.
     ''' </summary>
-    Private Sub AfterSave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AfterSave(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthMenuItem.Click
         PickProject()
         If SharedState.strFilespec <> [Shared].StringDecoder.Decode(490695054) And SharedState.blnSaveDataFile = True Then
             TrySaveData()
@@ -100,7 +100,7 @@ Partial Public Class MainForm2
     ''' EmailForm opens only when ConfirmDiscardChanges returns True. The Using block disposes the
     ''' form after its modal dialog closes.
     ''' </summary>
-    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdVerzendenPerEmail.Click
         If ConfirmDiscardChanges() Then
             Using frm As New EmailForm
                 frm.curProject = curProject
@@ -167,7 +167,7 @@ Partial Public Class MainForm2
 
 
 #Region "MIP events of form MainForm2"
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthMenuItem.Click
         Close()
         Menu = _mainMenu
     End Sub
@@ -178,7 +178,7 @@ Partial Public Class MainForm2
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnNewProjectClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNewProjectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EleventhMenuItem.Click
         ' New ID is the highest existing ID plus one. For example, IDs 1, 4 and 2 give 5. With no
         ' Projects list the new ID is 1.
         Dim newProjectNr As Integer = 0
@@ -213,7 +213,7 @@ Partial Public Class MainForm2
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnEditProjectsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditProjectsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TwelfthMenuItem.Click
 
         ShowProjectEditor()
         Menu = _mainMenu
@@ -226,7 +226,7 @@ Partial Public Class MainForm2
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
 
         ' Wait cursor covers construction of the summary form. The value 2 for intSamenvattingType
         ' is passed on unchanged.
@@ -391,6 +391,20 @@ Partial Public Class MainForm2
             End If
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Filter for PickProject: True for the project with the lowest ID.
+    ''' </summary>
+    Private Function IsLowestIdProject(ByVal project As B2B6DataProject) As Boolean
+        Return project.ID = SharedState.myB2B6Data.Projects.Min(Function(p As B2B6DataProject) p.ID)
+    End Function
+
+    ''' <summary>
+    ''' Projection for PickProject: the project itself.
+    ''' </summary>
+    Private Function ProjectIdentity(ByVal project As B2B6DataProject) As B2B6DataProject
+        Return project
+    End Function
 
     ''' <summary>
     ''' Open a data file and show its projects

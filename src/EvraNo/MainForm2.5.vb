@@ -37,7 +37,7 @@ Namespace EvraNo
             Return blnRetVal
         End Function
 
-        Private Sub HandleRecoveryTrigger(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleRecoveryTrigger(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
             StartRecoveryThread()
         End Sub
 
@@ -46,7 +46,7 @@ Namespace EvraNo
         ''' turns it back on.
         ''' </summary>
         Private Sub StartRecoveryThread()
-            GetTimer1.Enabled = False
+            Timer1.Enabled = False
 
             'indien de data niet opgeslagen dan versleutel en herschrijf de bestanden
             If SharedState.blnDataChangedforRecovery Then
@@ -119,7 +119,7 @@ Step0:
             ' Clearing the flag means a later trigger starts no thread until the data changes
             ' again.
             SharedState.blnDataChangedforRecovery = False
-            GetTimer1.Enabled = False
+            Timer1.Enabled = False
 
             Debug.WriteLine(Global.Resources.StringDecoder.GetString(1261222971))
         End Sub
@@ -264,7 +264,7 @@ Stap0:
                 End If
             Next
 
-            For Each ctlChild In GetPanel1.Controls
+            For Each ctlChild In Panel1.Controls
                 If (TypeOf ctlChild Is TextBox Or TypeOf ctlChild Is ComboBox Or TypeOf ctlChild Is CheckBox Or TypeOf ctlChild Is ListBox Or TypeOf ctlChild Is Button) Then
                     AddHandler ctlChild.GotFocus, AddressOf OnControlFocusChanged
                 End If

@@ -28,7 +28,8 @@ Partial Public Class MainForm2
     Public SetMonsternemersRequestByUser As Boolean = False
 
     'Variabelen t.b.v. versleutelen en ontsleutelen van bestand
-    Private _cryptoHelper As New Cryptohelper("ENCRYPTION_KEY_PLACEHOLDER")
+    ' Same key as B2B6Data.FileLoad, which reads the recovery copy back.
+    Private _cryptoHelper As New Cryptohelper(My.Resources.Sleutel1)
 
 #End Region
 

@@ -25,11 +25,11 @@ Public Class MainMenuForm
 
 #Region "Buttons"
   ''' <summary>
-  ''' Saving from this menu reuses the save handler on frmMain, passing this menu item as sender
+  ''' Saving from this menu reuses the save handler on MainForm2, passing this menu item as sender
   ''' along with the original event arguments, so this form has no save logic of its own.
   ''' </summary>
   Private Sub cmdBestandOpslaan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
-    My.Forms.frmMain.cmdSave_Click(sender, e)
+    My.Forms.MainForm2.cmdSave_Click(sender, e)
   End Sub
 
   ''' <summary>

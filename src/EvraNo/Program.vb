@@ -39,7 +39,7 @@ Namespace EvraNo
             ReDim SharedState.strGeurArr(9)
             ReDim SharedState.strAfwijkingenStandaardArr(7)
             ReDim SharedState.strMaaiveldTypenArr(11)
-            ReDim SharedState.strAfwijkingenAndersArr(16)
+            ReDim SharedState.strAfwijkingenAndersArr(24)
             ReDim SharedState.arrPartijkeuringMethode(8)
             SharedState.objPos = New GpsToolsNET.Position
 

@@ -112,8 +112,8 @@ Public Class SettingsForm
 
         ' These opens run before On Error Resume Next, so an exception from them leaves the method
         ' and reaches Load.
-        Dim objClearSubKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\OpenNETCF\Desktop", True).CreateSubKey("Email")
-        Dim objSubKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\LANNEVAN-Smart-Field", True).CreateSubKey("General")
+        Dim objClearSubKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\LANNEVAN-Smart-Field", True).CreateSubKey("General")
+        Dim objSubKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\OpenNETCF\Desktop", True).CreateSubKey("Email")
 
         On Error Resume Next
 
@@ -257,7 +257,7 @@ Public Class SettingsForm
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
-    Private Sub DisableForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles YourNameTextBox.LostFocus, PasswordTextBox.GotFocus, UserNameTextBox.GotFocus, SmtpServerTextBox.LostFocus, EmailAddressTextBox.LostFocus
+    Private Sub DisableForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles YourNameTextBox.LostFocus, PasswordTextBox.LostFocus, UserNameTextBox.LostFocus, SmtpServerTextBox.LostFocus, EmailAddressTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 

@@ -80,13 +80,13 @@ Partial Public Class SmartFieldForm3
 
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem02.Click
 
         ' Here a failed validation does nothing. On success the record is refreshed before
-        ' frmLage1's save is called.
+        ' MainForm2's save is called.
         If ValidateSelection() Then
             RefreshDrillingLevel()
-            My.Forms.frmLage1.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
 
         End If
 
@@ -184,7 +184,7 @@ Partial Public Class SmartFieldForm3
 
     End Sub
 
-    Private Sub OnPrimaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrimaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button01.Click
 
         ' Both unit buttons funnel into UpdateButtonHighlight, each passing its own button.
         UpdateButtonHighlight(GetButton01)
@@ -192,7 +192,7 @@ Partial Public Class SmartFieldForm3
 
     End Sub
 
-    Private Sub OnSecondaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button02.Click
 
         UpdateButtonHighlight(GetButton02)
         Menu = _mainMenu
@@ -204,7 +204,7 @@ Partial Public Class SmartFieldForm3
     ''' gets the refreshed record. SampleEntryForm opens when any of Limestone, Sandstone or Granite
     ''' is empty; otherwise SmartFieldForm4 opens. Both are modal.
     ''' </summary>
-    Private Sub OnDrillingLevelClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDrillingLevelClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryMenuItem.Click
 
         If ValidateSelection() Then
 

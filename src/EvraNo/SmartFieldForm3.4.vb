@@ -9,7 +9,7 @@ Partial Public Class SmartFieldForm3
 	''' Despite its name, this works on GeurTextBox: when that box holds one particular decoded
 	''' string, it is swapped for another; then the form menu is restored.
 	''' </summary>
-	Private Sub OnUnitSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnUnitSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GeurTextBox.GotFocus
 		If Me.GeurTextBox.Text = Resources.StringDecoder3.GetString(1261223005) Then
 			Me.GeurTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
 		End If
@@ -21,7 +21,7 @@ Partial Public Class SmartFieldForm3
 	''' Same pattern as OnUnitSelectionChanged, but the comparison and replacement strings come
 	''' through different decoders.
 	''' </summary>
-	Private Sub OnUnitDropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnUnitDropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles GeurTextBox.LostFocus
 		If Me.GeurTextBox.Text = Resources.StringDecoder.GetString(1261222976) Then
 			Me.GeurTextBox.Text = [Shared].StringDecoder.Decode(490695074)
 		End If
@@ -33,7 +33,7 @@ Partial Public Class SmartFieldForm3
 	''' Copies the GetComboBox01 choice into PidTextBox and substitutes a replacement text when one
 	''' specific entry is chosen.
 	''' </summary>
-	Private Sub OnEntryEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnEntryEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox01.SelectedIndexChanged
 		Me.PidTextBox.Text = Me.GetComboBox01.Text
 		If Me.GetComboBox01.Text = Resources.StringDecoder.GetString(1261223135) Then
 			Me.PidTextBox.Text = [Shared].StringDecoder.Decode(490695054)
@@ -53,7 +53,7 @@ Partial Public Class SmartFieldForm3
 	''' Mirrors PidUnitComboBox into PidUnitTextBox with a one-entry substitution, then uses the
 	''' same focus-and-caret rule as OnEntryEnter.
 	''' </summary>
-	Private Sub OnEntryChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnEntryChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PidUnitComboBox.SelectedIndexChanged
 		Me.PidUnitTextBox.Text = Me.PidUnitComboBox.Text
 		If Me.PidUnitComboBox.Text = Resources.CharTable.Decrypt(1261223109) Then
 			Me.PidUnitTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
@@ -94,11 +94,11 @@ Partial Public Class SmartFieldForm3
 	''' smell boxes, PID fields, then the edit lock.
 	''' </summary>
 	Private Sub LoadDrillingLevel()
-		Me.GetLabel29.Text = curDrilling.ID.ToString()
-		Me.GetLabel27.Text = curDrillingLevel.ID.ToString()
+		Me.Label29.Text = curDrilling.ID.ToString()
+		Me.Label27.Text = curDrillingLevel.ID.ToString()
 		' Joins top depth, a decoded separator and bottom depth; a top of 0.5 and a bottom of 1.2
 		' give 0.5, the separator, then 1.2.
-		Me.GetLabel25.Text = curDrillingLevel.DepthTop.ToString() & [Shared].StringDecoder2.DecodeString(490694948) & curDrillingLevel.DepthBottom.ToString()
+		Me.Label25.Text = curDrillingLevel.DepthTop.ToString() & [Shared].StringDecoder2.DecodeString(490694948) & curDrillingLevel.DepthBottom.ToString()
 		' Shared empty event args passed to OnUnitCheckClicked, which runs as if each ticked box
 		' had been tapped.
 		Dim args As New System.EventArgs

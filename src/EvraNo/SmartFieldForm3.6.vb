@@ -2,7 +2,7 @@ Namespace EvraNo
     Partial Public Class SmartFieldForm3
         Inherits System.Windows.Forms.Form
 
-        Private Sub OnCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstCheckBox.CheckStateChanged, SecondCheckBox.CheckStateChanged, ThirdCheckBox.CheckStateChanged, FourthCheckBox.CheckStateChanged
             ' Saves the shared blnCheckBoxChanged flag, holds it False while this handler changes
             ' other boxes, and restores it at the end, so the method leaves the flag as it found
             ' it.
@@ -23,7 +23,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Mirror of OnCheckBoxChanged, using the same save, clear and restore of the shared flag.
         ''' </summary>
-        Private Sub OnSelectAllChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnSelectAllChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OliepanGCheck.CheckStateChanged
             Dim wasChanged As Boolean = [Shared].SharedState.blnCheckBoxChanged
             [Shared].SharedState.blnCheckBoxChanged = False
 
@@ -149,17 +149,17 @@ Namespace EvraNo
 
             ' Group whose Click events go to OnColourCheckClicked. It shares no control with the
             ' first group.
-            _allBoxes(1) = GetCheckBox13
-            _allBoxes(2) = GetCheckBox11
-            _allBoxes(3) = GetCheckBox12
-            _allBoxes(4) = GetCheckBox10
-            _allBoxes(5) = GetCheckBox08
-            _allBoxes(6) = GetCheckBox06
-            _allBoxes(7) = GetCheckBox07
-            _allBoxes(8) = GetCheckBox05
-            _allBoxes(9) = GetCheckBox03
-            _allBoxes(10) = GetCheckBox01
-            _allBoxes(11) = GetCheckBox02
+            _allBoxes(1) = CheckBox13
+            _allBoxes(2) = CheckBox11
+            _allBoxes(3) = CheckBox12
+            _allBoxes(4) = CheckBox10
+            _allBoxes(5) = CheckBox08
+            _allBoxes(6) = CheckBox06
+            _allBoxes(7) = CheckBox07
+            _allBoxes(8) = CheckBox05
+            _allBoxes(9) = CheckBox03
+            _allBoxes(10) = CheckBox01
+            _allBoxes(11) = CheckBox02
             _allBoxes(12) = ThirtySixthCheckBox
             _allBoxes(13) = ThirtyFourthCheckBox
             _allBoxes(14) = ThirtySecondCheckBox
@@ -279,33 +279,34 @@ Namespace EvraNo
             End If
         End Sub
 
-        Private Sub OnNextStepClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            ' Forward-navigation buttons call CollapseSipPanel with this form and ContentPanel.
+        Private Sub OnNextStepClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeurTextBox.LostFocus
+            ' Leaving a text box, or tapping the panel, calls CollapseSipPanel with this form and
+            ' ContentPanel.
             [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 
-        Private Sub OnPreviousStepClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            ' Backward-navigation buttons call EnableSipLayout with the same two arguments.
+        Private Sub OnPreviousStepClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeurTextBox.GotFocus
+            ' Entering a text box calls EnableSipLayout with the same two arguments.
             [Shared].DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         End Sub
 
-        Private Sub OnPreviousPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnPreviousPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PidTextBox.GotFocus
             [Shared].DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         End Sub
 
-        Private Sub OnPreviousSectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnPreviousSectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PidUnitTextBox.GotFocus
             [Shared].DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         End Sub
 
-        Private Sub OnNextPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnNextPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PidTextBox.LostFocus
             [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 
-        Private Sub OnNextSectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnNextSectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PidUnitTextBox.LostFocus
             [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 
-        Private Sub OnNextGroupClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnNextGroupClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
             [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 

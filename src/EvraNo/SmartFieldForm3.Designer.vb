@@ -1071,6 +1071,135 @@ Partial Class SmartFieldForm3
         Me.ResumeLayout(False)
 
     End Sub
+
+    ''' <summary>
+    ''' The controls InitializeComponent creates (the odour, oil-film and PID controls are declared
+    ''' in SmartFieldForm3.3.vb).
+    ''' </summary>
+    Friend WithEvents SecondaryMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents PrimaryMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem01 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem02 As System.Windows.Forms.MenuItem
+    Friend WithEvents ContentPanel As System.Windows.Forms.Panel
+    Friend WithEvents ComboBox01 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Button02 As System.Windows.Forms.Button
+    Friend WithEvents Button01 As System.Windows.Forms.Button
+    Friend WithEvents FirstCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SecondCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirdCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FourthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FifthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SixthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SeventhCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents EighthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents NinthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents EleventhCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwelfthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirteenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FourteenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FifteenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SixteenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SeventeenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents EighteenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents NineteenthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentiethCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentyFirstCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentySecondCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentyThirdCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentyFourthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentyFifthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentySixthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentySeventhCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentyEighthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents TwentyNinthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtiethCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtyFirstCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtySecondCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtyThirdCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtyFourthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtyFifthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirtySixthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox01 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox02 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox03 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox04 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox05 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox06 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox07 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox08 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox09 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox11 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label03 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox12 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label04 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox13 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox14 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label05 As System.Windows.Forms.Label
+    Friend WithEvents Label06 As System.Windows.Forms.Label
+    Friend WithEvents Label07 As System.Windows.Forms.Label
+    Friend WithEvents Label08 As System.Windows.Forms.Label
+    Friend WithEvents Label09 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents ThirdLabel As System.Windows.Forms.Label
+    Friend WithEvents FourthLabel As System.Windows.Forms.Label
+    Friend WithEvents FifthLabel As System.Windows.Forms.Label
+    Friend WithEvents SixthLabel As System.Windows.Forms.Label
+    Friend WithEvents SeventhLabel As System.Windows.Forms.Label
+    Friend WithEvents EighthLabel As System.Windows.Forms.Label
+    Friend WithEvents Label01 As System.Windows.Forms.Label
+    Friend WithEvents Label02 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents SecondLabel As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+
+    ''' <summary>
+    ''' The code reaches some controls under Get names: GetCheckBox04/09/14, GetButton01/02 and
+    ''' GetComboBox01 return the control of the same number, and GetCheckBox15 is the fourth odour
+    ''' box, GeurUCheck (the U column of the GeurZ/M/S row).
+    ''' </summary>
+    Friend Function GetCheckBox04() As System.Windows.Forms.CheckBox
+        Return CheckBox04
+    End Function
+    Friend Function GetCheckBox09() As System.Windows.Forms.CheckBox
+        Return CheckBox09
+    End Function
+    Friend Function GetCheckBox14() As System.Windows.Forms.CheckBox
+        Return CheckBox14
+    End Function
+    Friend Function GetCheckBox15() As System.Windows.Forms.CheckBox
+        Return GeurUCheck
+    End Function
+    Friend Function GetButton01() As System.Windows.Forms.Button
+        Return Button01
+    End Function
+    Friend Function GetButton02() As System.Windows.Forms.Button
+        Return Button02
+    End Function
+    Friend Function GetComboBox01() As System.Windows.Forms.ComboBox
+        Return ComboBox01
+    End Function
+
 #End Region
 
 End Class

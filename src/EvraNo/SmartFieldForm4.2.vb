@@ -68,9 +68,12 @@ Partial Public Class SmartFieldForm4
     Private WithEvents FilterCheckBox As System.Windows.Forms.CheckBox
     ''' <summary>
     ''' All of these fields start as Nothing, so code that touches a control before it is created
-    ''' and assigned throws a NullReferenceException.
+    ''' and assigned throws a NullReferenceException. SortCheckBox is the second box of the first
+    ''' deviation row, which InitializeComponent creates as Check01.
     ''' </summary>
-    Private WithEvents SortCheckBox As System.Windows.Forms.CheckBox
+    Private Function SortCheckBox() As System.Windows.Forms.CheckBox
+        Return Check01
+    End Function
 
 #End Region
 

@@ -11,7 +11,7 @@ Partial Public Class SmartFieldForm4
     ''' OtherDeviation2Combo, and OnSixthCheckClick to OnEleventhCheckClick act on
     ''' OtherDeviation3Combo.
     ''' </summary>
-    Private Sub OnFirstCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFirstCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check46.CheckStateChanged
         If OtherDeviation2Combo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
             OtherDeviation2Combo.Text = Resources.StringDecoder2.Decode(1261222983)
         End If
@@ -29,7 +29,7 @@ Partial Public Class SmartFieldForm4
     ''' focus test. Its focus test uses the same call as entry 0 of the shared list in
     ''' LoadDeviationOptions.
     ''' </summary>
-    Private Sub OnSecondCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintCheckBox.CheckStateChanged
         If OtherDeviation2Combo.Text = Resources.StringDecoder3.GetString(1261223005) Then
             OtherDeviation2Combo.Text = [Shared].StringDecoder3.DecodeString(490695052)
         End If
@@ -44,7 +44,7 @@ Partial Public Class SmartFieldForm4
     ''' Its focus test uses the same call as OnFirstCheckClick's rewrite. Its rewrite uses the same
     ''' call as OnFifthCheckClick's focus test.
     ''' </summary>
-    Private Sub OnThirdCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnThirdCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check47.CheckStateChanged
         If OtherDeviation2Combo.Text = Resources.StringDecoder.GetString(1261223135) Then
             OtherDeviation2Combo.Text = [Shared].StringDecoder.Decode(490695054)
         End If
@@ -59,7 +59,7 @@ Partial Public Class SmartFieldForm4
     ''' It tests against the same call that supplies entry 24 of the shared list. Its rewrite feeds
     ''' OnSixthCheckClick's focus test, which checks the third combo rather than the second.
     ''' </summary>
-    Private Sub OnFourthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFourthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportCheckBox.CheckStateChanged
         If OtherDeviation2Combo.Text = Resources.CharTable.Decrypt(1261223109) Then
             OtherDeviation2Combo.Text = [Shared].StringDecoder2.DecodeString(490695055)
         End If
@@ -74,7 +74,7 @@ Partial Public Class SmartFieldForm4
     ''' Its rewrite uses the same call that OnSeventhCheckClick checks before focusing
     ''' OtherDeviation3Combo.
     ''' </summary>
-    Private Sub OnFifthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFifthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchiveCheckBox.CheckStateChanged
         If OtherDeviation2Combo.Text = Resources.StringDecoder2.Decode(1261223113) Then
             OtherDeviation2Combo.Text = [Shared].StringDecryptor.DecodeString(1261222979)
         End If
@@ -90,7 +90,7 @@ Partial Public Class SmartFieldForm4
     ''' combos when the stored text matches. Its rewrite uses the call that ShowDrillingLevel
     ''' compares the stored text against.
     ''' </summary>
-    Private Sub OnSixthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSixthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OtherDeviation3ZCheck.CheckStateChanged
         If OtherDeviation3Combo.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
             OtherDeviation3Combo.Text = Resources.StringDecoder3.GetString(1261222982)
         End If
@@ -105,7 +105,7 @@ Partial Public Class SmartFieldForm4
     ''' Its rewrite uses the same call as the focus test in OnFirstCheckClick and OnNinthCheckClick.
     ''' Its focus test matches OnFifthCheckClick's rewrite.
     ''' </summary>
-    Private Sub OnSeventhCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSeventhCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OtherDeviation3MCheck.CheckStateChanged
         If OtherDeviation3Combo.Text = [Shared].StringDecoder.Decode(490695074) Then
             OtherDeviation3Combo.Text = Resources.StringDecoder.GetString(1261222976)
         End If
@@ -120,7 +120,7 @@ Partial Public Class SmartFieldForm4
     ''' It rewrites to the same call that fills entry 0 of the shared list and that
     ''' ShowDrillingLevel shows in the second combo.
     ''' </summary>
-    Private Sub OnEighthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEighthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OtherDeviation3SCheck.CheckStateChanged
         If OtherDeviation3Combo.Text = [Shared].StringDecoder2.DecodeString(490694915) Then
             OtherDeviation3Combo.Text = Resources.CharTable.Decrypt(1261222980)
         End If
@@ -135,7 +135,7 @@ Partial Public Class SmartFieldForm4
     ''' Uses exactly the calls of OnFirstCheckClick, but on OtherDeviation3Combo. OnTenthCheckClick
     ''' and OnEleventhCheckClick likewise repeat OnSecondCheckClick and OnThirdCheckClick.
     ''' </summary>
-    Private Sub OnNinthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnNinthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OtherDeviation3UCheck.CheckStateChanged
         If OtherDeviation3Combo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
             OtherDeviation3Combo.Text = Resources.StringDecoder2.Decode(1261222983)
         End If
@@ -146,7 +146,7 @@ Partial Public Class SmartFieldForm4
         Menu = MainNavMenu
     End Sub
 
-    Private Sub OnTenthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnTenthCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OtherDeviation3BCheck.CheckStateChanged
         If OtherDeviation3Combo.Text = Resources.StringDecoder3.GetString(1261223005) Then
             OtherDeviation3Combo.Text = [Shared].StringDecoder3.DecodeString(490695052)
         End If
@@ -157,7 +157,7 @@ Partial Public Class SmartFieldForm4
         Menu = MainNavMenu
     End Sub
 
-    Private Sub OnEleventhCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEleventhCheckClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OtherDeviation3LCheck.CheckStateChanged
         If OtherDeviation3Combo.Text = Resources.StringDecoder.GetString(1261223135) Then
             OtherDeviation3Combo.Text = [Shared].StringDecoder.Decode(490695054)
         End If

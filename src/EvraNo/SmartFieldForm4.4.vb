@@ -231,6 +231,43 @@ Namespace EvraNo
 #Region "Event handlers"
 
         ''' <summary>
+        ''' Builds the check-box table and the deviation lists, then shows the layer. The flag
+        ''' blnComboBoxChanged stays False meanwhile, so setting the combo texts opens no free-text
+        ''' editor.
+        ''' </summary>
+        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+            [Shared].SharedState.blnComboBoxChanged = False
+            Cursor.Current = Cursors.WaitCursor
+
+            WireCheckBoxEvents()
+            LoadDeviationOptions()
+            ShowDrillingLevel()
+
+            Cursor.Current = Cursors.Default
+            [Shared].SharedState.blnComboBoxChanged = True
+            Menu = MainNavMenu
+        End Sub
+
+        ''' <summary>
+        ''' Moving focus off a free-text editor commits its text first. A failed ValidateInput cancels
+        ''' the close; otherwise the layer is written back and blnCloseCallingForm is raised.
+        ''' </summary>
+        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+            FocusDefaultControl()
+
+            If ValidateInput() Then
+                Cursor.Current = Cursors.WaitCursor
+                LoadDrillingLevel()
+                [Shared].SharedState.blnCloseCallingForm = True
+                Cursor.Current = Cursors.Default
+            Else
+                e.Cancel = True
+            End If
+
+            Menu = MainNavMenu
+        End Sub
+
+        ''' <summary>
         ''' Passes the clicked box, with the values 7 and 1, to the shared reset helper over the
         ''' whole _checkBoxes array.
         ''' </summary>
@@ -238,7 +275,7 @@ Namespace EvraNo
             [Shared].DrillingHelpers.ResetCheckBoxPage(_checkBoxes, sender, 7, 1)
         End Sub
 
-        Private Sub HandleActionClick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleActionClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContentPanel.Click
             [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 
@@ -267,7 +304,7 @@ Namespace EvraNo
         ''' <summary>
         ''' The width is 103 scaled by intPixelFactor. A factor of 2, for example, gives 206.
         ''' </summary>
-        Private Sub HandlePanelResize(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub HandlePanelResize(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation1Combo.GotFocus
             If _isAdjustingWidth = True Then
                 OtherDeviation1Combo.Width = 103 * [Shared].SharedState.intPixelFactor
             End If
@@ -276,7 +313,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Same fixed, scaled width for the second deviation combo.
         ''' </summary>
-        Private Sub HandleFirstPanelResize(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub HandleFirstPanelResize(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation2Combo.GotFocus
             If _isAdjustingWidth = True Then
                 OtherDeviation2Combo.Width = 103 * [Shared].SharedState.intPixelFactor
             End If
@@ -285,7 +322,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Same fixed, scaled width for the third deviation combo.
         ''' </summary>
-        Private Sub HandleSecondPanelResize(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub HandleSecondPanelResize(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation3Combo.GotFocus
             If _isAdjustingWidth = True Then
                 OtherDeviation3Combo.Width = 103 * [Shared].SharedState.intPixelFactor
             End If
@@ -295,7 +332,7 @@ Namespace EvraNo
         ''' Acts only while blnComboBoxChanged is True. Choosing the decoded entry hides the combo,
         ''' shows and focuses the free-text box, and enables the SIP layout.
         ''' </summary>
-        Private Sub HandleFirstEditorVisibility(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub HandleFirstEditorVisibility(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation1Combo.SelectedIndexChanged
             If [Shared].SharedState.blnComboBoxChanged = True Then
                 If OtherDeviation1Combo.Text = [Shared].StringDecoder.Decode(490695074) Then
                     OtherDeviation1Combo.Visible = False
@@ -309,7 +346,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Same swap for the second combo, keyed to its own decoded value.
         ''' </summary>
-        Private Sub HandleSecondEditorVisibility(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub HandleSecondEditorVisibility(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation2Combo.SelectedIndexChanged
             If [Shared].SharedState.blnComboBoxChanged = True Then
                 If OtherDeviation2Combo.Text = [Shared].StringDecoder2.DecodeString(490694915) Then
                     OtherDeviation2Combo.Visible = False
@@ -323,7 +360,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Same swap for the third combo, keyed to its own decoded value.
         ''' </summary>
-        Private Sub HandleComboBoxSelected(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub HandleComboBoxSelected(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation3Combo.SelectedIndexChanged
             If [Shared].SharedState.blnComboBoxChanged = True Then
                 If OtherDeviation3Combo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
                     OtherDeviation3Combo.Visible = False
@@ -338,7 +375,7 @@ Namespace EvraNo
         ''' Clears blnComboBoxChanged first. Setting the combo text below then cannot make
         ''' HandleFirstEditorVisibility, which checks the flag, reopen the editor.
         ''' </summary>
-        Private Sub CommitEditorText(ByVal sender As [Object], ByVal e As EventArgs)
+        Private Sub CommitEditorText(ByVal sender As [Object], ByVal e As EventArgs) Handles OtherDeviation1Text.LostFocus
             [Shared].SharedState.blnComboBoxChanged = False
             [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
 

@@ -7,7 +7,7 @@ Partial Public Class SmartFieldForm4
     ''' swaps the text box back out for GetOtherDeviation2Combo.
     ''' </summary>
     Private Sub OnDeviationChanged(ByVal sender As System.Object, _
-                    ByVal e As System.EventArgs)
+                    ByVal e As System.EventArgs) Handles OtherDeviation2Text.LostFocus
 
         ' blnComboBoxChanged stays False while the controls are being changed and is set True
         ' again only after the combo is visible.
@@ -32,7 +32,7 @@ Partial Public Class SmartFieldForm4
     ''' GetOtherDeviation3Combo.
     ''' </summary>
     Private Sub OnAltDeviationChanged(ByVal sender As System.Object, _
-                    ByVal e As System.EventArgs)
+                    ByVal e As System.EventArgs) Handles OtherDeviation3Text.LostFocus
 
         Global.[Shared].SharedState.blnComboBoxChanged = False
         Call Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)

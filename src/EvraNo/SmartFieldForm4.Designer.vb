@@ -1074,5 +1074,92 @@ Partial Class SmartFieldForm4
 
     End Sub
 
+    ''' <summary>
+    ''' The controls InitializeComponent creates that SmartFieldForm4.2.vb does not declare.
+    ''' ContextMenu is a menu item and hides Form.ContextMenu. TextBox1 has no handlers and is
+    ''' declared without WithEvents, whose hidden _TextBox1 would clash with _textBox1.
+    ''' </summary>
+    Friend WithEvents OtherDeviation2Text As System.Windows.Forms.TextBox
+    Friend WithEvents OtherDeviation3Text As System.Windows.Forms.TextBox
+    Friend WithEvents OtherDeviation1Text As System.Windows.Forms.TextBox
+    Friend WithEvents OtherDeviation3BCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OtherDeviation3LCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OtherDeviation3UCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OtherDeviation3SCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OtherDeviation3MCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents OtherDeviation3ZCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents Check01 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check02 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check03 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check04 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check05 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check06 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check07 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check08 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check09 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check10 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check11 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check12 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check13 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check14 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check15 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check16 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check17 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check18 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check19 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check20 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check21 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check22 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check23 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check24 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check25 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check26 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check27 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check28 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check29 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check30 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check31 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check32 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check33 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check34 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check35 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check36 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check37 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check38 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check39 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check40 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check41 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check42 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check43 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check44 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check45 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check46 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check47 As System.Windows.Forms.CheckBox
+    Friend TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents OtherDeviation1Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents OtherDeviation2Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents OtherDeviation3Combo As System.Windows.Forms.ComboBox
+    Friend Shadows WithEvents ContextMenu As System.Windows.Forms.MenuItem
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
+
+    ''' <summary>
+    ''' The Get names SmartFieldForm4.5.vb uses for the deviation combos and free-text boxes.
+    ''' </summary>
+    Friend Function GetOtherDeviation1Combo() As System.Windows.Forms.ComboBox
+        Return OtherDeviation1Combo
+    End Function
+    Friend Function GetOtherDeviation2Combo() As System.Windows.Forms.ComboBox
+        Return OtherDeviation2Combo
+    End Function
+    Friend Function GetOtherDeviation3Combo() As System.Windows.Forms.ComboBox
+        Return OtherDeviation3Combo
+    End Function
+    Friend Function GetOtherDeviation2Text() As System.Windows.Forms.TextBox
+        Return OtherDeviation2Text
+    End Function
+    Friend Function GetOtherDeviation3Text() As System.Windows.Forms.TextBox
+        Return OtherDeviation3Text
+    End Function
+
 End Class
 End Namespace

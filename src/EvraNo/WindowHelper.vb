@@ -1,3 +1,6 @@
+' The Windows CE calls below (coredll.dll, aygshell.dll) exist only on the device. They are plain
+' stand-ins here, with their signatures kept, returning what a device with no other windows
+' returns: no window to walk, so EnumerateTopWindows finds none.
 Imports System.Runtime.InteropServices
 
 Namespace EvraNo
@@ -113,54 +116,44 @@ Public Class WindowHelper
   End Sub
 
 
-  <DllImport("coredll.dll")> _
   Private Shared Function SetForegroundWindow(ByVal hWnd As IntPtr) As Boolean
-
+    Return True
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As UInt32, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-
+    Return 0
   End Function
 
-  <DllImport("aygshell.dll")> _
   Private Shared Function SHCloseApps(ByVal exceptWnd As Integer) As Integer
-
+    Return 0
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function GetWindow(ByVal hWnd As IntPtr, ByVal uCmd As UInteger) As IntPtr
-
+    Return IntPtr.Zero
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function GetWindowText(ByVal hWnd As IntPtr, ByVal lpString As String, ByVal nMaxCount As Integer) As Integer
-
+    Return 0
   End Function
 
-  <DllImport("coredll.dll", CharSet:=CharSet.Auto)> _
   Private Shared Function GetWindowTextLength(ByVal hWnd As IntPtr) As Integer
-
+    Return 0
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function GetParent(ByVal hWnd As IntPtr) As IntPtr
-
+    Return IntPtr.Zero
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function GetActiveWindow() As IntPtr
-
+    Return IntPtr.Zero
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function IsWindow(ByVal hWnd As IntPtr) As Boolean
-
+    Return False
   End Function
 
-  <DllImport("coredll.dll")> _
   Private Shared Function IsWindowVisible(ByVal hWnd As IntPtr) As Boolean
-
+    Return False
   End Function
 End Class
 

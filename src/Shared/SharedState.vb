@@ -39,6 +39,12 @@ Module SharedState
     Public strMonsternemersArray(,) As String
     Public strMonsternemerArray(,) As String
     ''' <summary>
+    ''' The placeholder sampler texts a new record carries until the Add methods fill in the stored
+    ''' samplers: index 1 and 2 for the first and second sampler, index 0 for none (the same texts
+    ''' B2B6DataProjectSIKB1000BatchFormSample.AddBarcodeSample compares with).
+    ''' </summary>
+    Public strMonsterNemer() As String = {"Geen", "Monsternemer 1", "Monsternemer 2"}
+    ''' <summary>
     ''' IsAuthorised uses rows 1 to 13 and columns 1 to 3, with row 0 and column 0 unused. Column 2
     ''' holds a tab page name and column 1 the value that decides whether that page may be opened.
     ''' It must be dimensioned to at least (13, 3) before the first IsAuthorised call.
@@ -230,8 +236,9 @@ Module SharedState
             MessagePanel.Dispose()
 
             ' Application.Run blocks until MainForm closes, so Start returns only when the
-            ' application ends.
-            Application.Run(New MainForm)
+            ' application ends. The default instance is run, so My.Forms.MainForm is the start
+            ' screen on display.
+            Application.Run(My.Forms.MainForm)
 
         End If
         'ENd check OS en .NET Framework version
