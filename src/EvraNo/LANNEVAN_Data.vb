@@ -1015,12 +1015,12 @@ Public Class B2B6DataProjectSIKB2000DrillingDrillingLevel
         End If
         ' UBound is read after the resize, so it always points at the slot just created.
         Me.BarcodeSamples(UBound(Me.BarcodeSamples)) = BarcodeSample
-        ' Save is requested only when the caller marks this as a data change and the shared
-        ' changed flag is still False. While the flag reports changed data, adds do not call Save.
-        ' For example, Add(sample, True) with the flag False calls Save, and Add(sample, False)
+        ' MarkDataChanged is called only when the caller marks this as a data change and the shared
+        ' changed flag is still False. While the flag reports changed data, adds do not call it.
+        ' For example, Add(sample, True) with the flag False calls MarkDataChanged, and Add(sample, False)
         ' never does.
         If (Not [Shared].SharedState.blnCurrentDataChanged) And (blnDataChange) Then
-            [Shared].DrillingHelpers.Save()
+            [Shared].DrillingHelpers.MarkDataChanged()
         End If
     End Sub
 
@@ -1049,7 +1049,7 @@ Public Class B2B6DataProjectSIKB2000DrillingDrillingLevel
             ' Same save rule as in AddBarcodeSample. It applies even when the given sample was not
             ' in the array and nothing was removed.
             If (Not [Shared].SharedState.blnCurrentDataChanged) And (blnDataChange) Then
-                [Shared].DrillingHelpers.Save()
+                [Shared].DrillingHelpers.MarkDataChanged()
             End If
 
         End If
@@ -1537,10 +1537,10 @@ Public Class B2B6DataProjectSIKB2000DrillingDrillingLevelTestTrench
             ReDim Preserve Me.BarcodeSamples(UBound(Me.BarcodeSamples) + 1)
         End If
         Me.BarcodeSamples(UBound(Me.BarcodeSamples)) = BarcodeSample
-        ' Save is requested only for a caller-marked data change while the shared changed flag is
+        ' MarkDataChanged is called only for a caller-marked data change while the shared changed flag is
         ' still False, exactly as for layer samples.
         If (Not [Shared].SharedState.blnCurrentDataChanged) And (blnDataChange) Then
-            [Shared].DrillingHelpers.Save()
+            [Shared].DrillingHelpers.MarkDataChanged()
         End If
     End Sub
 
@@ -1566,7 +1566,7 @@ Public Class B2B6DataProjectSIKB2000DrillingDrillingLevelTestTrench
             ' The save rule is applied even when the sample was not found and the array is
             ' unchanged.
             If (Not [Shared].SharedState.blnCurrentDataChanged) And (blnDataChange) Then
-                [Shared].DrillingHelpers.Save()
+                [Shared].DrillingHelpers.MarkDataChanged()
             End If
 
         End If

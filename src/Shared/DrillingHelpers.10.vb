@@ -253,6 +253,54 @@ Namespace [Shared]
 
         End Function
 
+        ''' <summary>
+        ''' Fills SharedState.NenCodeToPercTranslationArr (rows 1 to 264, columns 0 to 4), the table
+        ''' LookupTranslation reads, once; later calls keep it. Column 0 holds a soil code as
+        ''' BuildTranslationRows gives it in row 0 of its result (the three code combo boxes joined),
+        ''' and columns 1 to 4 the gravel, humus, lutum and silt percentages of a sample that
+        ''' BuildTranslationRows names with that code. The samples come from a grid of percentages,
+        ''' finer at the low end where the suffix bands are narrow; of all grid samples with one
+        ''' code, the one nearest to their mean is stored, so a code translates back to itself.
+        ''' </summary>
+        Public Sub InitializeTranslationTable()
+            If SharedState.NenCodeToPercTranslationArr IsNot Nothing Then Exit Sub
+
+            Dim steps() As Integer = {0, 1, 2, 3, 5, 8, 10, 12, 15, 20, 25, 30, 35, 40, 45, 50, 60, 70, 80, 90, 100}
+            Dim samples As New Dictionary(Of String, List(Of Integer()))
+            For Each gravel As Integer In steps
+                For Each humus As Integer In steps
+                    For Each lutum As Integer In steps
+                        For Each silt As Integer In steps
+                            ' The steps rise, so every later silt step would pass 100 as well.
+                            If gravel + humus + lutum + silt > 100 Then Exit For
+                            Dim code As String = BuildTranslationRows(CStr(gravel), CStr(humus), CStr(lutum), CStr(silt))(0)
+                            If Not samples.ContainsKey(code) Then samples.Add(code, New List(Of Integer()))
+                            samples(code).Add(New Integer() {gravel, humus, lutum, silt})
+                        Next
+                    Next
+                Next
+            Next
+
+            Dim table(264, 4) As String
+            Dim row As Integer = 0
+            For Each entry As KeyValuePair(Of String, List(Of Integer())) In samples
+                If row = 264 Then Exit For
+                row += 1
+                Dim mean(3) As Double
+                For Each sample As Integer() In entry.Value
+                    For k As Integer = 0 To 3
+                        mean(k) += sample(k) / entry.Value.Count
+                    Next
+                Next
+                Dim nearest As Integer() = entry.Value.OrderBy(Function(sample) Enumerable.Range(0, 4).Sum(Function(k) (sample(k) - mean(k)) ^ 2)).First()
+                table(row, 0) = entry.Key
+                For k As Integer = 0 To 3
+                    table(row, k + 1) = CStr(nearest(k))
+                Next
+            Next
+            SharedState.NenCodeToPercTranslationArr = table
+        End Sub
+
         Public Function LookupTranslation(ByVal code As String) As String()
 
             ' Slot 0 is never filled. Slots 1 to 4 receive the four table columns and stay Nothing

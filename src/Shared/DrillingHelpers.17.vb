@@ -11,10 +11,10 @@ Partial Module DrillingHelpers
         ' The definition is looked up from the form, so the form has to be fetched first. The plan
         ' and the form both come from the batch itself.
         Dim definition = GetOrCreateDefinition(form)
-        Dim batchType As String = GetBatchType(batch)
+        Dim batchType As String = GetSIKB1000BatchProtocol(batch)
         ' batchType and unit are read once here and used only further down, by the D95 check and
         ' the flow check.
-        Dim unit As String = GetBatchUnit(batch)
+        Dim unit As String = GetSIKB1000BatchMethod(batch)
 
         ' Every append uses one pattern: the If picks one of two separators depending on whether
         ' description differs from a comparison value, and then the label is added. The address

@@ -15,7 +15,7 @@ Partial Module DrillingHelpers
     ''' </summary>
     Public Function IsStatusAccepted(ByVal batch As B2B6DataProjectSIKB1000Batch) As Boolean
         Dim flag As Boolean = False
-        Dim status As String = GetBatchStatus(batch)
+        Dim status As String = GetSIKB1000BatchVolumeSituation(batch)
         If ((status = StringDecryptor.DecodeString(1261223891)) Or IsPlaceholderValue(status)) Then
             flag = True
         End If
@@ -54,7 +54,7 @@ Partial Module DrillingHelpers
         labels = CreateResultLabels(batch, textBoxes, labels)
         batchForm = GetOrCreateForm(batch)
         batchPlan = GetOrCreatePlan(batch)
-        unit = GetBatchUnit(batch)
+        unit = GetSIKB1000BatchMethod(batch)
         flag = True
         ' ParseDateSafe returning DateTime.MinValue is treated as a missing or unparsable time, so
         ' both start and end times are required.
@@ -64,7 +64,7 @@ Partial Module DrillingHelpers
         If (flag AndAlso (ParseDateSafe(batchForm.EndTime) = DateTime.MinValue)) Then
             flag = False
         End If
-        ' The filled-row minimum is waived when GetBatchUnit returns a unit that IsSupportedUnit
+        ' The filled-row minimum is waived when GetSIKB1000BatchMethod returns a method that IsSupportedUnit
         ' accepts.
         If (flag AndAlso ((CountFilledRows(textBoxes) < 1) And Not IsSupportedUnit(unit))) Then
             flag = False
@@ -107,7 +107,7 @@ Partial Module DrillingHelpers
         Dim count As Integer = 0
         Dim batchPlan As B2B6DataProjectSIKB1000BatchPlan = GetOrCreatePlan(batch)
         Dim batchForm As B2B6DataProjectSIKB1000BatchForm = GetOrCreateForm(batch)
-        Dim batchType As String = GetBatchType(batch)
+        Dim batchType As String = GetSIKB1000BatchProtocol(batch)
         If (batchForm.BatchSubSections IsNot Nothing) Then
             For Each subSection As B2B6DataProjectSIKB1000BatchFormBatchSubSection In batchForm.BatchSubSections
                 count += 1
@@ -146,7 +146,7 @@ Partial Module DrillingHelpers
                 labels(index) = New Label
             Next
         End If
-        batchType = GetBatchType(batch)
+        batchType = GetSIKB1000BatchProtocol(batch)
         ResetLabelTexts(labels)
         labels = SumAverageHeights(textBoxes, labels)
         labels = FillRowResults(textBoxes, labels)

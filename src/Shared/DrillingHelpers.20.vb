@@ -191,9 +191,9 @@ Namespace [Shared]
             ' grabbings becomes -1 when the plan's NumberOfGrabbings equals the decoded value.
             grabbings = If(plan.NumberOfGrabbings <> Resources.StringDecoder3.GetString(1261222982), CInt(plan.NumberOfGrabbings), -1)
             If grabbings = -1 Then
-                ' In Visual Basic CInt(True) is -1, so this line leaves grabbings at -1 either
-                ' way.
-                grabbings = If(GetDescription(batchCode) = Resources.CharTable.Decrypt(1261222980), -1, CInt(Not GetDescription(batchCode) = Resources.CharTable.Decrypt(1261222980)))
+                ' The protocol's description then gives the number of grabs, unless it is the
+                ' blank value.
+                grabbings = If(GetDescription(batchCode) = Resources.CharTable.Decrypt(1261222980), -1, CInt(GetDescription(batchCode)))
             End If
             ' A page count equal to the decoded value counts as 0. Other non-numeric text makes
             ' CInt throw.

@@ -270,14 +270,14 @@ Partial Module DrillingHelpers
         Dim blnReturn As Boolean = True
 
         'Stop cleaning thread
-        My.Forms.GpsForm.StopComportCleaningThread()
+        My.Forms.MainForm.StopComportCleaningThread()
 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         'close already opened serial port
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        If My.Forms.GpsForm.GpsSerialPort.IsOpen = True Then
-            If My.Forms.GpsForm.GpsSerialPort.PortName <> strComport Or _
-                My.Forms.GpsForm.GpsSerialPort.BaudRate <> iBaudRate Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen = True Then
+            If My.Forms.MainForm.SerialGpsPort.PortName <> strComport Or _
+                My.Forms.MainForm.SerialGpsPort.BaudRate <> iBaudRate Then
                 'already opened serial port has different parameters required
                 ClosePort()
                 ' This False is replaced by the outcome of the reopen below, so the caller sees
@@ -289,15 +289,15 @@ Partial Module DrillingHelpers
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         'open new serial port
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        If My.Forms.GpsForm.GpsSerialPort.IsOpen = False Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen = False Then
 
             Try
                 'setting Serial Port Parameters
-                My.Forms.GpsForm.GpsSerialPort.PortName = strComport
-                My.Forms.GpsForm.GpsSerialPort.BaudRate = iBaudRate
+                My.Forms.MainForm.SerialGpsPort.PortName = strComport
+                My.Forms.MainForm.SerialGpsPort.BaudRate = iBaudRate
 
                 'Open Communication Port to Gps Receiver
-                My.Forms.GpsForm.GpsSerialPort.Open()
+                My.Forms.MainForm.SerialGpsPort.Open()
                 ' The pause gives the receiver time after opening before anything is read or sent.
                 Thread.Sleep(200)
 
@@ -306,13 +306,13 @@ Partial Module DrillingHelpers
                 If SharedState.blnGpsPresetDone = False Then
                     ' Each ReadExisting throws away whatever arrived, so earlier output and the
                     ' replies to the two commands below are discarded rather than parsed.
-                    Dim strDummy As String = My.Forms.GpsForm.GpsSerialPort.ReadExisting()
+                    Dim strDummy As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                     SendBaudRateConfig()
                     Thread.Sleep(200)
-                    strDummy = My.Forms.GpsForm.GpsSerialPort.ReadExisting()
+                    strDummy = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                     HandleCommand(Resources.StringDecoder.GetString(1261223827))
                     Thread.Sleep(200)
-                    strDummy = My.Forms.GpsForm.GpsSerialPort.ReadExisting()
+                    strDummy = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                     ' Set only after the whole preset sequence ran without an exception. A failure
                     ' midway leaves it False, so the preset is tried again on the next open.
                     SharedState.blnGpsPresetDone = True

@@ -15,20 +15,20 @@ Partial Module DrillingHelpers
         Dim CheckPiccOk As Boolean
         Dim OutRes As String
 
-        If My.Forms.GpsTest.Com6.IsOpen Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             CheckPicc = False
             CheckPiccOk = False
             ' The pause and the four ReadExisting calls drain whatever is already buffered, so
             ' only bytes that arrive during the following two-second wait are judged as the reply.
             System.Threading.Thread.Sleep(200)
 
-            Dim discard1 As String = My.Forms.GpsTest.Com6.ReadExisting()
-            Dim discard2 As String = My.Forms.GpsTest.Com6.ReadExisting()
-            Dim discard3 As String = My.Forms.GpsTest.Com6.ReadExisting()
-            Dim discard4 As String = My.Forms.GpsTest.Com6.ReadExisting()
+            Dim discard1 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
+            Dim discard2 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
+            Dim discard3 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
+            Dim discard4 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
             Threading.Thread.Sleep(2000)
 
-            OutRes = My.Forms.GpsTest.Com6.ReadExisting()
+            OutRes = My.Forms.MainForm.SerialGpsPort.ReadExisting()
 
             ' A reply shorter than three characters cannot hold a code, so the scan is skipped and
             ' False is returned.
@@ -61,12 +61,12 @@ Partial Module DrillingHelpers
     End Function
 
     Sub SendCommand()
-        If My.Forms.GpsTest.Com6.IsOpen Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             Dim tmp As String = StringDecoder.Decode(490695054)
             tmp = Resources.StringDecoder2.Decode(1261223866)
             ' The second IsOpen test repeats the outer one just before writing the string.
-            If My.Forms.GpsTest.Com6.IsOpen Then
-                My.Forms.GpsTest.Com6.Write(tmp)
+            If My.Forms.MainForm.SerialGpsPort.IsOpen Then
+                My.Forms.MainForm.SerialGpsPort.Write(tmp)
             End If
         End If
     End Sub
@@ -74,7 +74,7 @@ Partial Module DrillingHelpers
     Sub HandleCommand(command As String)
         ' Nothing is sent unless InitializeGpsPort returns True for Com6. On failure, the debug
         ' line records the command text.
-        If InitializeGpsPort(My.Forms.GpsTest.Com6) Then
+        If InitializeGpsPort(My.Forms.MainForm.SerialGpsPort) Then
             System.Threading.Thread.Sleep(200)
             ' The two comparisons are independent, so a command matching neither sends no channel
             ' frame. The baud-rate frame below is still sent either way.
@@ -132,15 +132,15 @@ Partial Module DrillingHelpers
         tmp(7) = LengthBuf2(1)
         tmp(8) = buf3(0)
         tmp(9) = buf3(1)
-        If My.Forms.GpsTest.Com6.IsOpen Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             Try
                 Dim Vachangtrong As String
 
                 ' Any pending input is read and discarded before the write, so a later reply read
                 ' does not mix with old data.
-                Vachangtrong = My.Forms.GpsTest.Com6.ReadExisting()
+                Vachangtrong = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                 Threading.Thread.Sleep(200)
-                My.Forms.GpsTest.Com6.Write(tmp, 0, 10)
+                My.Forms.MainForm.SerialGpsPort.Write(tmp, 0, 10)
             Catch ex As Exception
                 Debug.WriteLine(Resources.CharTable.Decrypt(1261223843) & PowerStatus & Resources.StringDecoder3.GetString(1261223828))
             End Try
@@ -150,7 +150,7 @@ Partial Module DrillingHelpers
 
     Sub SendTextCommand(cmd As String)
         Dim tmp As String
-        If My.Forms.GpsTest.Com6.IsOpen Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             ' The first string is the default. A cmd matching both comparisons ends up with the
             ' second replacement, because that test runs last.
             tmp = Resources.StringDecoder3.GetString(1261222982)
@@ -160,8 +160,8 @@ Partial Module DrillingHelpers
             If cmd = StringDecoder3.DecodeString(490695322) Then
                 tmp = Resources.CharTable.Decrypt(1261223842)
             End If
-            If My.Forms.GpsTest.Com6.IsOpen Then
-                My.Forms.GpsTest.Com6.Write(tmp)
+            If My.Forms.MainForm.SerialGpsPort.IsOpen Then
+                My.Forms.MainForm.SerialGpsPort.Write(tmp)
             End If
         End If
     End Sub
@@ -176,7 +176,7 @@ Partial Module DrillingHelpers
         Dim Lenb1(1) As Byte
         Dim b2(1) As Byte
         Dim baudrate As Integer
-        baudrate = My.Forms.GpsTest.Com6.BaudRate
+        baudrate = My.Forms.MainForm.SerialGpsPort.BaudRate
         ' Baud rates above 65535 need three hex bytes instead of two. b1 is enlarged to 25 bytes,
         ' and the length byte in b0(3) is raised to match.
         If baudrate > 65535 Then ReDim b1(24)
@@ -233,10 +233,10 @@ Partial Module DrillingHelpers
             ' The header, payload, sum and trailer go out as four separate writes in frame order.
             ' If one of them throws, the frame is left partly sent and only a debug line is
             ' written.
-            My.Forms.GpsTest.Com6.Write(b0, 0, 4)
-            My.Forms.GpsTest.Com6.Write(b1, 0, b1.Length)
-            My.Forms.GpsTest.Com6.Write(Lenb1, 0, 2)
-            My.Forms.GpsTest.Com6.Write(b2, 0, 2)
+            My.Forms.MainForm.SerialGpsPort.Write(b0, 0, 4)
+            My.Forms.MainForm.SerialGpsPort.Write(b1, 0, b1.Length)
+            My.Forms.MainForm.SerialGpsPort.Write(Lenb1, 0, 2)
+            My.Forms.MainForm.SerialGpsPort.Write(b2, 0, 2)
         Catch ex As Exception
             Debug.WriteLine(StringDecoder3.DecodeString(490695292))
         End Try
@@ -325,20 +325,16 @@ Partial Module DrillingHelpers
 #End Region
     Sub ResetReceiver()
         Debug.WriteLine(StringDecryptor.DecodeString(1261223899))
-        ' The checkbox is disabled and then enabled again before StartThreadCleaningComportData is
-        ' started on the form.
-        My.Forms.GpsTest.CheckBoxIDCell.Enabled = False
-        My.Forms.GpsTest.CheckBoxIDCell.Enabled = True
-        My.Forms.GpsTest.StartThreadCleaningComportData()
+        ' MainForm's cleaning thread empties the port's buffer while no GPS screen reads it.
+        My.Forms.MainForm.StartThreadCleaningComportData()
     End Sub
 
     Sub StopReceiver()
         Debug.WriteLine(Resources.StringDecoder3.GetString(1261223831))
-        My.Forms.GpsTest.CheckBoxIDCell.Enabled = False
     End Sub
 
     Sub ClosePort()
-        My.Forms.GpsTest.Com6.Close()
+        My.Forms.MainForm.SerialGpsPort.Close()
         ' After closing, the code waits 200 ms before writing the debug line.
         System.Threading.Thread.Sleep(200)
         Debug.WriteLine(Resources.StringDecoder.GetString(1261223832))
@@ -353,7 +349,8 @@ Partial Module DrillingHelpers
         If SharedState.arrComports(0, 0) = StringDecoder2.DecodeString(490695055) Then
             dem = 0
             For Each aPort In SerialPort.GetPortNames()
-                If ContainsSubstring(aPort, Resources.StringDecoder2.Decode(1261221959)) Then
+                ' Off the device the ports are named /dev/tty... (Linux): those are offered too.
+                If ContainsSubstring(aPort, Resources.StringDecoder2.Decode(1261221959)) Or aPort.StartsWith("/dev/") Then
                     If dem > 0 Then
                         ' Only the second dimension can grow under ReDim Preserve. Each port is
                         ' one column: row 0 holds the port name and row 1 its display name.
@@ -400,12 +397,12 @@ Partial Module DrillingHelpers
     Function CheckDeviceResponse(ByVal text As String, value As Integer) As Boolean
 
         Dim isInside As Boolean = False
-        If My.Forms.GpsTest.Com6.IsOpen Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             ' The reply is read once after a two-second wait, then split into records, and each
             ' record is split into fields.
             Thread.Sleep(2000)
             Try
-                Dim as1 As String = My.Forms.GpsTest.Com6.ReadExisting()
+                Dim as1 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                 Dim as2() As String = Split(as1, Resources.CharTable.Decrypt(1261223701))
                 Dim i As Integer = 0
                 ' A reply with no record separator is not examined, and the result is False.

@@ -195,6 +195,18 @@ Partial Module DrillingHelpers
     End Sub
 
     ''' <summary>
+    ''' Brings a batch form up to date after one of its links (drilling, level list, volume
+    ''' measurement or GPS series) was removed: each of the four link lists is numbered 1..n again,
+    ''' so ID 0 lookups and the next free ID see no gaps.
+    ''' </summary>
+    Sub UpdateBatchForm(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+        RebuildSIKB1000BatchIDs(Batch)
+        RebuildSIKB1000BatchLevelIDs(Batch)
+        RebuildSIKB1000BatchVolumeMeasurementIDs(Batch)
+        RebuildBatchGpsSeriesMeasurementIDs(Batch)
+    End Sub
+
+    ''' <summary>
     ''' When the batch has no Tools, a new instance is returned without being assigned to
     ''' Batch.Tools, so changes made to it are not kept in the batch.
     ''' </summary>
@@ -354,6 +366,78 @@ Partial Module DrillingHelpers
         End If
 
         Return re
+    End Function
+
+    ''' <summary>
+    ''' The batch's protocol (GetSIKB1000BatchProtocol) as the batch-code screens use it:
+    ''' SmartFieldForm5 and UpdateBatchLabels compare it with the protocol codes.
+    ''' </summary>
+    Function GetBatchCode(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchProtocol(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's protocol (GetSIKB1000BatchProtocol), which SieveTestForm passes to ConvertValue
+    ''' as the plan screens pass Plan.Protocol.
+    ''' </summary>
+    Function GetBatchName(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchProtocol(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's protocol (GetSIKB1000BatchProtocol), whose GetLabel text names the matrix of
+    ''' the lab transfer.
+    ''' </summary>
+    Function GetBroadTypeCode(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchProtocol(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's protocol (GetSIKB1000BatchProtocol), whose GetLabel text gives the sample unit
+    ''' on SampleEntryForm3.
+    ''' </summary>
+    Function GetDocumentLocationAfterUpdate(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchProtocol(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's method (GetSIKB1000BatchMethod), the value IsSupportedUnit judges, as on the
+    ''' plan screen.
+    ''' </summary>
+    Function GetBatchMeasureUnit(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchMethod(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's volume situation (GetSIKB1000BatchVolumeSituation), the value IsPlaceholderValue
+    ''' judges, as on the definition screen.
+    ''' </summary>
+    Function GetBatchCategory(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchVolumeSituation(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's material (GetSIKB1000BatchDesign): the lab transfer turns it into the sample
+    ''' matrix through TranslateLabelToField, which searches the material list of BuildMethodTable.
+    ''' </summary>
+    Function GetSampleTypeCode(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchDesign(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The batch's material (GetSIKB1000BatchDesign); SampleEntryForm3 opens the lab transfer only
+    ''' when it is chosen.
+    ''' </summary>
+    Function GetDocumentMonsterSoort(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetSIKB1000BatchDesign(Batch)
+    End Function
+
+    ''' <summary>
+    ''' The status the batch form keeps for its sieve test (D95Status), empty when the form has no
+    ''' sieve test yet; frm5 shows the drillings and admixtures as ready by it.
+    ''' </summary>
+    Function GetBatchProgressStatus(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
+        Return GetOrCreateSieveTest(GetOrCreateForm(Batch)).D95Status
     End Function
 
     ''' <summary>

@@ -195,10 +195,10 @@ Namespace [Shared]
                         If batchForm.BatchDrillings Is Nothing Then Continue For
                         For Each batchDrilling In batchForm.BatchDrillings
                             If CInt(batchDrilling.SIKB2000DrillingID) = drilling.ID Then
-                                ' Totals are recomputed right after each removal, so the form
-                                ' stays consistent with its remaining batch drillings.
+                                ' The form is renumbered right after each removal, so it
+                                ' matches its remaining batch drillings.
                                 batchForm.DeleteBatchDrilling(batchDrilling, True)
-                                UpdateBatchFormTotals(batchForm)
+                                UpdateBatchForm(batchForm)
                             End If
                         Next
                     End If

@@ -85,7 +85,7 @@ Partial Module DrillingHelpers
         If project.SIKB2000Drillings IsNot Nothing Then
             ' Enumerable.Max throws on an empty sequence, so a non-null but empty drilling list is
             ' not handled here.
-            maxId = project.SIKB2000Drillings.Max(AddressOf ReadDrillingRecordId)
+            maxId = project.SIKB2000Drillings.Max(Function(d) d.ID)
 
             If project.SIKB2000Drillings IsNot Nothing Then
                 For Each candidate In project.SIKB2000Drillings
@@ -128,7 +128,7 @@ Partial Module DrillingHelpers
             Exit Sub
         End If
         ' Max throws if DrillingLevels exists but is empty.
-        maxId = drilling.DrillingLevels.Max(AddressOf ReadDrillingLevelId)
+        maxId = drilling.DrillingLevels.Max(Function(l) l.ID)
         If drilling.DrillingLevels IsNot Nothing Then
             For Each candidate In drilling.DrillingLevels
                 If candidate.ID <> maxId Then

@@ -118,13 +118,12 @@ Partial Module DrillingHelpers
                                 ' CInt throws if a stored LevelListID is not numeric.
                                 If CInt(batchLevelList.LevelListID) = levelList.ID Then
 
-                                    ' Each matching batch overwrites partName rather than
-                                    ' appending to it. With several linked batches, only the last
-                                    ' one processed is kept.
+                                    ' The first matching batch replaces the starting value;
+                                    ' each later one is appended after a separator.
                                     If partName = StringDecoder2.DecodeString(490695055) Then
                                         partName = batch.BatchName
                                     Else
-                                        partName = StringDecoder3.DecodeString(490694674) + batch.BatchName
+                                        partName &= StringDecoder3.DecodeString(490694674) + batch.BatchName
                                     End If
                                 End If
 
@@ -220,10 +219,10 @@ Partial Module DrillingHelpers
             location = FindIndividualSample(ParseIntegerSafe(measuring.IndividualSampleID), project).SampleName
         End If
         If measuring.SIKB2000DrillingID <> StringDecoder3.DecodeString(490695052) And measuring.SIKB2000DrillingGaugeTubeID = Resources.StringDecoder2.Decode(1261222983) Then
-            location = FindDrillingById(ParseIntegerSafe(measuring.SIKB2000DrillingID), project).DrillingName
+            location = FindSIKB2000Drilling(ParseIntegerSafe(measuring.SIKB2000DrillingID), project).DrillingName
         End If
         If measuring.SIKB2000DrillingID <> Resources.CharTable.Decrypt(1261222980) And measuring.SIKB2000DrillingGaugeTubeID <> Resources.StringDecoder.GetString(1261222976) Then
-            Dim drilling As EvraNo.B2B6DataProjectSIKB2000Drilling = FindDrillingById(ParseIntegerSafe(measuring.SIKB2000DrillingID), project)
+            Dim drilling As EvraNo.B2B6DataProjectSIKB2000Drilling = FindSIKB2000Drilling(ParseIntegerSafe(measuring.SIKB2000DrillingID), project)
             location = drilling.DrillingName + StringDecoder.Decode(490695264) + measuring.SIKB2000DrillingGaugeTubeID
         End If
         If measuring.WaterBottomTraverseProfileID <> StringDecoder.Decode(490695054) Then
@@ -255,7 +254,7 @@ Partial Module DrillingHelpers
                             If CInt(batchLevelList.LevelListID) = levelList.ID Then
 
                                 batchForm.DeleteBatchLevelList(batchLevelList, True)
-                                DeleteSectionAndPartPropertiesInFunction(batchForm)
+                                UpdateBatchForm(batchForm)
                             End If
 
                         Next batchLevelList
@@ -350,7 +349,7 @@ Partial Module DrillingHelpers
         (ParseNumber(ComputeMeasuredHeight(measuring, levelList), -1) / 10), 1)
         ' The drilling is found from the measuring's drilling ID, so this sub is only meaningful
         ' for measurings taken at a drilling.
-        Dim drilling As EvraNo.B2B6DataProjectSIKB2000Drilling = FindDrillingById(ParseIntegerSafe(measuring.SIKB2000DrillingID), project)
+        Dim drilling As EvraNo.B2B6DataProjectSIKB2000Drilling = FindSIKB2000Drilling(ParseIntegerSafe(measuring.SIKB2000DrillingID), project)
         Dim referencePoint As EvraNo.B2B6DataHeightReferencePoint = FindHeightReferencePoint(ParseIntegerSafe(levelList.HeightReferencePointID), SharedState.myB2B6Data)
         ' The reference surface text is built from the list's reference point ID, the point's name
         ' and the point's surface, joined by decoded separators. It uses the same global reference

@@ -52,7 +52,7 @@ Partial Module DrillingHelpers
             If measuring.SIKB2000DrillingID <> StringDecoder3.DecodeString(490695052) And measuring.SIKB2000DrillingGaugeTubeID = Resources.StringDecoder2.Decode(1261222983) Then
 
                 ' Both IDs are stored as strings and go through ParseIntegerSafe before lookup.
-                Dim drilling As B2B6DataProjectSIKB2000Drilling = FindDrillingById(ParseIntegerSafe(measuring.SIKB2000DrillingID), project)
+                Dim drilling As B2B6DataProjectSIKB2000Drilling = FindSIKB2000Drilling(ParseIntegerSafe(measuring.SIKB2000DrillingID), project)
                 ' The height reference point comes from the shared SharedState.myB2B6Data, not
                 ' from the passed project; its name and surface are joined with decoded strings
                 ' into the drilling's ReferenceSurface text.
@@ -344,6 +344,30 @@ Partial Module DrillingHelpers
     End Function
 
     ''' <summary>
+    ''' Collects the names of the batches whose form holds a batch level list pointing at this level
+    ''' list's ID, in the same way as BuildBatchName does for a volume measurement; a Nothing level
+    ''' list or missing batch list returns the starting string unchanged.
+    ''' </summary>
+    Public Function GetBatchNameForLevelList(ByVal levelList As B2B6DataProjectLevelList, ByVal project As B2B6DataProject) As String
+
+        Dim result As String = Resources.StringDecoder.GetString(1261222976)
+
+        If levelList Is Nothing OrElse project.SIKB1000Batches Is Nothing Then Return result
+
+        For Each batch In project.SIKB1000Batches
+            If batch.Form Is Nothing OrElse batch.Form.BatchLevelLists Is Nothing Then Continue For
+            For Each batchLevelList In batch.Form.BatchLevelLists
+                If CInt(batchLevelList.LevelListID) = levelList.ID Then
+                    result &= If(result = StringDecryptor.DecodeString(1261222979), batch.BatchName, StringDecoder.Decode(490695497) & batch.BatchName)
+                End If
+            Next
+        Next
+
+        Return result
+
+    End Function
+
+    ''' <summary>
     ''' Deletes every batch volume entry that points at this measurement's ID from all batch forms.
     ''' </summary>
     Public Sub RemoveBatchVolumeMeasurements(ByVal measurement As B2B6DataProjectGroundworkVolumeMeasurement, ByVal project As B2B6DataProject)
@@ -489,9 +513,9 @@ Partial Module DrillingHelpers
 
     ''' <summary>
     ''' Checks point names only within the given series, returning False at the first point whose
-    ''' name matches.
+    ''' name matches. The point being edited, when given, is left out, so it keeps its own name.
     ''' </summary>
-    Public Function IsGpsMeasuringPointNameUnique(ByVal pointName As String, ByVal series As B2B6DataProjectGPSSeriesMeasurement) As Boolean
+    Public Function IsGpsMeasuringPointNameUnique(ByVal pointName As String, ByVal series As B2B6DataProjectGPSSeriesMeasurement, Optional ByVal measuringPoint As B2B6DataProjectGPSSeriesMeasurementGPSMeasuringPoint = Nothing) As Boolean
         'Existiert Name, namen sind alle eindeutig?
 
         IsGpsMeasuringPointNameUnique = True
@@ -501,7 +525,7 @@ Partial Module DrillingHelpers
 
             For Each point In series.GPSMeasuringPoints
 
-                If point Is series Then Continue For
+                If point Is measuringPoint Then Continue For
 
                 If point.GPSMeasuringPointName = pointName Then
 

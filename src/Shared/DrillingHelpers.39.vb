@@ -93,7 +93,7 @@ Partial Module DrillingHelpers
                     If l_BatchName = Global.Resources.StringDecoder3.GetString(1261222982) Then
 1004:                   l_BatchName = l_Batch.BatchName
                     Else
-1005:                   l_BatchName = StringDecoder2.DecodeString(490695438) & l_Batch.BatchName
+1005:                   l_BatchName &= StringDecoder2.DecodeString(490695438) & l_Batch.BatchName
                     End If
                 End If
             Next
@@ -197,7 +197,7 @@ Partial Module DrillingHelpers
 
     ''' <summary>
     ''' Removes every link from any batch form to this series, matching by the same ID conversion
-    ''' that GetBatchNameForSeries uses. After each deletion the form is passed to ႰႣႨ.
+    ''' that GetBatchNameForSeries uses. After each deletion the form is passed to UpdateBatchForm.
     ''' </summary>
     Public Sub RemoveFromBatches(ByVal seriesMeasurement As B2B6DataProjectGPSSeriesMeasurement, ByVal project As B2B6DataProject)
         If project.SIKB1000Batches Is Nothing Then GoTo 20
@@ -218,7 +218,7 @@ Partial Module DrillingHelpers
 34:             If CInt(l_SikB1000BatchFormBatchGpsSeriesMeasurement.GpsSeriesMeasurementID) = seriesMeasurement.ID Then
 30:                 l_BatchForm.DeleteBatchGpsSerieMeting(l_SikB1000BatchFormBatchGpsSeriesMeasurement, True)
 
-36:                 Call ႰႣႨ(l_BatchForm)
+36:                 Call UpdateBatchForm(l_BatchForm)
                 End If
             Next
 

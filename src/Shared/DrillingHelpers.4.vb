@@ -63,8 +63,8 @@ Partial Module DrillingHelpers
     blnLocalSipStatusChanged = False
     If blnTextBoxChanged = True Then
       ' Enabling the input panel first matters, because FitPanelToDesktop chooses its branch from
-      ' InputPanel1.Enabled.
-      My.Forms.MainForm.InputPanel1.Enabled = True
+      ' SIP.Enabled.
+      My.Forms.MainForm.SIP.Enabled = True
       FitPanelToDesktop(frm, pnl)
       ScrollToFocusedTextBox(frm, pnl)
     End If
@@ -76,7 +76,7 @@ Partial Module DrillingHelpers
     ' The width is reset before the panel is disabled. FitPanelToDesktop then takes its Enabled =
     ' False branch and restores the full form height.
     pnl.Width = 240 * intPixelFactor
-    My.Forms.MainForm.InputPanel1.Enabled = False
+    My.Forms.MainForm.SIP.Enabled = False
     FitPanelToDesktop(frm, pnl)
     blnLocalSipStatusChanged = True
   End Sub
@@ -86,12 +86,12 @@ Partial Module DrillingHelpers
   ''' exactly one branch runs.
   ''' </summary>
   Public Sub FitPanelToDesktop(ByVal frm As Form, ByVal pnl As Panel) 'geometry of the panel
-    If My.Forms.MainForm.InputPanel1.Enabled = True Then
-      pnl.Height = My.Forms.MainForm.InputPanel1.VisibleDesktop.Height
+    If My.Forms.MainForm.SIP.Enabled = True Then
+      pnl.Height = My.Forms.MainForm.SIP.VisibleDesktop.Height
       pnl.AutoScroll = True
       pnl.AutoScroll = True
     End If
-    If My.Forms.MainForm.InputPanel1.Enabled = False Then
+    If My.Forms.MainForm.SIP.Enabled = False Then
       ' Scrolling back to the top before the panel regains the form's height leaves the content at
       ' its unscrolled origin.
       pnl.AutoScrollPosition = New Point(0, 0)
@@ -121,7 +121,7 @@ Partial Module DrillingHelpers
   Public Sub ExpandSipPanel(ByVal frm As Form, ByVal pnl As Panel, ByVal panelHeight As Integer) 'open keyboard and show the panel with the sip with scrollbar
     blnLocalSipStatusChanged = False
     If blnTextBoxChanged = True Then
-      My.Forms.MainForm.InputPanel1.Enabled = True
+      My.Forms.MainForm.SIP.Enabled = True
       ' The panel is widened to 280 units while its height is set and the focused box is scrolled
       ' into view, then narrowed to 240. CollapsePanelToHeight uses 224.
       pnl.Width = 280 * intPixelFactor
@@ -134,7 +134,7 @@ Partial Module DrillingHelpers
 
   Public Sub CollapsePanelToHeight(ByVal frm As Form, ByVal pnl As Panel, ByVal panelHeight As Integer) 'close keyboard and hide Panel with sip with scrollbar
     blnLocalSipStatusChanged = False
-    My.Forms.MainForm.InputPanel1.Enabled = False
+    My.Forms.MainForm.SIP.Enabled = False
     SetPanelHeight(frm, pnl, panelHeight)
     pnl.Width = 224 * intPixelFactor
     blnLocalSipStatusChanged = True
@@ -145,11 +145,11 @@ Partial Module DrillingHelpers
   ''' intPixelFactor, not the form height. For example, 200 with factor 2 gives 400.
   ''' </summary>
   Public Sub SetPanelHeight(ByVal frm As Form, ByVal pnl As Panel, ByVal panelHeight As Integer) 'ganze Liste-Panel
-    If My.Forms.MainForm.InputPanel1.Enabled = True Then
-      pnl.Height = My.Forms.MainForm.InputPanel1.VisibleDesktop.Height
+    If My.Forms.MainForm.SIP.Enabled = True Then
+      pnl.Height = My.Forms.MainForm.SIP.VisibleDesktop.Height
       pnl.AutoScroll = True
     End If
-    If My.Forms.MainForm.InputPanel1.Enabled = False Then
+    If My.Forms.MainForm.SIP.Enabled = False Then
       pnl.AutoScrollPosition = New Point(0, 0)
       pnl.Height = panelHeight * intPixelFactor
     End If

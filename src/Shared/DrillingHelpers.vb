@@ -1,3 +1,4 @@
+' Windows CE: MessageBeep (coredll.dll) below is a plain stand-in without the native binding.
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 Imports EvraNo
@@ -7,11 +8,9 @@ Namespace [Shared]
 Partial Module DrillingHelpers
 
     ''' <summary>
-    ''' Platform call into coredll.dll, the Windows CE system library. uType is passed unchanged to
-    ''' MessageBeep as the sound type. Because SetLastError is True, a caller can read the Win32
-    ''' error code with Marshal.GetLastWin32Error after a failed call.
+    ''' Stand-in for MessageBeep in coredll.dll, the Windows CE system library (uType is the sound
+    ''' type). Off the device there is no coredll: the binding is dropped and nothing sounds.
     ''' </summary>
-    <DllImport("coredll.dll", EntryPoint:="MessageBeep", SetLastError:=True)>
     Public Sub MessageBeep(ByVal uType As Integer)
     End Sub
 
@@ -21,6 +20,10 @@ Partial Module DrillingHelpers
     ''' </summary>
     Private _hiddenButton As Button = New Button()
     Private _dialogResult As Integer = 0
+    ''' <summary>
+    ''' The program's resource manager; the layer descriptions read their texts through it by key.
+    ''' </summary>
+    Private rm As Global.System.Resources.ResourceManager = My.Resources.ResourceManager
 
     ''' <summary>
     ''' Moves every row from Row down to 1 one slot higher, copying all three columns. With Row = 3
@@ -285,7 +288,7 @@ Partial Module DrillingHelpers
     End Function
 
     ''' <summary>
-    ''' Call this after every edit. It sets both change flags and starts frmMain.Timer1 if the timer
+    ''' Call this after every edit. It sets both change flags and starts MainForm2.Timer1 if the timer
     ''' is stopped. It also writes a marker value under a registry subkey. ClearRecoveryData
     ''' reverses the flags and the timer, and writes its own value.
     ''' </summary>
@@ -300,12 +303,12 @@ Partial Module DrillingHelpers
         blnDataChangedforRecovery = True
 
         'This is done to start a recoverytimer (Enables it.)
-        If My.Forms.frmMain.Timer1.Enabled = False Then
+        If My.Forms.MainForm2.Timer1.Enabled = False Then
             ' The interval is set, and the timer started, only when it is stopped. A timer that is
             ' already running is left alone, so a burst of edits does not restart the countdown
             ' each time.
-            My.Forms.frmMain.Timer1.Interval = intRecoveryTimer
-            My.Forms.frmMain.Timer1.Enabled = True
+            My.Forms.MainForm2.Timer1.Interval = intRecoveryTimer
+            My.Forms.MainForm2.Timer1.Enabled = True
         End If
 
         Dim regKey1 As RegistryKey
@@ -338,7 +341,7 @@ Partial Module DrillingHelpers
         blnCurrentDataChanged = False
         blnDataChangedforRecovery = False
 
-        My.Forms.frmMain.Timer1.Enabled = False
+        My.Forms.MainForm2.Timer1.Enabled = False
 
         ' This delete runs before any registry access. The file is therefore removed even if one
         ' of the opens below throws, and that exception reaches the caller.
