@@ -266,7 +266,7 @@ Partial Class LevelingVolumeForm
         Me.cmdGradenGons.Name = "cmdGradenGons"
         Me.cmdGradenGons.Size = New System.Drawing.Size(55, 15)
         Me.cmdGradenGons.TabIndex = 5
-        Me.cmdGradenGons.Text = "Gradn"
+        Me.cmdGradenGons.Text = "Grader"
         '
         'GroundLevelLabel
         '

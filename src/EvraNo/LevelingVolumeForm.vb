@@ -62,7 +62,7 @@ Public Class LevelingVolumeForm
             curGroundworkVolumeMeasurement.ID = 1
             curGroundworkVolumeMeasurement.VolumeName = "Volumemeting 1"
             ' The unit is taken from the button caption as it stands at this point.
-            If Me.cmdGradenGons.Text = "Gradn" Then
+            If Me.cmdGradenGons.Text = "Grader" Then
                 curGroundworkVolumeMeasurement.AngleUnit = "Gradn"
             Else
                 curGroundworkVolumeMeasurement.AngleUnit = "Gons"
@@ -236,7 +236,7 @@ Public Class LevelingVolumeForm
         If blnValid Then
             ' Before leaving degrees, the north angle on screen must lie within 360. A value of
             ' 361, or 360 with a decimal digit, is rejected and the integer part gets focus.
-            If Me.cmdGradenGons.Text = "Gradn" Then
+            If Me.cmdGradenGons.Text = "Grader" Then
                 If Not (Me.txtNoordOp.Text = "") Or Not (Me.txtNoordOpDec.Text = "") Then
                     If CDbl(DrillingHelpers.JoinParts("", Me.txtNoordOp.Text, Me.txtNoordOpDec.Text, "")) > 360 Then
                         MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
@@ -249,7 +249,7 @@ Public Class LevelingVolumeForm
         End If
 
         If blnValid Then
-            If Me.cmdGradenGons.Text = "Gradn" Then
+            If Me.cmdGradenGons.Text = "Grader" Then
                 If curGroundworkVolumeMeasurement.IndividualMeasurings IsNot Nothing Then
                     ' Every stored point angle must also lie within 360 before the switch. The
                     ' first one found outside that range is reported, and its row is selected.
@@ -274,14 +274,14 @@ Public Class LevelingVolumeForm
         End If
 
         If blnValid Then
-            If Me.cmdGradenGons.Text = "Gradn" Then
+            If Me.cmdGradenGons.Text = "Grader" Then
                 ' The button caption and the shared unit are toggled together. hasValidAngle and
                 ' ValidateIndividualMeasuring read the shared value, not the caption.
-                SharedState.strGradenGons = "Gons"
+                SharedState.strGradenGons = "Gon"
                 Me.cmdGradenGons.Text = SharedState.strGradenGons
                 MsgBox("", MsgBoxStyle.Information, SharedState.strDialogTitle)
             Else
-                SharedState.strGradenGons = "Gradn"
+                SharedState.strGradenGons = "Grader"
                 Me.cmdGradenGons.Text = SharedState.strGradenGons
                 MsgBox("", MsgBoxStyle.Information, SharedState.strDialogTitle)
             End If
@@ -331,7 +331,7 @@ Public Class LevelingVolumeForm
                     curGroundworkVolumeMeasurement.AddIndividualVolumeMeasuring(currentGVMIM, True)
 
                     'Save north direction to the volume measurement
-                    If curGroundworkVolumeMeasurement.NorthDirection <> Me.txtNoordOp.Text & IIf(Me.txtNoordOpDec.Text <> "", ",", "").ToString & Me.txtNoordOpDec.Text Then
+                    If curGroundworkVolumeMeasurement.NorthDirection <> Me.txtNoordOp.Text & IIf(Me.txtNoordOpDec.Text <> "", ".", "").ToString & Me.txtNoordOpDec.Text Then
                         ' The north direction is stored as the integer part, then a point and the
                         ' decimal digit only when one was entered. For example, 45 and 5 give
                         ' 45.5, and 45 alone gives 45.
@@ -610,7 +610,7 @@ Public Class LevelingVolumeForm
                 Call FillWpObject()
                 ' The current screen values are saved into the object first. Writing is then left
                 ' to the main form's save handler.
-                My.Forms.frmMain.cmdSave_Click(sender, e)
+                My.Forms.MainForm2.cmdSave_Click(sender, e)
             End If
         End If
         Me.Menu = MainMenu1
@@ -732,11 +732,11 @@ Public Class LevelingVolumeForm
         ' current values.
         If curGroundworkVolumeMeasurement.AngleUnit IsNot Nothing Then
             If curGroundworkVolumeMeasurement.AngleUnit = "Gradn" Then
-                Me.cmdGradenGons.Text = "Gradn"
-                SharedState.strGradenGons = "Gradn"
+                Me.cmdGradenGons.Text = "Grader"
+                SharedState.strGradenGons = "Grader"
             Else
-                Me.cmdGradenGons.Text = "Gons"
-                SharedState.strGradenGons = "Gons"
+                Me.cmdGradenGons.Text = "Gon"
+                SharedState.strGradenGons = "Gon"
             End If
         End If
 
@@ -768,7 +768,7 @@ Public Class LevelingVolumeForm
                 strRegel = strRegel & "" & Waterpassing.Angle
                 ' The angle suffix follows the current shared unit, not the AngleUnit stored on
                 ' the measurement.
-                strRegel &= If(SharedState.strGradenGons = "Gradn", "", "")
+                strRegel &= If(SharedState.strGradenGons = "Grader", "", "")
             End If
             Me.PerformedLevelingsListBox.Items.Add(strRegel)
         Next
@@ -793,10 +793,10 @@ Public Class LevelingVolumeForm
             DrillingHelpers.MarkDataChanged()
         End If
 
-        ' The stored unit is derived from the button caption. Any caption other than Gradn is
-        ' stored as Gons.
-        If curGroundworkVolumeMeasurement.AngleUnit <> If(Me.cmdGradenGons.Text = "Gradn", "Gradn", "Gons") Then
-            curGroundworkVolumeMeasurement.AngleUnit = If(Me.cmdGradenGons.Text = "Gradn", "Gradn", "Gons")
+        ' The stored unit is derived from the button caption: Grader is stored as Gradn, any other
+        ' caption as Gons.
+        If curGroundworkVolumeMeasurement.AngleUnit <> If(Me.cmdGradenGons.Text = "Grader", "Gradn", "Gons") Then
+            curGroundworkVolumeMeasurement.AngleUnit = If(Me.cmdGradenGons.Text = "Grader", "Gradn", "Gons")
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -921,7 +921,7 @@ Public Class LevelingVolumeForm
         If blnValid Then
             ' The range follows SharedState.strGradenGons. In degrees, 361 focuses the integer
             ' box, and 360 with a decimal digit focuses the decimal box. Both fail.
-            If SharedState.strGradenGons = "Gradn" Then
+            If SharedState.strGradenGons = "Grader" Then
                 If Me.txtNoordOp.Text <> "" Then
                     If CDbl(DrillingHelpers.JoinParts("", Me.txtNoordOp.Text, Me.txtNoordOpDec.Text, "")) > 360 Then
                         MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
@@ -939,7 +939,7 @@ Public Class LevelingVolumeForm
         End If
 
         If blnValid Then
-            If SharedState.strGradenGons = "Gons" Then
+            If SharedState.strGradenGons = "Gon" Then
                 If Me.txtNoordOp.Text <> "" Then
                     ' In gons the limit is 400. For example, 401 focuses the integer box, 400 with
                     ' a decimal digit focuses the decimal box, and 399.9 passes.
@@ -1012,7 +1012,7 @@ Public Class LevelingVolumeForm
         End If
 
         If blnValid Then
-            If SharedState.strGradenGons = "Gradn" Then
+            If SharedState.strGradenGons = "Grader" Then
                 If Me.txtHoek.Text <> "" Then
                     ' The same range rules as the north angle apply: 360 in degrees, 400 in gons.
                     If CDbl(DrillingHelpers.JoinParts("", Me.txtHoek.Text, Me.txtHoekDec.Text, "")) > 360 Then
@@ -1029,7 +1029,7 @@ Public Class LevelingVolumeForm
         End If
 
         If blnValid Then
-            If SharedState.strGradenGons = "Gons" Then
+            If SharedState.strGradenGons = "Gon" Then
                 If Me.txtHoek.Text <> "" Then
                     If CDbl(DrillingHelpers.JoinParts("", Me.txtHoek.Text, Me.txtHoekDec.Text, "")) > 400 Then
                         MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
@@ -1121,7 +1121,7 @@ Public Class LevelingVolumeForm
         End If
         If intCallingTool = 5 Then
             batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
-            intNumber = DrillingHelpers.GetMaxBatchVolumeMeasurementId(batchForm) + 1
+            intNumber = DrillingHelpers.GetSIKB1000BatchVolumeMeasurementMaxID(batchForm) + 1
             strName = curPartijkeuring.BatchName & "" & CStr(intNumber)
         End If
 
@@ -1140,7 +1140,7 @@ Public Class LevelingVolumeForm
         If intCallingTool = 5 Then
             Dim batchVolumeMeasurement As New B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
             batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
-            intNumber = DrillingHelpers.GetMaxBatchVolumeMeasurementId(batchForm) + 1
+            intNumber = DrillingHelpers.GetSIKB1000BatchVolumeMeasurementMaxID(batchForm) + 1
             batchVolumeMeasurement.ID = intNumber
             batchVolumeMeasurement.GroundworkVolumeMeasurementID = CStr(intId)
             batchForm.AddBatchVolumeMeasurement(batchVolumeMeasurement, True)

@@ -79,7 +79,7 @@ Partial Public Class WaterBottomProfileForm
         End If
 
         'Restore the form
-        _localSipInputPanel.Enabled = False
+        SipInputPanel.Enabled = False
 
         Me.Menu = _mainMenu
     End Sub
@@ -129,9 +129,9 @@ Partial Public Class WaterBottomProfileForm
                 ByVal e As System.EventArgs) Handles ConvertGpsLocation2MenuItem.Click
 
         'Convert the position format
-        [Shared].DrillingHelpers.OnConvertClick(FourthButton, _latitude2TextBox, _
-                                _latitude2DecimalTextBox, _longitude2EwButton, _
-                                _longitude2TextBox, _longitude2DecimalTextBox)
+        [Shared].DrillingHelpers.OnConvertClick(FourthButton, LatitudeTextBox, _
+                                LatitudeDecimalTextBox, LongitudeEwButton, _
+                                LongitudeTextBox, LongitudeDecimalTextBox)
 
         Me.Menu = _mainMenu
 
@@ -141,7 +141,7 @@ Partial Public Class WaterBottomProfileForm
     ' Purpose: Get location 1
     '***************************************************************************
     Private Sub ReadGpsLocation1Click(ByVal sender As System.Object, _
-                                      ByVal e As System.EventArgs)
+                                      ByVal e As System.EventArgs) Handles ThirdButton.Click
 
         ' When the required files are missing, no GPS dialog opens and only the menu is restored.
         If [Shared].DrillingHelpers.CheckRequiredFilesExist() Then
@@ -199,7 +199,7 @@ Partial Public Class WaterBottomProfileForm
     ''' the menu; otherwise it refreshes the depth labels and sets _isDirty2.
     ''' </summary>
     Private Sub OnValueChanged(ByVal sender As Object, _
-                               ByVal e As System.EventArgs)
+                               ByVal e As System.EventArgs) Handles TextBox2.TextChanged, InputBox19.TextChanged
 
         'Exit if one of the procedures has no changes
         If Not [Shared].SharedState.blnTextBoxChanged Then
@@ -241,7 +241,7 @@ Partial Public Class WaterBottomProfileForm
     ''' Switches profiles: it validates, saves the current one, then loads the profile whose ID is
     ''' the combo box text.
     ''' </summary>
-    Private Sub OnProfileSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnProfileSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         Dim blnHold As Boolean
 
@@ -308,7 +308,7 @@ Partial Public Class WaterBottomProfileForm
     ''' Clears _isDirty while tracking is on. During programmatic filling it does nothing but
     ''' restore the menu.
     ''' </summary>
-    Private Sub ClearTextChangedFlag(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearTextChangedFlag(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
         'Exit if one of the procedures has no changes
         If Not [Shared].SharedState.blnTextBoxChanged Then
@@ -325,7 +325,7 @@ Partial Public Class WaterBottomProfileForm
 #Region "Dwars Profile"
 
     Private Sub AddNewProfile(ByVal sender As System.Object, _
-                              ByVal e As System.EventArgs)
+                              ByVal e As System.EventArgs) Handles CommandItem01.Click
 
         Dim intId As Integer
         Dim newProfile As B2B6DataProjectWaterBottomTraverseProfile

@@ -14,7 +14,7 @@ Namespace EvraNo
         ''' shows it. It does nothing unless the inputs validate and the project already holds at
         ''' least one profile.
         ''' </summary>
-        Private Sub AddProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub AddProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstMenuItem.Click
             Cursor.Current = Cursors.WaitCursor
             SharedState.blnTextBoxChanged = False
 
@@ -96,7 +96,7 @@ Namespace EvraNo
         ''' profile locked with "&lt;Selectie&gt;" skips everything except resetting the cursor and
         ''' menu.
         ''' </summary>
-        Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
             Dim profielCounter As Double
             Dim CheckData As String
 
@@ -155,13 +155,13 @@ Namespace EvraNo
         ''' Validates, stores the form into the current profile, then runs the main menu's project
         ''' save; failed validation saves nothing but still restores the menu.
         ''' </summary>
-        Private Sub Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdMenuItem.Click
             If Not ValidateInputs() Then
                 Menu = _mainMenu
                 Exit Sub
             End If
             SaveProfile()
-            frmMainMenu.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
             Menu = _mainMenu
 
         End Sub
@@ -208,7 +208,7 @@ Namespace EvraNo
             ' box rebind, and it picks up profiles added or removed since the last binding.
             ComboBox1.DataSource = Nothing
             ComboBox1.DataSource = curProject.WaterBottomTraverseProfiles
-            ComboBox1.DisplayMember = "ProfileName"
+            ComboBox1.DisplayMember = "ID"
             ' The index must lie within the rebound array or the assignment throws.
             ComboBox1.SelectedIndex = intCurProfile
             SharedState.blnComboBoxChanged = True
@@ -277,9 +277,9 @@ Namespace EvraNo
             LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank2Lattitude, 6)
 
             If DrillingHelpers.NormalizeFileName(_currentProfile.Bank2Longitude) <> "  °  ,  ''" Then
-                FifthButton.Text = "Wijzig"
+                LongitudeEwButton.Text = "Wijzig"
             Else
-                FifthButton.Text = "GPS"
+                LongitudeEwButton.Text = "GPS"
             End If
             LongitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentProfile.Bank2Longitude)
             LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank2Longitude, 6)

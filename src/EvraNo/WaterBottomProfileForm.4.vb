@@ -19,8 +19,8 @@ Partial Public Class WaterBottomProfileForm
                 DrillingHelpers.MarkDataChanged()
             End If
             'Save Width
-            If _currentProfile.WaterCourseWidth <> DrillingHelpers.JoinParts("", TextBox2.Text, GetInputBox19.Text, "_") Then
-                _currentProfile.WaterCourseWidth = DrillingHelpers.JoinParts("", TextBox2.Text, GetInputBox19.Text, "_")
+            If _currentProfile.WaterCourseWidth <> DrillingHelpers.JoinParts("", TextBox2.Text, InputBox19.Text, "_") Then
+                _currentProfile.WaterCourseWidth = DrillingHelpers.JoinParts("", TextBox2.Text, InputBox19.Text, "_")
                 DrillingHelpers.MarkDataChanged()
             End If
             'Save bank 1 latitude
@@ -74,9 +74,9 @@ Partial Public Class WaterBottomProfileForm
             End If
             'Save bank 2 longitude
             If _bank2LongitudeChanged = True Then
-                ' Same construction from FifthButton and the longitude boxes, with an "E" prefix.
-                If _currentProfile.Bank2Longitude <> IIf(Mid(FifthButton.Text, 1, 1) = "E", "E" & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LongitudeDecimalTextBox.Text, LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LongitudeDecimalTextBox.Text).ToString Then
-                    _currentProfile.Bank2Longitude = IIf(Mid(FifthButton.Text, 1, 1) = "E", "E" & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LongitudeDecimalTextBox.Text, LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LongitudeDecimalTextBox.Text).ToString
+                ' Same construction from LongitudeEwButton and the longitude boxes, with an "E" prefix.
+                If _currentProfile.Bank2Longitude <> IIf(Mid(LongitudeEwButton.Text, 1, 1) = "E", "E" & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LongitudeDecimalTextBox.Text, LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LongitudeDecimalTextBox.Text).ToString Then
+                    _currentProfile.Bank2Longitude = IIf(Mid(LongitudeEwButton.Text, 1, 1) = "E", "E" & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LongitudeDecimalTextBox.Text, LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LongitudeDecimalTextBox.Text).ToString
                     DrillingHelpers.MarkDataChanged()
                 End If
                 ' These are the final bank 2 grid strings whenever this flag is set.
@@ -109,19 +109,19 @@ Partial Public Class WaterBottomProfileForm
             ' boxes for Depth and a pair for FixedBottom. Reordering these pairs changes which
             ' inputs belong to which row.
             AddSoundingRow(FirstLabel.Text)
-            _currentSounding.Depth = DrillingHelpers.JoinParts("", GetInputBox18.Text, GetInputBox17.Text, "")
-            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", GetInputBox16.Text, GetInputBox15.Text, "")
+            _currentSounding.Depth = DrillingHelpers.JoinParts("", InputBox18.Text, InputBox17.Text, "")
+            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", InputBox16.Text, InputBox15.Text, "")
             AddSoundingRow(Label8.Text)
-            _currentSounding.Depth = DrillingHelpers.JoinParts("", GetInputBox14.Text, GetInputBox13.Text, "")
-            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", GetInputBox12.Text, GetInputBox11.Text, "")
+            _currentSounding.Depth = DrillingHelpers.JoinParts("", InputBox14.Text, InputBox13.Text, "")
+            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", InputBox12.Text, InputBox11.Text, "")
             AddSoundingRow(Label6.Text)
-            _currentSounding.Depth = DrillingHelpers.JoinParts("", GetInputBox10.Text, GetInputBox09.Text, "")
-            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", GetInputBox08.Text, GetInputBox07.Text, "")
+            _currentSounding.Depth = DrillingHelpers.JoinParts("", InputBox10.Text, InputBox09.Text, "")
+            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", InputBox08.Text, InputBox07.Text, "")
             AddSoundingRow(Label7.Text)
-            _currentSounding.Depth = DrillingHelpers.JoinParts("", GetInputBox06.Text, GetInputBox05.Text, "")
-            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", GetInputBox04.Text, GetInputBox03.Text, "")
+            _currentSounding.Depth = DrillingHelpers.JoinParts("", InputBox06.Text, InputBox05.Text, "")
+            _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", InputBox04.Text, InputBox03.Text, "")
             AddSoundingRow(Label4.Text)
-            _currentSounding.Depth = DrillingHelpers.JoinParts("", GetInputBox02.Text, GetInputBox01.Text, "")
+            _currentSounding.Depth = DrillingHelpers.JoinParts("", InputBox02.Text, InputBox01.Text, "")
             _currentSounding.FixedBottom = DrillingHelpers.JoinParts("", TextBox20.Text, TextBox19.Text, "")
             AddSoundingRow(Label5.Text)
             _currentSounding.Depth = DrillingHelpers.JoinParts("", TextBox18.Text, TextBox17.Text, "")
@@ -151,13 +151,13 @@ Partial Public Class WaterBottomProfileForm
 
 
     ''' <summary>
-    ''' Creates a sounding whose Distance is ExtractIdentifier(rowLabel) &amp; "_" &amp;
+    ''' Creates a sounding whose Distance is ExtractIdentifier(rowLabel) &amp; "," &amp;
     ''' ExtractSegment(rowLabel, 2), adds it to _currentProfile with True, and leaves it in
     ''' _currentSounding for the caller to fill. _currentProfile must be set before this is called.
     ''' </summary>
     Private Sub AddSoundingRow(rowLabel As String)
         _currentSounding = New B2B6DataProjectWaterBottomTraverseProfileSounding
-        _currentSounding.Distance = DrillingHelpers.ExtractIdentifier(rowLabel) & "_" & DrillingHelpers.ExtractSegment(rowLabel, 2)
+        _currentSounding.Distance = DrillingHelpers.ExtractIdentifier(rowLabel) & "," & DrillingHelpers.ExtractSegment(rowLabel, 2)
         _currentProfile.AddSounding(_currentSounding, True)
     End Sub
 

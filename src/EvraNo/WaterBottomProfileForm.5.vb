@@ -263,7 +263,7 @@ Namespace EvraNo
                 FourthButton.Text = Mid(SharedState.strLatitude, 1, 1)
                 LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLatitude.Substring(1))
                 LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLatitude.Substring(1), 6)
-                FifthButton.Text = Mid(SharedState.strLongitude, 1, 1)
+                LongitudeEwButton.Text = Mid(SharedState.strLongitude, 1, 1)
                 LongitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLongitude.Substring(1))
                 LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLongitude.Substring(1), 6)
             End If
@@ -294,18 +294,19 @@ Namespace EvraNo
         End Sub
 
         ''' <summary>
-        ''' OK and Apply both only collapse the input panel, while Cancel calls EnableSipLayout
-        ''' instead; none of the three handlers runs validation or saves anything.
+        ''' A tap on the content panel (OK) and leaving the name box (Apply) collapse the input panel,
+        ''' while entering the name box (Cancel) calls EnableSipLayout instead; none of the three
+        ''' handlers runs validation or saves anything.
         ''' </summary>
-        Private Sub HandleOkClick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleOkClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContentPanel.Click
             DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 
-        Private Sub HandleCancelClick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.GotFocus
             DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         End Sub
 
-        Private Sub HandleApplyClick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.LostFocus
             DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         End Sub
 

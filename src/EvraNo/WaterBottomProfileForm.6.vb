@@ -7,7 +7,7 @@ Partial Public Class WaterBottomProfileForm
     ''' Lays out the content panel for the soft input panel's current state: EnableSipLayout when it
     ''' is enabled, CollapseSipPanel when it is not.
     ''' </summary>
-    Private Sub ToggleSipPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSipPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SipInputPanel.EnabledChanged
 
         ' The shared flag is cleared while Enabled is being written and restored afterwards. Any
         ' handler that runs during the write therefore sees it False and takes only the plain
@@ -88,8 +88,8 @@ Partial Public Class WaterBottomProfileForm
         Next
         ' Opening either menu runs the same check, so menus cannot be used while this form's
         ' message is up.
-        AddHandler Me.GetCommandItem01.Popup, New EventHandler(AddressOf OnControlFocused)
-        AddHandler Me.GetCommandItem02.Popup, New EventHandler(AddressOf OnControlFocused)
+        AddHandler Me.CommandItem01.Popup, New EventHandler(AddressOf OnControlFocused)
+        AddHandler Me.CommandItem02.Popup, New EventHandler(AddressOf OnControlFocused)
     End Sub
 
     ''' <summary>
@@ -100,7 +100,7 @@ Partial Public Class WaterBottomProfileForm
         ' A disposed panel means the message was closed, so the menus come back and nothing else
         ' is checked.
         If [Shared].SharedState.MessagePanel.IsDisposed Then
-            [Shared].DrillingHelpers.EnableMenuItems(Me.GetCommandItem01, Me.GetCommandItem02)
+            [Shared].DrillingHelpers.EnableMenuItems(Me.CommandItem01, Me.CommandItem02)
             Exit Sub
         End If
         ' The panel counts as this form's only if its name is the form name plus a fixed suffix
@@ -109,7 +109,7 @@ Partial Public Class WaterBottomProfileForm
         If [Shared].SharedState.MessagePanel.Name = Me.Name & [Shared].StringDecoder3.DecodeString(490694694) And _
                [Shared].SharedState.MessagePanel.Visible Then
             [Shared].DrillingHelpers.FocusOkButton([Shared].SharedState.MessagePanel)
-            [Shared].DrillingHelpers.DisableMenuItems(Me.GetCommandItem01, Me.GetCommandItem02)
+            [Shared].DrillingHelpers.DisableMenuItems(Me.CommandItem01, Me.CommandItem02)
         End If
 
     End Sub
@@ -120,36 +120,36 @@ Partial Public Class WaterBottomProfileForm
     Private Sub InitializeTextBoxes()
         Dim z As Integer
 
-        ' The designer boxes go in reverse order. For example, slot 1 is GetInputBox18 and slot 18
-        ' is GetInputBox01, then slot 19 is TextBox20 down to slot 36, which is TextBox3.
-        Me._depthTextBoxes(1) = Me.GetInputBox18
-        Me._depthTextBoxes(2) = Me.GetInputBox17
-        Me._depthTextBoxes(3) = Me.GetInputBox16
+        ' The designer boxes go in reverse order. For example, slot 1 is InputBox18 and slot 18
+        ' is InputBox01, then slot 19 is TextBox20 down to slot 36, which is TextBox3.
+        Me._depthTextBoxes(1) = Me.InputBox18
+        Me._depthTextBoxes(2) = Me.InputBox17
+        Me._depthTextBoxes(3) = Me.InputBox16
 
-        Me._depthTextBoxes(4) = Me.GetInputBox15
+        Me._depthTextBoxes(4) = Me.InputBox15
 
-        Me._depthTextBoxes(5) = Me.GetInputBox14
+        Me._depthTextBoxes(5) = Me.InputBox14
 
-        Me._depthTextBoxes(6) = Me.GetInputBox13
+        Me._depthTextBoxes(6) = Me.InputBox13
 
-        Me._depthTextBoxes(7) = Me.GetInputBox12
-        Me._depthTextBoxes(8) = Me.GetInputBox11
-        Me._depthTextBoxes(9) = Me.GetInputBox10
+        Me._depthTextBoxes(7) = Me.InputBox12
+        Me._depthTextBoxes(8) = Me.InputBox11
+        Me._depthTextBoxes(9) = Me.InputBox10
 
-        Me._depthTextBoxes(10) = Me.GetInputBox09
+        Me._depthTextBoxes(10) = Me.InputBox09
 
-        Me._depthTextBoxes(11) = Me.GetInputBox08
-        Me._depthTextBoxes(12) = Me.GetInputBox07
+        Me._depthTextBoxes(11) = Me.InputBox08
+        Me._depthTextBoxes(12) = Me.InputBox07
 
-        Me._depthTextBoxes(13) = Me.GetInputBox06
-        Me._depthTextBoxes(14) = Me.GetInputBox05
+        Me._depthTextBoxes(13) = Me.InputBox06
+        Me._depthTextBoxes(14) = Me.InputBox05
 
-        Me._depthTextBoxes(15) = Me.GetInputBox04
-        Me._depthTextBoxes(16) = Me.GetInputBox03
+        Me._depthTextBoxes(15) = Me.InputBox04
+        Me._depthTextBoxes(16) = Me.InputBox03
 
 
-        Me._depthTextBoxes(17) = Me.GetInputBox02
-        Me._depthTextBoxes(18) = Me.GetInputBox01
+        Me._depthTextBoxes(17) = Me.InputBox02
+        Me._depthTextBoxes(18) = Me.InputBox01
 
         Me._depthTextBoxes(19) = Me.TextBox20
         Me._depthTextBoxes(20) = Me.TextBox19
@@ -187,7 +187,7 @@ Partial Public Class WaterBottomProfileForm
         ' Coordinate and other numeric fields outside the depth array get the same digit-only
         ' filter.
         AddHandler Me.TextBox2.KeyPress, AddressOf Me.OnDigitKeyPress
-        AddHandler Me.GetInputBox19.KeyPress, AddressOf Me.OnDigitKeyPress
+        AddHandler Me.InputBox19.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.ThirdTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.FourthTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.FirstTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
@@ -219,7 +219,7 @@ Partial Public Class WaterBottomProfileForm
     ''' Chooses FirstButton's new caption based on its current caption, then shows the matching
     ''' information message under the shared dialog title.
     ''' </summary>
-    Private Sub OnValidateFieldA(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnValidateFieldA(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
         If Me.FirstButton.Text = [Shared].StringDecoder2.DecodeString(490694662) Then
             Me.FirstButton.Text = Global.Resources.CharTable.Decrypt(1261223084)
             MsgBox([Shared].StringDecoder.Decode(490694719), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
@@ -234,7 +234,7 @@ Partial Public Class WaterBottomProfileForm
     ''' <summary>
     ''' Same caption switch and message for SecondButton, with its own pair of texts.
     ''' </summary>
-    Private Sub OnValidateFieldB(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnValidateFieldB(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButton.Click
 
         If Me.SecondButton.Text = [Shared].StringDecryptor.DecodeString(1261223277) Then
             Me.SecondButton.Text = Global.Resources.StringDecoder2.Decode(1261223264)
@@ -250,7 +250,7 @@ Partial Public Class WaterBottomProfileForm
     ''' The test is inverted here: any caption other than the compared text takes the first branch.
     ''' For example, a caption left blank or unexpected also switches.
     ''' </summary>
-    Private Sub OnValidateFieldC(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnValidateFieldC(ByVal sender As Object, ByVal e As EventArgs) Handles FourthButton.Click
 
         If Me.FourthButton.Text <> Global.Resources.StringDecoder3.GetString(1261223414) Then
             Me.FourthButton.Text = Global.Resources.CharTable.Decrypt(1261223267)
@@ -264,16 +264,16 @@ Partial Public Class WaterBottomProfileForm
 
 
     ''' <summary>
-    ''' Same inverted test for FifthButton, compared against the resource text SecondButton receives
+    ''' Same inverted test for LongitudeEwButton, compared against the resource text SecondButton receives
     ''' in its else branch.
     ''' </summary>
-    Private Sub OnValidateFieldD(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnValidateFieldD(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeEwButton.Click
 
-        If Me.FifthButton.Text <> Global.Resources.StringDecoder.GetString(1261223395) Then
-            Me.FifthButton.Text = Global.Resources.StringDecoder2.Decode(1261223280)
+        If Me.LongitudeEwButton.Text <> Global.Resources.StringDecoder.GetString(1261223395) Then
+            Me.LongitudeEwButton.Text = Global.Resources.StringDecoder2.Decode(1261223280)
             MsgBox([Shared].StringDecoder2.DecodeString(490695662), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         Else
-            Me.FifthButton.Text = [Shared].StringDecoder.Decode(490694800)
+            Me.LongitudeEwButton.Text = [Shared].StringDecoder.Decode(490694800)
             MsgBox(Global.Resources.StringDecoder3.GetString(1261223483), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         End If
     End Sub
@@ -283,7 +283,7 @@ Partial Public Class WaterBottomProfileForm
     ''' Counts as an edit only while the shared blnTextBoxChanged flag is True. With it False,
     ''' setting Text programmatically leaves the markers, time and fonts alone.
     ''' </summary>
-    Private Sub OnFieldAChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldAChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged = True Then
             _bank2LatitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
@@ -297,7 +297,7 @@ Partial Public Class WaterBottomProfileForm
     ''' <summary>
     ''' Same effect as OnFieldAChanged: it sets the same marker and the bank 1 time.
     ''' </summary>
-    Private Sub OnFieldBChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldBChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FourthTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged = True Then
             _bank2LatitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
@@ -310,7 +310,7 @@ Partial Public Class WaterBottomProfileForm
     ''' Sets the bank 1 longitude marker but shares the bank 1 time and group A font reset with the
     ''' two handlers above.
     ''' </summary>
-    Private Sub OnFieldCChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldCChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FirstTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged = True Then
             _bank1LongitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
@@ -320,7 +320,7 @@ Partial Public Class WaterBottomProfileForm
     End Sub
 
 
-    Private Sub OnFieldDChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldDChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SecondTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank1LongitudeChanged = True
@@ -334,7 +334,7 @@ Partial Public Class WaterBottomProfileForm
     ''' The group B handlers stamp _bank2MeasuringTime and reset the latitude and longitude boxes'
     ''' style.
     ''' </summary>
-    Private Sub OnFieldEChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldEChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank1LatitudeChanged = True
@@ -343,7 +343,7 @@ Partial Public Class WaterBottomProfileForm
         End If
     End Sub
 
-    Private Sub OnFieldFChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldFChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeDecimalTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank1LatitudeChanged = True
@@ -356,7 +356,7 @@ Partial Public Class WaterBottomProfileForm
     ''' <summary>
     ''' Same as the two handlers above except for which marker is set.
     ''' </summary>
-    Private Sub OnFieldGChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldGChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank2LongitudeChanged = True
@@ -366,7 +366,7 @@ Partial Public Class WaterBottomProfileForm
     End Sub
 
 
-    Private Sub OnFieldHChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldHChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeDecimalTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank2LongitudeChanged = True

@@ -294,6 +294,7 @@ Partial Public Class WaterBottomProfileForm
         Me.TenthLabel = New System.Windows.Forms.Label()
         Me.EleventhLabel = New System.Windows.Forms.Label()
         Me.TwelfthLabel = New System.Windows.Forms.Label()
+        Me.ThirteenthLabel = New System.Windows.Forms.Label()
         Me.Label23 = New System.Windows.Forms.Label()
         Me.CaptionLabel05 = New System.Windows.Forms.Label()
         Me.CaptionLabel14 = New System.Windows.Forms.Label()
