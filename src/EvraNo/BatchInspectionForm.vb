@@ -73,7 +73,7 @@ Public Class BatchInspectionForm
         curForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
         curSieveTest = DrillingHelpers.GetOrCreateSieveTest(curForm)
         curDefinition = DrillingHelpers.GetOrCreateDefinition(curForm)
-        strMethod = DrillingHelpers.GetBatchMethod(curPartijkeuring)
+        strMethod = DrillingHelpers.GetSIKB1000BatchMethod(curPartijkeuring)
 
         ' The sub-section boxes must be filled before CreateResultLabels receives them and before
         ' DataInForm reads txtSubSections(0).

@@ -129,7 +129,7 @@ Public Class BatchMeasurementForm
     Private Sub SaveFileMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click
         ' Saving is handed to the shared save command, with the menu click's sender and event
         ' arguments passed on unchanged.
-        Menu1_cmdOpslaan.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = mainMenu1
     End Sub
 
@@ -185,7 +185,7 @@ Public Class BatchMeasurementForm
             Cursor.Current = Cursors.WaitCursor
             'Wijzig huidige waarde van combobox in huidige batches en toon het type
             SharedState.blnTextBoxChanged = False
-            objPartijWaterpasstaat = DrillingHelpers.GetWaterpasStaatParameters(DrillingHelpers.ParseIntegerSafe(Me.LevelListComboBox.Text), objPartijkeuring)
+            objPartijWaterpasstaat = DrillingHelpers.FindSIKB1000BatchLevel(DrillingHelpers.ParseIntegerSafe(Me.LevelListComboBox.Text), objPartijkeuring)
             VullenlblPartijWaterpasStaatNaam()
             ' Focus returns to the combobox, so arrow-key navigation carries on from it.
             Me.LevelListComboBox.Focus()
@@ -215,7 +215,7 @@ Public Class BatchMeasurementForm
             If Not IsNothing(objPartijkeuring.BatchLevelLists) Then
                 ' The new number is the count plus 1. If the batch already has 3 level list
                 ' entries, the new entry gets ID 4.
-                intNewIndexID = DrillingHelpers.CountBatchLevelListenOpscherm(objPartijkeuring) + 1
+                intNewIndexID = DrillingHelpers.CountBatchLevelLists(objPartijkeuring) + 1
             Else
                 intNewIndexID = 1
             End If
@@ -230,7 +230,7 @@ Public Class BatchMeasurementForm
             objPartijkeuring.AddBatchLevelList(curPartijWaterpasstaat, True)
             ' The new entry becomes the current one before the editor opens, so the Open button
             ' and Delete act on it afterwards.
-            objPartijWaterpasstaat = DrillingHelpers.GetWaterpasStaatParameters(intNewIndexID, objPartijkeuring)
+            objPartijWaterpasstaat = DrillingHelpers.FindSIKB1000BatchLevel(intNewIndexID, objPartijkeuring)
             ' Writes the updated form back to the batch, so MainForm3 receives a batch that
             ' already contains the new link.
             curPartijkeuring.Form = objPartijkeuring
@@ -378,14 +378,14 @@ Public Class BatchMeasurementForm
                 objPartijkeuring.DeleteBatchLevelList(objPartijWaterpasstaat, True)
                 ' Runs right after the removal and before the refill below, so the combobox is
                 ' rebuilt from the entries as they stand after the delete.
-                DrillingHelpers.ReindexBatchLevelLists(objPartijkeuring)
+                DrillingHelpers.RebuildSIKB1000BatchLevelIDs(objPartijkeuring)
             End If
             ' The combobox is refilled even when the answer was No. Combo change handling is not
             ' switched off in this handler, so setting SelectedIndex here also runs
             ' LevelListComboBox_SelectedIndexChanged, and the next line then sets the current
             ' entry again.
             VullenComboBoxPartijWaterpasstaat(0)
-            objPartijWaterpasstaat = DrillingHelpers.GetWaterpasStaatParameters(0, objPartijkeuring)
+            objPartijWaterpasstaat = DrillingHelpers.FindSIKB1000BatchLevel(0, objPartijkeuring)
             VullenlblPartijWaterpasStaatNaam()
             intcboPartijWaterpasStaatIDIndex = Me.LevelListComboBox.SelectedIndex
         End If
@@ -406,7 +406,7 @@ Public Class BatchMeasurementForm
             Cursor.Current = Cursors.WaitCursor
             'Wijzig huidige waarde van combobox in huidige batches en toon het type
             SharedState.blnTextBoxChanged = False
-            objPartijVolumeMeting = DrillingHelpers.GetVolumeMetingParameters(DrillingHelpers.ParseIntegerSafe(Me.VolumeMeasurementComboBox.Text), objPartijkeuring)
+            objPartijVolumeMeting = DrillingHelpers.FindSIKB1000BatchVolumeMeasurement(DrillingHelpers.ParseIntegerSafe(Me.VolumeMeasurementComboBox.Text), objPartijkeuring)
             VullenlblPartijVolumeMetingNaam()
             Me.VolumeMeasurementComboBox.Focus()
             SharedState.blnTextBoxChanged = True
@@ -434,7 +434,7 @@ Public Class BatchMeasurementForm
             If Not IsNothing(objPartijkeuring.BatchVolumeMeasurements) Then
                 ' The next number is the current count plus 1, or 1 when the batch has no volume
                 ' array yet.
-                intNewIndexID = DrillingHelpers.CountBatchVolumeMetingenOpscherm(objPartijkeuring) + 1
+                intNewIndexID = DrillingHelpers.CountVolumeMeasurements(objPartijkeuring) + 1
             Else
                 intNewIndexID = 1
             End If
@@ -446,7 +446,7 @@ Public Class BatchMeasurementForm
             curPartijVolumeMeting.GroundworkVolumeMeasurementID = CStr(DrillingHelpers.AddGroundworkVolumeMeasurement(curPartijkeuring.BatchName & Global.Resources.StringDecoder.GetString(1261223444) & CStr(intNewIndexID), curProject))
             blnVolumemetingvorigeOK = False
             objPartijkeuring.AddBatchVolumeMeasurement(curPartijVolumeMeting, True)
-            objPartijVolumeMeting = DrillingHelpers.GetVolumeMetingParameters(intNewIndexID, objPartijkeuring)
+            objPartijVolumeMeting = DrillingHelpers.FindSIKB1000BatchVolumeMeasurement(intNewIndexID, objPartijkeuring)
             ' The batch must carry the new link before LevelingVolumeForm opens, because the
             ' editor receives curPartijkeuring.
             curPartijkeuring.Form = objPartijkeuring
@@ -580,13 +580,13 @@ Public Class BatchMeasurementForm
                 End If
                 ' Removal is followed by reindexing before the combobox is rebuilt from the array.
                 objPartijkeuring.DeleteBatchVolumeMeasurement(objPartijVolumeMeting, True)
-                DrillingHelpers.ReindexBatchVolumeMeasurements(objPartijkeuring)
+                DrillingHelpers.RebuildSIKB1000BatchVolumeMeasurementIDs(objPartijkeuring)
             End If
             ' Refilled at index 0 whatever the answer was. Combo change handling is still on here,
             ' so the change handler also runs before the current entry is set explicitly on the
             ' next line.
             VullenComboBoxPartijVolumeMeting(0)
-            objPartijVolumeMeting = DrillingHelpers.GetVolumeMetingParameters(0, objPartijkeuring)
+            objPartijVolumeMeting = DrillingHelpers.FindSIKB1000BatchVolumeMeasurement(0, objPartijkeuring)
             VullenlblPartijVolumeMetingNaam()
         End If
         SharedState.blnTextBoxChanged = True
@@ -604,7 +604,7 @@ Public Class BatchMeasurementForm
             Cursor.Current = Cursors.WaitCursor
             'Wijzig huidige waarde van combobox in huidige batches en toon het type
             SharedState.blnTextBoxChanged = False
-            objPartijGpsSerieMeting = DrillingHelpers.GetGpsSerieMetingParameters(DrillingHelpers.ParseIntegerSafe(Me.GpsSeriesComboBox.Text), objPartijkeuring)
+            objPartijGpsSerieMeting = DrillingHelpers.FindSIKB1000BatchGpsSeriesMeasurement(DrillingHelpers.ParseIntegerSafe(Me.GpsSeriesComboBox.Text), objPartijkeuring)
             VullenlblPartijGpsSerieMetingNaam()
             Me.GpsSeriesComboBox.Focus()
             SharedState.blnTextBoxChanged = True
@@ -631,7 +631,7 @@ Public Class BatchMeasurementForm
             'Bepaal nieuwe IndexID
             If Not IsNothing(objPartijkeuring.BatchGpsSeriesMeasurements) Then
                 ' With 2 existing series links, the new entry gets number 3.
-                intNewIndexID = DrillingHelpers.CountBatchGpsSerieMetingenOpscherm(objPartijkeuring) + 1
+                intNewIndexID = DrillingHelpers.GetBatchGpsSeriesMeasurementMaxID(objPartijkeuring) + 1
             Else
                 intNewIndexID = 1
             End If
@@ -643,7 +643,7 @@ Public Class BatchMeasurementForm
             curPartijGpsSeriemeting.GpsSeriesMeasurementID = CStr(DrillingHelpers.CreateGpsSeriesMeasurement(curPartijkeuring.BatchName & StringDecoder2.DecodeString(490695631) & CStr(intNewIndexID), curProject))
             blnGpsSeriemetingvorigeOK = False
             objPartijkeuring.AddBatchGpsSeriemeting(curPartijGpsSeriemeting, True)
-            objPartijGpsSerieMeting = DrillingHelpers.GetGpsSerieMetingParameters(intNewIndexID, objPartijkeuring)
+            objPartijGpsSerieMeting = DrillingHelpers.FindSIKB1000BatchGpsSeriesMeasurement(intNewIndexID, objPartijkeuring)
             ' Written back so the GPS editor sees the batch with the new link already in place.
             curPartijkeuring.Form = objPartijkeuring
             SharedState.blnTextBoxChanged = True
@@ -768,13 +768,13 @@ Public Class BatchMeasurementForm
                 End If
                 objPartijkeuring.DeleteBatchGpsSerieMeting(objPartijGpsSerieMeting, True)
                 ' Reindexed before the combobox is refilled, so the combobox reflects the removal.
-                DrillingHelpers.ReindexBatchGpsSeriesMeasurements(objPartijkeuring)
+                DrillingHelpers.RebuildBatchGpsSeriesMeasurementIDs(objPartijkeuring)
             End If
             ' Rebuilt at index 0 for both answers. The change handler fires during the rebuild
             ' because the combobox flag is still on, and the next line then sets the current entry
             ' again.
             VullenComboBoxPartijGpsSerieMeting(0)
-            objPartijGpsSerieMeting = DrillingHelpers.GetGpsSerieMetingParameters(0, objPartijkeuring)
+            objPartijGpsSerieMeting = DrillingHelpers.FindSIKB1000BatchGpsSeriesMeasurement(0, objPartijkeuring)
             VullenlblPartijGpsSerieMetingNaam()
         End If
         SharedState.blnTextBoxChanged = True
@@ -912,7 +912,7 @@ Public Class BatchMeasurementForm
         ' visibility routine.
         If Not IsNothing(LevelListComboBox.DataSource) Then
             If LevelListComboBox.Items.Count > 0 Then
-                Dim intLevelListID As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.GetWaterpasStaatParameters(DrillingHelpers.ParseIntegerSafe(LevelListComboBox.Text), objPartijkeuring).LevelListID)
+                Dim intLevelListID As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.FindSIKB1000BatchLevel(DrillingHelpers.ParseIntegerSafe(LevelListComboBox.Text), objPartijkeuring).LevelListID)
                 LevelListNameLabel.Text = DrillingHelpers.GetLevelListName(intLevelListID, curProject)
             Else
                 ' A bound but empty combobox shows a placeholder text instead of a name.
@@ -966,7 +966,7 @@ Public Class BatchMeasurementForm
     Private Sub VullenlblPartijVolumeMetingNaam()
         If Not IsNothing(VolumeMeasurementComboBox.DataSource) Then
             If VolumeMeasurementComboBox.Items.Count > 0 Then
-                Dim intVolumeMetingID As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.GetVolumeMetingParameters(DrillingHelpers.ParseIntegerSafe(VolumeMeasurementComboBox.Text), objPartijkeuring).GroundworkVolumeMeasurementID)
+                Dim intVolumeMetingID As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.FindSIKB1000BatchVolumeMeasurement(DrillingHelpers.ParseIntegerSafe(VolumeMeasurementComboBox.Text), objPartijkeuring).GroundworkVolumeMeasurementID)
                 VolumeMeasurementNameLabel.Text = DrillingHelpers.GetGroundworkVolumeName(intVolumeMetingID, curProject)
             Else
                 VolumeMeasurementNameLabel.Text = StringDecoder3.DecodeString(490695052)
@@ -1019,7 +1019,7 @@ Public Class BatchMeasurementForm
     Private Sub VullenlblPartijGpsSerieMetingNaam()
         If Not IsNothing(GpsSeriesComboBox.DataSource) Then
             If GpsSeriesComboBox.Items.Count > 0 Then
-                Dim intGpsSerieMetingID As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.GetGpsSerieMetingParameters(DrillingHelpers.ParseIntegerSafe(GpsSeriesComboBox.Text), objPartijkeuring).GpsSeriesMeasurementID)
+                Dim intGpsSerieMetingID As Integer = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.FindSIKB1000BatchGpsSeriesMeasurement(DrillingHelpers.ParseIntegerSafe(GpsSeriesComboBox.Text), objPartijkeuring).GpsSeriesMeasurementID)
                 GpsSeriesNameLabel.Text = DrillingHelpers.GetGpsSeriesMeasurementName(intGpsSerieMetingID, curProject)
             Else
                 GpsSeriesNameLabel.Text = StringDecryptor.DecodeString(1261222979)

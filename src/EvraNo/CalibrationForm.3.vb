@@ -7,9 +7,9 @@ Namespace EvraNo
 Partial Public Class CalibrationForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents LatitudeLabel As System.Windows.Forms.Label
-    Friend WithEvents LatitudeBox As System.Windows.Forms.TextBox
-    Friend WithEvents LongitudeBox As System.Windows.Forms.TextBox
+    Friend LatitudeLabel As System.Windows.Forms.Label
+    Friend LatitudeBox As System.Windows.Forms.TextBox
+    Friend LongitudeBox As System.Windows.Forms.TextBox
 
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -91,7 +91,7 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub OnLocationComboChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLocationComboChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
 
         Dim blnComboBoxChangedBack As Boolean
 

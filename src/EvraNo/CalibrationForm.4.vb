@@ -10,7 +10,7 @@ Partial Public Class CalibrationForm
     ''' Reads _latitudeText and _longitudeText and spreads them over the notes, search, rate, code,
     ''' amount, quantity and latitude/longitude boxes in the layout of the next mode.
     ''' </summary>
-    Private Sub GpsUnits_SelectedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GpsUnits_SelectedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click
 
         'Event to handle changing which type of GPS Location values to display
         Dim dblCoordinate1 As Double
@@ -202,7 +202,7 @@ Partial Public Class CalibrationForm
     ''' Creates a point only after validation passes and SharedState.MessagePanel is disposed. The
     ''' current point is saved before the fields are cleared, so its edits are stored first.
     ''' </summary>
-    Private Sub cmdCreateNewGPSCalibrationPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCreateNewGPSCalibrationPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
 
         Dim myGPSCalibrationPoint As B2B6DataGPSCalibrationPoint
         Dim intNewGPSCalibrationPointID As Integer
@@ -256,11 +256,11 @@ Partial Public Class CalibrationForm
     ''' Saves the current point, then runs the main form's save handler with the same sender and
     ''' arguments; nothing is saved when validation fails.
     ''' </summary>
-    Private Sub cmdSaveGPSCalibrationPointToF01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSaveGPSCalibrationPointToF01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearMenuItem.Click
 
         If Me.ValidateCoordinateInput() Then
             Me.SavePointDetails()
-            My.Forms.frmF01.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
 
         ' Restored whether or not validation passed.

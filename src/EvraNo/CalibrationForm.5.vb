@@ -5,7 +5,7 @@ Partial Public Class CalibrationForm
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub OnAddPointClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddPointClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyLocationItem.Click
         Dim intNewPointID As Integer
         Dim intParenthesisIndex As Integer
         Dim strTempText As String
@@ -87,7 +87,7 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub OnDeletePointClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDeletePointClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteLocationItem.Click
         Dim strCanDeleteCalibrationPoint As String
         Dim intAnswer As Double
 
@@ -157,7 +157,7 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub OnOpenOptionsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenOptionsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GpsSettingsItem.Click
         ' The dialog is modal and disposed by Using when it closes.
         Using frmMainMenuDialog As New GpsSettingsForm
             frmMainMenuDialog.ShowDialog()
@@ -165,7 +165,7 @@ Partial Public Class CalibrationForm
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnValidateClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValidateClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLocationItem.Click
 
         Dim strCanViewCalibrationPoint As String
 
@@ -183,7 +183,7 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub SetEmptyTitle(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetEmptyTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.GotFocus
         ' Name text that the helper reports as bracketed is replaced with a decoded value.
         If DrillingHelpers.IsBracketedText(GetNameTextBox()) Then
             GetNameTextBox().Text = StringDecoder2.DecodeString(490695055)
@@ -191,7 +191,7 @@ Partial Public Class CalibrationForm
         Menu = _mainMenu
     End Sub
 
-    Private Sub RestoreTitle(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RestoreTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
         ' Puts back _originalText only when the name box holds exactly this decoded value.
         If GetNameTextBox().Text = StringDecryptor.DecodeString(1261222979) Then
             GetNameTextBox().Text = _originalText

@@ -44,27 +44,27 @@ Partial Public Class CalibrationForm
     ''' Apply, Reset and Next call CollapseSipPanel, while Cancel and Close call EnableSipLayout;
     ''' each passes the form and BackgroundPanel to the helper.
     ''' </summary>
-    Private Sub OnApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox.LostFocus, NameTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox.GotFocus, NameTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnResetClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnResetClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.LostFocus, SearchTextBox.LostFocus, RateTextBox.LostFocus, CodeTextBox.LostFocus, AmountTextBox.LostFocus, QuantityTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.GotFocus, SearchTextBox.GotFocus, RateTextBox.GotFocus, CodeTextBox.GotFocus, AmountTextBox.GotFocus, QuantityTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CategoryComboBox.GotFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnSipStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSipStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalSip.EnabledChanged
         ' While blnLocalSIPChanged is on, each branch sets it to False around the keyboard change
         ' and the layout call, then sets it back to True, so anything that reads the flag during
         ' the relayout sees False.
@@ -138,7 +138,7 @@ Partial Public Class CalibrationForm
     ''' typed text can still be edited. For example, '7' is accepted, while '.' and '-' are dropped,
     ''' so only unsigned whole numbers can be typed.
     ''' </summary>
-    Private Sub OnDigitKeyPressFilter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitKeyPressFilter(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NotesTextBox.KeyPress
 
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' character is numerical of backspace key
@@ -152,33 +152,33 @@ Partial Public Class CalibrationForm
 
 #Region " LEAVE EVENTS "
 
-    Private Sub WarnOnInvalidText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub WarnOnInvalidText(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
 
         ' The button's text serves as a yes/no state. If it reads "NO", it becomes FloatingShape1
         ' and the under-calibration message appears; any other text becomes GPSValidationYes and
         ' the completion message appears. MsgBox is modal, so the handler returns only after the
         ' user dismisses it.
         If GetSubmitButton.Text = "NO" Then
-            GetSubmitButton.Text = ResourceString.FloatingShape1
-            MsgBox(ResourceString.GPSValidationUnderCalibration, MsgBoxStyle.Information, SharedState.strDialogTitle)
+            GetSubmitButton.Text = My.Resources.ResourceString.FloatingShape1
+            MsgBox(My.Resources.ResourceString.GPSValidationUnderCalibration, MsgBoxStyle.Information, SharedState.strDialogTitle)
         Else
-            GetSubmitButton.Text = ResourceString.GPSValidationYes
-            MsgBox(ResourceString.GPSValidationComplete, MsgBoxStyle.Information, SharedState.strDialogTitle)
+            GetSubmitButton.Text = My.Resources.ResourceString.GPSValidationYes
+            MsgBox(My.Resources.ResourceString.GPSValidationComplete, MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
 
     End Sub
 
-    Private Sub WarnOnEmptyText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub WarnOnEmptyText(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
 
         ' This follows the same text-as-state pattern on the cancel button. "NO" is replaced with
         ' ResourceString.No and the insert-device message appears; anything else becomes
         ' ResourceString.Yes and the installation-complete message appears.
         If GetCancelButton.Text = "NO" Then
-            GetCancelButton.Text = ResourceString.No
-            MsgBox(ResourceString.InsertDevice, MsgBoxStyle.Information, SharedState.strDialogTitle)
+            GetCancelButton.Text = My.Resources.ResourceString.No
+            MsgBox(My.Resources.ResourceString.InsertDevice, MsgBoxStyle.Information, SharedState.strDialogTitle)
         Else
-            GetCancelButton.Text = ResourceString.Yes
-            MsgBox(ResourceString.GPSDeviceInstallationComplete, MsgBoxStyle.Information, SharedState.strDialogTitle)
+            GetCancelButton.Text = My.Resources.ResourceString.Yes
+            MsgBox(My.Resources.ResourceString.GPSDeviceInstallationComplete, MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
 
     End Sub
@@ -191,7 +191,7 @@ Partial Public Class CalibrationForm
     ''' This uses the same digit-or-control rule as OnDigitKeyPressFilter. Each of these handlers is
     ''' a separate copy, so changing the allowed characters means editing all six.
     ''' </summary>
-    Private Sub OnDigitKeyPressGuard(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitKeyPressGuard(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTextBox.KeyPress
 
 
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
@@ -202,7 +202,7 @@ Partial Public Class CalibrationForm
         End If
     End Sub
 
-    Private Sub OnDigitKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RateTextBox.KeyPress
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' character is numerical of backspace key
         
@@ -212,7 +212,7 @@ Partial Public Class CalibrationForm
     End Sub
 
 
-    Private Sub OnDigitKeyPressLoop(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitKeyPressLoop(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodeTextBox.KeyPress
 
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' character is numerical of backspace key
@@ -223,7 +223,7 @@ Partial Public Class CalibrationForm
     End Sub
 
 
-    Private Sub OnDigitKeyPressEnd(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitKeyPressEnd(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AmountTextBox.KeyPress
 
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' character is numerical of backspace key
@@ -234,7 +234,7 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub OnDigitKeyPressValidate(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitKeyPressValidate(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles QuantityTextBox.KeyPress
 
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' character is numerical of backspace key

@@ -5,6 +5,40 @@ Namespace EvraNo
         Private _components As System.ComponentModel.IContainer
         Private _mainMenu As System.Windows.Forms.MainMenu
         Friend WithEvents BackgroundPanel As System.Windows.Forms.Panel
+        Friend WithEvents OpenMenuItem As System.Windows.Forms.MenuItem
+        Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
+        Friend WithEvents CopyLocationItem As System.Windows.Forms.MenuItem
+        Friend WithEvents DeleteLocationItem As System.Windows.Forms.MenuItem
+        Friend WithEvents LinkLocationItem As System.Windows.Forms.MenuItem
+        Friend WithEvents GpsSettingsItem As System.Windows.Forms.MenuItem
+        Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
+        Friend WithEvents ClearMenuItem As System.Windows.Forms.MenuItem
+        Friend LongitudeLabel As System.Windows.Forms.Label
+        Friend WithEvents EmailTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
+        Friend WithEvents RequiredLabel As System.Windows.Forms.Label
+        Friend WithEvents ErrorLabel As System.Windows.Forms.Label
+        Friend WithEvents ConfirmButton As System.Windows.Forms.Button
+        Friend WithEvents RateTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents SubmitButton As System.Windows.Forms.Button
+        Friend WithEvents CancelButton As System.Windows.Forms.Button
+        Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents AmountTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents CaptionLabel As System.Windows.Forms.Label
+        Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents UnitLabel As System.Windows.Forms.Label
+        Friend WithEvents DateLabel As System.Windows.Forms.Label
+        Friend WithEvents TotalLabel As System.Windows.Forms.Label
+        Friend WithEvents SubtitleLabel As System.Windows.Forms.Label
+        Friend WithEvents PriceLabel As System.Windows.Forms.Label
+        Friend WithEvents TaxLabel As System.Windows.Forms.Label
+        Friend WithEvents DiscountLabel As System.Windows.Forms.Label
+        Friend WithEvents ReferenceLabel As System.Windows.Forms.Label
+        Friend WithEvents TitleLabel As System.Windows.Forms.Label
+        Friend WithEvents HintLabel As System.Windows.Forms.Label
 
         'NOTE: The following procedure is required by the Windows Form Designer
         'It can be modified using the Windows Form Designer. 

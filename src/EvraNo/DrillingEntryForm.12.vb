@@ -104,14 +104,14 @@ Partial Public Class DrillingEntryForm
     ''' Switches SubmitButton's caption between "Add new" and empty text on each call. Any other
     ''' caption is replaced by "Add new".
     ''' </summary>
-    Private Sub ToggleLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
         If SubmitButton.Text = "Add new" Then
             SubmitButton.Text = ""
         Else
             SubmitButton.Text = "Add new"
         End If
     End Sub
-    Private Sub ToggleSecondLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSecondLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton2.Click
         If CancelButton2.Text = "Add new" Then
             CancelButton2.Text = ""
         Else
@@ -124,7 +124,7 @@ Partial Public Class DrillingEntryForm
     ''' direction. Clearing "Add new" explains typed entry, and restoring it warns about quote
     ''' characters.
     ''' </summary>
-    Private Sub ResetAndNotify(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetAndNotify(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         If CancelButton.Text = "Add new" Then
             CancelButton.Text = ""
             MsgBox("When adding you don't have to add the field to the list,you just type of the fieldtype and it will generate a field.", MsgBoxStyle.Information, SharedState.strDialogTitle)
@@ -133,7 +133,7 @@ Partial Public Class DrillingEntryForm
             MsgBox("Do not use a ""', it is a special characters.", MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
     End Sub
-    Private Sub ShowInfoAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowInfoAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetButton.Click
         If ResetButton.Text = "Add new" Then
             ResetButton.Text = ""
             MsgBox("When adding you don't have to add the field to the list,you just type of the Treelist  and it will generate a field.", MsgBoxStyle.Information, SharedState.strDialogTitle)
@@ -162,11 +162,11 @@ Partial Public Class DrillingEntryForm
         End If
     End Sub
 
-    Private Sub OnNavigateClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnNavigateClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
-    Private Sub HandleSipChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSipChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InputPanel.EnabledChanged
         ' SharedState.blnLocalSIPChanged chooses between a path that forces the input panel off
         ' and a path that only follows the panel's current Enabled state.
         Select Case SharedState.blnLocalSIPChanged
@@ -227,7 +227,7 @@ Partial Public Class DrillingEntryForm
     End Sub
 
 
-    Private Sub HandleReferenceComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleReferenceComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox2.SelectedIndexChanged
         ' Does nothing while SharedState.blnComboBoxChanged is False. ResetComboBoxSelection
         ' clears it while rewriting the combo, so those changes are not treated as user picks.
         If SharedState.blnComboBoxChanged Then
@@ -263,7 +263,7 @@ Partial Public Class DrillingEntryForm
     ''' Uses the same swap as the reference combo, with NameTextBox and StatusComboBox parked at
     ''' 1002, and stores strMaaiveldType. It does not call UpdateDependentFields.
     ''' </summary>
-    Private Sub HandleMaaiveldComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleMaaiveldComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged = True Then
             If StatusComboBox.Text = "Add new" Then
                 '
@@ -289,7 +289,7 @@ Partial Public Class DrillingEntryForm
     ''' Finishes an entry started in HandleReferenceComboChanged by keeping the typed value and
     ''' swapping the text box back out for the combo.
     ''' </summary>
-    Private Sub ResetComboBoxSelection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetComboBoxSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailTextBox.LostFocus
         ' The flag stays False until the last line, so the guarded handler ignores the Text and
         ' SelectedIndex changes made here.
         SharedState.blnComboBoxChanged = False

@@ -10,7 +10,7 @@ Partial Public Class DrillingEntryForm
     ''' the combo back in its place. blnComboBoxChanged stays False for the whole run and is set
     ''' back to True at the end.
     ''' </summary>
-    Private Sub OnMaaiveldTypeSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnMaaiveldTypeSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
 
         Dim i As Integer
 
@@ -59,7 +59,7 @@ Partial Public Class DrillingEntryForm
     ''' Edits count only while blnTextBoxChanged is True. OnEcValueChanged clears that flag while it
     ''' writes the boxes, so its own writes are not counted.
     ''' </summary>
-    Private Sub MarkFirstFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MarkFirstFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZipTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -73,7 +73,7 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MarkFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox2.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkSecondFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MarkSecondFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhoneTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -97,7 +97,7 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkThirdFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MarkThirdFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddressTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -134,7 +134,7 @@ Partial Public Class DrillingEntryForm
     ''' its factor, stores it back in EC, fills SearchTextBox and FilterTextBox from
     ''' ExtractIdentifier and ExtractSegment, and sets the next label and ECUnit.
     ''' </summary>
-    Private Sub OnEcValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEcValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
 
         Dim value As Double
 
@@ -266,7 +266,7 @@ Partial Public Class DrillingEntryForm
     ''' Rebuilds EC from the typed SearchTextBox text and EC's current last segment, joined by a
     ''' decoded separator. One decoded combination is stored as a different decoded value instead.
     ''' </summary>
-    Private Sub OnEcTextCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEcTextCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox.LostFocus
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -284,7 +284,7 @@ Partial Public Class DrillingEntryForm
     ''' Mirrors OnEcTextCommitted for the other part: it keeps EC's ExtractIdentifier part and
     ''' replaces the rest with FilterTextBox, with the same special case.
     ''' </summary>
-    Private Sub OnEcUnitCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEcUnitCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterTextBox.LostFocus
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub

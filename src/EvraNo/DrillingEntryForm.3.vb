@@ -15,7 +15,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Change tracking is switched off while controls are reset, filled and loaded, so
         ''' programmatic text changes are not treated as user edits (OnReferenceSurfaceSelected
-        ''' ignores them); it is switched back on only after RefreshScreen.
+        ''' ignores them); it is switched back on only after UpdateDependentFields.
         ''' </summary>
         Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Cursor.Current = Cursors.WaitCursor
@@ -43,7 +43,7 @@ Namespace EvraNo
                 Me.AgeTextBox.SelectAll()
                 Me.CityTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222979)
             End If
-            Me.RefreshScreen()
+            Me.UpdateDependentFields()
 
             SharedState.blnTextBoxChanged = True
             Cursor.Current = Cursors.Default
@@ -52,14 +52,14 @@ Namespace EvraNo
         End Sub
 
         ''' <summary>
-        ''' The form closes only when the user confirms and the depth check passes; in every other
-        ''' case e.Cancel keeps it open with nothing saved.
+        ''' The form closes only when no entry is left pending in the chosen category and the depth
+        ''' check passes; in every other case e.Cancel keeps it open with nothing saved.
         ''' </summary>
         Private Sub OnFormClosing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
             ' Runs before the confirmation, so the focus move happens even when the close is later
             ' cancelled.
             Me.FocusEmptyField()
-            If Me.ConfirmClose() Then
+            If Me.ValidateCategoryFields() Then
                 ' A failed depth check cancels the close, so the user stays on the form to correct
                 ' the depths instead of losing them.
                 If Me.ValidateDepthOverlaps() Then
@@ -84,7 +84,7 @@ Namespace EvraNo
         ''' the user's Yes it replaces the selected reference surface with the one from the level
         ''' list's height reference point and detaches this drilling's measurement in that list.
         ''' </summary>
-        Private Sub OnReferenceSurfaceSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnReferenceSurfaceSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox2.SelectionChangeCommitted
             If SharedState.blnTextBoxChanged Then
                 Dim x As B2B6DataProjectLevelList = Nothing
                 Dim myHeightReferencePoint As B2B6DataHeightReferencePoint = Nothing
@@ -140,7 +140,7 @@ Namespace EvraNo
         ''' The GPS dialog opens only when CheckRequiredFilesExist passes, and the position fields
         ''' are shown only if that dialog set the shared accepted flag.
         ''' </summary>
-        Private Sub OnGpsTestClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub OnGpsTestClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
             If DrillingHelpers.CheckRequiredFilesExist() = True Then
 
                 Using frmGps As New GpsPositionForm
@@ -159,7 +159,7 @@ Namespace EvraNo
             Menu = _mainMenu
         End Sub
 
-        Private Sub OnGpsInfoClick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub OnGpsInfoClick(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
             ' The settings dialog is modal and the Using block disposes it once it closes.
             Using frmGps As New GpsSettingsForm
                 frmGps.ShowDialog()
@@ -168,19 +168,19 @@ Namespace EvraNo
 
         End Sub
 
-        Private Sub OnReportClick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub OnReportClick(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
             DrillingHelpers.OnConvertClick(Me.CancelButton, Me.ZipTextBox, Me.SearchTextBox2, Me.ResetButton, Me.PhoneTextBox, Me.AddressTextBox)
             Menu = _mainMenu
         End Sub
 
         ''' <summary>
-        ''' Nothing is saved and frmSys.cmdSave_Click is not called when the depth check fails;
+        ''' Nothing is saved and MainForm2's cmdSave_Click is not called when the depth check fails;
         ''' otherwise the same sender and event arguments are passed on after the drilling is saved.
         ''' </summary>
-        Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextMenuItem.Click
             If Me.ValidateDepthOverlaps() Then
                 Me.SaveDrillingData()
-                frmSys.cmdSave_Click(sender, e)
+                My.Forms.MainForm2.cmdSave_Click(sender, e)
             End If
             Menu = _mainMenu
         End Sub
@@ -190,7 +190,7 @@ Namespace EvraNo
         ''' value rather than to True, so a change raised during OnFormLoad leaves tracking off
         ''' until loading ends.
         ''' </summary>
-        Private Sub OnDataEntryChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub OnDataEntryChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
             Dim myTextBoxChangedStatus As Boolean = SharedState.blnTextBoxChanged
             SharedState.blnTextBoxChanged = False
             ' The resource mode is applied first and the selected category second, so the
@@ -209,7 +209,7 @@ Namespace EvraNo
         ''' category to show next. The combo box text is not changed until the end, so each test
         ''' sees the category that was selected when the click happened.
         ''' </summary>
-        Private Sub OnAddLayerClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub OnAddLayerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
             Dim myCurText As String
 
             ' This stays the current category when no branch matches or validation fails, so the

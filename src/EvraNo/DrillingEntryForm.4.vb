@@ -8,7 +8,7 @@ Partial Public Class DrillingEntryForm
     ''' one click if the text holds several markers; each validates its boxes, writes only values
     ''' that differ, then resets its boxes to decoded defaults.
     ''' </summary>
-    Private Sub SaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         ' Only a failing validation in a matching section sets this to False, so a click that
         ' matches no section still repopulates the list.
         Dim allValid As Boolean = True

@@ -9,7 +9,7 @@ Partial Public Class DrillingEntryForm
     ''' visible, so the method selects a far row first and steps back toward the current one,
     ''' leaving nearby rows in view.
     ''' </summary>
-    Private Sub NavigateItemList(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NavigateItemList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionMenuItem.Click
         Dim intCurIndex As Integer
         ' Saved first because the resize branch below is followed by clearing the selection.
         intCurIndex = ItemsListBox.SelectedIndex
@@ -78,7 +78,7 @@ Partial Public Class DrillingEntryForm
     ''' shows a prefix followed by the current StatusComboBox text, so the label follows the chosen
     ''' status.
     ''' </summary>
-    Private Sub UpdateCaption(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateCaption(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusComboBox.SelectedIndexChanged, AgeTextBox.TextChanged
         If AgeTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
             AgeLabel.Text = Global.Resources.StringDecoder2.Decode(1261223258)
         Else

@@ -6,7 +6,7 @@ Partial Public Class DrillingEntryForm
     ''' The branches are separate Ifs rather than an ElseIf chain, so their order matters: a later
     ''' branch sees any changes an earlier one made, but it still reads the same ItemsListBox.Text.
     ''' </summary>
-    Private Sub OnLayerActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnLayerActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetButton2.Click
         ' All edits and the list refresh depend on a valid selection, but the caption, cursor and
         ' menu reset at the end run either way.
         If ValidateSelectedItem() Then
@@ -208,7 +208,7 @@ Partial Public Class DrillingEntryForm
     ''' Each matching check overwrites CategoryComboBox.Text, so when several markers are in the
     ''' entry text, the last matching check decides the caption.
     ''' </summary>
-    Private Sub UpdateCaptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateCaptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemsListBox.SelectedIndexChanged
         If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.Resources.CharTable.Decrypt(1261223240), ItemsListBox.Text) Then
             CategoryComboBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261223262)
         End If

@@ -84,7 +84,7 @@ Partial Public Class DrillingForm
         ClearInputs()
         DrillingHelpers.LoadSpecialLayers(curProject)
         LoadSurfaceTypes()
-        DrillingHelpers.SyncGroundCodeMenuItem(MenuReplace, False)
+        DrillingHelpers.SyncGroundCodeMenuItem(_groundCodeMenuItem, False)
         SetPanelVisibility()
 
 
@@ -158,7 +158,7 @@ Partial Public Class DrillingForm
     ''' from re-entering this handler. On success the fields are synced into the old drilling before
     ''' the new one is loaded. On failure the list is put back to _activeIndex.
     ''' </summary>
-    Private Sub OnDrillingComboBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDrillingComboBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _comboDrillingId.SelectedIndexChanged
         If SharedState.blnComboBoxChanged = True Then
             SharedState.blnComboBoxChanged = False ' Controles molen het antwoord van de niveauselectie weg (fouten in getData).
             If ValidateEntries() = True Then
@@ -196,7 +196,7 @@ Partial Public Class DrillingForm
     ''' Only edits made while blnTextBoxChanged is set mark the name as unvalidated; text filled in
     ''' during loading does not.
     ''' </summary>
-    Private Sub OnDrillingNameEdited(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDrillingNameEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _textName.TextChanged
         If SharedState.blnTextBoxChanged Then
             blnBoringnaamIsValidated = False
         End If
@@ -210,7 +210,7 @@ Partial Public Class DrillingForm
     ''' the typed name, still at index 2. blnComboBoxChanged is off meanwhile, so reselecting the
     ''' item does not reload the drilling.
     ''' </summary>
-    Private Sub OnDrillingComboBoxTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDrillingComboBoxTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _textName.TextChanged
         If SharedState.blnTextBoxChanged Then
             SharedState.blnComboBoxChanged = False
             Dim intcboBoorgatID As Integer = ChoiceBox.SelectedIndex
@@ -230,7 +230,7 @@ Partial Public Class DrillingForm
     ''' The fields are synced before the dialog opens, so it sees the current level values. The
     ''' Using block disposes the dialog once it closes.
     ''' </summary>
-    Private Sub OpenDrillingDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenDrillingDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _buttonBoringDetails.Click
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If ValidateProjectName() Then
 
@@ -281,7 +281,7 @@ Partial Public Class DrillingForm
     ''' The level number comes from the control focused in FooterPanel. With no focused control,
     ''' only a message is shown.
     ''' </summary>
-    Private Sub OpenFieldEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenFieldEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _menuItemNext.Click
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         SyncLevelFields()
         Dim ctrSelectedControl As Control = DrillingHelpers.FindFocusedChild(FooterPanel)
@@ -340,13 +340,13 @@ Partial Public Class DrillingForm
     End Sub
 
     ''' <summary>
-    ''' After validation and sync, saving is handed to MainForm's save handler, which gets the same
+    ''' After validation and sync, saving is handed to MainForm2's save handler, which gets the same
     ''' sender and event arguments.
     ''' </summary>
-    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _menuItemSaveFile.Click
         If ValidateEntries() Then
             SyncLevelFields()
-            My.Forms.MainForm.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
         Menu = _mainMenu
     End Sub
@@ -355,7 +355,7 @@ Partial Public Class DrillingForm
     ''' The new ID is the highest existing ID plus one: IDs 1, 2 and 5 give 6. Nothing is added
     ''' unless the project already holds at least one drilling.
     ''' </summary>
-    Private Sub AddDrilling(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddDrilling(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _menuItemNewBoring.Click
         SharedState.blnComboBoxChanged = False
         If ValidateEntries() Then
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor

@@ -16,7 +16,7 @@ Partial Public Class DrillingForm
     ''' SharedState change flags are cleared first and set back to True at the exit label on every
     ''' path, so change handlers do not react while the form is refilled.
     ''' </summary>
-    Private Sub RefreshDrillingList(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub RefreshDrillingList(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _menuItemCopyBoring.Click
 
         Dim curNewBoring As B2B6DataProjectSIKB2000Drilling
 
@@ -88,7 +88,7 @@ showuitgangsscherm:
     ''' validation fails. blnMessageFor9xCopyMeetitem is True only on the first pass, False on
     ''' passes two to nine, and True again at exit.
     ''' </summary>
-    Private Sub SaveDrilling(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SaveDrilling(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _copyDrillingMenuItem.Click
         Dim strRegistryValue As String
         Dim intCopy As Integer
 
@@ -124,7 +124,7 @@ ExitEchtePartijInformatieZettenTerug:
     ''' left without a drilling: the last one is replaced by an empty one, or the form closes when
     ''' opened from tool 5.
     ''' </summary>
-    Private Sub ValidateAndEditDrilling(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ValidateAndEditDrilling(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _menuItemDeleteBoring.Click
         Dim response As Double
         Dim strBatchNames As String
 
@@ -192,7 +192,7 @@ ExitcmdDelete_Click:
         Me.Menu = _mainMenu
 
     End Sub
-    Private Sub ExportDrillings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ExportDrillings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _drillingSummaryMenuItem.Click
 
         ' The report covers the whole project passed in, not only the current drilling.
         DrillingHelpers.ShowDrillingReport(curProject)
@@ -201,7 +201,7 @@ ExitcmdDelete_Click:
 
     End Sub
 
-    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _menuItemDiverseSettings.Click
         ' The dialog receives the same project reference and is disposed when the Using block ends
         ' after it closes.
         Using mywfrmB00 As New MiscSettingsForm()
@@ -216,7 +216,7 @@ ExitcmdDelete_Click:
     ''' Adds a new layer with the next number and fills its depth boxes from the previous row. The
     ''' cancel button stays disabled until the exit label.
     ''' </summary>
-    Private Sub ApplyDepthDefaults(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ApplyDepthDefaults(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _buttonNewLayer.Click
 
         Dim intNewLayer As Integer
 
@@ -277,7 +277,7 @@ showuitgangsscherm:
     ''' Adds a layer cloned from the highest level. Its top continues from that level's bottom, its
     ''' bottom is 50 deeper, and sample, remark and trench measurement fields are cleared.
     ''' </summary>
-    Private Sub AddDrillingLevel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub AddDrillingLevel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _menuItemCopyBottomLayer.Click
 
         Dim newLayer As B2B6DataProjectSIKB2000DrillingDrillingLevel
         Dim intNewLayer As Integer
@@ -361,7 +361,7 @@ showuitgangsscherm:
     ''' Removes the last layer after confirmation, and replaces the only layer with an empty level
     ''' 1.
     ''' </summary>
-    Private Sub ManageDrillingLevels(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ManageDrillingLevels(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _menuItemDeleteBottomLayer.Click
 
         Dim dblResponse As Double
         Dim i As Integer

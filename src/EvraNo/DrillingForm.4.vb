@@ -14,7 +14,7 @@ Partial Public Class DrillingForm
     ''' first top to "0" and redraws. A lone layer is replaced by a fresh layer 1 instead of being
     ''' removed.
     ''' </summary>
-    Private Sub SaveLevel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveLevel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _menuItemDeleteLayer.Click
         Dim mc As Control
         Dim intCurrentDrillingLevel As Integer
         Dim dblResult As Double
@@ -204,7 +204,7 @@ Partial Public Class DrillingForm
     ''' zero thickness until edited. It gets a creation timestamp and default sample-takers, and
     ''' focus moves to its box.
     ''' </summary>
-    Private Sub FillLevelFromControls(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FillLevelFromControls(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _menuItemInsertLayer.Click
         Dim mc As Control
         Dim intCurrentDrillingLevel As Integer
         Dim strTopDepth As String

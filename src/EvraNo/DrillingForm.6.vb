@@ -234,14 +234,14 @@ Partial Public Class DrillingForm
     ''' refresh and are always set True afterward, even when ValidateEntries fails and nothing is
     ''' refreshed.
     ''' </summary>
-    Private Sub LoadLayers(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadLayers(ByVal sender As Object, ByVal e As System.EventArgs) Handles _groundCodeMenuItem.Click
         Dim x As Integer
 
         Global.[Shared].SharedState.blnComboBoxChanged = False
         Global.[Shared].SharedState.blnTextBoxChanged = False
         If ValidateEntries() Then
             SyncLevelFields()
-            Global.[Shared].DrillingHelpers.SyncGroundCodeMenuItem(MenuReplace(), True)
+            Global.[Shared].DrillingHelpers.SyncGroundCodeMenuItem(_groundCodeMenuItem, True)
             SetPanelVisibility()
             ' Layers are walked from 1 to the highest built one. Hidden layers are skipped, and a
             ' visible layer's combos are refilled from its material text boxes, slots x*6-3 to
@@ -268,18 +268,18 @@ Partial Public Class DrillingForm
     ''' </summary>
     Private Sub SetPanelVisibility()
         If Global.[Shared].SharedState.strNen5104GrondCodeAanUit = Global.Resources.CharTable.Decrypt(1261223148) Then
-            StatusLabel().Visible = False
-            TitleLabel().Visible = False
-            ValueLabel().Visible = False
-            HintLabel().Visible = False
-            GroundCodeLabel.Visible = True
+            _labelGrind.Visible = False
+            _labelVeen.Visible = False
+            _labelKlei.Visible = False
+            _labelSilt.Visible = False
+            _groundCodeLabel.Visible = True
         End If
         If Global.[Shared].SharedState.strNen5104GrondCodeAanUit = Global.[Shared].StringDecryptor.DecodeString(1261223152) Then
-            StatusLabel().Visible = True
-            TitleLabel().Visible = True
-            ValueLabel().Visible = True
-            HintLabel().Visible = True
-            GroundCodeLabel.Visible = False
+            _labelGrind.Visible = True
+            _labelVeen.Visible = True
+            _labelKlei.Visible = True
+            _labelSilt.Visible = True
+            _groundCodeLabel.Visible = False
         End If
     End Sub
 End Class

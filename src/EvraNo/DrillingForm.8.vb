@@ -225,23 +225,23 @@ Partial Public Class DrillingForm
     ''' <summary>
     ''' All three scroll handlers collapse the layout in the same way.
     ''' </summary>
-    Private Sub OnLevelScrollClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnLevelScrollClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _panelLayers.Click
         Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, MainPanel)
     End Sub
 
-    Private Sub OnLevelScrollUpClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnLevelScrollUpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _panelBackground.Click
         Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, MainPanel)
     End Sub
 
     ''' <summary>
     ''' Disables the on-screen keyboard first and then lays out the panels.
     ''' </summary>
-    Private Sub OnDisableAndRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDisableAndRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _textName.GotFocus
         SoftInputPanel.Enabled = False
         Global.[Shared].DrillingHelpers.EnableSipLayout(Me, MainPanel)
     End Sub
 
-    Private Sub OnLevelScrollDownClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnLevelScrollDownClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _comboDrillingId.GotFocus
         Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, MainPanel)
     End Sub
 
@@ -249,7 +249,7 @@ Partial Public Class DrillingForm
     ''' blnLocalSIPChanged acts as a guard: it is cleared while this handler changes
     ''' SoftInputPanel.Enabled itself and set again afterwards.
     ''' </summary>
-    Private Sub OnSipVisibilityChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSipVisibilityChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _inputPanel.EnabledChanged
         Dim selectedControl As Control
 
         If Global.[Shared].SharedState.blnLocalSIPChanged = True Then

@@ -55,6 +55,64 @@ Partial Public Class DrillingForm
     Private _levelButtons() As System.Windows.Forms.Button = New System.Windows.Forms.Button(0) {}
 
     ''' <summary>
+    ''' The names the code uses for the controls InitializeComponent creates: the drilling list, the
+    ''' drilling name, the two panels, the two buttons, the two top-level menu items and the soft
+    ''' keyboard.
+    ''' </summary>
+    Friend Function ChoiceBox() As ComboBox
+        Return _comboDrillingId
+    End Function
+    Friend Function InputBox() As TextBox
+        Return _textName
+    End Function
+    Friend Function MainPanel() As Panel
+        Return _panelBackground
+    End Function
+    Friend Function FooterPanel() As Panel
+        Return _panelLayers
+    End Function
+    Friend Function RunButton() As Button
+        Return _buttonBoringDetails
+    End Function
+    Friend Shadows Function CancelButton() As Button
+        Return _buttonNewLayer
+    End Function
+    Friend Function MenuSave() As MenuItem
+        Return _menuItemNext
+    End Function
+    Friend Function MenuOpen() As MenuItem
+        Return _menuItemOne
+    End Function
+    Friend Function SoftInputPanel() As Microsoft.WindowsCE.Forms.InputPanel
+        Return _inputPanel
+    End Function
+
+    ''' <summary>
+    ''' Names used by the arrow-key handler that belong to no control of this form: they stay
+    ''' unnamed, so its special cases never match and Navigate moves the focus.
+    ''' </summary>
+    Private txtDerajat, txtDegree, txtSudut, cbDerajat, DepthTextBox, LevelTextBox, LevelComboBox As New Control
+
+    ''' <summary>
+    ''' Key selectors for Max over the drillings and the drilling levels: each returns the ID.
+    ''' </summary>
+    Private Function GetDrillingId(ByVal drilling As B2B6DataProjectSIKB2000Drilling) As Integer
+        Return drilling.ID
+    End Function
+    Private Function GetDrillingLevelId(ByVal level As B2B6DataProjectSIKB2000DrillingDrillingLevel) As Integer
+        Return level.ID
+    End Function
+    Private Function GetDrillingLevelKey(ByVal level As B2B6DataProjectSIKB2000DrillingDrillingLevel) As Integer
+        Return level.ID
+    End Function
+    Private Function GetDrillingLevelCode(ByVal level As B2B6DataProjectSIKB2000DrillingDrillingLevel) As Integer
+        Return level.ID
+    End Function
+    Private Function GetDrillingLevelRef(ByVal level As B2B6DataProjectSIKB2000DrillingDrillingLevel) As Integer
+        Return level.ID
+    End Function
+
+    ''' <summary>
     ''' Builds every control and the menu tree through InitializeComponent, which also sets
     ''' KeyPreview so the form sees key presses before the focused control does, and scales layout
     ''' by DPI from a 96 DPI design.

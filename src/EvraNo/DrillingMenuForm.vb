@@ -59,9 +59,9 @@ Public Class DrillingMenuForm
 
 #Region " Buttons "
     Private Sub SaveMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
-        ' Saving is handed to frmMenu.cmdSave_Click with this item's sender and event args. This
-        ' menu item has no save logic of its own.
-        frmMenu.cmdSave_Click(sender, e)
+        ' Saving is handed to MainForm2's cmdSave_Click with this item's sender and event args.
+        ' This menu item has no save logic of its own.
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
 
         Me.Menu = mnuMenu
     End Sub

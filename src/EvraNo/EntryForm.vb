@@ -12,6 +12,61 @@ Namespace EvraNo
 ''' or collapse the soft input panel as focus moves.
 ''' </summary>
 Public Class EntryForm
+    ''' <summary>
+    ''' The value row 1 of the sampler table holds in its name column while no sampler is stored,
+    ''' the same "None" that MainForm and Program.Setup use.
+    ''' </summary>
+    Private strCodeIDNA As String = "None"
+    ''' <summary>
+    ''' The text a box keeps until the user fills it in; CheckForm refuses it.
+    ''' </summary>
+    Private strInvullenMonsternemer As String = "Invullen"
+    Private strOnbekendeNaam As String = "Vul de naam van de monsternemer in"
+    Private strOnbekendeBedrijf As String = "Vul het bedrijf van de monsternemer in"
+    ''' <summary>
+    ''' One letter per position in the parameter string: "J" for a ticked box, "N" for an unticked
+    ''' one, the same letters SmartFieldForm reads and writes.
+    ''' </summary>
+    Private strMonsternemer As String = "N"
+    Private strMonsternemerPos1 As String = "J"
+    Private strMonsternemerPos2 As String = "J"
+    Private strMonsternemerPos3 As String = "J"
+    Private strMonsternemerPos4 As String = "J"
+    Private strMonsternemerPos5 As String = "J"
+    Private strMonsternemerPos6 As String = "J"
+    Private strMonsternemerPos7 As String = "J"
+    Private strMonsternemerPos8 As String = "J"
+    Private strMonsternemerPos9 As String = "J"
+    Private strMonsternemerPos10 As String = "J"
+    Private strMonsternemerPos11 As String = "J"
+    Private strMonsternemerPos12 As String = "J"
+    Private strMonsternemerPos13 As String = "J"
+    Private strMonsternemerPos14 As String = "J"
+    Private strMonsternemerPos15 As String = "J"
+    Private strMonsternemerPos16 As String = "J"
+    Private strMonsternemerPos17 As String = "J"
+    Private strMonsternemerPos18 As String = "J"
+    Private strMonsternemerPos19 As String = "J"
+    Private strMonsternemerPos20 As String = "J"
+    Private strMonsternemerPos21 As String = "J"
+    Private strMonsternemerPos22 As String = "J"
+    Private strMonsternemerPos23 As String = "J"
+    Private strMonsternemerPos24 As String = "J"
+    Private strMonsternemerPos25 As String = "J"
+    Private strMonsternemerPos26 As String = "J"
+    Private strMonsternemerPos27 As String = "J"
+
+    ''' <summary>
+    ''' The value column 1 of the given sampler row holds while no sampler is stored in it: row 1
+    ''' starts as strCodeIDNA, the other rows start empty.
+    ''' </summary>
+    Private Function CellValue(ByVal intRow As Integer) As String
+        If intRow = 1 Then
+            Return strCodeIDNA
+        End If
+        Return Nothing
+    End Function
+
     Private Sub EntryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'clear form and initialize form 
         ClearForm()
@@ -89,17 +144,18 @@ Public Class EntryForm
     End Sub
 
     ''' <summary>
-    ''' Returns True only when neither text box equals strInvullenMonsternemer. The company test
-    ''' runs only after the name test has passed, so at most one warning appears per close attempt.
-    ''' Example: if txtNaam equals strInvullenMonsternemer, the strOnbekendeBedrijf warning is shown
-    ''' under SharedState.strDialogTitle, False is returned and txtBedrijf is never examined.
+    ''' Returns True only when txtNaam differs from strCodeIDNA and txtBedrijf from
+    ''' strInvullenMonsternemer, the texts ClearForm puts in them. The company test runs only after
+    ''' the name test has passed, so at most one warning appears per close attempt. Example: if
+    ''' txtNaam still equals strCodeIDNA, the strOnbekendeNaam warning is shown under
+    ''' SharedState.strDialogTitle, False is returned and txtBedrijf is never examined.
     ''' </summary>
     Private Function CheckForm() As Boolean
         Dim blnOkay As Boolean
         blnOkay = True
         If blnOkay Then
-            If txtNaam.Text = strInvullenMonsternemer Then
-                MsgBox(strOnbekendeBedrijf, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+            If txtNaam.Text = strCodeIDNA Then
+                MsgBox(strOnbekendeNaam, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                 If txtNaam.Text = strCodeIDNA Then
                     'set focus
                     txtNaam.Focus()
@@ -109,8 +165,8 @@ Public Class EntryForm
         End If
         If blnOkay Then
             If txtBedrijf.Text = strInvullenMonsternemer Then
-                MsgBox(strOnbekendeNaam, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                If txtBedrijf.Text = strCodeIDNA Then
+                MsgBox(strOnbekendeBedrijf, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                If txtBedrijf.Text = strInvullenMonsternemer Then
                     'set focus
                     txtBedrijf.Focus()
                 End If

@@ -52,7 +52,7 @@ Partial Public Class EntryForm2
     ''' Copies the chosen unit into clarityTextBox. It does nothing while the flag is down, which
     ''' covers the whole of OnFormLoad.
     ''' </summary>
-    Private Sub OnComboBoxTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnComboBoxTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnitComboBox.TextChanged
         If SharedState.blnComboBoxChanged = False Then Exit Sub
         clarityTextBox.Text = UnitComboBox.Text
         ' One particular unit entry is shown in the text box as a different fixed text rather than
@@ -72,7 +72,7 @@ Partial Public Class EntryForm2
     ''' Edits are committed first so the sample-bottle form opens on the current values. It receives
     ''' the project, the drilling, the gauge tube and the ID of the loaded sample.
     ''' </summary>
-    Private Sub OnDetailClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDetailClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondaryMenuItem.Click
         CommitSampleEdits()
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 
@@ -88,11 +88,11 @@ Partial Public Class EntryForm2
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
         ' Commits the form's fields before handing the same sender and event args to
-        ' m1.cmdSave_Click, so the edits are in place before that call.
+        ' MainForm2's cmdSave_Click, so the edits are in place before that call.
         CommitSampleEdits()
-        m1.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Menu = _mainMenu
     End Sub
 

@@ -16,7 +16,7 @@ Partial Public Class EntryForm2
                   & Global.Resources.StringDecoder3.GetString(1261223177)
         Me.StateComboBox.Text = _groundWaterSample.Pouring
         Me.TypeComboBox.Text = _groundWaterSample.Colour
-        Me.txtOFClarity.Text = _groundWaterSample.Clarity
+        Me.clarityTextBox.Text = _groundWaterSample.Clarity
         Me.CategoryComboBox.Text = _groundWaterSample.Deviation
         Me.NameTextBox.Text = _groundWaterSample.Smell
 
@@ -26,26 +26,26 @@ Partial Public Class EntryForm2
         ' unchanged with the other unit.
         If Len(_groundWaterSample.PumpedVolume) > 5 Then
             Me.DescriptionTextBox.Text = Mid(_groundWaterSample.PumpedVolume, 1, Len(_groundWaterSample.PumpedVolume) - 2)
-            Me.cboOFDurationBag.Text = Global.Resources.StringDecoder.GetString(1261223188)
+            Me.KmButton.Text = Global.Resources.StringDecoder.GetString(1261223188)
         Else
             Me.DescriptionTextBox.Text = _groundWaterSample.PumpedVolume
-            Me.cboOFDurationBag.Text = [Shared].StringDecoder2.DecodeString(490694822)
+            Me.KmButton.Text = [Shared].StringDecoder2.DecodeString(490694822)
         End If
 
-        Me.txtOFDurationBag.Text = _groundWaterSample.PumpingDuration
+        Me.DistanceTextBox.Text = _groundWaterSample.PumpingDuration
         Me.ValueTextBox.Text = _groundWaterSample.FlotingLayer
         Me.CodeTextBox.Text = _groundWaterSample.SinkLayer
         ' The stored water depth holds more than one value: ExtractIdentifier supplies the text
         ' box and segment 1 supplies the combo box.
         Me.DateTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.DepthGroundWaterLevel)
-        Me.cboNCWaterDepthCM.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.DepthGroundWaterLevel, 1)
+        Me.SuffixTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.DepthGroundWaterLevel, 1)
         ' PriceLabel changes only when the normalized depth matches; otherwise it keeps whatever
         ' text it already had.
         If DrillingHelpers.NormalizeFileName(_groundWaterSample.DepthGroundWaterLevel) = Global.Resources.StringDecoder2.Decode(1261223156) Then
             Me.PriceLabel.Text = [Shared].StringDecryptor.DecodeString(1261223170)
         End If
 
-        Me.TextBox9.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.pH)
+        Me.RoadTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.pH)
         Me.NotesTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.pH, 1)
 
         ' Each of the three EC unit checks sets the reading box's width, its length limit and the
@@ -79,29 +79,29 @@ Partial Public Class EntryForm2
         ' The temperature unit label has two outcomes: one text when the normalized temperature
         ' matches, and the other for every other value, including empty.
         If DrillingHelpers.NormalizeFileName(_groundWaterSample.Temperature) = [Shared].StringDecoder.Decode(490694987) Then
-            Me.lblTemperatureUnit.Text = Global.Resources.StringDecoder.GetString(1261223191)
+            Me.OkButton.Text = Global.Resources.StringDecoder.GetString(1261223191)
         Else
-            Me.lblTemperatureUnit.Text = [Shared].StringDecoder.Decode(490694873)
+            Me.OkButton.Text = [Shared].StringDecoder.Decode(490694873)
         End If
 
         Me.FilterTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Temperature)
         Me.TotalTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Temperature, 1)
-        Me.TextBox5.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.O2)
-        Me.TextBox6.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.O2, 1)
+        Me.SubDistrictCodeTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.O2)
+        Me.SubDistrictCheckTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.O2, 1)
         ' The redox unit label uses the same two-way choice, based on the normalized redox value.
         If DrillingHelpers.NormalizeFileName(_groundWaterSample.Redox) = Global.Resources.CharTable.Decrypt(1261223052) Then
-            Me.lblRedoxUnit.Text = [Shared].StringDecoder2.DecodeString(490694816)
+            Me.FindButton.Text = [Shared].StringDecoder2.DecodeString(490694816)
         Else
-            Me.lblRedoxUnit.Text = Global.Resources.CharTable.Decrypt(1261223286)
+            Me.FindButton.Text = Global.Resources.CharTable.Decrypt(1261223286)
         End If
 
-        Me.TextBox7.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Redox)
-        Me.TextBox8.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Redox, 1)
+        Me.DistrictCodeTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Redox)
+        Me.DistrictCheckTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Redox, 1)
         ' The creation time is assembled from the day, month, year, hour and minute of
         ' IdCreationDate, and ParseDateSafe is called again for each part. Only the minute is
         ' padded: minute 5 has length 1 and gets the decoded prefix in front of "5", while minute
         ' 42 is shown as it is. The hour is never padded.
-        Me.lblCreationDate.Text = [Shared].StringDecoder2.DecodeString(490694819) & DrillingHelpers.ParseDateSafe(_groundWaterSample.IdCreationDate).Day _
+        Me.FooterLabel.Text = [Shared].StringDecoder2.DecodeString(490694819) & DrillingHelpers.ParseDateSafe(_groundWaterSample.IdCreationDate).Day _
                   & Global.Resources.StringDecoder.GetString(1261223295) & DrillingHelpers.ParseDateSafe(_groundWaterSample.IdCreationDate).Month _
                   & [Shared].StringDecoder3.DecodeString(490694915) & DrillingHelpers.ParseDateSafe(_groundWaterSample.IdCreationDate).Year _
                   & [Shared].StringDecryptor.DecodeString(1261222949) & DrillingHelpers.ParseDateSafe(_groundWaterSample.IdCreationDate).Hour _

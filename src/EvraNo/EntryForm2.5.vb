@@ -25,8 +25,8 @@ Partial Public Class EntryForm2
         End If
 
         'Klarheit
-        If _groundWaterSample.Clarity <> txtClarity.Text Then
-            _groundWaterSample.Clarity = txtClarity.Text
+        If _groundWaterSample.Clarity <> clarityTextBox.Text Then
+            _groundWaterSample.Clarity = clarityTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -43,7 +43,7 @@ Partial Public Class EntryForm2
         End If
 
         'Geleerte Wassermenge
-        If txtPumpedVolumeMode.Text = "UT" Then
+        If KmButton.Text = "UT" Then
             ' The mode text picks the stored form: with "UT" the volume is stored as typed, and
             ' with an empty mode " l" is appended, so "12" becomes "12 l". Any other mode text
             ' leaves PumpedVolume untouched.
@@ -52,7 +52,7 @@ Partial Public Class EntryForm2
                 DrillingHelpers.MarkDataChanged()
             End If
         End If
-        If txtPumpedVolumeMode.Text = "" Then
+        If KmButton.Text = "" Then
             If _groundWaterSample.PumpedVolume <> DescriptionTextBox.Text & " l" Then
                 _groundWaterSample.PumpedVolume = DescriptionTextBox.Text & " l"
                 DrillingHelpers.MarkDataChanged()
@@ -60,8 +60,8 @@ Partial Public Class EntryForm2
         End If
 
         'Entleerzeit
-        If _groundWaterSample.PumpingDuration <> txtPumpingDuration.Text Then
-            _groundWaterSample.PumpingDuration = txtPumpingDuration.Text
+        If _groundWaterSample.PumpingDuration <> DistanceTextBox.Text Then
+            _groundWaterSample.PumpingDuration = DistanceTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -78,14 +78,14 @@ Partial Public Class EntryForm2
         End If
 
         'Tiefe des Grundwasserspiegels
-        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "," & txtDepthGroundWaterLevel1.Text, SaveButton.Text, PriceLabel.Text) Then
-            _groundWaterSample.DepthGroundWaterLevel = ComputeGroundWaterDepth(DateTextBox.Text & "." & txtDepthGroundWaterLevel1.Text, SaveButton.Text, PriceLabel.Text)
+        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "," & SuffixTextBox.Text, SaveButton.Text, PriceLabel.Text) Then
+            _groundWaterSample.DepthGroundWaterLevel = ComputeGroundWaterDepth(DateTextBox.Text & "." & SuffixTextBox.Text, SaveButton.Text, PriceLabel.Text)
             DrillingHelpers.MarkDataChanged()
         End If
 
         'pH-Wert
-        If _groundWaterSample.pH <> txtPHFull.Text & IIf(NotesTextBox.Text <> "", ",", "").ToString & NotesTextBox.Text Then
-            _groundWaterSample.pH = txtPHFull.Text & IIf(NotesTextBox.Text <> "UT", ".", "").ToString & NotesTextBox.Text
+        If _groundWaterSample.pH <> RoadTextBox.Text & IIf(NotesTextBox.Text <> "", ",", "").ToString & NotesTextBox.Text Then
+            _groundWaterSample.pH = RoadTextBox.Text & IIf(NotesTextBox.Text <> "UT", ".", "").ToString & NotesTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -106,20 +106,20 @@ Partial Public Class EntryForm2
         End If
 
         'Temperatur
-        If _groundWaterSample.Temperature <> IIf(Mid(txtTemperature.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "", ".", "").ToString & TotalTextBox.Text).ToString Then
-            _groundWaterSample.Temperature = IIf(Mid(txtTemperature.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ".", "").ToString & TotalTextBox.Text).ToString
+        If _groundWaterSample.Temperature <> IIf(Mid(OkButton.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "", ".", "").ToString & TotalTextBox.Text).ToString Then
+            _groundWaterSample.Temperature = IIf(Mid(OkButton.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ".", "").ToString & TotalTextBox.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
 
         'O2-Gehalt
-        If _groundWaterSample.O2 <> txtO2Full.Text & IIf(txtO2Inc.Text <> "UT", ",", "").ToString & txtO2Inc.Text Then
-            _groundWaterSample.O2 = txtO2Full.Text & IIf(txtO2Inc.Text <> "UT", ",", "").ToString & txtO2Inc.Text
+        If _groundWaterSample.O2 <> SubDistrictCodeTextBox.Text & IIf(SubDistrictCheckTextBox.Text <> "UT", ",", "").ToString & SubDistrictCheckTextBox.Text Then
+            _groundWaterSample.O2 = SubDistrictCodeTextBox.Text & IIf(SubDistrictCheckTextBox.Text <> "UT", ",", "").ToString & SubDistrictCheckTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
         'Redoxpotential
-        If _groundWaterSample.Redox <> IIf(Mid(txtRedox.Text, 6, 1) = ",", "UT" & txtRedoxFull.Text & IIf(txtRedox1.Text <> "UT", ",", "").ToString & txtRedox1.Text, txtRedoxFull.Text & IIf(txtRedox1.Text <> "", ".", "").ToString & txtRedox1.Text).ToString Then
-            _groundWaterSample.Redox = IIf(Mid(txtRedox.Text, 6, 1) = ",", "UT" & txtRedoxFull.Text & IIf(txtRedox1.Text <> "UT", ",", "").ToString & txtRedox1.Text, txtRedoxFull.Text & IIf(txtRedox1.Text <> "UT", ".", "").ToString & txtRedox1.Text).ToString
+        If _groundWaterSample.Redox <> IIf(Mid(FindButton.Text, 6, 1) = ",", "UT" & DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "UT", ",", "").ToString & DistrictCheckTextBox.Text, DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "", ".", "").ToString & DistrictCheckTextBox.Text).ToString Then
+            _groundWaterSample.Redox = IIf(Mid(FindButton.Text, 6, 1) = ",", "UT" & DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "UT", ",", "").ToString & DistrictCheckTextBox.Text, DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "UT", ".", "").ToString & DistrictCheckTextBox.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -174,7 +174,7 @@ Partial Public Class EntryForm2
 
         ' The two depth fields are joined with SharedState.Rds between them before parsing, the
         ' same pair of fields that CommitSampleEdits stores.
-        Dim comma As Double = DrillingHelpers.ParseDoubleSafe(DateTextBox.Text & SharedState.Rds & txtDepthGroundWaterLevel1.Text)
+        Dim comma As Double = DrillingHelpers.ParseDoubleSafe(DateTextBox.Text & SharedState.Rds & SuffixTextBox.Text)
 
         Dim filterBottom As Integer = DrillingHelpers.ParseIntegerSafe(curGaugetube.DepthFilterBottom)
 
@@ -194,7 +194,7 @@ Partial Public Class EntryForm2
 
     End Function
 
-    Private Sub RefreshSampleView(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshSampleView(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
@@ -203,25 +203,25 @@ Partial Public Class EntryForm2
     ''' mirrors the panel state and does not disable the panel; the same pattern is used in the next
     ''' three handlers.
     ''' </summary>
-    Private Sub HandleFieldValidated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleFieldValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.GotFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleEnterPressed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleEnterPressed(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleLeaveField(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleLeaveField(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationTextBox.GotFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleGotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationTextBox.LostFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
@@ -233,7 +233,7 @@ Partial Public Class EntryForm2
     ''' that change, so a nested call takes the else branch. With the flag clear, the layout simply
     ''' follows the panel's current Enabled state.
     ''' </summary>
-    Private Sub UpdateSampleState(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateSampleState(ByVal sender As Object, ByVal e As System.EventArgs) Handles KeyboardInputPanel.EnabledChanged
         If SharedState.blnLocalSIPChanged Then
             If KeyboardInputPanel.Enabled Then
                 SharedState.blnLocalSIPChanged = False

@@ -41,21 +41,21 @@ Partial Public Class EntryForm2
     ''' </summary>
     Private Sub WireTextChangedHandlers()
         AddHandler DescriptionTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler RemarksTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler DistanceTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler ValueTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler CodeTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler DateTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler FractionTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler CommentTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler RoadTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler NotesTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler SearchTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler ReadingTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler FilterTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler TotalTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler DetailTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler ExtraTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler OtherTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler AdditionalTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler SubDistrictCodeTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler SubDistrictCheckTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler DistrictCodeTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler DistrictCheckTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler DateTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler FractionTextBox.TextChanged, AddressOf OnValueTextChanged
     End Sub
@@ -78,7 +78,7 @@ Partial Public Class EntryForm2
     ''' keyboard layout move to the text box. Any other choice is stored directly as the groundwater
     ''' colour.
     ''' </summary>
-    Private Sub OnColourComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnColourComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypeComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
 
             If TypeComboBox.Text = StringDecoder3.DecodeString(490695142) Then
@@ -99,7 +99,7 @@ Partial Public Class EntryForm2
     ''' CategoryComboBox is swapped for QuantityTextBox and the combo is parked at 1002. Otherwise
     ''' the text is stored in SharedState.strAfwijkingGrondwater.
     ''' </summary>
-    Private Sub OnDeviationComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDeviationComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             If CategoryComboBox.Text = StringDecoder.Decode(490695074) Then
                 CategoryComboBox.Visible = False
@@ -119,7 +119,7 @@ Partial Public Class EntryForm2
     ''' TypeComboBox.Text below does not re-enter that handler. The flag is set back to True only as
     ''' the last step.
     ''' </summary>
-    Private Sub ApplyColourEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyColourEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles PriceTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         ' Typed text that differs from the decoded value is inserted at list index 1, recorded as
@@ -149,7 +149,7 @@ Partial Public Class EntryForm2
     ''' same, but the parking index is 1002 and the typed text goes to
     ''' SharedState.strAfwijkingGrondwater.
     ''' </summary>
-    Private Sub ApplyDeviationEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyDeviationEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuantityTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         If QuantityTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
@@ -170,26 +170,27 @@ Partial Public Class EntryForm2
 
 
     ''' <summary>
-    ''' Flips SignButton between two decoded captions. Any caption other than the first is replaced
-    ''' by the first.
+    ''' Flips the temperature sign button (OkButton) between two decoded captions. Any caption
+    ''' other than the first is replaced by the first.
     ''' </summary>
-    Private Sub ToggleSignText(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If SignButton.Text = StringDecoder2.DecodeString(490694844) Then
+    Private Sub ToggleSignText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
+        If OkButton.Text = StringDecoder2.DecodeString(490694844) Then
 
-            SignButton.Text = Global.Resources.CharTable.Decrypt(1261223283)
+            OkButton.Text = Global.Resources.CharTable.Decrypt(1261223283)
         Else
-            SignButton.Text = StringDecoder2.DecodeString(490694844)
+            OkButton.Text = StringDecoder2.DecodeString(490694844)
         End If
     End Sub
 
     ''' <summary>
-    ''' Flips ModeButton between two decoded captions in the same way as ToggleSignText.
+    ''' Flips the redox sign button (FindButton) between two decoded captions in the same way as
+    ''' ToggleSignText.
     ''' </summary>
-    Private Sub ToggleDefaultText(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If ModeButton.Text = StringDecryptor.DecodeString(1261223180) Then
-            ModeButton.Text = Global.Resources.StringDecoder2.Decode(1261223170)
+    Private Sub ToggleDefaultText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click
+        If FindButton.Text = StringDecryptor.DecodeString(1261223180) Then
+            FindButton.Text = Global.Resources.StringDecoder2.Decode(1261223170)
         Else
-            ModeButton.Text = StringDecryptor.DecodeString(1261223180)
+            FindButton.Text = StringDecryptor.DecodeString(1261223180)
         End If
     End Sub
 
@@ -200,7 +201,7 @@ Partial Public Class EntryForm2
     ''' the direction. The depth is typed as a whole part in DateTextBox and a fraction in
     ''' FractionTextBox, and a sign prefix is chosen from PriceLabel. Each branch shows a notice.
     ''' </summary>
-    Private Sub Recalculate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Recalculate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         If curGaugetube.GaugeTubeTopRelatedToSurfaceLevel <> Global.Resources.StringDecoder3.GetString(1261222982) Then
             If SaveButton.Text = StringDecoder3.DecodeString(490694836) Then
                 ' The conversion is skipped when both parts still equal their decoded values. The

@@ -11,7 +11,7 @@ Partial Public Class EntryForm2
     ''' value to match, and splits the result into SearchTextBox (whole part) and ReadingTextBox
     ''' (fractional part).
     ''' </summary>
-    Private Sub ApplyUnitPrefix(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyUnitPrefix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
 
         Dim value As Double
 
@@ -127,7 +127,7 @@ Partial Public Class EntryForm2
     ''' Runs when the whole-part box changes and writes its text back into EC, joined to EC's
     ''' existing fractional part.
     ''' </summary>
-    Private Sub HandleTextEntry(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleTextEntry(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox.TextChanged
 
 
         If SharedState.blnTextBoxChanged Then
@@ -144,7 +144,7 @@ Partial Public Class EntryForm2
 
     End Sub
 
-    Private Sub AppendUnitSuffix(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AppendUnitSuffix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadingTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged Then
             ' The test is true when EC's whole part is "6" and the box is empty, or when the whole
@@ -164,7 +164,7 @@ Partial Public Class EntryForm2
     ''' Toggles lbl1Ec between "Keyboard" and "123" and scales DescriptionTextBox by 100 in step
     ''' with it, leaving "&lt; AK" untouched.
     ''' </summary>
-    Private Sub ShiftDecimalPoint(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShiftDecimalPoint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KmButton.Click
 
         Dim keyboard As String = "Keyboard"
         If Me.lbl1Ec.Text = "Keyboard" Then

@@ -115,7 +115,21 @@ Partial Public Class EntryForm2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The clarity text the code fills and saves is the text box InitializeComponent lays over
+        ' the clarity list.
+        clarityTextBox = LocationTextBox
     End Sub
+
+    ''' <summary>
+    ''' The fraction of the groundwater depth and the pumped-volume unit button, under the names
+    ''' the code uses for them.
+    ''' </summary>
+    Private Function FractionTextBox() As TextBox
+        Return SuffixTextBox
+    End Function
+    Private Function lbl1Ec() As Button
+        Return KmButton
+    End Function
 
     ''' <summary>
     ''' DebuggerNonUserCode makes the debugger step over this method.

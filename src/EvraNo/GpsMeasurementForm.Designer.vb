@@ -51,6 +51,7 @@ Partial Class GpsMeasurementForm
         Me.LboGpsMeetLocaties = New System.Windows.Forms.ListBox()
         Me.LblGpsMeetpunten = New System.Windows.Forms.Label()
         Me.CboIJklocatie = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
         Me.LblMeetpunt = New System.Windows.Forms.Label()
         Me.TxtNaam = New System.Windows.Forms.TextBox()
         Me.CboGpsSeriemetingID = New System.Windows.Forms.ComboBox()

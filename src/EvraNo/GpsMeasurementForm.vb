@@ -1021,7 +1021,7 @@ Public Class GpsMeasurementForm
             ' Form values go into the series before the save.
             SaveMyGpsSerieMetingData()
 
-            My.Forms.frmMain.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
 
         End If
 
@@ -1418,7 +1418,7 @@ Public Class GpsMeasurementForm
         If intCallingTool = 5 Then
             myPartijForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
             ' For example, a batch form whose highest series number is 2 gives number 3.
-            intNr = DrillingHelpers.GetMaxBatchGpsSerieMetingId(myPartijForm) + 1
+            intNr = DrillingHelpers.GetBatchGpsSeriesMeasurementMaxID(myPartijForm) + 1
             strNaam = curPartijkeuring.BatchName & "" & CStr(intNr)
         End If
 
@@ -1442,7 +1442,7 @@ Public Class GpsMeasurementForm
             myPartijForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
             ' Uses the same numbering rule as GetNewGpsSerieMetingName, so the name and the link
             ' get the same number when called in turn.
-            intNr = DrillingHelpers.GetMaxBatchGpsSerieMetingId(myPartijForm) + 1
+            intNr = DrillingHelpers.GetBatchGpsSeriesMeasurementMaxID(myPartijForm) + 1
             myPartijSerieMeting.ID = intNr
             ' The link stores the series ID as a string.
             myPartijSerieMeting.GpsSeriesMeasurementID = CStr(intID)

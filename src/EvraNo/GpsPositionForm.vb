@@ -59,33 +59,33 @@ Public Class GpsPositionForm
         Call GPSReader_ShowRMCSentence()
         Call SchermNaarExceptie()
 
-        ' The serial port lives on the shared Gps form, so it is created and opened only on the
+        ' The serial port lives on MainForm, so it is created and opened only on the
         ' first load. Later loads reuse the existing port object with its earlier settings.
-        If My.Forms.Gps.Gps Is Nothing Then
+        If My.Forms.MainForm.SerialGpsPort Is Nothing Then
             ' Opening com port
             Debug.WriteLine("Opening com port...")
-            My.Forms.Gps.Gps = New IO.Ports.SerialPort()
+            My.Forms.MainForm.SerialGpsPort = New IO.Ports.SerialPort()
 
             ' Setting properties
-            My.Forms.Gps.Gps.BaudRate = 9600
-            My.Forms.Gps.Gps.DataBits = 8
-            My.Forms.Gps.Gps.DiscardNull = False
-            My.Forms.Gps.Gps.DtrEnable = False
-            My.Forms.Gps.Gps.Handshake = IO.Ports.Handshake.None
-            My.Forms.Gps.Gps.Parity = IO.Ports.Parity.None
-            My.Forms.Gps.Gps.ParityReplace = 63
-            My.Forms.Gps.Gps.PortName = strComPort
-            My.Forms.Gps.Gps.ReadBufferSize = strBaudRate
-            My.Forms.Gps.Gps.ReadTimeout = -1
-            My.Forms.Gps.Gps.ReceivedBytesThreshold = 1
-            My.Forms.Gps.Gps.RtsEnable = False
-            My.Forms.Gps.Gps.StopBits = IO.Ports.StopBits.One
-            My.Forms.Gps.Gps.WriteBufferSize = 2048
-            My.Forms.Gps.Gps.WriteTimeout = 500
+            My.Forms.MainForm.SerialGpsPort.BaudRate = 9600
+            My.Forms.MainForm.SerialGpsPort.DataBits = 8
+            My.Forms.MainForm.SerialGpsPort.DiscardNull = False
+            My.Forms.MainForm.SerialGpsPort.DtrEnable = False
+            My.Forms.MainForm.SerialGpsPort.Handshake = IO.Ports.Handshake.None
+            My.Forms.MainForm.SerialGpsPort.Parity = IO.Ports.Parity.None
+            My.Forms.MainForm.SerialGpsPort.ParityReplace = 63
+            My.Forms.MainForm.SerialGpsPort.PortName = strComPort
+            My.Forms.MainForm.SerialGpsPort.ReadBufferSize = strBaudRate
+            My.Forms.MainForm.SerialGpsPort.ReadTimeout = -1
+            My.Forms.MainForm.SerialGpsPort.ReceivedBytesThreshold = 1
+            My.Forms.MainForm.SerialGpsPort.RtsEnable = False
+            My.Forms.MainForm.SerialGpsPort.StopBits = IO.Ports.StopBits.One
+            My.Forms.MainForm.SerialGpsPort.WriteBufferSize = 2048
+            My.Forms.MainForm.SerialGpsPort.WriteTimeout = 500
 
             ' Openen de com-port 
 
-            My.Forms.Gps.Gps.Open()
+            My.Forms.MainForm.SerialGpsPort.Open()
 
 
         End If
@@ -230,10 +230,9 @@ Public Class GpsPositionForm
         Dim mykey As Microsoft.Win32.RegistryKey
         mykey = GPSRegskey.CreateSubKey(My.Resources.Constants.C_GpsSubkey)
 
-        '**  Opening subkey
+        '**  Opening subkey: the key GpsSettingsForm saves to
         Dim oReg As RegistryKey
-        oReg = Microsoft.Win32.Registry.LocalMachine. _
-                OpenSubKey(My.Resources.Constants.C_GpsSetupRegistry, True)
+        oReg = mykey
 
         Dim strGebruik As Integer
 
@@ -352,12 +351,12 @@ Public Class GpsPositionForm
         End If
         lblProgress.Text &= My.Resources.Formulieren.Formulier_Lannevan_nummer_32
         '   Read incoming data from the GPS receiver.
-        If My.Forms.Gps.Gps.IsOpen Then
+        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             Try
                 ' ReadExisting removes the returned text from the receive buffer, so each
                 ' character is handled in one tick only. A sentence cut off at the end of a read
                 ' arrives as pieces in two ticks.
-                Dim strRawData As String = My.Forms.Gps.Gps.ReadExisting()
+                Dim strRawData As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                 Dim arrGPSBuffer() As String
                 arrGPSBuffer = Split(strRawData, My.Resources.Formulieren.Formulier_Lannevan_nummer_30)
 
@@ -430,7 +429,7 @@ Public Class GpsPositionForm
 
                 ' Exception: Close the Com Port.
 
-                My.Forms.Gps.Gps.Close()
+                My.Forms.MainForm.SerialGpsPort.Close()
 
             End Try
         Else

@@ -569,7 +569,7 @@ Public Class GpsSeriesSummaryForm
     Private Sub SaveMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         ' Saving goes through the main form's save handler. This form only changes the project
         ' objects in memory.
-        My.Forms.frmMain.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = Me.MainMenu1
     End Sub
 

@@ -464,7 +464,7 @@ Namespace EvraNo
                                 ' Preserve keeps the ports already collected.
                                 ReDim strGpsPorts(0)
                                 strGpsPorts(0) = sComPort
-                                Dim strReadNMEAPort As String = My.Forms.frmMain.SerialPort1.ReadExisting()
+                                Dim strReadNMEAPort As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                             Else
                                 ReDim Preserve strGpsPorts(UBound(strGpsPorts) + 1)
                                 strGpsPorts(UBound(strGpsPorts)) = sComPort
@@ -508,14 +508,14 @@ Namespace EvraNo
                         SearchProgressBar.Value = If(SearchProgressBar.Value + iStepSize < 100, SearchProgressBar.Value + iStepSize, 100)
 
                         ' OpenGpsPort's result is ignored in this pass; success is judged by
-                        ' whether the main form's shared SerialPort1 ended up open.
-                        If My.Forms.frmMain.SerialPort1.IsOpen Then
+                        ' whether the main form's shared SerialGpsPort ended up open.
+                        If My.Forms.MainForm.SerialGpsPort.IsOpen Then
 
                             ' Each attempt blocks the UI thread for two seconds, so two candidate
                             ' ports at seven rates take at least 28 seconds.
                             System.Threading.Thread.Sleep(2000) ' Wait 2 seconds for the data to arrive.
                             ' Try reading some data from the serial port.
-                            Dim strRead As String = My.Forms.frmMain.SerialPort1.ReadExisting()
+                            Dim strRead As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
 
                             ' The data is cut into chunks at each Tbt_GEO separator; more than one
                             ' chunk means the separator occurred at least once. For each chunk,
@@ -605,26 +605,26 @@ Namespace EvraNo
             registryKeyO = Registry.LocalMachine.OpenSubKey(My.Resources.regCYDETORTechnology, True).CreateSubKey(My.Resources.regGPSReceiver)
 
             Dim registryKey As RegistryKey
-            registryKey = Registry.LocalMachine.OpenSubKey(My.Resources.regCYDETORWorks, True).CreateSubKey(My.Resources.regGPS)
+            registryKey = Registry.LocalMachine.OpenSubKey(My.Resources.Constants.C_GpsRegistrykey, True).CreateSubKey(My.Resources.Constants.C_GpsSubkey)
 
             ' From here on, a missing value makes GetValue return Nothing and .ToString fail, and
             ' that statement is then skipped, leaving the affected box at its default.
             On Error Resume Next
 
             ' Check whether any settings have been made before.
-            Gps1CheckBox.Checked = CBool(registryKey.GetValue("Swith_Static_Unstatic").ToString() = My.Resources.TBt_Ja_Nederlands)
-            ' Each check box is restored by comparing a stored string with a resource text, so any
-            ' other stored value, or no value at all, leaves the box unchecked.
-            Gps2CheckBox.Checked = CBool(registryKey.GetValue("Switch_Waas").ToString() = My.Resources.lblSwitchWaasOn)
+            Gps1CheckBox.Checked = CBool(registryKey.GetValue(My.Resources.Constants.C_GpsGebruik).ToString() = "1")
+            ' Each check box is restored from the receiver in use (1 or 2), the value GpsPositionForm
+            ' reads; any other stored value, or no value at all, leaves the box unchecked.
+            Gps2CheckBox.Checked = CBool(registryKey.GetValue(My.Resources.Constants.C_GpsGebruik).ToString() = "2")
 
             ' Any user settings that ought to be used?
             ' And set the values to the one read in the registry.
-            Gps1ComPortBox.Text = DrillingHelpers.TrimToLastSeparator(registryKey.GetValue("COM_Port").ToString)
+            Gps1ComPortBox.Text = DrillingHelpers.TrimToLastSeparator(registryKey.GetValue(My.Resources.Constants.C_GpsComPort).ToString)
             ' Rates are copied into the boxes as text with no check against the list, so a stored
             ' rate that is not in the list still appears in the box.
-            Gps1BaudRateBox.Text = registryKey.GetValue("Speed").ToString()
-            Gps2ComPortBox.Text = DrillingHelpers.TrimToLastSeparator(registryKey.GetValue("COM2_Port").ToString)
-            Gps2BaudRateBox.Text = registryKey.GetValue("Speed_2").ToString()
+            Gps1BaudRateBox.Text = registryKey.GetValue(My.Resources.Constants.C_GpsBaudRate).ToString()
+            Gps2ComPortBox.Text = DrillingHelpers.TrimToLastSeparator(registryKey.GetValue(My.Resources.Constants.C_BluetoothComPort).ToString)
+            Gps2BaudRateBox.Text = registryKey.GetValue(My.Resources.Constants.C_BluetoothBaudRate).ToString()
 
             ' Country is applied before Grid because setting the country can rebuild the grid list
             ' and select its first entry; setting Grid afterwards then puts back the stored grid.
@@ -634,8 +634,8 @@ Namespace EvraNo
                 Dim BlnChkTemp As Boolean = SharedState.blnComboBoxChanged
                 SharedState.blnComboBoxChanged = True
                 CountryBox.Text = registryKey.GetValue("Country").ToString
-                If registryKey.GetValue("Grid").ToString <> My.Resources.TBt_Nee_UK Then
-                    GridBox.Text = registryKey.GetValue("Grid").ToString
+                If registryKey.GetValue(My.Resources.Constants.C_GpsGrid).ToString <> My.Resources.TBt_Nee_UK Then
+                    GridBox.Text = registryKey.GetValue(My.Resources.Constants.C_GpsGrid).ToString
                 End If
                 SharedState.blnComboBoxChanged = BlnChkTemp
             End If
@@ -646,8 +646,8 @@ Namespace EvraNo
         End Sub
 
         ''' <summary>
-        ''' Writes to a different pair of keys than RegGPSSettings reads from, so values saved here
-        ''' are not necessarily the ones shown the next time the form loads.
+        ''' Writes to the key and value names RegGPSSettings reads from and GpsPositionForm uses:
+        ''' the receiver in use (1 or 2), each receiver's port and rate, the country and the grid.
         ''' </summary>
         Private Sub SaveGPSSettings()
 
@@ -659,7 +659,7 @@ Namespace EvraNo
             Dim registryKey As RegistryKey
             ' As in RegGPSSettings, the parent keys are opened before On Error Resume Next and
             ' must already exist.
-            registryKey = Registry.LocalMachine.OpenSubKey("Drivers", True).CreateSubKey(My.Resources.reggpsdata)
+            registryKey = Registry.LocalMachine.OpenSubKey(My.Resources.Constants.C_GpsRegistrykey, True).CreateSubKey(My.Resources.Constants.C_GpsSubkey)
 
             ' DeleteValue throws when the value does not exist; with Resume Next that statement is
             ' skipped, so clearing a setting that is already absent does nothing.
@@ -667,49 +667,48 @@ Namespace EvraNo
 
             ' Set receiver 1 in registry
             If Gps1CheckBox.Checked Then
-                registryKey.SetValue("Switch_Waas", My.Resources.lblSwitchWaasOn)
+                registryKey.SetValue(My.Resources.Constants.C_GpsGebruik, 1)
             End If
 
             ' Set receiver 2 in registry
             If Gps2CheckBox.Checked Then
-                registryKey.SetValue("Swith_Static_Unstatic", My.Resources.TBt_Ja_Nederlands)
+                registryKey.SetValue(My.Resources.Constants.C_GpsGebruik, 2)
             End If
 
             ' If no receiver is selected, clear the setting in the registry
             If Not Gps1CheckBox.Checked And Not Gps2CheckBox.Checked Then
-                ' Only Swith_Static_Unstatic is removed when both receivers are unchecked;
-                ' Switch_Waas is left with whatever value it had.
-                registryKey.DeleteValue("Swith_Static_Unstatic")
+                ' With no receiver in use GpsPositionForm opens these settings again.
+                registryKey.DeleteValue(My.Resources.Constants.C_GpsGebruik)
             End If
 
             ' Set COM-PORT in registry
             If Gps1ComPortBox.Text <> My.Resources.TBt_Nee_UK Then
                 ' The stored value is whatever FindPortName returns for the text in the box, not
                 ' the box text itself.
-                registryKey.SetValue("COM_Port", DrillingHelpers.FindPortName(Gps1ComPortBox.Text))
+                registryKey.SetValue(My.Resources.Constants.C_GpsComPort, DrillingHelpers.FindPortName(Gps1ComPortBox.Text))
             Else
-                registryKey.DeleteValue("COM_Port")
+                registryKey.DeleteValue(My.Resources.Constants.C_GpsComPort)
             End If
 
             ' Set Baudrate in registry
             If Gps1BaudRateBox.Text <> My.Resources.TBt_Nee_UK Then
-                registryKey.SetValue("Speed", Gps1BaudRateBox.Text)
+                registryKey.SetValue(My.Resources.Constants.C_GpsBaudRate, Gps1BaudRateBox.Text)
             Else
-                registryKey.DeleteValue("Speed")
+                registryKey.DeleteValue(My.Resources.Constants.C_GpsBaudRate)
             End If
 
             ' Set COM-PORT ontvanger 2 in registry
             If Gps2ComPortBox.Text <> My.Resources.TBt_Nee_UK Then
-                registryKey.SetValue("COM2_Port", DrillingHelpers.FindPortName(Gps2ComPortBox.Text))
+                registryKey.SetValue(My.Resources.Constants.C_BluetoothComPort, DrillingHelpers.FindPortName(Gps2ComPortBox.Text))
             Else
-                registryKey.DeleteValue("COM2_Port")
+                registryKey.DeleteValue(My.Resources.Constants.C_BluetoothComPort)
             End If
 
             ' Set Baudrate ontvanger 2 in registry
             If Gps2BaudRateBox.Text <> My.Resources.TBt_Nee_UK Then
-                registryKey.SetValue("Speed_2", Gps2BaudRateBox.Text)
+                registryKey.SetValue(My.Resources.Constants.C_BluetoothBaudRate, Gps2BaudRateBox.Text)
             Else
-                registryKey.DeleteValue("Speed_2")
+                registryKey.DeleteValue(My.Resources.Constants.C_BluetoothBaudRate)
             End If
 
             ' Also published to SharedState so that the rest of the program sees the chosen grid
@@ -718,8 +717,8 @@ Namespace EvraNo
 
             ' The country and grid texts are stored under these two value names as they stand,
             ' with no check against TBt_Nee_UK, unlike the port and rate values.
-            registryKey.SetValue("Warming_up_for_seconds", CountryBox.Text)
-            registryKey.SetValue("Charge_while_measuring", GridBox.Text)
+            registryKey.SetValue("Country", CountryBox.Text)
+            registryKey.SetValue(My.Resources.Constants.C_GpsGrid, GridBox.Text)
 
             registryKeyO.Close()
             registryKey.Close()

@@ -395,8 +395,8 @@ Public Class GroundWaterSampleForm
 
 #Region "Menu-items in pop-up-menu"
     Private Sub cmdBestandOpslaan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
-        ' Saving is handed to MainForm's cmdSave_Click with this menu item's sender and arguments.
-        My.Forms.MainForm.cmdSave_Click(sender, e)
+        ' Saving is handed to MainForm2's cmdSave_Click with this menu item's sender and arguments.
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = MainMenu1
     End Sub
     Private Sub cmdVerwijderGeselecteerdeBarcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVerwijderGeselecteerdeBarcode.Click

@@ -186,8 +186,8 @@ Public Class LabTransferForm2
         Menu = mnuSIKB
     End Sub
     Private Sub SaveFileMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click
-        ' The main form's save handler does the saving; this form writes no file itself.
-        My.Forms.MainForm.cmdSave_Click(sender, e)
+        ' MainForm2's save handler does the saving; this form writes no file itself.
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Menu = mnuSIKB
     End Sub
     Private Sub MonsterListBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MonsterListBox.SelectedIndexChanged

@@ -4,13 +4,13 @@ Namespace EvraNo
 Partial Public Class MainForm3
     Inherits System.Windows.Forms.Form
 
-    Private Sub RefreshWaterpassingView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshWaterpassingView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, GetMainPanel())
     End Sub
-    Private Sub RecalculateWaterpassing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RecalculateWaterpassing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, GetMainPanel())
     End Sub
-    Private Sub RefreshWaterpassingTable(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshWaterpassingTable(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, GetMainPanel())
     End Sub
     ''' <summary>
@@ -18,7 +18,7 @@ Partial Public Class MainForm3
     ''' cleared while the panel and layout are changed and set again afterwards, so code reading the
     ''' flag meanwhile sees False.
     ''' </summary>
-    Private Sub UpdateSipState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateSipState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyboardPanel.EnabledChanged
         If SharedState.blnLocalSIPChanged = True Then
             If GetKeyboardPanel().Enabled = True Then
                 SharedState.blnLocalSIPChanged = False

@@ -37,12 +37,12 @@ Partial Public Class MainForm3
         ' is added to the shared data. The position box then copies the combo text and is locked.
         If Global.[Shared].SharedState.myB2B6Data.HeightReferencePoints Is Nothing Then
             MsgBox(Global.[Shared].StringDecoder3.DecodeString(490695365), MsgBoxStyle.Information, Global.[Shared].SharedState.strDialogTitle)
-            _heightReferencePoint.ID = 1
+            _heightReferencePoint.ReferencePointId = 1
             _heightReferencePoint.ReferencePointName = Global.Resources.StringDecoder.GetString(1261223693)
             _heightReferencePoint.FixedPointHeight = Global.Resources.CharTable.Decrypt(1261223762)
             Global.[Shared].SharedState.myB2B6Data.AddHeightReferencePoint(_heightReferencePoint, False)
-            _positionTextBox.Text = _heightReferencePointComboBox.Text
-            _positionTextBox.Enabled = False
+            GetCommentTextBox().Text = GetStaatComboBox().Text
+            GetCommentTextBox().Enabled = False
         End If
 
         ' Reference points and combo items are loaded before the level lists are bound and
@@ -59,7 +59,7 @@ Partial Public Class MainForm3
         ' stored default texts.
         If _levelList.IndividualMeasurings Is Nothing Then
             GetBatchLabel().Text = Global.Resources.StringDecoder3.GetString(1261222997)
-            _positionTextBox.Text = Global.Resources.StringDecoder.GetString(1261223565)
+            GetCommentTextBox().Text = Global.Resources.StringDecoder.GetString(1261223565)
         End If
 
         ' The save button text is replaced only after the angle-unit check above has read its old

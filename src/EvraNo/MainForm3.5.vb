@@ -45,7 +45,7 @@ Partial Public Class MainForm3
         Menu = Me.MenuBar
     End Sub
 
-    Private Sub HandleComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemSelector.SelectedIndexChanged
         ' Code that changes the selector itself clears this flag, so the handler then does
         ' nothing.
         If SharedState.blnComboBoxChanged Then
@@ -72,7 +72,7 @@ Partial Public Class MainForm3
         Menu = Me.MenuBar
     End Sub
 
-    Private Sub HandleReferencePointLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleReferencePointLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles StaatComboBox.SelectedIndexChanged
         ' The ID is parsed from the combo text, which SelectReferencePoint writes as "<id> -
         ' <name>".
         _heightReferencePoint = DrillingHelpers.FindHeightReferencePoint(DrillingHelpers.ParseLabCode(Me.StaatComboBox.Text), SharedState.myB2B6Data)
@@ -84,7 +84,7 @@ Partial Public Class MainForm3
     ''' NoteBox and AmountBox, then check every stored reading's angle, then set the unit text and
     ''' rebuild the report. The first two stages run only while SaveButton text is empty.
     ''' </summary>
-    Private Sub ValidateIndividualMeasuring(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateIndividualMeasuring(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Dim blnTmp As Boolean = True
         Dim cmi As B2B6DataProjectLevelListIndividualMeasuring
         If blnTmp Then
@@ -145,7 +145,7 @@ Partial Public Class MainForm3
     ''' ReadOnlyCheck and ActiveCheck are kept opposite: changing one sets the other to the reverse
     ''' state.
     ''' </summary>
-    Private Sub HandleFirstCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleFirstCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadOnlyCheck.CheckStateChanged
         If SharedState.blnCheckBoxChanged Then
             If Me.ReadOnlyCheck.Checked Then
                 Me.ActiveCheck.Checked = False
@@ -157,7 +157,7 @@ Partial Public Class MainForm3
         Menu = Me.MenuBar
     End Sub
 
-    Private Sub HandleSecondCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleSecondCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActiveCheck.CheckStateChanged
         If SharedState.blnCheckBoxChanged Then
             If Me.ActiveCheck.Checked Then
                 Me.ReadOnlyCheck.Checked = False
@@ -177,7 +177,7 @@ Partial Public Class MainForm3
     ''' and checkbox handlers. They are set back to True at the end on every path. Saving goes ahead
     ''' only when MessagePanel is disposed, the name is valid and the entries are valid.
     ''' </summary>
-    Private Sub SaveIndividualMeasuring(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveIndividualMeasuring(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileMenu.Click
         SharedState.blnComboBoxChanged = False
         SharedState.blnCheckBoxChanged = False
         If SharedState.MessagePanel.IsDisposed Then
@@ -303,7 +303,7 @@ Partial Public Class MainForm3
     ''' chosen ID is read back afterwards. The combo is then reloaded, and the list is saved again
     ''' so the new point is kept.
     ''' </summary>
-    Private Sub SelectReferencePoint(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectReferencePoint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewLevelMenuItem.Click
         If ValidateName() Then
             SaveLevelListChanges()
             Dim intTmp As Integer = 0
@@ -331,7 +331,7 @@ Partial Public Class MainForm3
     ''' The change flags are cleared so that rebinding and resetting controls do not fire their
     ''' handlers. All three are set back to True at the end.
     ''' </summary>
-    Private Sub AddLevelList(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddLevelList(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearMenu.Click
         Dim intTmpNewListID As Integer
 
         SharedState.blnTextBoxChanged = False

@@ -15,7 +15,7 @@ Partial Public Class MainForm3
     ''' change flags stay False for the whole handler and are set True again at its end, so the
     ''' rebinding and selection below run while the flags are off.
     ''' </summary>
-    Private Sub DeleteLevelListClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteLevelListClick(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenu.Click
         Dim intResponse As Double
         Dim strLevelListEditLock As String
 
@@ -26,9 +26,9 @@ Partial Public Class MainForm3
         ' Otherwise only the flags and the menu are restored.
         If _levelList.HandheldEditLock <> Global.Resources.StringDecoder3.GetString(1261223134) Then
 
-            ' The lock text from GetLevelListLock is only shown to the user. It does not stop the
-            ' handler, which goes on to the confirmation prompt either way.
-            strLevelListEditLock = DrillingHelpers.GetLevelListLock(_levelList, curProject)
+            ' The names of the batches that hold the list are only shown to the user. They do not
+            ' stop the handler, which goes on to the confirmation prompt either way.
+            strLevelListEditLock = DrillingHelpers.GetBatchNameForLevelList(_levelList, curProject)
 
             If strLevelListEditLock <> StringDecoder3.DecodeString(490695052) Then
                 MsgBox(Global.Resources.CharTable.Decrypt(1261223769) & strLevelListEditLock & Global.Resources.StringDecoder3.GetString(1261223240))
@@ -100,7 +100,7 @@ Partial Public Class MainForm3
     ''' Shows the height of the point chosen in ResultList, unless the list text equals the value
     ''' that triggers the warning.
     ''' </summary>
-    Private Sub ShowLevelValuesClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowLevelValuesClick(ByVal sender As Object, ByVal e As EventArgs) Handles ImportMenuItem.Click
         Dim intValue As Integer
 
         If ResultList.Text = StringDecoder.Decode(490695054) Then
@@ -126,7 +126,7 @@ Partial Public Class MainForm3
     ''' Works like ShowLevelValuesClick, but for the distance of the chosen point, using
     ''' BuildDistanceList and _computedValues.
     ''' </summary>
-    Private Sub ShowLevelDistancesClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowLevelDistancesClick(ByVal sender As Object, ByVal e As EventArgs) Handles SettingsMenuItem.Click
         Dim intVal As Integer
 
         If ResultList.Text = StringDecoder2.DecodeString(490695055) Then
@@ -153,7 +153,7 @@ Partial Public Class MainForm3
     ''' Builds the level report. Distances and heights are rebuilt first, because the misclosure,
     ''' allowed misclosure and corrected distance in the report are read afterwards.
     ''' </summary>
-    Private Sub ShowLevelReportClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowLevelReportClick(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
         BuildDistanceList()
         CalculateHeights()
 
@@ -203,7 +203,7 @@ Partial Public Class MainForm3
     ''' level report, this report always opens frm0Info. A misclosure of -99999 only swaps in three
     ''' fixed texts.
     ''' </summary>
-    Private Sub ShowPointReportClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowPointReportClick(ByVal sender As Object, ByVal e As EventArgs) Handles UndoMenuItem.Click
         BuildDistanceList()
         CalculateHeights()
 
@@ -262,7 +262,7 @@ Partial Public Class MainForm3
     ''' Echoes the selected text of ResultList, or gives a warning when the text equals the value
     ''' that triggers it. Unlike the other handlers, this one does not reset Me.Menu.
     ''' </summary>
-    Private Sub ShowSelectedItemClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowSelectedItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyMenuItem.Click
         If ResultList.Text = Global.Resources.StringDecoder.GetString(1261222976) Then
             MsgBox(StringDecryptor.DecodeString(1261223764), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         Else
@@ -279,7 +279,7 @@ Partial Public Class MainForm3
     ''' check box and combo box flags are held False during this work. OnCalculateClick runs
     ''' afterwards even when nothing was taken back.
     ''' </summary>
-    Private Sub SelectIndividualMeasuringChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectIndividualMeasuringChanged(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         Dim strTempText As String
         Dim intResponse As Double
         Dim idiSelectedMeasuring As B2B6DataProjectLevelListIndividualMeasuring
@@ -395,7 +395,7 @@ Partial Public Class MainForm3
     ''' Resets the Staff value of the last reading. It acts only when Staff equals the compared
     ''' value; in any other case just the check box flag and the menu are restored.
     ''' </summary>
-    Private Sub ResetMeasuringSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetMeasuringSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExportMenuItem.Click
         Dim idiCurrentMeasuring As B2B6DataProjectLevelListIndividualMeasuring
 
         SharedState.blnCheckBoxChanged = False

@@ -18,7 +18,7 @@ Namespace EvraNo
         ''' value, the user is told and must confirm; otherwise the update goes ahead without a
         ''' question.
         ''' </summary>
-        Private Sub ValidateAndSave(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub ValidateAndSave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseMenuItem.Click
             ' Lowered for the whole handler and raised again at the end; there is no early return,
             ' so it is restored on every path that does not throw.
             blnCheckBoxChanged = False
@@ -73,7 +73,7 @@ Namespace EvraNo
         ''' the last row. Two Staff values only give a warning, a third leads to deletion after
         ''' confirmation, and any other value does nothing.
         ''' </summary>
-        Private Sub HandleDeleteClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub HandleDeleteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteMenuItem.Click
             blnCheckBoxChanged = False
             ' When the selected text equals the compared value, no row is treated as chosen and
             ' the warning in the Else branch is shown.
@@ -124,7 +124,7 @@ Namespace EvraNo
         ''' unconditional confirmation. The drilling reference is applied to the first lookup and
         ''' deletion uses a second lookup with the same ID.
         ''' </summary>
-        Private Sub RemoveLastMeasurement(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub RemoveLastMeasurement(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
             blnCheckBoxChanged = False
             If ResultList.Items.Count > 0 Then
                 Dim measuring As B2B6DataProjectLevelListIndividualMeasuring = GetWaterpassingIndividualMeasuringByID(ParseLabCode(ResultList.Items(ResultList.Items.Count - 1).ToString), _levelList)
@@ -162,13 +162,14 @@ Namespace EvraNo
         End Sub
 
         ''' <summary>
-        ''' Validates the whole list, not one row, through ValidateLevelList, then after
-        ''' confirmation runs ProcessIndividualMeasurings before every measuring is deleted.
+        ''' Names what the whole list, not one row, is linked to through
+        ''' PartProfileNameIndvidualSample, then after confirmation runs
+        ''' ProcessIndividualMeasurings before every measuring is deleted.
         ''' </summary>
-        Private Sub DeleteAllMeasurements(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub DeleteAllMeasurements(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsMenu.Click
             blnCheckBoxChanged = False
             If ResultList.Items.Count > 0 Then
-                Dim strReason As String = ValidateLevelList(_levelList, curProject)
+                Dim strReason As String = PartProfileNameIndvidualSample(_levelList, curProject)
                 If strReason <> Global.Resources.StringDecoder2.Decode(1261222983) Then
                     MsgBox(Global.Resources.StringDecoder.GetString(1261223702) & strReason & StringDecryptor.DecodeString(1261223154), MsgBoxStyle.Information, strDialogTitle)
                 End If
@@ -201,7 +202,7 @@ Namespace EvraNo
         ''' are saved before the dialog receives the project and the level list; Using disposes the
         ''' dialog once ShowDialog returns.
         ''' </summary>
-        Private Sub OpenDrawing(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub OpenDrawing(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetMenuItem.Click
             If ValidateInput() AndAlso ValidateName() Then
                 ItemSelector.Focus()
                 SaveLevelListChanges()
@@ -217,14 +218,14 @@ Namespace EvraNo
         ''' <summary>
         ''' Same checks as OpenDrawing written as nested Ifs; after saving the level list the click
         ''' is passed on, with the same sender and arguments, to cmdSave_Click of the default
-        ''' frmLevelling instance.
+        ''' MainForm2 instance.
         ''' </summary>
-        Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportMenu.Click
             If ValidateInput() Then
                 If ValidateName() Then
                     ' waterpassing wegschrijven
                     SaveLevelListChanges()
-                    My.Forms.frmLevelling.cmdSave_Click(sender, e)
+                    My.Forms.MainForm2.cmdSave_Click(sender, e)
                 End If
             End If
             ' Set whether or not validation passed.
@@ -235,7 +236,7 @@ Namespace EvraNo
         ''' Does nothing unless blnComboBoxChanged is set. Indices 0, 1 and 2 choose samples,
         ''' drillings or profiles through RefreshItemList.
         ''' </summary>
-        Private Sub UpdateModeSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub UpdateModeSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResultComboBox.SelectedIndexChanged
             blnCheckBoxChanged = False
             If blnComboBoxChanged Then
                 NextCheckedIndex = 1

@@ -270,7 +270,7 @@ Partial Public Class MainForm3
                     Dim drillingName As String = DrillingHelpers.FindDrillingNameById(CInt(pss.SIKB2000DrillingID), curProject)
                     Dim gaugePIpe As Integer = DrillingHelpers.ParseIntegerSafe(pss.SIKB2000DrillingGaugeTubeID)
 
-                    Dim pp As String = DrillingHelpers.FindGaugeTube(gaugePIpe, DrillingHelpers.FindDrillingById(sikbj, curProject)).GaugeTubeTopRelatedToSurfaceLevel
+                    Dim pp As String = DrillingHelpers.FindGaugeTube(gaugePIpe, DrillingHelpers.FindSIKB2000Drilling(sikbj, curProject)).GaugeTubeTopRelatedToSurfaceLevel
 
                     strVis &= vbTab & drillingName
                     strVis &= ", pejlerør " & gaugePIpe & " oppå " & pp & " m"

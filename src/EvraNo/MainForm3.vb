@@ -84,5 +84,100 @@ Partial Public Class MainForm3
         MyBase.Dispose(disposing)
     End Sub
 
+    ''' <summary>
+    ''' Accessors for the controls InitializeComponent (MainForm3.2.vb) creates; the code in
+    ''' MainForm3.4.vb to MainForm3.12.vb reaches those controls through them.
+    ''' </summary>
+    Friend Function GetActiveCheck() As System.Windows.Forms.CheckBox
+        Return ActiveCheck
+    End Function
+    Friend Function GetAmountBox() As System.Windows.Forms.TextBox
+        Return AmountBox
+    End Function
+    Friend Function GetBatchLabel() As System.Windows.Forms.Label
+        Return BatchLabel
+    End Function
+    Friend Function GetCodeBox() As System.Windows.Forms.TextBox
+        Return CodeBox
+    End Function
+    Friend Function GetCommentTextBox() As System.Windows.Forms.TextBox
+        Return CommentTextBox
+    End Function
+    Friend Function GetCountLabel() As System.Windows.Forms.Label
+        Return CountLabel
+    End Function
+    Friend Function GetDescriptionBox() As System.Windows.Forms.TextBox
+        Return DescriptionBox
+    End Function
+    Friend Function GetDistanceLabel() As System.Windows.Forms.Label
+        Return DistanceLabel
+    End Function
+    Friend Function GetEditMenu() As System.Windows.Forms.MenuItem
+        Return EditMenu
+    End Function
+    Friend Function GetFileMenu() As System.Windows.Forms.MenuItem
+        Return FileMenu
+    End Function
+    Friend Function GetItemSelector() As System.Windows.Forms.ComboBox
+        Return ItemSelector
+    End Function
+    Friend Function GetKeyboardPanel() As Microsoft.WindowsCE.Forms.InputPanel
+        Return KeyboardPanel
+    End Function
+    Friend Function GetLevelTextBox() As System.Windows.Forms.TextBox
+        Return LevelTextBox
+    End Function
+    Friend Function GetMainPanel() As System.Windows.Forms.Panel
+        Return MainPanel
+    End Function
+    Friend Function GetMenuBar() As System.Windows.Forms.MainMenu
+        Return MenuBar
+    End Function
+    Friend Function GetNoteBox() As System.Windows.Forms.TextBox
+        Return NoteBox
+    End Function
+    Friend Function GetNoteLabel() As System.Windows.Forms.Label
+        Return NoteLabel
+    End Function
+    Friend Function GetPriceLabel() As System.Windows.Forms.Label
+        Return PriceLabel
+    End Function
+    Friend Function GetQuantityBox() As System.Windows.Forms.TextBox
+        Return QuantityBox
+    End Function
+    Friend Function GetQuantityLabel() As System.Windows.Forms.Label
+        Return QuantityLabel
+    End Function
+    Friend Function GetReadOnlyCheck() As System.Windows.Forms.CheckBox
+        Return ReadOnlyCheck
+    End Function
+    Friend Function GetResultComboBox() As System.Windows.Forms.ComboBox
+        Return ResultComboBox
+    End Function
+    Friend Function GetResultList() As System.Windows.Forms.ListBox
+        Return ResultList
+    End Function
+    Friend Function GetSaveButton() As System.Windows.Forms.Button
+        Return SaveButton
+    End Function
+    Friend Function GetSearchBox() As System.Windows.Forms.TextBox
+        Return SearchBox
+    End Function
+    Friend Function GetStaatComboBox() As System.Windows.Forms.ComboBox
+        Return StaatComboBox
+    End Function
+    Friend Function GetTotalLabel() As System.Windows.Forms.Label
+        Return TotalLabel
+    End Function
+    Friend Function GetUnitComboBox() As System.Windows.Forms.ComboBox
+        Return UnitComboBox
+    End Function
+    Friend Function GetUnitLabel2() As System.Windows.Forms.Label
+        Return UnitLabel2
+    End Function
+    Friend Function GetVisibleCheck() As System.Windows.Forms.CheckBox
+        Return VisibleCheck
+    End Function
+
 End Class
 End Namespace

@@ -25,20 +25,21 @@ Public Class MonsterNameForm
     End Sub
 
     ''' <summary>
-    ''' Saves the current choice and copies the names to the main screen's two sampler buttons. Row
-    ''' 11, column 1 of the shared array holds the second-sampler state: "Ja" shows row 2's name,
-    ''' "Nee" clears the button, and any other value leaves that button as it was.
+    ''' Saves the current choice and copies the names to the two sampler labels of the MainForm2 on
+    ''' screen (SecondLabel for sampler 1, FirstLabel for sampler 2). Row 11, column 1 of the shared
+    ''' array holds the second-sampler state: "Ja" shows row 2's name, "Nee" clears the label, and
+    ''' any other value leaves that label as it was.
     ''' </summary>
     Private Sub MonsterNameForm_Closing(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closing
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         DrillingHelpers.SaveMonsterDataToRegistry()
-        Tplus2000ControlForm.cmdNemenMonsternemer1.Text = SharedState.strMonsternemersArray(1, 1)
+        My.Forms.MainForm2.SecondLabel.Text = SharedState.strMonsternemersArray(1, 1)
         If SharedState.strMonsternemersArray(11, 1) = "Ja" Then
-            Tplus2000ControlForm.cmdNemenMonsternemer2.Text = SharedState.strMonsternemersArray(2, 1)
+            My.Forms.MainForm2.FirstLabel.Text = SharedState.strMonsternemersArray(2, 1)
         End If
         If SharedState.strMonsternemersArray(11, 1) = "Nee" Then
-            Tplus2000ControlForm.cmdNemenMonsternemer2.Text = ""
+            My.Forms.MainForm2.FirstLabel.Text = ""
         End If
 
         Me.Close()
@@ -113,8 +114,8 @@ Public Class MonsterNameForm
     ''' <summary>
     ''' Rebuilds both lists from rows 1 to 10, skipping rows with an empty name. The second list
     ''' takes each kept row's following name (a + 1), so it is offset by one row. It adds nothing
-    ''' when row 2 or that next row is "Geen", and "Geen" is always added last as the way to choose
-    ''' no second sampler.
+    ''' when row 2 or that next row is "Geen", or when that next row is empty (a list cannot hold
+    ''' Nothing), and "Geen" is always added last as the way to choose no second sampler.
     ''' </summary>
     Public Sub InitMonsternemerComboboxes()
         FirstNameComboBox.Items.Clear()
@@ -122,7 +123,7 @@ Public Class MonsterNameForm
         For a As Integer = 1 To 10
             If SharedState.strMonsternemersArray(a, 1) <> "" Then
                 FirstNameComboBox.Items.Add(SharedState.strMonsternemersArray(a, 1))
-                If Not a = 10 And Not SharedState.strMonsternemersArray(2, 1) = "Geen" And Not SharedState.strMonsternemersArray(a + 1, 1) = "Geen" Then
+                If Not a = 10 And Not SharedState.strMonsternemersArray(2, 1) = "Geen" And Not SharedState.strMonsternemersArray(a + 1, 1) = "Geen" And SharedState.strMonsternemersArray(a + 1, 1) <> "" Then
                     SecondNameComboBox.Items.Add(SharedState.strMonsternemersArray(a + 1, 1))
                 End If
             End If

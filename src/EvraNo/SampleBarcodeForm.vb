@@ -563,9 +563,9 @@ Public Class SampleBarcodeForm
     End Sub
 
     Private Sub SaveFileMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click
-        ' Saving the file is left to Form1's cmdSave_Click handler, called with this menu item's
+        ' Saving the file is left to MainForm2's cmdSave_Click handler, called with this menu item's
         ' arguments.
-        My.Forms.Form1.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = Me.mnuHoofd
 
     End Sub

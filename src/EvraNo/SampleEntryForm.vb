@@ -98,7 +98,7 @@ Public Class SampleEntryForm
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         ' Save data menu item
         StoreInFields()
-        My.Forms.frmMain.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = MainMenuBar
     End Sub
 

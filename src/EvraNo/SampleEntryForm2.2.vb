@@ -100,7 +100,7 @@ Partial Public Class SampleEntryForm2
     ''' Acts only while SharedState.blnComboBoxChanged is set. Valid entries are copied into the
     ''' outgoing sample before the newly chosen sample is loaded, and its index is remembered.
     ''' </summary>
-    Private Sub HandleComboChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CityComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             SharedState.blnTextBoxChanged = False
             If ValidateInput() Then
@@ -129,7 +129,7 @@ Partial Public Class SampleEntryForm2
     ''' <summary>
     ''' Any edit made while tracking is on clears _ignoreSampleChanges.
     ''' </summary>
-    Private Sub ResetSampleFlag(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetSampleFlag(ByVal sender As Object, ByVal e As EventArgs) Handles PhoneTextBox2.TextChanged
         If SharedState.blnTextBoxChanged Then
             _ignoreSampleChanges = False
         End If
@@ -159,7 +159,7 @@ Partial Public Class SampleEntryForm2
     ''' On a matrix change the sample's depth reference and depth are reset to decoded defaults, and
     ''' the depth fields are redrawn.
     ''' </summary>
-    Private Sub UpdateFocusAndVisibility(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateFocusAndVisibility(ByVal sender As Object, ByVal e As EventArgs) Handles StateComboBox.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If SharedState.blnComboBoxChanged Then
             _currentSample.DepthReference = Global.[Shared].StringDecoder.Decode(490695054)

@@ -8,7 +8,7 @@ Partial Public Class SampleEntryForm2
     ''' Adds a blank sample with the next free ID and shows it. It runs only when
     ''' SharedState.MessagePanel is disposed and ValidateInput passes.
     ''' </summary>
-    Private Sub AddSample_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddSample_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
 
         Dim newId As Integer
         Dim newSample As B2B6DataProjectIndividualSample
@@ -87,7 +87,7 @@ Partial Public Class SampleEntryForm2
     ''' the project. The copy's edit lock and barcode samples are cleared before it is added and
     ''' selected.
     ''' </summary>
-    Private Sub DuplicateSample_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DuplicateSample_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
 
         Dim newSample As B2B6DataProjectIndividualSample
         Dim newId As Integer
@@ -171,9 +171,9 @@ Partial Public Class SampleEntryForm2
                 LoadSampleDetails(CInt(CityComboBox.Text))
 
                 ' Focus and select-all let the user type over the copy's text at once.
-                PhoneTextBox.Focus()
+                PhoneTextBox2.Focus()
 
-                PhoneTextBox.SelectAll()
+                PhoneTextBox2.SelectAll()
 
                 _lastComboIndex = CityComboBox.SelectedIndex
 
@@ -194,7 +194,7 @@ Partial Public Class SampleEntryForm2
     ''' <summary>
     ''' Deletes the current sample after confirmation. The project is never left with no samples.
     ''' </summary>
-    Private Sub DeleteSample_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSample_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseMenuItem.Click
 
         ' Holds the value returned by CloseMessagePanel, which is compared with vbYes.
         Dim result As Double
@@ -272,7 +272,7 @@ Partial Public Class SampleEntryForm2
     ''' Opens SampleBarcodeForm for the current sample. It refuses, with a warning and focus on
     ''' StateComboBox, while the matrix text matches either of the two values checked here.
     ''' </summary>
-    Private Sub EditMatrix_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EditMatrix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubmitButton2.Click
 
         If ValidateInput() Then
 
@@ -318,9 +318,9 @@ Partial Public Class SampleEntryForm2
 
     ''' <summary>
     ''' Copies the inputs into the current sample first, then hands the save to
-    ''' MainForm.cmdSave_Click with the same sender and arguments.
+    ''' MainForm2.cmdSave_Click with the same sender and arguments.
     ''' </summary>
-    Private Sub SaveProject_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveProject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpMenuItem.Click
 
         If ValidateInput() Then
 
@@ -330,7 +330,7 @@ Partial Public Class SampleEntryForm2
 
             Cursor.Current = Cursors.Default
 
-            My.Forms.MainForm.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
 
             Cursor.Current = Cursors.Default
 
@@ -345,7 +345,7 @@ Partial Public Class SampleEntryForm2
     ''' ResetControls, BindSampleList or UpdateDepthFields happens while the flag is False and is
     ''' ignored here.
     ''' </summary>
-    Private Sub WindDirection_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub WindDirection_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles RegionComboBox.SelectedIndexChanged
 
         If SharedState.blnComboBoxChanged Then
 
@@ -361,7 +361,7 @@ Partial Public Class SampleEntryForm2
     ''' Same flag rule as WindDirection_Changed, for SharedState.strWindkracht from
     ''' LanguageComboBox.
     ''' </summary>
-    Private Sub WindForce_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub WindForce_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles LanguageComboBox.SelectedIndexChanged
 
         If SharedState.blnComboBoxChanged Then
 
@@ -376,7 +376,7 @@ Partial Public Class SampleEntryForm2
     ''' <summary>
     ''' Same flag rule, for SharedState.strZicht from TimeZoneComboBox.
     ''' </summary>
-    Private Sub Visibility_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Visibility_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimeZoneComboBox.SelectedIndexChanged
 
         If SharedState.blnComboBoxChanged Then
 
@@ -402,8 +402,8 @@ Partial Public Class SampleEntryForm2
         StateComboBox.TabIndex = 3
         ReferenceTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         ReferenceTextBox.Visible = False
-        EmailTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
-        PhoneTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        EmailTextBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        PhoneTextBox2.Text = Global.Resources.CharTable.Decrypt(1261222980)
         CountryComboBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         CountryComboBox.Visible = False
         CancelButton.Visible = False
@@ -428,7 +428,7 @@ Partial Public Class SampleEntryForm2
         ' Takes SharedState.strECLastUsedUnit, so the last unit used survives a reset instead of
         ' returning to a fixed caption.
         ResetButton.Text = SharedState.strECLastUsedUnit
-        ZipTextBox.Text = StringDecoder.Decode(490695054)
+        ZipTextBox2.Text = StringDecoder.Decode(490695054)
         ClearButton.Text = StringDecoder2.DecodeString(490694844)
         MiddleNameTextBox.Text = StringDecryptor.DecodeString(1261222979)
         SearchTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
@@ -437,10 +437,10 @@ Partial Public Class SampleEntryForm2
         SubmitButton.Text = Global.Resources.StringDecoder2.Decode(1261223170)
         ExtraTextBox.Text = StringDecoder3.DecodeString(490695052)
         ZipTextBox.Text = StringDecoder.Decode(490695054)
-        NameTextBox.Text = StringDecoder2.DecodeString(490695055)
+        NameTextBox2.Text = StringDecoder2.DecodeString(490695055)
         PhoneTextBox.Text = StringDecryptor.DecodeString(1261222979)
-        CountryComboBox.Items.Clear()
-        CountryComboBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        CountryComboBox2.Items.Clear()
+        CountryComboBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
         AgreeCheckBox.Checked = False
 
         SharedState.blnComboBoxChanged = True

@@ -69,15 +69,15 @@ Partial Public Class SampleEntryForm2
         TimeZoneComboBox.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490695055))
         TimeZoneComboBox.SelectedText = Global.[Shared].StringDecryptor.DecodeString(1261222979)
 
-        CountryComboBox.Items.Add(Global.[Shared].StringDecoder.Decode(490694879))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder2.Decode(1261223174))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder.GetString(1261223177))
-        CountryComboBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223386))
-        CountryComboBox.Items.Add(Global.[Shared].StringDecoder.Decode(490694717))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder2.Decode(1261223402))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder.GetString(1261223135))
-        CountryComboBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261222979))
-        CountryComboBox.SelectedText = Global.Resources.StringDecoder3.GetString(1261222982)
+        CountryComboBox2.Items.Add(Global.[Shared].StringDecoder.Decode(490694879))
+        CountryComboBox2.Items.Add(Global.Resources.StringDecoder2.Decode(1261223174))
+        CountryComboBox2.Items.Add(Global.Resources.StringDecoder.GetString(1261223177))
+        CountryComboBox2.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223386))
+        CountryComboBox2.Items.Add(Global.[Shared].StringDecoder.Decode(490694717))
+        CountryComboBox2.Items.Add(Global.Resources.StringDecoder2.Decode(1261223402))
+        CountryComboBox2.Items.Add(Global.Resources.StringDecoder.GetString(1261223135))
+        CountryComboBox2.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261222979))
+        CountryComboBox2.SelectedText = Global.Resources.StringDecoder3.GetString(1261222982)
         ' Restored only after every list and starting text is in place.
         SharedState.blnComboBoxChanged = True
     End Sub
@@ -112,10 +112,10 @@ Partial Public Class SampleEntryForm2
         End If
         ' Assigned again because the item list may have changed since the first assignment.
         StateComboBox.Text = _currentSample.Matrix
-        ' Description goes into EmailTextBox and SampleName into PhoneTextBox, whatever the
+        ' Description goes into EmailTextBox2 and SampleName into PhoneTextBox2, whatever the
         ' control names suggest.
-        EmailTextBox.Text = _currentSample.Description
-        PhoneTextBox.Text = _currentSample.SampleName
+        EmailTextBox2.Text = _currentSample.Description
+        PhoneTextBox2.Text = _currentSample.SampleName
         ' Any NormalizeFileName result other than the compared constant, including an unexpected
         ' one, takes the else text.
         If DrillingHelpers.NormalizeFileName(_currentSample.Lattitude) = Global.[Shared].StringDecoder.Decode(490694987) Then
@@ -141,17 +141,17 @@ Partial Public Class SampleEntryForm2
         Else
             SetEmphasis(False)
         End If
-        ' Flow and depth share CommentTextBox and LayerDecimalTextBox, so whichever block matches
+        ' Flow and depth share CommentTextBox and NameTextBox, so whichever block matches
         ' last wins. When the matrix matches neither block, both boxes keep the text they had
         ' before this call.
         If StateComboBox.Text = Global.[Shared].StringDecoder2.DecodeString(490694661) Then
             CommentTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.DebietVolume)
-            LayerDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.DebietVolume, 2)
+            NameTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.DebietVolume, 2)
         End If
         ' Or, not OrElse, so both comparisons always run. Here that costs only one extra string
         ' comparison.
         If StateComboBox.Text = Global.Resources.StringDecoder.GetString(1261223394) Or StateComboBox.Text = Global.Resources.CharTable.Decrypt(1261223397) Then
-            DepthReferenceComboBox.Text = _currentSample.DepthReference
+            CountryComboBox.Text = _currentSample.DepthReference
             ' The depth sign is shown on CancelButton, chosen the same way as the coordinate
             ' signs.
             If DrillingHelpers.NormalizeFileName(_currentSample.Depth) = Global.[Shared].StringDecoder.Decode(490694987) Then
@@ -160,7 +160,7 @@ Partial Public Class SampleEntryForm2
                 CancelButton.Text = Global.[Shared].StringDecoder.Decode(490694692)
             End If
             CommentTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.Depth)
-            LayerDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.Depth, 2)
+            NameTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.Depth, 2)
         End If
         RegionComboBox.Text = _currentSample.WindDirection
         LanguageComboBox.Text = _currentSample.WindForce
@@ -191,7 +191,7 @@ Partial Public Class SampleEntryForm2
         SharedState.strECLastUsedUnit = ResetButton.Text
         FaxTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.EC)
 
-        ZipTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.EC, 1)
+        ZipTextBox2.Text = DrillingHelpers.ExtractSegment(_currentSample.EC, 1)
         ' The temperature sign is shown on ClearButton.
         If DrillingHelpers.NormalizeFileName(_currentSample.Temperature) = Global.[Shared].StringDecoder.Decode(490694987) Then
             ClearButton.Text = Global.Resources.StringDecoder.GetString(1261223191)
@@ -201,20 +201,20 @@ Partial Public Class SampleEntryForm2
         MiddleNameTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.Temperature)
         SearchTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.Temperature, 1)
         NotesTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.O2)
-        O2DecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.O2, 1)
+        EmailTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.O2, 1)
         ' Redox compares NormalizeFileName's result with a different constant from the one used
         ' for coordinates, depth and temperature.
         If DrillingHelpers.NormalizeFileName(_currentSample.Redox) = Global.Resources.CharTable.Decrypt(1261223052) Then
-            RedoxSignButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694816)
+            SubmitButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694816)
         Else
-            RedoxSignButton.Text = Global.Resources.CharTable.Decrypt(1261223286)
+            SubmitButton.Text = Global.Resources.CharTable.Decrypt(1261223286)
         End If
 
         ExtraTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.Redox)
-        RedoxDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.Redox, 1)
-        NameTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentSample.SightDepth)
-        SightDepthDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.SightDepth, 1)
-        CountryComboBox.Text = _currentSample.Clarity
+        ZipTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.Redox, 1)
+        NameTextBox2.Text = DrillingHelpers.ExtractIdentifier(_currentSample.SightDepth)
+        PhoneTextBox.Text = DrillingHelpers.ExtractSegment(_currentSample.SightDepth, 1)
+        CountryComboBox2.Text = _currentSample.Clarity
         ' Checked only on an exact match with one constant. Every other stored value clears the
         ' box.
         If _currentSample.AsbestosSuspected = Global.Resources.StringDecoder.GetString(1261222979) Then
@@ -240,7 +240,7 @@ Partial Public Class SampleEntryForm2
 
 #Region "     Next and Prev buttons"
     ''' <summary>
-    ''' Makes the sample whose SampleNumber equals intSample current. It does not refresh any
+    ''' Makes the sample whose ID equals intSample current. It does not refresh any
     ''' control, so LoadSampleDetails has to follow to show it. First returns the earliest match
     ''' when numbers repeat and throws InvalidOperationException when nothing matches.
     ''' </summary>
@@ -249,7 +249,7 @@ Partial Public Class SampleEntryForm2
         ' The query is deferred and only runs when First enumerates it, so it sees the collection
         ' as it is at that moment.
         query = From indivSample In curProject.IndividualSamples
-                Where indivSample.SampleNumber = intSample
+                Where indivSample.ID = intSample
                 Select indivSample
         _currentSample = query.First()
     End Sub

@@ -11,7 +11,7 @@ Namespace EvraNo
         ''' value, and only when they differ assign it and call DrillingHelpers.MarkDataChanged. A
         ''' call that finds nothing new therefore raises no unsaved flag. A few steps (the GPS
         ''' stamp, the grid reset, DebietVolume and the Depth clearing) assign without marking, and
-        ''' one step writes back to ZipTextBox.
+        ''' one step writes back to ZipTextBox2.
         ''' </summary>
         Private Sub CopySampleFields()
             ' The lock check comes first, so a locked record is left untouched: no field is
@@ -20,10 +20,10 @@ Namespace EvraNo
                 Exit Sub
             End If
 
-            ' SampleName takes PhoneTextBox text as it is, with no formatting, like the other
+            ' SampleName takes PhoneTextBox2 text as it is, with no formatting, like the other
             ' plain copies below.
-            If _currentSample.SampleName <> PhoneTextBox.Text Then
-                _currentSample.SampleName = PhoneTextBox.Text
+            If _currentSample.SampleName <> PhoneTextBox2.Text Then
+                _currentSample.SampleName = PhoneTextBox2.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
@@ -56,9 +56,9 @@ Namespace EvraNo
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' Description is a direct copy of EmailTextBox.
-            If _currentSample.Description <> EmailTextBox.Text Then
-                _currentSample.Description = EmailTextBox.Text
+            ' Description is a direct copy of EmailTextBox2.
+            If _currentSample.Description <> EmailTextBox2.Text Then
+                _currentSample.Description = EmailTextBox2.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
@@ -105,11 +105,11 @@ Namespace EvraNo
             End If
 
             ' DebietVolume is kept only for one StateComboBox selection. Its value is
-            ' CommentTextBox, then a connector only when CmbWellDepth differs from a decoded
-            ' value, then CmbWellDepth.
+            ' CommentTextBox, then a connector only when NameTextBox differs from a decoded
+            ' value, then NameTextBox.
             If StateComboBox.Text = StringDecoder3.DecodeString(490694693) Then
-                If _currentSample.DebietVolume <> CommentTextBox.Text & IIf(CmbWellDepth.Text <> StringDecoder2.DecodeString(490695055), StringDecryptor.DecodeString(1261223154), StringDecoder3.DecodeString(490695052)).ToString() & CmbWellDepth.Text Then
-                    _currentSample.DebietVolume = CommentTextBox.Text & IIf(CmbWellDepth.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), StringDecoder2.DecodeString(490695055)).ToString() & CmbWellDepth.Text
+                If _currentSample.DebietVolume <> CommentTextBox.Text & IIf(NameTextBox.Text <> StringDecoder2.DecodeString(490695055), StringDecryptor.DecodeString(1261223154), StringDecoder3.DecodeString(490695052)).ToString() & NameTextBox.Text Then
+                    _currentSample.DebietVolume = CommentTextBox.Text & IIf(NameTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), StringDecoder2.DecodeString(490695055)).ToString() & NameTextBox.Text
                     DrillingHelpers.MarkDataChanged()
                 End If
             Else
@@ -120,24 +120,24 @@ Namespace EvraNo
             End If
 
             ' Depth is recorded for either of two StateComboBox selections. It uses the same
-            ' CommentTextBox and CmbWellDepth pair as DebietVolume, with an optional decoded
+            ' CommentTextBox and NameTextBox pair as DebietVolume, with an optional decoded
             ' prefix chosen by the first character of CancelButton.Text.
             If StateComboBox.Text = StringDecoder.Decode(490694716) Or StateComboBox.Text = StringDecoder2.DecodeString(490694659) Then
-                If _currentSample.Depth <> IIf(Mid(CancelButton.Text, 1, 1) = StringDecryptor.DecodeString(1261223247), StringDecoder.Decode(490694987) & CommentTextBox.Text & IIf(CmbWellDepth.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), StringDecoder2.DecodeString(490695055)).ToString() & CmbWellDepth.Text, CommentTextBox.Text & IIf(CmbWellDepth.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & CmbWellDepth.Text).ToString() Then
-                    _currentSample.Depth = IIf(Mid(CancelButton.Text, 1, 1) = StringDecoder2.DecodeString(490694948), StringDecoder3.DecodeString(490694915) & CommentTextBox.Text & IIf(CmbWellDepth.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() & CmbWellDepth.Text, CommentTextBox.Text & IIf(CmbWellDepth.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & CmbWellDepth.Text).ToString()
+                If _currentSample.Depth <> IIf(Mid(CancelButton.Text, 1, 1) = StringDecryptor.DecodeString(1261223247), StringDecoder.Decode(490694987) & CommentTextBox.Text & IIf(NameTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), StringDecoder2.DecodeString(490695055)).ToString() & NameTextBox.Text, CommentTextBox.Text & IIf(NameTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & NameTextBox.Text).ToString() Then
+                    _currentSample.Depth = IIf(Mid(CancelButton.Text, 1, 1) = StringDecoder2.DecodeString(490694948), StringDecoder3.DecodeString(490694915) & CommentTextBox.Text & IIf(NameTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() & NameTextBox.Text, CommentTextBox.Text & IIf(NameTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & NameTextBox.Text).ToString()
                     DrillingHelpers.MarkDataChanged()
                 End If
 
-                ' PostalLabel and FldReference both feed DepthReference, each only while visible.
-                ' If both are visible, the FldReference check runs last and its text is what
+                ' PostalLabel and CountryComboBox both feed DepthReference, each only while visible.
+                ' If both are visible, the CountryComboBox check runs last and its text is what
                 ' stays.
                 If _currentSample.DepthReference <> PostalLabel.Text And PostalLabel.Visible Then
                     _currentSample.DepthReference = PostalLabel.Text
                     DrillingHelpers.MarkDataChanged()
                 End If
 
-                If _currentSample.DepthReference <> FldReference.Text And FldReference.Visible Then
-                    _currentSample.DepthReference = FldReference.Text
+                If _currentSample.DepthReference <> CountryComboBox.Text And CountryComboBox.Visible Then
+                    _currentSample.DepthReference = CountryComboBox.Text
                     DrillingHelpers.MarkDataChanged()
                 End If
             Else
@@ -173,16 +173,16 @@ Namespace EvraNo
             End If
 
             ' ECUnit is taken from ResetButton.Text only when at least one of FaxTextBox and
-            ' ZipTextBox differs from its decoded value. Otherwise the stored unit is kept.
-            If _currentSample.ECUnit <> ResetButton.Text And (FaxTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Or ZipTextBox.Text <> StringDecoder2.DecodeString(490695055)) Then
+            ' ZipTextBox2 differs from its decoded value. Otherwise the stored unit is kept.
+            If _currentSample.ECUnit <> ResetButton.Text And (FaxTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Or ZipTextBox2.Text <> StringDecoder2.DecodeString(490695055)) Then
                 _currentSample.ECUnit = ResetButton.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' This must run before the EC join below. For one ResetButton caption, ZipTextBox is
+            ' This must run before the EC join below. For one ResetButton caption, ZipTextBox2 is
             ' overwritten, so the joined EC value uses the reset text rather than what was typed.
             If ResetButton.Text = StringDecoder3.DecodeString(490694822) Then
-                ZipTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+                ZipTextBox2.Text = Global.Resources.StringDecoder3.GetString(1261222982)
             End If
 
             ' If the segment DrillingHelpers.ExtractSegment returns for index -1 matches a decoded
@@ -192,10 +192,10 @@ Namespace EvraNo
                 _currentSample.EC = DrillingHelpers.ExtractIdentifier(_currentSample.EC)
             End If
 
-            ' EC is rebuilt with DrillingHelpers.JoinParts from FaxTextBox and ZipTextBox, placed
+            ' EC is rebuilt with DrillingHelpers.JoinParts from FaxTextBox and ZipTextBox2, placed
             ' between two decoded arguments.
-            If _currentSample.EC <> DrillingHelpers.JoinParts(Global.Resources.StringDecoder.GetString(1261222976), FaxTextBox.Text, ZipTextBox.Text, StringDecoder3.DecodeString(490695052)) Then
-                _currentSample.EC = DrillingHelpers.JoinParts(StringDecoder.Decode(490695054), FaxTextBox.Text, ZipTextBox.Text, Global.Resources.StringDecoder3.GetString(1261222982))
+            If _currentSample.EC <> DrillingHelpers.JoinParts(Global.Resources.StringDecoder.GetString(1261222976), FaxTextBox.Text, ZipTextBox2.Text, StringDecoder3.DecodeString(490695052)) Then
+                _currentSample.EC = DrillingHelpers.JoinParts(StringDecoder.Decode(490695054), FaxTextBox.Text, ZipTextBox2.Text, Global.Resources.StringDecoder3.GetString(1261222982))
                 DrillingHelpers.MarkDataChanged()
             End If
 
@@ -207,29 +207,29 @@ Namespace EvraNo
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' O2 combines NotesTextBox and CmbO2Sit, with the connector only when CmbO2Sit differs
+            ' O2 combines NotesTextBox and EmailTextBox, with the connector only when EmailTextBox differs
             ' from a decoded value.
-            If _currentSample.O2 <> NotesTextBox.Text & IIf(CmbO2Sit.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & CmbO2Sit.Text Then
-                _currentSample.O2 = NotesTextBox.Text & IIf(CmbO2Sit.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() & CmbO2Sit.Text
+            If _currentSample.O2 <> NotesTextBox.Text & IIf(EmailTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & EmailTextBox.Text Then
+                _currentSample.O2 = NotesTextBox.Text & IIf(EmailTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() & EmailTextBox.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
             ' Redox tests the sixth character of SubmitButton.Text. A caption of five characters
             ' or fewer makes Mid return an empty string.
-            If _currentSample.Redox <> IIf(Mid(SubmitButton.Text, 6, 1) = Global.Resources.StringDecoder2.Decode(1261223156), Global.Resources.StringDecoder.GetString(1261223295) & ExtraTextBox.Text & IIf(CmbRedoxSit.Text <> StringDecoder3.DecodeString(490695052), StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & CmbRedoxSit.Text, ExtraTextBox.Text & IIf(CmbRedoxSit.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() & CmbRedoxSit.Text).ToString() Then
-                _currentSample.Redox = IIf(Mid(SubmitButton.Text, 6, 1) = Global.Resources.CharTable.Decrypt(1261223052), Global.Resources.StringDecoder3.GetString(1261223261) & ExtraTextBox.Text & IIf(CmbRedoxSit.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & CmbRedoxSit.Text, ExtraTextBox.Text & IIf(CmbRedoxSit.Text <> StringDecoder2.DecodeString(490695055), StringDecryptor.DecodeString(1261223154), StringDecoder3.DecodeString(490695052)).ToString() & CmbRedoxSit.Text).ToString()
+            If _currentSample.Redox <> IIf(Mid(SubmitButton.Text, 6, 1) = Global.Resources.StringDecoder2.Decode(1261223156), Global.Resources.StringDecoder.GetString(1261223295) & ExtraTextBox.Text & IIf(ZipTextBox.Text <> StringDecoder3.DecodeString(490695052), StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & ZipTextBox.Text, ExtraTextBox.Text & IIf(ZipTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() & ZipTextBox.Text).ToString() Then
+                _currentSample.Redox = IIf(Mid(SubmitButton.Text, 6, 1) = Global.Resources.CharTable.Decrypt(1261223052), Global.Resources.StringDecoder3.GetString(1261223261) & ExtraTextBox.Text & IIf(ZipTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & ZipTextBox.Text, ExtraTextBox.Text & IIf(ZipTextBox.Text <> StringDecoder2.DecodeString(490695055), StringDecryptor.DecodeString(1261223154), StringDecoder3.DecodeString(490695052)).ToString() & ZipTextBox.Text).ToString()
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' SightDepth combines NameTextBox and CmbSightDepth in the same two-part form.
-            If _currentSample.SightDepth <> NameTextBox.Text & IIf(CmbSightDepth.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & CmbSightDepth.Text Then
-                _currentSample.SightDepth = NameTextBox.Text & IIf(CmbSightDepth.Text <> StringDecoder3.DecodeString(490695052), StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & CmbSightDepth.Text
+            ' SightDepth combines NameTextBox2 and PhoneTextBox in the same two-part form.
+            If _currentSample.SightDepth <> NameTextBox2.Text & IIf(PhoneTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & PhoneTextBox.Text Then
+                _currentSample.SightDepth = NameTextBox2.Text & IIf(PhoneTextBox.Text <> StringDecoder3.DecodeString(490695052), StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & PhoneTextBox.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' Clarity is a direct copy of CountryComboBox.
-            If _currentSample.Clarity <> CountryComboBox.Text Then
-                _currentSample.Clarity = CountryComboBox.Text
+            ' Clarity is a direct copy of CountryComboBox2.
+            If _currentSample.Clarity <> CountryComboBox2.Text Then
+                _currentSample.Clarity = CountryComboBox2.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 

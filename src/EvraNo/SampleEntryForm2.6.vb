@@ -140,10 +140,10 @@ EndTest:
 
             If blnInputOk = True Then
                 'blank fields are not allowed
-                If PhoneTextBox.Text = vbNullString Then
+                If PhoneTextBox2.Text = vbNullString Then
                     MsgBox("Gelieve een naam in te geven!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    PhoneTextBox.Focus()
-                    PhoneTextBox.SelectAll()
+                    PhoneTextBox2.Focus()
+                    PhoneTextBox2.SelectAll()
                     blnInputOk = False
                 End If
             End If
@@ -152,12 +152,12 @@ EndTest:
                 ' The uniqueness check runs until it first succeeds; after that the flag stays
                 ' True, so a name changed later is not checked again.
                 If _ignoreSampleChanges = False Then
-                    If DrillingHelpers.IsIndividualSampleNameUnique(PhoneTextBox.Text, _currentSample, curProject) = True Then
+                    If DrillingHelpers.IsIndividualSampleNameUnique(PhoneTextBox2.Text, _currentSample, curProject) = True Then
                         _ignoreSampleChanges = True
                     Else
-                        MsgBox("De naam " & PhoneTextBox.Text & " is reeds in gebruik!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        PhoneTextBox.Focus()
-                        With PhoneTextBox
+                        MsgBox("De naam " & PhoneTextBox2.Text & " is reeds in gebruik!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                        PhoneTextBox2.Focus()
+                        With PhoneTextBox2
                             .SelectAll()
                         End With
                         blnInputOk = False
@@ -220,7 +220,7 @@ EndTest:
     ''' </summary>
     Private Sub SetInitialFocus()
         If ReferenceTextBox.Focused = True Then
-            PhoneTextBox.Focus()
+            PhoneTextBox2.Focus()
         End If
     End Sub
 
@@ -231,19 +231,19 @@ EndTest:
     ''' The save, next and close handlers only call CollapseSipPanel for the form and its background
     ''' panel, while cancel, previous and help only call EnableSipLayout.
     ''' </summary>
-    Private Sub OnSaveClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PnlAchtergrond.Click
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PhoneTextBox2.GotFocus
         DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PhoneTextBox2.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnPreviousClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviousClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox2.GotFocus
         DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
     End Sub
 
@@ -252,7 +252,7 @@ EndTest:
     ''' StateComboBox. The shared flag is held False while the items change and set True again at
     ''' the end.
     ''' </summary>
-    Private Sub OnComboBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnComboBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReferenceTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
         'Check if type can be captured, otherwise place the text in User defined part.
@@ -280,11 +280,11 @@ EndTest:
         SharedState.blnComboBoxChanged = True
     End Sub
 
-    Private Sub OnHelpClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHelpClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReferenceTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox2.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
     End Sub
 
@@ -294,7 +294,7 @@ EndTest:
     ''' event. The flag is held False around each change of LocalSip.Enabled. With the flag False,
     ''' only the layout call matching LocalSip.Enabled runs.
     ''' </summary>
-    Private Sub OnLocalSipToggled(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLocalSipToggled(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalSip.EnabledChanged
         If SharedState.blnLocalSIPChanged = True Then
             If LocalSip.Enabled = True Then
                 'turn off event
@@ -325,7 +325,7 @@ EndTest:
     ''' Each event flips the caption between "Andere" and "Omschrijving"; any other caption becomes
     ''' "Andere".
     ''' </summary>
-    Private Sub OnTextStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTextStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearButton.Click
         If ClearButton.Text = "Andere" Then
             ClearButton.Text = "Omschrijving"
         Else
@@ -336,7 +336,7 @@ EndTest:
     ''' <summary>
     ''' Flips the caption between "0" and "00"; any other caption becomes "0".
     ''' </summary>
-    Private Sub OnAltitudeTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAltitudeTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
         If SubmitButton.Text = "0" Then
             SubmitButton.Text = "00"
         Else
@@ -347,7 +347,7 @@ EndTest:
     ''' <summary>
     ''' Same flip for CancelButton: "0" becomes "00", and anything else becomes "0".
     ''' </summary>
-    Private Sub OnTemperatureTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTemperatureTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         If CancelButton.Text = "0" Then
             CancelButton.Text = "00"
         Else
@@ -359,7 +359,7 @@ EndTest:
     ''' Both branches set the latitude button to "u" and show the same information message, so the
     ''' hemisphere letter cannot be changed from here whatever it held before.
     ''' </summary>
-    Private Sub OnDepthTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDepthTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdLattitudeNS.Click
         If CmdLattitudeNS.Text = "u" Then
             CmdLattitudeNS.Text = "u"
             MsgBox("Coordinaten kunnen niet gewijzigd worden, omwille van het OVAM-Protocol, de breedte-graden van de Belgische-Noordpool in LBB72 zijn noordelijk in plaats van zuidelijk, geaccepteerd zuidelijk. Enkel de GPS-coördinaten kunnen gewijzigd worden vooraleer de GPS-Coordinaten overgenomen worden!", MsgBoxStyle.Information, SharedState.strDialogTitle)
@@ -373,7 +373,7 @@ EndTest:
     ''' Both branches set the longitude button to "p" and show the same message, so this letter also
     ''' stays fixed.
     ''' </summary>
-    Private Sub OnWindTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnWindTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdLongitudeEW.Click
         If CmdLongitudeEW.Text = "p" Then
             CmdLongitudeEW.Text = "p"
             MsgBox("Coordinaten kunnen niet gewijzigd worden, omwille van het OVAM-Protocol, de lengte-graden van de Belgische-Noordbreedte in LBB72 zijn noordelijk in plaats van zuidelijk, geaccepteerd zuidelijk. Enkel de GPS-coördinaten kunnen gewijzigd worden vooraleer de GPS-Coordinaten overgenomen worden!", MsgBoxStyle.Information, SharedState.strDialogTitle)
@@ -387,7 +387,7 @@ EndTest:
     ''' Cancels every key that is neither a digit nor a control character. Backspace still works,
     ''' while letters, signs and decimal separators are blocked.
     ''' </summary>
-    Private Sub OnDigitsOnlyKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnDigitsOnlyKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NameTextBox2.KeyPress, PhoneTextBox.KeyPress
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then e.Handled = True
     End Sub
 #End Region

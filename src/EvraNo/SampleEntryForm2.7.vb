@@ -10,7 +10,7 @@ Partial Public Class SampleEntryForm2
     ''' reach the box. Because both tests use Or rather than OrElse, both run on every key, which
     ''' changes nothing here.
     ''' </summary>
-    Private Sub DigitKeyPressFirst(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressFirst(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtLattitude.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
@@ -22,104 +22,104 @@ Partial Public Class SampleEntryForm2
     ''' change to the accepted characters must be repeated in every copy, or the boxes will accept
     ''' different input.
     ''' </summary>
-    Private Sub DigitKeyPressSecond(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressSecond(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtLattitudeDec.KeyPress
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressThird(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-
-        If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
-            e.Handled = True
-        End If
-    End Sub
-
-    Private Sub DigitKeyPressFourth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressThird(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtLongitude.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressFifth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressFourth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtLongitudeDec.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressSixth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressFifth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CommentTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressSeventh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressSixth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NameTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressEighth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressSeventh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ReferralTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressNinth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressEighth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AddressTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressTenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressNinth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NotesTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressEleventh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressTenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles EmailTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressTwelfth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressEleventh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FaxTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressThirteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressTwelfth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZipTextBox2.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressFourteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressThirteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ExtraTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressFifteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressFourteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZipTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub DigitKeyPressSixteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DigitKeyPressFifteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MiddleNameTextBox.KeyPress
+
+        If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub DigitKeyPressSixteenth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTextBox.KeyPress
 
         If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
@@ -195,9 +195,9 @@ Partial Public Class SampleEntryForm2
     ''' unit to the next one. It then writes the value, the new caption, ECUnit and the box size
     ''' back together.
     ''' </summary>
-    Private Sub FormatEntryValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormatEntryValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetButton.Click
         Dim value As Double
-        ' The flag is cleared before FaxTextBox and ZipTextBox are rewritten. This stops
+        ' The flag is cleared before FaxTextBox and ZipTextBox2 are rewritten. This stops
         ' SyncEntryText, SyncUnitText and the Refresh handlers from acting on text that this
         ' method sets itself.
         [Shared].SharedState.blnTextBoxChanged = False
@@ -219,7 +219,7 @@ Partial Public Class SampleEntryForm2
                 End If
                 _currentSample.EC = CStr(value).Replace(Resources.StringDecoder2.Decode(1261223414), Resources.StringDecoder3.GetString(1261223240))
                 FaxTextBox.Text = [Shared].DrillingHelpers.ExtractIdentifier(CStr(value))
-                ZipTextBox.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
+                ZipTextBox2.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
                 ResetButton.Text = [Shared].StringDecoder.Decode(490694718)
                 _currentSample.ECUnit = [Shared].StringDecoder2.DecodeString(490694687)
                 ' The width scales with intPixelFactor, so the box keeps the same proportions at
@@ -233,7 +233,7 @@ Partial Public Class SampleEntryForm2
                 End If
                 _currentSample.EC = CStr(value).Replace([Shared].StringDecoder3.DecodeString(490694824), Resources.StringDecoder.GetString(1261223273))
                 FaxTextBox.Text = [Shared].DrillingHelpers.ExtractIdentifier(CStr(value))
-                ZipTextBox.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
+                ZipTextBox2.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
                 ResetButton.Text = [Shared].StringDecoder2.DecodeString(490694817)
                 _currentSample.ECUnit = [Shared].StringDecryptor.DecodeString(1261223289)
                 FaxTextBox.Width = 30 * [Shared].SharedState.intPixelFactor
@@ -245,7 +245,7 @@ Partial Public Class SampleEntryForm2
             End If
             _currentSample.EC = CStr(value).Replace(Resources.CharTable.Decrypt(1261223088), [Shared].StringDecryptor.DecodeString(1261223154))
             FaxTextBox.Text = [Shared].DrillingHelpers.ExtractIdentifier(CStr(value))
-            ZipTextBox.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
+            ZipTextBox2.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
             ResetButton.Text = [Shared].StringDecoder3.DecodeString(490694825)
             _currentSample.ECUnit = [Shared].StringDecoder.Decode(490694868)
             FaxTextBox.Width = 30 * [Shared].SharedState.intPixelFactor
@@ -257,7 +257,7 @@ Partial Public Class SampleEntryForm2
                 End If
                 _currentSample.EC = CStr(value).Replace([Shared].StringDecryptor.DecodeString(1261223278), [Shared].StringDecoder3.DecodeString(490695027))
                 FaxTextBox.Text = [Shared].DrillingHelpers.ExtractIdentifier(CStr(value))
-                ZipTextBox.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
+                ZipTextBox2.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
                 ResetButton.Text = Resources.StringDecoder.GetString(1261223405)
                 _currentSample.ECUnit = Resources.CharTable.Decrypt(1261223245)
                 FaxTextBox.Width = 53 * [Shared].SharedState.intPixelFactor
@@ -268,7 +268,7 @@ Partial Public Class SampleEntryForm2
                 End If
                 _currentSample.EC = CStr(value).Replace(Resources.StringDecoder3.GetString(1261223239), [Shared].StringDecoder.Decode(490694846))
                 FaxTextBox.Text = [Shared].DrillingHelpers.ExtractIdentifier(CStr(value))
-                ZipTextBox.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
+                ZipTextBox2.Text = [Shared].DrillingHelpers.ExtractSegment(CStr(value), 1)
                 ResetButton.Text = Resources.CharTable.Decrypt(1261223277)
                 _currentSample.ECUnit = Resources.StringDecoder2.Decode(1261223282)
                 FaxTextBox.Width = 30 * [Shared].SharedState.intPixelFactor
@@ -281,7 +281,7 @@ Partial Public Class SampleEntryForm2
         If _currentSample.EC = [Shared].StringDecryptor.DecodeString(1261223396) Or _currentSample.EC = Resources.StringDecoder3.GetString(1261222996) Then
             _currentSample.EC = [Shared].StringDecryptor.DecodeString(1261222979)
             FaxTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
-            ZipTextBox.Text = Resources.StringDecoder.GetString(1261222976)
+            ZipTextBox2.Text = Resources.StringDecoder.GetString(1261222976)
         End If
 
         ' The caption, which may have changed above, is saved as the last-used unit. Setting the
@@ -295,7 +295,7 @@ Partial Public Class SampleEntryForm2
     ''' survives an edit to the first box. When the joined text equals one particular fixed value,
     ''' EC is instead set to a fixed replacement.
     ''' </summary>
-    Private Sub SyncEntryText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncEntryText(ByVal sender As Object, ByVal e As System.EventArgs) Handles FaxTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
             If FaxTextBox.Text & [Shared].StringDecoder3.DecodeString(490695027) & [Shared].DrillingHelpers.ExtractSegment(_currentSample.EC, -1) = [Shared].StringDecryptor.DecodeString(1261223154) Then
                 _currentSample.EC = Resources.StringDecoder3.GetString(1261222982)
@@ -307,14 +307,14 @@ Partial Public Class SampleEntryForm2
 
     ''' <summary>
     ''' This mirrors SyncEntryText. It keeps EC's identifier part, takes the second part from
-    ''' ZipTextBox, and applies the same fixed-value substitution.
+    ''' ZipTextBox2, and applies the same fixed-value substitution.
     ''' </summary>
-    Private Sub SyncUnitText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncUnitText(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZipTextBox2.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
-            If [Shared].DrillingHelpers.ExtractIdentifier(_currentSample.EC) & Resources.CharTable.Decrypt(1261223140) & ZipTextBox.Text = [Shared].StringDecryptor.DecodeString(1261223154) Then
+            If [Shared].DrillingHelpers.ExtractIdentifier(_currentSample.EC) & Resources.CharTable.Decrypt(1261223140) & ZipTextBox2.Text = [Shared].StringDecryptor.DecodeString(1261223154) Then
                 _currentSample.EC = [Shared].StringDecryptor.DecodeString(1261222979)
             Else
-                _currentSample.EC = [Shared].DrillingHelpers.ExtractIdentifier(_currentSample.EC) & Resources.StringDecoder2.Decode(1261223163) & ZipTextBox.Text
+                _currentSample.EC = [Shared].DrillingHelpers.ExtractIdentifier(_currentSample.EC) & Resources.StringDecoder2.Decode(1261223163) & ZipTextBox2.Text
             End If
         End If
     End Sub
@@ -323,7 +323,7 @@ Partial Public Class SampleEntryForm2
     ''' No old and new values are compared here. While the shared flag is True, every call counts as
     ''' an edit, sets _isModified and moves _lastChangeTime to the current local time.
     ''' </summary>
-    Private Sub RefreshOnTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshOnTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtLattitude.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
             _isModified = True
             _lastChangeTime = Now
@@ -335,7 +335,7 @@ Partial Public Class SampleEntryForm2
     ''' This is identical to RefreshOnTick, so leaving a field records an edit under the same flag
     ''' rule. SetEmphasis(False) is called on both paths.
     ''' </summary>
-    Private Sub RefreshOnLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshOnLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtLattitudeDec.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
             _isModified = True
             _lastChangeTime = Now

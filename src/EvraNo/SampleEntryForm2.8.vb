@@ -2,7 +2,7 @@ Namespace EvraNo
 Partial Public Class SampleEntryForm2
 
     Inherits System.Windows.Forms.Form
-    Private Sub OnTextBoxChangedTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnTextBoxChangedTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtLongitude.TextChanged
         ' When the flag is clear, nothing happens and any earlier pending state stays as it was.
         If [Shared].SharedState.blnTextBoxChanged Then
             _hasPendingChange = True
@@ -10,7 +10,7 @@ Partial Public Class SampleEntryForm2
             SetEmphasis(False)
         End If
     End Sub
-    Private Sub OnTextBoxChangedCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnTextBoxChangedCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtLongitudeDec.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
             _hasPendingChange = True
             _lastChangeTime = Date.Now

@@ -48,6 +48,16 @@ Partial Public Class SampleEntryForm2
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Key selectors for Max over the individual samples: each returns the ID.
+    ''' </summary>
+    Private Function SelectId(ByVal sample As B2B6DataProjectIndividualSample) As Integer
+        Return sample.ID
+    End Function
+    Private Function SelectIdKey(ByVal sample As B2B6DataProjectIndividualSample) As Integer
+        Return sample.ID
+    End Function
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -732,13 +732,13 @@ Public Class SampleEntryForm3
 
     Private Sub SaveMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
 
-        ' The shared save of MainForm runs only when no detail field holds input that was not
+        ' The shared save of MainForm2 runs only when no detail field holds input that was not
         ' added.
         If ControleerMonsterVeldenData() Then
 
             If ControlContentsChanged() Then
 
-                My.Forms.MainForm.cmdSave_Click(sender, e)
+                My.Forms.MainForm2.cmdSave_Click(sender, e)
 
             End If
 
@@ -946,7 +946,7 @@ Public Class SampleEntryForm3
 
         If blnMonsterDubbeleNaamControle Then
 
-            If Not DrillingHelpers.IsSampleNameUnique(SampleNameTextBox.Text, curSIKB1000Form) Then
+            If Not DrillingHelpers.ContainsSample(SampleNameTextBox.Text, curSIKB1000Form) Then
 
                 MsgBox([Shared].StringDecryptor.DecodeString(1261223543) & _
                         SampleNameTextBox.Text & _

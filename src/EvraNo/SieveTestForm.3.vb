@@ -123,7 +123,7 @@ Partial Public Class SieveTestForm
     ''' validation and be pushed into the data before BatchDefinitionForm opens, so that dialog sees
     ''' the current values.
     ''' </summary>
-    Private Sub RefreshAfterEdit(sender As Object, e As EventArgs)
+    Private Sub RefreshAfterEdit(sender As Object, e As EventArgs) Handles PrimaryMenuItem.Click
 
         If SharedState.MessagePanel.IsDisposed Then
             SharedState.blnTextBoxChanged = False
@@ -182,14 +182,14 @@ Partial Public Class SieveTestForm
     End Sub
 
     ''' <summary>
-    ''' Only valid entries are pushed into the data. They are then saved through the default
-    ''' BatchInspectionForm instance that My.Forms holds, by calling its save handler directly.
+    ''' Only valid entries are pushed into the data. They are then saved through the save command
+    ''' of the MainForm2 on screen, by calling its save handler directly.
     ''' </summary>
-    Private Sub SaveAndContinue(sender As Object, e As EventArgs)
+    Private Sub SaveAndContinue(sender As Object, e As EventArgs) Handles SaveMenuItem.Click
 
         If ValidateEntries() Then
             PushControlValues()
-            My.Forms.BatchInspectionForm.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
 
         Menu = _mainMenu
@@ -252,7 +252,7 @@ Partial Public Class SieveTestForm
         ' The linked drilling ID is looked up or created from the batch name joined to the new ID,
         ' and it is stored as a string. frm3fast later parses it back to an integer to pick its
         ' starting drilling.
-        curBatchDrilling.SIKB2000DrillingID = CStr(DrillingHelpers.GetOrCreateDrillingId(curPartijkeuring.BatchName & [Shared].StringDecoder3.DecodeString(490695592) & CStr(intBoringID), curProject))
+        curBatchDrilling.SIKB2000DrillingID = CStr(DrillingHelpers.GetFreeDrillingName(curPartijkeuring.BatchName & [Shared].StringDecoder3.DecodeString(490695592) & CStr(intBoringID), curProject))
 
 
         _isLoaded = False

@@ -9,7 +9,7 @@ Partial Public Class SieveTestForm
     ''' Does nothing unless the drilling combo is visible and has items, so an empty or hidden list
     ''' makes this a no-op apart from the flag, cursor and menu resets at the end.
     ''' </summary>
-    Private Sub DeleteDrilling(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteDrilling(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVerwijderDezeBoorstaat.Click
 
         If (Me.cboBoringID.Items.Count > 0 And Me.cboBoringID.Visible = True) Then
             Dim strChartName As String
@@ -18,8 +18,8 @@ Partial Public Class SieveTestForm
 
             ' The batch names assigned to the drilling are combined with its barcode; this text
             ' drives both the notice and the part count below.
-            strChartName = [Shared].DrillingHelpers.GetAssignedBatchNames([Shared].DrillingHelpers.GetDrillingById(CInt(_batchDrilling.SIKB2000DrillingID), curProject), curProject)
-            strChartName = [Shared].DrillingHelpers.CombineWithSeparator(strChartName, Resources.StringDecoder3.GetString(1261223022), [Shared].DrillingHelpers.FindDrillingBarcode([Shared].DrillingHelpers.GetDrillingById(CInt(_batchDrilling.SIKB2000DrillingID), curProject), curProject))
+            strChartName = [Shared].DrillingHelpers.GetAssignedBatchNames([Shared].DrillingHelpers.FindSIKB2000Drilling(CInt(_batchDrilling.SIKB2000DrillingID), curProject), curProject)
+            strChartName = [Shared].DrillingHelpers.CombineWithSeparator(strChartName, Resources.StringDecoder3.GetString(1261223022), [Shared].DrillingHelpers.FindDrillingBarcode([Shared].DrillingHelpers.FindSIKB2000Drilling(CInt(_batchDrilling.SIKB2000DrillingID), curProject), curProject))
 
             ' A notice showing the combined text appears before the confirmation, unless the text
             ' equals the fixed comparison value.
@@ -44,7 +44,7 @@ Partial Public Class SieveTestForm
             If result1 = MsgBoxResult.Yes Then
                 Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
-                Dim curBvDrilling As B2B6DataProjectSIKB2000Drilling = [Shared].DrillingHelpers.GetDrillingById(CInt(_batchDrilling.SIKB2000DrillingID), curProject)
+                Dim curBvDrilling As B2B6DataProjectSIKB2000Drilling = [Shared].DrillingHelpers.FindSIKB2000Drilling(CInt(_batchDrilling.SIKB2000DrillingID), curProject)
 
                 If intCountStor1 = 1 Then
                     ' Runs only when the count was 1, before the batch-form link is removed.
@@ -75,12 +75,12 @@ Partial Public Class SieveTestForm
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub ShowDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Call ResetGrappings()
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub ResetDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Call UpdateDrillGrab()
         Me.Menu = _mainMenu
     End Sub
@@ -89,7 +89,7 @@ Partial Public Class SieveTestForm
     ''' Whatever ValidateInput returns, cmdD95UitPlan stays regular; only SubmitButton's weight and
     ''' the cached value depend on the result.
     ''' </summary>
-    Private Sub ApplyFontState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyFontState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
         If ValidateInput() Then
             Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder.Decode(490694962), 9, FontStyle.Regular)
             Me.SubmitButton.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Bold)
@@ -108,7 +108,7 @@ Partial Public Class SieveTestForm
     ''' left alone; otherwise the plan value is copied in. In both cases cmdD95UitPlan becomes bold
     ''' and SubmitButton regular.
     ''' </summary>
-    Private Sub ApplyExpectedState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyExpectedState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdD95UitPlan.Click
         If _batchPlan.ExpectedD95 = Resources.StringDecoder2.Decode(1261222983) Then
             MsgBox(Resources.StringDecoder2.Decode(1261223523), vbInformation, [Shared].SharedState.strDialogTitle)
         Else

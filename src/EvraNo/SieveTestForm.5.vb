@@ -67,7 +67,7 @@ Partial Public Class SieveTestForm
             ' Moves the three remaining controls into the positions of hidden ones, so the reduced
             ' layout starts at the top of the form.
             ErrorLabel.Location = CancelButton.Location
-            BiggestParticleTextBox.Location = WebTextBox.Location
+            CodeTextBox.Location = WebTextBox.Location
             WarningLabel.Location = lblAantalGrepenZeefproefEenheid.Location
             Exit Sub
         End If
@@ -89,11 +89,11 @@ Partial Public Class SieveTestForm
         SearchTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT16mm, 2)
         UnitTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT40mm)
         ValueTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT40mm, 2)
-        BiggestParticleTextBox.Text = _sieveTest.DiameterBiggestParticle
+        CodeTextBox.Text = _sieveTest.DiameterBiggestParticle
         ' When all nine loaded values match their decoded comparison values and the cached status
         ' matches a given value, the status is switched and the D95 textbox is prefilled from the
         ' plan's ExpectedD95.
-        If PhoneTextBox.Text = StringDecryptor.DecodeString(1261222979) And PostalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And SupplierTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And CustomerTextBox.Text = StringDecoder3.DecodeString(490695052) And FilterTextBox.Text = StringDecoder2.DecodeString(490695055) And SearchTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And UnitTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And ValueTextBox.Text = StringDecoder3.DecodeString(490695052) And BiggestParticleTextBox.Text = StringDecoder2.DecodeString(490695055) Then
+        If PhoneTextBox.Text = StringDecryptor.DecodeString(1261222979) And PostalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And SupplierTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And CustomerTextBox.Text = StringDecoder3.DecodeString(490695052) And FilterTextBox.Text = StringDecoder2.DecodeString(490695055) And SearchTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And UnitTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And ValueTextBox.Text = StringDecoder3.DecodeString(490695052) And CodeTextBox.Text = StringDecoder2.DecodeString(490695055) Then
             If _cachedSampleName = StringDecoder.Decode(490695054) Then
                 _cachedSampleName = StringDecoder3.DecodeString(490695069)
                 NameTextBox.Text = _batchPlan.ExpectedD95
@@ -176,8 +176,8 @@ Partial Public Class SieveTestForm
             DrillingHelpers.MarkDataChanged()
         End If
         ' Largest particle diameter is a single value, copied directly.
-        If _sieveTest.DiameterBiggestParticle <> BiggestParticleTextBox.Text Then
-            _sieveTest.DiameterBiggestParticle = BiggestParticleTextBox.Text
+        If _sieveTest.DiameterBiggestParticle <> CodeTextBox.Text Then
+            _sieveTest.DiameterBiggestParticle = CodeTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
         ' The status is persisted before D95 because the D95 rule below reads the new D95Status.

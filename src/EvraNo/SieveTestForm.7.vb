@@ -133,7 +133,7 @@ Partial Public Class SieveTestForm
     ''' Every layout request resets ContentPanel to the collapsed arrangement, whatever the state of
     ''' KeyboardPanel.
     ''' </summary>
-    Private Sub OnFormLayoutRequested(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLayoutRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
@@ -141,7 +141,7 @@ Partial Public Class SieveTestForm
     ''' Picks the layout from KeyboardPanel.Enabled. When SharedState.blnLocalSIPChanged is set, the
     ''' flag is cleared around each helper call and restored to True afterwards.
     ''' </summary>
-    Private Sub HandleSipToggle(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSipToggle(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyboardPanel.EnabledChanged
 
         If SharedState.blnLocalSIPChanged Then
 

@@ -8,7 +8,6 @@ Partial Public Class SieveTestForm
     ''' </summary>
     Private _components As System.ComponentModel.IContainer
     Private _mainMenu As System.Windows.Forms.MainMenu
-    ''' <summary>
 
     ''' <summary>
     ''' Public and created by its initializer, so it is not Nothing when the form is constructed,

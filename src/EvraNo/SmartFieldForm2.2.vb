@@ -67,9 +67,9 @@ Partial Public Class SmartFieldForm2
 #Region " Changed Fields "
 
     ''' <summary>
-    ''' Has no Handles clause, so it runs only for events it is attached to with AddHandler.
+    ''' Runs when the project number box changes, so ValidateFields checks the edited number again.
     ''' </summary>
-    Private Sub OnProjectChangedReset(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnProjectChangedReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchTextBox.TextChanged
         If blnTextBoxChanged = True Then
             _isInitialized = False
         End If
@@ -82,16 +82,15 @@ Partial Public Class SmartFieldForm2
 #Region " Save "
 
     ''' <summary>
-    ''' Has no Handles clause either; if validation fails, nothing is saved and frm202 is not
-    ''' called.
+    ''' The save menu item; if validation fails, nothing is saved and MainForm2 is not called.
     ''' </summary>
-    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
         If ValidateFields() = True Then
             SaveProjectInfo()
 
-            ' Runs frm202's save handler through its My.Forms default instance, passing this
+            ' Runs the save handler of the MainForm2 on screen (My.Forms.MainForm2), passing this
             ' form's sender and e, after SaveProjectInfo has run.
-            Call My.Forms.frm202.cmdSave_Click(sender, e)
+            Call My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
 
         Me.Menu = _mainMenu
@@ -101,7 +100,7 @@ Partial Public Class SmartFieldForm2
 
 #Region " Research Type Changed "
 
-    Private Sub OnResearchTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnResearchTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryComboBox.TextChanged
         ' Compares the displayed text, so typing "---" hides the button just as choosing the "---"
         ' list entry does.
         If Me.SecondaryComboBox.Text = "---" Then
@@ -115,7 +114,7 @@ Partial Public Class SmartFieldForm2
 
 #Region " Show Info "
 
-    Private Sub OnShowInfoClick(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub OnShowInfoClick(ByVal sender As System.Object, ByVal e As EventArgs) Handles ActionButton.Click
         ' Shows the current research type text in an information box titled with strDialogTitle.
         MsgBox(Me.SecondaryComboBox.Text, MsgBoxStyle.Information, strDialogTitle)
     End Sub
@@ -127,24 +126,24 @@ Partial Public Class SmartFieldForm2
     Public Sub DisplayProjectInfo()
         Me.TitleLabel2.Text = strFilename
         Me.StatusLabel2.Text = curProject.ID.ToString
-        Me.txtProjectNr.Text = curProject.ProjectNumber
+        Me.GetSearchTextBox.Text = curProject.ProjectNumber
         ' An empty project number puts focus on that field so it is filled in first.
-        If Me.txtProjectNr.Text = "" Then
-            Me.txtProjectNr.Focus()
+        If Me.GetSearchTextBox.Text = "" Then
+            Me.GetSearchTextBox.Focus()
         End If
 
         Me.SecondaryComboBox.Text = curProject.ResearchType
         Me.PrimaryComboBox.Text = curProject.Phase
-        Me.txtProjectFieldWorkOffice.Text = curProject.FieldWorkOffice
-        Me.StateTextBox.Text = curProject.SponsorCompany
+        Me.GetNameTextBox.Text = curProject.FieldWorkOffice
+        Me.GetStateTextBox.Text = curProject.SponsorCompany
         Me.FirstTextBox.Text = curProject.SponsorProjectNumber
-        Me.CountryTextBox.Text = curProject.SponsorContactPerson
-        Me.ZipTextBox.Text = curProject.SponsorContactPersonMobileNumber
-        Me.CityTextBox.Text = curProject.ProjectLeader
-        Me.txtProjectLeaderMobNr.Text = curProject.ProjectLeaderMobileNumber
-        Me.ZipBox.Text = curProject.LocationContactPerson
-        Me.CityBox.Text = curProject.LocationContactPersonMobileNumber
-        ' The sponsor company appears twice, in the editable StateTextBox and in this label.
+        Me.GetCountryTextBox.Text = curProject.SponsorContactPerson
+        Me.GetZipTextBox.Text = curProject.SponsorContactPersonMobileNumber
+        Me.GetCityTextBox.Text = curProject.ProjectLeader
+        Me.GetCodeTextBox.Text = curProject.ProjectLeaderMobileNumber
+        Me.GetZipBox.Text = curProject.LocationContactPerson
+        Me.GetCityBox.Text = curProject.LocationContactPersonMobileNumber
+        ' The sponsor company appears twice, in the editable GetStateTextBox and in this label.
         Me.lblOpdrachtgever1.Text = curProject.SponsorCompany
         Me.ReferenceTextBox.Text = curProject.SponsorAddress1
         Me.NameTextBox.Text = curProject.SponsorAddress1Nr
@@ -154,29 +153,29 @@ Partial Public Class SmartFieldForm2
         Me.QuantityTextBox.Text = curProject.SponsorAddress1ZipCode
         Me.AmountTextBox.Text = curProject.SponsorAddress1City
         Me.SearchTextBox.Text = curProject.SponsorAddress1Country
-        Me.PhoneBox.Text = curProject.LocationName
-        Me.EmailBox.Text = curProject.LocationAddress1
-        Me.CommentBox.Text = curProject.LocationAddress1Nr
-        Me.StateBox.Text = curProject.LocationAddress1HouseLetter
-        Me.CountryBox.Text = curProject.LocationAddress1LetterAddition
-        Me.NotesBox.Text = curProject.LocationAddress2
-        Me.LastNameBox.Text = curProject.LocationZipCode
-        Me.NoteTextBox.Text = curProject.LocationCity
+        Me.GetPhoneBox.Text = curProject.LocationName
+        Me.GetEmailBox.Text = curProject.LocationAddress1
+        Me.GetCommentBox.Text = curProject.LocationAddress1Nr
+        Me.GetStateBox.Text = curProject.LocationAddress1HouseLetter
+        Me.GetCountryBox.Text = curProject.LocationAddress1LetterAddition
+        Me.GetNotesBox.Text = curProject.LocationAddress2
+        Me.GetLastNameBox.Text = curProject.LocationZipCode
+        Me.GetNoteTextBox.Text = curProject.LocationCity
         Me.EntryTextBox.Text = curProject.LocationGemCode
-        Me.ValueTextBox.Text = curProject.LocationCountry
+        Me.GetValueTextBox.Text = curProject.LocationCountry
         Me.ChoiceComboBox.Text = curProject.SecurityLevel
 
         ' The match is exact, so any other value, including Nothing, takes the Else branch and
         ' enables all four panels. For example, "voluit" in lower case leaves the form editable.
         If curProject.HandheldEditLock = "Voluit" Then
-            Call DisableInputControls(Me.ActionPanel)
-            Call DisableInputControls(Me.FooterPanel)
-            Call DisableInputControls(Me.ToolbarPanel)
+            Call DisableInputControls(Me.GetActionPanel)
+            Call DisableInputControls(Me.GetFooterPanel)
+            Call DisableInputControls(Me.GetToolbarPanel)
             Call DisableInputControls(Me.ContentPanel)
         Else
-            Call EnableInputControls(Me.ActionPanel)
-            Call EnableInputControls(Me.FooterPanel)
-            Call EnableInputControls(Me.ToolbarPanel)
+            Call EnableInputControls(Me.GetActionPanel)
+            Call EnableInputControls(Me.GetFooterPanel)
+            Call EnableInputControls(Me.GetToolbarPanel)
             Call EnableInputControls(Me.ContentPanel)
         End If
     End Sub

@@ -100,8 +100,8 @@ Partial Public Class SmartFieldForm2
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetSponsorAddress2TextBox.Text <> curProject.SponsorAddress2 Then
-                curProject.SponsorAddress2 = Me.GetSponsorAddress2TextBox.Text
+            If Me.SponsorAddress2TextBox.Text <> curProject.SponsorAddress2 Then
+                curProject.SponsorAddress2 = Me.SponsorAddress2TextBox.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If

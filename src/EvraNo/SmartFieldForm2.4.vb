@@ -293,19 +293,19 @@ Partial Public Class SmartFieldForm2
     ''' Every HandleLayoutResize handler ignores sender and e and calls ResizeLayout
     ''' unconditionally, so any change to ResizeLayout applies to all of them at once.
     ''' </summary>
-    Private Sub HandleLayoutResize01(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize01(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetActionPanel.Click
         ResizeLayout()
     End Sub
 
-    Private Sub HandleLayoutResize02(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize02(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetFooterPanel.Click
         ResizeLayout()
     End Sub
 
-    Private Sub HandleLayoutResize03(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize03(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetToolbarPanel.Click
         ResizeLayout()
     End Sub
 
-    Private Sub HandleLayoutResize04(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize04(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         ResizeLayout()
     End Sub
 
@@ -313,47 +313,47 @@ Partial Public Class SmartFieldForm2
     ''' Every HandleFocusLayout handler ignores sender and e; UpdateFocusedPanelLayout itself finds
     ''' the focused control by scanning the four panels.
     ''' </summary>
-    Private Sub HandleFocusLayout01(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout01(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize05(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize05(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout02(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout02(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize06(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize06(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNameTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout03(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout03(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetTitleBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize07(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize07(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStateTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout04(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout04(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNameTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize08(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize08(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout05(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout05(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStateTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize09(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize09(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCountryTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout06(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout06(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
@@ -361,203 +361,203 @@ Partial Public Class SmartFieldForm2
     ''' HandleFocusLayout06 and HandleFocusLayout07 are adjacent but behave identically; each one is
     ''' only a forwarder to UpdateFocusedPanelLayout.
     ''' </summary>
-    Private Sub HandleFocusLayout07(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout07(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCountryTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize10(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize10(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetZipTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleLayoutResize11(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize11(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCityTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout08(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout08(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetZipTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize12(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize12(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCodeTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout09(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout09(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCityTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize13(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize13(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetZipBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout10(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout10(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCodeTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize14(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize14(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCityBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout11(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout11(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetZipBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize15(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize15(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReferenceTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout12(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout12(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCityBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize16(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize16(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout13(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout13(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReferenceTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize17(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize17(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotesTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout14(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout14(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NameTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize18(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize18(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CodeTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout15(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout15(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotesTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize19(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize19(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SponsorAddress2TextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout16(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout16(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CodeTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize20(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize20(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuantityTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout17(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout17(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SponsorAddress2TextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize21(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize21(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AmountTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout18(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout18(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuantityTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize22(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize22(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout19(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout19(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AmountTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize23(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize23(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetPhoneBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout20(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout20(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize24(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize24(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetEmailBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout21(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout21(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetPhoneBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize25(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize25(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCommentBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout22(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout22(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetEmailBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize26(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize26(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStateBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout23(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout23(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCommentBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize27(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize27(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCountryBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout24(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout24(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStateBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize28(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize28(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNotesBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout25(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout25(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCountryBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize29(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize29(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetLastNameBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout26(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout26(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNotesBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize30(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize30(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNoteTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout27(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout27(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetLastNameBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize31(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize31(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntryTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout28(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout28(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNoteTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize32(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize32(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetValueTextBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout29(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout29(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntryTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize33(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize33(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryComboBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout30(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout30(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetValueTextBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
-    Private Sub HandleLayoutResize34(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize34(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrimaryComboBox.LostFocus
         ResizeLayout()
     End Sub
 
-    Private Sub HandleFocusLayout31(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFocusLayout31(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStreetBox.GotFocus
         UpdateFocusedPanelLayout()
     End Sub
 
@@ -565,7 +565,7 @@ Partial Public Class SmartFieldForm2
     ''' The last resize handler, identical to the others; more are added by writing a one-line
     ''' forwarder to ResizeLayout or UpdateFocusedPanelLayout.
     ''' </summary>
-    Private Sub HandleLayoutResize35(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleLayoutResize35(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceComboBox.LostFocus
         ResizeLayout()
     End Sub
 

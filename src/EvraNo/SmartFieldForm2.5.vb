@@ -164,7 +164,7 @@ Partial Public Class SmartFieldForm2
     ''' Swaps the first combo box for its text box so a new entry can be typed. While
     ''' SharedState.blnComboBoxChanged is False, it does nothing but reset the cursor and menu.
     ''' </summary>
-    Private Sub ResetFirstEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetFirstEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceComboBox.SelectedIndexChanged
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -208,7 +208,7 @@ Partial Public Class SmartFieldForm2
     ''' while it is True, make no swap in response to list changes made here. It is set back to True
     ''' at the end.
     ''' </summary>
-    Private Sub CommitFirstEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CommitFirstEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStreetBox.LostFocus
         SharedState.blnComboBoxChanged = False
         ResizeLayout()
         Dim BlnWasItemChanged As Boolean = False
@@ -250,7 +250,7 @@ Partial Public Class SmartFieldForm2
     ''' Same swap as ResetFirstEntryBox, here for the secondary combo box and the search box. It is
     ''' triggered by "New Choice" and moves the combo box to tab index 1011.
     ''' </summary>
-    Private Sub ConfirmEntryText(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfirmEntryText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryComboBox.SelectedIndexChanged
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -288,7 +288,7 @@ Partial Public Class SmartFieldForm2
     ''' Commit counterpart of ConfirmEntryText. The typed text is not added when it is still the
     ''' "Select an Item" placeholder or is already in the list.
     ''' </summary>
-    Private Sub CommitSecondEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CommitSecondEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchBox.LostFocus
         SharedState.blnComboBoxChanged = False
         ResizeLayout()
         Dim BlnWasItemChanged As Boolean = False
@@ -325,7 +325,7 @@ Partial Public Class SmartFieldForm2
     ''' Same swap for the primary combo box and the title box. It is triggered by "New Choice" and
     ''' moves the combo box to tab index 1012.
     ''' </summary>
-    Private Sub ResetThirdEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetThirdEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrimaryComboBox.SelectedIndexChanged
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -365,7 +365,7 @@ Partial Public Class SmartFieldForm2
     ''' Commit counterpart of ResetThirdEntryBox. It follows the same steps and flag handling as
     ''' CommitFirstEditedItem.
     ''' </summary>
-    Private Sub CommitThirdEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CommitThirdEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetTitleBox.LostFocus
         SharedState.blnComboBoxChanged = False
         ResizeLayout()
         Dim BlnWasItemChanged As Boolean = False
@@ -411,11 +411,12 @@ Partial Public Class SmartFieldForm2
     End Sub
 
     ''' <summary>
-    ''' KeyPress filter for the digits-only input. Digits and control characters such as Backspace
+    ''' KeyPress filter for the digits-only inputs, the house numbers of the sponsor and the location
+    ''' addresses. Digits and control characters such as Backspace
     ''' pass through, and every other character is marked handled so it is not inserted.
     ''' Char.IsDigit accepts any Unicode decimal digit, not only 0 to 9.
     ''' </summary>
-    Private Sub FilterDigitKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NameTextBox.KeyPress, GetCommentBox.KeyPress
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' allow digits and control chars
         Else

@@ -148,8 +148,8 @@ Partial Public Class SmartFieldForm5
         If Not SharedState.blnCheckBoxChanged Then
             Exit Sub
         End If
-        Me.OptionCheckBox1.Checked = False
-        Me.OptionCheckBox2.Checked = False
+        Me.ThirdCheckBox.Checked = False
+        Me.PrimaryCheckBox.Checked = False
     End Sub
     ''' <summary>
     ''' Recalculates totals on every text change while the shared blnTextBoxChanged flag is set.
@@ -174,14 +174,20 @@ Partial Public Class SmartFieldForm5
     ''' <summary>
     ''' Collapses the on-screen keyboard panel around ContentPanel.
     ''' </summary>
-    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)
     End Sub
+    ''' <summary>
+    ''' The input panel InitializeComponent creates as InputPanel1, under the name the SIP code uses.
+    ''' </summary>
+    Friend Function LocalSipCheckBox() As Microsoft.WindowsCE.Forms.InputPanel
+        Return InputPanel1
+    End Function
     ''' <summary>
     ''' Adjusts the keyboard layout to match LocalSipCheckBox. When the shared flag is set, it is
     ''' held false while the helper runs and restored to true afterwards.
     ''' </summary>
-    Private Sub OnLocalSipChanged(sender As Object, e As EventArgs)
+    Private Sub OnLocalSipChanged(sender As Object, e As EventArgs) Handles InputPanel1.EnabledChanged
         If SharedState.blnLocalSIPChanged Then
             If Me.LocalSipCheckBox.Enabled Then
                 SharedState.blnLocalSIPChanged = False

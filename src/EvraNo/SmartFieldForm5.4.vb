@@ -65,7 +65,7 @@ Partial Public Class SmartFieldForm5
         End If
 
         ' These steps run whether the close went ahead or was cancelled.
-        btnCancel.Enabled = False
+        InputPanel1.Enabled = False
 
         Cursor.Current = Cursors.Default
 
@@ -89,8 +89,8 @@ Partial Public Class SmartFieldForm5
 
                 ' The manual-count choice: the hand-calculation option is on, the automatic option
                 ' is off, and SecondCheckBox is cleared.
-                optHandCalculation.Checked = True
-                optAutomaticCalculation.Checked = False
+                ThirdCheckBox.Checked = True
+                PrimaryCheckBox.Checked = False
                 SecondCheckBox.Checked = False
 
                 SetControlsVisible(False)
@@ -142,8 +142,8 @@ Partial Public Class SmartFieldForm5
 
                 ' The entered-total choice is the reverse of the manual choice: the automatic
                 ' option is on and the hand-calculation option is off.
-                optHandCalculation.Checked = False
-                optAutomaticCalculation.Checked = True
+                ThirdCheckBox.Checked = False
+                PrimaryCheckBox.Checked = True
                 SecondCheckBox.Checked = False
 
                 SetControlsVisible(False)

@@ -178,7 +178,7 @@ Partial Public Class SmartFieldForm5
             If .GrabbingsCalculationMethod = StringDecoder.Decode(490694807) Then
                 _grabbingTextBoxes(0).Text = .UserDefinedNumberOfGrabbings
 
-                FirstCheckBox.Checked = False
+                PrimaryCheckBox.Checked = False
                 ThirdCheckBox.Checked = False
             End If
 
@@ -203,7 +203,7 @@ Partial Public Class SmartFieldForm5
     ''' the end.
     ''' </summary>
     Private Sub OnFormLoad(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles FourteenthButton.Click
         SharedState.blnCheckBoxChanged = False
         SharedState.blnTextBoxChanged = False
 
@@ -213,7 +213,7 @@ Partial Public Class SmartFieldForm5
             ApplyMethodLabels(StringDecoder.Decode(490695575))
         End If
 
-        FirstCheckBox.Checked = False
+        PrimaryCheckBox.Checked = False
         ThirdCheckBox.Checked = False
 
         SecondCheckBox.Checked = True
@@ -239,7 +239,7 @@ Partial Public Class SmartFieldForm5
     ''' disposes it once it closes.
     ''' </summary>
     Private Sub ShowSummaryDialog(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles FourthMenuItem.Click
         ' The wait cursor set here is not reset in this handler.
         Cursor.Current = Cursors.WaitCursor
 
@@ -254,13 +254,13 @@ Partial Public Class SmartFieldForm5
     End Sub
 
     Private Sub ShowInfoMessage(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles ThirteenthButton.Click
         Dim message As String = StringDecoder.Decode(490695574)
         MsgBox(message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, SharedState.strDialogTitle)
     End Sub
 
     Private Sub ShowDetailedMessage(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles SaveButton.Click
         ' The message is built by joining two decoded parts.
         Dim message As String = StringDecoder2.DecodeString(490694754)
         message += StringDecoder.Decode(490695569)
@@ -269,7 +269,7 @@ Partial Public Class SmartFieldForm5
     End Sub
 
     Private Sub ShowNoticeMessage(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles CalculateButton.Click
         Dim message As String = StringDecryptor.DecodeString(1261223349)
         MsgBox(message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, SharedState.strDialogTitle)
     End Sub
@@ -279,7 +279,7 @@ Partial Public Class SmartFieldForm5
     ''' restored.
     ''' </summary>
     Private Sub EditBatchDetails(ByVal sender As Object, _
-       ByVal e As System.EventArgs)
+       ByVal e As System.EventArgs) Handles FirstMenuItem.Click
 
         If SharedState.MessagePanel.IsDisposed = True Then
             SharedState.blnTextBoxChanged = False
@@ -333,17 +333,17 @@ Partial Public Class SmartFieldForm5
     End Sub
 
     ''' <summary>
-    ''' Writes the sub-sections and calls MainForm's save handler only when validation passes;
+    ''' Writes the sub-sections and calls MainForm2's save handler only when validation passes;
     ''' either way the menu is restored and the form stays open.
     ''' </summary>
     Private Sub SaveAndClose(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles SixthMenuItem.Click
 
         If ValidateInputs() Then
             UpdateBatchSubSections()
             ' The original sender and event arguments are passed on unchanged to the main form's
             ' save handler.
-            My.Forms.MainForm.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
 
             Menu = _mainMenu
         Else

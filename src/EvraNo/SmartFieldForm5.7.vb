@@ -3,6 +3,17 @@ Namespace EvraNo
         Inherits Form
 
         ''' <summary>
+        ''' The method option boxes InitializeComponent creates: ThirdCheckBox beside ApplyButton
+        ''' (grabbings from the plan) and PrimaryCheckBox beside OkButton (entered total).
+        ''' </summary>
+        Friend Function FirstMethodOption() As CheckBox
+            Return ThirdCheckBox
+        End Function
+        Friend Function SecondMethodOption() As CheckBox
+            Return PrimaryCheckBox
+        End Function
+
+        ''' <summary>
         ''' Later checks overwrite earlier ones: with both method options checked the result is 2,
         ''' and a checked SecondCheckBox turns any result into 4.
         ''' </summary>
@@ -37,16 +48,16 @@ Namespace EvraNo
         Private Sub ApplyMethodLabels(ByVal method As String)
             If method = [Shared].StringDecryptor.DecodeString(1261223348) Then
                 ' Copies the reference labels into the twelve inputs in a fixed cross order, so
-                ' TwelfthTextBox takes SourceLabel1 and FirstTextBox takes FieldLabel14.
-                TwelfthTextBox.Text = SourceLabel1.Text
-                EleventhTextBox.Text = SourceLabel2.Text
-                TenthTextBox.Text = SourceLabel3.Text
+                ' TwelfthTextBox takes FieldLabel66 and FirstTextBox takes FieldLabel14.
+                TwelfthTextBox.Text = FieldLabel66.Text
+                EleventhTextBox.Text = FieldLabel56.Text
+                TenthTextBox.Text = FieldLabel46.Text
                 NinthTextBox.Text = FieldLabel36.Text
                 EighthTextBox.Text = FieldLabel26.Text
                 SeventhTextBox.Text = FieldLabel16.Text
-                SixthTextBox.Text = SourceLabel4.Text
-                FifthTextBox.Text = SourceLabel5.Text
-                FourthTextBox.Text = SourceLabel6.Text
+                SixthTextBox.Text = FieldLabel64.Text
+                FifthTextBox.Text = FieldLabel54.Text
+                FourthTextBox.Text = FieldLabel44.Text
                 ThirdTextBox.Text = FieldLabel34.Text
                 SecondTextBox.Text = FieldLabel24.Text
                 FirstTextBox.Text = FieldLabel14.Text
@@ -237,23 +248,23 @@ Namespace EvraNo
             ' their old text.
             If _batchForm.GrabbingsCalculationMethod = Global.Resources.StringDecoder2.Decode(1261222914) Then
 
-                ' Each result label pairs a ratio box with a count box, here RatioTextBox1 with
+                ' Each result label pairs a ratio box with a count box, here FieldTextBox16 with
                 ' SixthTextBox; FormatRootRatio runs only when both differ from their comparison
                 ' texts, and otherwise a fixed text is shown.
-                If RatioTextBox1.Text <> [Shared].StringDecryptor.DecodeString(1261222979) And SixthTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
-                    FourthLabel.Text = [Shared].DrillingHelpers.FormatRootRatio(_batchCode, RatioTextBox1.Text, SixthTextBox.Text)
+                If FieldTextBox16.Text <> [Shared].StringDecryptor.DecodeString(1261222979) And SixthTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
+                    FourthLabel.Text = [Shared].DrillingHelpers.FormatRootRatio(_batchCode, FieldTextBox16.Text, SixthTextBox.Text)
                 Else
                     FourthLabel.Text = [Shared].StringDecoder.Decode(490695054)
                 End If
 
-                If RatioTextBox2.Text <> [Shared].StringDecoder3.DecodeString(490695052) And FifthTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
-                    FifthLabel.Text = [Shared].DrillingHelpers.FormatRootRatio(_batchCode, RatioTextBox2.Text, FifthTextBox.Text)
+                If FieldTextBox13.Text <> [Shared].StringDecoder3.DecodeString(490695052) And FifthTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
+                    FifthLabel.Text = [Shared].DrillingHelpers.FormatRootRatio(_batchCode, FieldTextBox13.Text, FifthTextBox.Text)
                 Else
                     FifthLabel.Text = Global.Resources.CharTable.Decrypt(1261222980)
                 End If
 
-                If RatioTextBox3.Text <> Global.Resources.StringDecoder.GetString(1261222976) And FourthTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
-                    SixthLabel.Text = [Shared].DrillingHelpers.FormatRootRatio(_batchCode, RatioTextBox3.Text, FourthTextBox.Text)
+                If FieldTextBox10.Text <> Global.Resources.StringDecoder.GetString(1261222976) And FourthTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+                    SixthLabel.Text = [Shared].DrillingHelpers.FormatRootRatio(_batchCode, FieldTextBox10.Text, FourthTextBox.Text)
                 Else
                     SixthLabel.Text = [Shared].StringDecryptor.DecodeString(1261222979)
                 End If

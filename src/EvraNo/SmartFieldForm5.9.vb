@@ -400,7 +400,7 @@ Partial Public Class SmartFieldForm5
         If blnReturn Then
             ' At least one of the three check boxes must be ticked. The check fails only when all
             ' three are unchecked.
-            If Not FirstCheckBox.Checked And Not ThirdCheckBox.Checked And Not SecondCheckBox.Checked Then
+            If Not PrimaryCheckBox.Checked And Not ThirdCheckBox.Checked And Not SecondCheckBox.Checked Then
                 MsgBox([Shared].StringDecoder2.DecodeString(490694778), MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
                 ' Focus goes to ApplyButton because a check box has no single failing field to
                 ' point at.

@@ -108,12 +108,12 @@ herHaal:
     End Sub
 
     ''' <summary>
-    ''' The controls are copied into the record before frm208's save handler runs. verifyEntries is
+    ''' The controls are copied into the record before MainForm2's save handler runs. verifyEntries is
     ''' not called, so the dry-matter limit applies only on close.
     ''' </summary>
     Private Sub MnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSave.Click
         getValuesFromForm()
-        frm208.cmdSave_Click(sender, e)
+        My.Forms.MainForm2.cmdSave_Click(sender, e)
         Me.Menu = Me.MainMenu
     End Sub
 

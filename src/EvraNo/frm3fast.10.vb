@@ -106,7 +106,7 @@ Partial Public Class frm3fast
   ''' Writes the checkbox state into the field selected by ModeBox (Asbestos, Sealed or Bounced),
   ''' then refreshes that field's item list.
   ''' </summary>
-  Private Sub CheckBoxChanged(ByVal sender As Object, ByVal e As EventArgs)
+  Private Sub CheckBoxChanged(ByVal sender As Object, ByVal e As EventArgs) Handles EnableCheckBox.CheckedChanged
     ' The shared flag is cleared while the body runs and set back at the end, so a call arriving
     ' while it is False returns without doing anything; if the body throws, the flag stays False
     ' and later calls do nothing.
@@ -176,7 +176,7 @@ Partial Public Class frm3fast
   ''' Uses the same guard-flag pattern as CheckBoxChanged, but reacts to only one ModeBox choice and
   ''' sets Stirred and SampleTube together from FilterBox.
   ''' </summary>
-  Private Sub ComboBoxChanged(ByVal sender As Object, ByVal e As EventArgs)
+  Private Sub ComboBoxChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FilterBox.SelectedIndexChanged
     If SharedState.blnComboBoxChanged = True Then
       SharedState.blnComboBoxChanged = False
 

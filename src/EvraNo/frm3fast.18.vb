@@ -68,7 +68,7 @@ Partial Public Class frm3fast
     ''' Acts only when NameTextBox differs from a fixed text. Empty boxes in ThirdPanel are reset
     ''' before the remark is copied, and the data is flagged only if the remark actually changed.
     ''' </summary>
-    Private Sub SaveLayerRemark(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveLayerRemark(ByVal sender As Object, ByVal e As EventArgs) Handles NameTextBox.Leave
         If NameTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
             DrillingHelpers.ResetEmptyTextBoxes(ThirdPanel)
             If _drillingLevel.LayerRemark <> NameTextBox.Text Then

@@ -55,7 +55,7 @@ Partial Public Class frm3fast
         ' _drilling is looked up again from the numeric code parsed out of the selected combo
         ' text, so the working drilling matches the selection rather than the object created
         ' above.
-        _drilling = DrillingHelpers.FindDrilling(DrillingHelpers.ParseLabCode(Me.MainComboBox.Text), curProject)
+        _drilling = DrillingHelpers.FindSIKB2000Drilling(DrillingHelpers.ParseLabCode(Me.MainComboBox.Text), curProject)
         Call SaveProject()
         Call LoadSmellTexts()
         Call LoadDefaultDeviations()
@@ -108,7 +108,7 @@ Partial Public Class frm3fast
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnTabIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnTabIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTabControl.SelectedIndexChanged
 
         ' Tab changes made while this flag is False are ignored. The text and check box flags are
         ' cleared so filling fields does not fire their handlers, and they are restored at the end
@@ -249,7 +249,7 @@ Partial Public Class frm3fast
 
     End Sub
 
-    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstButton.Click
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
@@ -270,16 +270,16 @@ Partial Public Class frm3fast
 
     Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        ' The save work is handed to frm30's save handler, but only after the same entry check and
-        ' name save used when closing.
+        ' The save work is handed to MainForm2's save handler, but only after the same entry check
+        ' and name save used when closing.
         If CheckEntries() Then
             Call SaveDrillingName()
-            My.Forms.frm30.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnComboBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnComboBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged
 
         Dim TheIndex As Integer
         Dim theSelectedValue As String

@@ -9,6 +9,27 @@ Partial Public Class frm3fast
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The message texts of the layer checks below; lb breaks a message into lines.
+    ''' </summary>
+    Private Const lb As String = vbCrLf
+    Private Const cDay As String = "."
+    Private Const Str3 As String = " is smaller than the depth top "
+    Private Const Str7 As String = "Enter the depth top of this layer"
+    Private Const Str53 As String = " of layer "
+    Private Const Str54 As String = " is "
+    Private Const Str65 As String = "."
+    Private Const Str66 As String = "The depth top of layer "
+    Private Const Str67 As String = "Check layer "
+    Private Const Str68 As String = " to "
+    Private Const Str69 As String = "Depth "
+    Private Const Str70 As String = "The fractions add up to "
+    Private Const Str71 As String = ". Change the depth top of layer "
+    Private Const Str72 As String = "The depth top"
+    Private Const Str73 As String = ", joining layer "
+    Private Const Str74 As String = " has been changed to "
+    Private Const Str75 As String = "%, more than 100%."
+
+    ''' <summary>
     ''' Returns True only when every check passes; once GoOn is False the later checks are skipped,
     ''' so one message is shown and focus lands on the first failing field.
     ''' </summary>
@@ -253,24 +274,24 @@ Partial Public Class frm3fast
     ''' Only hands the form and FirstPanel to the collapse helper; nothing is saved or validated
     ''' here.
     ''' </summary>
-    Private Sub ShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
     End Sub
 
     ''' <summary>
     ''' The layout helper runs first, and then the scroll check runs for this tab's controls.
     ''' </summary>
-    Private Sub Tab1Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Tab1Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, FirstPanel)
         PanelTab1PositionManagement()
     End Sub
 
-    Private Sub Tab2Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Tab2Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.GotFocus, NotesTextBox.GotFocus, CommentTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, FirstPanel)
         PanelTab2PositionManagement()
     End Sub
 
-    Private Sub Tab3Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Tab3Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchTextBox.GotFocus, CodeTextBox.GotFocus
 
         DrillingHelpers.EnableSipLayout(Me, FirstPanel)
         PanelTab3PositionManagement()
@@ -341,7 +362,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; ValidateDrillingInputs is not called from this handler.
     ''' </summary>
-    Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub
@@ -349,7 +370,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; no entered values are reset here.
     ''' </summary>
-    Private Sub CancelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CancelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub
@@ -357,7 +378,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; no level lookup or validation happens here.
     ''' </summary>
-    Private Sub NextLevelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NextLevelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub

@@ -9,7 +9,7 @@ Namespace EvraNo
         ''' is changed and the three panels are relaid, then restored. Any handler gated on the same
         ''' flag therefore ignores the panel changes made here.
         ''' </summary>
-        Private Sub SyncSipState(sender As Object, e As System.EventArgs)
+        Private Sub SyncSipState(sender As Object, e As System.EventArgs) Handles InputPanel.EnabledChanged
             If SharedState.blnLocalSIPChanged Then
                 ' While the input panel is on, it is switched off and EnableSipLayout is applied
                 ' to the second, third and fourth panels.
@@ -59,11 +59,11 @@ Namespace EvraNo
             End If
         End Sub
 
-        Private Sub EnableInputBox(sender As Object, e As System.EventArgs)
+        Private Sub EnableInputBox(sender As Object, e As System.EventArgs) Handles SearchTextBox.GotFocus
             Me.RefreshTimer.Enabled = True
         End Sub
 
-        Private Sub DisableInputBox(sender As Object, e As System.EventArgs)
+        Private Sub DisableInputBox(sender As Object, e As System.EventArgs) Handles SearchTextBox.LostFocus
             Me.RefreshTimer.Enabled = False
         End Sub
 
@@ -71,7 +71,7 @@ Namespace EvraNo
         ''' Lab combo handler. blnComboBoxChanged is false while BeginComboEdit rewrites UnitBox, so
         ''' those programmatic changes skip everything except the menu reset.
         ''' </summary>
-        Private Sub ConfirmLabelEdit(sender As Object, e As System.EventArgs)
+        Private Sub ConfirmLabelEdit(sender As Object, e As System.EventArgs) Handles UnitBox.SelectedIndexChanged
             If SharedState.blnComboBoxChanged Then
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 ' "..." is the entry for typing a new lab. UnitBox is hidden and CodeTextBox takes
@@ -105,7 +105,7 @@ Namespace EvraNo
         ''' Ends free-text lab entry. When the text box still holds "Andere...", nothing was typed
         ''' and nothing is stored. The flag stays false until every control change here is done.
         ''' </summary>
-        Private Sub BeginComboEdit(sender As Object, e As System.EventArgs)
+        Private Sub BeginComboEdit(sender As Object, e As System.EventArgs) Handles CodeTextBox.LostFocus
             SharedState.blnComboBoxChanged = False
             If Not Me.CodeTextBox.Text = "Andere..." Then
                 Me.CodeTextBox.Text = Me.CodeTextBox.Text.Trim()
@@ -168,7 +168,7 @@ Namespace EvraNo
         ''' Drilling-system combo. Same pattern as ConfirmLabelEdit, but only the "..." case does
         ''' anything: a normal selection is not stored.
         ''' </summary>
-        Private Sub ConfirmSystemEdit(sender As Object, e As System.EventArgs)
+        Private Sub ConfirmSystemEdit(sender As Object, e As System.EventArgs) Handles CategoryBox.SelectedIndexChanged
             If SharedState.blnComboBoxChanged Then
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 If Me.CategoryBox.Text = "..." Then
@@ -190,7 +190,7 @@ Namespace EvraNo
         ''' Ends free-text entry for CategoryBox. A new value is added only if ComboContainsItem
         ''' reports it absent. ModeBox text chooses which shared array receives it.
         ''' </summary>
-        Private Sub RefreshListItems(sender As Object, e As System.EventArgs)
+        Private Sub RefreshListItems(sender As Object, e As System.EventArgs) Handles NameTextBox.Validated
             Dim layerIndex As Integer
             Dim systemIndex As Integer
             SharedState.blnComboBoxChanged = False
@@ -234,7 +234,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Same "..." swap as ConfirmSystemEdit, applied to FilterBox and NotesTextBox.
         ''' </summary>
-        Private Sub ToggleEditMode(sender As Object, e As System.EventArgs)
+        Private Sub ToggleEditMode(sender As Object, e As System.EventArgs) Handles FilterBox.SelectedIndexChanged
             If SharedState.blnComboBoxChanged Then
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 If Me.FilterBox.Text = "..." Then
@@ -256,7 +256,7 @@ Namespace EvraNo
         ''' Ends free-text entry for FilterBox. The typed value is skipped when it is "Andere..." or
         ''' already listed. Otherwise the three ModeBox options each store it differently.
         ''' </summary>
-        Private Sub RefreshDeviationItems(sender As Object, e As System.EventArgs)
+        Private Sub RefreshDeviationItems(sender As Object, e As System.EventArgs) Handles NotesTextBox.LostFocus
             Dim odourIndex As Integer
             Dim standardIndex As Integer
             Dim otherIndex As Integer
@@ -315,7 +315,7 @@ Namespace EvraNo
         ''' <summary>
         ''' Deviation combo. The same "..." swap applies to SortBox and CommentTextBox.
         ''' </summary>
-        Private Sub ConfirmDeviationEdit(sender As Object, e As System.EventArgs)
+        Private Sub ConfirmDeviationEdit(sender As Object, e As System.EventArgs) Handles SortBox.SelectedIndexChanged
             If SharedState.blnComboBoxChanged Then
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 If Me.SortBox.Text = "..." Then

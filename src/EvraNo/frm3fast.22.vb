@@ -2,7 +2,7 @@ Namespace EvraNo
     Partial Public Class frm3fast
         Inherits System.Windows.Forms.Form
 
-        Private Sub ShowEditorForSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub ShowEditorForSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommentTextBox.LostFocus
             ' The flag stays False while the list and editor are changed below and is set back to
             ' True only at the end.
             [Shared].SharedState.blnComboBoxChanged = False

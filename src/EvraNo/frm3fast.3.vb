@@ -17,7 +17,7 @@ Partial Public Class frm3fast
     ''' saved before the newly selected drilling is loaded. On invalid entries the selection is
     ''' undone.
     ''' </summary>
-    Private Sub OnDrillingSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDrillingSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainComboBox.SelectedIndexChanged
         Dim blnPreviousComboBoxChanged As Boolean
         ' Without this check, a selection change made from code would run this handler again and
         ' save or reload data in the middle of another operation.
@@ -28,7 +28,7 @@ Partial Public Class frm3fast
                 Cursor.Current = Cursors.WaitCursor
                 SaveDrillingName()
                 ' Show drilling data
-                _drilling = GetDrillingById(ParseLabCode(MainComboBox.Text), curProject)
+                _drilling = FindSIKB2000Drilling(ParseLabCode(MainComboBox.Text), curProject)
                 ' If the drilling has drilling levels...
                 If _drilling.DrillingLevels IsNot Nothing Then
                     ' Starts editing at the level with ID 1 whenever the drilling has any levels.
@@ -55,7 +55,7 @@ Partial Public Class frm3fast
         End If
         Me.Menu = _mainMenu
     End Sub
-    Private Sub OnLevelsRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnLevelsRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainListBox.SelectedIndexChanged
         UpdateTabTitles()
     End Sub
     ''' <summary>
@@ -95,7 +95,7 @@ Partial Public Class frm3fast
                 If intCallingTool <> 10 Then
                     AddBatchDrillingEntry(intNextId, intCallingTool, curPartijkeuring)
                 End If
-                _drilling = GetDrillingById(intNextId, curProject)
+                _drilling = FindSIKB2000Drilling(intNextId, curProject)
                 ' Set the combobox properties correctly
                 LoadDrillings(curProject.SIKB2000Drillings.Count() - 1)
                 InitializeView()
@@ -135,7 +135,7 @@ Partial Public Class frm3fast
                         AddBatchDrillingEntry(boorstaatObj.ID, intCallingTool, curPartijkeuring)
                     End If
                     ' Get updated drilling object
-                    _drilling = GetDrillingById(boorstaatObj.ID, curProject)
+                    _drilling = FindSIKB2000Drilling(boorstaatObj.ID, curProject)
                     ' blnComboBoxChanged is kept around the reload and restored, and LoadDrillings
                     ' runs with it False, so the selection handler does not act on the reload.
                     blnSelectionChanged = blnComboBoxChanged
@@ -250,7 +250,7 @@ Partial Public Class frm3fast
                     ' Set the combobox properties correctly
                     LoadDrillings(0)
                     ' Show drilling data related to the selected drilling
-                    _drilling = GetDrillingById(ParseLabCode(MainComboBox.Text), curProject)
+                    _drilling = FindSIKB2000Drilling(ParseLabCode(MainComboBox.Text), curProject)
                     InitializeView()
                     _pendingIndex = MainComboBox.SelectedIndex
                     If MainListBox.Items.Count > 0 Then
@@ -281,7 +281,7 @@ Partial Public Class frm3fast
     ''' Adds a level after the highest existing ID unless ShowBouncedNotice returns True. The new
     ''' level is selected in the list afterwards.
     ''' </summary>
-    Private Sub OnAddDrillingLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAddDrillingLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Dim intNextID As Integer
         Dim newDrillingLevel As B2B6DataProjectSIKB2000DrillingDrillingLevel
         Dim firstDrillingLevel As B2B6DataProjectSIKB2000DrillingDrillingLevel
@@ -337,7 +337,7 @@ Partial Public Class frm3fast
     ''' Reports the selected list text. A message replaces it when the text equals the decoded
     ''' placeholder value.
     ''' </summary>
-    Private Sub OnCheckNameClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCheckNameClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainListBox.DoubleClick
         If MainListBox.Text = Resources.StringDecoder2.Decode(1261222983) Then
             MsgBox(Resources.StringDecoder.GetString(1261223202), MsgBoxStyle.Exclamation, strDialogTitle)
         Else

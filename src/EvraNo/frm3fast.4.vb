@@ -332,7 +332,7 @@ Partial Public Class frm3fast
     ''' Navigation runs only while blnComboBoxChanged is set; blnCheckBoxChanged is lowered around
     ''' the call and raised again afterwards.
     ''' </summary>
-    Private Sub CheckBoxCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModeBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             SharedState.blnCheckBoxChanged = False
             Call OnNavigationButtonClick()

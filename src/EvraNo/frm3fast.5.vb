@@ -6,7 +6,7 @@ Partial Public Class frm3fast
     ''' Uses the ModeBox text to choose one of several fixed ApplyFilter arguments. Inside the first
     ''' mode the FilterBox text also picks the argument.
     ''' </summary>
-    Private Sub HandleNavButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleNavButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles FilterBox.SelectedIndexChanged
         ' These are independent If statements, not ElseIf, so every comparison runs. If more than
         ' one matches, each ApplyFilter call runs in order and the last one decides the result.
         If ModeBox.Text = Global.Resources.StringDecoder2.Decode(1261223194) Then
@@ -45,7 +45,7 @@ Partial Public Class frm3fast
     ''' matches none of the values, nothing happens. Every comparison is checked, so all matching
     ''' handlers would run.
     ''' </summary>
-    Private Sub HandleActionButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondaryButton.Click, SecondButton.Click
         If ModeBox.Text = Global.[Shared].StringDecoder3.DecodeString(490694874) Then OnButtonClick(sender)
         If ModeBox.Text = Global.Resources.CharTable.Decrypt(1261223197) Then OnDrillingButtonClick(sender)
         If ModeBox.Text = Global.Resources.StringDecoder3.GetString(1261223209) Then OnShapeButtonClick(sender)
@@ -63,7 +63,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Sets ModeBox to a fixed decoded text and gives it focus.
     ''' </summary>
-    Private Sub ClearSearchAndFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearSearchAndFocus(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
         ModeBox.Text = Global.Resources.StringDecoder3.GetString(1261223211)
         ModeBox.Focus()
     End Sub
@@ -71,7 +71,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Rebuilds the summary list before moving focus to ActiveCheckBox.
     ''' </summary>
-    Private Sub ResetFormAndFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetFormAndFocus(ByVal sender As Object, ByVal e As EventArgs) Handles ActiveCheckBox.CheckedChanged
         PopulateSummaryList()
         ActiveCheckBox.Focus()
     End Sub
@@ -79,7 +79,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Gets the level named in OptionList and shows its barcode samples.
     ''' </summary>
-    Private Sub LoadSelectedLevel(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LoadSelectedLevel(ByVal sender As Object, ByVal e As EventArgs) Handles OptionList.SelectedIndexChanged
         ' The handler does nothing while blnListBoxChanged is False. Other handlers clear this
         ' flag around list changes they make in code.
         If Global.[Shared].SharedState.blnListBoxChanged = True Then
@@ -97,7 +97,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Shows in UnitBox the lab recorded for the barcode chosen in ChoiceList.
     ''' </summary>
-    Private Sub ShowTransportedToLab(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowTransportedToLab(ByVal sender As Object, ByVal e As EventArgs) Handles ChoiceList.SelectedIndexChanged
         If Global.[Shared].SharedState.blnListBoxChanged = True Then
             If ChoiceList.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
                 ' The level comes from OptionList and not ChoiceList, because ChoiceList only
@@ -119,7 +119,7 @@ Partial Public Class frm3fast
     ''' sample view. It warns instead when no level is selected or when no visible input holds a
     ''' value.
     ''' </summary>
-    Private Sub SaveAndAdvance(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAndAdvance(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
         ' The combo flag stays False for the whole save, so handlers gated on it skip the changes
         ' made in code below. It is set True again on every path.
         Global.[Shared].SharedState.blnComboBoxChanged = False
@@ -161,7 +161,7 @@ Partial Public Class frm3fast
     ''' Works like SaveAndAdvance, but it stores a fixed decoded value instead of UnitBox.Text and
     ''' does not check UnitBox or CodeTextBox.
     ''' </summary>
-    Private Sub MoveToNextItem(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MoveToNextItem(ByVal sender As Object, ByVal e As EventArgs) Handles SecondCancelButton.Click
         Global.[Shared].SharedState.blnComboBoxChanged = False
         ' Also clearing the list flag stops LoadSelectedLevel and ShowTransportedToLab from acting
         ' on the selection change made in code below.
@@ -192,7 +192,7 @@ Partial Public Class frm3fast
     ''' Clears the DetailList selection with the list flag off, so gated handlers ignore the change,
     ''' then puts back the main menu.
     ''' </summary>
-    Private Sub ClearListBoxSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearListBoxSelection(ByVal sender As Object, ByVal e As EventArgs) Handles ChoiceList.GotFocus
         Global.[Shared].SharedState.blnListBoxChanged = False
         DetailList.SelectedItem = Nothing
         Global.[Shared].SharedState.blnListBoxChanged = True
@@ -203,7 +203,7 @@ Partial Public Class frm3fast
     ''' The guard flag here is blnListBoxChanged, the same one ShowTransportedToLab checks before it
     ''' reads ChoiceList.SelectedItem. It stays False only for the assignment.
     ''' </summary>
-    Private Sub ClearComboBoxSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearComboBoxSelection(ByVal sender As Object, ByVal e As EventArgs) Handles DetailList.GotFocus
         Global.[Shared].SharedState.blnListBoxChanged = False
         ChoiceList.SelectedItem = Nothing
         Global.[Shared].SharedState.blnListBoxChanged = True

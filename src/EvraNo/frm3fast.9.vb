@@ -254,7 +254,7 @@ Partial Public Class frm3fast
         End If
     End Sub
 
-    Private Sub OnSampleTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSampleTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeComboBox.SelectedIndexChanged
         ' Clearing blnComboBoxChanged while the work runs keeps the text changes made here from
         ' running the translation again; both flags end True.
         SharedState.blnTextBoxChanged = False
@@ -296,7 +296,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Does the same translation as OnSampleTextChanged, but without rebuilding the item lists.
     ''' </summary>
-    Private Sub OnTextBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTextBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LevelComboBox.SelectedIndexChanged
         SharedState.blnTextBoxChanged = False
         'if bolComboBoxChanged then continue, anders Exit sub
         If SharedState.blnComboBoxChanged Then
@@ -329,7 +329,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Does the same translation as OnTextBoxLeave, with focus ending on TypeComboBox.
     ''' </summary>
-    Private Sub OnTextBoxValidated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTextBoxValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TypeComboBox.SelectedIndexChanged
         SharedState.blnTextBoxChanged = False
         'if bolComboBoxChanged then continue, anders Exit sub
         If SharedState.blnComboBoxChanged Then
@@ -357,7 +357,7 @@ Partial Public Class frm3fast
         SharedState.blnTextBoxChanged = True
     End Sub
 
-    Private Sub UpdateNameLabels(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateNameLabels(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthTextBox.TextChanged
         ' Strictly greater than 30: 31 takes this branch and 30 takes the else branch. Both
         ' branches show the same three controls and differ only in the texts of SoilComboBox and
         ' SummaryLabel.

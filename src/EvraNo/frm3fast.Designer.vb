@@ -403,7 +403,7 @@ Partial Class frm3fast
         Me.SummaryLabel.Location = New System.Drawing.Point(191, 16)
         Me.SummaryLabel.Name = "LabelSingle"
         Me.SummaryLabel.Size = New System.Drawing.Size(33, 13)
-        Me.SummaryLabel.Text = Global.My.Resources.frm3fast.single
+        Me.SummaryLabel.Text = Global.My.Resources.frm3fast._single
         '
         'CommentTextBox
         '

@@ -75,6 +75,16 @@ Partial Public Class frm3fast
     End Sub
 
     ''' <summary>
+    ''' Key selectors for Max over the drillings and the drilling levels: each returns the ID.
+    ''' </summary>
+    Private Function GetDrillingId(ByVal drilling As B2B6DataProjectSIKB2000Drilling) As Integer
+        Return drilling.ID
+    End Function
+    Private Function GetDrillingLevelId(ByVal level As B2B6DataProjectSIKB2000DrillingDrillingLevel) As Integer
+        Return level.ID
+    End Function
+
+    ''' <summary>
     ''' This attribute makes the debugger step over the method instead of into it.
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _

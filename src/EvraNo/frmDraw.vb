@@ -507,7 +507,7 @@ Public Class frmDraw
 
         ReDim arrCoords(3, -1)
         ReDim arrOutput(2, -1)
-        Dim arrNewCoords(1, -1) As Double
+        Dim arrNewCoords(3, -1) As Double
         Dim dblVorigeEindX As Double = 0
         Dim dblVorigeEindY As Double = 0
         Dim dblVorigeBeginX As Double = 0

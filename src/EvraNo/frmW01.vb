@@ -232,13 +232,13 @@ Public Class frmW01
     End Sub
 
     ''' <summary>
-    ''' Saves the whole file through cmdSave_Click on frmDB0300. The controls are written into the
+    ''' Saves the whole file through cmdSave_Click on MainForm2. The controls are written into the
     ''' current point first, so unsaved edits are included; invalid input stops the save.
     ''' </summary>
     Private Sub cmdBestandOpslaan_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
         If ControleerInvoer() Then
             ControlsNaarObject()
-            My.Forms.frmDB0300.cmdSave_Click(sender, e)
+            My.Forms.MainForm2.cmdSave_Click(sender, e)
         End If
         Me.Menu = Me.MainMenu1
     End Sub

@@ -133,12 +133,6 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property lblSwitchWaasOn() As String
-            Get
-                Return ResourceManager.GetString("lblSwitchWaasOn", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property Metal() As String
             Get
                 Return ResourceManager.GetString("Metal", resourceCulture)
@@ -181,27 +175,9 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend ReadOnly Property regCYDETORWorks() As String
-            Get
-                Return ResourceManager.GetString("regCYDETORWorks", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property regGPS() As String
-            Get
-                Return ResourceManager.GetString("regGPS", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property regGPSCall() As String
             Get
                 Return ResourceManager.GetString("regGPSCall", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property reggpsdata() As String
-            Get
-                Return ResourceManager.GetString("reggpsdata", resourceCulture)
             End Get
         End Property
 
@@ -304,12 +280,6 @@ Namespace My.Resources
         Friend ReadOnly Property Tbt_GEO() As String
             Get
                 Return ResourceManager.GetString("Tbt_GEO", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property TBt_Ja_Nederlands() As String
-            Get
-                Return ResourceManager.GetString("TBt_Ja_Nederlands", resourceCulture)
             End Get
         End Property
 

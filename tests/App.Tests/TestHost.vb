@@ -1,0 +1,119 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports [Shared]
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test on one window thread, behind the program's own start checks: the start module's
+''' setup first, then the file paths that Start sets once its checks pass. Every modal box the
+''' program opens (MsgBox, ShowDialog) is handed to the answers the test queued, or closed with
+''' Cancel and counted as unexpected, so a test never hangs on it.
+''' </summary>
+Public Module TestHost
+
+    Private ReadOnly _work As New BlockingCollection(Of Action)
+    Private _thread As Thread
+    Private ReadOnly _answers As New Queue(Of Action(Of Form))
+    Private ReadOnly _handled As New List(Of Form)
+
+    ''' <summary>Titles and texts of the modal boxes seen during the current run.</summary>
+    Public ReadOnly Dialogs As New List(Of String)
+    ''' <summary>Modal boxes that came with no answer queued.</summary>
+    Public Unexpected As Integer
+    ''' <summary>A folder of its own for each run.</summary>
+    Public Folder As String
+
+    Public Sub Run(ByVal body As Action, Optional ByVal timeoutMs As Integer = 60000)
+        If _thread Is Nothing Then
+            _thread = New Thread(AddressOf Loop_) With {.IsBackground = True}
+            _thread.SetApartmentState(ApartmentState.STA)
+            _thread.Start()
+        End If
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim done As New ManualResetEventSlim
+        _work.Add(Sub()
+                      Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+                      AddHandler timer.Tick, AddressOf AnswerDialogs
+                      Try
+                          Prepare()
+                          timer.Start()
+                          body()
+                      Catch ex As Exception
+                          failure = ExceptionDispatchInfo.Capture(ex)
+                      Finally
+                          timer.Dispose()
+                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                              f.Dispose()
+                          Next
+                          done.Set()
+                      End Try
+                  End Sub)
+        If Not done.Wait(timeoutMs) Then Throw New TimeoutException("The test did not finish within " & timeoutMs & " ms.")
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>The next modal box is handed to answer, which must close it.</summary>
+    Public Sub Answer(ByVal answer As Action(Of Form))
+        _answers.Enqueue(answer)
+    End Sub
+
+    ''' <summary>The next modal box is closed with this result (a MsgBox answer).</summary>
+    Public Sub Answer(ByVal result As DialogResult)
+        _answers.Enqueue(Sub(f) f.DialogResult = result)
+    End Sub
+
+    ''' <summary>Lets the window thread handle what is pending (timers, queued events).</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    Private Sub Loop_()
+        For Each work As Action In _work.GetConsumingEnumerable()
+            work()
+        Next
+    End Sub
+
+    Private Sub Prepare()
+        _answers.Clear()
+        _handled.Clear()
+        Dialogs.Clear()
+        Unexpected = 0
+        Folder = Path.Combine(Path.GetTempPath(), "app-tests-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        EvraNo.Program.Setup()
+        ' What Start sets once its checks pass.
+        SharedState.intPixelFactor = 1
+        SharedState.intRecoveryTimer = 120000
+        SharedState.strBestandOrg = Path.Combine(Folder, "org.xml")
+        SharedState.strBestandDec = Path.Combine(Folder, "dec.xml")
+        SharedState.strBestandEnc = Path.Combine(Folder, "enc.xml")
+        SharedState.strB2SOrg = Path.Combine(Folder, "b2sorg.xml")
+        SharedState.strB2SDec = Path.Combine(Folder, "b2sdec.xml")
+        SharedState.strB2SEnc = Path.Combine(Folder, "b2senc.xml")
+    End Sub
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Modal AndAlso f.Visible AndAlso Not _handled.Contains(f) Then
+                _handled.Add(f)
+                ' Mono's message box keeps its text in a field of its own.
+                Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dialogs.Add(f.Text & ": " & If(message IsNot Nothing, CStr(message.GetValue(f)), String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                If _answers.Count > 0 Then
+                    _answers.Dequeue()(f)
+                Else
+                    Unexpected += 1
+                    f.DialogResult = DialogResult.Cancel
+                End If
+            End If
+        Next
+    End Sub
+
+End Module
