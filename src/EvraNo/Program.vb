@@ -44,7 +44,8 @@ Namespace EvraNo
             SharedState.objPos = New GpsToolsNET.Position
 
             For Each key As String In New String() { _
-                    "Software\OpenNETCF\Desktop", "Software\LANNEVAN-Smart-Field", "Software\LANNEVAN\Smart Field", "Drivers", _
+                    "Software\OpenNETCF\Desktop", "Software\LANNEVAN-Smart-Field", "Software\LANNEVAN\Smart Field", _
+                    My.Resources.regCYDETORTechnology, My.Resources.Constants.C_GpsRegistrykey, _
                     Global.Resources.CharTable.Decrypt(1261223666), Global.Resources.CharTable.Decrypt(1261223703), _
                     Global.Resources.StringDecoder.GetString(1261223563), Global.Resources.StringDecoder.GetString(1261223675), _
                     Global.Resources.StringDecoder2.Decode(1261223600), Global.Resources.StringDecoder2.Decode(1261223888), _

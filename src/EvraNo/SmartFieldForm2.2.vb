@@ -252,10 +252,10 @@ Partial Public Class SmartFieldForm2
         Me.SecondaryComboBox.Items.Add("Onderzoek")
         Me.SecondaryComboBox.Items.Add("Prospectie")
         ' Adds the project's research type only when the list lacks it, so a stored value outside
-        ' the fixed entries can still be shown. When ResearchType is Nothing, the search uses
-        ' "aaa" instead. For example, "Onderzoek" is found and not added, while an unlisted type
-        ' is added just before "Bureau".
-        If ComboContainsItem(Me.SecondaryComboBox, If(curProject.ResearchType, "aaa"), False) = False Then
+        ' the fixed entries can still be shown. A research type of Nothing is not added (a list
+        ' cannot hold Nothing); the search then uses "aaa" instead. For example, "Onderzoek" is
+        ' found and not added, while an unlisted type is added just before "Bureau".
+        If ComboContainsItem(Me.SecondaryComboBox, If(curProject.ResearchType, "aaa"), False) = False And curProject.ResearchType IsNot Nothing Then
             Me.SecondaryComboBox.Items.Add(curProject.ResearchType)
         End If
         ' Always added after the fixed entries and any research type that was added.
@@ -276,8 +276,8 @@ Partial Public Class SmartFieldForm2
         Me.PrimaryComboBox.Items.Add("Monumentenzorg")
         Me.PrimaryComboBox.Items.Add("Aardwetenschappen")
 
-        ' Same check for the phase; a Nothing phase is searched as an empty string.
-        If ComboContainsItem(Me.PrimaryComboBox, If(curProject.Phase, ""), False) = False Then
+        ' Same check for the phase; a Nothing phase is searched as an empty string and not added.
+        If ComboContainsItem(Me.PrimaryComboBox, If(curProject.Phase, ""), False) = False And curProject.Phase IsNot Nothing Then
             Me.PrimaryComboBox.Items.Add(curProject.Phase)
         End If
         ' Always placed after any phase that was added, as the last entry of PrimaryComboBox.
