@@ -63,7 +63,7 @@ Public Class LabTransferForm2
         ' read from them.
         curPartijkeuringPlan = DrillingHelpers.GetOrCreatePlan(curPartijkeuring)
         curPartijkeuringForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
-        strInputMatrixCode = DrillingHelpers.GetBroadTypeCode(curPartijkeuring)
+        strInputMatrixCode = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
         If DrillingHelpers.GetLabel(strInputMatrixCode) = "" Then
             strInputMatrix = "Rest"
@@ -71,7 +71,7 @@ Public Class LabTransferForm2
             strInputMatrix = DrillingHelpers.GetLabel(strInputMatrixCode)
         End If
 
-        strInputPenitentID = DrillingHelpers.GetSampleTypeCode(curPartijkeuring)
+        strInputPenitentID = DrillingHelpers.GetSIKB1000BatchDesign(curPartijkeuring)
 
         ' Seeds the remembered lab with the plan's lab so FillLaboitemsLabs selects it.
         ' FillBarcodesLabo may then replace it with the lab of the last lab barcode of the first

@@ -38,13 +38,13 @@ Public Class SampleEntryForm3
         ' Every list operation on this form works on this form object's Samples, so it must be set
         ' before LoadBatchDetail.
         curSIKB1000Form = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
-        strDocumentLocation = DrillingHelpers.GetDocumentLocationAfterUpdate(curPartijkeuring)
+        strDocumentLocation = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
         ' If the label read from the document location matches one decoded constant, a fixed
         ' decoded unit text is used instead. Otherwise the label itself becomes the unit shown
         ' beside the size and on every list line.
         strMonsterSoortWaarde = If(DrillingHelpers.GetLabel(strDocumentLocation) = [Shared].StringDecoder.Decode(490695054), Resources.StringDecoder3.GetString(1261223235), DrillingHelpers.GetLabel(strDocumentLocation))
         ' BarcodesButton_Click checks this value before it opens the lab-transfer screen.
-        strMonsterSoort = DrillingHelpers.GetDocumentMonsterSoort(curPartijkeuring)
+        strMonsterSoort = DrillingHelpers.GetSIKB1000BatchDesign(curPartijkeuring)
 
         FillPackingComboBox()
 

@@ -49,7 +49,7 @@ Partial Public Class SieveTestForm
         _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
         _sieveTest = DrillingHelpers.GetOrCreateSieveTest(_batchForm)
         _batchDrilling = DrillingHelpers.FindBatchDrillingById(0, _batchForm)
-        _batchName = DrillingHelpers.GetBatchName(curPartijkeuring)
+        _batchName = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
         BindDrillingList(0)
 
@@ -166,7 +166,7 @@ Partial Public Class SieveTestForm
 
                 _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
 
-                _batchName = DrillingHelpers.GetBatchName(curPartijkeuring)
+                _batchName = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
                 RefreshBatchView()
 

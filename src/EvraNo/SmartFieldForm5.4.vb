@@ -22,7 +22,7 @@ Partial Public Class SmartFieldForm5
         'Fill variables with data from classes
         _batchPlan = DrillingHelpers.GetOrCreatePlan(curPartijkeuring)
         _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
-        _batchCode = DrillingHelpers.GetBatchCode(curPartijkeuring)
+        _batchCode = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
         ' Only when the batch code equals one specific stored value is an information message
         ' shown before the sub-section values are loaded.

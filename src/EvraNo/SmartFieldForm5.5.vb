@@ -186,7 +186,7 @@ Partial Public Class SmartFieldForm5
 
             ' StatusLabel is shown only when the batch category is a placeholder value and the
             ' batch code also matches; nothing in this method hides it again.
-            If DrillingHelpers.IsPlaceholderValue(DrillingHelpers.GetBatchCategory(curPartijkeuring)) And _batchCode = StringDecoder3.DecodeString(490695579) Then
+            If DrillingHelpers.IsPlaceholderValue(DrillingHelpers.GetSIKB1000BatchVolumeSituation(curPartijkeuring)) And _batchCode = StringDecoder3.DecodeString(490695579) Then
                 StatusLabel.Visible = True
                 StatusLabel.BringToFront()
             End If
@@ -317,7 +317,7 @@ Partial Public Class SmartFieldForm5
                 ' The form data and batch code are fetched again, so the display matches the batch
                 ' as it stands after the dialog.
                 _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
-                _batchCode = DrillingHelpers.GetBatchCode(curPartijkeuring)
+                _batchCode = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
                 RefreshSubSectionValues()
 

@@ -482,7 +482,7 @@ Public Class frm5
     ''' flow.
     ''' </summary>
     Private Sub MeasureCompartmentsButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MeasureCompartmentsButton.Click
-        If DrillingHelpers.IsSupportedUnit(DrillingHelpers.GetBatchMeasureUnit(curPartijkeuring)) Then
+        If DrillingHelpers.IsSupportedUnit(DrillingHelpers.GetSIKB1000BatchMethod(curPartijkeuring)) Then
             MsgBox("Het inmeten van de vakken is niet mogelijk voor deze partij.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         ElseIf Check_Gereed_Voor_Metingen() Then
             Cursor.Current = Cursors.WaitCursor

@@ -187,7 +187,7 @@ Namespace [Shared]
             plan = GetOrCreatePlan(batch)
             ' The returned form is not used here. The call runs for its effect on batch.
             GetOrCreateForm(batch)
-            batchCode = GetBatchCode(batch)
+            batchCode = GetSIKB1000BatchProtocol(batch)
             ' grabbings becomes -1 when the plan's NumberOfGrabbings equals the decoded value.
             grabbings = If(plan.NumberOfGrabbings <> Resources.StringDecoder3.GetString(1261222982), CInt(plan.NumberOfGrabbings), -1)
             If grabbings = -1 Then
