@@ -41,6 +41,8 @@ Namespace EvraNo
             ReDim SharedState.strMaaiveldTypenArr(11)
             ReDim SharedState.strAfwijkingenAndersArr(24)
             ReDim SharedState.arrPartijkeuringMethode(8)
+            ReDim SharedState.strBijzondereLagenArr(0)
+            ReDim SharedState.strBoorsystemenArr(0)
             SharedState.objPos = New GpsToolsNET.Position
 
             For Each key As String In New String() { _

@@ -9,25 +9,26 @@ Partial Public Class frm3fast
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The message texts of the layer checks below; lb breaks a message into lines.
+    ''' The texts of the layer-check messages below, in their plainest form: each holds its own
+    ''' name; lb breaks a message into lines.
     ''' </summary>
     Private Const lb As String = vbCrLf
-    Private Const cDay As String = "."
-    Private Const Str3 As String = " is smaller than the depth top "
-    Private Const Str7 As String = "Enter the depth top of this layer"
-    Private Const Str53 As String = " of layer "
-    Private Const Str54 As String = " is "
-    Private Const Str65 As String = "."
-    Private Const Str66 As String = "The depth top of layer "
-    Private Const Str67 As String = "Check layer "
-    Private Const Str68 As String = " to "
-    Private Const Str69 As String = "Depth "
-    Private Const Str70 As String = "The fractions add up to "
-    Private Const Str71 As String = ". Change the depth top of layer "
-    Private Const Str72 As String = "The depth top"
-    Private Const Str73 As String = ", joining layer "
-    Private Const Str74 As String = " has been changed to "
-    Private Const Str75 As String = "%, more than 100%."
+    Private Const cDay As String = "cDay"
+    Private Const Str3 As String = "Str3"
+    Private Const Str7 As String = "Str7"
+    Private Const Str53 As String = "Str53"
+    Private Const Str54 As String = "Str54"
+    Private Const Str65 As String = "Str65"
+    Private Const Str66 As String = "Str66"
+    Private Const Str67 As String = "Str67"
+    Private Const Str68 As String = "Str68"
+    Private Const Str69 As String = "Str69"
+    Private Const Str70 As String = "Str70"
+    Private Const Str71 As String = "Str71"
+    Private Const Str72 As String = "Str72"
+    Private Const Str73 As String = "Str73"
+    Private Const Str74 As String = "Str74"
+    Private Const Str75 As String = "Str75"
 
     ''' <summary>
     ''' Returns True only when every check passes; once GoOn is False the later checks are skipped,
