@@ -2054,8 +2054,9 @@ Public Class GpsMeasurementForm
 
         If blnResult Then
 
-            ' Rejects a name already used by a point of this series.
-            If Not DrillingHelpers.IsGpsMeasuringPointNameUnique(Me.TxtMeetlocatieNaam.Text, myGpsSerieMeting) Then
+            ' Rejects a name already used by another point of this series; the point being edited
+            ' (the number in LblGpsMetingNr) keeps its own name.
+            If Not DrillingHelpers.IsGpsMeasuringPointNameUnique(Me.TxtMeetlocatieNaam.Text, myGpsSerieMeting, DrillingHelpers.FindGpsMeasuringPoint(DrillingHelpers.ParseIntegerSafe(Me.LblGpsMetingNr.Text), myGpsSerieMeting)) Then
                 MsgBox("" & Me.TxtMeetlocatieNaam.Text & "", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                 Me.TxtMeetlocatieNaam.Focus()
                 Me.TxtMeetlocatieNaam.SelectAll()

@@ -14,10 +14,11 @@ Imports [Shared]
 ''' </summary>
 Public Module TestHost
 
-    Private ReadOnly _work As New BlockingCollection(Of Action)
+    Private _work As BlockingCollection(Of Action)
     Private _thread As Thread
     Private ReadOnly _answers As New Queue(Of Action(Of Form))
     Private ReadOnly _handled As New List(Of Form)
+    Private ReadOnly _stubborn As New Dictionary(Of Form, Integer)
 
     ''' <summary>Titles and texts of the modal boxes seen during the current run.</summary>
     Public ReadOnly Dialogs As New List(Of String)
@@ -28,9 +29,10 @@ Public Module TestHost
 
     Public Sub Run(ByVal body As Action, Optional ByVal timeoutMs As Integer = 60000)
         If _thread Is Nothing Then
+            _work = New BlockingCollection(Of Action)
             _thread = New Thread(AddressOf Loop_) With {.IsBackground = True}
             _thread.SetApartmentState(ApartmentState.STA)
-            _thread.Start()
+            _thread.Start(_work)
         End If
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim done As New ManualResetEventSlim
@@ -51,7 +53,12 @@ Public Module TestHost
                           done.Set()
                       End Try
                   End Sub)
-        If Not done.Wait(timeoutMs) Then Throw New TimeoutException("The test did not finish within " & timeoutMs & " ms.")
+        If Not done.Wait(timeoutMs) Then
+            ' The window thread is stuck: the next test gets a fresh one.
+            _work.CompleteAdding()
+            _thread = Nothing
+            Throw New TimeoutException("The test did not finish within " & timeoutMs & " ms.")
+        End If
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -74,19 +81,26 @@ Public Module TestHost
         Loop While Now < until
     End Sub
 
-    Private Sub Loop_()
-        For Each work As Action In _work.GetConsumingEnumerable()
-            work()
+    Private Sub Loop_(ByVal work As Object)
+        For Each item As Action In CType(work, BlockingCollection(Of Action)).GetConsumingEnumerable()
+            item()
         Next
     End Sub
 
     Private Sub Prepare()
         _answers.Clear()
         _handled.Clear()
+        _stubborn.Clear()
         Dialogs.Clear()
         Unexpected = 0
         Folder = Path.Combine(Path.GetTempPath(), "app-tests-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
+        ' A fresh start: every shared field back to its starting value, then the start's setup.
+        For Each field In GetType(SharedState).GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static)
+            If Not field.IsLiteral AndAlso Not field.IsInitOnly Then
+                field.SetValue(Nothing, If(field.FieldType.IsValueType, Activator.CreateInstance(field.FieldType), Nothing))
+            End If
+        Next
         EvraNo.Program.Setup()
         ' What Start sets once its checks pass.
         SharedState.intPixelFactor = 1
@@ -101,6 +115,15 @@ Public Module TestHost
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Modal AndAlso f.Visible AndAlso _handled.Contains(f) AndAlso _answers.Count = 0 Then
+                ' Answered but still open (its Closing refused): count ticks, then, after 10 s, close it for good.
+                _stubborn(f) = If(_stubborn.ContainsKey(f), _stubborn(f) + 1, 1)
+                If _stubborn(f) > 200 Then
+                    Unexpected += 1
+                    _stubborn.Remove(f)
+                    f.Dispose()
+                End If
+            End If
             If f.Modal AndAlso f.Visible AndAlso Not _handled.Contains(f) Then
                 _handled.Add(f)
                 ' Mono's message box keeps its text in a field of its own.
