@@ -210,7 +210,7 @@ Partial Public Class DrillingForm
     ''' the typed name, still at index 2. blnComboBoxChanged is off meanwhile, so reselecting the
     ''' item does not reload the drilling.
     ''' </summary>
-    Private Sub OnDrillingComboBoxTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _textName.TextChanged
+    Private Sub OnDrillingComboBoxTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If SharedState.blnTextBoxChanged Then
             SharedState.blnComboBoxChanged = False
             Dim intcboBoorgatID As Integer = ChoiceBox.SelectedIndex

@@ -115,10 +115,12 @@ Partial Public Class DrillingForm
     ''' <summary>
     ''' Builds every control and the menu tree through InitializeComponent, which also sets
     ''' KeyPreview so the form sees key presses before the focused control does, and scales layout
-    ''' by DPI from a 96 DPI design.
+    ''' by DPI from a 96 DPI design. The name box's list handler is attached after it, so the
+    ''' designer's text for the box does not reach the still empty drilling list.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        AddHandler _textName.TextChanged, AddressOf OnDrillingComboBoxTextChanged
     End Sub
 
     'Form overrides dispose to clean up the component list.

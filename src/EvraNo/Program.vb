@@ -34,6 +34,7 @@ Namespace EvraNo
             ReDim SharedState.strAuthorisationArray(13, 3)
             SharedState.strAuthorisationArray(1, 1) = Global.Resources.CharTable.Decrypt(1261222980)
             ReDim SharedState.strLabArray(0)
+            SharedState.strLabArray(0) = ""
             ReDim SharedState.arrComports(1, 0)
             SharedState.arrComports(0, 0) = [Shared].StringDecoder2.DecodeString(490695055)
             ReDim SharedState.strGeurArr(9)

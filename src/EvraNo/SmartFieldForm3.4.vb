@@ -81,7 +81,9 @@ Partial Public Class SmartFieldForm3
 		Me.PidUnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223076))
 		' The remembered unit is compared only with the first entry, so the list has three or four
 		' items depending on strPIDLastUsedUnit.
-		If [Shared].SharedState.strPIDLastUsedUnit <> [Shared].StringDecryptor.DecodeString(1261223076) Then
+		' No unit is remembered yet before the first layer with one (Nothing): the desktop
+		' ComboBox refuses a Nothing item, so none is added then.
+		If [Shared].SharedState.strPIDLastUsedUnit <> [Shared].StringDecryptor.DecodeString(1261223076) AndAlso [Shared].SharedState.strPIDLastUsedUnit IsNot Nothing Then
 			Me.PidUnitComboBox.Items.Add([Shared].SharedState.strPIDLastUsedUnit)
 		End If
 		Me.PidUnitComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490694915))

@@ -53,6 +53,10 @@ Partial Public Class SmartFieldForm4
     ''' </summary>
     Private Sub AddDeviationItem(ByVal s As String)
 
+        ' A layer with no deviation text yet (Nothing) has nothing to add; the desktop ComboBox
+        ' refuses a Nothing item.
+        If s Is Nothing Then Exit Sub
+
         ' Inserting at index 1 keeps the existing first entry at index 0 in each combo.
         Me.GetOtherDeviation1Combo.Items.Insert(1, s)
         Me.GetOtherDeviation2Combo.Items.Insert(1, s)

@@ -279,7 +279,7 @@ Partial Public Class frm3fast
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnComboBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged
+    Private Sub OnComboBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim TheIndex As Integer
         Dim theSelectedValue As String

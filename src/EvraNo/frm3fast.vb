@@ -68,10 +68,12 @@ Partial Public Class frm3fast
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is touched, because code that uses a
-    ''' control before this point finds Nothing.
+    ''' control before this point finds Nothing. The name box's list handler is attached after it,
+    ''' so the designer's text for the box does not reach the still empty drilling list.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        AddHandler FirstTextBox.TextChanged, AddressOf OnComboBoxChanged
     End Sub
 
     ''' <summary>
