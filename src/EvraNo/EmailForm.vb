@@ -463,14 +463,15 @@ Public Class EmailForm
     'Schuif de gevulde entries naar voren.
     uu = 0
     ' The target index uu goes up by one for each row and back down for an empty row, so it only
-    ' advances past filled rows.
+    ' advances past filled rows, which are the only rows copied.
     For dd = 1 To 25
       uu = uu + 1
       If strEmailDB(dd, 0) = "" Then
         uu = uu - 1
+      Else
+        strEmailDBWork(uu, 0) = strEmailDB(dd, 0)
+        strEmailDBWork(uu, 1) = strEmailDB(dd, 1)
       End If
-      strEmailDBWork(uu, 0) = strEmailDB(dd, 0)
-      strEmailDBWork(uu, 1) = strEmailDB(dd, 1)
     Next dd
     ' Row 25 of the work array is always left empty before it replaces the table.
     strEmailDBWork(25, 0) = Nothing

@@ -292,7 +292,9 @@ Public Class FileSaveForm
 
         For Each strDirectory In Directories
 
-            If ((New DirectoryInfo(strDirectory)).Attributes And FileAttributes.Temporary) <> 0 Then
+            ' The entry is rebuilt from its name, because off the device the listing joins the
+            ' root and the name with a second separator that DirectoryInfo refuses.
+            If ((New DirectoryInfo("\" + Path.GetFileName(strDirectory))).Attributes And FileAttributes.Temporary) <> 0 Then
 
                 LocationComboBox.Items.Add(Mid(strDirectory, 2, Len(strDirectory)))
 

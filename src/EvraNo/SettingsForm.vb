@@ -41,7 +41,7 @@ Public Class SettingsForm
         PasswordTextBox.PasswordChar = "●"c
 
         txtEMailOptions()
-        ' Setting OutgoingAuthCheckBox.Checked in here raises CheckStateChanged, which enables the
+        ' Setting OutgoingAuthCheckBox.Checked in here raises CheckedChanged, which enables the
         ' user name and password controls that InitializeComponent leaves disabled.
         getEmailUserName()
 
@@ -86,9 +86,10 @@ Public Class SettingsForm
 
     ''' <summary>
     ''' Keeps the two login labels and boxes enabled exactly when the authentication box is checked;
-    ''' validateField requires them only in that same state.
+    ''' validateField requires them only in that same state. It follows CheckedChanged, which every
+    ''' runtime raises when Checked is set from code (Mono raises no CheckStateChanged then).
     ''' </summary>
-    Private Sub chkOutgoingServerAuthenitcationRequired_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutgoingAuthCheckBox.CheckStateChanged
+    Private Sub chkOutgoingServerAuthenitcationRequired_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutgoingAuthCheckBox.CheckedChanged
         UserNameLabel.Enabled = OutgoingAuthCheckBox.Checked
         UserNameTextBox.Enabled = OutgoingAuthCheckBox.Checked
 
