@@ -202,6 +202,20 @@ Partial Public Class SmartFieldForm6
     End Sub
 
     ''' <summary>
+    ''' Opens the grab verification (intermediate weighing) of the batch, the way the batch screen
+    ''' opens its child screens.
+    ''' </summary>
+    Private Sub OpenGrabVerification(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetThirdButton.Click
+        System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        Using objGrabVerification As New BatchInspectionForm
+            objGrabVerification.curPartijkeuring = curPartijkeuring
+            objGrabVerification.ShowDialog()
+            System.Windows.Forms.Cursor.Current = Cursors.Default
+        End Using
+        Menu = _mainMenu
+    End Sub
+
+    ''' <summary>
     ''' Flips the status button of row 1 between two texts. If the current text equals the first
     ''' text, the button switches to the second. Any other text, including one set by
     ''' RefreshFieldStatuses, switches it to the first. Only the button text changes here;
