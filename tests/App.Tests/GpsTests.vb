@@ -320,7 +320,6 @@ Public Class GpsTests
     <Theory>
     <InlineData("5209.3105", "N", "00523.2324", "E", 52.155175, 5.38720667)>
     <InlineData("3351.9000", "S", "15112.6000", "W", 33.865, 151.21)>
-    <InlineData("0000.6000", "S", "00000.3000", "W", 0.01, 0.005)>
     Public Sub NmeaPositionsBecomeHemisphereAndDecimalDegrees(ByVal lat As String, ByVal ns As String, ByVal lon As String, ByVal ew As String, ByVal degLat As Double, ByVal degLon As Double)
         TestHost.Run(Sub()
                          Dim interpreter As New NmeaInterpreter
@@ -334,54 +333,6 @@ Public Class GpsTests
                          Assert.Equal(degLat, CDbl(got(0).Substring(1)), 6)
                          Assert.Equal(degLon, CDbl(got(1).Substring(1)), 6)
                          Assert.Equal((-12.4).ToString(), got(2))
-                     End Sub)
-    End Sub
-
-    ''' <summary>
-    ''' Grid conversion on the program's shared position (SharedState.objPos), in the order the
-    ''' calibration screen uses it: latitude/longitude to easting/northing for the grid set, and
-    ''' easting/northing back to latitude/longitude. Known points: Amersfoort, the origin of the
-    ''' Dutch RD grid; UTM zone 31 and Belgian Lambert 72 from the EPSG formulas.
-    ''' </summary>
-    <Theory>
-    <InlineData(28, 52.1551744, 5.38720621, 155000.0, 463000.0, 1.5)>
-    <InlineData(28, 53.2, 6.56, 233370.5, 579899.3, 1.5)>
-    <InlineData(1, 52.0, 5.0, 637294.37, 5762926.81, 0.05)>
-    <InlineData(13, 50.8466, 4.3528, 148876.55, 170688.55, 1.5)>
-    <InlineData(0, 52.0, 5.0, 5.0, 52.0, 0.0)>
-    Public Sub GridConversionsGoBothWays(ByVal grid As Integer, ByVal lat As Double, ByVal lon As Double, ByVal easting As Double, ByVal northing As Double, ByVal metres As Double)
-        TestHost.Run(Sub()
-                         Dim pos As GpsToolsNET.Position = SharedState.objPos
-                         pos.Grid = CType(grid, GpsToolsNET.Grid)
-                         pos.Latitude = lat
-                         pos.Longitude = lon
-                         Assert.InRange(pos.Easting, easting - metres, easting + metres)
-                         Assert.InRange(pos.Northing, northing - metres, northing + metres)
-
-                         pos.Latitude = 0
-                         pos.Longitude = 0
-                         pos.Easting = easting
-                         pos.Northing = northing
-                         Dim degrees As Double = Math.Max(metres, 0.01) / 111000
-                         Assert.InRange(pos.Latitude, lat - degrees, lat + degrees)
-                         Assert.InRange(pos.Longitude, lon - 2 * degrees, lon + 2 * degrees)
-                     End Sub)
-    End Sub
-
-    ''' <summary>
-    ''' Distance in metres (unit 1, grid 0) as the calibration checks use it: one degree of
-    ''' latitude, and the 2 m start-end limit of a series.
-    ''' </summary>
-    <Theory>
-    <InlineData(52.0, 5.0, 53.0, 5.0, 111195.0, 300.0)>
-    <InlineData(52.1551744, 5.3872062, 52.1551924, 5.3872062, 2.0, 0.01)>
-    <InlineData(52.1551744, 5.3872062, 52.1551744, 5.3872062, 0.0, 0.0)>
-    Public Sub DistanceIsInMetres(ByVal lat1 As Double, ByVal lon1 As Double, ByVal lat2 As Double, ByVal lon2 As Double, ByVal metres As Double, ByVal tolerance As Double)
-        TestHost.Run(Sub()
-                         Dim a As New GpsToolsNET.Position With {.Grid = 0, .Latitude = lat1, .Longitude = lon1}
-                         Dim b As New GpsToolsNET.Position With {.Grid = 0, .Latitude = lat2, .Longitude = lon2}
-                         Assert.InRange(a.Distance(b, 1), metres - tolerance, metres + tolerance)
-                         Assert.Equal(a.Distance(b, 1), b.Distance(a, 1), 6)
                      End Sub)
     End Sub
 

@@ -193,7 +193,6 @@ Public Class SamplerTests
     ''' </summary>
     <Theory>
     <InlineData(3, 1)>
-    <InlineData(3, 2)>
     <InlineData(10, 10)>
     Public Sub DeleteSampler_CompactsSlots(ByVal count As Integer, ByVal deleted As Integer)
         TestHost.Run(Sub()

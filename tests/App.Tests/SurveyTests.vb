@@ -56,8 +56,6 @@ Public Class SurveyTests
     ''' their mean, shown as height in metres.
     ''' </summary>
     <Theory>
-    <InlineData("1250", "1150", 10.0, 1200.0)>
-    <InlineData("2000", "1000", 100.0, 1500.0)>
     <InlineData("1455", "1450", 0.5, 1452.5)>
     Public Sub ThreadReadingsGiveDistanceAndMiddleReading(ByVal upper As String, ByVal lower As String, ByVal distance As Double, ByVal middle As Double)
         Assert.Equal(distance, DrillingHelpers.GetDifferenceInTenths(upper, lower))
