@@ -13,13 +13,6 @@ Imports L = LayerTests
 ''' </summary>
 Public Class AsbestosTests
 
-    Private Shared Function NewProject() As B2B6DataProject
-        L.AsStartLeavesIt()
-        Dim proj As New B2B6DataProject With {.ID = 1}
-        SharedState.myB2B6Data.AddProject(proj, False)
-        Return proj
-    End Function
-
     ''' <summary>
     ''' MainMenuForm's asbestos button behind its check: the tab flag held False around the dialog.
     ''' prepare runs on the new screen before it loads; body drives it once it is on screen.
@@ -44,7 +37,7 @@ Public Class AsbestosTests
     <Fact>
     Public Sub OpeningAddsTheFirstInspectionAndStopsAtItsListCode()
         L.RunTest(Sub(caught)
-                         Dim proj = NewProject()
+                         Dim proj = L.NewProject()
                          Dim listed As String = Nothing
                          OpenInspections(proj, Sub(a)
                                                            listed = a.CategoryBox.Text
@@ -77,7 +70,7 @@ Public Class AsbestosTests
     <InlineData("close")>
     Public Sub InspectionActionsAreRefusedByTheEmptySpaceFieldsCheck(ByVal action As String)
         L.RunTest(Sub(caught)
-                         Dim proj = NewProject()
+                         Dim proj = L.NewProject()
                          SharedState.strFilespec = Path.Combine(TestHost.Folder, "project.xml")
                          Dim refusals As List(Of String) = Nothing
                          Dim tab As Integer = -1
@@ -124,7 +117,7 @@ Public Class AsbestosTests
     <Fact>
     Public Sub AddingASpaceStoresItThenTheFloorBoxNeverSettles()
         L.RunTest(Sub(caught)
-                         Dim proj = NewProject()
+                         Dim proj = L.NewProject()
                          Dim settled As Boolean = True
                          OpenInspections(proj, Sub(a)
                                                            a.RegionBox.Text = "Kelder"
@@ -156,7 +149,7 @@ Public Class AsbestosTests
     <Fact>
     Public Sub InspectionDetailsOpenButTheYearBoxNeverSettles()
         L.RunTest(Sub(caught)
-                         Dim proj = NewProject()
+                         Dim proj = L.NewProject()
                          Dim inspection As New B2B6DataProjectSC540AsbestosInspection With {.ID = 1, .InspectionName = "Hal"}
                          proj.AddSC540AsbestInspection(inspection, False)
                          Dim shownName As String = Nothing

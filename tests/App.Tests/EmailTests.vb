@@ -117,22 +117,6 @@ Public Class EmailTests
     End Sub
 
 
-    ''' <summary>Runs the body behind the start's checks, with the shared message panel disposed as Start leaves it.</summary>
-    Private Shared Sub RunBehindChecks(ByVal body As Action)
-        TestHost.Run(Sub()
-                         ' The work screen's Load stops at CheckExpiry; the runtime hands that to ThreadException.
-                         Dim keep As ThreadExceptionEventHandler = Sub(s, e) Debug.WriteLine(e.Exception.Message)
-                         AddHandler Application.ThreadException, keep
-                         Try
-                             SharedState.MessagePanel.Visible = False
-                             SharedState.MessagePanel.Dispose()
-                             body()
-                         Finally
-                             RemoveHandler Application.ThreadException, keep
-                         End Try
-                     End Sub)
-    End Sub
-
     ''' <summary>The e-mail screen as MainForm2's File menu opens it, here shown without waiting.</summary>
     Private Shared Function ShowEmailForm() As EmailForm
         Dim ef As New EmailForm
@@ -146,7 +130,7 @@ Public Class EmailTests
 
     <Fact>
     Public Sub Settings_ShowWhatIsStored_AnAddressTheHiddenPatternRefusesIsNotSaved()
-        RunBehindChecks(Sub()
+        MainTests.RunBehindChecks(Sub()
                             SetEmailSettings(2525)
                             Using k As RegistryKey = Registry.LocalMachine.CreateSubKey(EmailKey)
                                 k.SetValue("SMTPServerAuthentication", "True")
@@ -195,7 +179,7 @@ Public Class EmailTests
 
     <Fact>
     Public Sub Send_DeliversTheDataFileToToAndCc_AndKeepsTheChoice()
-        RunBehindChecks(Sub()
+        MainTests.RunBehindChecks(Sub()
                             Using smtp As New SmtpSink
                                 SetEmailSettings(smtp.Port)
                                 SetAddressBook("opdrachtgever@example.org", "lab@example.org")
@@ -247,7 +231,7 @@ Public Class EmailTests
     <InlineData("POP3ServerPort", "De SMTP gebruikersnaam is nog niet ingevuld")>
     <InlineData("To", "U bent verplicht om een 'Aan' geldig E-mail adres in te vullen.")>
     Public Sub Send_ReportsAMissingSettingOrAddress(ByVal missing As String, ByVal message As String)
-        RunBehindChecks(Sub()
+        MainTests.RunBehindChecks(Sub()
                             Using smtp As New SmtpSink
                                 SetEmailSettings(smtp.Port, missing)
                                 If missing = "POP3ServerPort" Then
@@ -273,7 +257,7 @@ Public Class EmailTests
 
     <Fact>
     Public Sub RemoveAddress_DropsItFromBothListsAndTheStoredBook()
-        RunBehindChecks(Sub()
+        MainTests.RunBehindChecks(Sub()
                             SetEmailSettings(25)
                             SetAddressBook("a@example.org", "b@example.org", "c@example.org")
                             Dim ef = ShowEmailForm()
@@ -294,7 +278,7 @@ Public Class EmailTests
 
     <Fact>
     Public Sub NewAddressEntry_SwapsInTheTextBoxForTyping()
-        RunBehindChecks(Sub()
+        MainTests.RunBehindChecks(Sub()
                             SetEmailSettings(25)
                             SetAddressBook("a@example.org")
                             Dim ef = ShowEmailForm()

@@ -10,11 +10,17 @@ Imports EvraNo
 ''' </summary>
 Public Class LayerTests
 
-    ''' <summary>A project with one drilling and one fresh layer in the program's data.</summary>
-    Friend Shared Function NewLayer(ByRef drilling As B2B6DataProjectSIKB2000Drilling) As B2B6DataProjectSIKB2000DrillingDrillingLevel
+    ''' <summary>An empty project in the program's data, as Start leaves it.</summary>
+    Friend Shared Function NewProject() As B2B6DataProject
         AsStartLeavesIt()
         Dim proj As New B2B6DataProject With {.ID = 1}
         SharedState.myB2B6Data.AddProject(proj, False)
+        Return proj
+    End Function
+
+    ''' <summary>A project with one drilling and one fresh layer in the program's data.</summary>
+    Friend Shared Function NewLayer(ByRef drilling As B2B6DataProjectSIKB2000Drilling) As B2B6DataProjectSIKB2000DrillingDrillingLevel
+        Dim proj = NewProject()
         drilling = New B2B6DataProjectSIKB2000Drilling With {.ID = 1}
         proj.AddSIKB2000Drilling(drilling, False)
         Dim level As New B2B6DataProjectSIKB2000DrillingDrillingLevel With {.ID = 1, .DepthTop = "0", .DepthBottom = "0.5", .DrillingSystem = "Edelman"}

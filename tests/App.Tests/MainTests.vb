@@ -19,7 +19,7 @@ Public Class MainTests
     ''' Runs the body on the test host's window thread in the state Start leaves before the start
     ''' screen: the shared message panel hidden and disposed.
     ''' </summary>
-    Private Shared Sub RunBehindChecks(ByVal body As Action)
+    Friend Shared Sub RunBehindChecks(ByVal body As Action)
         TestHost.Run(Sub()
                          Raised.Clear()
                          Dim keep As ThreadExceptionEventHandler = Sub(s, e) Raised.Add(e.Exception)

@@ -11,13 +11,6 @@ Imports L = LayerTests
 ''' </summary>
 Public Class SurveyTests
 
-    Private Shared Function NewProject() As B2B6DataProject
-        L.AsStartLeavesIt()
-        Dim proj As New B2B6DataProject With {.ID = 1}
-        SharedState.myB2B6Data.AddProject(proj, False)
-        Return proj
-    End Function
-
     ' ------------------------------------------------------------ job 1: volume measurements
 
     ''' <summary>
@@ -30,7 +23,7 @@ Public Class SurveyTests
     <Fact>
     Public Sub TheVolumeScreenAddsAFirstMeasurementButItsNorthBoxNeverSettles()
         L.RunTest(Sub(caught)
-                         Dim proj = NewProject()
+                         Dim proj = L.NewProject()
                          Dim shown As String = Nothing
                          L.Drive(Of LevelingVolumeForm)(Sub(f)
                                                             shown = f.VolumeIdComboBox.Text & "/" & f.VolumeNameTextBox.Text
@@ -66,7 +59,7 @@ Public Class SurveyTests
 
     ''' <summary>Two stored profiles, as a data file brings them in.</summary>
     Private Shared Function ProjectWithProfiles() As B2B6DataProject
-        Dim proj = NewProject()
+        Dim proj = L.NewProject()
         proj.AddDwarsProfiel(New B2B6DataProjectWaterBottomTraverseProfile With {.ID = 1, .ProfileName = "Noord"}, False)
         proj.AddDwarsProfiel(New B2B6DataProjectWaterBottomTraverseProfile With {.ID = 5, .ProfileName = "Zuid"}, False)
         Return proj
