@@ -75,21 +75,22 @@ Namespace [Shared]
         End Function
 
         ''' <summary>
-        ''' Returns the fixed pattern text unchanged when value is Nothing or format is not the
-        ''' expected one. Otherwise builds "dd/MM/yy HH:mm" plus a decoded suffix. For example, 5
-        ''' March 2024 09:07 becomes "05/03/24 09:07" followed by the suffix.
+        ''' Returns "-" (no time) when value is Nothing or format is not "dd-MM-yy HH:mm".
+        ''' Otherwise builds "dd-MM-yy HH:mm" plus a decoded suffix, the layout ParseCompactDate
+        ''' reads back by position. For example, 5 March 2024 09:07 becomes "05-03-24 09:07"
+        ''' followed by the suffix.
         ''' </summary>
         Function FormatCompactDate(ByVal value As Date, ByVal format As String) As String
-            Dim result As String = "MM/dd/yyyy"
+            Dim result As String = "-"
             If value = Nothing Then Return result
-            If format = "dd/MM/yyyy" Then
+            If format = "dd-MM-yy HH:mm" Then
                 Dim dayText As String = value.Day.ToString
                 If Len(dayText) = 1 Then dayText = "0" & dayText
                 Dim monthText As String = value.Month.ToString
                 If Len(monthText) = 1 Then monthText = "0" & monthText
                 ' Keeps characters 3–4 of the year, so 2024 gives "24".
                 Dim yearText As String = Mid(value.Year.ToString, 3, 2)
-                Dim separator As String = "/"
+                Dim separator As String = "-"
                 Dim hourText As String = value.TimeOfDay.Hours.ToString
                 If Len(hourText) = 1 Then hourText = "0" & hourText
                 Dim timeSeparator As String = ":"
@@ -102,7 +103,7 @@ Namespace [Shared]
 
         ''' <summary>
         ''' Reads fixed 1-based positions as day (1), month (4), two-digit year (7), hour (10) and
-        ''' minute (13), matching the layout FormatCompactDate writes. "05/03/24 09:07" becomes
+        ''' minute (13), matching the layout FormatCompactDate writes. "05-03-24 09:07" becomes
         ''' "2024/03/05 09:07". Any unparsable result falls back to Nothing through ParseDateSafe.
         ''' </summary>
         Function ParseCompactDate(ByVal text As String, ByVal format As String) As Date

@@ -159,19 +159,13 @@ Public Class BatchTests
     End Function
 
     ''' <summary>
-    ''' frm5 opened as MainMenuForm's batch button opens it. Its time labels always show the date
-    ''' placeholder (FormatCompactDate), which the save checks cannot read; clearing both times
-    ''' through the menu, end time first, leaves "-" in both and lets the checks pass.
+    ''' frm5 opened as MainMenuForm's batch button opens it.
     ''' </summary>
-    Private Shared Function OpenBatchScreen(ByVal proj As B2B6DataProject, Optional ByVal clearTimes As Boolean = True) As frm5
+    Private Shared Function OpenBatchScreen(ByVal proj As B2B6DataProject) As frm5
         Dim f As New frm5
         f.curProject = proj
         f.Show()
         TestHost.Pump(100)
-        If clearTimes Then
-            f.DeleteEndTimeItem.PerformClick()
-            f.DeleteStartTimeItem.PerformClick()
-        End If
         Return f
     End Function
 
@@ -187,9 +181,10 @@ Public Class BatchTests
 
     ''' <summary>
     ''' Job 11.1: a project without batches gets "Partijkeuring1"; New adds "Partijkeuring2" and
-    ''' shows it; its name is edited; Delete (answered Yes) removes the shown batch. The start and
-    ''' end times stop on the date placeholder: the labels show it and Now stores no time. Closing
-    ''' the screen stops in the unchanged-batch cleanup (IsLabAllowed).
+    ''' shows it; its name is edited; Delete (answered Yes) removes the shown batch. The start time
+    ''' label shows "-" (no time) until Now shows the time; the time is not stored
+    ''' (ParseCompactDate reads it back only for a hidden format). Closing the screen stops in the
+    ''' unchanged-batch cleanup (IsLabAllowed).
     ''' </summary>
     <Fact>
     Public Sub BatchesNewRenameDeleteAndTimes()
@@ -197,29 +192,21 @@ Public Class BatchTests
                      Dim proj As New B2B6DataProject
                      proj.ID = 1
                      SharedState.myB2B6Data.AddProject(proj, False)
-                     Dim f = OpenBatchScreen(proj, clearTimes:=False)
+                     Dim f = OpenBatchScreen(proj)
                      Assert.Equal("Partijkeuring1", proj.SIKB1000Batches.Single().BatchName)
-                     Assert.Equal("MM/dd/yyyy", f.StartTimeLabel.Text)
-                     Assert.False(f.NowStartTimeButton.Enabled)
-
-                     f.DeleteEndTimeItem.PerformClick()
-                     f.DeleteStartTimeItem.PerformClick()
                      Assert.Equal("-", f.StartTimeLabel.Text)
+
                      f.NewInspectionItem.PerformClick()
                      Assert.Equal({"Partijkeuring1", "Partijkeuring2"}, proj.SIKB1000Batches.Select(Function(b) b.BatchName).ToArray())
                      Assert.Equal("Partijkeuring2", f.NameTextBox.Text)
 
-                     f.DeleteEndTimeItem.PerformClick()
-                     f.DeleteStartTimeItem.PerformClick()
                      f.NameTextBox.Text = "Partij Zuid"
                      f.InspectionIdComboBox.SelectedIndex = 0
                      Assert.Equal("Partij Zuid", proj.SIKB1000Batches(1).BatchName)
                      Assert.Equal("Partijkeuring1", f.NameTextBox.Text)
 
-                     f.DeleteEndTimeItem.PerformClick()
-                     f.DeleteStartTimeItem.PerformClick()
                      f.NowStartTimeButton.PerformClick()
-                     Assert.Equal("MM/dd/yyyy u", f.StartTimeLabel.Text)
+                     Assert.StartsWith(Now.ToString("dd-MM-yy"), f.StartTimeLabel.Text)
                      Assert.Null(proj.SIKB1000Batches(0).Form)
 
                      TestHost.Answer(DialogResult.OK)
@@ -230,8 +217,6 @@ Public Class BatchTests
                      Assert.Empty(Thrown)
 
                      ' Closing stops in IsLabAllowed: DateDiff gets its interval as a hidden text.
-                     f.DeleteEndTimeItem.PerformClick()
-                     f.DeleteStartTimeItem.PerformClick()
                      f.Close()
                      Assert.True(f.Visible)
                      Assert.Contains(Thrown, Function(x) TypeOf x Is ArgumentException AndAlso x.StackTrace.Contains("IsLabAllowed"))
@@ -341,31 +326,31 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
-    ''' Job 11.1 (times through frm501): the time dialog gets the batch and hands back the times the
-    ''' user sets, but frm5 shows them through FormatCompactDate, which gives its date placeholder,
-    ''' and the save check then cannot read the clock time from it (CInt of "y").
+    ''' Job 11.1 (times): frm5 opens with "-" (no time) in both labels; the start time set in the
+    ''' time dialog (frm501, which gets the batch) and the end time stamped with Now are shown on
+    ''' the labels, and the save checks pass. The times are not stored: ParseCompactDate reads the
+    ''' labels back only for a hidden format.
     ''' </summary>
     <Fact>
-    Public Sub StartAndEndTimesStopOnTheDatePlaceholder()
+    Public Sub TimeDialogAndNowButtonShowTheTimesOnTheLabels()
         RunBatch(Sub()
                      Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
                      Dim proj = NewProjectWithBatch(batch)
                      Dim f = OpenBatchScreen(proj)
+                     Assert.Equal({"-", "-"}, {f.StartTimeLabel.Text, f.EndTimeLabel.Text})
                      Dim shownName As String = Nothing
-                     Dim picked As New Date(2024, 3, 5, 9, 7, 0)
-                     Dim returned As Date
                      Drive(Of frm501)(Sub(t)
                                           shownName = t.BatchNameLabel.Text
                                           t.StartTimePicker.Checked = True
-                                          t.StartTimePicker.Value = picked
+                                          t.StartTimePicker.Value = New Date(2024, 3, 5, 9, 7, 0)
                                           t.OkMenuItem.PerformClick()
-                                          returned = t.dtmStartTijd
                                       End Sub)
-                     Dim ex = Record.Exception(Sub() f.ChangeStartEndTimeItem.PerformClick())
+                     f.ChangeStartEndTimeItem.PerformClick()
+                     f.NowEndTimeButton.PerformClick()
                      Assert.Equal("Partij Noord", shownName)
-                     Assert.Equal(picked, returned)
-                     Assert.Equal("MM/dd/yyyy", f.StartTimeLabel.Text)
-                     Assert.IsType(Of InvalidCastException)(ex)
+                     Assert.StartsWith("05-03-24 09:07", f.StartTimeLabel.Text)
+                     Assert.StartsWith(Now.ToString("dd-MM-yy"), f.EndTimeLabel.Text)
+                     Assert.Empty(Thrown)
                      Assert.Null(batch.Form)
                  End Sub)
     End Sub

@@ -34,10 +34,10 @@ Public Class RulesTests
                 Assert.Equal(moment, DrillingHelpers.ParseDateSafe(DrillingHelpers.FormatDateTimeWithSeconds(moment)))
                 Assert.Equal(Date.MinValue, DrillingHelpers.ParseDateSafe("geen datum"))
 
-                Dim compact As String = DrillingHelpers.FormatCompactDate(moment, "dd/MM/yyyy")
-                Assert.Equal("26/01/07 20:05" & StringDecryptor.DecodeString(1261223801), compact)
-                Assert.Equal("MM/dd/yyyy", DrillingHelpers.FormatCompactDate(moment, "yyyy"))
-                Assert.Equal("MM/dd/yyyy", DrillingHelpers.FormatCompactDate(Nothing, "dd/MM/yyyy"))
+                Dim compact As String = DrillingHelpers.FormatCompactDate(moment, "dd-MM-yy HH:mm")
+                Assert.Equal("26-01-07 20:05" & StringDecryptor.DecodeString(1261223801), compact)
+                Assert.Equal("-", DrillingHelpers.FormatCompactDate(moment, "yyyy"))
+                Assert.Equal("-", DrillingHelpers.FormatCompactDate(Nothing, "dd-MM-yy HH:mm"))
                 Assert.Equal(New Date(2007, 1, 26, 20, 5, 0), DrillingHelpers.ParseCompactDate(compact, Resources.CharTable.Decrypt(1261223413)))
                 Assert.Equal(Date.MinValue, DrillingHelpers.ParseCompactDate(compact, "yyyy"))
 
