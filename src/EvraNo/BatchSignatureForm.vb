@@ -219,11 +219,10 @@ Public Class BatchSignatureForm
             SampleTakerNameLabel.Text = curPartijkeuringForm.Sampletaker1
         End If
 
-        ' The unsigned values here differ from the project leader's check. An empty string is not
-        ' among them, and the name placeholders are "Naam Monsternemer" and "naam monsternemer 1".
         If (curPartijkeuringForm.SignDateSampleTaker1 = "Niet ingevuld") Or _
             (curPartijkeuringForm.SignDateSampleTaker1 = "Naam Monsternemer") Or _
-            (curPartijkeuringForm.SignDateSampleTaker1 = "naam monsternemer 1") Then
+            (curPartijkeuringForm.SignDateSampleTaker1 = "naam monsternemer 1") Or _
+            (curPartijkeuringForm.SignDateSampleTaker1 = "") Then
             'Display cover
             SampleTakerDateCoverButton.Visible = True
             SampleTakerSignButton.Visible = False

@@ -380,14 +380,13 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
-    ''' Jobs 11.4 and 11.5: frm5's sign button opens BatchSignatureForm; the project leader signs
-    ''' on the pad (frmS1), the signature is stored as a PNG, shown again, and kept with the sign
-    ''' date when the screen closes; reopened, the signature is removed. The load itself stops at
-    ''' the sample taker's date (ParseDateSafe of an empty date gives 1 Jan 0001: its "date"
-    ''' literal stands where an empty text was).
+    ''' Jobs 11.4 and 11.5: frm5's sign button opens BatchSignatureForm on an unsigned batch; the
+    ''' project leader and the sample taker each sign on the pad (frmS1), the signatures are
+    ''' stored as PNG, shown again, and kept with the sign dates when the screen closes; reopened,
+    ''' the project leader's signature is removed.
     ''' </summary>
     <Fact>
-    Public Sub ProjectLeaderSignsTheBatchForm()
+    Public Sub ProjectLeaderAndSampleTakerSignTheBatchForm()
         RunBatch(Sub()
                      Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
                      Dim proj = NewProjectWithBatch(batch)
@@ -395,17 +394,20 @@ Public Class BatchTests
                      Dim f = OpenBatchScreen(proj)
                      Dim shownAgain As Image = Nothing
                      Dim signButtonShown As Boolean
+                     Dim draw As Action(Of frmS1) = Sub(pad)
+                                                        Dim mouse = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                        mouse.Invoke(pad.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)})
+                                                        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pad.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 80, 60, 0)})
+                                                        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pad.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 80, 60, 0)})
+                                                        pad.Close()
+                                                    End Sub
                      PassMeasurementGate()
                      Drive(Of BatchSignatureForm)(Sub(s)
-                                                      Drive(Of frmS1)(Sub(pad)
-                                                                          Dim mouse = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                                                          mouse.Invoke(pad.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)})
-                                                                          GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pad.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 80, 60, 0)})
-                                                                          GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pad.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 80, 60, 0)})
-                                                                          pad.Close()
-                                                                      End Sub)
+                                                      Drive(Of frmS1)(draw)
                                                       s.ProjectLeaderDateCoverButton.PerformClick()
-                                                      signButtonShown = s.ProjectLeaderSignButton.Visible AndAlso Not s.ProjectLeaderDateCoverButton.Visible
+                                                      Drive(Of frmS1)(draw)
+                                                      s.SampleTakerDateCoverButton.PerformClick()
+                                                      signButtonShown = s.ProjectLeaderSignButton.Visible AndAlso s.SampleTakerSignButton.Visible AndAlso Not s.SampleTakerDateCoverButton.Visible
                                                       Drive(Of frmS1)(Sub(pad)
                                                                           shownAgain = pad.PictureBox1.Image
                                                                           pad.Close()
@@ -414,12 +416,13 @@ Public Class BatchTests
                                                       s.Close()
                                                   End Sub)
                      f.ReadyToSignButton.PerformClick()
-                     Assert.Contains(Thrown, Function(x) TypeOf x Is ArgumentOutOfRangeException AndAlso x.StackTrace.Contains("BatchSignatureForm.FillControls"))
+                     Assert.Empty(Thrown)
                      Assert.True(signButtonShown)
                      Assert.NotNull(shownAgain)
-                     Dim png = Convert.FromBase64String(batch.Form.SignatureProjectLeader)
-                     Assert.Equal({&H89, &H50, &H4E, &H47}, png.Take(4).Select(Function(b) CInt(b)).ToArray())
-                     Assert.Equal(DrillingHelpers.FormatDateOnly(Today), batch.Form.SignDateProjectLeader)
+                     For Each signature In {batch.Form.SignatureProjectLeader, batch.Form.SignatureSampleTaker1}
+                         Assert.Equal({&H89, &H50, &H4E, &H47}, Convert.FromBase64String(signature).Take(4).Select(Function(b) CInt(b)).ToArray())
+                     Next
+                     Assert.Equal({DrillingHelpers.FormatDateOnly(Today), DrillingHelpers.FormatDateOnly(Today)}, {batch.Form.SignDateProjectLeader, batch.Form.SignDateSampleTaker1})
 
                      PassMeasurementGate()
                      Drive(Of BatchSignatureForm)(Sub(s)
