@@ -110,9 +110,9 @@ Public Class FileSaveForm
 
             End If
 
-            ' For "Documenten" the folder is left out of the path. Otherwise location "Card",
-            ' folder "Data" and name "x.txt" give "\Card\Data\x.txt".
-            If FolderComboBox.Text = "Documenten" Then
+            ' For the folder list's "< No folder >" the folder is left out of the path. Otherwise
+            ' location "Card", folder "Data" and name "x.txt" give "\Card\Data\x.txt".
+            If FolderComboBox.Text = "< No folder >" Then
 
                 strFilespec = "\" + strLocation + "\" + strFilename
 
@@ -195,10 +195,15 @@ Public Class FileSaveForm
     ''' <summary>
     ''' An empty shared location falls back to the registry value "LastLocation". The folder falls
     ''' back to "LastFolder" only when the shared folder equals "&lt; Select location &gt;"; any
-    ''' other value, including empty, is shown as is.
+    ''' other value, including empty, is shown as is. Both selections are cleared first, as Mono
+    ''' keeps index 0 under a text not in the list and picking the first entry then raises no
+    ''' change; the location's is cleared without reloading the folders.
     ''' </summary>
     Private Sub ControlBoxLoad()
 
+        blnComboBoxChanged = False
+        LocationComboBox.SelectedIndex = -1
+        blnComboBoxChanged = True
         If strLocation = "" Then
 
             LocationComboBox.Text = ReadRegistryValue("LastLocation")
@@ -209,6 +214,7 @@ Public Class FileSaveForm
 
         End If
 
+        FolderComboBox.SelectedIndex = -1
         If strFolder = "< Select location >" Then
 
             FolderComboBox.Text = ReadRegistryValue("LastFolder")

@@ -16,7 +16,8 @@ Namespace EvraNo
 
         ''' <summary>
         ''' Gives the shared fields that nothing else sets before the first screen their starting
-        ''' values, and creates the registry keys that the program opens for writing.
+        ''' values, and creates the registry keys that the program opens for writing and the folder
+        ''' that the save screen lists first.
         ''' </summary>
         Public Sub Setup()
             SharedState.myB2B6Data = New B2B6Data
@@ -59,6 +60,8 @@ Namespace EvraNo
                     [Shared].StringDecryptor.DecodeString(1261223647), [Shared].StringDecryptor.DecodeString(1261223796)}
                 Registry.LocalMachine.CreateSubKey(key).Close()
             Next
+            ' The save screen's first location, which the device always has.
+            IO.Directory.CreateDirectory("\My Documents")
         End Sub
 
     End Module

@@ -187,27 +187,35 @@ Public Class MainTests
     <Fact>
     Public Sub SaveAs_NamesTheFileInFileSaveForm_ThenStopsAtTheHiddenParentPath()
         RunBehindChecks(Sub()
-                            Directory.CreateDirectory("/My Documents/tmain")
-                            File.Delete("/My Documents/tmain/job3.txt")
                             Dim f = ShowWorkScreen()
-                            Dim folders As New List(Of String)
+                            Dim openFolders As New List(Of String), folders As New List(Of String)
+                            Dim firstFolder As String = Nothing
                             TestHost.Answer(Sub(frm)
                                                 Dim fs = CType(frm, FileSaveForm)
-                                                folders.AddRange(fs.FolderComboBox.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                                                openFolders.AddRange(fs.FolderComboBox.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                                                ' Made once the screen is open, which rests on the start's setup alone.
+                                                Directory.CreateDirectory("/My Documents/tmain")
+                                                File.Delete("/My Documents/job3.txt")
                                                 fs.BeginInvoke(New Action(Sub()
-                                                                              fs.LocationComboBox.Text = "My Documents"
-                                                                              fs.FolderComboBox.SelectedItem = "tmain"
+                                                                              ' The first entries: "< No folder >", then "My Documents", which lists its folders anew.
+                                                                              fs.FolderComboBox.SelectedIndex = 0
+                                                                              firstFolder = fs.FolderComboBox.Text
+                                                                              fs.LocationComboBox.SelectedIndex = 0
+                                                                              folders.AddRange(fs.FolderComboBox.Items.Cast(Of Object).Select(Function(o) CStr(o)))
                                                                               fs.NameTextBox.Text = "job3"
                                                                               fs.SaveButton.PerformClick()
                                                                           End Sub))
                                             End Sub)
                             TestHost.Answer(DialogResult.OK)
                             f.FifthMenuItem.PerformClick()
+                            Assert.Equal("< No folder >", firstFolder)
                             Assert.Contains("tmain", folders)
-                            Assert.Equal("\My Documents\tmain\job3.txt", SharedState.strFilespec)
+                            ' At open the list is already My Documents' own.
+                            Assert.Subset(New HashSet(Of String)(folders), New HashSet(Of String)(openFolders))
+                            Assert.Equal("\My Documents\job3.txt", SharedState.strFilespec)
                             Assert.Equal("job3.txt", f.FifthLabel.Text)
                             Assert.Contains(My.Resources.strfout8, TestHost.Dialogs.Last())
-                            Assert.False(File.Exists("/My Documents/tmain/job3.txt"))
+                            Assert.False(File.Exists("/My Documents/job3.txt"))
                         End Sub)
     End Sub
 
@@ -452,12 +460,9 @@ Public Class MainTests
     <InlineData("My Documents", "tmain", "", "Please specify a filename!", Nothing)>
     <InlineData("My Documents", "tmain", "a-b", "Invalid filename: a-b!", Nothing)>
     <InlineData("My Documents", "tmain", "meting", Nothing, "\My Documents\tmain\meting.txt")>
-    <InlineData("My Documents", "Documenten", "meting.txt", Nothing, "\My Documents\meting.txt")>
+    <InlineData("My Documents", "tmain", "meting.txt", Nothing, "\My Documents\tmain\meting.txt")>
     Public Sub FileSaveForm_ChecksLocationFolderAndName(ByVal location As String, ByVal folder As String, ByVal name As String, ByVal message As String, ByVal spec As String)
         RunBehindChecks(Sub()
-                            Directory.CreateDirectory("/My Documents/tmain")
-                            File.Delete("/My Documents/tmain/meting.txt")
-                            File.Delete("/My Documents/meting.txt")
                             SharedState.strFilespec = "before"
                             ' Opened as PickProject opens it.
                             Dim fs As New FileSaveForm
