@@ -10,14 +10,20 @@
 #   GPS_LAT, GPS_LON   position in decimal degrees (negative = south/west), default Amersfoort NL
 #   GPS_ALT            altitude in metres, default 3.5
 #   GPS_FEED           the script's own end of the pair, default /tmp/gps-receiver.feed
-# Needs socat (apt-get install -y socat). Mono 6.8 (Debian 12) cannot open a pseudo-terminal as a
-# serial port on Linux 5.13 or later: its DTR/RTS call gets ENOTTY, which only later Mono versions
-# accept, so there the port is offered and stored but opening it fails.
+# Needs socat and gcc (apt-get install -y socat gcc). Mono's SerialPort.Open asks the port for its
+# modem lines (ioctl TIOCMGET), which a pseudo-terminal refuses with ENOTTY ("Inappropriate ioctl
+# for device"): the program opens the port only when started with the preload library
+# pty-modem-lines.c, which this script builds into stubs/bin/pty-modem-lines.so when that is missing or older:
+#   LD_PRELOAD=$PWD/stubs/bin/pty-modem-lines.so MONO_IOMAP=all mono src/bin/Debug/net48/App.exe
 PORT=${1:-/dev/ttyUSB-GPS}
 FEED=${GPS_FEED:-/tmp/gps-receiver.feed}
 LAT=${GPS_LAT:-52.1551744}
 LON=${GPS_LON:-5.3872062}
 ALT=${GPS_ALT:-3.5}
+
+LIB=$(dirname "$0")/bin/pty-modem-lines.so
+[ "$LIB" -nt "$(dirname "$0")/pty-modem-lines.c" ] || { mkdir -p "$(dirname "$LIB")" &&
+    gcc -shared -fPIC -o "$LIB" "$(dirname "$0")/pty-modem-lines.c" -ldl; } || exit 1
 
 socat pty,raw,echo=0,link="$PORT" pty,raw,echo=0,link="$FEED" &
 SOCAT=$!
