@@ -82,16 +82,17 @@ Public Class GpsTests
     End Function
 
     ''' <summary>
-    ''' What the position screen's timer does with one read of the port: split it into sentences
-    ''' and hand the first RMC, GGA, GSA and GSV to the interpreter. The timer's separator and
-    ''' sentence ids are hidden texts (resources that hold their own names), so "$" and the talker
-    ''' ids stand in for them. The read starts at the first GGA, the start of a receiver cycle.
+    ''' What the position screen's timer does with one read of the port: split it at the sentence
+    ''' start and hand the first RMC, GGA, GSA and GSV to the interpreter, told apart by the same
+    ''' resources. The timer itself runs only on an open port, and opening it stops in the receiver
+    ''' preset (a hidden text). The read starts at the first GGA, the start of a receiver cycle.
     ''' </summary>
     Private Shared Sub FeedLikeTheTimer(ByVal interpreter As NmeaInterpreter, ByVal read As String)
         Dim found As New HashSet(Of String)
-        For Each piece As String In Split(read.Substring(read.IndexOf("$GPGGA")), "$")
+        Dim kinds As String() = {Res("Nmea", "C_FoundRMC"), Res("Nmea", "C_FoundGGA"), Res("Nmea", "C_FoundGPGSA"), Res("Nmea", "C_FoundGPGSV")}
+        For Each piece As String In Split(read.Substring(read.IndexOf("$GPGGA")), Res("Formulieren", "Formulier_Lannevan_nummer_30"))
             Dim kind As String = Mid(piece, 1, 5)
-            If New String() {"GPRMC", "GPGGA", "GPGSA", "GPGSV"}.Contains(kind) AndAlso found.Add(kind) Then
+            If kinds.Contains(kind) AndAlso found.Add(kind) Then
                 interpreter.Parse(piece)
             End If
         Next
@@ -141,8 +142,10 @@ Public Class GpsTests
     ''' <summary>
     ''' Job 1: receiver, port (the stand-in receiver's is offered), baud, country and grid are
     ''' stored, shown again, and used by the position screen: its port is set to the chosen
-    ''' receiver's port and baud and the grid is published. Opening the port then fails: Mono 6.8
-    ''' cannot open a pseudo-terminal as a serial port on this kernel, which the screen reports.
+    ''' receiver's port and baud and the grid is published. Opening the port then fails: without
+    ''' the preload library (stubs/pty-modem-lines.c) Mono cannot open a pseudo-terminal as a
+    ''' serial port, which the screen reports. With it the port opens and the receiver preset
+    ''' never ends: its checksum is padded with a hidden text until it is four characters long.
     ''' </summary>
     <Theory>
     <InlineData(1)>
