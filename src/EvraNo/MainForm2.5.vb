@@ -290,7 +290,7 @@ Stap0:
                 DrillingHelpers.EnableMenuItems(FirstMenuItem, SixthMenuItem)
                 Exit Sub
             Else
-                If (SharedState.MessagePanel.Name = Me.Name & Global.Resources.StringDecoder2.Decode(1261222972) And SharedState.MessagePanel.Visible = True) Then
+                If (SharedState.MessagePanel.Name = Me.Name & Global.Resources.StringDecoder.GetString(1261223422) And SharedState.MessagePanel.Visible = True) Then
                     DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
                     DrillingHelpers.DisableMenuItems(FirstMenuItem, SixthMenuItem)
                 End If

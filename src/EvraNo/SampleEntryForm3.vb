@@ -1067,7 +1067,7 @@ Public Class SampleEntryForm3
 
         Else
 
-            If SharedState.MessagePanel.Name = Me.Name & Resources.StringDecoder3.GetString(1261223014) And SharedState.MessagePanel.Visible Then
+            If SharedState.MessagePanel.Name = Me.Name & Resources.StringDecoder.GetString(1261223422) And SharedState.MessagePanel.Visible Then
 
                 DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
                 DrillingHelpers.DisableMenuItems(MenuButton, MenuButton)

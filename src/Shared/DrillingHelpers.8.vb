@@ -95,18 +95,18 @@ Partial Module DrillingHelpers
         myPanel.Left = 10 * [Shared].SharedState.intPixelFactor
         myPanel.Enabled = True
         targetForm.Controls.Add(myPanel)
-        ' The new panel is found again by name and stored in SharedState.MessagePanel. All labels
-        ' and buttons below are added to whatever that field references, and if several controls
+        ' The new panel is found again by the name it was just given and stored in
+        ' SharedState.MessagePanel; the labels and buttons below go onto it. If several controls
         ' share the name the last match wins.
         Try
             For Each candidatePanel As Panel In targetForm.Controls
-                If candidatePanel.Name = targetForm.Name & Resources.StringDecoder2.Decode(1261222972) Then
+                If candidatePanel.Name = targetForm.Name & Resources.StringDecoder.GetString(1261223422) Then
                     [Shared].SharedState.MessagePanel = candidatePanel
                 End If
             Next
         Catch ex As Exception
             For Each candidateControl As Control In targetForm.Controls
-                If candidateControl.Name = targetForm.Name & Resources.StringDecoder3.GetString(1261223014) Then
+                If candidateControl.Name = targetForm.Name & Resources.StringDecoder.GetString(1261223422) Then
                     [Shared].SharedState.MessagePanel = candidateControl
                 End If
             Next

@@ -13,27 +13,16 @@ Public Class BatchTests
 
     ''' <summary>Exceptions that reached the window thread's ThreadException during the run.</summary>
     Private Shared ReadOnly Thrown As New List(Of Exception)
-    ''' <summary>Answers for the program's own message panel: 6 = first button, 7 = second, 2 = third.</summary>
-    Private Shared ReadOnly PanelAnswers As New Queue(Of Integer)
-    Private Shared PanelsSeen As Integer
-    Private Shared ReadOnly _panelButtons As New List(Of Button)
 
     ''' <summary>
     ''' Runs the body behind the start's checks: Start hides and disposes the message panel once its
-    ''' checks pass, and the program's message panel (a panel on the form, not a modal box) is
-    ''' answered from PanelAnswers.
+    ''' checks pass.
     ''' </summary>
     Private Shared Sub RunBatch(ByVal body As Action)
         TestHost.Run(Sub()
                          Thrown.Clear()
-                         PanelAnswers.Clear()
-                         PanelsSeen = 0
-                         _panelButtons.Clear()
                          Dim onThread As Threading.ThreadExceptionEventHandler = Sub(o, ev) Thrown.Add(ev.Exception)
                          AddHandler Application.ThreadException, onThread
-                         Dim panelTimer As New Timer With {.Interval = 50}
-                         AddHandler panelTimer.Tick, AddressOf AnswerPanel
-                         panelTimer.Start()
                          Dim filespec As String = SharedState.strFilespec
                          Try
                              SharedState.MessagePanel.Visible = False
@@ -41,28 +30,9 @@ Public Class BatchTests
                              body()
                          Finally
                              SharedState.strFilespec = filespec
-                             panelTimer.Dispose()
                              RemoveHandler Application.ThreadException, onThread
                          End Try
                      End Sub)
-    End Sub
-
-    ''' <summary>
-    ''' CloseMessagePanel adds its three buttons (Yes, No, Cancel from left to right) to whatever
-    ''' SharedState.MessagePanel holds and spins until one is clicked. With the placeholder decoder
-    ''' the panel it adds to the form is not found again by name (two different hidden texts), so
-    ''' the buttons land on the panel held before; they are clicked there.
-    ''' </summary>
-    Private Shared Sub AnswerPanel(ByVal sender As Object, ByVal e As EventArgs)
-        Dim panel As Panel = SharedState.MessagePanel
-        If panel Is Nothing Then Exit Sub
-        Dim buttons = panel.Controls.OfType(Of Button)().Where(Function(b) Not _panelButtons.Contains(b)).OrderBy(Function(b) b.Left).ToList()
-        If buttons.Count < 3 Then Exit Sub
-        _panelButtons.AddRange(buttons)
-        PanelsSeen += 1
-        Dim answer As Integer = If(PanelAnswers.Count > 0, PanelAnswers.Dequeue(), 2)
-        Dim button As Button = buttons(If(answer = 6, 0, If(answer = 7, 1, 2)))
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -177,8 +147,8 @@ Public Class BatchTests
 
     ''' <summary>frm5's gate before a child screen: "plan changed" and "no start time" both answered Yes.</summary>
     Private Shared Sub PassMeasurementGate()
-        PanelAnswers.Enqueue(6)
-        PanelAnswers.Enqueue(6)
+        TestHost.AnswerPanel(6)
+        TestHost.AnswerPanel(6)
     End Sub
 
 #End Region
@@ -223,10 +193,10 @@ Public Class BatchTests
                      Assert.Null(proj.SIKB1000Batches(0).Form)
 
                      TestHost.Answer(DialogResult.OK)
-                     PanelAnswers.Enqueue(6)
+                     TestHost.AnswerPanel(6)
                      f.DeleteInspectionItem.PerformClick()
                      Assert.Equal({"Partij Zuid"}, proj.SIKB1000Batches.Select(Function(b) b.BatchName).ToArray())
-                     Assert.Equal(1, PanelsSeen)
+                     Assert.Single(TestHost.Panels)
                      Assert.Empty(Thrown)
 
                      ' Closing stops in IsLabAllowed: DateDiff gets its interval as a hidden text.
@@ -313,7 +283,7 @@ Public Class BatchTests
                      Assert.Equal("Schep", batch.Form.Tools.ManualTool)
                      Assert.Equal("Graafmachine", batch.Form.Tools.MechanicalTool)
                      Assert.Equal("60", batch.Form.Tools.MechanicalToolDiameter)
-                     Assert.Equal(2, PanelsSeen)
+                     Assert.Equal(2, TestHost.Panels.Count)
                      Assert.Empty(Thrown)
                  End Sub)
     End Sub
@@ -728,7 +698,7 @@ Public Class BatchTests
                                                         m.NewLevelListButton.PerformClick()
                                                         Dim link = batch.Form.BatchLevelLists.Single()
                                                         created = proj.LevelLists.Single(Function(l) CStr(l.ID) = link.LevelListID).LevelListName
-                                                        PanelAnswers.Enqueue(6)
+                                                        TestHost.AnswerPanel(6)
                                                         m.DeleteLevelListMenuItem.PerformClick()
                                                         afterDelete = If(proj.LevelLists Is Nothing, 0, proj.LevelLists.Length)
                                                         Drive(Of MeasureItemsForm)(Sub(l)

@@ -50,28 +50,6 @@ Public Class DrillingTests
         Return seen
     End Function
 
-    ''' <summary>
-    ''' Answers the program's message panel (CloseMessagePanel) with 6 (Yes), 7 (No) or 2: the
-    ''' panel's buttons stand left to right in that order.
-    ''' </summary>
-    Private Shared Function AnswerPanel(ParamArray results() As Integer) As System.Windows.Forms.Timer
-        Dim queue As New Queue(Of Integer)(results)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-        Dim last As Panel = Nothing
-        AddHandler t.Tick, Sub()
-                               Dim p = SharedState.MessagePanel
-                               If p Is Nothing OrElse p.IsDisposed OrElse Not p.Visible OrElse p Is last OrElse queue.Count = 0 Then Exit Sub
-                               Dim buttons = p.Controls.OfType(Of Button)().OrderBy(Function(x) x.Left).ToList()
-                               If buttons.Count < 3 Then Exit Sub
-                               last = p
-                               Dim r = queue.Dequeue()
-                               Dim b = buttons(If(r = 6, 0, If(r = 7, 1, 2)))
-                               b.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, New Object() {EventArgs.Empty})
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
     ''' <summary>Runs body and returns the exception it ends with, or Nothing.</summary>
     Private Shared Function Attempt(ByVal body As Action) As Exception
         Try
@@ -143,7 +121,7 @@ Public Class DrillingTests
                          menu.curProject = proj
                          menu.Show()
                          Dim opened As New List(Of String)
-                         Dim panel = AnswerPanel(answer)
+                         If answer <> 0 Then TestHost.AnswerPanel(answer)
                          Dim hideScreen As Action(Of Form) = Sub(f)
                                                                  opened.Add(f.GetType().Name)
                                                                  f.BeginInvoke(New Action(Sub() f.Hide()))
@@ -151,7 +129,6 @@ Public Class DrillingTests
                          If layers > 15 Then TestHost.Answer(DialogResult.OK)
                          TestHost.Answer(hideScreen)
                          Collecting(Sub() Attempt(Sub() menu.cmd2000Bodemonderzoek.PerformClick()))
-                         panel.Dispose()
                          Assert.Equal(expected, String.Join(",", opened))
                          If layers > 15 Then
                              Assert.Equal(StringDecryptor.DecodeString(1261223025), Messages()(0).Substring(SharedState.strDialogTitle.Length + 2))
@@ -714,10 +691,9 @@ Public Class DrillingTests
                          f.SeventhTextBox.Text = "0"
                          f.SixthTextBox.Text = bottom
                          f.LevelBox.Text = "1"
-                         Dim panel = AnswerPanel(6)
+                         TestHost.AnswerPanel(6)
                          TestHost.Answer(DialogResult.OK)
                          Dim result = ValidateLayer(f)
-                         panel.Dispose()
                          Assert.Equal(valid, result)
                          Assert.Equal(nextTop, drilling.DrillingLevels(1).DepthTop)
                          Assert.Equal("50", drilling.DrillingLevels(0).DepthBottom)
@@ -803,7 +779,7 @@ Public Class DrillingTests
                          Dim proj = NewProject(0)
                          Dim sample = NewSample(proj)
                          ' Removing a barcode the project uses elsewhere asks first.
-                         Dim panel = AnswerPanel(6)
+                         TestHost.AnswerPanel(6)
                          OpenSampleBarcodes(proj, sample, Sub(f)
                                                               f.BarcodeTextBox.Text = "AB125"
                                                               f.ToLabButton.PerformClick()
@@ -821,7 +797,6 @@ Public Class DrillingTests
                                                               f.RemarkTextBox.Text = "bij de sloot"
                                                               f.Close()
                                                           End Sub)
-                         panel.Dispose()
                          Dim samples = sample.BarcodeSamples
                          Assert.Equal(New String() {"AB125", "AB126"}, samples.Select(Function(b) b.Barcode).ToArray())
                          Assert.Equal("Lab A", samples(0).TransportedToLab)

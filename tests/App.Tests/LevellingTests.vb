@@ -74,41 +74,6 @@ Public Class LevellingTests
         Return String.Join(";", SharedState.myB2B6Data.HeightReferencePoints.Select(Function(p) p.ReferencePointId & "=" & p.ReferencePointName & "/" & p.FixedPointHeight & "/" & p.ReferenceSurface))
     End Function
 
-#Region "Confirmation panel"
-    ' CloseMessagePanel waits for one of the panel's buttons. ShowWrappedMessage finds its new
-    ' panel by a hidden name, so with the placeholders the buttons land on the previous (closed)
-    ' panel: the answer is given by clicking the newest Yes or No button there.
-    Private Shared ReadOnly PanelAnswers As New Queue(Of Boolean)
-    Private Shared _panel As Control
-    Private Shared _buttonsSeen As Integer
-    Private Shared PanelsUnexpected As Integer
-
-    Private Shared Function AnswerPanels() As System.Windows.Forms.Timer
-        PanelAnswers.Clear()
-        PanelsUnexpected = 0
-        _panel = Nothing
-        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, AddressOf AnswerPanel
-        timer.Start()
-        Return timer
-    End Function
-
-    Private Shared Sub AnswerPanel(ByVal sender As Object, ByVal e As EventArgs)
-        Dim panel = SharedState.MessagePanel
-        If panel IsNot _panel Then
-            _panel = panel
-            _buttonsSeen = 0
-        End If
-        Dim buttons = panel.Controls.OfType(Of Button)().ToList()
-        If buttons.Count <= _buttonsSeen Then Exit Sub
-        _buttonsSeen = buttons.Count
-        Dim yes As Boolean = False
-        If PanelAnswers.Count > 0 Then yes = PanelAnswers.Dequeue() Else PanelsUnexpected += 1
-        Dim name As String = If(yes, Global.Resources.CharTable.Decrypt(1261223697), [Shared].StringDecoder2.DecodeString(490695363))
-        GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(buttons.Last(Function(b) b.Name = name), New Object() {EventArgs.Empty})
-    End Sub
-#End Region
-
 #Region "Editor"
     ''' <summary>
     ''' Jobs 1, 2, 4 and 6 begin with the editor's Load, opened as MainMenuForm opens it (curProject)
@@ -271,22 +236,20 @@ Public Class LevellingTests
     Public Sub ReferencePoint_NewWritesTheShownPointAndAddsTheNext()
         TestHost.Run(Sub()
                          NewProject()
-                         Using panels = AnswerPanels()
-                             Dim form As New frmW01
-                             form.Show()
-                             Assert.Equal("1=Referentiepunt 1//", Points())
-                             Enter(form.txtHoogteReferentiePunt, "12")
-                             Enter(form.txtHoogteReferentiePuntDec, "5")
-                             form.cmdHoogteVastPuntPlusMin.PerformClick()
-                             form.cboReferentieNiveau.SelectedItem = "NAP"
-                             PanelAnswers.Enqueue(True)
-                             form.cmdNieuwReferentiePunt.PerformClick()
+                         Dim form As New frmW01
+                         form.Show()
+                         Assert.Equal("1=Referentiepunt 1//", Points())
+                         Enter(form.txtHoogteReferentiePunt, "12")
+                         Enter(form.txtHoogteReferentiePuntDec, "5")
+                         form.cmdHoogteVastPuntPlusMin.PerformClick()
+                         form.cboReferentieNiveau.SelectedItem = "NAP"
+                         TestHost.AnswerPanel(6)
+                         form.cmdNieuwReferentiePunt.PerformClick()
 
-                             Assert.Equal("1=Referentiepunt 1/-12.5/NAP;2=Referentiepunt 2//", Points())
-                             Assert.Equal("2", form.cboHoogteReferentiePuntID.Text)
-                             Assert.Equal("Referentiepunt 2", form.txtNaam.Text)
-                             Assert.Equal(0, PanelsUnexpected)
-                         End Using
+                         Assert.Equal("1=Referentiepunt 1/-12.5/NAP;2=Referentiepunt 2//", Points())
+                         Assert.Equal("2", form.cboHoogteReferentiePuntID.Text)
+                         Assert.Equal("Referentiepunt 2", form.txtNaam.Text)
+                         Assert.Equal(0, TestHost.Unexpected)
                      End Sub)
     End Sub
 
@@ -299,29 +262,27 @@ Public Class LevellingTests
     Public Sub ReferencePoint_CopyTakesTheFirstFreeName()
         TestHost.Run(Sub()
                          NewProject()
-                         Using panels = AnswerPanels()
-                             Dim form As New frmW01
-                             form.Show()
-                             Dim typeHeight = Sub()
-                                                  Enter(form.txtHoogteReferentiePunt, "12")
-                                                  Enter(form.txtHoogteReferentiePuntDec, "5")
-                                                  form.cboReferentieNiveau.Text = "NAP"
-                                              End Sub
-                             typeHeight()
-                             PanelAnswers.Enqueue(True)
-                             form.cmdKopieerDitHoogteReferentiePunt.PerformClick()
-                             Assert.Equal("2", form.cboHoogteReferentiePuntID.Text)
-                             Assert.Equal("Referentiepunt 1 - kopie", form.txtNaam.Text)
+                         Dim form As New frmW01
+                         form.Show()
+                         Dim typeHeight = Sub()
+                                              Enter(form.txtHoogteReferentiePunt, "12")
+                                              Enter(form.txtHoogteReferentiePuntDec, "5")
+                                              form.cboReferentieNiveau.Text = "NAP"
+                                          End Sub
+                         typeHeight()
+                         TestHost.AnswerPanel(6)
+                         form.cmdKopieerDitHoogteReferentiePunt.PerformClick()
+                         Assert.Equal("2", form.cboHoogteReferentiePuntID.Text)
+                         Assert.Equal("Referentiepunt 1 - kopie", form.txtNaam.Text)
 
-                             typeHeight()
-                             form.cboHoogteReferentiePuntID.SelectedIndex = 0
-                             Assert.Equal("Referentiepunt 1", form.txtNaam.Text)
-                             typeHeight()
-                             form.cmdKopieerDitHoogteReferentiePunt.PerformClick()
+                         typeHeight()
+                         form.cboHoogteReferentiePuntID.SelectedIndex = 0
+                         Assert.Equal("Referentiepunt 1", form.txtNaam.Text)
+                         typeHeight()
+                         form.cmdKopieerDitHoogteReferentiePunt.PerformClick()
 
-                             Assert.Equal("1=Referentiepunt 1/12.5/NAP;2=Referentiepunt 1 - kopie/12.5/NAP;3=Referentiepunt 1 - kopie (2)/12.5/NAP", Points())
-                             Assert.Equal(0, PanelsUnexpected)
-                         End Using
+                         Assert.Equal("1=Referentiepunt 1/12.5/NAP;2=Referentiepunt 1 - kopie/12.5/NAP;3=Referentiepunt 1 - kopie (2)/12.5/NAP", Points())
+                         Assert.Equal(0, TestHost.Unexpected)
                      End Sub)
     End Sub
 
@@ -337,31 +298,29 @@ Public Class LevellingTests
                          AddPoint(1, "")
                          AddPoint(2, "")
                          project.AddLevelList(New B2B6DataProjectLevelList With {.ID = 3, .LevelListName = "Sloot noord", .HeightReferencePointID = "2"}, False)
-                         Using panels = AnswerPanels()
-                             Dim form As New frmW01
-                             form.IntIDHoogteReferentiePunt = 2
-                             form.Show()
-                             Assert.Equal("Punt 2", form.txtNaam.Text)
-                             TestHost.Answer(DialogResult.OK)
-                             form.cmdVerwijderDitHoogteReferentiePunt.PerformClick()
-                             TestHost.Answer(DialogResult.OK)
-                             form.cmdKoppelingenMetDitHoogteReferentiePunt.PerformClick()
-                             Assert.Contains("niet worden verwijderd", TestHost.Dialogs(0))
-                             Assert.Contains("P1", TestHost.Dialogs(0))
-                             Assert.Contains("Sloot noord", TestHost.Dialogs(0))
-                             Assert.Contains("gekoppeld aan", TestHost.Dialogs(1))
-                             Assert.Contains("Sloot noord", TestHost.Dialogs(1))
+                         Dim form As New frmW01
+                         form.IntIDHoogteReferentiePunt = 2
+                         form.Show()
+                         Assert.Equal("Punt 2", form.txtNaam.Text)
+                         TestHost.Answer(DialogResult.OK)
+                         form.cmdVerwijderDitHoogteReferentiePunt.PerformClick()
+                         TestHost.Answer(DialogResult.OK)
+                         form.cmdKoppelingenMetDitHoogteReferentiePunt.PerformClick()
+                         Assert.Contains("niet worden verwijderd", TestHost.Dialogs(0))
+                         Assert.Contains("P1", TestHost.Dialogs(0))
+                         Assert.Contains("Sloot noord", TestHost.Dialogs(0))
+                         Assert.Contains("gekoppeld aan", TestHost.Dialogs(1))
+                         Assert.Contains("Sloot noord", TestHost.Dialogs(1))
 
-                             Dim unused As New frmW01
-                             unused.IntIDHoogteReferentiePunt = 1
-                             unused.Show()
-                             TestHost.Answer(DialogResult.OK)
-                             unused.cmdVerwijderDitHoogteReferentiePunt.PerformClick()
-                             Assert.Contains("niet worden verwijderd", TestHost.Dialogs(2))
-                             Assert.DoesNotContain("Sloot noord", TestHost.Dialogs(2))
-                             Assert.Equal(2, SharedState.myB2B6Data.HeightReferencePoints.Length)
-                             Assert.Equal(0, PanelsUnexpected)
-                         End Using
+                         Dim unused As New frmW01
+                         unused.IntIDHoogteReferentiePunt = 1
+                         unused.Show()
+                         TestHost.Answer(DialogResult.OK)
+                         unused.cmdVerwijderDitHoogteReferentiePunt.PerformClick()
+                         Assert.Contains("niet worden verwijderd", TestHost.Dialogs(2))
+                         Assert.DoesNotContain("Sloot noord", TestHost.Dialogs(2))
+                         Assert.Equal(2, SharedState.myB2B6Data.HeightReferencePoints.Length)
+                         Assert.Equal(0, TestHost.Unexpected)
                      End Sub)
     End Sub
 
@@ -378,31 +337,29 @@ Public Class LevellingTests
                          NewProject()
                          AddPoint(1, "")
                          AddPoint(2, "")
-                         Using panels = AnswerPanels()
-                             Dim form As New frmW01
-                             form.IntIDHoogteReferentiePunt = 2
-                             form.Show()
-                             form.cboReferentieNiveau.SelectedItem = "Anders..."
-                             Assert.True(form.txtReferentieNiveau.Visible)
-                             Assert.True(form.txtReferentieNiveau.Focused)
-                             form.txtReferentieNiveau.Text = "Peilmerk"
-                             form.txtNaam.Focus()
-                             Assert.Equal("Peilmerk", form.cboReferentieNiveau.Text)
-                             Enter(form.txtHoogteReferentiePunt, "3")
-                             Enter(form.txtHoogteReferentiePuntDec, "4")
-                             PanelAnswers.Enqueue(True)
-                             TestHost.Answer(DialogResult.OK)
-                             form.cmdBestandOpslaan.PerformClick()
-                             Assert.Equal("1=Punt 1//;2=Punt 2/3.4/Peilmerk", Points())
-                             Assert.Contains(StringDecoder2.DecodeString(490695368), TestHost.Dialogs.Single())
+                         Dim form As New frmW01
+                         form.IntIDHoogteReferentiePunt = 2
+                         form.Show()
+                         form.cboReferentieNiveau.SelectedItem = "Anders..."
+                         Assert.True(form.txtReferentieNiveau.Visible)
+                         Assert.True(form.txtReferentieNiveau.Focused)
+                         form.txtReferentieNiveau.Text = "Peilmerk"
+                         form.txtNaam.Focus()
+                         Assert.Equal("Peilmerk", form.cboReferentieNiveau.Text)
+                         Enter(form.txtHoogteReferentiePunt, "3")
+                         Enter(form.txtHoogteReferentiePuntDec, "4")
+                         TestHost.AnswerPanel(6)
+                         TestHost.Answer(DialogResult.OK)
+                         form.cmdBestandOpslaan.PerformClick()
+                         Assert.Equal("1=Punt 1//;2=Punt 2/3.4/Peilmerk", Points())
+                         Assert.Contains(StringDecoder2.DecodeString(490695368), TestHost.Dialogs.Single())
 
-                             form.IntIDHoogteReferentiePunt = 0
-                             form.Close()
-                             Assert.True(form.IsDisposed)
-                             Assert.Equal(2, form.IntIDHoogteReferentiePunt)
-                             Assert.Equal("Peilmerk", SharedState.strReferentieNiveau)
-                             Assert.Equal(0, PanelsUnexpected)
-                         End Using
+                         form.IntIDHoogteReferentiePunt = 0
+                         form.Close()
+                         Assert.True(form.IsDisposed)
+                         Assert.Equal(2, form.IntIDHoogteReferentiePunt)
+                         Assert.Equal("Peilmerk", SharedState.strReferentieNiveau)
+                         Assert.Equal(0, TestHost.Unexpected)
                      End Sub)
     End Sub
 #End Region

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports [Shared]
 Imports EvraNo
 Imports L = LayerTests
@@ -144,26 +143,6 @@ Public Class SurveyTests
     End Sub
 
     ''' <summary>
-    ''' Clicks Yes on the program's confirmation panel (CloseMessagePanel) each time a new one
-    ''' comes up. ShowWrappedMessage looks its new panel up by a hidden name, so with the
-    ''' placeholders the buttons land on the panel SharedState already holds: the Yes button
-    ''' not clicked yet is clicked.
-    ''' </summary>
-    Private Shared Function SayYesToPanels() As System.Windows.Forms.Timer
-        Dim clicked As New List(Of Button)
-        Dim yes As String = Global.Resources.CharTable.Decrypt(1261223697)
-        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim button = SharedState.MessagePanel.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Name = yes AndAlso Not clicked.Contains(b))
-                                   If button Is Nothing Then Exit Sub
-                                   clicked.Add(button)
-                                   GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, New Object() {EventArgs.Empty})
-                               End Sub
-        timer.Start()
-        Return timer
-    End Function
-
-    ''' <summary>
     ''' Job 2, delete (it asks for confirmation but validates nothing): the profile on screen is
     ''' removed and the next one shown; deleting the last one leaves a fresh default profile 1.
     ''' The delete fills the depth boxes with "&lt;Selectie&gt;", which the closing validation then
@@ -174,15 +153,15 @@ Public Class SurveyTests
         L.RunTest(Sub(caught)
                          Dim proj = ProjectWithProfiles()
                          Dim shown As New List(Of String)
-                         Using SayYesToPanels()
-                             OpenProfiles(proj, Sub(f)
-                                                    f.SecondMenuItem.PerformClick()
-                                                    shown.Add(String.Join(",", proj.WaterBottomTraverseProfiles.Select(Function(p) p.ID & "=" & p.ProfileName)) & " on screen " & f.TextBox1.Text)
-                                                    f.SecondMenuItem.PerformClick()
-                                                    shown.Add(String.Join(",", proj.WaterBottomTraverseProfiles.Select(Function(p) p.ID & "=" & p.ProfileName)) & " on screen " & f.TextBox1.Text)
-                                                    L.CloseScreen(f)
-                                                End Sub)
-                         End Using
+                         TestHost.AnswerPanel(6)
+                         TestHost.AnswerPanel(6)
+                         OpenProfiles(proj, Sub(f)
+                                                f.SecondMenuItem.PerformClick()
+                                                shown.Add(String.Join(",", proj.WaterBottomTraverseProfiles.Select(Function(p) p.ID & "=" & p.ProfileName)) & " on screen " & f.TextBox1.Text)
+                                                f.SecondMenuItem.PerformClick()
+                                                shown.Add(String.Join(",", proj.WaterBottomTraverseProfiles.Select(Function(p) p.ID & "=" & p.ProfileName)) & " on screen " & f.TextBox1.Text)
+                                                L.CloseScreen(f)
+                                            End Sub)
                          Assert.Equal({"5=Zuid on screen Zuid", "1=DWARSPROFIEL_0 on screen DWARSPROFIEL_0"}, shown)
                          Assert.All(caught, Sub(e) Assert.IsType(Of InvalidCastException)(e))
                      End Sub)

@@ -10,7 +10,8 @@ Imports [Shared]
 ''' Runs each test on one window thread, behind the program's own start checks: the start module's
 ''' setup first, then the file paths that Start sets once its checks pass. Every modal box the
 ''' program opens (MsgBox, ShowDialog) is handed to the answers the test queued, or closed with
-''' Cancel and counted as unexpected, so a test never hangs on it.
+''' Cancel and counted as unexpected, so a test never hangs on it. The program's own message panel
+''' (CloseMessagePanel) is answered the same way, by tapping one of its buttons.
 ''' </summary>
 Public Module TestHost
 
@@ -19,10 +20,14 @@ Public Module TestHost
     Private ReadOnly _answers As New Queue(Of Action(Of Form))
     Private ReadOnly _handled As New List(Of Form)
     Private ReadOnly _stubborn As New Dictionary(Of Form, Integer)
+    Private ReadOnly _panelAnswers As New Queue(Of Integer)
+    Private _panelAnswered As Control
 
     ''' <summary>Titles and texts of the modal boxes seen during the current run.</summary>
     Public ReadOnly Dialogs As New List(Of String)
-    ''' <summary>Modal boxes that came with no answer queued.</summary>
+    ''' <summary>The texts of the message panels answered during the current run.</summary>
+    Public ReadOnly Panels As New List(Of String)
+    ''' <summary>Modal boxes and message panels that came with no answer queued.</summary>
     Public Unexpected As Integer
     ''' <summary>A folder of its own for each run.</summary>
     Public Folder As String
@@ -72,6 +77,14 @@ Public Module TestHost
         _answers.Enqueue(Sub(f) f.DialogResult = result)
     End Sub
 
+    ''' <summary>
+    ''' The next message panel is answered with result, 6 (Yes), 7 (No) or 2 (Cancel), by tapping
+    ''' its first, second or third button from the left.
+    ''' </summary>
+    Public Sub AnswerPanel(ByVal result As Integer)
+        _panelAnswers.Enqueue(result)
+    End Sub
+
     ''' <summary>Lets the window thread handle what is pending (timers, queued events).</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(ms)
@@ -91,7 +104,10 @@ Public Module TestHost
         _answers.Clear()
         _handled.Clear()
         _stubborn.Clear()
+        _panelAnswers.Clear()
+        _panelAnswered = Nothing
         Dialogs.Clear()
+        Panels.Clear()
         Unexpected = 0
         Folder = Path.Combine(Path.GetTempPath(), "app-tests-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
@@ -114,6 +130,7 @@ Public Module TestHost
     End Sub
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        AnswerMessagePanel()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso _handled.Contains(f) AndAlso _answers.Count = 0 Then
                 ' Answered but still open (its Closing refused): count ticks, then, after 10 s, close it for good.
@@ -137,6 +154,32 @@ Public Module TestHost
                 End If
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Taps a button of the panel the program holds as its message panel, once it shows buttons:
+    ''' the one the test queued, or with none queued the last (Cancel, or No), counted as unexpected.
+    ''' A panel that shows no buttons (or not the one queued) is left to the test's timeout.
+    ''' </summary>
+    Private Sub AnswerMessagePanel()
+        Dim panel As Control = SharedState.MessagePanel
+        If panel Is Nothing OrElse panel Is _panelAnswered OrElse panel.IsDisposed OrElse panel.Parent Is Nothing Then Exit Sub
+        ' On a screen a test drives without showing it nothing is visible: there the buttons it holds count.
+        Dim buttons = panel.Controls.OfType(Of Button)().Where(Function(b) b.Visible OrElse Not panel.Parent.Visible).OrderBy(Function(b) b.Left).ToList()
+        If buttons.Count = 0 Then Exit Sub
+        Dim button As Button = buttons.Last()
+        If _panelAnswers.Count > 0 Then
+            Dim result = _panelAnswers.Peek()
+            button = buttons.ElementAtOrDefault(If(result = 6, 0, If(result = 7, 1, 2)))
+            If button Is Nothing Then Exit Sub
+            _panelAnswers.Dequeue()
+        Else
+            Unexpected += 1
+        End If
+        _panelAnswered = panel
+        Panels.Add(String.Join(" ", panel.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+        ' The button's own Click, as a tap raises it (PerformClick refuses on a screen not shown).
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(button, New Object() {EventArgs.Empty})
     End Sub
 
 End Module
