@@ -114,6 +114,30 @@ Public Class MainTests
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Issue 19: with no recovery pending (the last session closed) and no samplers entered yet,
+    ''' the start screen's start tap, which its Load runs, asks on the message panel first; the
+    ''' panel shows its buttons, and Yes opens the work screen.
+    ''' </summary>
+    <Fact>
+    Public Sub WorkCycle_WithNoSamplersAsksOnThePanel_YesOpensTheWorkScreen()
+        RunBehindChecks(Sub()
+                            DrillingHelpers.ClearRecoveryData()
+                            Dim workScreen As MainForm2 = My.Forms.MainForm2
+                            Dim shown As Form = Nothing
+                            TestHost.AnswerPanel(6)
+                            TestHost.Answer(Sub(frm)
+                                                shown = frm
+                                                frm.BeginInvoke(New Action(AddressOf frm.Close))
+                                            End Sub)
+                            My.Forms.MainForm.Show()
+                            Assert.Contains("No master data (monsternemers)", Assert.Single(TestHost.Panels))
+                            Assert.Same(workScreen, shown)
+                            Assert.True(workScreen.SetMonsternemersRequestByUser)
+                            Assert.Equal(0, TestHost.Unexpected)
+                        End Sub)
+    End Sub
+
     ' ---- Job 3: new data, projects, open, save, save as, close ----
 
     <Fact>
