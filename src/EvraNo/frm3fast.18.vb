@@ -328,7 +328,7 @@ As B2B6DataProjectSIKB2000DrillingDrillingLevelBarcodeSample
     ''' </summary>
     Private Sub UpdateMessagePanel(ByVal sender As Object, ByVal e As EventArgs)
         If Not SharedState.MessagePanel.IsDisposed Then
-            If SharedState.MessagePanel.Name = Me.Name & StringDecoder.Decode(490694957) And SharedState.MessagePanel.Visible Then
+            If SharedState.MessagePanel.Name = Me.Name & Global.Resources.StringDecoder.GetString(1261223422) And SharedState.MessagePanel.Visible Then
                 DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
                 DrillingHelpers.DisableMenuItems(FirstMenuItem, SecondMenuItem)
             End If
