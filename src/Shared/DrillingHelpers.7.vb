@@ -276,7 +276,7 @@ Partial Module DrillingHelpers
     ''' </summary>
     Public Function CloseMessagePanel(ByVal parentForm As Form, ByVal message As String, ByVal caption As String, ByVal buttons As String) As Integer
         '========= Show the message panel and wait for the user's answer
-        ShowWrappedMessage(parentForm, message, buttons, caption)
+        ShowWrappedMessage(parentForm, message, caption, buttons)
         ' Or evaluates all three comparisons. Any other answer value keeps the loop running.
         Do Until _dialogResult = DialogResult.Yes Or _dialogResult = DialogResult.No Or _dialogResult = DialogResult.Cancel
             Application.DoEvents()

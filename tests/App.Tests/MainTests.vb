@@ -138,6 +138,29 @@ Public Class MainTests
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Issue 25: the start question hands the panel its buttons text and the program's title in
+    ''' the first commit's order: the title label holds the title, the third button shows, and
+    ''' tapping it (Cancel) leaves the start screen open with no work screen shown.
+    ''' </summary>
+    <Fact>
+    Public Sub WorkCycle_WithNoSamplersTheThirdButtonCancelsTheWorkScreen()
+        RunBehindChecks(Sub()
+                            DrillingHelpers.ClearRecoveryData()
+                            Dim workScreen As MainForm2 = My.Forms.MainForm2
+                            TestHost.AnswerPanel(2)
+                            My.Forms.MainForm.Show()
+                            Dim panel = Assert.Single(TestHost.Panels)
+                            Assert.Contains(Resources.StringDecoder.GetString(1261223373) & SharedState.strDialogTitle, panel)
+                            Assert.DoesNotContain(StringDecryptor.DecodeString(1261223017), panel)
+                            Assert.True(My.Forms.MainForm.Visible)
+                            Assert.False(workScreen.Visible)
+                            Assert.False(workScreen.SetMonsternemersRequestByUser)
+                            Assert.Empty(TestHost.Dialogs)
+                            Assert.Equal(0, TestHost.Unexpected)
+                        End Sub)
+    End Sub
+
     ' ---- Job 3: new data, projects, open, save, save as, close ----
 
     <Fact>
