@@ -64,9 +64,9 @@ Partial Public Class AsbestosInspectionForm
                 GetListBoxSlot3.SelectedIndex = 0
             End If
         End If
-        ' Only a selection past the first lab entry reads the lab from the sample itself (index 1
-        ' looks up the second barcode); otherwise the combo shows the lab remembered in the loop.
-        If GetListBoxSlot4.SelectedIndex > 0 Then
+        ' Any selection in the lab list reads the lab from the sample itself (index 0 looks up the
+        ' first barcode); otherwise the combo shows the lab remembered in the loop.
+        If GetListBoxSlot4.SelectedIndex >= 0 Then
             _selectedSample = FindBarcodeSample(GetListBoxSlot4.SelectedItem.ToString, sa)
             GetComboBoxSlot6.Text = _selectedSample.TransportedToLab
         Else
