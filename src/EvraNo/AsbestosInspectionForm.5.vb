@@ -272,7 +272,7 @@ Partial Public Class AsbestosInspectionForm
         Me.EmailBox.Visible = False
         Me.RegionBox.Visible = True
         Me.RegionBox.TabIndex = Me.EmailBox.TabIndex
-        Me.RegionBox.TabIndex = 1001
+        Me.EmailBox.TabIndex = 1001
         Me.EmailBox.Text = StringDecryptor.DecodeString(1261222979)
 
         ' If the combo still shows the entry that opens the editor, its text is replaced.
