@@ -546,7 +546,7 @@ SelectMaterial:
         intMaterialCount = 0
 CheckOtherMaterialsExist:
         ' A space with no materials gets nothing added here.
-        If _currentSpace.Materials.Length <= 0 Then
+        If _currentSpace.Materials Is Nothing OrElse _currentSpace.Materials.Length <= 0 Then
             GoTo EndHandler
         End If
 CheckSave:
