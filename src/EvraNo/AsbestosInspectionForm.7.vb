@@ -326,7 +326,7 @@ Partial Public Class AsbestosInspectionForm
                 ' the list.
                 _selectedMaterial = DrillingHelpers.FindMaterialById(ParseSampleNumber(GetListBoxSlot2.Text), _currentSpace)
 
-                SaveBarcodeSample(GetComboBoxSlot6.Text, _selectedMaterial)
+                SaveBarcodeSample(If(GetComboBoxSlot6.Visible And Not (GetComboBoxSlot6.Text = Global.Resources.CharTable.Decrypt(1261222980)), GetComboBoxSlot6.Text, GetTextBoxSlot6.Text), _selectedMaterial)
                 ' The input box is cleared and the barcode lists refilled so the saved sample
                 ' shows up, and focus returns for the next entry.
                 GetTextBoxSlot7.Text = [Shared].StringDecoder.Decode(490695054)
