@@ -133,8 +133,8 @@ Public Class B2B6Data
         DeepCloner.CloneRecursive(myBack2B6Data)
         ' Finds the highest project ID in myB2B6Data. The loop then picks the project with that
         ' ID, and when several share it, the last one in the array wins.
-        Dim myMaxIDProjectAlwaysExist = (From cp In myB2B6Data.Projects Select cp.ID).Max
         If myB2B6Data.Projects IsNot Nothing Then
+            Dim myMaxIDProjectAlwaysExist = (From cp In myB2B6Data.Projects Select cp.ID).Max
             For Each Proj As B2B6DataProject In myB2B6Data.Projects
                 If Proj.ID = myMaxIDProjectAlwaysExist Then
                     myB2B6DataProject = Proj
@@ -144,12 +144,12 @@ Public Class B2B6Data
         End If
 
         ' A bare project carrying only the ID and IdCreationDate of the selected project is
-        ' compared by checksum with the full project. If they differ, that project is removed from
-        ' myB2B6Data without marking data as changed.
+        ' compared by checksum with the full project. If they match, that empty project is removed
+        ' from myB2B6Data without marking data as changed.
         Dim myB2B6DataProjectVreemd As New B2B6DataProject
         myB2B6DataProjectVreemd.ID = myB2B6DataProject.ID
         myB2B6DataProjectVreemd.IdCreationDate = myB2B6DataProject.IdCreationDate
-        If Not CompareXmlChecksums(myB2B6DataProjectVreemd, myB2B6DataProject) Then
+        If myB2B6Data.Projects IsNot Nothing AndAlso Not CompareXmlChecksums(myB2B6DataProjectVreemd, myB2B6DataProject) Then
             myB2B6Data.DeleteProject(myB2B6DataProject, False)
 
         End If
@@ -221,6 +221,7 @@ Public Class B2B6Data
         ' Clears attributes on the target again, so it does not stay hidden or read-only after
         ' being copied from the hidden temporary file.
         B2B6Data.FileSetAttibutesNormal(filename)
+        Return True
 
     End Function
     ''' <summary>
