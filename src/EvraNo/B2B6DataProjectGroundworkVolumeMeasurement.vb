@@ -190,10 +190,10 @@ Namespace EvraNo
         ''' project as changed.
         ''' </summary>
         Public Sub AddIndividualVolumeMeasuring(ByVal IndMeas As B2B6DataProjectGroundworkVolumeMeasurementIndividualMeasuring, ByVal blnDataChange As Boolean)
-            ' Any IdCreationDate the caller already set is overwritten here with the current time
-            ' to the second, formatted by the shared helper.
-            IndMeas.IdCreationDate = [Shared].DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             If IndMeas IsNot Nothing Then
+                ' Any IdCreationDate the caller already set is overwritten here with the current time
+                ' to the second, formatted by the shared helper.
+                IndMeas.IdCreationDate = [Shared].DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
                 ' When sampler 1 still equals the decoded comparison value, the name, company and
                 ' certificates are copied from row 1, columns 1 to 3, of the shared sampler table.
                 If IndMeas.Sampletaker1 = [Shared].StringDecoder3.DecodeString(490695052) Then
