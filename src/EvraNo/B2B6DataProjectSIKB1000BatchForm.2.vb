@@ -394,8 +394,8 @@ Public Class B2B6DataProjectSIKB1000BatchFormSample
 
         ' The timestamp is always overwritten, so any DateTime the caller set beforehand is lost.
         ' Its text format comes from DrillingHelpers.FormatDateTimeWithSeconds.
-        BCsmpl.DateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
         If Not BCsmpl Is Nothing Then
+            BCsmpl.DateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
             ' The literal text works as a placeholder. Only a barcode sample whose first sampler
             ' is exactly that string gets row 1 of the array: column 1 as name, column 2 as
             ' company and column 3 as certificates. Any other value is kept as the caller set it.
