@@ -243,11 +243,11 @@ Partial Class B2B6DataProjectSIKB1000BatchForm
     ''' renumbered here, unlike InsertSample.
     ''' </summary>
     Public Sub AddSample(ByVal smpl As B2B6DataProjectSIKB1000BatchFormSample, ByVal blnDataChange As Boolean)
-        ' The stamp is taken from the current clock on every call, so re-adding the same sample
-        ' object overwrites its earlier creation time.
-        smpl.IdCreationDate = Global.[Shared].DrillingHelpers.FormatDateTimeWithSeconds(Date.Now())
-
         If Not smpl Is Nothing Then
+            ' The stamp is taken from the current clock on every call, so re-adding the same sample
+            ' object overwrites its earlier creation time.
+            smpl.IdCreationDate = Global.[Shared].DrillingHelpers.FormatDateTimeWithSeconds(Date.Now())
+
             ' When the first sample taker equals the decoded marker value, the name, company and
             ' certificates are taken from row 1, columns 1 to 3, of the shared
             ' strMonsternemersArray.
@@ -346,12 +346,24 @@ Partial Class B2B6DataProjectSIKB1000BatchForm
             Dim newarr() As EvraNo.B2B6DataProjectSIKB1000BatchFormSample = Nothing
             Dim tempobj As EvraNo.B2B6DataProjectSIKB1000BatchFormSample
             Dim tempobj2 As EvraNo.B2B6DataProjectSIKB1000BatchFormSample
+            Dim blnPlaced As Boolean = False
 
             ' With no existing samples the loop is skipped and the new sample becomes the only
             ' element below.
             If Not Samples Is Nothing Then
+                blnPlaced = Array.Exists(Samples, Function(s) s.ID = Sample.ID)
                 ' Alle monsters in een nieuwe array zetten; het nieuwe monster komt voor het monster met hetzelfde ID
                 For Each tempobj In Samples
+                    ' Without a matching ID the new sample goes before the first higher ID.
+                    If Not blnPlaced AndAlso Sample.ID > 0 AndAlso tempobj.ID > Sample.ID Then
+                        If newarr Is Nothing Then
+                            ReDim newarr(0)
+                        Else
+                            ReDim Preserve newarr(UBound(newarr) + 1)
+                        End If
+                        newarr(UBound(newarr)) = Sample
+                        blnPlaced = True
+                    End If
                     ' Samples whose ID differs from the new one are copied across unchanged in
                     ' order.
                     If tempobj.ID <> Sample.ID Then
@@ -402,7 +414,7 @@ Partial Class B2B6DataProjectSIKB1000BatchForm
                 ' samples and ID 4 gives UBound 2 < 3, so it is appended; ID 10 is also appended
                 ' and later renumbered to 4. With ID 0 or below and no match, 2 < -1 is false and
                 ' the sample is not added.
-                If UBound(newarr) < Sample.ID - 1 Then
+                If Not blnPlaced AndAlso UBound(newarr) < Sample.ID - 1 Then
                     ReDim Preserve newarr(UBound(newarr) + 1)
                     newarr(UBound(newarr)) = Sample
                 End If
