@@ -566,8 +566,8 @@ Public Class B2B6DataProjectSIKB2000Drilling
         Dim tmpDrillingLevels() As B2B6DataProjectSIKB2000DrillingDrillingLevel
         ' The creation time is overwritten on every call, so a level that is added again gets a
         ' new IdCreationDate.
-        DrillingLevel.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
         If DrillingLevel Is Nothing = False Then
+            DrillingLevel.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
             ' Sample taker 1 is replaced only when its name equals the decoded constant. The name,
             ' company and certificates are then copied from row 1, columns 1 to 3, of
             ' SharedState.strMonsternemersArray.
