@@ -202,7 +202,7 @@ Partial Public Class BatchPlanForm
             If DrillingHelpers.ExtractBetweenDelimiters(ProductListBox.Text) = FirstActivityDescription Then
                 MsgBox("Selecteer eerst een element van de lijst.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
-            ElseIf ProductListBox.Items.Count > 0 Then
+            ElseIf ProductListBox.Items.Count > 0 AndAlso ProductListBox.SelectedItem IsNot Nothing Then
 
                 Dim i As Integer
                 ' The number that ParseLabCode reads from the selected item is used as the
@@ -281,7 +281,7 @@ Partial Public Class BatchPlanForm
     ''' equals the item count, nothing is swapped.
     ''' </summary>
     Private Sub MoveDownClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If (Not MainTabs.SelectedIndex = 4) Or ProductListBox.Text = "Test" Then
+        If (Not MainTabs.SelectedIndex = 4) Or ProductListBox.Text = "[Selecteer Afwijking]" Then
             'Verify Change
             MainTabs.SelectedIndex = 4
             Application.DoEvents()
@@ -349,6 +349,7 @@ Partial Public Class BatchPlanForm
             If answer = MsgBoxResult.Yes Then
 
                 curPartijkeuringPlan.DeleteActivity(DrillingHelpers.FindActivityById(i, curPartijkeuringPlan), True)
+                _isDirty = True
 
                 ' Renumbering is skipped when the plan's Activities array is Nothing after the
                 ' delete.
