@@ -278,11 +278,10 @@ Namespace EvraNo
                             curPartijkeuringPlan.ExpectedLevelDryMaterial = Global.Resources.StringDecoder.GetString(1261222976)
                             DrillingHelpers.MarkDataChanged()
                         Else
-                            ' This branch sets _isCompleted before the editability check, so it
-                            ' becomes True here even when the batch is not editable.
+                            ' This branch stores the complement; _isCompleted is left to the
+                            ' editability check below.
                             curPartijkeuringPlan.ExpectedLevelDryMaterial = CStr(100 - DrillingHelpers.ParseIntegerSafe(FifthTextBox.Text))
                             DrillingHelpers.MarkDataChanged()
-                            _isCompleted = True
                         End If
                         curPartijkeuring.Plan = curPartijkeuringPlan
                         If IsBatchEditable(curPartijkeuring) Then
@@ -487,10 +486,10 @@ Namespace EvraNo
                         End If
                     End If
                 Else
-                    ' For an unsupported unit, a Debiet that differs from the box is overwritten
-                    ' with a decoded value, and that same decoded value is logged as the new
-                    ' value.
-                    If curPartijkeuringPlan.Debiet <> PostalCodeTextBox.Text Then
+                    ' For an unsupported unit, a Debiet that differs from a decoded value is
+                    ' overwritten with that value, and that same decoded value is logged as the
+                    ' new value.
+                    If curPartijkeuringPlan.Debiet <> StringDecoder.Decode(490695054) Then
                         id = curPartijkeuringPlan.Debiet
                         curPartijkeuringPlan.Debiet = StringDecoder.Decode(490695054)
                         DrillingHelpers.MarkDataChanged()
