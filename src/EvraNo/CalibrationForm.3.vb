@@ -41,6 +41,7 @@ Partial Public Class CalibrationForm
             ' The combo text holds the point id as a string, and later code reads it back with
             ' CInt.
             GetCategoryComboBox.Text = CStr(IntIDIJklocatie)
+            _counter = GetCategoryComboBox.SelectedIndex
         End If
 
         _calibrationPoint = FindPointById(CInt(GetCategoryComboBox.Text), SharedState.myB2B6Data)
