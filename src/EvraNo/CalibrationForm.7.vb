@@ -44,8 +44,8 @@ Partial Public Class CalibrationForm
                 ' Seconds are divided by 60 and added to the whole minutes before a second
                 ' division by 60. For example, if this text parses to 36 and the search box holds
                 ' 30, dblSec = 0.6 and dblMin = 30.6 / 60 = 0.51.
-                dblSec = CDbl(DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), GetRateTextBox().Text, LatitudeBox.Text, [Shared].StringDecoder.Decode(490695642))) / 60
-                dblMin = (CDbl(GetSearchTextBox().Text) + dblSec) / 60
+                dblSec = ParseOrZero(DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), GetRateTextBox().Text, LatitudeBox.Text, [Shared].StringDecoder.Decode(490695642))) / 60
+                dblMin = (ParseOrZero(GetSearchTextBox().Text) + dblSec) / 60
                 strMin = DrillingHelpers.ExtractSegment(CStr(dblMin), -1)
                 strDegrees = GetNotesTextBox().Text & Resources.StringDecoder.GetString(1261223273) & strMin
                 _latitudeText = strHemisphere & strDegrees
@@ -104,6 +104,15 @@ Partial Public Class CalibrationForm
             _calibrationActive = False
         End If
     End Sub
+
+    ''' <summary>
+    ''' Returns the parsed number, or 0 when the text is empty or does not parse.
+    ''' </summary>
+    Private Function ParseOrZero(ByVal strValue As String) As Double
+        Dim dblValue As Double
+        If Double.TryParse(strValue, dblValue) Then Return dblValue
+        Return 0
+    End Function
 
     ''' <summary>
     ''' Returns True only when the name check, the one-time uniqueness check and
