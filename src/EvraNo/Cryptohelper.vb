@@ -23,8 +23,8 @@ Public Class Cryptohelper
 
         ' Versleutelt het opgegeven bestand, opslaan als het opgegeven uitvoer bestand
 
-        Dim fsin As FileStream
-        Dim fsout As FileStream
+        Dim fsin As FileStream = Nothing
+        Dim fsout As FileStream = Nothing
         Dim RMCrypto As RijndaelManaged
         Dim cs As CryptoStream
         Dim files() As Byte
@@ -52,6 +52,9 @@ Public Class Cryptohelper
         Catch exp As Exception
             MsgBox(My.Resources.strVersleutelProbleem, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, [Shared].SharedState.strDialogTitle)
             [Shared].DrillingHelpers.ClearRecoveryData()
+        Finally
+            If fsin IsNot Nothing Then fsin.Close()
+            If fsout IsNot Nothing Then fsout.Close()
         End Try
 
     End Sub
@@ -70,7 +73,12 @@ Public Class Cryptohelper
 
         fsIn = New FileStream(strBestandIn, FileMode.Open, FileAccess.Read)
         cs = New CryptoStream(fsIn, RMCrypto.CreateDecryptor, CryptoStreamMode.Read)
-        fsUit = New StreamWriter(strBestandUit)
+        Try
+            fsUit = New StreamWriter(strBestandUit)
+        Catch
+            fsIn.Close()
+            Throw
+        End Try
 
         Try
             fsUit.Write(New StreamReader(cs).ReadToEnd)
