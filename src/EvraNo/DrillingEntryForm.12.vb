@@ -294,7 +294,7 @@ Partial Public Class DrillingEntryForm
         ' SelectedIndex changes made here.
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
-        If EmailTextBox.Text <> "Add new" Then
+        If EmailTextBox.Text <> "Add new" AndAlso EmailTextBox.Text <> "Enter maaiveld type" Then
             ' Index 1 places the new value right after the first item. Running this again with the
             ' same text adds that text a second time.
             CategoryComboBox2.Items.Insert(1, EmailTextBox.Text)
