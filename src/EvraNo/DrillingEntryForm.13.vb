@@ -116,15 +116,28 @@ Partial Public Class DrillingEntryForm
     Private Sub SetFieldFontStyle(ByVal italic As Boolean)
 
         If italic Then
-            ZipTextBox.Font = New Font(ZipTextBox.Font.Name, 8, FontStyle.Italic)
-            SearchTextBox2.Font = New Font(SearchTextBox2.Font.Name, 8, FontStyle.Italic)
-            PhoneTextBox.Font = New Font(PhoneTextBox.Font.Name, 8, FontStyle.Italic)
-            AddressTextBox.Font = New Font(AddressTextBox.Font.Name, 8, FontStyle.Italic)
+            ReplaceFieldFont(ZipTextBox, FontStyle.Italic)
+            ReplaceFieldFont(SearchTextBox2, FontStyle.Italic)
+            ReplaceFieldFont(PhoneTextBox, FontStyle.Italic)
+            ReplaceFieldFont(AddressTextBox, FontStyle.Italic)
         Else
-            ZipTextBox.Font = New Font(ZipTextBox.Font.Name, 8, FontStyle.Regular)
-            SearchTextBox2.Font = New Font(SearchTextBox2.Font.Name, 8, FontStyle.Regular)
-            PhoneTextBox.Font = New Font(PhoneTextBox.Font.Name, 8, FontStyle.Regular)
-            AddressTextBox.Font = New Font(AddressTextBox.Font.Name, 8, FontStyle.Regular)
+            ReplaceFieldFont(ZipTextBox, FontStyle.Regular)
+            ReplaceFieldFont(SearchTextBox2, FontStyle.Regular)
+            ReplaceFieldFont(PhoneTextBox, FontStyle.Regular)
+            ReplaceFieldFont(AddressTextBox, FontStyle.Regular)
+        End If
+
+    End Sub
+
+    Private Sub ReplaceFieldFont(ByVal box As System.Windows.Forms.Control, ByVal style As FontStyle)
+
+        Dim oldFont As Font = box.Font
+        If oldFont.Size = 8 AndAlso oldFont.Style = style Then
+            Exit Sub
+        End If
+        box.Font = New Font(oldFont.Name, 8, style)
+        If box.Parent IsNot Nothing AndAlso oldFont IsNot box.Parent.Font Then
+            oldFont.Dispose()
         End If
 
     End Sub
@@ -140,6 +153,7 @@ Partial Public Class DrillingEntryForm
 
         ' Blocks the edit and commit handlers while this method writes the boxes itself.
         SharedState.blnTextBoxChanged = False
+        Try
 
         If curDrilling.EC = StringDecryptor.DecodeString(1261222979) Then
             value = 0
@@ -257,8 +271,10 @@ Partial Public Class DrillingEntryForm
         ' form.
         SharedState.strECLastUsedUnit = OkButton.Text
 
+        Finally
         ' Turns the edit and commit handlers back on once every programmatic write is done.
         SharedState.blnTextBoxChanged = True
+        End Try
 
     End Sub
 
