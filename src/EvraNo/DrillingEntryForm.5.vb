@@ -65,7 +65,7 @@ Partial Public Class DrillingEntryForm
             If ItemsListBox.Items.Count - 1 >= intCurIndex + 1 Then ItemsListBox.SelectedIndex = intCurIndex + 1
             If ItemsListBox.Items.Count - 1 >= intCurIndex + 0 Then ItemsListBox.SelectedIndex = intCurIndex
             If ItemsListBox.Items.Count - 1 >= intCurIndex - 1 Then ItemsListBox.SelectedIndex = intCurIndex - 1
-            If ItemsListBox.Items.Count - 1 >= intCurIndex - 2 Then ItemsListBox.SelectedIndex = intCurIndex - 2
+            If intCurIndex - 2 >= 0 Then ItemsListBox.SelectedIndex = intCurIndex - 2
         End If
 
         ' The user's own row ends selected. The assignments above only changed where the list is
