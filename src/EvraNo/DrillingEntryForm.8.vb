@@ -201,7 +201,7 @@ Partial Public Class DrillingEntryForm
     ''' <summary>
     ''' Returns True unless the coordinate check fails or the user declines a prompt. For each tube
     ''' with a filter top, it looks for a gravel layer whose range RangeContains the tube filter
-    ''' range, and asks the user if none does. When no layers exist but the tube has a samples list,
+    ''' range, and asks the user if none does. When no layers exist and the tube has no samples list,
     ''' it asks about samples instead.
     ''' </summary>
     Private Function ValidateDepthOverlaps() As Boolean
@@ -271,9 +271,9 @@ Partial Public Class DrillingEntryForm
                 Else
 
                     ' check if one sample is entered during the filter phase
-                    If Not (curGaugeTube.GroundWaterSamples Is Nothing) Then
+                    If curGaugeTube.GroundWaterSamples Is Nothing Then
 
-                        ' Shown whenever the tube's samples list exists, whatever it holds. Cancel
+                        ' Shown only when the tube has no samples list. Cancel
                         ' or No stops with False; any other answer continues, and Sample then ends
                         ' the loop.
                         myResult = DrillingHelpers.CloseMessagePanel(Me, "Es wurden keine Wasserproben während des Ausbaus der Messstelle genommen. Soll trotzdem weitergemacht werden?", StringDecoder3.DecodeString(490695134), SharedState.strDialogTitle)
