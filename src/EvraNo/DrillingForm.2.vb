@@ -253,9 +253,23 @@ Partial Public Class DrillingForm
     Private Sub OpenDrillingLevelEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ValidateProjectName() Then
             SyncLevelFields()
-            ' The level number is the Text of the control focused in FooterPanel, so that text
-            ' must be numeric for CInt.
-            SelectDrillingLevel(CInt(DrillingHelpers.FindFocusedChild(FooterPanel).Text))
+            ' The level number comes from the control focused in FooterPanel, read the same way
+            ' as in the field editor. With no focused control, only a message is shown.
+            Dim ctrSelectedControl As Control = DrillingHelpers.FindFocusedChild(FooterPanel)
+            If ctrSelectedControl Is Nothing Then
+                MsgBox([Shared].StringDecoder.Decode(490694990), MsgBoxStyle.Information, SharedState.strDialogTitle)
+                Menu = _mainMenu
+                Exit Sub
+            End If
+            Dim intLevelNumber As Integer
+            If TypeOf ctrSelectedControl Is TextBox Then
+                intLevelNumber = CInt(Mid(ctrSelectedControl.Name, 8, (Len(ctrSelectedControl.Name) - 9)))
+            ElseIf TypeOf ctrSelectedControl Is ComboBox OrElse TypeOf ctrSelectedControl Is CheckBox Then
+                intLevelNumber = CInt(Mid(ctrSelectedControl.Name, 9, (Len(ctrSelectedControl.Name) - 10)))
+            Else
+                intLevelNumber = CInt(ctrSelectedControl.Text)
+            End If
+            SelectDrillingLevel(intLevelNumber)
 
             Using frmPops As New DrillingMenuForm
 
