@@ -119,7 +119,7 @@ Partial Public Class DrillingForm
                         Next
 
                         'checks
-                        If _currentDrilling.DrillingLevels.Length > 1 And intCurrentDrillingLevel < _currentDrilling.DrillingLevels.Length Then
+                        If _currentDrilling.DrillingLevels.Length > 1 And intCurrentDrillingLevel <= _currentDrilling.DrillingLevels.Length Then
 
                             'determine new DepthTop
                             Call SelectDrillingLevel(intCurrentDrillingLevel)
