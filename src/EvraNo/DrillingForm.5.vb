@@ -218,7 +218,7 @@ Partial Public Class DrillingForm
     Private Sub UpdateControlStates()
         Dim index As Integer
 
-        If _currentDrilling.HandheldEditLock = "niet weergeven bij evaluaties" Then
+        If _currentDrilling.HandheldEditLock = "niet weergeven bij evaluaties" Or _currentDrilling.HandheldEditLock = "TECHNICUS2" Then
             DrillingHelpers.DisableInputControls(MainPanel)
             DrillingHelpers.DisableInputControls(FooterPanel)
         Else
