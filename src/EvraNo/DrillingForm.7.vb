@@ -339,8 +339,9 @@ Namespace EvraNo
                 For row = 1 To UBound(_textBoxes) Step 6
 
                     For column = 2 To 5
-                        ' The text "A" is left alone and not converted.
-                        If _textBoxes(row + column).Text <> "A" Then
+                        ' The text "A" and text that is not a number are left alone and not
+                        ' converted.
+                        If _textBoxes(row + column).Text <> "A" AndAlso IsNumeric(_textBoxes(row + column).Text) Then
 
                             If CInt(_textBoxes(row + column).Text) < 100 Then
                                 _textBoxes(row + column).Font = New Font(_textBoxes(row + column).Font.Name, 8, FontStyle.Regular)
