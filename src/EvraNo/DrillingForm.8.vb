@@ -65,8 +65,9 @@ Partial Public Class DrillingForm
     End Function
 
     ''' <summary>
-    ''' Checks run in sequence and each is skipped once one has failed; the integer parsing in the
-    ''' middle runs regardless of earlier failures.
+    ''' Checks run in sequence and each is skipped once one has failed; a box that holds neither a
+    ''' number nor the marker ends the checks; otherwise the integer parsing in the middle runs
+    ''' regardless of earlier failures.
     ''' </summary>
     Private Function ValidateLevelRow(ByVal intTabIndex As Integer) As Boolean
         'Declareer de variabeles:
@@ -131,8 +132,20 @@ Partial Public Class DrillingForm
             End If
         End If
 
-        ' A box whose text equals the decoded marker counts as 0. Any other text goes through
-        ' CInt, which throws on text that is not numeric.
+        For i = 0 To 5
+            If _textBoxes(intTabIndex * 6 - 5 + i).Text <> Global.[Shared].StringDecoder.Decode(490695054) AndAlso Not IsNumeric(_textBoxes(intTabIndex * 6 - 5 + i).Text) Then
+                If ValidateLevelRow Then
+                    MsgBox("Laag " & intTabIndex & ": voer een geldig getal in.", vbExclamation, Global.[Shared].SharedState.strDialogTitle)
+                    _textBoxes(intTabIndex * 6 - 5 + i).Focus()
+                    _textBoxes(intTabIndex * 6 - 5 + i).SelectAll()
+                End If
+                ValidateLevelRow = False
+                Exit Function
+            End If
+        Next i
+
+        ' A box whose text equals the decoded marker counts as 0. Any other text was checked
+        ' above to be a number (or the marker checked there) and goes through CInt.
         intMinDepth = If(_textBoxes(intTabIndex * 6 - 5).Text = Global.[Shared].StringDecoder.Decode(490695054), 0, CInt(_textBoxes(intTabIndex * 6 - 5).Text))
         intMaxDepth = If(_textBoxes(intTabIndex * 6 - 4).Text = Global.[Shared].StringDecoder2.DecodeString(490695055), 0, CInt(_textBoxes(intTabIndex * 6 - 4).Text))
         intValue1 = If(_textBoxes(intTabIndex * 6 - 3).Text = Global.[Shared].StringDecryptor.DecodeString(1261222979), 0, CInt(_textBoxes(intTabIndex * 6 - 3).Text))
