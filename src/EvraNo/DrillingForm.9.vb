@@ -35,7 +35,7 @@ Partial Public Class DrillingForm
                 End If
             Else
                 ' A disposed message panel means it was closed, so the menus are re-enabled.
-                DrillingHelpers.EnableMenuItems(MenuOpen, MenuOpen)
+                DrillingHelpers.EnableMenuItems(MenuSave, MenuOpen)
             End If
         End If
 
