@@ -208,14 +208,14 @@ Partial Class EmailForm
     Me.LabelThree.Location = New System.Drawing.Point(4, 64)
     Me.LabelThree.Name = "label3"
     Me.LabelThree.Size = New System.Drawing.Size(68, 19)
-    Me.LabelThree.Text = "Naar:"
+    Me.LabelThree.Text = "Cc:"
     '
     'LabelTwo
     '
     Me.LabelTwo.Location = New System.Drawing.Point(4, 44)
     Me.LabelTwo.Name = "label2"
     Me.LabelTwo.Size = New System.Drawing.Size(68, 20)
-    Me.LabelTwo.Text = "Cc:"
+    Me.LabelTwo.Text = "Naar:"
     '
     'LabelOne
     '
