@@ -149,6 +149,7 @@ Partial Public Class EntryForm2
         ' inserted.
         If SharedState.strKleurGrondwater = Resources.StringDecoder.GetString(1261222976) Then
         Else
+            bDAargmedegedeeld = False
             For Each strwaarde As String In TypeComboBox.Items
                 If strwaarde = SharedState.strKleurGrondwater Then
                     bDAargmedegedeeld = True
@@ -204,6 +205,7 @@ Partial Public Class EntryForm2
         ' value goes in at index 1.
         If SharedState.strAfwijkingGrondwater = Resources.StringDecoder.GetString(1261222976) Then
         Else
+            bDAargmedegedeeld = False
             For Each strwaarde As String In CategoryComboBox.Items
                 If strwaarde = SharedState.strAfwijkingGrondwater Then
                     bDAargmedegedeeld = True
