@@ -75,11 +75,11 @@ Namespace EvraNo
         ''' edits to PlnChng show up in the plan.
         ''' </summary>
         Public Sub AddPlanChange(ByVal PlnChng As B2B6DataProjectSIKB1000BatchPlanChange, ByVal blnDataChange As Boolean)
-            ' Overwrites any time the caller set. The stored text comes from
-            ' FormatDateTimeWithSeconds applied to DateTime.Now.
-            PlnChng.ChangeDateTime = FormatDateTimeWithSeconds(DateTime.Now)
-
             If Not (PlnChng Is Nothing) Then
+                ' Overwrites any time the caller set. The stored text comes from
+                ' FormatDateTimeWithSeconds applied to DateTime.Now.
+                PlnChng.ChangeDateTime = FormatDateTimeWithSeconds(DateTime.Now)
+
                 ' When the first sample taker equals strMonsterNemer(1), name, company and
                 ' certificates are all taken from row 1 of strMonsternemersArray, columns 1 to 3,
                 ' so the three fields stay consistent with each other. Otherwise the caller's
