@@ -329,7 +329,7 @@ Namespace EvraNo
         Public Sub DeleteGPSMeasuringPoint(ByVal measPoint As B2B6DataProjectGPSSeriesMeasurementGPSMeasuringPoint, ByVal blnDataChange As Boolean)
             Dim i As Integer
             ' A Nothing argument returns at once, before the list or the changed flag is touched.
-            If measPoint Is Nothing Then
+            If measPoint Is Nothing OrElse GPSMeasuringPoints Is Nothing Then
                 Exit Sub
             End If
             Dim newMeasuringPoints As B2B6DataProjectGPSSeriesMeasurementGPSMeasuringPoint() = Nothing
