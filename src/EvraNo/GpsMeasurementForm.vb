@@ -757,11 +757,11 @@ Public Class GpsMeasurementForm
                     ' The next free number is the new highest ID plus one.
                     Me.LblGpsMetingNr.Text = CStr(DrillingHelpers.GetMaxMeasuringPointId(Me.myGpsSerieMeting) + 1)
 
-                    ' The proposed name is compared with one based on the highest ID plus two, and
-                    ' assigned only when it already equals it.
+                    ' When the proposed name still equals the old proposal, based on the highest ID
+                    ' plus two, it is moved to the highest ID plus one.
                     If Me.TxtMeetlocatieNaam.Text = ("" & CStr(DrillingHelpers.GetMaxMeasuringPointId(Me.myGpsSerieMeting) + 2)) Then
 
-                        Me.TxtMeetlocatieNaam.Text = ("" & CStr(DrillingHelpers.GetMaxMeasuringPointId(Me.myGpsSerieMeting) + 2))
+                        Me.TxtMeetlocatieNaam.Text = ("" & CStr(DrillingHelpers.GetMaxMeasuringPointId(Me.myGpsSerieMeting) + 1))
 
                     End If
 
@@ -1516,14 +1516,14 @@ Public Class GpsMeasurementForm
         intVolgend = DrillingHelpers.GetMaxMeasuringPointId(myGpsSerieMeting) + 1
         strKandidaat = "" & CStr(intVolgend)
         intTeller = intVolgend
+        intNr = intTeller
 
         'Search for a unique name
         Do While Not DrillingHelpers.IsGpsMeasuringPointNameUnique(strKandidaat, myGpsSerieMeting)
             ' Counts up until IsGpsMeasuringPointNameUnique accepts the candidate.
             intTeller += 1
             strKandidaat = "" & CStr(intTeller)
-            ' intNr is only set inside the loop, so it stays 0 when the first candidate is already
-            ' unique.
+            ' intNr starts at the first candidate number and follows the counter here.
             intNr = intTeller
         Loop
 
