@@ -116,10 +116,12 @@ Public Class GpsSeriesSummaryForm
     ''' </summary>
     Private Sub MeetitemComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MeetitemComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
+            SharedState.blnListBoxChanged = False
             Me.SelectedLocationsListBox.Items.Clear()
 
             Fill_Listbox_Calibratie_punten_Todo()
             Toon_Pijlen()
+            SharedState.blnListBoxChanged = True
         End If
 
         Me.Menu = Me.MainMenu1
@@ -286,10 +288,10 @@ Public Class GpsSeriesSummaryForm
                 If Me.SelectedLocationsListBox.Items.Count > 0 Then
                     For i As Integer = 0 To Me.SelectedLocationsListBox.Items.Count - 1
                         For j As Integer = 0 To Me.AllLocationsListBox.Items.Count - 1
-                            ' Rows are matched by their parsed id, not by full text, because
-                            ' selected rows have lost their calibration tag and may carry a
-                            ' different marker.
-                            If DrillingHelpers.ParseLabCode(Me.SelectedLocationsListBox.Items(i).ToString()) = DrillingHelpers.ParseLabCode(Me.AllLocationsListBox.Items(j).ToString()) Then
+                            ' Rows are matched by their parsed id, and for profiles by their bank,
+                            ' not by full text, because selected rows have lost their calibration
+                            ' tag and may carry a different marker.
+                            If DrillingHelpers.ParseLabCode(Me.SelectedLocationsListBox.Items(i).ToString()) = DrillingHelpers.ParseLabCode(Me.AllLocationsListBox.Items(j).ToString()) And (Me.MeetitemComboBox.SelectedIndex <> 2 OrElse DrillingHelpers.GetCodeType(Me.SelectedLocationsListBox.Items(i).ToString()) = DrillingHelpers.GetCodeType(Me.AllLocationsListBox.Items(j).ToString())) Then
                                 ' The loop leaves right after removing, so the shifted indices are
                                 ' never used. Only the first matching row is removed per selected
                                 ' row.
@@ -521,7 +523,9 @@ Public Class GpsSeriesSummaryForm
         ' Sets the combo text in the same "id - name" form that Fill_Combo_IjKLocatie uses, so
         ' ParseLabCode can read it back later.
         Me.IjkLocationComboBox.Text = CStr(Me.aNewCalibrationPoint.CalibrationPointId) & " - " & Me.aNewCalibrationPoint.CalibrationPointName
+        SharedState.blnListBoxChanged = False
         Fill_Listbox_Calibratie_punten_Todo()
+        SharedState.blnListBoxChanged = True
 
         Me.Menu = Me.MainMenu1
     End Sub
@@ -706,7 +710,7 @@ Public Class GpsSeriesSummaryForm
                 strB = Mid(Me.SelectedLocationsListBox.Items(i).ToString(), intBegin + 1, 1)
                 strC = Mid(Me.SelectedLocationsListBox.Items(i).ToString(), intBegin + 2, 1)
                 If strA & strB & strC = " [@" Then
-                    strVoor = Mid(Me.SelectedLocationsListBox.Items(i).ToString(), 1, intBegin + 1)
+                    strVoor = Mid(Me.SelectedLocationsListBox.Items(i).ToString(), 1, intBegin)
                     Exit For
                 End If
             Next
