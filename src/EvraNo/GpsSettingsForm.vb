@@ -154,10 +154,12 @@ Namespace EvraNo
 
             If Gps2ComPortBox.Text <> My.Resources.TBt_Nee_UK And Gps2BaudRateBox.Text <> My.Resources.TBt_Nee_UK Then
 
-                ' CInt is safe here only because the guard above has excluded the TBt_Nee_UK entry
-                ' and the baud list otherwise holds numeric strings; text typed by the user into
-                ' the box is not checked.
-                DrillingHelpers.TryOpenPortWithMessage(DrillingHelpers.FindPortName(Gps2ComPortBox.Text), CInt(Gps2BaudRateBox.Text), True)
+                ' The guard above has excluded the TBt_Nee_UK entry; text typed by the user into
+                ' the box is only used when it parses as a whole number.
+                Dim iBaud2 As Integer
+                If Integer.TryParse(Gps2BaudRateBox.Text, iBaud2) Then
+                    DrillingHelpers.TryOpenPortWithMessage(DrillingHelpers.FindPortName(Gps2ComPortBox.Text), iBaud2, True)
+                End If
 
             End If
 
@@ -487,6 +489,7 @@ Namespace EvraNo
                 SearchProgressBar.Value = 10
 
                 ' We have at least one GPS receiver, lets find out which one.
+                If strGpsPorts Is Nothing Then strGpsPorts = New String() {}
                 System.Array.Sort(strGpsPorts)
 
                 Dim BaudRates() As Integer = New Integer() {4800, 9600, 19200, 28800, 33600, 57600, 115200}
@@ -495,7 +498,7 @@ Namespace EvraNo
                 ' Example: with two candidate ports there are 2 × 7 = 14 attempts and 80 / 14 =
                 ' 5.71, which CInt rounds to 6, so the bar ends near 10 + 14 × 6 = 94; with one
                 ' port the step is 11 and the bar ends near 87.
-                Dim iStepSize As Integer = CInt(80 / (strGpsPorts.Length * BaudRates.Length))
+                Dim iStepSize As Integer = CInt(80 / (Math.Max(1, strGpsPorts.Length) * BaudRates.Length))
 
                 For Each strCOM As String In strGpsPorts
 
