@@ -1036,7 +1036,7 @@ Public Class B2B6DataProjectSIKB2000DrillingDrillingLevel
             ' values stays in the array. If the same object was added twice, both occurrences are
             ' removed. The query builds a new array, which replaces the old one through the
             ' setter.
-            Me.BarcodeSamples = (From st In Me.BarcodeSamples Where st IsNot BarcodeSample).ToArray
+            Me.BarcodeSamples = (From st In If(Me.BarcodeSamples, New B2B6DataProjectSIKB2000DrillingDrillingLevelBarcodeSample() {}) Where st IsNot BarcodeSample).ToArray
 
             ' An empty result becomes Nothing again, so an emptied layer matches one that never
             ' had samples. It writes no wrapper element, and the next AddBarcodeSample takes its
@@ -1554,7 +1554,7 @@ Public Class B2B6DataProjectSIKB2000DrillingDrillingLevelTestTrench
 
             ' Every reference to this exact object is filtered out into a new array. Equal-looking
             ' but distinct sample objects are kept.
-            Me.BarcodeSamples = (From st In Me.BarcodeSamples Where st IsNot BarcodeSample).ToArray
+            Me.BarcodeSamples = (From st In If(Me.BarcodeSamples, New B2B6DataProjectSIKB2000DrillingDrillingLevelTestTrenchBarcodeSample() {}) Where st IsNot BarcodeSample).ToArray
 
             ' Setting an empty result back to Nothing keeps the empty case identical to a trench
             ' that never had samples, both in the XML and for the next add.
