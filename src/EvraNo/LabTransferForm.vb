@@ -126,12 +126,14 @@ Partial Public Class LabTransferForm
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Cursor.Current = Cursors.WaitCursor
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
+        SharedState.blnComboBoxChanged = False
         If BarcodeTextBox.Text <> "" Then
             SaveToDataset("")
             BarcodeTextBox.Text = ""
             LoadBarcodes()
             BarcodeTextBox.Focus()
         End If
+        SharedState.blnComboBoxChanged = True
         BarcodeTextBox.Focus()
         Cursor.Current = Cursors.Default
         Me.Menu = MainMenu1
