@@ -284,6 +284,11 @@ Public Class LabTransferForm2
                 curPartijkeuringFormSample.ID += 1
                 newPartijkeuringFormSample = DeepCloner.CloneAs(Of B2B6DataProjectSIKB1000BatchFormSample)(DrillingHelpers.FindSampleById(intDatabaseRecord, curPartijkeuringForm))
                 newPartijkeuringFormSample.ID -= 1
+                If Me.curPartijkeuringFormSample Is curPartijkeuringForm.Samples(intDatabaseRecord - 1) Then
+                    Me.curPartijkeuringFormSample = newPartijkeuringFormSample
+                ElseIf Me.curPartijkeuringFormSample Is curPartijkeuringForm.Samples(intDatabaseRecord - 2) Then
+                    Me.curPartijkeuringFormSample = curPartijkeuringFormSample
+                End If
                 curPartijkeuringForm.Samples(intDatabaseRecord - 2) = newPartijkeuringFormSample
                 curPartijkeuringForm.Samples(intDatabaseRecord - 1) = curPartijkeuringFormSample
             End If
@@ -323,6 +328,11 @@ Public Class LabTransferForm2
                 curPartijkeuringFormSample.ID += 1
                 newPartijkeuringFormSample = DeepCloner.CloneAs(Of B2B6DataProjectSIKB1000BatchFormSample)(DrillingHelpers.FindSampleById(intDatabaseRecord + 1, curPartijkeuringForm))
                 newPartijkeuringFormSample.ID -= 1
+                If Me.curPartijkeuringFormSample Is curPartijkeuringForm.Samples(intDatabaseRecord - 1) Then
+                    Me.curPartijkeuringFormSample = curPartijkeuringFormSample
+                ElseIf Me.curPartijkeuringFormSample Is curPartijkeuringForm.Samples(intDatabaseRecord) Then
+                    Me.curPartijkeuringFormSample = newPartijkeuringFormSample
+                End If
                 curPartijkeuringForm.Samples(intDatabaseRecord - 1) = newPartijkeuringFormSample
                 curPartijkeuringForm.Samples(intDatabaseRecord) = curPartijkeuringFormSample
             End If
