@@ -38,11 +38,12 @@ Partial Public Class MainForm2
             Else
                 SharedState.blnSaveDataFile = True
             End If
-            ' Saves only when a name was confirmed. RefreshForm then opens the file browser so
-            ' another data file can be loaded.
+            ' Saves only when a name was confirmed. After a successful save RefreshForm opens the
+            ' file browser so another data file can be loaded.
             If SharedState.blnSaveDataFile = True Then
-                TrySaveData()
-                RefreshForm()
+                If TrySaveData() Then
+                    RefreshForm()
+                End If
             End If
         End If
         ' Answering No, or having no changes at all, goes straight to RefreshForm without saving.
@@ -343,12 +344,13 @@ Partial Public Class MainForm2
                 SharedState.blnSaveDataFile = True
             End If
             If SharedState.blnSaveDataFile = True Then
-                TrySaveData()
-                ' The spec is reset and the data dropped whatever TrySaveData returned.
-                SharedState.strFilespec = Resources.StringDecoder2.Decode(1261222983)
-                SharedState.myB2B6Data = Nothing
-                ClearForm()
-                blnResult = True
+                ' The spec is reset and the data dropped only when TrySaveData succeeded.
+                If TrySaveData() Then
+                    SharedState.strFilespec = Resources.StringDecoder2.Decode(1261222983)
+                    SharedState.myB2B6Data = Nothing
+                    ClearForm()
+                    blnResult = True
+                End If
             End If
         End If
         If iBtn = MsgBoxResult.No Or Not SharedState.blnCurrentDataChanged Then
