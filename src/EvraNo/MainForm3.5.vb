@@ -104,6 +104,7 @@ Partial Public Class MainForm3
         If blnTmp Then
             If Me.SaveButton.Text = "" Then
                 If Me._levelList.IndividualMeasurings IsNot Nothing Then
+                    Dim intRow As Integer = 0
                     For Each cmi In Me._levelList.IndividualMeasurings
                         ' Readings with an empty angle are skipped. Other angles are rebuilt from
                         ' their identifier and segment 1, joined with SharedState.Rds as the
@@ -113,13 +114,14 @@ Partial Public Class MainForm3
                             'Do NOTHING
                         ElseIf CDbl(DrillingHelpers.ExtractIdentifier(cmi.Angle) & SharedState.Rds & DrillingHelpers.ExtractSegment(cmi.Angle, 1)) > 360 Then
                             MsgBox(Chr(34) & cmi.ID & Chr(34) & Chr(13) & "Ongeldige hoek!" & Chr(13) & "Verander dit doormiddel van cirkel links te zetten.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                            ' Selects the offending row on the assumption that row indexes run one
-                            ' behind IDs, so reading ID 3 selects row 2.
-                            Me.ResultList.SelectedIndex = cmi.ID - 1
+                            ' Selects the offending row by the reading's position in the list,
+                            ' because IDs may have gaps.
+                            Me.ResultList.SelectedIndex = intRow
                             blnTmp = False
                             ' Stops at the first bad angle, so only one message is shown.
                             Exit For
                         End If
+                        intRow += 1
                     Next
                 End If
             End If
