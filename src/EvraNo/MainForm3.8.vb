@@ -371,7 +371,7 @@ Partial Public Class MainForm3
 
             DrillingHelpers.ResetEmptyTextBoxes(MainPanel)
 
-            If Not CodeBox.Text = "-" Or Not DescriptionBox.Text = "-" Or Not QuantityBox.Text = "-" Or Not LevelTextBox.Text = "-" Then
+            If CodeBox.Text = "-" Or DescriptionBox.Text = "-" Or QuantityBox.Text = "-" Or LevelTextBox.Text = "-" Then
 
                 MsgBox("Ikke alle felt er fylt ut korrekt.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
