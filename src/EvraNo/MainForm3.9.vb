@@ -121,6 +121,7 @@ Partial Public Class MainForm3
                 GetNoteLabel().Visible = False
                 GetActiveCheck().Visible = False
                 GetReadOnlyCheck().Checked = False
+                GetActiveCheck().Checked = False
                 GetPriceLabel().Visible = True
                 GetNoteBox().Visible = True
                 GetQuantityLabel().Visible = True
