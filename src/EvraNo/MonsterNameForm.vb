@@ -84,7 +84,7 @@ Public Class MonsterNameForm
             ' Picking "Geen" or leaving the text empty marks that there is no second sampler. The
             ' row search is then skipped.
             If SecondNameComboBox.Text = "Geen" Or SecondNameComboBox.Text = "" Then
-                SharedState.strMonsternemersArray(11, 1) = "Tweedemonsternemer"
+                SharedState.strMonsternemersArray(11, 1) = "Nee"
                 SecondCompanyLabel.Text = "Geen"
             Else
                 SharedState.strMonsternemersArray(11, 1) = "Ja"
@@ -118,6 +118,7 @@ Public Class MonsterNameForm
     ''' Nothing), and "Geen" is always added last as the way to choose no second sampler.
     ''' </summary>
     Public Sub InitMonsternemerComboboxes()
+        SharedState.blnComboBoxChanged = False
         FirstNameComboBox.Items.Clear()
         SecondNameComboBox.Items.Clear()
         For a As Integer = 1 To 10
@@ -135,8 +136,8 @@ Public Class MonsterNameForm
         SharedState.blnComboBoxChanged = False
         FirstNameComboBox.Text = SharedState.strMonsternemersArray(1, 1)
         FirstCompanyLabel.Text = SharedState.strMonsternemersArray(1, 2)
-        ' The second combo box shows row 2 only when the state cell holds exactly this string.
-        If SharedState.strMonsternemersArray(11, 1) = "tweedemonsternemer" Then
+        ' The second combo box shows row 2 only when the state cell holds "Ja".
+        If SharedState.strMonsternemersArray(11, 1) = "Ja" Then
             SecondNameComboBox.Text = SharedState.strMonsternemersArray(2, 1)
             SecondCompanyLabel.Text = SharedState.strMonsternemersArray(2, 2)
         End If
