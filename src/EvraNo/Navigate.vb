@@ -48,11 +48,13 @@ Public Class Navigate
                     ' check of deze dichterbij staat dan de ander
                     If Naast Is Nothing Then Naast = c
 
-                    ' The first qualifying control seeds Naast; a later one replaces it only if it
-                    ' is no farther vertically and also no farther by horizontal centre. On ties
+                    ' The first qualifying control seeds Naast; a later one replaces it if it is
+                    ' nearer vertically, or equally near and no farther by horizontal centre. On ties
                     ' the later control in the Controls collection wins, so the result depends on
                     ' collection order.
-                    If Y_position_start(Huidig) - Y_position_end(c) <= Y_position_start(Huidig) - Y_position_end(Naast) Then
+                    If Y_position_start(Huidig) - Y_position_end(c) < Y_position_start(Huidig) - Y_position_end(Naast) Then
+                        Naast = c
+                    ElseIf Y_position_start(Huidig) - Y_position_end(c) = Y_position_start(Huidig) - Y_position_end(Naast) Then
                         'bekijk of de postie nog dichter is
                         If Math.Abs(X_position_center(c) - X_position_center(Huidig)) <= Math.Abs(X_position_center(Naast) - X_position_center(Huidig)) Then
                             Naast = c
@@ -104,7 +106,9 @@ Public Class Navigate
                     If Naast Is Nothing Then Naast = c
 
                     ' The same two-step closeness rule as Up applies, using absolute distances.
-                    If Math.Abs(Y_position_start(c) - Y_position_end(Huidig)) <= Math.Abs(Y_position_start(Naast) - Y_position_end(Huidig)) Then
+                    If Math.Abs(Y_position_start(c) - Y_position_end(Huidig)) < Math.Abs(Y_position_start(Naast) - Y_position_end(Huidig)) Then
+                        Naast = c
+                    ElseIf Math.Abs(Y_position_start(c) - Y_position_end(Huidig)) = Math.Abs(Y_position_start(Naast) - Y_position_end(Huidig)) Then
                         'bekijk of de postie nog dichter is
                         If Math.Abs(X_position_center(c) - X_position_center(Huidig)) <= Math.Abs(X_position_center(Naast) - X_position_center(Huidig)) Then
                             Naast = c
@@ -166,7 +170,7 @@ Public Class Navigate
                     Naast = Huidig
                 End If
             Else
-                Naast.TabIndex = 1
+                Naast = GetControl_with_index(1, pnlachtergrond)
             End If
 
 
