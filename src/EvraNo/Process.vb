@@ -69,7 +69,7 @@ Public Class Process
       th32ParentProcessID = GetUInt32(p, 24)
       pcPriClassBase = GetUInt32(p, 28)
       dwFlags = GetUInt32(p, 32)
-      szExeFile = GetString(p, 36, 260)
+      szExeFile = GetString(p, 36, 260 * 2)
       th32MemoryBase = GetUInt32(p, 36 + 260 * 2)
       th32AccessKey = GetUInt32(p, 36 + 260 * 2 + 4)
     End Sub
@@ -195,8 +195,8 @@ Public Class Process
     ' Opens the process by the ID captured at enumeration, with access value 1 and no handle
     ' inheritance.
     p = OpenProcess(1, False, CInt(m_processId))
-    ' A result of -1 ends Kill without terminating or closing anything.
-    If p = CType(-1, IntPtr) Then
+    ' A null result or -1 ends Kill without terminating or closing anything.
+    If p = IntPtr.Zero OrElse p = CType(-1, IntPtr) Then
       Return
     End If
 
