@@ -296,7 +296,7 @@ Public Class ProjectInfoForm
 
                 Dim strTotaal As String = DrillingHelpers.ConvertDeviationValue(curPartijkeuringPlan.Volume, curPartijkeuringPlan.Density)
 
-                Dim strNumberOfGrabbings As String = DrillingHelpers.GetDescription(strLabelFontSize)
+                Dim strNumberOfGrabbings As String = DrillingHelpers.GetDescription(curPartijkeuringPlan.Protocol)
 
                 strWaarde = DrillingHelpers.CalculateMinutes(strTotaal, curPartijkeuringPlan.Debiet, strNumberOfGrabbings)
                 AddRegel(Resources.StringDecoder.GetString(1261223156) & strWaarde & If(strWaarde <> Resources.StringDecoder3.GetString(1261222982), [Shared].StringDecoder.Decode(490694970), [Shared].StringDecoder2.DecodeString(490695055)), 1)
