@@ -156,7 +156,7 @@ Partial Class SampleEntryForm
         Me.SaveButton.Name = "cmdBewaren"
         Me.SaveButton.Size = New System.Drawing.Size(109, 20)
         Me.SaveButton.TabIndex = 4
-        Me.SaveButton.Text = "Verwijder monster."
+        Me.SaveButton.Text = "Bewaren"
         '
         'LabButton
         '
@@ -317,7 +317,7 @@ Partial Class SampleEntryForm
         'FileMenuItem
         '
         Me.FileMenuItem.MenuItems.Add(Me.SaveMenuItem)
-        Me.FileMenuItem.Text = "-"
+        Me.FileMenuItem.Text = "Bestand"
         '
         'SaveMenuItem
         '
