@@ -455,8 +455,8 @@ Public Class SampleEntryForm
             frm.curDrillingLevel = curDrillingLevel
             frm.ShowDialog()
         End Using
-        SharedState.blnCloseCallingForm = False
         Close()
+        SharedState.blnCloseCallingForm = False
         Me.Menu = MainMenuBar
     End Sub
 
@@ -599,12 +599,12 @@ Public Class SampleEntryForm
     Private Sub StoreInFields()
         ' Gegevens uit het formulier opslaan in de laag.
 
-        If curDrillingLevel.Sealed <> ClosedCheck.ToString Then
+        If curDrillingLevel.Sealed <> If(ClosedCheck.Checked, "", "") Then
             curDrillingLevel.Sealed = If(ClosedCheck.Checked, "", "")
             DrillingHelpers.MarkDataChanged()
         End If
 
-        If curDrillingLevel.Stirred <> GeroerdCheck.ToString Then
+        If curDrillingLevel.Stirred <> If(GeroerdCheck.Checked, "", "") Then
             curDrillingLevel.Stirred = If(GeroerdCheck.Checked, "", "")
             DrillingHelpers.MarkDataChanged()
         End If
@@ -614,7 +614,7 @@ Public Class SampleEntryForm
             curDrillingLevel.DrillingSystem = DrillingSystemComboBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
-        If curDrillingLevel.SampleTube <> SteekbusCheck.ToString Then
+        If curDrillingLevel.SampleTube <> If(SteekbusCheck.Checked, "", "") Then
             curDrillingLevel.SampleTube = If(SteekbusCheck.Checked, "", "")
             DrillingHelpers.MarkDataChanged()
         End If
