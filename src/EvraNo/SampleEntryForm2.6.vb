@@ -15,11 +15,12 @@ Partial Public Class SampleEntryForm2
         With Me
             ' The newest sample is the one with the largest ID; for example, IDs 3, 7 and 5 give
             ' 7.
-            Dim newMaxID As Integer = (From b As B2B6DataProjectIndividualSample In Me.curProject.IndividualSamples
-                                       Select b.ID).Max
+            Dim newMaxID As Integer
 
             'Take the sample with the highest ID
             If Me.curProject.IndividualSamples IsNot Nothing Then
+                newMaxID = (From b As B2B6DataProjectIndividualSample In Me.curProject.IndividualSamples
+                            Select b.ID).DefaultIfEmpty().Max
                 ' Every sample is compared with the top ID, so if two samples shared it, the last
                 ' one in the array would become the current sample.
                 For Each Sample As B2B6DataProjectIndividualSample In Me.curProject.IndividualSamples
