@@ -182,7 +182,7 @@ Partial Public Class SampleEntryForm2
         ' IsDisposed is checked first so that Name and Visible are never read from a disposed
         ' panel.
         If [Shared].SharedState.MessagePanel.IsDisposed Then
-            [Shared].DrillingHelpers.EnableMenuItems(FileMenuItem, FileMenuItem)
+            [Shared].DrillingHelpers.EnableMenuItems(SaveMenuItem, FileMenuItem)
         ElseIf [Shared].SharedState.MessagePanel.Name = Me.Name & [Shared].StringDecoder3.DecodeString(490694694) And [Shared].SharedState.MessagePanel.Visible Then
             [Shared].DrillingHelpers.FocusOkButton([Shared].SharedState.MessagePanel)
             [Shared].DrillingHelpers.DisableMenuItems(SaveMenuItem, FileMenuItem)
