@@ -474,10 +474,10 @@ Public Class SampleEntryForm3
             SampleSizeTextBox.Focus()
             DrillingHelpers.MarkDataChanged()
 
-        End If
+            ' This unlocks the controls that EditSampleMenuItem_Click locked.
+            EnableDetailFields(False)
 
-        ' This unlocks the controls that EditSampleMenuItem_Click locked.
-        EnableDetailFields(False)
+        End If
 
         SharedState.blnComboBoxChanged = True
         Menu = Me.mnuMenu
@@ -627,7 +627,7 @@ Public Class SampleEntryForm3
 
     Private Sub SampleListBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SampleListBox.SelectedIndexChanged
 
-        If SampleListBox.Items.Count > 0 Then
+        If SampleListBox.Items.Count > 0 And SampleListBox.SelectedIndex >= 0 Then
 
             Dim curDetailMonster As B2B6DataProjectSIKB1000BatchFormSample
             ' The ID is parsed from the selected line's text, and the sample's name and remark are
