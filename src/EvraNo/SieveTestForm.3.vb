@@ -138,6 +138,8 @@ Partial Public Class SieveTestForm
                 SharedState.blnTextBoxChanged = True
                 SharedState.blnComboBoxChanged = True
 
+                SharedState.blnCloseCallingForm = False
+
                 Using frmBekijkMonsterNamePlan As New BatchDefinitionForm
 
                     With frmBekijkMonsterNamePlan
@@ -156,6 +158,10 @@ Partial Public Class SieveTestForm
                 ' so ValidateOnClosing validates and saves again.
                 If SharedState.blnCloseCallingForm = True Then
                     Me.Close()
+                    SharedState.blnTextBoxChanged = True
+                    SharedState.blnComboBoxChanged = True
+                    Cursor.Current = Cursors.Default
+                    Exit Sub
                 End If
 
 
