@@ -37,7 +37,6 @@ Public Class SmartFieldForm
             ' save, otherwise the saved data would still hold the old company and parameter code.
             fill_arrMonsternemers()
             DrillingHelpers.SaveMonsterDataToRegistry()
-            Me.Close()
         End If
 
         Cursor.Current = Cursors.Default
@@ -111,14 +110,15 @@ Public Class SmartFieldForm
     Private Sub DeleteMonsterMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteMonsterMenuItem.Click
         Dim intNummerMonsternemer, intNummerMonsternemerOudeArray, intNummerMonsternemerHulpvariable As Integer
         intNummerMonsternemer = 0
-        ' The name is searched in slots 1 to 10 only. If no slot matches, the index stays 0, so
-        ' slot 0 is the one cleared and the shift below starts from slot 0.
+        ' The name is searched in slots 1 to 10 only. If no slot matches, the index stays 0 and
+        ' nothing is deleted.
         For intNummerMonsternemerOudeArray = 1 To 10
             If SharedState.strMonsternemersArray(intNummerMonsternemerOudeArray, 1) = NameComboBox.Text Then
                 intNummerMonsternemer = intNummerMonsternemerOudeArray
                 Exit For
             End If
         Next
+        If intNummerMonsternemer = 0 Then Exit Sub
         ' All three columns of the found slot are cleared: name, company and parameter code. They
         ' are cleared before the shift, so the slot is empty even when no later entry moves into
         ' it.
@@ -519,10 +519,10 @@ Public Class SmartFieldForm
 
                 Exit Do
             End If
-            ' The loop continues slot by slot until a stored name equals the combo text; no other
-            ' condition ends it.
+            ' The loop continues slot by slot until a stored name equals the combo text or the
+            ' last slot of the array has been checked.
             intnummerMonsternemer = intnummerMonsternemer + 1
-        Loop
+        Loop While intnummerMonsternemer <= SharedState.strMonsternemersArray.GetUpperBound(0)
     End Sub
 
     ''' <summary>
