@@ -234,7 +234,7 @@ Partial Public Class SmartFieldForm2
         End If
 
         GetChoiceComboBox().TabIndex = GetStreetBox().TabIndex
-        GetChoiceComboBox().TabIndex = 1001
+        GetStreetBox().TabIndex = 1001
         ' Puts the hidden text box back to its placeholder so the next swap starts from a known
         ' value.
         GetStreetBox().Text = "Select an Item"
@@ -311,7 +311,7 @@ Partial Public Class SmartFieldForm2
         End If
 
         SecondaryComboBox().TabIndex = GetSearchBox().TabIndex
-        SecondaryComboBox().TabIndex = 1011
+        GetSearchBox().TabIndex = 1011
         GetSearchBox().Text = "Select an Item"
 
         If SecondaryComboBox().Text = "Change Frequency" Then
@@ -388,7 +388,7 @@ Partial Public Class SmartFieldForm2
         End If
 
         PrimaryComboBox().TabIndex = GetTitleBox().TabIndex
-        PrimaryComboBox().TabIndex = 1012
+        GetTitleBox().TabIndex = 1012
         ' Resets the hidden title box to the placeholder text that ResetThirdEntryBox also writes.
         GetTitleBox().Text = "Change Frequency"
 
