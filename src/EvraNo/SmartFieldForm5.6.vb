@@ -207,7 +207,7 @@ Partial Public Class SmartFieldForm5
                     curPartijkeuring.Form = _batchForm
 
                 End If
-            ElseIf _grabbingTextBoxes(i).Text = Resources.StringDecoder2.Decode(1261222983) Or _grabbingTextBoxes(i + 1).Text = Resources.StringDecoder3.GetString(1261222982) And _grabbingTextBoxes(i + 2).Text = [Shared].StringDecoder.Decode(490695054) Then
+            ElseIf _grabbingTextBoxes(i).Text = Resources.StringDecoder2.Decode(1261222983) And _grabbingTextBoxes(i + 1).Text = Resources.StringDecoder3.GetString(1261222982) And _grabbingTextBoxes(i + 2).Text = [Shared].StringDecoder.Decode(490695054) Then
                 ' The blank-row branch only trims the array. It does so only when this row
                 ' occupies the last slot, and then removes exactly one element.
                 If Not _batchForm.BatchSubSections Is Nothing Then
