@@ -589,7 +589,7 @@ Public Class B2B6DataProjectIndividualSample
     ''' </summary>
     Public Sub DeleteBarcodeSample(ByVal BarcodeSample As B2B6DataProjectIndividualSampleBarcodeSample, ByVal blnDataChange As Boolean)
 
-        If BarcodeSample Is Nothing Then
+        If BarcodeSample Is Nothing OrElse Me.BarcodeSamples Is Nothing Then
             Exit Sub
         End If
 
@@ -943,11 +943,10 @@ Public Class B2B6DataProjectLevelList
     ''' </summary>
     Public Sub AddIndividualMeasuring(ByVal IndMeas As B2B6DataProjectLevelListIndividualMeasuring, ByVal blnDataChange As Boolean)
 
-        ' Every added reading gets the current local time in the DrillingHelpers seconds format,
-        ' overwriting any IdCreationDate the caller set.
-        IndMeas.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
-
         If IndMeas IsNot Nothing Then
+            ' Every added reading gets the current local time in the DrillingHelpers seconds format,
+            ' overwriting any IdCreationDate the caller set.
+            IndMeas.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
             ' If the first sampler still equals the value StringDecoder3 returns for this key, the
             ' whole first trio is replaced from row 1 of SharedState.strMonsternemersArray.
             ' Columns 1, 2 and 3 feed the name, company and certificates.
@@ -1514,7 +1513,7 @@ Public Class B2B6DataProjectSC540AsbestosInspection
     ''' </summary>
     Public Sub DeleteSpace(ByVal space As B2B6DataProjectSC540AsbestosInspectionSpace, ByVal blnDataChange As Boolean)
 
-        If space Is Nothing Then
+        If space Is Nothing OrElse Me.Spaces Is Nothing Then
             Exit Sub
         End If
 
