@@ -354,9 +354,9 @@ Public Class B2B6DataProjectSC540AsbestosInspectionSpaceMaterial
     ''' sample taker 2. That array must allow row 11 and column 3 for these lookups.
     ''' </summary>
     Public Sub AddBarcodeSample(ByVal BCsmpl As B2B6DataProjectSC540AsbestosInspectionSpaceMaterialBarcodeSample, ByVal blnDataChange As Boolean)
-        ' The stamp always overwrites any DateTime the sample already carried.
-        BCsmpl.DateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
         If Not BCsmpl Is Nothing Then
+            ' The stamp always overwrites any DateTime the sample already carried.
+            BCsmpl.DateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
 
             ' Sample taker 1 details are replaced only when the current name equals this decoded
             ' value. Any other name, including one the user typed, is left as is.
