@@ -43,8 +43,8 @@ Partial Public Class frm3fast
             For Each Drilling As B2B6DataProjectSIKB2000Drilling In curProject.SIKB2000Drillings
                 If Not Drilling.DrillingLevels Is Nothing Then
                     For Each Level As B2B6DataProjectSIKB2000DrillingDrillingLevel In Drilling.DrillingLevels
-                        ' All three flags are worked out before anything is inserted, so if two
-                        ' equal texts in one level are both missing, each of them is added.
+                        ' All three flags are worked out before anything is inserted; a text equal
+                        ' to one that is inserted later in this level is marked as found.
                         Dim boolWeg1Gevonden As Boolean = False
                         Dim boolWeg2Gevonden As Boolean = False
                         Dim boolWeg3Gevonden As Boolean = False
@@ -68,6 +68,12 @@ Partial Public Class frm3fast
                                 Exit For
                             End If
                         Next
+                        If Level.DeviationDifferent2Text = Level.DeviationDifferent3Text Then
+                            boolWeg2Gevonden = True
+                        End If
+                        If Level.DeviationDifferent1Text = Level.DeviationDifferent3Text OrElse Level.DeviationDifferent1Text = Level.DeviationDifferent2Text Then
+                            boolWeg1Gevonden = True
+                        End If
                         ' Missing texts go to PrependToArray in the order 3, 2, 1, and each result
                         ' replaces the shared array, so the next scan sees the new entries.
                         If boolWeg3Gevonden = False Then
