@@ -180,9 +180,9 @@ Partial Public Class frm3fast
                     DetailList.SelectedIndex = 0
                 End If
             End If
-            ' UnitBox shows the selected sample's lab only when the index is above 0. Otherwise it
-            ' falls back to the lab shared for the level.
-            If ChoiceList.SelectedIndex > 0 Then
+            ' UnitBox shows the selected sample's lab only when a ChoiceList entry is selected.
+            ' Otherwise it falls back to the lab shared for the level.
+            If ChoiceList.SelectedIndex >= 0 Then
                 _barcodeSample = FindBarcodeSample(ChoiceList.SelectedItem.ToString, level)
                 UnitBox.Text = _barcodeSample.TransportedToLab
             Else
