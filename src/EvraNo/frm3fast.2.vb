@@ -23,11 +23,11 @@ Partial Public Class frm3fast
 
         Call ResetSelectionControls()
         ' The tab flag is forced True while BuildMenu runs. The value it held before is kept here
-        ' and then copied into blnTabControlChanged.
+        ' and then restored.
         Dim blnFormerTabIndexChanged As Boolean = SharedState.blnTabIndexChanged
         SharedState.blnTabIndexChanged = True
         Call BuildMenu()
-        SharedState.blnTabControlChanged = blnFormerTabIndexChanged
+        SharedState.blnTabIndexChanged = blnFormerTabIndexChanged
         Call WireEntryBoxes()
         Call DrillingHelpers.SyncGroundCodeMenuItem(OptionMenuItem, False)
 
