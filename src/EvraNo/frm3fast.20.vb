@@ -37,6 +37,7 @@ Partial Public Class frm3fast
     Private Function ValidateDrillingInputs() As Boolean
 
         Dim GoOn As Boolean = True
+        Dim newBottom As Integer
 
         ' An empty SeventhTextBox fails at once and also skips the neighbour-level check below.
         If SeventhTextBox.Text = "" Then
@@ -49,9 +50,9 @@ Partial Public Class frm3fast
 
         If GoOn = True Then
 
-            ' The neighbour check runs only when the bottom depth entered differs from the stored
-            ' DepthBottom.
-            If SixthTextBox.Text <> _drillingLevel.DepthBottom Then
+            ' The neighbour check runs only when the bottom depth entered is a whole number that
+            ' differs from the stored DepthBottom.
+            If SixthTextBox.Text <> _drillingLevel.DepthBottom AndAlso ReadIntegerBox(SixthTextBox, newBottom, False) Then
 
                 ' Looks up the next level by ID + 1; for example, editing level 3 fetches level 4.
                 _currentDrillingLevel = DrillingHelpers.FindDrillingLevel(_drillingLevel.ID + 1, _drilling)
@@ -63,7 +64,7 @@ Partial Public Class frm3fast
                     ' Example: the next level's bottom is 150 and the new bottom is 120, so 120 <=
                     ' 150 and the user is offered to move the next top to 120. A new bottom of 160
                     ' goes to the Else branch and is rejected.
-                    If CInt(SixthTextBox.Text) <= DrillingHelpers.ParseIntegerSafe(_currentDrillingLevel.DepthBottom) Then
+                    If newBottom <= DrillingHelpers.ParseIntegerSafe(_currentDrillingLevel.DepthBottom) Then
 
                         ' The next level is changed only when the prompt returns 6; any other
                         ' result fails validation.
@@ -76,8 +77,8 @@ Partial Public Class frm3fast
 
                             MsgBox(Str66 & _currentDrillingLevel.ID & Str74 & SixthTextBox.Text & Str73 & _drillingLevel.ID & Str65, MsgBoxStyle.Information, strDialogTitle)
                         Else
-                            SixthTextBox.Focus()
                             SeventhTextBox.Focus()
+                            SixthTextBox.Focus()
                             GoOn = False
                         End If
                     Else
@@ -92,44 +93,44 @@ Partial Public Class frm3fast
             End If
         End If
 
-        ' Empty boxes leave their variable at 0, while non-numeric text makes CInt throw. This
+        ' Empty boxes leave their variable at 0, while non-numeric text fails validation. This
         ' parsing runs even when an earlier check has already failed.
         Dim T1, T2, G, S, L, W As Integer
 
         If SeventhTextBox.Text = "" Then
 
         Else
-            T1 = CInt(SeventhTextBox.Text)
+            If Not ReadIntegerBox(SeventhTextBox, T1, GoOn) Then GoOn = False
         End If
 
         If SixthTextBox.Text = "" Then
 
         Else
-            T2 = CInt(SixthTextBox.Text)
+            If Not ReadIntegerBox(SixthTextBox, T2, GoOn) Then GoOn = False
         End If
 
         If FifthTextBox.Text = "" Then
 
         Else
-            G = CInt(FifthTextBox.Text)
+            If Not ReadIntegerBox(FifthTextBox, G, GoOn) Then GoOn = False
         End If
 
         If FourthTextBox.Text = "" Then
 
         Else
-            S = CInt(FourthTextBox.Text)
+            If Not ReadIntegerBox(FourthTextBox, S, GoOn) Then GoOn = False
         End If
 
         If ThirdTextBox.Text = "" Then
 
         Else
-            L = CInt(ThirdTextBox.Text)
+            If Not ReadIntegerBox(ThirdTextBox, L, GoOn) Then GoOn = False
         End If
 
         If SecondTextBox.Text = "" Then
 
         Else
-            W = CInt(SecondTextBox.Text)
+            If Not ReadIntegerBox(SecondTextBox, W, GoOn) Then GoOn = False
         End If
 
         If GoOn = True Then
@@ -250,6 +251,21 @@ Partial Public Class frm3fast
 
         Return GoOn
 
+    End Function
+
+    Private Function ReadIntegerBox(ByVal box As TextBox, ByRef value As Integer, ByVal showMessage As Boolean) As Boolean
+        Try
+            value = CInt(box.Text)
+            Return True
+        Catch ex As InvalidCastException
+        Catch ex As OverflowException
+        End Try
+        If showMessage Then
+            MsgBox("Please enter a whole number.", MsgBoxStyle.Exclamation, strDialogTitle)
+            box.Focus()
+            box.SelectAll()
+        End If
+        Return False
     End Function
 
     ''' <summary>
