@@ -194,7 +194,7 @@ Namespace EvraNo
             Dim layerIndex As Integer
             Dim systemIndex As Integer
             SharedState.blnComboBoxChanged = False
-            If Not Me.NameTextBox.Text = "..." Then
+            If Not Me.NameTextBox.Text = "Andere..." Then
                 If Not DrillingHelpers.ComboContainsItem(Me.CategoryBox, Me.NameTextBox.Text, False) Then
                     If Me.ModeBox.Text = "Afwijkingen bij geur..." Then
                         ' The array returned by PrependToArray replaces the shared one, and
