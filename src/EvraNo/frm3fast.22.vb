@@ -19,9 +19,9 @@ Namespace EvraNo
             [Shared].DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
             CommentTextBox.Visible = False
             CommentTextBox.Enabled = False
+            SortBox.TabIndex = CommentTextBox.TabIndex
             CommentTextBox.TabIndex = 1000 ' to prevent next panel from presenting
             SortBox.Visible = True ' Else the main menu is also visible !
-            SortBox.TabIndex = CommentTextBox.TabIndex
             ' This copy must come before the next line overwrites the editor text, or the typed
             ' value would be lost.
             SortBox.Text = CommentTextBox.Text
