@@ -179,6 +179,7 @@ Partial Public Class frm3fast
                     OptionList.SelectedIndex += 1
                 End If
             End If
+            _drillingLevel = Global.[Shared].DrillingHelpers.FindDrillingLevel(Global.[Shared].DrillingHelpers.ParseLabCode(OptionList.Text), _drilling)
             LoadBarcodeSamples(_drillingLevel, Global.[Shared].StringDecoder.Decode(490694908))
             SearchTextBox.Focus()
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
