@@ -137,6 +137,7 @@ Public Class frm5
                 curPartijkeuring = DrillingHelpers.FindBatchById(CInt(InspectionIdComboBox.Text), curProject)
                 curPlan = DrillingHelpers.GetOrCreatePlan(curPartijkeuring)
                 curForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
+                CurDefinition = DrillingHelpers.GetOrCreateDefinition(curForm)
                 ' Reset first because Toon_curPartijkeuring only disables the Now buttons and
                 ' never re-enables them; without this a batch without times would inherit disabled
                 ' buttons.
