@@ -191,14 +191,14 @@ Partial Class frmA11
         Me.Label3.Location = New System.Drawing.Point(3, 45)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(97, 20)
-        Me.Label3.Text = "Gebouwfunctie"
+        Me.Label3.Text = "In gebruik"
         '
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(3, 24)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(97, 20)
-        Me.Label2.Text = "Naam"
+        Me.Label2.Text = "Gebouwfunctie"
         '
         'Label5
         '
