@@ -164,19 +164,6 @@ Public Class frmA11
         cboGebouwfunctie.Items.Add("Kantoor overig")
         cboGebouwfunctie.Items.Add("Scholen")
         cboGebouwfunctie.Items.Add("Stallen")
-        cboGebouwfunctie.Items.Add("Kantoor")
-        cboGebouwfunctie.Items.Add("Kantoor overig")
-        cboGebouwfunctie.Items.Add("Scholen")
-        cboGebouwfunctie.Items.Add("Stallen")
-        cboGebouwfunctie.Items.Add("Kantoor")
-        cboGebouwfunctie.Items.Add("Kantoor overig")
-        cboGebouwfunctie.Items.Add("Scholen")
-        cboGebouwfunctie.Items.Add("Stallen")
-        cboGebouwfunctie.Items.Add("Kantoor")
-        cboGebouwfunctie.Items.Add("Kantoor overig")
-        cboGebouwfunctie.Items.Add("Scholen")
-        cboGebouwfunctie.Items.Add("Stallen")
-        cboGebouwfunctie.Items.Add("Kantoor")
     End Sub
 
     ''' <summary>
