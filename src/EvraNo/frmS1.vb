@@ -86,7 +86,9 @@ Public Class frmS1
   Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHerstel.Click
     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
     [Shared].SharedState.blnSignatureStarted = False
+    Dim oldImage As Image = PictureBox1.Image
     PictureBox1.Image = Nothing
+    If oldImage IsNot Nothing Then oldImage.Dispose()
     PictureBox1.BackColor = Color.Empty
     PictureBox1.Invalidate()
     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -115,7 +117,13 @@ Public Class frmS1
         End Using
       End Using
       ' The image is reloaded from the temporary file before that file is deleted.
-      PictureBox1.Image() = New Bitmap(FILE_NAME)
+      Using fileBmp As New Bitmap(FILE_NAME)
+        Dim copyBmp As New Bitmap(fileBmp.Width, fileBmp.Height)
+        Using g As Graphics = Graphics.FromImage(copyBmp)
+          g.DrawImage(fileBmp, 0, 0)
+        End Using
+        PictureBox1.Image() = copyBmp
+      End Using
       B2B6Data.FileDelete(FILE_NAME)
     End If
   End Sub
