@@ -62,7 +62,7 @@ Namespace [Shared]
                 If humus / gravelFreeFactor > 15 Then
                     If humus / gravelFreeFactor <= 23 Then
                         peatCode = StringDecryptor.DecodeString(1261223683)
-                    ElseIf humus <= 35 Then
+                    ElseIf humus / gravelFreeFactor <= 35 Then
                         peatCode = Resources.StringDecoder3.GetString(1261223692)
                     Else
                         peatCode = Resources.StringDecoder.GetString(1261223047)
@@ -72,7 +72,7 @@ Namespace [Shared]
                 End If
             ElseIf humus / gravelFreeFactor > 70 - 0.35 * (silt / gravelFreeFactor + sand / gravelFreeFactor) Then
                 peatCode = StringDecoder2.DecodeString(490695384)
-            ElseIf humus > 45 - 0.225 * (silt / gravelFreeFactor + sand / gravelFreeFactor) Then
+            ElseIf humus / gravelFreeFactor > 45 - 0.225 * (silt / gravelFreeFactor + sand / gravelFreeFactor) Then
                 peatCode = StringDecryptor.DecodeString(1261223157)
             ElseIf humus / gravelFreeFactor > 30 - 0.15 * (silt / gravelFreeFactor + sand / gravelFreeFactor) Then
                 peatCode = Resources.StringDecoder3.GetString(1261223141)
