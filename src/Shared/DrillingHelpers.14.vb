@@ -253,9 +253,9 @@ Partial Friend Module DrillingHelpers
                             Exit For
                         End If
                     Next
-                    ' When no slot matched, the material is new and gets inserted near the front
-                    ' of the list.
-                    If Not blnAdded Then
+                    ' When no slot matched and the level has a material set, the material is new
+                    ' and gets inserted near the front of the list.
+                    If Not blnAdded AndAlso Not String.IsNullOrEmpty(pLevel.ParticularLayerMaterial) Then
                         ' Grows the array by one slot and keeps the existing contents, leaving the
                         ' new last slot empty for the shift below.
                         ReDim Preserve strBijzondereLagenArr(UBound(strBijzondereLagenArr) + 1)
