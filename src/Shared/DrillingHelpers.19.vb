@@ -111,6 +111,9 @@ Partial Module DrillingHelpers
         If (batchForm.BatchSubSections IsNot Nothing) Then
             For Each subSection As B2B6DataProjectSIKB1000BatchFormBatchSubSection In batchForm.BatchSubSections
                 count += 1
+                If (count > 6) Then
+                    Exit For
+                End If
                 textBoxes((count * 3) - 2).Text = ExtractIdentifier(subSection.AverageHeight)
                 textBoxes((count * 3) - 1).Text = ExtractSegment(subSection.AverageHeight, -1)
                 textBoxes((count * 3) - 0).Text = subSection.SurfaceArea
@@ -207,6 +210,8 @@ Partial Module DrillingHelpers
         Dim rowCount As Integer = CountFilledRows(textBoxes)
         For index As Integer = 1 To ((rowCount * 3) - 2) Step 3
             Dim row As Integer = CInt((index + 2) / 3)
+            factor = 0
+            surface = 0
             If (HasMatchingEntry(row, textBoxes) And HasMissingValue(row, textBoxes)) Then
                 If ((textBoxes(index).Text <> StringDecoder3.DecodeString(490695052)) Or (textBoxes((index + 1)).Text <> Global.Resources.StringDecoder3.GetString(1261222982))) Then
                     ' The factor is parsed from the first two boxes of the row, joined between two
