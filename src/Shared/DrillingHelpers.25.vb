@@ -143,6 +143,8 @@ Partial Module DrillingHelpers
 
         SubKey.Close()
         SubKey3.Close()
+        SubKey2.Close()
+        rk.Close()
 
     End Function
 
@@ -263,9 +265,10 @@ Partial Module DrillingHelpers
             End If
 
             If ValidateCoordinateRanges Then
-                ' CDbl raises an exception if the joined text isn't numeric, and nothing here
-                ' catches it. The test is strictly greater, so a parsed 90 passes and 95 fails.
-                If CDbl(JoinParts("", txtEast.Text, txtNorth.Text, "")) > 90 Then
+                ' Joined text that isn't numeric gets the same message as a value over the
+                ' limit. The test is strictly greater, so a parsed 90 passes and 95 fails.
+                If Not IsNumeric(JoinParts("", txtEast.Text, txtNorth.Text, "")) OrElse _
+                   CDbl(JoinParts("", txtEast.Text, txtNorth.Text, "")) > 90 Then
 
                     Dim s(4) As String
 
