@@ -146,7 +146,7 @@ Namespace [Shared]
             ' This check has no guard on the current time part, so a start reading more than 2000
             ' (in the unit CalculateDistance returns) from the reference point overrides any
             ' earlier time result.
-            If p.RealLattitude IsNot Nothing And p.RealLongitude IsNot Nothing Then
+            If p.RealLattitude IsNot Nothing And p.RealLongitude IsNot Nothing And strStartLat <> Nothing And strStartLon <> Nothing Then
                 If CalculateDistance(p.RealLattitude, p.RealLongitude, strStartLat, strStartLon) > 2000 Then
                     strTimeStatus = Resources.StringDecoder3.GetString(1261223261)
                 End If
