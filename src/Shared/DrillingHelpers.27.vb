@@ -220,7 +220,7 @@ Partial Module DrillingHelpers
     ''' </summary>
     Public Function IsBarcodeAvailableInBatchForms(ByVal barcode As String) As Boolean
         Dim available As Boolean = True
-        If SharedState.myB2B6Data.Projects IsNot Nothing Then
+        If SharedState.myB2B6Data IsNot Nothing AndAlso SharedState.myB2B6Data.Projects IsNot Nothing Then
             For projectIndex = 0 To SharedState.myB2B6Data.Projects.Length - 1
                 Dim project As B2B6DataProject = SharedState.myB2B6Data.Projects(projectIndex)
                 ' A project without batches is skipped and the next project is examined.
