@@ -105,6 +105,8 @@ Partial Friend Module DrillingHelpers
         Dim graphics As System.Drawing.Graphics = form.CreateGraphics()
         Dim pen As New System.Drawing.Pen(color, width)
         graphics.DrawLine(pen, x1, y1, x2, y2)
+        pen.Dispose()
+        graphics.Dispose()
     End Sub
 
     Public Sub DrawEllipse(ByVal form As System.Windows.Forms.Form, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal color As System.Drawing.Color, ByVal penWidth As Integer)
@@ -113,6 +115,8 @@ Partial Friend Module DrillingHelpers
         Dim graphics As System.Drawing.Graphics = form.CreateGraphics()
         Dim pen As New System.Drawing.Pen(color, penWidth)
         graphics.DrawEllipse(pen, x, y, width, height)
+        pen.Dispose()
+        graphics.Dispose()
     End Sub
 
     Public Sub DrawRectangle(ByVal form As System.Windows.Forms.Form, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal color As System.Drawing.Color, ByVal penWidth As Integer)
@@ -120,6 +124,8 @@ Partial Friend Module DrillingHelpers
         Dim graphics As System.Drawing.Graphics = form.CreateGraphics()
         Dim pen As New System.Drawing.Pen(color, penWidth)
         graphics.DrawRectangle(pen, x, y, width, height)
+        pen.Dispose()
+        graphics.Dispose()
     End Sub
 
     Public Sub DrawText(ByVal form As System.Windows.Forms.Form, ByVal text As String, ByVal x As Integer, ByVal y As Integer, ByVal color As System.Drawing.Color, ByVal size As Integer)
@@ -130,6 +136,9 @@ Partial Friend Module DrillingHelpers
         Dim brush As New System.Drawing.SolidBrush(color)
         ' (x, y) is the top-left corner of the text, drawn with a solid brush of the given color.
         graphics.DrawString(text, font, brush, x, y)
+        brush.Dispose()
+        font.Dispose()
+        graphics.Dispose()
     End Sub
 
     ''' <summary>
