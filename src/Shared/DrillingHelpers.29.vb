@@ -15,6 +15,7 @@ Partial Module DrillingHelpers
         Dim usages As String = [Shared].StringDecoder2.DecodeString(490695055)
         ' Projects is read from the shared SharedState.myB2B6Data, not from a parameter, so the
         ' result reflects whatever data set is loaded there.
+        If [Shared].SharedState.myB2B6Data.Projects IsNot Nothing Then
         For Each project As EvraNo.B2B6DataProject In [Shared].SharedState.myB2B6Data.Projects
             If project.LevelLists IsNot Nothing Then
                 For Each levelList As EvraNo.B2B6DataProjectLevelList In project.LevelLists
@@ -72,6 +73,7 @@ Partial Module DrillingHelpers
                 Next
             End If
         Next
+        End If
 
         ' If nothing matched, usages still holds its starting decoded value, and that value is
         ' returned.
@@ -168,10 +170,9 @@ Partial Module DrillingHelpers
             For Each project As EvraNo.B2B6DataProject In [Shared].SharedState.myB2B6Data.Projects
                 If project.IndividualSamples IsNot Nothing Then
                     For Each sample As EvraNo.B2B6DataProjectIndividualSample In project.IndividualSamples
-                        ' CInt converts the stored ID before comparing. If it holds text that
-                        ' cannot be converted, an InvalidCastException is raised and the whole
-                        ' listing stops.
-                        If CInt(sample.GPSCalibrationPointID) = calibrationPointId Then
+                        ' An empty ID (no point assigned) is skipped; CInt converts any other
+                        ' stored ID before comparing.
+                        If sample.GPSCalibrationPointID <> "" AndAlso CInt(sample.GPSCalibrationPointID) = calibrationPointId Then
                             usages &= project.ProjectNumber & Resources.CharTable.Decrypt(1261223870) & sample.ID & [Shared].StringDecoder3.DecodeString(490695165) & sample.SampleName & Resources.StringDecoder.GetString(1261222929)
                         End If
                     Next
