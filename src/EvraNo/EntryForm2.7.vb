@@ -18,6 +18,7 @@ Partial Public Class EntryForm2
         ' Cleared so HandleTextEntry and AppendUnitSuffix skip their work while this method fills
         ' the text boxes; it is set back to True at the end.
         SharedState.blnTextBoxChanged = False
+        Try
         ' The "< AK" entry counts as zero, so no unit step rescales it and only the labels change.
         If _groundWaterSample.EC = "< AK" Then
             value = 0
@@ -118,7 +119,9 @@ Partial Public Class EntryForm2
 
         ' Remembers the label now showing, so later entries can start from it.
         SharedState.strECLastUsedUnit = CancelButton.Text
+        Finally
         SharedState.blnTextBoxChanged = True
+        End Try
 
     End Sub
 
