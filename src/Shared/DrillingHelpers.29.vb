@@ -179,7 +179,7 @@ Partial Module DrillingHelpers
                 End If
                 If project.SIKB2000Drillings IsNot Nothing Then
                     For Each drilling As EvraNo.B2B6DataProjectSIKB2000Drilling In project.SIKB2000Drillings
-                        If CInt(drilling.GPSCalibrationPointID) = calibrationPointId Then
+                        If drilling.GPSCalibrationPointID <> "" AndAlso CInt(drilling.GPSCalibrationPointID) = calibrationPointId Then
                             usages &= project.ProjectNumber & Resources.StringDecoder2.Decode(1261221961) & drilling.ID & [Shared].StringDecoder2.DecodeString(490694813) & drilling.DrillingName & [Shared].StringDecoder3.DecodeString(490695073)
                         End If
                     Next
@@ -188,10 +188,10 @@ Partial Module DrillingHelpers
                     For Each profile As EvraNo.B2B6DataProjectWaterBottomTraverseProfile In project.WaterBottomTraverseProfiles
                         ' Bank 1 and bank 2 are checked separately, so a profile whose two banks
                         ' both use the point appears twice, with different decoded labels.
-                        If CInt(profile.Bank1GPSCalibrationPointID) = calibrationPointId Then
+                        If profile.Bank1GPSCalibrationPointID <> "" AndAlso CInt(profile.Bank1GPSCalibrationPointID) = calibrationPointId Then
                             usages &= project.ProjectNumber & [Shared].StringDecoder3.DecodeString(490695378) & profile.ID & [Shared].StringDecryptor.DecodeString(1261223127) & profile.ProfileName & [Shared].StringDecoder.Decode(490695375)
                         End If
-                        If CInt(profile.Bank2GPSCalibrationPointID) = calibrationPointId Then
+                        If profile.Bank2GPSCalibrationPointID <> "" AndAlso CInt(profile.Bank2GPSCalibrationPointID) = calibrationPointId Then
                             usages &= project.ProjectNumber & Resources.StringDecoder3.GetString(1261223847) & profile.ID & Resources.StringDecoder2.Decode(1261223278) & profile.ProfileName & Resources.StringDecoder.GetString(1261223840)
                         End If
                     Next
@@ -200,7 +200,7 @@ Partial Module DrillingHelpers
                 ' part of the list before the next project begins.
                 If project.GPSSeriesMeasurements IsNot Nothing Then
                     For Each seriesMeasurement As EvraNo.B2B6DataProjectGPSSeriesMeasurement In project.GPSSeriesMeasurements
-                        If CInt(seriesMeasurement.GPSCalibrationPointID) = calibrationPointId Then
+                        If seriesMeasurement.GPSCalibrationPointID <> "" AndAlso CInt(seriesMeasurement.GPSCalibrationPointID) = calibrationPointId Then
                             usages &= project.ProjectNumber & [Shared].StringDecoder2.DecodeString(490695330) & seriesMeasurement.ID & Resources.StringDecoder.GetString(1261223186) & seriesMeasurement.GPSSeriesMeasurementName & [Shared].StringDecryptor.DecodeString(1261222925)
                         End If
                     Next
