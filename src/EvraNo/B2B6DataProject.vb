@@ -611,14 +611,13 @@ Public Class B2B6DataProject
     ''' project is flagged as changed.
     ''' </summary>
     Public Sub AddIndividualSample(ByVal IndividualSample As B2B6DataProjectIndividualSample, ByVal blnDataChange As Boolean)
-        ' The creation stamp is taken at the moment of adding, with seconds, before any sampler
-        ' defaults are applied, so every added sample carries the time it joined the project.
-        IndividualSample.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         ' The empty Then branch means the sampler defaults are applied only when the sample is not
         ' Nothing.
         If IndividualSample Is Nothing Then
         Else
+            ' The creation stamp is taken at the moment of adding, with seconds, before any sampler
+            ' defaults are applied, so every added sample carries the time it joined the project.
+            IndividualSample.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' When the first sampler field equals the decoded value, row 1 of the shared sampler
             ' table supplies name, company and certificates from columns 1, 2 and 3.
             If IndividualSample.Sampletaker1 = [Shared].StringDecoder2.DecodeString(490695055) Then
@@ -684,11 +683,9 @@ Public Class B2B6DataProject
     ''' grow by one, optional changed flag.
     ''' </summary>
     Public Sub AddSIKB2000Drilling(ByVal SIKB2000Drilling As B2B6DataProjectSIKB2000Drilling, ByVal blnDataChange As Boolean)
-        ' The timestamp is written before the Nothing check below.
-        SIKB2000Drilling.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If SIKB2000Drilling Is Nothing Then
         Else
+            SIKB2000Drilling.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' Row 1 of the shared sampler table gives the defaults for the first sampler's name,
             ' company and certificates.
             If SIKB2000Drilling.Sampletaker1 = Resources.StringDecoder3.GetString(1261222982) Then
@@ -743,10 +740,9 @@ Public Class B2B6DataProject
     ''' flag, following the same sequence as the other Add methods.
     ''' </summary>
     Public Sub AddDwarsProfiel(ByVal WaterBottomTraverseProfile As B2B6DataProjectWaterBottomTraverseProfile, ByVal blnDataChange As Boolean)
-        WaterBottomTraverseProfile.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If WaterBottomTraverseProfile Is Nothing Then
         Else
+            WaterBottomTraverseProfile.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' First sampler defaults come from row 1, columns 1 to 3, of the shared sampler table.
             If WaterBottomTraverseProfile.Sampletaker1 = Resources.CharTable.Decrypt(1261222980) Then
                 WaterBottomTraverseProfile.Sampletaker1 = SharedState.strMonsternemersArray(1, 1)
@@ -799,10 +795,9 @@ Public Class B2B6DataProject
     ''' Appends a groundwork volume measurement in the same order of steps as the other Add methods.
     ''' </summary>
     Public Sub AddGroundworkVolumeMeasurement(ByVal VolMeas As B2B6DataProjectGroundworkVolumeMeasurement, ByVal blnDataChange As Boolean)
-        VolMeas.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If VolMeas Is Nothing Then
         Else
+            VolMeas.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' Matching first-sampler values are replaced by name, company and certificates from
             ' row 1 of the shared table.
             If VolMeas.Sampletaker1 = [Shared].StringDecoder3.DecodeString(490695052) Then
@@ -859,10 +854,9 @@ Public Class B2B6DataProject
     ''' flag.
     ''' </summary>
     Public Sub AddLevelList(ByVal lvllst As B2B6DataProjectLevelList, ByVal blnDataChange As Boolean)
-        lvllst.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If lvllst Is Nothing Then
         Else
+            lvllst.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' Row 1 of the shared sampler table supplies the first sampler's name, company and
             ' certificates when the field matches.
             If lvllst.Sampletaker1 = [Shared].StringDecoder2.DecodeString(490695055) Then
@@ -913,10 +907,9 @@ Public Class B2B6DataProject
     ''' Appends a SIKB 1000 batch with a timestamp, sampler defaults and an optional changed flag.
     ''' </summary>
     Public Sub AddSIKB1000Batch(ByVal batch As B2B6DataProjectSIKB1000Batch, ByVal blnDataChange As Boolean)
-        batch.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If batch Is Nothing Then
         Else
+            batch.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' The first sampler defaults to row 1 of the shared sampler table when its value
             ' matches.
             If batch.Sampletaker1 = Resources.StringDecoder3.GetString(1261222982) Then
@@ -995,10 +988,9 @@ Public Class B2B6DataProject
     ''' flag.
     ''' </summary>
     Public Sub AddGpsSeriesMeasurement(ByVal gpsSM As B2B6DataProjectGPSSeriesMeasurement, ByVal blnDataChange As Boolean)
-        gpsSM.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If gpsSM Is Nothing Then
         Else
+            gpsSM.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' The first sampler takes name, company and certificates from row 1 of the shared
             ' table when its value matches.
             If gpsSM.Sampletaker1 = Resources.CharTable.Decrypt(1261222980) Then
@@ -1073,10 +1065,9 @@ Public Class B2B6DataProject
     ''' changed flag.
     ''' </summary>
     Public Sub AddSC540AsbestInspection(ByVal AsbestInspectie As B2B6DataProjectSC540AsbestosInspection, ByVal blnDataChange As Boolean)
-        AsbestInspectie.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
-
         If AsbestInspectie Is Nothing Then
         Else
+            AsbestInspectie.IdCreationDate = DrillingHelpers.FormatDateTimeWithSeconds(Date.Now)
             ' A matching first-sampler value is replaced by the row 1 entries of the shared
             ' sampler table.
             If AsbestInspectie.Sampletaker1 = [Shared].StringDecoder3.DecodeString(490695052) Then
