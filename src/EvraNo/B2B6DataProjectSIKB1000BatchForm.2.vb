@@ -440,7 +440,7 @@ Public Class B2B6DataProjectSIKB1000BatchFormSample
     ''' </summary>
     Public Sub DeleteBarcodeSample(ByVal BCsample As B2B6DataProjectSIKB1000BatchFormSampleBarcodeSample, ByVal blnDataChange As Boolean)
 
-        If BCsample Is Nothing Then Exit Sub
+        If BCsample Is Nothing OrElse BarcodeSamples Is Nothing Then Exit Sub
         ' Starts as Nothing and becomes an array only when a kept entry is found, so removing the
         ' only entry leaves it Nothing. Example: [A, B, C] minus B gives [A, C]; [A] minus A gives
         ' Nothing.
