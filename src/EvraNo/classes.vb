@@ -394,12 +394,12 @@ Public Class B2B6DataProjectSC540AsbestosInspectionSpaceMaterial
     ''' <summary>
     ''' Removes every entry that is the same reference as BCsample, keeping the order of the rest.
     ''' For example, [S1, S2] minus S1 leaves [S2], and minus both leaves Nothing. Passing Nothing
-    ''' is a no-op. BarcodeSamples must hold an array whenever BCsample is not Nothing.
+    ''' is a no-op, and so is a call while BarcodeSamples is Nothing.
     ''' </summary>
     Public Sub DeleteBarcodeSample( _
         ByVal BCsample As B2B6DataProjectSC540AsbestosInspectionSpaceMaterialBarcodeSample, _
         ByVal blnDataChange As Boolean)
-        If Not BCsample Is Nothing Then
+        If Not BCsample Is Nothing AndAlso Not Me.BarcodeSamples Is Nothing Then
             'first make copy
             Dim docopy As B2B6DataProjectSC540AsbestosInspectionSpaceMaterialBarcodeSample() = Nothing
 
