@@ -594,11 +594,10 @@ Namespace EvraNo
         End Sub
         
         ''' <summary>
-        ''' Removes by object identity and keeps the order of the rest. When bsample is not Nothing,
-        ''' BarcodeSamples must not be Nothing, because the loop reads its Length.
+        ''' Removes by object identity and keeps the order of the rest.
         ''' </summary>
         Public Sub DeleteBarcodeSample(ByVal bsample As B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSampleBarcodeSample, ByVal blnDataChange As Boolean)
-            If (bsample Is Nothing) Then
+            If (bsample Is Nothing) OrElse (Me.BarcodeSamples Is Nothing) Then
                 Return
             End If
             Dim oSamples() As B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSampleBarcodeSample = Me.BarcodeSamples
