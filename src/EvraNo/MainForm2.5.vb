@@ -7,9 +7,9 @@ Namespace EvraNo
         Inherits Form
 
         ''' <summary>
-        ''' Returns True unless any step throws. The data file is written first, so a failure in the
-        ''' registry or selection steps still leaves it saved but reports False after a critical
-        ''' message.
+        ''' Returns True unless FileSave refuses the file or any step throws. The data file is
+        ''' written first, so a failure in the registry or selection steps still leaves it saved but
+        ''' reports False after a critical message.
         ''' </summary>
         Private Function TrySaveData() As Boolean
             'Slaat de data en de instellingen op
@@ -17,7 +17,7 @@ Namespace EvraNo
 
             Try
                 'Opslaan app data
-                B2B6Data.FileSave(SharedState.myB2B6Data, SharedState.strFilespec)
+                blnRetVal = B2B6Data.FileSave(SharedState.myB2B6Data, SharedState.strFilespec)
 
                 'Opslaan app settings
                 If DrillingHelpers.ReadRegistryValue(Global.Resources.StringDecoder2.Decode(1261222963)) <> SharedState.strLocation Then DrillingHelpers.WriteRegistryValue(Global.Resources.StringDecoder2.Decode(1261222963), SharedState.strLocation)
