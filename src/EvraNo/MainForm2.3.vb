@@ -450,8 +450,8 @@ Partial Public Class MainForm2
         End If
 
         ' On answer 6 a project is picked first when strFilespec matches the resource string. The
-        ' data is then saved and reset only if blnSaveDataFile is True; otherwise the current data
-        ' is kept.
+        ' data is then saved if blnSaveDataFile is True, and reset only when the save succeeded;
+        ' otherwise the current data is kept.
         If dModalReturnValue = 6 Then
 
             If strFilespec = Global.Resources.StringDecoder.GetString(1261222976) Then
@@ -459,8 +459,9 @@ Partial Public Class MainForm2
             End If
 
             If blnSaveDataFile Then
-                TrySaveData()
-                ResetToNewData()
+                If TrySaveData() Then
+                    ResetToNewData()
+                End If
             End If
 
         End If
