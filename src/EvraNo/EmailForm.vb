@@ -796,7 +796,7 @@ Public Class EmailForm
     End If
     '
     ToComboBox.TabIndex = ToTextBox.TabIndex
-    ToComboBox.TabIndex = 1001
+    ToTextBox.TabIndex = 1001
     ToTextBox.Text = ""
     If ToComboBox.Text = My.Resources.Translations.strTxtC_Text_C Then
       ToComboBox.Text = ""
@@ -903,7 +903,7 @@ Public Class EmailForm
     End If
     '
     CcComboBox.TabIndex = CcTextBox.TabIndex
-    CcComboBox.TabIndex = 1001
+    CcTextBox.TabIndex = 1001
     CcTextBox.Text = ""
     If CcComboBox.Text = My.Resources.Translations.Me_strA_Text Then
       CcComboBox.Text = ""
