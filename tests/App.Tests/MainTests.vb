@@ -277,6 +277,31 @@ Public Class MainTests
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Closing with changes, answering Yes, when the save is refused (the data file's folder is
+    ''' gone, as when its storage card is out): the screen stays open with the unsaved data.
+    ''' </summary>
+    <Fact>
+    Public Sub Close_YesWithARefusedSaveKeepsTheDataAndTheScreen()
+        RunBehindChecks(Sub()
+                            Dim f = ShowWorkScreen()
+                            Dim data = SharedState.myB2B6Data
+                            f.curProject.ProjectNumber = "P-7"
+                            ' What every screen calls after an edit.
+                            DrillingHelpers.MarkDataChanged()
+                            SharedState.strFilespec = "\Storage Card\job7.txt"
+                            TestHost.AnswerPanel(6)
+                            TestHost.Answer(DialogResult.OK)
+                            f.FourthMenuItem.PerformClick()
+                            Assert.Contains(My.Resources.strfout8, Assert.Single(TestHost.Dialogs))
+                            Assert.False(f.IsDisposed)
+                            Assert.Same(data, SharedState.myB2B6Data)
+                            Assert.Equal("P-7", SharedState.myB2B6Data.Projects(0).ProjectNumber)
+                            Assert.Equal("\Storage Card\job7.txt", SharedState.strFilespec)
+                            Assert.Equal(0, TestHost.Unexpected)
+                        End Sub)
+    End Sub
+
     ' ---- Job 4: project summary and the study-type button ----
 
     <Fact>
