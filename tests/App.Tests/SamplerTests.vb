@@ -188,6 +188,35 @@ Public Class SamplerTests
     End Sub
 
     ''' <summary>
+    ''' Job 2 (edit), a name typed that is not stored: closing leaves every stored sampler as it
+    ''' was and still closes the form.
+    ''' </summary>
+    <Fact>
+    Public Sub EditSampler_ClosingWithATypedNewNameKeepsTheStoredSamplers()
+        TestHost.Run(Sub()
+                         Dim main = FreshMainForm2()
+                         SetSamplers("Jansen", "Pietersen")
+                         Dim closed As Boolean
+                         TestHost.Answer(Sub(f)
+                                             Dim edit = DirectCast(f, SmartFieldForm)
+                                             edit.NameComboBox.Text = "De Vries"
+                                             edit.CompanyTextBox.Text = "Bodemlab"
+                                             edit.Close()
+                                             closed = Not edit.Visible
+                                         End Sub)
+
+                         main.EighthMenuItem.PerformClick()
+
+                         Assert.True(closed)
+                         Assert.Equal("Jansen", SharedState.strMonsternemersArray(1, 1))
+                         Assert.Equal("Co Jansen", SharedState.strMonsternemersArray(1, 2))
+                         Assert.Equal("Pietersen", SharedState.strMonsternemersArray(2, 1))
+                         Assert.Null(SharedState.strMonsternemersArray(3, 1))
+                         Assert.Equal(0, TestHost.Unexpected)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 2 (delete) and its compaction of slots 1-10: the chosen sampler is removed, the later
     ''' ones move up one slot, the freed last slot is empty, and the form shows slot 1 again.
     ''' </summary>
@@ -221,6 +250,32 @@ Public Class SamplerTests
                          Next
                          Assert.Equal(left(0), shownAfter)
                          Assert.Equal(left(0), Written(Global.Resources.StringDecoder3.GetString(1261223798)))
+                         Assert.Equal(0, TestHost.Unexpected)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Job 2 (delete) with a name typed that is not stored: nothing is deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub DeleteSampler_OfATypedNameThatIsNotStoredDeletesNothing()
+        TestHost.Run(Sub()
+                         Dim main = FreshMainForm2()
+                         SetSamplers("S1", "S2", "S3")
+                         TestHost.Answer(Sub(f)
+                                             Dim edit = DirectCast(f, SmartFieldForm)
+                                             edit.NameComboBox.Text = "Onbekend"
+                                             edit.DeleteMonsterMenuItem.PerformClick()
+                                             edit.NameComboBox.SelectedIndex = 0
+                                             edit.Close()
+                                         End Sub)
+
+                         main.EighthMenuItem.PerformClick()
+
+                         For slot As Integer = 1 To 3
+                             Assert.Equal("S" & slot, SharedState.strMonsternemersArray(slot, 1))
+                             Assert.Equal("Co S" & slot, SharedState.strMonsternemersArray(slot, 2))
+                         Next
                          Assert.Equal(0, TestHost.Unexpected)
                      End Sub)
     End Sub
