@@ -61,9 +61,10 @@ Partial Public Class frm3fast
             For i As Integer = 1 To 2
                 'breed
 
-                If Not _entryBoxes(i).Text = "." Then
+                If Not _entryBoxes(i).Text = "." And _entryBoxes(i).Text <> "" Then
 
-                    ' Any text other than the placeholder must be numeric, or CInt fails.
+                    ' Any text other than the placeholder or an emptied box must be numeric, or CInt
+                    ' fails.
                     If CInt(_entryBoxes(i).Text) >= 1000 Then
                         _entryBoxes(i).Font = New Font(_entryBoxes(i).Font.Name, 6, FontStyle.Bold)
                     Else
@@ -77,7 +78,7 @@ Partial Public Class frm3fast
             For i As Integer = 3 To 6
                 'smal
 
-                If Not _entryBoxes(i).Text = "-" Then
+                If Not _entryBoxes(i).Text = "-" And _entryBoxes(i).Text <> "" Then
 
                     If CInt(_entryBoxes(i).Text) >= 100 Then
                         ' A value of 100 or more is cleared here, so 120 becomes empty and only
