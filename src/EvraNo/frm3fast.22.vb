@@ -6,9 +6,10 @@ Namespace EvraNo
             ' The flag stays False while the list and editor are changed below and is set back to
             ' True only at the end.
             [Shared].SharedState.blnComboBoxChanged = False
-            If CommentTextBox.Text <> "" Then
-                ' Typed text is added only when it is non-empty, not already in SortBox and
-                ' ModeBox matches the decoded mode string, so duplicates never enter the list.
+            If CommentTextBox.Text <> "" And CommentTextBox.Text <> "Andere..." Then
+                ' Typed text is added only when it is non-empty, not the editor's "Andere..." start
+                ' text, not already in SortBox and ModeBox matches the decoded mode string, so
+                ' duplicates never enter the list.
                 If Not [Shared].DrillingHelpers.ComboContainsItem(SortBox, CommentTextBox.Text, False) Then
                     If ModeBox.Text = [Shared].StringDecryptor.DecodeString(1261223375) Then
                         SortBox.Items.Add(CommentTextBox.Text)
