@@ -701,6 +701,28 @@ Public Class DrillingTests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A bottom depth cleared on a layer with a layer below it is refused with the empty-bottom
+    ''' message, and the next layer keeps its top.
+    ''' </summary>
+    <Fact>
+    Public Sub FastEntryRefusesAClearedBottomAboveTheNextLayer()
+        TestHost.Run(Sub()
+                         Dim proj = NewProject(1, 2)
+                         Dim drilling = proj.SIKB2000Drillings(0)
+                         Dim f = FastEntryFor(drilling, drilling.DrillingLevels(0))
+                         f.SeventhTextBox.Text = "0"
+                         f.SixthTextBox.Text = ""
+                         f.LevelBox.Text = "1"
+                         TestHost.Answer(DialogResult.OK)
+                         Assert.False(ValidateLayer(f))
+                         Assert.Equal(SharedState.strDialogTitle & ": " & Global.Resources.StringDecoder2.Decode(1261223162), Messages().Single())
+                         Assert.Equal("50", drilling.DrillingLevels(1).DepthTop)
+                         Assert.Equal("50", drilling.DrillingLevels(0).DepthBottom)
+                         Assert.Equal(0, TestHost.Unexpected)
+                     End Sub)
+    End Sub
+
     ' ------------------------------------------------------------ issue 8, job 2: individual samples
 
     Private Shared Function NewSample(ByVal proj As B2B6DataProject) As B2B6DataProjectIndividualSample
