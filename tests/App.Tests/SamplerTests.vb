@@ -335,6 +335,37 @@ Public Class SamplerTests
     End Sub
 
     ''' <summary>
+    ''' From the start screen's sampler menu: a second sampler chosen earlier is shown again when
+    ''' the choice is reopened, and choosing "Geen" then takes it off the work screen.
+    ''' </summary>
+    <Fact>
+    Public Sub ChooseSamplers_NoSecondSamplerTakesItOffTheWorkScreen()
+        TestHost.Run(Sub()
+                         Dim main = FreshMainForm2()
+                         SetSamplers("Jansen", "Pietersen", "Klaassen")
+                         Dim shownSecond As String = Nothing
+                         TestHost.Answer(Sub(f)
+                                             Dim choose = DirectCast(f, MonsterNameForm)
+                                             choose.SecondNameComboBox.SelectedItem = "Klaassen"
+                                             choose.Close()
+                                         End Sub)
+                         My.Forms.MainForm.cmdGebruikersSelecteren.PerformClick()
+                         Assert.Equal("Klaassen", main.FirstLabel.Text)
+                         TestHost.Answer(Sub(f)
+                                             Dim choose = DirectCast(f, MonsterNameForm)
+                                             shownSecond = choose.SecondNameComboBox.Text
+                                             choose.SecondNameComboBox.SelectedItem = "Geen"
+                                             choose.Close()
+                                         End Sub)
+                         My.Forms.MainForm.cmdGebruikersSelecteren.PerformClick()
+                         Assert.Equal("Klaassen", shownSecond)
+                         Assert.Equal("", main.FirstLabel.Text)
+                         Assert.Equal("Jansen", main.SecondLabel.Text)
+                         Assert.Equal(0, TestHost.Unexpected)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 4: MainForm2's "project information" item opens SmartFieldForm2 on the current project;
     ''' what is typed in each field is stored in the project and shown on the work screen.
     ''' </summary>
