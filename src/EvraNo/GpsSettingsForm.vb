@@ -170,7 +170,11 @@ Namespace EvraNo
 
             If Gps1ComPortBox.Text <> My.Resources.TBt_Nee_UK And Gps1BaudRateBox.Text <> My.Resources.TBt_Nee_UK Then
 
-                DrillingHelpers.TryOpenPortWithMessage(DrillingHelpers.FindPortName(Gps1ComPortBox.Text), CInt(Gps1BaudRateBox.Text), True)
+                ' As for receiver 2, typed text is only used when it parses as a whole number.
+                Dim iBaud1 As Integer
+                If Integer.TryParse(Gps1BaudRateBox.Text, iBaud1) Then
+                    DrillingHelpers.TryOpenPortWithMessage(DrillingHelpers.FindPortName(Gps1ComPortBox.Text), iBaud1, True)
+                End If
                 ' Only the receiver 1 test follows the port test with ResetReceiver; the receiver
                 ' 2 test stops after opening the port.
                 DrillingHelpers.ResetReceiver()
