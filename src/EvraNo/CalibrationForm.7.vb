@@ -84,8 +84,8 @@ Partial Public Class CalibrationForm
 
             If _activeGridMode = [Shared].StringDecoder3.DecodeString(490695300) Then
                 strHemisphere = If(GetCancelButton().Text = Resources.StringDecoder3.GetString(1261223272), [Shared].StringDecoder.Decode(490694987), [Shared].StringDecoder2.DecodeString(490695055))
-                dblSec = CDbl(DrillingHelpers.JoinParts([Shared].StringDecoder3.DecodeString(490695052), GetQuantityTextBox().Text, LongitudeBox.Text, [Shared].StringDecryptor.DecodeString(1261223532))) / 60
-                dblMin = (CDbl(GetAmountTextBox().Text) + dblSec) / 60
+                dblSec = ParseOrZero(DrillingHelpers.JoinParts([Shared].StringDecoder3.DecodeString(490695052), GetQuantityTextBox().Text, LongitudeBox.Text, [Shared].StringDecryptor.DecodeString(1261223532))) / 60
+                dblMin = (ParseOrZero(GetAmountTextBox().Text) + dblSec) / 60
                 strMin = DrillingHelpers.ExtractSegment(CStr(dblMin), 6)
                 strDegrees = GetCodeTextBox().Text & Resources.StringDecoder2.Decode(1261223163) & strMin
                 _longitudeText = strHemisphere & strDegrees
