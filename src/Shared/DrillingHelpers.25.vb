@@ -299,7 +299,8 @@ Partial Module DrillingHelpers
             If ValidateCoordinateRanges Then
                 ' Same pattern with a limit of 180: 180 passes, 181 fails, and focus goes to the
                 ' grid box chosen by the test below.
-                If CDbl(JoinParts("", txt00Grid.Text, txt28Grid.Text, "")) > 180 Then
+                If Not IsNumeric(JoinParts("", txt00Grid.Text, txt28Grid.Text, "")) OrElse _
+                   CDbl(JoinParts("", txt00Grid.Text, txt28Grid.Text, "")) > 180 Then
 
                     Dim s(4) As String
 
