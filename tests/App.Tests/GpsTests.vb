@@ -223,6 +223,36 @@ Public Class GpsTests
     End Sub
 
     ''' <summary>
+    ''' Job 1, test a receiver: a rate typed into the rate box that is no number (letter O for
+    ''' zero) leaves the port alone and asks nothing, for either receiver, and the screen stays
+    ''' usable.
+    ''' </summary>
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    Public Sub TestingAReceiverWithATypedRateThatIsNoNumberOpensNothing(ByVal receiver As Integer)
+        TestHost.Run(Sub()
+                         AsAfterStart()
+                         WithCleanSettings(
+                             Sub()
+                                 Dim settings As New GpsSettingsForm
+                                 settings.Show()
+                                 Dim port As ComboBox = If(receiver = 1, settings.Gps1ComPortBox, settings.Gps2ComPortBox)
+                                 Dim baud As ComboBox = If(receiver = 1, settings.Gps1BaudRateBox, settings.Gps2BaudRateBox)
+                                 Dim testButton As Button = If(receiver = 1, settings.TestGps1Button, settings.TestGps2Button)
+                                 port.Text = ReceiverPort
+                                 baud.Text = "48OO"
+                                 testButton.PerformClick()
+                                 Assert.Empty(TestHost.Dialogs)
+                                 Assert.False(My.Forms.MainForm.SerialGpsPort.IsOpen)
+                                 settings.CancelMenuItem.PerformClick()
+                                 Assert.True(settings.IsDisposed)
+                                 Assert.Equal(0, TestHost.Unexpected)
+                             End Sub)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 2: the sentences the stand-in receiver sends, handed to the position screen's
     ''' interpreter as its timer does, show the fix, the satellites and the DOP, put the position
     ''' in SharedState and let the user accept it for the calling screen.
