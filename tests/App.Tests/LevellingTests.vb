@@ -133,6 +133,39 @@ Public Class LevellingTests
     End Sub
 
     ''' <summary>
+    ''' Jobs 1 and 6, closing the editor as Load left it: no reading box holds the "-" of a
+    ''' half-filled reading, so the field check lets the close go on past the name and levelling
+    ''' checks to storing the list, which stops at the same reference point code as Load.
+    ''' </summary>
+    <Fact>
+    Public Sub ClosingTheEditor_PassesTheFieldCheckAndStopsAtTheReferencePointCode()
+        TestHost.Run(Sub()
+                         Dim project = NewProject()
+                         AddPoint(1, "5.25")
+                         Dim editor As New MainForm3
+                         editor.curProject = project
+                         Dim failures As New List(Of Exception)
+                         Dim onFailure As ThreadExceptionEventHandler = Sub(o, ev) failures.Add(ev.Exception)
+                         AddHandler Application.ThreadException, onFailure
+                         Try
+                             editor.Show()
+                             TestHost.Pump(100)
+                             editor.Close()
+                             TestHost.Pump(100)
+                         Finally
+                             RemoveHandler Application.ThreadException, onFailure
+                         End Try
+
+                         Assert.Empty(TestHost.Dialogs)
+                         Assert.Equal(2, failures.Count)
+                         Assert.Contains("HandleReferencePointLoad", failures(0).StackTrace)
+                         Assert.IsType(Of InvalidCastException)(failures(1))
+                         Assert.Contains("ParseLabCode", failures(1).StackTrace)
+                         Assert.Contains("SaveLevelListChanges", failures(1).StackTrace)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 4, distances: each reading's distance is (upper thread - lower thread) / 10, kept from
     ''' slot 1 on in list order, and the total distance is their sum.
     ''' </summary>
