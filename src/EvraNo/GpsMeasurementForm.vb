@@ -647,7 +647,7 @@ Public Class GpsMeasurementForm
 
         ' Puts the combobox back into the navigation order in place of the hidden text box.
         Me.CboMeetpunten.TabIndex = Me.TxtMeetpunten.TabIndex
-        Me.CboMeetpunten.TabIndex = 1004
+        Me.TxtMeetpunten.TabIndex = 1004
         ' Resets the text box content for the next time it is shown.
         Me.TxtMeetpunten.Text = "(blanco)"
 
