@@ -201,6 +201,7 @@ Partial Public Class SampleEntryForm2
         ' SyncEntryText, SyncUnitText and the Refresh handlers from acting on text that this
         ' method sets itself.
         [Shared].SharedState.blnTextBoxChanged = False
+        Try
         ' If EC matches this fixed text, the value is treated as 0. Otherwise it is rebuilt from
         ' EC's identifier part and last segment and parsed with CDbl.
         If _currentSample.EC = Resources.CharTable.Decrypt(1261222980) Then
@@ -287,7 +288,9 @@ Partial Public Class SampleEntryForm2
         ' The caption, which may have changed above, is saved as the last-used unit. Setting the
         ' flag back to True then lets the text-change handlers write user edits into EC again.
         [Shared].SharedState.strECLastUsedUnit = ResetButton.Text
+        Finally
         [Shared].SharedState.blnTextBoxChanged = True
+        End Try
     End Sub
 
     ''' <summary>
