@@ -293,9 +293,10 @@ Partial Public Class CalibrationForm
             For Each Project As B2B6DataProject In SharedState.myB2B6Data.Projects
                 If Not Project.IndividualSamples Is Nothing Then
                     For Each IndividualSample In Project.IndividualSamples
-                        ' The stored id is passed through CInt before the comparison. Assigning
-                        ' Nothing below gives each field its type's default value.
-                        If CInt(IndividualSample.GPSCalibrationPointID) = calibrationPointId Then
+                        ' A stored id is passed through CInt before the comparison; an empty one (no
+                        ' point) is skipped. Assigning Nothing below gives each field its type's
+                        ' default value.
+                        If IndividualSample.GPSCalibrationPointID <> "" AndAlso CInt(IndividualSample.GPSCalibrationPointID) = calibrationPointId Then
                             ' All five GPS fields are cleared together, so a record never keeps
                             ' validation times or coordinates without the point they were measured
                             ' against.
@@ -314,7 +315,7 @@ Partial Public Class CalibrationForm
                     For Each SIKB2000Drilling In Project.SIKB2000Drillings
                         ' Drillings are cleared with the same five-field rule as individual
                         ' samples.
-                        If CInt(SIKB2000Drilling.GPSCalibrationPointID) = calibrationPointId Then
+                        If SIKB2000Drilling.GPSCalibrationPointID <> "" AndAlso CInt(SIKB2000Drilling.GPSCalibrationPointID) = calibrationPointId Then
                             SIKB2000Drilling.GPSCalibrationPointID = Nothing
                             SIKB2000Drilling.GPSValidationMeasuringStartTime = Nothing
                             SIKB2000Drilling.GPSValidationMeasuringEndTime = Nothing
@@ -331,7 +332,7 @@ Partial Public Class CalibrationForm
                         ' A traverse profile holds a separate calibration point for each bank.
                         ' Both banks are tested independently, so a profile that uses the same
                         ' point on both banks has both sets cleared.
-                        If CInt(WaterBottomTraverseProfile.Bank1GPSCalibrationPointID) = calibrationPointId Then
+                        If WaterBottomTraverseProfile.Bank1GPSCalibrationPointID <> "" AndAlso CInt(WaterBottomTraverseProfile.Bank1GPSCalibrationPointID) = calibrationPointId Then
                             WaterBottomTraverseProfile.Bank1GPSCalibrationPointID = Nothing
                             WaterBottomTraverseProfile.Bank1GPSValidationMeasuringStartTime = Nothing
                             WaterBottomTraverseProfile.Bank1GPSValidationMeasuringEndTime = Nothing
@@ -342,7 +343,7 @@ Partial Public Class CalibrationForm
 
                         ' Bank 2 is checked even if bank 1 was just cleared, because both banks
                         ' can refer to the same point.
-                        If CInt(WaterBottomTraverseProfile.Bank2GPSCalibrationPointID) = calibrationPointId Then
+                        If WaterBottomTraverseProfile.Bank2GPSCalibrationPointID <> "" AndAlso CInt(WaterBottomTraverseProfile.Bank2GPSCalibrationPointID) = calibrationPointId Then
                             WaterBottomTraverseProfile.Bank2GPSCalibrationPointID = Nothing
                             WaterBottomTraverseProfile.Bank2GPSValidationMeasuringStartTime = Nothing
                             WaterBottomTraverseProfile.Bank2GPSValidationMeasuringEndTime = Nothing
