@@ -98,11 +98,10 @@ Partial Public Class BatchPlanForm
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         PhoneTextBox.Visible = False
         PhoneTextBox.Enabled = False
-        ' The text box is set to 1000 first and the combo then copies that value, so both end at
-        ' TabIndex 1000.
+        ' The combo takes back the text box's tab slot and the hidden text box is parked at 1000.
+        RegionComboBox.TabIndex = PhoneTextBox.TabIndex
         PhoneTextBox.TabIndex = 1000
         RegionComboBox.Visible = True
-        RegionComboBox.TabIndex = PhoneTextBox.TabIndex
         ' Rebinding to strLabArray picks up the lab that AddAdditionalLab may have just appended.
         ' Setting Text afterwards shows the typed name in the combo.
         RegionComboBox.DataSource = SharedState.strLabArray
