@@ -105,7 +105,7 @@ Partial Module DrillingHelpers
         Dim sampleTotal As Integer
 
         Dim district As String = GetSIKB1000BatchDesign(batch)
-        Dim bMunicipality As String = GetSIKB1000BatchMethod(batch)
+        Dim batchMethod As String = GetSIKB1000BatchMethod(batch)
         ' The array is reassigned from the return value, so the filled boxes are what
         ' CreateResultLabels and CountFilledRows see later.
         controlValues = FillSubSectionTextBoxes(batch, controlValues)
@@ -130,7 +130,7 @@ Partial Module DrillingHelpers
         strPrint = strPrint & Resources.StringDecoder3.GetString(1261223038) & ComposeCaption(StringDecoder.Decode(490695256), If(FormatCompactDate(ParseDateSafe(batchForm.EndTime), StringDecoder2.DecodeString(490694675)) <> Resources.StringDecoder3.GetString(1261222982), FormatCompactDate(ParseDateSafe(batchForm.EndTime), Resources.StringDecoder.GetString(1261223412)), StringDecoder2.DecodeString(490694915)), True)
 
         ' The flag for the next row depends on IsSupportedUnit applied to the value from GetSIKB1000BatchMethod.
-        blnColor = Not IsSupportedUnit(bMunicipality)
+        blnColor = Not IsSupportedUnit(batchMethod)
         ' If CountFilledRows returns 0, a fixed text is shown instead of the digit.
         strPrint = strPrint & Resources.StringDecoder3.GetString(1261223038) & ComposeCaption(StringDecoder.Decode(490695259), If(CountFilledRows(controlValues) = 0, Resources.StringDecoder3.GetString(1261223005), CStr(CountFilledRows(controlValues))), blnColor)
 
@@ -141,7 +141,7 @@ Partial Module DrillingHelpers
         strPrint = strPrint & StringDecoder.Decode(490695109) & ComposeCaption(Resources.CharTable.Decrypt(1261223824), If(sampleTotal > 0, CStr(sampleTotal), StringDecoder3.DecodeString(490695142)), True)
 
         ' total number of drillings
-        blnColor = Not IsSupportedUnit(bMunicipality)
+        blnColor = Not IsSupportedUnit(batchMethod)
         sampleTotal = SumDrillings(batchForm)
         strPrint = strPrint & Resources.StringDecoder3.GetString(1261223038) & ComposeCaption(StringDecoder.Decode(490695258), If(sampleTotal > 0, CStr(sampleTotal), StringDecryptor.DecodeString(1261223109)), blnColor)
 

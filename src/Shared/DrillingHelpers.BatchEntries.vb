@@ -30,24 +30,24 @@ Partial Module DrillingHelpers
     ''' result against Nothing to detect a miss.
     ''' </summary>
     Function FindSIKB1000BatchLevel(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchLevelList
-        Dim ElementRtn As New B2B6DataProjectSIKB1000BatchFormBatchLevelList
+        Dim result As New B2B6DataProjectSIKB1000BatchFormBatchLevelList
 
         If Not Batch.BatchLevelLists Is Nothing Then
             If ID <> 0 Then
                 For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
                     If Element.ID = ID Then
-                        ElementRtn = Element
+                        result = Element
                         ' Exit For keeps the first match if two entries share an ID, for example
                         ' before RebuildSIKB1000BatchLevelIDs has run.
                         Exit For
                     End If
                 Next
             Else
-                ElementRtn = Batch.BatchLevelLists(0)
+                result = Batch.BatchLevelLists(0)
             End If
         End If
 
-        Return ElementRtn
+        Return result
     End Function
 
     ''' <summary>
@@ -89,22 +89,22 @@ Partial Module DrillingHelpers
     ''' and a miss yields a new empty measurement that is not attached to the batch.
     ''' </summary>
     Function FindSIKB1000BatchVolumeMeasurement(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
-        Dim ElementRtn As New B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
+        Dim result As New B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
 
         If Not Batch.BatchVolumeMeasurements Is Nothing Then
             If Not ID = 0 Then
                 For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
                     If Element.ID = ID Then
-                        ElementRtn = Element
+                        result = Element
                         Exit For
                     End If
                 Next
             Else
-                ElementRtn = Batch.BatchVolumeMeasurements(0)
+                result = Batch.BatchVolumeMeasurements(0)
             End If
         End If
 
-        Return ElementRtn
+        Return result
     End Function
 
     ''' <summary>
@@ -145,22 +145,22 @@ Partial Module DrillingHelpers
     ''' unattached instance.
     ''' </summary>
     Function FindSIKB1000BatchGpsSeriesMeasurement(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
-        Dim ElementRtn As New B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
+        Dim result As New B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
 
         If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
             If ID <> 0 Then
                 For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
                     If Element.ID = ID Then
-                        ElementRtn = Element
+                        result = Element
                         Exit For
                     End If
                 Next
             Else
-                ElementRtn = Batch.BatchGpsSeriesMeasurements(0)
+                result = Batch.BatchGpsSeriesMeasurements(0)
             End If
         End If
 
-        Return ElementRtn
+        Return result
     End Function
 
     Function GetBatchGpsSeriesMeasurementMaxID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
@@ -211,15 +211,15 @@ Partial Module DrillingHelpers
     ''' Batch.Tools, so changes made to it are not kept in the batch.
     ''' </summary>
     Function GetBatchTools(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormTools
-        Dim Ele As B2B6DataProjectSIKB1000BatchFormTools
+        Dim tools As B2B6DataProjectSIKB1000BatchFormTools
 
         If Batch.Tools Is Nothing Then
-            Ele = New B2B6DataProjectSIKB1000BatchFormTools
+            tools = New B2B6DataProjectSIKB1000BatchFormTools
         Else
-            Ele = Batch.Tools
+            tools = Batch.Tools
         End If
 
-        Return Ele
+        Return tools
     End Function
 
     ''' <summary>
@@ -245,35 +245,35 @@ Partial Module DrillingHelpers
     ''' Resolves the batch material. The form definition's Material is used when it is not Nothing
     ''' and differs from the decoded comparison value; otherwise the plan's Material is used. For
     ''' example, a definition Material that is Nothing, or equal to that value, falls through to
-    ''' dp.Material.
+    ''' plan.Material.
     ''' </summary>
     Function GetSIKB1000BatchDesign(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
-        Dim re As String = Global.Resources.CharTable.Decrypt(1261222980)
-        Dim dp As B2B6DataProjectSIKB1000BatchPlan
-        Dim sf As B2B6DataProjectSIKB1000BatchForm
-        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+        Dim result As String = Global.Resources.CharTable.Decrypt(1261222980)
+        Dim plan As B2B6DataProjectSIKB1000BatchPlan
+        Dim form As B2B6DataProjectSIKB1000BatchForm
+        Dim definition As B2B6DataProjectSIKB1000BatchFormDefinition
 
         ' The plan, form and definition are all fetched before the checks, so the plan is ready as
         ' the fallback on every branch.
-        dp = GetOrCreatePlan(Batch)
-        sf = GetOrCreateForm(Batch)
-        sd = GetOrCreateDefinition(sf)
+        plan = GetOrCreatePlan(Batch)
+        form = GetOrCreateForm(Batch)
+        definition = GetOrCreateDefinition(form)
 
-        If Not sd Is Nothing Then
-            If Not sd.Material Is Nothing Then
-                If Not sd.Material = Global.Resources.CharTable.Decrypt(1261222980) Then
-                    re = sd.Material
+        If Not definition Is Nothing Then
+            If Not definition.Material Is Nothing Then
+                If Not definition.Material = Global.Resources.CharTable.Decrypt(1261222980) Then
+                    result = definition.Material
                 Else
-                    re = dp.Material
+                    result = plan.Material
                 End If
             Else
-                re = dp.Material
+                result = plan.Material
             End If
         Else
-            re = dp.Material
+            result = plan.Material
         End If
 
-        Return re
+        Return result
     End Function
 
     ''' <summary>
@@ -281,30 +281,30 @@ Partial Module DrillingHelpers
     ''' StringDecoder2 value.
     ''' </summary>
     Function GetSIKB1000BatchVolumeSituation(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
-        Dim re As String = Global.Resources.StringDecoder2.Decode(1261222983)
-        Dim dp As B2B6DataProjectSIKB1000BatchPlan
-        Dim sf As B2B6DataProjectSIKB1000BatchForm
-        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+        Dim result As String = Global.Resources.StringDecoder2.Decode(1261222983)
+        Dim plan As B2B6DataProjectSIKB1000BatchPlan
+        Dim form As B2B6DataProjectSIKB1000BatchForm
+        Dim definition As B2B6DataProjectSIKB1000BatchFormDefinition
 
-        dp = GetOrCreatePlan(Batch)
-        sf = GetOrCreateForm(Batch)
-        sd = GetOrCreateDefinition(sf)
+        plan = GetOrCreatePlan(Batch)
+        form = GetOrCreateForm(Batch)
+        definition = GetOrCreateDefinition(form)
 
-        If Not sd Is Nothing Then
-            If Not sd.VolumeSituation Is Nothing Then
-                If Not sd.VolumeSituation = Global.Resources.StringDecoder2.Decode(1261222983) Then
-                    re = sd.VolumeSituation
+        If Not definition Is Nothing Then
+            If Not definition.VolumeSituation Is Nothing Then
+                If Not definition.VolumeSituation = Global.Resources.StringDecoder2.Decode(1261222983) Then
+                    result = definition.VolumeSituation
                 Else
-                    re = dp.VolumeSituation
+                    result = plan.VolumeSituation
                 End If
             Else
-                re = dp.VolumeSituation
+                result = plan.VolumeSituation
             End If
         Else
-            re = dp.VolumeSituation
+            result = plan.VolumeSituation
         End If
 
-        Return re
+        Return result
     End Function
 
     ''' <summary>
@@ -312,60 +312,60 @@ Partial Module DrillingHelpers
     ''' the decoded value, and then the plan's Protocol is returned.
     ''' </summary>
     Function GetSIKB1000BatchProtocol(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
-        Dim re As String = StringDecoder3.DecodeString(490695052)
-        Dim dp As B2B6DataProjectSIKB1000BatchPlan
-        Dim sf As B2B6DataProjectSIKB1000BatchForm
-        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+        Dim result As String = StringDecoder3.DecodeString(490695052)
+        Dim plan As B2B6DataProjectSIKB1000BatchPlan
+        Dim form As B2B6DataProjectSIKB1000BatchForm
+        Dim definition As B2B6DataProjectSIKB1000BatchFormDefinition
 
-        dp = GetOrCreatePlan(Batch)
-        sf = GetOrCreateForm(Batch)
-        sd = GetOrCreateDefinition(sf)
+        plan = GetOrCreatePlan(Batch)
+        form = GetOrCreateForm(Batch)
+        definition = GetOrCreateDefinition(form)
 
-        If Not sd Is Nothing Then
-            If Not sd.Protocol Is Nothing Then
-                If Not sd.Protocol = StringDecoder3.DecodeString(490695052) Then
-                    re = sd.Protocol
+        If Not definition Is Nothing Then
+            If Not definition.Protocol Is Nothing Then
+                If Not definition.Protocol = StringDecoder3.DecodeString(490695052) Then
+                    result = definition.Protocol
                 Else
-                    re = dp.Protocol
+                    result = plan.Protocol
                 End If
             Else
-                re = dp.Protocol
+                result = plan.Protocol
             End If
         Else
-            re = dp.Protocol
+            result = plan.Protocol
         End If
 
-        Return re
+        Return result
     End Function
 
     ''' <summary>
     ''' Uses the same precedence for Method, compared against the value from StringDecoder.
     ''' </summary>
     Function GetSIKB1000BatchMethod(ByVal Batch As B2B6DataProjectSIKB1000Batch) As String
-        Dim re As String = StringDecoder.Decode(490695054)
-        Dim dp As B2B6DataProjectSIKB1000BatchPlan
-        Dim sf As B2B6DataProjectSIKB1000BatchForm
-        Dim sd As B2B6DataProjectSIKB1000BatchFormDefinition
+        Dim result As String = StringDecoder.Decode(490695054)
+        Dim plan As B2B6DataProjectSIKB1000BatchPlan
+        Dim form As B2B6DataProjectSIKB1000BatchForm
+        Dim definition As B2B6DataProjectSIKB1000BatchFormDefinition
 
-        dp = GetOrCreatePlan(Batch)
-        sf = GetOrCreateForm(Batch)
-        sd = GetOrCreateDefinition(sf)
+        plan = GetOrCreatePlan(Batch)
+        form = GetOrCreateForm(Batch)
+        definition = GetOrCreateDefinition(form)
 
-        If Not sd Is Nothing Then
-            If Not sd.Method Is Nothing Then
-                If Not sd.Method = StringDecoder.Decode(490695054) Then
-                    re = sd.Method
+        If Not definition Is Nothing Then
+            If Not definition.Method Is Nothing Then
+                If Not definition.Method = StringDecoder.Decode(490695054) Then
+                    result = definition.Method
                 Else
-                    re = dp.Method
+                    result = plan.Method
                 End If
             Else
-                re = dp.Method
+                result = plan.Method
             End If
         Else
-            re = dp.Method
+            result = plan.Method
         End If
 
-        Return re
+        Return result
     End Function
 
     ''' <summary>
@@ -397,18 +397,18 @@ Partial Module DrillingHelpers
     ''' shortcut, and a miss returns a new drilling that is not in the project.
     ''' </summary>
     Function FindSIKB2000Drilling(ByVal ID As Integer, ByVal Project As B2B6DataProject) As B2B6DataProjectSIKB2000Drilling
-        Dim ReturnElement As New B2B6DataProjectSIKB2000Drilling
+        Dim result As New B2B6DataProjectSIKB2000Drilling
 
         If Not Project.SIKB2000Drillings Is Nothing Then
             For Each Element As B2B6DataProjectSIKB2000Drilling In Project.SIKB2000Drillings
                 If Element.ID = ID Then
-                    ReturnElement = Element
+                    result = Element
                     Exit For
                 End If
             Next
         End If
 
-        Return ReturnElement
+        Return result
     End Function
 
     'Add a new Drilling with a free Drilling Name to the Project
@@ -421,7 +421,7 @@ Partial Module DrillingHelpers
         ' 2, 3… use a second decoded value followed by the counter.
         Dim i As Integer
 
-        Dim NewDrillingName As String
+        Dim nameSuffix As String
 
         Dim NewDrilling As New B2B6DataProjectSIKB2000Drilling
 
@@ -449,16 +449,16 @@ Partial Module DrillingHelpers
 
         'Test if the Drilling Name is already in use
         i = 1
-        NewDrillingName = StringDecoder2.DecodeString(490695055)
+        nameSuffix = StringDecoder2.DecodeString(490695055)
         ' Keeps trying candidates until IsDrillingNameUnique accepts DrillingName plus the current
         ' suffix. The base name is not changed inside the loop.
-        Do While Not IsDrillingNameUnique(DrillingName & NewDrillingName, NewDrilling, Project)
+        Do While Not IsDrillingNameUnique(DrillingName & nameSuffix, NewDrilling, Project)
             i = i + 1
-            NewDrillingName = StringDecoder2.DecodeString(490695330) & i.ToString
+            nameSuffix = StringDecoder2.DecodeString(490695330) & i.ToString
         Loop
 
         'Add the Drilling
-        NewDrilling.DrillingName = DrillingName & NewDrillingName
+        NewDrilling.DrillingName = DrillingName & nameSuffix
         ' Only the final unique name is stored before the drilling is added. The result is the ID,
         ' not the name, so callers look the drilling up by ID, for example with
         ' FindSIKB2000Drilling, to read the name it got.

@@ -30,27 +30,27 @@ Partial Module DrillingHelpers
 
         ' A result that matches the decoded marker counts as zero, so a value that can't be
         ' computed can never push the class to 3.
-        Dim strRequiredSurfaceArea As String = ComputeScaledValue(strFirst, strSecond, strArea, strType)
-        Dim dblRequiredSurfaceArea As Double
-        If strRequiredSurfaceArea = Resources.StringDecoder.GetString(1261222976) Then
-            dblRequiredSurfaceArea = 0
+        Dim strScaledValue As String = ComputeScaledValue(strFirst, strSecond, strArea, strType)
+        Dim dblScaledValue As Double
+        If strScaledValue = Resources.StringDecoder.GetString(1261222976) Then
+            dblScaledValue = 0
         Else
-            dblRequiredSurfaceArea = ParseNumber(strRequiredSurfaceArea, -1)
+            dblScaledValue = ParseNumber(strScaledValue, -1)
         End If
 
-        Dim strRequiredSurfaceAreaPercent As String = ComputeRatioPercent(strFirst, strArea)
-        Dim dblRequiredSurfaceAreaPercent As Double
-        If strRequiredSurfaceAreaPercent = Resources.StringDecoder2.Decode(1261222983) Then
-            dblRequiredSurfaceAreaPercent = 0
+        Dim strRatioPercent As String = ComputeRatioPercent(strFirst, strArea)
+        Dim dblRatioPercent As Double
+        If strRatioPercent = Resources.StringDecoder2.Decode(1261222983) Then
+            dblRatioPercent = 0
         Else
-            dblRequiredSurfaceAreaPercent = ParseNumber(strRequiredSurfaceAreaPercent, -1)
+            dblRatioPercent = ParseNumber(strRatioPercent, -1)
         End If
 
         ' The order of these tests sets the priority. Class 3 wins over class 2, and each test
         ' needs a value strictly above 5, so exactly 5 still gives class 1.
-        If dblRequiredSurfaceArea > 5 Then
+        If dblScaledValue > 5 Then
             intReturn = 3
-        ElseIf dblRequiredSurfaceAreaPercent > 5 Then
+        ElseIf dblRatioPercent > 5 Then
             intReturn = 2
         Else
             intReturn = 1
@@ -71,11 +71,11 @@ Partial Module DrillingHelpers
 
         ' Each input that matches its marker becomes 0 before it is parsed. Only the string checks
         ' further down decide whether a result is produced.
-        Dim dblBall1 As Double
+        Dim dblValue As Double
         If strValue = Resources.StringDecoder2.Decode(1261222983) Then
-            dblBall1 = 0
+            dblValue = 0
         Else
-            dblBall1 = ParseNumber(strValue, -1)
+            dblValue = ParseNumber(strValue, -1)
         End If
 
         Dim dblArea As Double
@@ -88,7 +88,7 @@ Partial Module DrillingHelpers
         ' The division needs a non-zero area. When the area parses to 0, or either string matches
         ' its marker, strInfo keeps its default value rather than dividing by zero.
         If strValue <> [Shared].StringDecryptor.DecodeString(1261222979) And strArea <> Resources.StringDecoder.GetString(1261222976) And dblArea <> 0 Then
-            strInfo = CStr(dblBall1 / dblArea * 100)
+            strInfo = CStr(dblValue / dblArea * 100)
         End If
 
         Return strInfo
@@ -174,14 +174,14 @@ Partial Module DrillingHelpers
             dblB2 = ParseNumber(strSpecified, -1)
         End If
 
-        Dim dblBasisDiameter As Double
+        Dim dblBasisPercent As Double
 
         Dim strBasisSpecified As String = ComputeRatioPercent(strSecond, strArea)
 
         If strBasisSpecified = Resources.StringDecoder2.Decode(1261222983) Then
-            dblBasisDiameter = 0
+            dblBasisPercent = 0
         Else
-            dblBasisDiameter = ParseNumber(strBasisSpecified, -1)
+            dblBasisPercent = ParseNumber(strBasisSpecified, -1)
         End If
 
         ' The formatted percentage string is returned as it is here. The parsed dblB2 does not
@@ -191,7 +191,7 @@ Partial Module DrillingHelpers
         ' The fallback depends on the raw strFirst, not on whether ComputePercentage managed to
         ' produce a number.
         If strFirst = Resources.StringDecoder3.GetString(1261222982) Then
-            strInfo = CStr(dblBasisDiameter * 2)
+            strInfo = CStr(dblBasisPercent * 2)
         End If
 
         Return strInfo
@@ -205,27 +205,27 @@ Partial Module DrillingHelpers
     ''' </summary>
     Private Function ResolveFirstValue(ByVal strValue As String, ByVal strArea As String) As String
 
-        Dim strDiameter As String = Resources.StringDecoder3.GetString(1261222982)
+        Dim strResult As String = Resources.StringDecoder3.GetString(1261222982)
 
         Dim strRatio As String = ComputeRatioPercent(strValue, strArea)
 
-        Dim dblDiameter As Double
+        Dim dblRatio As Double
 
         If strRatio = [Shared].StringDecryptor.DecodeString(1261222979) Then
-            dblDiameter = 0
+            dblRatio = 0
         Else
-            dblDiameter = ParseNumber(strRatio, -1)
+            dblRatio = ParseNumber(strRatio, -1)
         End If
 
-        strDiameter = strRatio
+        strResult = strRatio
 
-        ' Only a result that differs from the marker is rewritten as text. Otherwise strDiameter
+        ' Only a result that differs from the marker is rewritten as text. Otherwise strResult
         ' keeps the string from ComputeRatioPercent.
         If strRatio <> Resources.StringDecoder2.Decode(1261222983) Then
-            strDiameter = CStr(dblDiameter)
+            strResult = CStr(dblRatio)
         End If
 
-        Return strDiameter
+        Return strResult
 
     End Function
 
@@ -235,14 +235,14 @@ Partial Module DrillingHelpers
     ''' </summary>
     Private Function ComputeScaledValue(ByVal strFirst As String, ByVal strSecond As String, ByVal strArea As String, ByVal strType As String) As String
 
-        Dim strTranspiration As String = Resources.StringDecoder.GetString(1261222976)
+        Dim strScaled As String = Resources.StringDecoder.GetString(1261222976)
 
-        Dim strStatL As String = ComputeUpperPercent(strSecond, strArea)
-        Dim dblStatL As Double
-        If strStatL = Resources.CharTable.Decrypt(1261222980) Then
-            dblStatL = 0
+        Dim strUpperPercent As String = ComputeUpperPercent(strSecond, strArea)
+        Dim dblUpperPercent As Double
+        If strUpperPercent = Resources.CharTable.Decrypt(1261222980) Then
+            dblUpperPercent = 0
         Else
-            dblStatL = ParseNumber(strStatL, -1)
+            dblUpperPercent = ParseNumber(strUpperPercent, -1)
         End If
 
         Dim dblType As Double
@@ -254,36 +254,36 @@ Partial Module DrillingHelpers
             dblType = ParseNumber(strType, -1)
         End If
 
-        Dim strDiameter As String = ResolveFirstValue(strFirst, strArea)
-        Dim dblDiameter As Double
-        If strDiameter = Resources.StringDecoder.GetString(1261222976) Then
-            dblDiameter = 0
+        Dim strFirstValue As String = ResolveFirstValue(strFirst, strArea)
+        Dim dblFirstValue As Double
+        If strFirstValue = Resources.StringDecoder.GetString(1261222976) Then
+            dblFirstValue = 0
         Else
-            dblDiameter = ParseNumber(strDiameter, -1)
+            dblFirstValue = ParseNumber(strFirstValue, -1)
         End If
 
         ' This is the result when strType matches the marker. The type test is skipped and the
         ' upper percent is passed through unchanged.
-        strTranspiration = strStatL
+        strScaled = strUpperPercent
 
         If strType <> [Shared].StringDecryptor.DecodeString(1261222979) Then
             ' A type below 40 always gives "0", whatever the percentages are. At exactly 40 the
             ' percent-based branch is used.
             If dblType < 40 Then
-                strTranspiration = CStr(0)
+                strScaled = CStr(0)
             Else
                 ' When the upper percent could not be computed, a quarter of the first-value ratio
                 ' is used instead. Example: type 50, strFirst 10 and strArea 50 give a ratio of
                 ' 20, so the result is "5".
-                If strStatL = [Shared].StringDecoder.Decode(490695054) Then
-                    strTranspiration = CStr(dblDiameter / 4)
+                If strUpperPercent = [Shared].StringDecoder.Decode(490695054) Then
+                    strScaled = CStr(dblFirstValue / 4)
                 Else
-                    strTranspiration = strStatL
+                    strScaled = strUpperPercent
                 End If
             End If
         End If
 
-        Return strTranspiration
+        Return strScaled
 
     End Function
 
@@ -295,9 +295,9 @@ Partial Module DrillingHelpers
 
         Dim strInfo As String = Resources.StringDecoder2.Decode(1261222983)
 
-        Dim dblUT3 As Double = ParseNumber(strNumerator, -1)
+        Dim dblNumerator As Double = ParseNumber(strNumerator, -1)
 
-        Dim dblUTotal As Double = ParseNumber(strDenominator, -1)
+        Dim dblDenominator As Double = ParseNumber(strDenominator, -1)
 
         ' If either input matches its marker, the default is returned at once, even though both
         ' strings have already been parsed.
@@ -307,8 +307,8 @@ Partial Module DrillingHelpers
 
         ' A zero numerator or denominator keeps the default instead of giving "0" or dividing by
         ' zero. Negative values still produce a quotient.
-        If dblUT3 <> 0 And dblUTotal <> 0 Then
-            strInfo = CStr(RoundHalfUp(dblUT3 / dblUTotal, 2))
+        If dblNumerator <> 0 And dblDenominator <> 0 Then
+            strInfo = CStr(RoundHalfUp(dblNumerator / dblDenominator, 2))
         End If
 
         Return strInfo
@@ -362,27 +362,27 @@ Partial Module DrillingHelpers
 
         Dim strInfo As String = Resources.CharTable.Decrypt(1261222980)
 
-        Dim dblTotalGy As Double = 0
+        Dim dblTotalVolume As Double = 0
         ' When BatchSubSections is Nothing, the loop is skipped and the total stays 0, so the
         ' zero-total text is returned.
         If bf.BatchSubSections IsNot Nothing Then
             For Each bss In bf.BatchSubSections
-                Dim dblAH As Double = ParseNumber(bss.AverageHeight, -1)
-                Dim dblSa As Double = ParseNumber(bss.SurfaceArea, -1)
-                dblTotalGy += dblAH * dblSa
+                Dim dblAverageHeight As Double = ParseNumber(bss.AverageHeight, -1)
+                Dim dblSurfaceArea As Double = ParseNumber(bss.SurfaceArea, -1)
+                dblTotalVolume += dblAverageHeight * dblSurfaceArea
             Next
         End If
 
         ' Negative totals are also below 100, so they take the one-decimal branch.
-        If dblTotalGy < 100 Then
-            strInfo = CStr(RoundHalfUp(dblTotalGy, 1))
+        If dblTotalVolume < 100 Then
+            strInfo = CStr(RoundHalfUp(dblTotalVolume, 1))
         Else
-            strInfo = CStr(RoundHalfUp(dblTotalGy, 0))
+            strInfo = CStr(RoundHalfUp(dblTotalVolume, 0))
         End If
 
         ' This check runs after the rounding and replaces its text whenever the unrounded sum is
         ' exactly 0.
-        If dblTotalGy = 0 Then
+        If dblTotalVolume = 0 Then
             strInfo = [Shared].StringDecryptor.DecodeString(1261222979)
         End If
 

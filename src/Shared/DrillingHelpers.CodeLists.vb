@@ -155,37 +155,37 @@ BekendeBoorGevonden:
     ''' </summary>
     Public Function GetGrabbingCount(batch As EvraNo.B2B6DataProjectSIKB1000Batch) As Integer
         'soort berekening
-        Dim B2B6DataProjectSIKB1000BatchPlan As EvraNo.B2B6DataProjectSIKB1000BatchPlan
-        Dim B2B6DataProjectSIKB1000BatchForm As EvraNo.B2B6DataProjectSIKB1000BatchForm
+        Dim batchPlan As EvraNo.B2B6DataProjectSIKB1000BatchPlan
+        Dim batchForm As EvraNo.B2B6DataProjectSIKB1000BatchForm
         ' Starts at 0, so a method text that matches none of the tests below gives 0.
         GetGrabbingCount = 0
         ' The members of both results are read without a Nothing check, so both calls must return
         ' an object.
-        B2B6DataProjectSIKB1000BatchPlan = GetOrCreatePlan(batch)
-        B2B6DataProjectSIKB1000BatchForm = GetOrCreateForm(batch)
+        batchPlan = GetOrCreatePlan(batch)
+        batchForm = GetOrCreateForm(batch)
         ' The plan is only consulted when no method has been set on the form.
-        If B2B6DataProjectSIKB1000BatchForm.GrabbingsCalculationMethod Is Nothing Then
+        If batchForm.GrabbingsCalculationMethod Is Nothing Then
             ' Both tests in this branch always run. When both apply, the second one overwrites
             ' this 0 with 1.
-            If B2B6DataProjectSIKB1000BatchPlan.NumberOfGrabbings = Resources.StringDecoder3.GetString(1261222982) Then
+            If batchPlan.NumberOfGrabbings = Resources.StringDecoder3.GetString(1261222982) Then
                 GetGrabbingCount = 0
             End If
-            If B2B6DataProjectSIKB1000BatchPlan.NumberOfGrabbings <> StringDecoder2.DecodeString(490695055) Then
+            If batchPlan.NumberOfGrabbings <> StringDecoder2.DecodeString(490695055) Then
                 GetGrabbingCount = 1
             End If
         Else
             ' These tests are independent Ifs, not an ElseIf chain. If more than one matched, the
             ' last one to match would set the result.
-            If B2B6DataProjectSIKB1000BatchForm.GrabbingsCalculationMethod = StringDecryptor.DecodeString(1261222978) Then
+            If batchForm.GrabbingsCalculationMethod = StringDecryptor.DecodeString(1261222978) Then
                 GetGrabbingCount = 0
             End If
-            If B2B6DataProjectSIKB1000BatchForm.GrabbingsCalculationMethod = StringDecoder.Decode(490695066) Then
+            If batchForm.GrabbingsCalculationMethod = StringDecoder.Decode(490695066) Then
                 GetGrabbingCount = 1
             End If
-            If B2B6DataProjectSIKB1000BatchForm.GrabbingsCalculationMethod = Resources.StringDecoder2.Decode(1261223400) Then
+            If batchForm.GrabbingsCalculationMethod = Resources.StringDecoder2.Decode(1261223400) Then
                 GetGrabbingCount = 2
             End If
-            If B2B6DataProjectSIKB1000BatchForm.GrabbingsCalculationMethod = Resources.StringDecoder.GetString(1261223354) Then
+            If batchForm.GrabbingsCalculationMethod = Resources.StringDecoder.GetString(1261223354) Then
                 GetGrabbingCount = 4
             End If
         End If

@@ -22,34 +22,34 @@ Partial Module DrillingHelpers
 
     ''' <summary>
     ''' Handles a convert request. The input is checked in three stages, and the method returns at
-    ''' the first stage that fails. It then builds an easting string and a northing string, converts
+    ''' the first stage that fails. It then builds a latitude string and a longitude string, converts
     ''' them against SharedState.GpsGrid, and reports the nearest survey point in a message box.
     ''' </summary>
-    Public Sub OnConvertClick(ByVal btnEast As Button, ByVal txtEast As TextBox, _
-                              ByVal txtNorth As TextBox, ByVal btnNorth As Button, _
-                              ByVal txt00Grid As TextBox, ByVal txt28Grid As TextBox)
+    Public Sub OnConvertClick(ByVal btnLatitudeNS As Button, ByVal txtLatitude As TextBox, _
+                              ByVal txtLatitudeDecimal As TextBox, ByVal btnLongitudeEW As Button, _
+                              ByVal txtLongitude As TextBox, ByVal txtLongitudeDecimal As TextBox)
 
-        Dim eString As String, nString As String
+        Dim latitudeText As String, longitudeText As String
         Dim sMsgA() As String
 
         ' The presence check runs first, so the range check parses only fields that hold a value.
         ' The grid confirmation runs last because it may open the settings dialog, and that should
         ' only happen for input that is otherwise acceptable.
-        If Not ValidateInputsPresent(txtEast, txtNorth, txt00Grid, txt28Grid) Then Exit Sub
-        If Not ValidateCoordinateRanges(txtEast, txtNorth, txt00Grid, txt28Grid) Then Exit Sub
+        If Not ValidateInputsPresent(txtLatitude, txtLatitudeDecimal, txtLongitude, txtLongitudeDecimal) Then Exit Sub
+        If Not ValidateCoordinateRanges(txtLatitude, txtLatitudeDecimal, txtLongitude, txtLongitudeDecimal) Then Exit Sub
         If Not ConfirmGridSelection() Then Exit Sub
 
-        ' The string is the button caption, then the east text, then either SharedState.Rds
-        ' followed by the north text or a fixed literal when the north box holds its placeholder.
-        ' The northing string on the next statement is built the same way from the two grid boxes.
-        eString = btnEast.Text & txtEast.Text & _
-            If(txtNorth.Text <> "N/A_LANNEVAN", SharedState.Rds & txtNorth.Text, "rds_LANNEVAN")
-        nString = btnNorth.Text & txt00Grid.Text & _
-            If(txt28Grid.Text <> "N/A_B4B6", SharedState.Rds & txt28Grid.Text, "rds_B4B6")
+        ' The string is the button caption, then the latitude text, then either SharedState.Rds
+        ' followed by the latitude decimal text or a fixed literal when the latitude decimal box holds its placeholder.
+        ' The longitude string on the next statement is built the same way from the two longitude boxes.
+        latitudeText = btnLatitudeNS.Text & txtLatitude.Text & _
+            If(txtLatitudeDecimal.Text <> "N/A_LANNEVAN", SharedState.Rds & txtLatitudeDecimal.Text, "rds_LANNEVAN")
+        longitudeText = btnLongitudeEW.Text & txtLongitude.Text & _
+            If(txtLongitudeDecimal.Text <> "N/A_B4B6", SharedState.Rds & txtLongitudeDecimal.Text, "rds_B4B6")
         InitializeLicense()
         ' The messages below read SharedState.GpsGrid, strEasting and strNorthing after this call
         ' returns.
-        ConvertCoordinates(eString, nString, SharedState.GpsGrid)
+        ConvertCoordinates(latitudeText, longitudeText, SharedState.GpsGrid)
 
         If Mid(SharedState.GpsGrid, 1, 7) <> "N/A_LANNEVAN" Then
 
@@ -57,9 +57,9 @@ Partial Module DrillingHelpers
             ' position, the grid, and the easting and northing taken from SharedState.
             sMsgA = New String(9) {}
             sMsgA(0) = " The closest survey point to "
-            sMsgA(1) = eString
+            sMsgA(1) = latitudeText
             sMsgA(2) = " : "
-            sMsgA(3) = nString
+            sMsgA(3) = longitudeText
             sMsgA(4) = " is:"
             sMsgA(5) = SharedState.GpsGrid
             sMsgA(6) = " E:"
@@ -77,17 +77,17 @@ Partial Module DrillingHelpers
 
                 sMsgA = New String(10) {}
                 sMsgA(0) = "The closest survey point to "
-                sMsgA(1) = eString
+                sMsgA(1) = latitudeText
                 sMsgA(2) = " : "
-                sMsgA(3) = nString
+                sMsgA(3) = longitudeText
                 sMsgA(4) = " is:"
                 sMsgA(5) = SharedState.GpsGrid
                 ' This message repeats the entered strings as the coordinates instead of using
                 ' strEasting and strNorthing.
                 sMsgA(6) = " The Point's coordinates are: E:"
-                sMsgA(7) = eString
+                sMsgA(7) = latitudeText
                 sMsgA(8) = "  N:"
-                sMsgA(9) = nString
+                sMsgA(9) = longitudeText
                 sMsgA(10) = "."
                 MsgBox(String.Concat(sMsgA), MsgBoxStyle.Information, SharedState.strDialogTitle)
 
@@ -98,9 +98,9 @@ Partial Module DrillingHelpers
 
                 sMsgA = New String(9) {}
                 sMsgA(0) = "The closest survey point to "
-                sMsgA(1) = eString
+                sMsgA(1) = latitudeText
                 sMsgA(2) = " : "
-                sMsgA(3) = nString
+                sMsgA(3) = longitudeText
                 sMsgA(4) = " is:"
                 sMsgA(5) = SharedState.GpsGrid
                 sMsgA(6) = " E:"
@@ -195,12 +195,12 @@ Partial Module DrillingHelpers
     End Function
 
     ''' <summary>
-    ''' Checks the four boxes in a fixed order: east, north, then the two grid boxes. Each check
+    ''' Checks the four boxes in a fixed order: latitude, latitude decimal, then the two longitude boxes. Each check
     ''' runs only while the result is still True, so the user sees at most one message, and focus
     ''' moves to the first box that still holds the placeholder.
     ''' </summary>
-    Private Function ValidateInputsPresent(ByVal txtEast As TextBox, ByVal txtNorth As TextBox, _
-                                           ByVal txt00Grid As TextBox, ByVal txt28Grid As TextBox) As Boolean
+    Private Function ValidateInputsPresent(ByVal txtLatitude As TextBox, ByVal txtLatitudeDecimal As TextBox, _
+                                           ByVal txtLongitude As TextBox, ByVal txtLongitudeDecimal As TextBox) As Boolean
 
         Dim Msg As String
 
@@ -208,33 +208,33 @@ Partial Module DrillingHelpers
         Msg = "Please enter all coordinate values."
 
         If ValidateInputsPresent Then
-            If txtEast.Text = "N/A_LANNEVAN" Then
+            If txtLatitude.Text = "N/A_LANNEVAN" Then
                 MsgBox(Msg, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                txtEast.Focus()
+                txtLatitude.Focus()
                 ValidateInputsPresent = False
             End If
         End If
 
         If ValidateInputsPresent Then
-            If txtNorth.Text = "N/A_LANNEVAN" Then
+            If txtLatitudeDecimal.Text = "N/A_LANNEVAN" Then
                 MsgBox(Msg, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                txtNorth.Focus()
+                txtLatitudeDecimal.Focus()
                 ValidateInputsPresent = False
             End If
         End If
 
         If ValidateInputsPresent Then
-            If txt00Grid.Text = "N/A_LANNEVAN" Then
+            If txtLongitude.Text = "N/A_LANNEVAN" Then
                 MsgBox(Msg, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                txt00Grid.Focus()
+                txtLongitude.Focus()
                 ValidateInputsPresent = False
             End If
         End If
 
         If ValidateInputsPresent Then
-            If txt28Grid.Text = "N/A_LANNEVAN" Then
+            If txtLongitudeDecimal.Text = "N/A_LANNEVAN" Then
                 MsgBox(Msg, MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                txt28Grid.Focus()
+                txtLongitudeDecimal.Focus()
                 ValidateInputsPresent = False
             End If
         End If
@@ -242,33 +242,33 @@ Partial Module DrillingHelpers
     End Function
 
     ''' <summary>
-    ''' Re-runs the presence check and then two numeric limits. The east and north parts are joined
-    ''' and must not exceed 90. The two grid parts are joined and must not exceed 180. The second
+    ''' Re-runs the presence check and then two numeric limits. The two latitude parts are joined
+    ''' and must not exceed 90. The two longitude parts are joined and must not exceed 180. The second
     ''' limit is tested only if the first passes, so at most one message appears.
     ''' </summary>
     Public Function ValidateCoordinateRanges( _
-                ByVal txtEast As TextBox, _
-                ByVal txtNorth As TextBox, _
-                ByVal txt00Grid As TextBox, _
-                ByVal txt28Grid As TextBox _
+                ByVal txtLatitude As TextBox, _
+                ByVal txtLatitudeDecimal As TextBox, _
+                ByVal txtLongitude As TextBox, _
+                ByVal txtLongitudeDecimal As TextBox _
                 ) As Boolean
 
         ValidateCoordinateRanges = True
 
-        If Not (txtEast.Text = "N/A_LANNEVAN") Or Not (txtNorth.Text = "N/A_B4B6") Or _
-           Not (txt00Grid.Text = "N/A_B4B6") Or Not (txt28Grid.Text = "N/A_B4B6") Then
+        If Not (txtLatitude.Text = "N/A_LANNEVAN") Or Not (txtLatitudeDecimal.Text = "N/A_B4B6") Or _
+           Not (txtLongitude.Text = "N/A_B4B6") Or Not (txtLongitudeDecimal.Text = "N/A_B4B6") Then
 
             ' Repeating the presence check lets this function be called on its own. When it is
             ' called from OnConvertClick, this check has already passed.
-            If Not ValidateInputsPresent(txtEast, txtNorth, txt00Grid, txt28Grid) Then
+            If Not ValidateInputsPresent(txtLatitude, txtLatitudeDecimal, txtLongitude, txtLongitudeDecimal) Then
                 ValidateCoordinateRanges = False
             End If
 
             If ValidateCoordinateRanges Then
                 ' Joined text that isn't numeric gets the same message as a value over the
                 ' limit. The test is strictly greater, so a parsed 90 passes and 95 fails.
-                If Not IsNumeric(JoinParts("", txtEast.Text, txtNorth.Text, "")) OrElse _
-                   CDbl(JoinParts("", txtEast.Text, txtNorth.Text, "")) > 90 Then
+                If Not IsNumeric(JoinParts("", txtLatitude.Text, txtLatitudeDecimal.Text, "")) OrElse _
+                   CDbl(JoinParts("", txtLatitude.Text, txtLatitudeDecimal.Text, "")) > 90 Then
 
                     Dim s(4) As String
 
@@ -280,15 +280,15 @@ Partial Module DrillingHelpers
                     s(4) = " can't have zero in it. Ex. 1 rods"
                     MsgBox(String.Concat(s), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
-                    ' Focus goes to the north box when the east box holds the placeholder,
-                    ' otherwise to the east box. SelectAll makes the next keystrokes replace the
+                    ' Focus goes to the latitude decimal box when the latitude box holds the placeholder,
+                    ' otherwise to the latitude box. SelectAll makes the next keystrokes replace the
                     ' rejected entry.
-                    If txtEast.Text = "N/A_LANNEVAN" Then
-                        txtNorth.Focus()
-                        txtNorth.SelectAll()
+                    If txtLatitude.Text = "N/A_LANNEVAN" Then
+                        txtLatitudeDecimal.Focus()
+                        txtLatitudeDecimal.SelectAll()
                     Else
-                        txtEast.Focus()
-                        txtEast.SelectAll()
+                        txtLatitude.Focus()
+                        txtLatitude.SelectAll()
                     End If
 
                     ValidateCoordinateRanges = False
@@ -298,9 +298,9 @@ Partial Module DrillingHelpers
 
             If ValidateCoordinateRanges Then
                 ' Same pattern with a limit of 180: 180 passes, 181 fails, and focus goes to the
-                ' grid box chosen by the test below.
-                If Not IsNumeric(JoinParts("", txt00Grid.Text, txt28Grid.Text, "")) OrElse _
-                   CDbl(JoinParts("", txt00Grid.Text, txt28Grid.Text, "")) > 180 Then
+                ' longitude box chosen by the test below.
+                If Not IsNumeric(JoinParts("", txtLongitude.Text, txtLongitudeDecimal.Text, "")) OrElse _
+                   CDbl(JoinParts("", txtLongitude.Text, txtLongitudeDecimal.Text, "")) > 180 Then
 
                     Dim s(4) As String
 
@@ -312,12 +312,12 @@ Partial Module DrillingHelpers
                     s(4) = " can't have zero in it. Ex. 1 rods"
                     MsgBox(String.Concat(s), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
-                    If txt00Grid.Text = "N/A_LANNEVAN" Then
-                        txt28Grid.Focus()
-                        txt28Grid.SelectAll()
+                    If txtLongitude.Text = "N/A_LANNEVAN" Then
+                        txtLongitudeDecimal.Focus()
+                        txtLongitudeDecimal.SelectAll()
                     Else
-                        txt00Grid.Focus()
-                        txt00Grid.SelectAll()
+                        txtLongitude.Focus()
+                        txtLongitude.SelectAll()
                     End If
 
                     ValidateCoordinateRanges = False

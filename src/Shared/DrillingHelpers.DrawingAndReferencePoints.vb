@@ -219,10 +219,10 @@ Partial Friend Module DrillingHelpers
     ''' </summary>
     Public Function BuildLevelListLabel(ByVal referencePointId As Integer) As String
         ' This assignment does not reach the caller, because the function ends with Return
-        ' String2.
+        ' levelListLabels.
         BuildLevelListLabel = StringDecoder2.DecodeString(490695055)
-        Dim String2 As String
-        String2 = StringDecoder3.DecodeString(490695052)
+        Dim levelListLabels As String
+        levelListLabels = StringDecoder3.DecodeString(490695052)
 
         If (SharedState.myB2B6Data.Projects IsNot Nothing) Then
             For Each project As B2B6DataProject In SharedState.myB2B6Data.Projects
@@ -236,7 +236,7 @@ Partial Friend Module DrillingHelpers
                             ' second separator, the list name and a closing string. Two matching
                             ' lists therefore give two such segments one after the other, after
                             ' the starting text.
-                            String2 &= project.ProjectNumber & _
+                            levelListLabels &= project.ProjectNumber & _
                                         Resources.StringDecoder2.Decode(1261221961) & _
                                         item.ID & _
                                         StringDecoder.Decode(490694748) & _
@@ -248,7 +248,7 @@ Partial Friend Module DrillingHelpers
             Next
 
         End If
-        Return String2
+        Return levelListLabels
 
     End Function
 

@@ -32,9 +32,9 @@ Partial Module DrillingHelpers
     Public Function GetUniqueDrillingName(ByVal newDrilling As B2B6DataProjectSIKB2000Drilling, ByVal tempProject As B2B6DataProject) As String
 
         '========= Contains drilling nr?
-        Dim strAux() As String
+        Dim strParts() As String
         Dim i As Integer
-        Dim strCompIni As String
+        Dim strPrefix As String
         Dim strAuxMask As String
         Dim strNumber As String
         Dim intNum As Integer
@@ -42,11 +42,11 @@ Partial Module DrillingHelpers
         Dim strNewNumber As String
 
         '========= Contains a valid drilling nr?
-        strAux = SplitNameAndSuffix(newDrilling.DrillingName)
+        strParts = SplitNameAndSuffix(newDrilling.DrillingName)
         ' The prefix must match exactly for a project drilling to count. Drillings with another
         ' prefix never raise the number.
-        strCompIni = strAux(0)
-        strNumber = strAux(1)
+        strPrefix = strParts(0)
+        strNumber = strParts(1)
         strAuxMask = StringDecoder3.DecodeString(490695052)
         ' The new drilling's own suffix is the starting value, so the result is never lower than
         ' that number plus one.
@@ -54,12 +54,12 @@ Partial Module DrillingHelpers
         If Not tempProject Is Nothing Then
             For i = 0 To tempProject.SIKB2000Drillings.Length - 1
                 With tempProject.SIKB2000Drillings(i)
-                    strAux = SplitNameAndSuffix(.DrillingName)
-                    If strAux(0) = strCompIni Then
+                    strParts = SplitNameAndSuffix(.DrillingName)
+                    If strParts(0) = strPrefix Then
                         ' Only a parsed suffix larger than the current highest replaces it.
                         ' Duplicated numbers therefore change nothing.
-                        If ParseIntegerSafe(strAux(1)) > intNum Then
-                            intNum = ParseIntegerSafe(strAux(1))
+                        If ParseIntegerSafe(strParts(1)) > intNum Then
+                            intNum = ParseIntegerSafe(strParts(1))
                         End If
                     End If
                 End With
@@ -78,7 +78,7 @@ Partial Module DrillingHelpers
         Next
 
         ' The prefix and the widened number are joined straight together.
-        Return strCompIni & strNewNumber
+        Return strPrefix & strNewNumber
     End Function
 
     ''' <summary>
@@ -274,9 +274,9 @@ Partial Module DrillingHelpers
     ''' Shows the panel, then keeps the UI alive until _dialogResult becomes Yes, No or Cancel. This
     ''' method never sets it, so the change must come from an event handled during DoEvents.
     ''' </summary>
-    Public Function CloseMessagePanel(ByVal parentForm As Form, ByVal message As String, ByVal caption As String, ByVal buttons As String) As Integer
+    Public Function CloseMessagePanel(ByVal parentForm As Form, ByVal message As String, ByVal buttons As String, ByVal title As String) As Integer
         '========= Show the message panel and wait for the user's answer
-        ShowWrappedMessage(parentForm, message, caption, buttons)
+        ShowWrappedMessage(parentForm, message, buttons, title)
         ' Or evaluates all three comparisons. Any other answer value keeps the loop running.
         Do Until _dialogResult = DialogResult.Yes Or _dialogResult = DialogResult.No Or _dialogResult = DialogResult.Cancel
             Application.DoEvents()

@@ -5,163 +5,163 @@ Namespace [Shared]
 Partial Module DrillingHelpers
 
     ''' <summary>
-    ''' Returns the accuracy value as text, picked from strGpsInfo and, for some cases, computed
-    ''' from the numbers parsed out of strGpsType and strGpsAccuracyMethod. dblAcc starts at 0, so a
-    ''' strGpsInfo that matches none of the branches gives "0".
+    ''' Returns the minimum grab size as text, picked from strMethod and, for some cases, computed
+    ''' from the numbers parsed out of strD95 and strDensity. dblGrabSize starts at 0, so a
+    ''' strMethod that matches none of the branches gives "0".
     ''' </summary>
-    Public Function CalculateRatingText(ByVal strGpsInfo As String, ByVal strGpsType As String, _
-                               ByVal strGpsAccuracyMethod As String) As String
+    Public Function CalculateRatingText(ByVal strMethod As String, ByVal strD95 As String, _
+                               ByVal strDensity As String) As String
         CalculateRatingText = Resources.StringDecoder2.Decode(1261222983)
-        ' The three excluded strGpsType values give 0 instead of a parsed number, so for them the
-        ' HDOP test below (under 16) takes its low branch.
-        Dim dblAccHDOP As Double = If(strGpsType <> Resources.CharTable.Decrypt(1261222980) And _
-                strGpsType <> StringDecoder3.DecodeString(490695265) And _
-                strGpsType <> StringDecryptor.DecodeString(1261223901), ParseNumber(strGpsType, -1), 0)
-        ' For the excluded method value, dblAccDiffTime stays 0, and any formula result that uses
+        ' The three excluded strD95 values give 0 instead of a parsed number, so for them the
+        ' D95 test below (under 16) takes its low branch.
+        Dim dblD95 As Double = If(strD95 <> Resources.CharTable.Decrypt(1261222980) And _
+                strD95 <> StringDecoder3.DecodeString(490695265) And _
+                strD95 <> StringDecryptor.DecodeString(1261223901), ParseNumber(strD95, -1), 0)
+        ' For the excluded method value, dblDensity stays 0, and any formula result that uses
         ' it is 0.
-        Dim dblAccDiffTime As Double = If(strGpsAccuracyMethod <> StringDecryptor.DecodeString(1261222979), _
-                ParseNumber(strGpsAccuracyMethod, -1), 0)
-        Dim dblMiniAcc As Double
-        Dim dblAcc As Double = 0
+        Dim dblDensity As Double = If(strDensity <> StringDecryptor.DecodeString(1261222979), _
+                ParseNumber(strDensity, -1), 0)
+        Dim dblComputedSize As Double
+        Dim dblGrabSize As Double = 0
 
         ' VB And/Or do not short-circuit, so every comparison in these conditions is evaluated
         ' even after the result is known.
-        If strGpsInfo <> Resources.StringDecoder.GetString(1261222976) Then
-            If strGpsInfo = Resources.StringDecoder2.Decode(1261223418) Or _
-                    strGpsInfo = Resources.CharTable.Decrypt(1261223833) Or _
-                    strGpsInfo = Resources.CharTable.Decrypt(1261223832) Or _
-                    strGpsInfo = Resources.CharTable.Decrypt(1261223836) Then
-                If strGpsType <> StringDecryptor.DecodeString(1261222979) Then
-                    ' An HDOP below 16 gets a flat 0.18. Otherwise the cubic formula applies, but
+        If strMethod <> Resources.StringDecoder.GetString(1261222976) Then
+            If strMethod = Resources.StringDecoder2.Decode(1261223418) Or _
+                    strMethod = Resources.CharTable.Decrypt(1261223833) Or _
+                    strMethod = Resources.CharTable.Decrypt(1261223832) Or _
+                    strMethod = Resources.CharTable.Decrypt(1261223836) Then
+                If strD95 <> StringDecryptor.DecodeString(1261222979) Then
+                    ' A D95 below 16 gets a flat 0.18. Otherwise the cubic formula applies, but
                     ' only when a method value was supplied.
-                    If dblAccHDOP < 16 Then
-                        dblAcc = 0.18
-                    ElseIf strGpsAccuracyMethod <> StringDecryptor.DecodeString(1261222979) Then
-                        ' Worked example: HDOP 20 and diff time 10 give 2.7e-8 × 8000 × 10 × 1000
+                    If dblD95 < 16 Then
+                        dblGrabSize = 0.18
+                    ElseIf strDensity <> StringDecryptor.DecodeString(1261222979) Then
+                        ' Worked example: D95 20 and density 10 give 2.7e-8 × 8000 × 10 × 1000
                         ' = 2.16.
-                        dblAcc = 2.7000000000000004E-08 * Math.Pow(dblAccHDOP, 3) * dblAccDiffTime * 1000
+                        dblGrabSize = 2.7000000000000004E-08 * Math.Pow(dblD95, 3) * dblDensity * 1000
                     End If
                 End If
-                ' These checks run after the computation and act as floors: each raises dblAcc to
-                ' a minimum for one specific strGpsInfo value and leaves larger results alone.
-                If strGpsInfo = StringDecryptor.DecodeString(1261223014) And dblAcc < 0.18 Then
-                    dblAcc = 0.18
+                ' These checks run after the computation and act as floors: each raises dblGrabSize to
+                ' a minimum for one specific strMethod value and leaves larger results alone.
+                If strMethod = StringDecryptor.DecodeString(1261223014) And dblGrabSize < 0.18 Then
+                    dblGrabSize = 0.18
                 End If
-                If strGpsInfo = StringDecryptor.DecodeString(1261223900) And dblAcc < 0.2 Then
-                    dblAcc = 0.2
+                If strMethod = StringDecryptor.DecodeString(1261223900) And dblGrabSize < 0.2 Then
+                    dblGrabSize = 0.2
                 End If
-                If strGpsInfo = StringDecryptor.DecodeString(1261223504) And dblAcc < 1.7 Then
-                    dblAcc = 1.7
+                If strMethod = StringDecryptor.DecodeString(1261223504) And dblGrabSize < 1.7 Then
+                    dblGrabSize = 1.7
                 End If
                 ' This case lifts any result below 100 to 100, so it returns at least 100.
-                If strGpsInfo = StringDecryptor.DecodeString(1261223506) And dblAcc < 100 Then
-                    dblAcc = 100
+                If strMethod = StringDecryptor.DecodeString(1261223506) And dblGrabSize < 100 Then
+                    dblGrabSize = 100
                 End If
             End If
 
-            If strGpsInfo = Resources.StringDecoder3.GetString(1261223934) Or _
-                    strGpsInfo = StringDecryptor.DecodeString(1261223316) Then
-                If strGpsType <> StringDecoder3.DecodeString(490695052) And _
-                        strGpsAccuracyMethod <> StringDecoder2.DecodeString(490695055) Then
-                    dblMiniAcc = If(dblAccHDOP < 16, 0.18, 2.7000000000000004E-08 * Math.Pow(dblAccHDOP, 3) * dblAccDiffTime * 1000)
-                    If dblMiniAcc < 1.5 Then
-                        dblAcc = 1.5
+            If strMethod = Resources.StringDecoder3.GetString(1261223934) Or _
+                    strMethod = StringDecryptor.DecodeString(1261223316) Then
+                If strD95 <> StringDecoder3.DecodeString(490695052) And _
+                        strDensity <> StringDecoder2.DecodeString(490695055) Then
+                    dblComputedSize = If(dblD95 < 16, 0.18, 2.7000000000000004E-08 * Math.Pow(dblD95, 3) * dblDensity * 1000)
+                    If dblComputedSize < 1.5 Then
+                        dblGrabSize = 1.5
                     Else
-                        dblAcc = If(dblAccHDOP < 16, 0.18, 2.7000000000000004E-08 * Math.Pow(dblAccHDOP, 3) * dblAccDiffTime * 1000)
+                        dblGrabSize = If(dblD95 < 16, 0.18, 2.7000000000000004E-08 * Math.Pow(dblD95, 3) * dblDensity * 1000)
                     End If
                 End If
-                ' When the type or method check above was skipped, dblAcc can still be 0 here, and
+                ' When the type or method check above was skipped, dblGrabSize can still be 0 here, and
                 ' this floor lifts it to 1.5 for this value.
-                If strGpsInfo = StringDecoder.Decode(490695243) And dblAcc < 1.5 Then
-                    dblAcc = 1.5
+                If strMethod = StringDecoder.Decode(490695243) And dblGrabSize < 1.5 Then
+                    dblGrabSize = 1.5
                 End If
             End If
 
             ' Overwrites whatever was computed earlier with a fixed 1.5.
-            If strGpsInfo = StringDecoder2.DecodeString(490695239) Then
-                dblAcc = 1.5
+            If strMethod = StringDecoder2.DecodeString(490695239) Then
+                dblGrabSize = 1.5
             End If
 
-            If strGpsInfo = Resources.StringDecoder3.GetString(1261223821) Then
-                ' The result depends only on the HDOP threshold: 20.0 gives 0.22 and 20.2 gives
+            If strMethod = Resources.StringDecoder3.GetString(1261223821) Then
+                ' The result depends only on the D95 threshold: 20.0 gives 0.22 and 20.2 gives
                 ' 1.7.
-                If dblAccHDOP < 20.1 Then
-                    dblAcc = 0.22
+                If dblD95 < 20.1 Then
+                    dblGrabSize = 0.22
                 Else
-                    dblAcc = 1.7
+                    dblGrabSize = 1.7
                 End If
             End If
         End If
 
         'return
-        CalculateRatingText = CStr(dblAcc)
+        CalculateRatingText = CStr(dblGrabSize)
     End Function
 
     ''' <summary>
-    ''' Returns a limit value as text, using the same branch-by-strGpsInfo pattern as
-    ''' CalculateRatingText, but from HDOP, a second accuracy number and a signal number.
+    ''' Returns a limit value as text, using the same branch-by-strMethod pattern as
+    ''' CalculateRatingText, but from the base value, the grab size and the D95.
     ''' </summary>
-    Public Function CalculateLimitText(ByVal strGpsInfo As String, ByVal strGpsType As String, _
-                              ByVal strGpsAccuracyMethod As String, ByVal strGpsSignalType As String) As String
+    Public Function CalculateLimitText(ByVal strMethod As String, ByVal strDescription As String, _
+                              ByVal strGrabSize As String, ByVal strD95 As String) As String
         CalculateLimitText = StringDecoder3.DecodeString(490695052)
-        Dim dblAccHDOP As Double = If(strGpsType <> StringDecoder3.DecodeString(490695052), _
-                ParseNumber(strGpsType, -1), 0)
-        Dim dblAccSatSNR2 As Double = If(strGpsAccuracyMethod <> StringDecoder2.DecodeString(490695055), _
-                ParseNumber(strGpsAccuracyMethod, -1), 0)
-        Dim dblSignal As Double = If(strGpsSignalType <> Resources.StringDecoder3.GetString(1261222982) And _
-                strGpsSignalType <> Resources.CharTable.Decrypt(1261223835) And _
-                strGpsSignalType <> StringDecoder.Decode(490695239), ParseNumber(strGpsSignalType, -1), 0)
-        Dim dblAcc As Double = 0
+        Dim dblBaseValue As Double = If(strDescription <> StringDecoder3.DecodeString(490695052), _
+                ParseNumber(strDescription, -1), 0)
+        Dim dblGrabSize As Double = If(strGrabSize <> StringDecoder2.DecodeString(490695055), _
+                ParseNumber(strGrabSize, -1), 0)
+        Dim dblD95 As Double = If(strD95 <> Resources.StringDecoder3.GetString(1261222982) And _
+                strD95 <> Resources.CharTable.Decrypt(1261223835) And _
+                strD95 <> StringDecoder.Decode(490695239), ParseNumber(strD95, -1), 0)
+        Dim dblSampleSize As Double = 0
 
-        If strGpsInfo <> StringDecoder.Decode(490695054) Then
-            If strGpsInfo = StringDecryptor.DecodeString(1261223014) Or _
-                    strGpsInfo = StringDecoder2.DecodeString(490695257) Or _
-                    strGpsInfo = StringDecoder2.DecodeString(490695236) Or _
-                    strGpsInfo = StringDecoder2.DecodeString(490695237) Then
-                If strGpsType <> Resources.StringDecoder3.GetString(1261222982) And _
-                        strGpsAccuracyMethod <> Resources.CharTable.Decrypt(1261222980) Then
-                    ' Half the HDOP times dblAccSatSNR2, floored at 9. For example, 6 and 2 give
+        If strMethod <> StringDecoder.Decode(490695054) Then
+            If strMethod = StringDecryptor.DecodeString(1261223014) Or _
+                    strMethod = StringDecoder2.DecodeString(490695257) Or _
+                    strMethod = StringDecoder2.DecodeString(490695236) Or _
+                    strMethod = StringDecoder2.DecodeString(490695237) Then
+                If strDescription <> Resources.StringDecoder3.GetString(1261222982) And _
+                        strGrabSize <> Resources.CharTable.Decrypt(1261222980) Then
+                    ' Half the base value times dblGrabSize, floored at 9. For example, 6 and 2 give
                     ' 6, which becomes 9, while 10 and 4 give 20.
-                    If dblAccHDOP / 2 * dblAccSatSNR2 < 9 Then
-                        dblAcc = 9
+                    If dblBaseValue / 2 * dblGrabSize < 9 Then
+                        dblSampleSize = 9
                     Else
-                        dblAcc = dblAccHDOP / 2 * dblAccSatSNR2
+                        dblSampleSize = dblBaseValue / 2 * dblGrabSize
                     End If
                 End If
             End If
 
             ' Fixed values: these branches ignore every parsed number.
-            If strGpsInfo = StringDecoder.Decode(490695246) Or _
-                    strGpsInfo = StringDecoder3.DecodeString(490695278) Then
-                dblAcc = 10
+            If strMethod = StringDecoder.Decode(490695246) Or _
+                    strMethod = StringDecoder3.DecodeString(490695278) Then
+                dblSampleSize = 10
             End If
 
-            If strGpsInfo = Resources.StringDecoder.GetString(1261223332) Then
-                dblAcc = 9
+            If strMethod = Resources.StringDecoder.GetString(1261223332) Then
+                dblSampleSize = 9
             End If
 
-            If strGpsInfo = Resources.StringDecoder2.Decode(1261223340) Then
+            If strMethod = Resources.StringDecoder2.Decode(1261223340) Then
                 ' 20.1 is the cut-off, so 20 gives 11 and 21 gives 85.
-                If dblSignal < 20.1 Then
-                    dblAcc = 11
+                If dblD95 < 20.1 Then
+                    dblSampleSize = 11
                 Else
-                    dblAcc = 85
+                    dblSampleSize = 85
                 End If
             End If
         End If
 
-        CalculateLimitText = CStr(dblAcc)
+        CalculateLimitText = CStr(dblSampleSize)
     End Function
 
     ''' <summary>
-    ''' Maps the number parsed from strGpsType onto a ladder of codes whose thresholds double from
+    ''' Maps the number parsed from strSampleSize onto a ladder of codes whose thresholds double from
     ''' 18 up to 1152.
     ''' </summary>
-    Public Function GetDisplayCode(ByVal strConnectionType As String, _
-                            ByVal strGpsType As String) As String
+    Public Function GetDisplayCode(ByVal strMethod As String, _
+                            ByVal strSampleSize As String) As String
         GetDisplayCode = StringDecoder.Decode(490695054)
-        Dim dblValue As Double = If(strGpsType <> StringDecoder3.DecodeString(490695052), _
-                ParseNumber(strGpsType, -1), 0)
+        Dim dblValue As Double = If(strSampleSize <> StringDecoder3.DecodeString(490695052), _
+                ParseNumber(strSampleSize, -1), 0)
 
         If dblValue >= 18 Then
             GetDisplayCode = Resources.StringDecoder.GetString(1261223000)
@@ -186,8 +186,8 @@ Partial Module DrillingHelpers
         End If
 
         ' Checked last, so a matching connection type overrides any threshold code.
-        If strConnectionType = StringDecoder3.DecodeString(490695276) Or _
-                strConnectionType = Resources.StringDecoder2.Decode(1261223869) Then
+        If strMethod = StringDecoder3.DecodeString(490695276) Or _
+                strMethod = Resources.StringDecoder2.Decode(1261223869) Then
             GetDisplayCode = StringDecoder3.DecodeString(490695052)
         End If
     End Function

@@ -9,15 +9,15 @@ Partial Module DrillingHelpers
     '* Clears the port, reads the reply and returns True if it holds the expected code
     Function WaitForAcknowledge() As Boolean
 
-        ' CheckPicc ends up as the result: it stays False when the port is closed, and otherwise
-        ' it is set from CheckPiccOk once the reply has been scanned.
-        Dim CheckPicc As Boolean
-        Dim CheckPiccOk As Boolean
-        Dim OutRes As String
+        ' acknowledged ends up as the result: it stays False when the port is closed, and otherwise
+        ' it is set from codeFound once the reply has been scanned.
+        Dim acknowledged As Boolean
+        Dim codeFound As Boolean
+        Dim reply As String
 
         If My.Forms.MainForm.SerialGpsPort.IsOpen Then
-            CheckPicc = False
-            CheckPiccOk = False
+            acknowledged = False
+            codeFound = False
             ' The pause and the four ReadExisting calls drain whatever is already buffered, so
             ' only bytes that arrive during the following two-second wait are judged as the reply.
             System.Threading.Thread.Sleep(200)
@@ -28,19 +28,19 @@ Partial Module DrillingHelpers
             Dim discard4 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
             Threading.Thread.Sleep(2000)
 
-            OutRes = My.Forms.MainForm.SerialGpsPort.ReadExisting()
+            reply = My.Forms.MainForm.SerialGpsPort.ReadExisting()
 
             ' A reply shorter than three characters cannot hold a code, so the scan is skipped and
             ' False is returned.
-            If Len(OutRes) >= 3 Then
-                CheckPicc = True
+            If Len(reply) >= 3 Then
+                acknowledged = True
                 Dim i As Integer
                 ' The reply is checked in three-character slices starting at positions 1, 4, 7 and
                 ' so on. A code only matches when it starts on one of those positions, so one
                 ' shifted by a stray byte is missed.
-                For i = 1 To Len(OutRes) Step 3
-                    If Mid(OutRes, i, 3) = Resources.StringDecoder2.Decode(1261223864) Then
-                        CheckPiccOk = True
+                For i = 1 To Len(reply) Step 3
+                    If Mid(reply, i, 3) = Resources.StringDecoder2.Decode(1261223864) Then
+                        codeFound = True
                         Exit For
                     End If
                 Next
@@ -48,25 +48,25 @@ Partial Module DrillingHelpers
 
             ' This overwrites the True set above, so the result depends only on whether a matching
             ' slice was found.
-            If CheckPiccOk Then
-                CheckPicc = True
+            If codeFound Then
+                acknowledged = True
                 Debug.WriteLine(Resources.StringDecoder.GetString(1261223837))
             Else
-                CheckPicc = False
+                acknowledged = False
                 Debug.WriteLine(Resources.StringDecoder.GetString(1261223836))
             End If
         End If
 
-        Return CheckPicc
+        Return acknowledged
     End Function
 
     Sub SendCommand()
         If My.Forms.MainForm.SerialGpsPort.IsOpen Then
-            Dim tmp As String = StringDecoder.Decode(490695054)
-            tmp = Resources.StringDecoder2.Decode(1261223866)
+            Dim command As String = StringDecoder.Decode(490695054)
+            command = Resources.StringDecoder2.Decode(1261223866)
             ' The second IsOpen test repeats the outer one just before writing the string.
             If My.Forms.MainForm.SerialGpsPort.IsOpen Then
-                My.Forms.MainForm.SerialGpsPort.Write(tmp)
+                My.Forms.MainForm.SerialGpsPort.Write(command)
             End If
         End If
     End Sub
@@ -102,45 +102,45 @@ Partial Module DrillingHelpers
         ' The frame is laid out as four header bytes (&HA0 &HA2, then length 0 and 2), two payload
         ' bytes, a two-byte sum of the payload, and the trailer &HB0 &HB3. That makes ten bytes in
         ' all.
-        Dim buf1(3) As Byte
-        Dim buf2(1) As Byte
-        Dim LengthBuf2(1) As Byte
-        Dim buf3(1) As Byte
-        buf1(0) = &HA0
-        buf1(1) = &HA2
-        buf1(2) = &H0
-        buf1(3) = &H2
-        buf2(0) = &H8F
-        ' If PowerStatus matches neither value, buf2(1) keeps its default of 0, so the frame is
+        Dim header(3) As Byte
+        Dim payload(1) As Byte
+        Dim payloadSum(1) As Byte
+        Dim trailer(1) As Byte
+        header(0) = &HA0
+        header(1) = &HA2
+        header(2) = &H0
+        header(3) = &H2
+        payload(0) = &H8F
+        ' If PowerStatus matches neither value, payload(1) keeps its default of 0, so the frame is
         ' the same as the one for the second value.
-        If PowerStatus = Resources.StringDecoder3.GetString(1261223135) Then buf2(1) = 1
-        If PowerStatus = Resources.StringDecoder2.Decode(1261223166) Then buf2(1) = 0
+        If PowerStatus = Resources.StringDecoder3.GetString(1261223135) Then payload(1) = 1
+        If PowerStatus = Resources.StringDecoder2.Decode(1261223166) Then payload(1) = 0
         ' The payload sum for status 1 is &H8F + 1 = &H90, and for status 0 it is &H8F.
         ' SumToHexBytes returns it as two bytes with the high byte first.
-        LengthBuf2 = SumToHexBytes(buf2, 2)
-        buf3(0) = &HB0
-        buf3(1) = &HB3
-        Dim tmp As Byte()
-        ReDim tmp(9)
-        tmp(0) = buf1(0)
-        tmp(1) = buf1(1)
-        tmp(2) = buf1(2)
-        tmp(3) = buf1(3)
-        tmp(4) = buf2(0)
-        tmp(5) = buf2(1)
-        tmp(6) = LengthBuf2(0)
-        tmp(7) = LengthBuf2(1)
-        tmp(8) = buf3(0)
-        tmp(9) = buf3(1)
+        payloadSum = SumToHexBytes(payload, 2)
+        trailer(0) = &HB0
+        trailer(1) = &HB3
+        Dim frame As Byte()
+        ReDim frame(9)
+        frame(0) = header(0)
+        frame(1) = header(1)
+        frame(2) = header(2)
+        frame(3) = header(3)
+        frame(4) = payload(0)
+        frame(5) = payload(1)
+        frame(6) = payloadSum(0)
+        frame(7) = payloadSum(1)
+        frame(8) = trailer(0)
+        frame(9) = trailer(1)
         If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             Try
-                Dim Vachangtrong As String
+                Dim pendingInput As String
 
                 ' Any pending input is read and discarded before the write, so a later reply read
                 ' does not mix with old data.
-                Vachangtrong = My.Forms.MainForm.SerialGpsPort.ReadExisting()
+                pendingInput = My.Forms.MainForm.SerialGpsPort.ReadExisting()
                 Threading.Thread.Sleep(200)
-                My.Forms.MainForm.SerialGpsPort.Write(tmp, 0, 10)
+                My.Forms.MainForm.SerialGpsPort.Write(frame, 0, 10)
             Catch ex As Exception
                 Debug.WriteLine(Resources.CharTable.Decrypt(1261223843) & PowerStatus & Resources.StringDecoder3.GetString(1261223828))
             End Try
@@ -149,19 +149,19 @@ Partial Module DrillingHelpers
     End Sub
 
     Sub SendTextCommand(cmd As String)
-        Dim tmp As String
+        Dim commandText As String
         If My.Forms.MainForm.SerialGpsPort.IsOpen Then
             ' The first string is the default. A cmd matching both comparisons ends up with the
             ' second replacement, because that test runs last.
-            tmp = Resources.StringDecoder3.GetString(1261222982)
+            commandText = Resources.StringDecoder3.GetString(1261222982)
             If cmd = StringDecryptor.DecodeString(1261223155) Then
-                tmp = StringDecoder.Decode(490695277)
+                commandText = StringDecoder.Decode(490695277)
             End If
             If cmd = StringDecoder3.DecodeString(490695322) Then
-                tmp = Resources.CharTable.Decrypt(1261223842)
+                commandText = Resources.CharTable.Decrypt(1261223842)
             End If
             If My.Forms.MainForm.SerialGpsPort.IsOpen Then
-                My.Forms.MainForm.SerialGpsPort.Write(tmp)
+                My.Forms.MainForm.SerialGpsPort.Write(commandText)
             End If
         End If
     End Sub
@@ -171,72 +171,72 @@ Partial Module DrillingHelpers
     '* Sends the current UART baud rate setting to the device
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Function SendBaudRateConfig() As Boolean
-        Dim b0(3) As Byte
-        Dim b1(23) As Byte
-        Dim Lenb1(1) As Byte
-        Dim b2(1) As Byte
+        Dim header(3) As Byte
+        Dim payload(23) As Byte
+        Dim payloadSum(1) As Byte
+        Dim trailer(1) As Byte
         Dim baudrate As Integer
         baudrate = My.Forms.MainForm.SerialGpsPort.BaudRate
-        ' Baud rates above 65535 need three hex bytes instead of two. b1 is enlarged to 25 bytes,
-        ' and the length byte in b0(3) is raised to match.
-        If baudrate > 65535 Then ReDim b1(24)
-        b0(0) = &HA0
-        b0(1) = &HA2
-        b0(2) = 0
+        ' Baud rates above 65535 need three hex bytes instead of two. payload is enlarged to 25 bytes,
+        ' and the length byte in header(3) is raised to match.
+        If baudrate > 65535 Then ReDim payload(24)
+        header(0) = &HA0
+        header(1) = &HA2
+        header(2) = 0
         If baudrate > 65535 Then
-            b0(3) = 25
+            header(3) = 25
         Else
-            b0(3) = 24
+            header(3) = 24
         End If
-        b1(0) = &H81
-        b1(1) = 2
-        b1(2) = 1
-        b1(3) = 1
-        b1(4) = 1
-        b1(5) = 1
-        b1(6) = 5
-        b1(7) = 1
-        b1(8) = 5
-        b1(9) = 1
-        b1(10) = 0
-        b1(11) = 1
-        b1(12) = 0
-        b1(13) = 1
-        b1(14) = 0
-        b1(15) = 1
-        b1(16) = 0
-        b1(17) = 1
-        b1(18) = 0
-        b1(19) = 1
-        b1(20) = 0
-        b1(21) = 1
-        Dim baudstr As String
-        ' For 9600, Hex gives "2580", so b1(22) = &H25 and b1(23) = &H80. For 115200, Hex gives
+        payload(0) = &H81
+        payload(1) = 2
+        payload(2) = 1
+        payload(3) = 1
+        payload(4) = 1
+        payload(5) = 1
+        payload(6) = 5
+        payload(7) = 1
+        payload(8) = 5
+        payload(9) = 1
+        payload(10) = 0
+        payload(11) = 1
+        payload(12) = 0
+        payload(13) = 1
+        payload(14) = 0
+        payload(15) = 1
+        payload(16) = 0
+        payload(17) = 1
+        payload(18) = 0
+        payload(19) = 1
+        payload(20) = 0
+        payload(21) = 1
+        Dim baudHex As String
+        ' For 9600, Hex gives "2580", so payload(22) = &H25 and payload(23) = &H80. For 115200, Hex gives
         ' the five digits "1C200", which HexStringToBytes pads to an even length and splits into
         ' three bytes.
-        baudstr = Hex(baudrate)
+        baudHex = Hex(baudrate)
         If baudrate > 65535 Then
-            b1(22) = HexStringToBytes(baudstr)(0)
-            b1(23) = HexStringToBytes(baudstr)(1)
-            b1(24) = HexStringToBytes(baudstr)(2)
+            payload(22) = HexStringToBytes(baudHex)(0)
+            payload(23) = HexStringToBytes(baudHex)(1)
+            payload(24) = HexStringToBytes(baudHex)(2)
 
         Else
-            b1(22) = HexStringToBytes(baudstr)(0)
-            b1(23) = HexStringToBytes(baudstr)(1)
+            payload(22) = HexStringToBytes(baudHex)(0)
+            payload(23) = HexStringToBytes(baudHex)(1)
         End If
-        ' The checksum is the plain sum of every byte in b1. With 9600, the fixed bytes add to
+        ' The checksum is the plain sum of every byte in payload. With 9600, the fixed bytes add to
         ' 153, and &H25 + &H80 adds 165, for a total of 318 (&H13E), sent as two bytes.
-        Lenb1 = SumToHexBytes(b1, 2)
-        b2(0) = &HB0
-        b2(1) = &HB3
+        payloadSum = SumToHexBytes(payload, 2)
+        trailer(0) = &HB0
+        trailer(1) = &HB3
         Try
             ' The header, payload, sum and trailer go out as four separate writes in frame order.
             ' If one of them throws, the frame is left partly sent and only a debug line is
             ' written.
-            My.Forms.MainForm.SerialGpsPort.Write(b0, 0, 4)
-            My.Forms.MainForm.SerialGpsPort.Write(b1, 0, b1.Length)
-            My.Forms.MainForm.SerialGpsPort.Write(Lenb1, 0, 2)
-            My.Forms.MainForm.SerialGpsPort.Write(b2, 0, 2)
+            My.Forms.MainForm.SerialGpsPort.Write(header, 0, 4)
+            My.Forms.MainForm.SerialGpsPort.Write(payload, 0, payload.Length)
+            My.Forms.MainForm.SerialGpsPort.Write(payloadSum, 0, 2)
+            My.Forms.MainForm.SerialGpsPort.Write(trailer, 0, 2)
         Catch ex As Exception
             Debug.WriteLine(StringDecoder3.DecodeString(490695292))
         End Try
@@ -253,11 +253,11 @@ Partial Module DrillingHelpers
         CheckSumInt = 0
         Dim frameLen As Integer
         frameLen = Len(FrameCode)
-        Dim ihx As Integer
-        For ihx = 1 To frameLen
+        Dim position As Integer
+        For position = 1 To frameLen
             ' Characters equal to either of the two excluded strings are skipped. Every other
             ' character code is XORed into the running value, so "A" (65) XOR "B" (66) gives 3.
-            If Mid(FrameCode, ihx, 1) <> Resources.StringDecoder.GetString(1261223833) And Mid(FrameCode, ihx, 1) <> Resources.CharTable.Decrypt(1261223853) Then CheckSumInt = (CheckSumInt Xor Asc(Mid(FrameCode, ihx, 1)))
+            If Mid(FrameCode, position, 1) <> Resources.StringDecoder.GetString(1261223833) And Mid(FrameCode, position, 1) <> Resources.CharTable.Decrypt(1261223853) Then CheckSumInt = (CheckSumInt Xor Asc(Mid(FrameCode, position, 1)))
         Next
         CheckSum = Hex(CheckSumInt)
         ' A single hex digit such as "3" gets a prefix, so the usual result is two characters.
@@ -266,30 +266,30 @@ Partial Module DrillingHelpers
     End Function
 
     Function SumToHexBytes(data() As Byte, byteCount As Integer) As Byte()
-        Dim str As String
+        Dim hexText As String
         Dim total As Integer
         total = 0
-        str = StringDecryptor.DecodeString(1261222979)
+        hexText = StringDecryptor.DecodeString(1261222979)
         Dim i As Integer
         ' All bytes of data are added into an Integer, and no byte is dropped or wrapped.
         For i = &H0 To UBound(data)
             total = total + data(i)
         Next
 
-        str = Hex(total)
+        hexText = Hex(total)
 
-        If Len(str) Mod 2 <> 0 Then
-            str = StringDecoder3.DecodeString(490695042) + str
+        If Len(hexText) Mod 2 <> 0 Then
+            hexText = StringDecoder3.DecodeString(490695042) + hexText
         End If
 
         ' The hex text is prefixed until it is exactly 2 * byteCount characters long. With
         ' byteCount 2 and a total of 144 ("90"), the four-character text becomes two bytes, the
         ' last of which is &H90.
-        Do While Len(str) <> (2 * byteCount)
-            str = Resources.CharTable.Decrypt(1261222986) + str
+        Do While Len(hexText) <> (2 * byteCount)
+            hexText = Resources.CharTable.Decrypt(1261222986) + hexText
         Loop
 
-        Return HexStringToBytes(str)
+        Return HexStringToBytes(hexText)
     End Function
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     '* HexStringToBytes(ByVal hexText As String) As Byte()
@@ -306,9 +306,9 @@ Partial Module DrillingHelpers
 
         ' The length is even at this point, so the division is exact. Empty text gives an empty
         ' array.
-        Dim sob As Integer = Len(hexText) / 2
+        Dim byteCount As Integer = Len(hexText) / 2
         Dim result() As Byte
-        ReDim result(sob - 1)
+        ReDim result(byteCount - 1)
         Dim i As Integer
         i = -1
         Dim j As Integer
@@ -341,27 +341,27 @@ Partial Module DrillingHelpers
     End Sub
 
     Sub ScanComPorts()
-        Dim dem As Integer
-        Dim aPort As String
+        Dim portCount As Integer
+        Dim portName As String
 
         ' The list is built only while the first slot still holds the comparison value, so later
         ' calls leave a filled list alone.
         If SharedState.arrComports(0, 0) = StringDecoder2.DecodeString(490695055) Then
-            dem = 0
-            For Each aPort In SerialPort.GetPortNames()
+            portCount = 0
+            For Each portName In SerialPort.GetPortNames()
                 ' Off the device the ports are named /dev/tty... (Linux): those are offered too.
-                If ContainsSubstring(aPort, Resources.StringDecoder2.Decode(1261221959)) Or aPort.StartsWith("/dev/") Then
-                    If dem > 0 Then
+                If ContainsSubstring(portName, Resources.StringDecoder2.Decode(1261221959)) Or portName.StartsWith("/dev/") Then
+                    If portCount > 0 Then
                         ' Only the second dimension can grow under ReDim Preserve. Each port is
                         ' one column: row 0 holds the port name and row 1 its display name.
                         ReDim Preserve SharedState.arrComports(1, UBound(SharedState.arrComports, 2) + 1)
                     End If
-                    SharedState.arrComports(0, UBound(SharedState.arrComports, 2)) = aPort
-                    SharedState.arrComports(1, UBound(SharedState.arrComports, 2)) = TrimToLastSeparator(aPort)
+                    SharedState.arrComports(0, UBound(SharedState.arrComports, 2)) = portName
+                    SharedState.arrComports(1, UBound(SharedState.arrComports, 2)) = TrimToLastSeparator(portName)
                 End If
-                ' dem counts every port returned, whether or not it passed the ContainsSubstring
+                ' portCount counts every port returned, whether or not it passed the ContainsSubstring
                 ' test.
-                dem = dem + 1
+                portCount = portCount + 1
             Next
         End If
     End Sub
@@ -402,19 +402,19 @@ Partial Module DrillingHelpers
             ' record is split into fields.
             Thread.Sleep(2000)
             Try
-                Dim as1 As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
-                Dim as2() As String = Split(as1, Resources.CharTable.Decrypt(1261223701))
+                Dim reply As String = My.Forms.MainForm.SerialGpsPort.ReadExisting()
+                Dim records() As String = Split(reply, Resources.CharTable.Decrypt(1261223701))
                 Dim i As Integer = 0
                 ' A reply with no record separator is not examined, and the result is False.
-                If as2.Length > 1 Then
+                If records.Length > 1 Then
                     Try
-                        For i = 0 To as2.Length Step 1
-                            Dim as3 As String = as2(i)
-                            Dim as4() As String = Split(as3, Resources.StringDecoder3.GetString(1261223239))
+                        For i = 0 To records.Length Step 1
+                            Dim record As String = records(i)
+                            Dim fields() As String = Split(record, Resources.StringDecoder3.GetString(1261223239))
                             ' Only the first field of each record is compared. The first match
                             ' ends the loop with True, and any exception while scanning is
                             ' swallowed, leaving the result as it stood.
-                            If as4(0) = Resources.CharTable.Decrypt(1261223803) Then
+                            If fields(0) = Resources.CharTable.Decrypt(1261223803) Then
                                 isInside = True
                                 Exit For
                             End If

@@ -45,7 +45,7 @@ Partial Module DrillingHelpers
     ''' 97 + 98 = 195 and second "abc" reaches 294, so the result is True.
     ''' </summary>
     Public Function CompareXmlChecksums(Of T)(ByVal first As T, ByVal second As T) As Boolean
-        Dim l_last_class As Boolean = False
+        Dim secondIsLarger As Boolean = False
         Dim total, other As Integer
         Using stream = New System.IO.StringWriter()
             Dim serializer = New XmlSerializer(GetType(T))
@@ -61,12 +61,12 @@ Partial Module DrillingHelpers
             For Each c As Char In stream.GetStringBuilder().ToString()
                 other += Asc(c)
                 If (other > total) Then
-                    l_last_class = True
+                    secondIsLarger = True
                 End If
             Next
         End Using
 
-        Return l_last_class
+        Return secondIsLarger
     End Function
 
     ''' <summary>
@@ -342,22 +342,22 @@ Partial Module DrillingHelpers
     ''' is at position 4, characters 1 to 3 are converted, and CInt throws on non-numeric text.
     ''' </summary>
     Function ParseLabCode(ByVal labCode As String) As Integer
-        Dim strTemp As String
-        Dim chrHexKeyCharacter As Char
+        Dim digits As String
+        Dim character As Char
 
         ParseLabCode = 0
 
-        strTemp = [Shared].StringDecoder3.DecodeString(490695052)
+        digits = [Shared].StringDecoder3.DecodeString(490695052)
         If labCode = Resources.StringDecoder2.Decode(1261222983) Then
             Exit Function
         End If
 
-        For Each chrHexKeyCharacter In labCode
-            If CStr(chrHexKeyCharacter) = Resources.StringDecoder2.Decode(1261223265) Then
+        For Each character In labCode
+            If CStr(character) = Resources.StringDecoder2.Decode(1261223265) Then
                 Exit For
             End If
 
-            strTemp &= CStr(chrHexKeyCharacter)
+            digits &= CStr(character)
         Next
 
         ' This prefix test runs after the loop, so for these prefixes the collected text is
@@ -367,7 +367,7 @@ Partial Module DrillingHelpers
             Exit Function
         End If
 
-        ParseLabCode = If(strTemp <> [Shared].StringDecoder.Decode(490695054), CInt(strTemp), -1)
+        ParseLabCode = If(digits <> [Shared].StringDecoder.Decode(490695054), CInt(digits), -1)
 
     End Function
 

@@ -130,17 +130,17 @@ Partial Module DrillingHelpers
         myLabelBack.Visible = True
 
         ' A 5-unit coloured band at the top of the header, directly above the title label.
-        Dim myLabelFrontSeven As New Label
-        myLabelFrontSeven.Name = [Shared].StringDecoder2.DecodeString(490695366)
-        myLabelFrontSeven.Width = 218 * [Shared].SharedState.intPixelFactor
-        myLabelFrontSeven.Height = 5 * [Shared].SharedState.intPixelFactor
-        myLabelFrontSeven.Top = 1 * [Shared].SharedState.intPixelFactor
-        myLabelFrontSeven.Left = 1 * [Shared].SharedState.intPixelFactor
-        myLabelFrontSeven.Enabled = True
-        myLabelFrontSeven.BackColor = Color.FromArgb(0, 128, 255)
-        [Shared].SharedState.MessagePanel.Controls.Add(myLabelFrontSeven)
-        myLabelFrontSeven.BringToFront()
-        myLabelFrontSeven.Visible = True
+        Dim myLabelHeaderBand As New Label
+        myLabelHeaderBand.Name = [Shared].StringDecoder2.DecodeString(490695366)
+        myLabelHeaderBand.Width = 218 * [Shared].SharedState.intPixelFactor
+        myLabelHeaderBand.Height = 5 * [Shared].SharedState.intPixelFactor
+        myLabelHeaderBand.Top = 1 * [Shared].SharedState.intPixelFactor
+        myLabelHeaderBand.Left = 1 * [Shared].SharedState.intPixelFactor
+        myLabelHeaderBand.Enabled = True
+        myLabelHeaderBand.BackColor = Color.FromArgb(0, 128, 255)
+        [Shared].SharedState.MessagePanel.Controls.Add(myLabelHeaderBand)
+        myLabelHeaderBand.BringToFront()
+        myLabelHeaderBand.Visible = True
 
         Dim myLabelTitle As New Label
         myLabelTitle.Name = [Shared].StringDecoder2.DecodeString(490695361)
@@ -190,63 +190,63 @@ Partial Module DrillingHelpers
         ' The message label was added after the header labels and overlaps them. Bringing the
         ' header labels forward again keeps the title visible above it.
         myLabelBack.BringToFront()
-        myLabelFrontSeven.BringToFront()
+        myLabelHeaderBand.BringToFront()
         myLabelTitle.BringToFront()
 
-        Dim myButtonOK As New Button
-        myButtonOK.Name = Resources.CharTable.Decrypt(1261223697)
-        myButtonOK.Width = 61 * [Shared].SharedState.intPixelFactor
-        myButtonOK.Height = 25 * [Shared].SharedState.intPixelFactor
+        Dim myButtonYes As New Button
+        myButtonYes.Name = Resources.CharTable.Decrypt(1261223697)
+        myButtonYes.Width = 61 * [Shared].SharedState.intPixelFactor
+        myButtonYes.Height = 25 * [Shared].SharedState.intPixelFactor
         ' All three buttons share this row, at 36 + 14n units, ending 25 units lower and inside
         ' the message area. Their left edges are 10, 79 and 148, each 61 units wide.
-        myButtonOK.Top = (36 + (14 * UBound(lines))) * [Shared].SharedState.intPixelFactor
-        myButtonOK.Left = 10 * [Shared].SharedState.intPixelFactor
-        myButtonOK.Enabled = True
-        myButtonOK.Font = New Font(myButtonOK.Font.Name, 9, FontStyle.Bold)
-        myButtonOK.Text = Resources.StringDecoder2.Decode(1261223908)
-        ' The first button reports 6, the second (myButtonCancel) reports 7, and the third
-        ' (myButtonYes) reports 2.
-        AddHandler myButtonOK.Click, AddressOf OnYesClick
-        [Shared].SharedState.MessagePanel.Controls.Add(myButtonOK)
-        myButtonOK.BringToFront()
-        _hiddenButton = myButtonOK
+        myButtonYes.Top = (36 + (14 * UBound(lines))) * [Shared].SharedState.intPixelFactor
+        myButtonYes.Left = 10 * [Shared].SharedState.intPixelFactor
+        myButtonYes.Enabled = True
+        myButtonYes.Font = New Font(myButtonYes.Font.Name, 9, FontStyle.Bold)
+        myButtonYes.Text = Resources.StringDecoder2.Decode(1261223908)
+        ' The first button reports 6, the second (myButtonNo) reports 7, and the third
+        ' (myButtonCancel) reports 2.
+        AddHandler myButtonYes.Click, AddressOf OnYesClick
+        [Shared].SharedState.MessagePanel.Controls.Add(myButtonYes)
+        myButtonYes.BringToFront()
+        _defaultButton = myButtonYes
+
+        Dim myButtonNo As New Button
+        myButtonNo.Name = [Shared].StringDecoder2.DecodeString(490695363)
+        myButtonNo.Width = 61 * [Shared].SharedState.intPixelFactor
+        myButtonNo.Height = 25 * [Shared].SharedState.intPixelFactor
+        myButtonNo.Top = (36 + (14 * UBound(lines))) * [Shared].SharedState.intPixelFactor
+        myButtonNo.Left = 79 * [Shared].SharedState.intPixelFactor
+        myButtonNo.Enabled = True
+        ' Reuses the first button's font family so all three buttons match.
+        myButtonNo.Font = New Font(myButtonYes.Font.Name, 9, FontStyle.Bold)
+        myButtonNo.Text = [Shared].StringDecryptor.DecodeString(1261223686)
+        AddHandler myButtonNo.Click, AddressOf OnNoClick
+        [Shared].SharedState.MessagePanel.Controls.Add(myButtonNo)
+        myButtonNo.BringToFront()
+        myButtonNo.Visible = True
 
         Dim myButtonCancel As New Button
-        myButtonCancel.Name = [Shared].StringDecoder2.DecodeString(490695363)
+        myButtonCancel.Name = [Shared].StringDecoder3.DecodeString(490695414)
         myButtonCancel.Width = 61 * [Shared].SharedState.intPixelFactor
         myButtonCancel.Height = 25 * [Shared].SharedState.intPixelFactor
         myButtonCancel.Top = (36 + (14 * UBound(lines))) * [Shared].SharedState.intPixelFactor
-        myButtonCancel.Left = 79 * [Shared].SharedState.intPixelFactor
+        myButtonCancel.Left = 148 * [Shared].SharedState.intPixelFactor
         myButtonCancel.Enabled = True
-        ' Reuses the first button's font family so all three buttons match.
-        myButtonCancel.Font = New Font(myButtonOK.Font.Name, 9, FontStyle.Bold)
-        myButtonCancel.Text = [Shared].StringDecryptor.DecodeString(1261223686)
-        AddHandler myButtonCancel.Click, AddressOf OnNoClick
+        myButtonCancel.Font = New Font(myButtonYes.Font.Name, 9, FontStyle.Bold)
+        myButtonCancel.Text = Resources.StringDecoder3.GetString(1261223686)
+        AddHandler myButtonCancel.Click, AddressOf OnCancelClick
         [Shared].SharedState.MessagePanel.Controls.Add(myButtonCancel)
         myButtonCancel.BringToFront()
-        myButtonCancel.Visible = True
-
-        Dim myButtonYes As New Button
-        myButtonYes.Name = [Shared].StringDecoder3.DecodeString(490695414)
-        myButtonYes.Width = 61 * [Shared].SharedState.intPixelFactor
-        myButtonYes.Height = 25 * [Shared].SharedState.intPixelFactor
-        myButtonYes.Top = (36 + (14 * UBound(lines))) * [Shared].SharedState.intPixelFactor
-        myButtonYes.Left = 148 * [Shared].SharedState.intPixelFactor
-        myButtonYes.Enabled = True
-        myButtonYes.Font = New Font(myButtonOK.Font.Name, 9, FontStyle.Bold)
-        myButtonYes.Text = Resources.StringDecoder3.GetString(1261223686)
-        AddHandler myButtonYes.Click, AddressOf OnCancelClick
-        [Shared].SharedState.MessagePanel.Controls.Add(myButtonYes)
-        myButtonYes.BringToFront()
         ' The third button is shown only when the buttons argument equals this decoded value;
         ' otherwise only two buttons appear.
         If buttons = [Shared].StringDecryptor.DecodeString(1261223017) Then
-            myButtonYes.Visible = True
+            myButtonCancel.Visible = True
         Else
-            myButtonYes.Visible = False
+            myButtonCancel.Visible = False
         End If
 
-        myButtonOK.Focus()
+        myButtonYes.Focus()
     End Sub
 
     Private Sub OnYesClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -263,10 +263,10 @@ Partial Module DrillingHelpers
 
     ''' <summary>
     ''' The messagePanel argument is not read. This requires ShowWrappedMessage to have run at least
-    ''' once, because _hiddenButton is Nothing before then.
+    ''' once, because _defaultButton is Nothing before then.
     ''' </summary>
     Public Sub FocusOkButton(ByVal messagePanel As Panel)
-        _hiddenButton.Focus()
+        _defaultButton.Focus()
     End Sub
 
 #End Region

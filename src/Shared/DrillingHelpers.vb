@@ -18,7 +18,7 @@ Partial Module DrillingHelpers
     ''' Module fields are shared by every caller for the life of the program. This button is created
     ''' once, when the module is first used.
     ''' </summary>
-    Private _hiddenButton As Button = New Button()
+    Private _defaultButton As Button = New Button()
     Private _dialogResult As Integer = 0
     ''' <summary>
     ''' The program's resource manager; the layer descriptions read their texts through it by key.
@@ -508,18 +508,18 @@ Partial Module DrillingHelpers
     End Sub
 
     ''' <summary>
-    ''' Copies Str one character at a time onto a decoded starting value, skipping Chr(10) (LF) and
+    ''' Copies value one character at a time onto a decoded starting value, skipping Chr(10) (LF) and
     ''' Chr(13) (CR). "AB" followed by CR, LF and "C" gives the start value plus "ABC". A Nothing
-    ''' Str makes .Length throw, and this function has no error handler.
+    ''' value makes .Length throw, and this function has no error handler.
     ''' </summary>
-    Function StripLineBreaks(ByVal Str As String) As String
+    Function StripLineBreaks(ByVal value As String) As String
 
         Dim newValue As String
 
         newValue = StringDecoder.Decode(490695054)
 
         Dim character As Char
-        Dim strValue As String = Str
+        Dim strValue As String = value
         Dim t As Integer = 0
         Dim tMax As Integer = strValue.Length()
 
@@ -540,15 +540,15 @@ Partial Module DrillingHelpers
     ''' the first decoded result is returned; otherwise the second. A Nothing argument is replaced
     ''' by a decoded default first, so Mid always has a string to read.
     ''' </summary>
-    Function NormalizeFileName(ByVal clearTextPassword As String) As String
+    Function NormalizeFileName(ByVal value As String) As String
 
-        If clearTextPassword Is Nothing Then
+        If value Is Nothing Then
 
-            clearTextPassword = Resources.StringDecoder.GetString(1261222976)
+            value = Resources.StringDecoder.GetString(1261222976)
 
         End If
 
-        If Mid(clearTextPassword, 1, 1) = Resources.StringDecoder3.GetString(1261223261) Then
+        If Mid(value, 1, 1) = Resources.StringDecoder3.GetString(1261223261) Then
 
             NormalizeFileName = StringDecoder2.DecodeString(490694948)
 
