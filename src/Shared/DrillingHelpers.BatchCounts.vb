@@ -104,7 +104,6 @@ Partial Module DrillingHelpers
 
         Dim sampleTotal As Integer
 
-        Dim district As String = GetSIKB1000BatchDesign(batch)
         Dim batchMethod As String = GetSIKB1000BatchMethod(batch)
         ' The array is reassigned from the return value, so the filled boxes are what
         ' CreateResultLabels and CountFilledRows see later.
@@ -212,7 +211,6 @@ Partial Module DrillingHelpers
     ''' be Nothing.
     ''' </summary>
     Public Function SumGrabbings(ByVal batchForm As B2B6DataProjectSIKB1000BatchForm) As Integer
-        Dim result As Integer = 0
         Dim maxGrabbings As Integer = 0
 
         If Not batchForm.BatchSubSections Is Nothing Then
@@ -221,9 +219,7 @@ Partial Module DrillingHelpers
             Next
         End If
 
-        result = maxGrabbings
-
-        Return result
+        Return maxGrabbings
     End Function
     ''' <summary>
     ''' Same summation as SumGrabbings, but over CalculatedNumberOfDrillings. For example "4", "1"

@@ -186,7 +186,6 @@ Partial Module DrillingHelpers
     ''' </summary>
     Public Function SumAverageHeights(ByVal textBoxes As TextBox(), ByVal labels As Label()) As Label()
         Dim total As Double = 0
-        Dim result As Label() = labels
         For index As Integer = 3 To 18 Step 3
             total += ParseNumber(textBoxes(index).Text, -1)
         Next
@@ -194,8 +193,7 @@ Partial Module DrillingHelpers
         If (labels(0).Text = StringDecoder.Decode(490695067)) Then
             labels(0).Text = StringDecoder2.DecodeString(490695055)
         End If
-        result = labels
-        Return result
+        Return labels
     End Function
 
     ''' <summary>
@@ -206,7 +204,6 @@ Partial Module DrillingHelpers
     Public Function FillRowResults(ByVal textBoxes As TextBox(), ByVal labels As Label()) As Label()
         Dim factor As Double
         Dim surface As Double
-        Dim result As Label() = labels
         Dim rowCount As Integer = CountFilledRows(textBoxes)
         For index As Integer = 1 To ((rowCount * 3) - 2) Step 3
             Dim row As Integer = CInt((index + 2) / 3)
@@ -230,8 +227,7 @@ Partial Module DrillingHelpers
                 labels(((row * 4) - 3)).Text = StringDecoder2.DecodeString(490695055)
             End If
         Next
-        result = labels
-        Return result
+        Return labels
     End Function
 
     ''' <summary>
@@ -240,7 +236,6 @@ Partial Module DrillingHelpers
     ''' </summary>
     Public Function SetTotalArea(ByVal labels As Label()) As Label()
         Dim total As Double = 0
-        Dim result As Label() = labels
         For index As Integer = 1 To 21 Step 4
             total += ParseNumber(labels(index).Text, -1)
         Next
@@ -248,8 +243,7 @@ Partial Module DrillingHelpers
         If (labels(25).Text = Global.Resources.StringDecoder2.Decode(1261222979)) Then
             labels(25).Text = StringDecoder.Decode(490695054)
         End If
-        result = labels
-        Return result
+        Return labels
     End Function
 
     ''' <summary>

@@ -270,7 +270,7 @@ Partial Module DrillingHelpers
             ' A type below 40 always gives "0", whatever the percentages are. At exactly 40 the
             ' percent-based branch is used.
             If dblType < 40 Then
-                strScaled = CStr(0)
+                strScaled = "0"
             Else
                 ' When the upper percent could not be computed, a quarter of the first-value ratio
                 ' is used instead. Example: type 50, strFirst 10 and strArea 50 give a ratio of

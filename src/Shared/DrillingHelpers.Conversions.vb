@@ -14,9 +14,9 @@ Namespace [Shared]
                 value = ""
             End If
             Dim previous As String = StringDecoder3.DecodeString(490695052)
-            Dim ch As Char, index As Integer, text As String = value, length As Integer = text.Length
+            Dim ch As Char, index As Integer, length As Integer = value.Length
             While (index < length)
-                ch = text.Chars(index)
+                ch = value.Chars(index)
                 If Asc(ch) = 10 Then
                     ' Asc reads only the first character of previous. On the first pass that is
                     ' the decoded start value, and after that it is the character just copied.
@@ -119,7 +119,7 @@ Namespace [Shared]
                 minutePart = Mid(text, 13, 2)
 
                 ' The century is always taken as 20, so two-digit years map to 2000–2099.
-                result = ParseDateSafe(CStr(20) & yearPart & "/" & monthPart & "/" & dayPart & " " & hourPart & ":" & minutePart)
+                result = ParseDateSafe("20" & yearPart & "/" & monthPart & "/" & dayPart & " " & hourPart & ":" & minutePart)
             End If
             Return result
         End Function
@@ -149,15 +149,13 @@ Namespace [Shared]
         End Function
 
         Function FormatDateOnly(ByVal value As Date) As String 'Ex: 2007/01/26
-            Dim datePart As String = ""
             Dim parts(0 To 4) As String
             parts(0) = value.Year.ToString
             parts(1) = "/"
             parts(2) = If(Len(value.Month.ToString) <> 1, value.Month.ToString, "0" & value.Month.ToString)
             parts(3) = "/"
             parts(4) = If(Len(value.Day.ToString) <> 1, value.Day.ToString, "0" & value.Day.ToString)
-            datePart = String.Concat(parts)
-            Return datePart
+            Return String.Concat(parts)
 
         End Function
 
@@ -342,7 +340,6 @@ Namespace [Shared]
         ''' </summary>
         Function ComposeKey(ByVal value As String) As String
             Dim prefix As String = StripLeadingSeparator(value)
-            Dim identifier As String = ExtractIdentifier(value)
             Dim segment As String = ExtractSegment(value, -1)
             Dim key As String = prefix & ExtractIdentifier(value)
             If segment <> Resources.StringDecoder2.Decode(1261222983) Then

@@ -244,7 +244,7 @@ Partial Module DrillingHelpers
         ' Errors after this point are skipped, so a failed SetValue still lets both child keys be
         ' closed.
         On Error Resume Next
-        UserAppSubKey2.SetValue(key, CStr(value))
+        UserAppSubKey2.SetValue(key, value)
         UserAppSubKey.Close()
         UserAppSubKey2.Close()
     End Sub

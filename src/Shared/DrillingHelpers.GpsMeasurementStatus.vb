@@ -21,7 +21,6 @@ Namespace [Shared]
         ''' point made on the next declaration.
         ''' </summary>
         Public Function BuildMeasurementStatus(ByVal intType As Integer, ByVal o As Object, Optional ByVal ID As Integer = 0) As String
-            Dim strResult As String = Nothing
             Dim strStartLat As String = Nothing
             Dim strStartLon As String = Nothing
             Dim strEndLat As String = Nothing
@@ -159,8 +158,7 @@ Namespace [Shared]
                 End If
             End If
 
-            strResult = StringDecoder3.DecodeString(490695664) & strCoordinateStatus & strTimeStatus
-            Return strResult
+            Return StringDecoder3.DecodeString(490695664) & strCoordinateStatus & strTimeStatus
         End Function
 
         ''' <summary>

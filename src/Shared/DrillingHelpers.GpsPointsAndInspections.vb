@@ -308,16 +308,16 @@ Partial Module DrillingHelpers
     Public Sub ShowAsbestosReport(ByVal project As B2B6DataProject)
         Dim l_TextToDisplay As String
 
-        l_TextToDisplay = StringDecoder.Decode(CInt(490695054))
+        l_TextToDisplay = StringDecoder.Decode(490695054)
 
-        l_TextToDisplay = l_TextToDisplay & StringDecoder3.DecodeString(CInt(490696074))
+        l_TextToDisplay = l_TextToDisplay & StringDecoder3.DecodeString(490696074)
 
         l_TextToDisplay = l_TextToDisplay & Global.Resources.StringDecoder3.GetString(1261223038)
 
 
         If Not project.SC540AsbestosInspections Is Nothing Then
             For Each l_SC540AsbestosInspection As B2B6DataProjectSC540AsbestosInspection In project.SC540AsbestosInspections
-                l_TextToDisplay = l_TextToDisplay & StringDecoder.Decode(CInt(490695288)) & ReorderDateParts(FormatLatestSpaceDate(l_SC540AsbestosInspection), Global.Resources.StringDecoder3.GetString(1261223855))
+                l_TextToDisplay = l_TextToDisplay & StringDecoder.Decode(490695288) & ReorderDateParts(FormatLatestSpaceDate(l_SC540AsbestosInspection), Global.Resources.StringDecoder3.GetString(1261223855))
 
             Next l_SC540AsbestosInspection
 

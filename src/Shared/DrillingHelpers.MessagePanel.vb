@@ -250,15 +250,15 @@ Partial Module DrillingHelpers
     End Sub
 
     Private Sub OnYesClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        _dialogResult = 6
+        _dialogResult = DialogResult.Yes
     End Sub
 
     Private Sub OnNoClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        _dialogResult = 7
+        _dialogResult = DialogResult.No
     End Sub
 
     Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        _dialogResult = 2
+        _dialogResult = DialogResult.Cancel
     End Sub
 
     ''' <summary>

@@ -13,13 +13,12 @@ Partial Module DrillingHelpers
         ' advance together, so when the loop ends position is the one-based place of the stop
         ' character, or Len(text)+1 if there was none.
         Dim position As Integer = 1
-        Dim source As String = text
         Dim index As Integer = 0
-        Dim length As Integer = source.Length
+        Dim length As Integer = text.Length
 
         While index < length
 
-            Dim current As Char = source(index)
+            Dim current As Char = text(index)
 
             If (current = StringDecoder.Decode(490694846)) Then Exit While
 
@@ -64,13 +63,12 @@ Partial Module DrillingHelpers
             text = Global.Resources.StringDecoder2.Decode(1261222983)
         End If
 
-        Dim source As String = text
         Dim index As Integer = 0
-        Dim length As Integer = source.Length
+        Dim length As Integer = text.Length
 
         While index < length
 
-            Dim current As Char = source(index)
+            Dim current As Char = text(index)
 
             If (current = StringDecoder2.DecodeString(490695034) Or current = Global.Resources.CharTable.Decrypt(1261223088)) Then
 

@@ -409,23 +409,17 @@ Partial Module DrillingHelpers
 
     Sub DisableInputControls(ByVal SelectedControl As Control)
 
-        Dim i, j As Integer
         Dim MyControl As Control
-
-        i = 0
-        j = 0
 
         ' Only direct children of SelectedControl are visited. Input controls inside a Panel or
         ' another container on the form are not reached, because the method does not recurse.
         For Each MyControl In SelectedControl.Controls
-            i += 1
             ' Only TextBox, ComboBox, CheckBox, ListBox and Button are disabled. Labels,
             ' containers and other control types keep their Enabled state. EnableInputControls
             ' turns the same five types back on.
             If TypeOf MyControl Is TextBox Or TypeOf MyControl Is ComboBox Or TypeOf MyControl Is CheckBox Or _
                 TypeOf MyControl Is ListBox Or TypeOf MyControl Is Button Then
                 MyControl.Enabled = False
-                j += 1
             End If
         Next
 
@@ -433,20 +427,14 @@ Partial Module DrillingHelpers
 
     Sub EnableInputControls(ByVal SelectedControl As Control)
 
-        Dim i, j As Integer
         Dim MyControl As Control
-
-        i = 0
-        j = 0
 
         ' Like DisableInputControls, this walks only the direct children, so it re-enables exactly
         ' what that method disabled on the same parent.
         For Each MyControl In SelectedControl.Controls
-            i += 1
             If TypeOf MyControl Is TextBox Or TypeOf MyControl Is ComboBox Or TypeOf MyControl Is CheckBox Or _
                 TypeOf MyControl Is ListBox Or TypeOf MyControl Is Button Then
                 MyControl.Enabled = True
-                j += 1
             End If
         Next
 
@@ -481,12 +469,10 @@ Partial Module DrillingHelpers
 
                 currentValue = MyControl.Text
 
-                Dim SaveSelectedText As String = currentValue
-
                 Dim t As Integer = 0
-                Dim tMax As Integer = SaveSelectedText.Length
+                Dim tMax As Integer = currentValue.Length
                 Do Until t >= tMax
-                    character = SaveSelectedText.Chars(t)
+                    character = currentValue.Chars(t)
 
                     ' ASCII 48 to 57 are the characters '0' to '9'. Minus signs, decimal
                     ' separators, spaces and letters are dropped. For "12a-3", the characters 1, 2
@@ -519,12 +505,11 @@ Partial Module DrillingHelpers
         newValue = StringDecoder.Decode(490695054)
 
         Dim character As Char
-        Dim strValue As String = value
         Dim t As Integer = 0
-        Dim tMax As Integer = strValue.Length()
+        Dim tMax As Integer = value.Length()
 
         Do Until t >= tMax
-            character = strValue.Chars(t)
+            character = value.Chars(t)
             If Not character = Chr(10) And Not character = Chr(13) Then
                 newValue += character
             End If
