@@ -211,29 +211,29 @@ Partial Module DrillingHelpers
     ''' be Nothing.
     ''' </summary>
     Public Function SumGrabbings(ByVal batchForm As B2B6DataProjectSIKB1000BatchForm) As Integer
-        Dim maxGrabbings As Integer = 0
+        Dim totalGrabbings As Integer = 0
 
         If Not batchForm.BatchSubSections Is Nothing Then
             For Each bs As B2B6DataProjectSIKB1000BatchFormBatchSubSection In batchForm.BatchSubSections
-                maxGrabbings = maxGrabbings + ParseIntegerSafe(bs.CalculatedNumberOfGrabbings)
+                totalGrabbings = totalGrabbings + ParseIntegerSafe(bs.CalculatedNumberOfGrabbings)
             Next
         End If
 
-        Return maxGrabbings
+        Return totalGrabbings
     End Function
     ''' <summary>
     ''' Same summation as SumGrabbings, but over CalculatedNumberOfDrillings. For example "4", "1"
     ''' and "0" give 5.
     ''' </summary>
     Public Function SumDrillings(ByVal batchForm As B2B6DataProjectSIKB1000BatchForm) As Integer
-        Dim maxDrillings As Integer = 0
+        Dim totalDrillings As Integer = 0
 
         If Not batchForm.BatchSubSections Is Nothing Then
             For Each bs As B2B6DataProjectSIKB1000BatchFormBatchSubSection In batchForm.BatchSubSections
-                maxDrillings = maxDrillings + ParseIntegerSafe(bs.CalculatedNumberOfDrillings)
+                totalDrillings = totalDrillings + ParseIntegerSafe(bs.CalculatedNumberOfDrillings)
             Next
         End If
-        Return maxDrillings
+        Return totalDrillings
     End Function
 
     ''' <summary>

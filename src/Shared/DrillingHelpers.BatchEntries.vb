@@ -11,12 +11,12 @@ Partial Module DrillingHelpers
     ''' a removal the IDs are contiguous again. An ID read before this call may name a different
     ''' entry afterwards. A Nothing collection is left untouched.
     ''' </summary>
-    Sub RebuildSIKB1000BatchIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+    Sub RebuildSIKB1000BatchIDs(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm)
         Dim i As Integer
         i = 1
 
-        If Not Batch.BatchDrillings Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchDrilling In Batch.BatchDrillings
+        If Not BatchForm.BatchDrillings Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchDrilling In BatchForm.BatchDrillings
                 Element.ID = i
                 i = i + 1
             Next
@@ -29,12 +29,12 @@ Partial Module DrillingHelpers
     ''' freshly constructed empty level is returned rather than Nothing, so callers cannot test the
     ''' result against Nothing to detect a miss.
     ''' </summary>
-    Function FindSIKB1000BatchLevel(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchLevelList
+    Function FindSIKB1000BatchLevel(ByVal ID As Integer, ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchLevelList
         Dim result As New B2B6DataProjectSIKB1000BatchFormBatchLevelList
 
-        If Not Batch.BatchLevelLists Is Nothing Then
+        If Not BatchForm.BatchLevelLists Is Nothing Then
             If ID <> 0 Then
-                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
+                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In BatchForm.BatchLevelLists
                     If Element.ID = ID Then
                         result = Element
                         ' Exit For keeps the first match if two entries share an ID, for example
@@ -43,7 +43,7 @@ Partial Module DrillingHelpers
                     End If
                 Next
             Else
-                result = Batch.BatchLevelLists(0)
+                result = BatchForm.BatchLevelLists(0)
             End If
         End If
 
@@ -54,11 +54,11 @@ Partial Module DrillingHelpers
     ''' Returns the highest level ID, or 0 for a Nothing or empty list, so adding 1 gives an unused
     ''' ID. For IDs 1, 4, 2 the result is 4, not the count 3.
     ''' </summary>
-    Function GetBatchMaxLevelID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
+    Function GetBatchMaxLevelID(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As Integer
         Dim i As Integer = 0
 
-        If Not Batch.BatchLevelLists Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
+        If Not BatchForm.BatchLevelLists Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In BatchForm.BatchLevelLists
                 If Element.ID > i Then
                     i = Element.ID
                 End If
@@ -72,12 +72,12 @@ Partial Module DrillingHelpers
     ''' Compacts level-list IDs to 1..n in list order, after which GetBatchMaxLevelID equals the
     ''' entry count.
     ''' </summary>
-    Sub RebuildSIKB1000BatchLevelIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+    Sub RebuildSIKB1000BatchLevelIDs(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm)
         Dim i As Integer
         i = 1
 
-        If Not Batch.BatchLevelLists Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In Batch.BatchLevelLists
+        If Not BatchForm.BatchLevelLists Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchLevelList In BatchForm.BatchLevelLists
                 Element.ID = i
                 i = i + 1
             Next
@@ -88,19 +88,19 @@ Partial Module DrillingHelpers
     ''' Follows the same lookup rules as FindSIKB1000BatchLevel: ID 0 takes the first measurement,
     ''' and a miss yields a new empty measurement that is not attached to the batch.
     ''' </summary>
-    Function FindSIKB1000BatchVolumeMeasurement(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
+    Function FindSIKB1000BatchVolumeMeasurement(ByVal ID As Integer, ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
         Dim result As New B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement
 
-        If Not Batch.BatchVolumeMeasurements Is Nothing Then
+        If Not BatchForm.BatchVolumeMeasurements Is Nothing Then
             If Not ID = 0 Then
-                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
+                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In BatchForm.BatchVolumeMeasurements
                     If Element.ID = ID Then
                         result = Element
                         Exit For
                     End If
                 Next
             Else
-                result = Batch.BatchVolumeMeasurements(0)
+                result = BatchForm.BatchVolumeMeasurements(0)
             End If
         End If
 
@@ -111,11 +111,11 @@ Partial Module DrillingHelpers
     ''' Returns the highest volume-measurement ID, or 0 when there are none, as the base for the
     ''' next ID.
     ''' </summary>
-    Function GetSIKB1000BatchVolumeMeasurementMaxID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
+    Function GetSIKB1000BatchVolumeMeasurementMaxID(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As Integer
         Dim ID As Integer = 0
 
-        If Not Batch.BatchVolumeMeasurements Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
+        If Not BatchForm.BatchVolumeMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In BatchForm.BatchVolumeMeasurements
                 If Element.ID > ID Then
                     ID = Element.ID
                 End If
@@ -128,12 +128,12 @@ Partial Module DrillingHelpers
     ''' <summary>
     ''' Compacts volume-measurement IDs to 1..n in list order.
     ''' </summary>
-    Sub RebuildSIKB1000BatchVolumeMeasurementIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+    Sub RebuildSIKB1000BatchVolumeMeasurementIDs(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm)
         Dim i As Integer
         i = 1
 
-        If Not Batch.BatchVolumeMeasurements Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In Batch.BatchVolumeMeasurements
+        If Not BatchForm.BatchVolumeMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchVolumeMeasurement In BatchForm.BatchVolumeMeasurements
                 Element.ID = i
                 i = i + 1
             Next
@@ -144,32 +144,32 @@ Partial Module DrillingHelpers
     ''' GPS series lookup with the same rules: ID 0 means the first entry, and a miss returns a new
     ''' unattached instance.
     ''' </summary>
-    Function FindSIKB1000BatchGpsSeriesMeasurement(ByVal ID As Integer, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
+    Function FindSIKB1000BatchGpsSeriesMeasurement(ByVal ID As Integer, ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
         Dim result As New B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement
 
-        If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
+        If Not BatchForm.BatchGpsSeriesMeasurements Is Nothing Then
             If ID <> 0 Then
-                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
+                For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In BatchForm.BatchGpsSeriesMeasurements
                     If Element.ID = ID Then
                         result = Element
                         Exit For
                     End If
                 Next
             Else
-                result = Batch.BatchGpsSeriesMeasurements(0)
+                result = BatchForm.BatchGpsSeriesMeasurements(0)
             End If
         End If
 
         Return result
     End Function
 
-    Function GetBatchGpsSeriesMeasurementMaxID(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Integer
+    Function GetBatchGpsSeriesMeasurementMaxID(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As Integer
         ' There is no initializer, but an Integer local starts at 0 in Visual Basic, so an empty
         ' or Nothing list yields 0 like the other max-ID helpers.
         Dim i As Integer
 
-        If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
+        If Not BatchForm.BatchGpsSeriesMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In BatchForm.BatchGpsSeriesMeasurements
                 If Element.ID > i Then
                     i = Element.ID
                 End If
@@ -182,12 +182,12 @@ Partial Module DrillingHelpers
     ''' <summary>
     ''' Compacts GPS series measurement IDs to 1..n in list order.
     ''' </summary>
-    Sub RebuildBatchGpsSeriesMeasurementIDs(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
+    Sub RebuildBatchGpsSeriesMeasurementIDs(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm)
         Dim i As Integer
         i = 1
 
-        If Not Batch.BatchGpsSeriesMeasurements Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In Batch.BatchGpsSeriesMeasurements
+        If Not BatchForm.BatchGpsSeriesMeasurements Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormBatchGpsSeriesMeasurement In BatchForm.BatchGpsSeriesMeasurements
                 Element.ID = i
                 i = i + 1
             Next
@@ -199,24 +199,24 @@ Partial Module DrillingHelpers
     ''' measurement or GPS series) was removed: each of the four link lists is numbered 1..n again,
     ''' so ID 0 lookups and the next free ID see no gaps.
     ''' </summary>
-    Sub UpdateBatchForm(ByVal Batch As B2B6DataProjectSIKB1000BatchForm)
-        RebuildSIKB1000BatchIDs(Batch)
-        RebuildSIKB1000BatchLevelIDs(Batch)
-        RebuildSIKB1000BatchVolumeMeasurementIDs(Batch)
-        RebuildBatchGpsSeriesMeasurementIDs(Batch)
+    Sub UpdateBatchForm(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm)
+        RebuildSIKB1000BatchIDs(BatchForm)
+        RebuildSIKB1000BatchLevelIDs(BatchForm)
+        RebuildSIKB1000BatchVolumeMeasurementIDs(BatchForm)
+        RebuildBatchGpsSeriesMeasurementIDs(BatchForm)
     End Sub
 
     ''' <summary>
     ''' When the batch has no Tools, a new instance is returned without being assigned to
-    ''' Batch.Tools, so changes made to it are not kept in the batch.
+    ''' BatchForm.Tools, so changes made to it are not kept in the batch.
     ''' </summary>
-    Function GetBatchTools(ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormTools
+    Function GetBatchTools(ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As B2B6DataProjectSIKB1000BatchFormTools
         Dim tools As B2B6DataProjectSIKB1000BatchFormTools
 
-        If Batch.Tools Is Nothing Then
+        If BatchForm.Tools Is Nothing Then
             tools = New B2B6DataProjectSIKB1000BatchFormTools
         Else
-            tools = Batch.Tools
+            tools = BatchForm.Tools
         End If
 
         Return tools
@@ -226,11 +226,11 @@ Partial Module DrillingHelpers
     ''' Returns False when a sample with this name already exists and True otherwise, including when
     ''' Samples is Nothing, so True means the name is still free.
     ''' </summary>
-    Function ContainsSample(ByVal SampleName As String, ByVal Batch As B2B6DataProjectSIKB1000BatchForm) As Boolean
+    Function ContainsSample(ByVal SampleName As String, ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As Boolean
         Dim f As Boolean = True
 
-        If Not Batch.Samples Is Nothing Then
-            For Each Element As B2B6DataProjectSIKB1000BatchFormSample In Batch.Samples
+        If Not BatchForm.Samples Is Nothing Then
+            For Each Element As B2B6DataProjectSIKB1000BatchFormSample In BatchForm.Samples
                 If Element.SampleName = SampleName Then
                     f = False
                     Exit For

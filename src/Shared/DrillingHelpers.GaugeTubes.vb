@@ -87,18 +87,18 @@ Partial Module DrillingHelpers
     ''' NullReferenceException on the first property access.
     ''' </summary>
     Public Function FindGroundWaterSample(ByVal id As Integer, ByVal gaugeTube As EvraNo.B2B6DataProjectSIKB2000DrillingGaugeTube) As EvraNo.B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample
-        Dim iGounwaterSample As New EvraNo.B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample
+        Dim groundWaterSample As New EvraNo.B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample
         If gaugeTube.GroundWaterSamples IsNot Nothing Then
             For iCounter As Integer = 0 To gaugeTube.GroundWaterSamples.Length - 1
                 If gaugeTube.GroundWaterSamples(iCounter).ID = id Then
-                    iGounwaterSample = gaugeTube.GroundWaterSamples(iCounter)
+                    groundWaterSample = gaugeTube.GroundWaterSamples(iCounter)
                     ' Exit For keeps the first match, so with duplicate IDs the earlier array
                     ' entry wins.
                     Exit For
                 End If
             Next
         End If
-        Return iGounwaterSample
+        Return groundWaterSample
     End Function
     ''' <summary>
     ''' Takes the highest ground water sample ID on the tube, starting from 0. For example, IDs 2
@@ -137,32 +137,32 @@ Partial Module DrillingHelpers
     ''' layer created above is returned instead of Nothing.
     ''' </summary>
     Public Function FindBentonietLayer(ByVal id As Integer, ByVal drilling As EvraNo.B2B6DataProjectSIKB2000Drilling) As EvraNo.B2B6DataProjectSIKB2000DrillingBentonietLayer
-        Dim iBL As New EvraNo.B2B6DataProjectSIKB2000DrillingBentonietLayer
+        Dim bentonietLayer As New EvraNo.B2B6DataProjectSIKB2000DrillingBentonietLayer
         If drilling.BentonietLayers IsNot Nothing Then
             For iCounter As Integer = 0 To drilling.BentonietLayers.Length - 1
                 If drilling.BentonietLayers(iCounter).ID = id Then
-                    iBL = drilling.BentonietLayers(iCounter)
+                    bentonietLayer = drilling.BentonietLayers(iCounter)
                     Exit For
                 End If
             Next
         End If
-        Return iBL
+        Return bentonietLayer
     End Function
     ''' <summary>
     ''' Finds the first filter shingle layer with a matching ID. When nothing matches, a fresh
     ''' default instance is returned, so the result is never Nothing.
     ''' </summary>
     Public Function FindFilterShingleLayer(ByVal id As Integer, ByVal drilling As EvraNo.B2B6DataProjectSIKB2000Drilling) As EvraNo.B2B6DataProjectSIKB2000DrillingFilterShingleLayer
-        Dim iFSL As New EvraNo.B2B6DataProjectSIKB2000DrillingFilterShingleLayer
+        Dim filterShingleLayer As New EvraNo.B2B6DataProjectSIKB2000DrillingFilterShingleLayer
         If drilling.FilterShingleLayers IsNot Nothing Then
             For iCounter As Integer = 0 To drilling.FilterShingleLayers.Length - 1
                 If drilling.FilterShingleLayers(iCounter).ID = id Then
-                    iFSL = drilling.FilterShingleLayers(iCounter)
+                    filterShingleLayer = drilling.FilterShingleLayers(iCounter)
                     Exit For
                 End If
             Next
         End If
-        Return iFSL
+        Return filterShingleLayer
     End Function
     ''' <summary>
     ''' Finds the first gauge tube with a matching ID. On a miss it returns a new empty tube.
