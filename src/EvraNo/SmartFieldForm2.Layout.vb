@@ -237,7 +237,7 @@ Partial Public Class SmartFieldForm2
 
     ''' <summary>
     ''' Puts a hidden free-text box on the spot of its combo box; the swap routines in
-    ''' SmartFieldForm2.5.vb show it in the combo box's place.
+    ''' SmartFieldForm2.KeysAndFreeText.vb show it in the combo box's place.
     ''' </summary>
     Private Sub AddFreeTextBox(ByVal pnlTab As System.Windows.Forms.Panel, ByVal txtFree As System.Windows.Forms.TextBox, ByVal cboOwner As System.Windows.Forms.ComboBox)
         txtFree.Bounds = cboOwner.Bounds
