@@ -1074,7 +1074,7 @@ Partial Class SmartFieldForm3
 
     ''' <summary>
     ''' The controls InitializeComponent creates (the odour, oil-film and PID controls are declared
-    ''' in SmartFieldForm3.3.vb).
+    ''' in SmartFieldForm3.FormEvents.vb).
     ''' </summary>
     Friend WithEvents SecondaryMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents PrimaryMenuItem As System.Windows.Forms.MenuItem
