@@ -1075,7 +1075,7 @@ Partial Class SmartFieldForm4
     End Sub
 
     ''' <summary>
-    ''' The controls InitializeComponent creates that SmartFieldForm4.2.vb does not declare.
+    ''' The controls InitializeComponent creates that SmartFieldForm4.Controls.vb does not declare.
     ''' ContextMenu is a menu item and hides Form.ContextMenu. TextBox1 has no handlers and is
     ''' declared without WithEvents, whose hidden _TextBox1 would clash with _textBox1.
     ''' </summary>
@@ -1143,7 +1143,7 @@ Partial Class SmartFieldForm4
     Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
 
     ''' <summary>
-    ''' The Get names SmartFieldForm4.5.vb uses for the deviation combos and free-text boxes.
+    ''' The Get names SmartFieldForm4.OtherDeviations.vb uses for the deviation combos and free-text boxes.
     ''' </summary>
     Friend Function GetOtherDeviation1Combo() As System.Windows.Forms.ComboBox
         Return OtherDeviation1Combo
