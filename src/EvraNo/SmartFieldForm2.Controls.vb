@@ -4,21 +4,11 @@ Partial Class SmartFieldForm2
 
     Friend WithEvents PrimaryComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents SecondaryComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ActionButton As System.Windows.Forms.Button
-    Friend WithEvents EntryTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
-    Friend WithEvents FirstTextBox As System.Windows.Forms.TextBox
     Friend WithEvents HintLabel As System.Windows.Forms.Label
     Friend WithEvents DetailsTabPage As System.Windows.Forms.TabPage
-    Friend WithEvents ContentPanel As System.Windows.Forms.Panel
-    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LocationPanel As System.Windows.Forms.Panel
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
-    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents AmountTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ReferenceTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ErrorLabel As System.Windows.Forms.Label
     Friend WithEvents NameLabel As System.Windows.Forms.Label
     Friend WithEvents CodeLabel As System.Windows.Forms.Label

@@ -29,7 +29,7 @@ Partial Public Class SmartFieldForm2
 
         ' PopulateComboBoxes must run first so the lists, including the project's own research
         ' type and phase, exist before DisplayProjectInfo sets the combo texts. The "Onbekend"
-        ' default it leaves in ChoiceComboBox is then overwritten with SecurityLevel.
+        ' default it leaves in cboVeiligheidsniveau is then overwritten with SecurityLevel.
         PopulateComboBoxes()
         DisplayProjectInfo()
 
@@ -69,7 +69,7 @@ Partial Public Class SmartFieldForm2
     ''' <summary>
     ''' Runs when the project number box changes, so ValidateFields checks the edited number again.
     ''' </summary>
-    Private Sub OnProjectChangedReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchTextBox.TextChanged
+    Private Sub OnProjectChangedReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtProjectNummer.TextChanged
         If blnTextBoxChanged = True Then
             _isInitialized = False
         End If
@@ -104,9 +104,9 @@ Partial Public Class SmartFieldForm2
         ' Compares the displayed text, so typing "---" hides the button just as choosing the "---"
         ' list entry does.
         If Me.SecondaryComboBox.Text = "---" Then
-            Me.ActionButton.Visible = False
+            Me.cmdTypeOnderzoekVraag.Visible = False
         Else
-            Me.ActionButton.Visible = True
+            Me.cmdTypeOnderzoekVraag.Visible = True
         End If
     End Sub
 
@@ -114,7 +114,7 @@ Partial Public Class SmartFieldForm2
 
 #Region " Show Info "
 
-    Private Sub OnShowInfoClick(ByVal sender As System.Object, ByVal e As EventArgs) Handles ActionButton.Click
+    Private Sub OnShowInfoClick(ByVal sender As System.Object, ByVal e As EventArgs) Handles cmdTypeOnderzoekVraag.Click
         ' Shows the current research type text in an information box titled with strDialogTitle.
         MsgBox(Me.SecondaryComboBox.Text, MsgBoxStyle.Information, strDialogTitle)
     End Sub
@@ -124,59 +124,59 @@ Partial Public Class SmartFieldForm2
 #Region " Load Project Info "
 
     Public Sub DisplayProjectInfo()
-        Me.TitleLabel2.Text = strFilename
-        Me.StatusLabel2.Text = curProject.ID.ToString
-        Me.GetSearchTextBox.Text = curProject.ProjectNumber
+        Me.lblBestandsnaam.Text = strFilename
+        Me.lblProjectID.Text = curProject.ID.ToString
+        Me.txtProjectNummer.Text = curProject.ProjectNumber
         ' An empty project number puts focus on that field so it is filled in first.
-        If Me.GetSearchTextBox.Text = "" Then
-            Me.GetSearchTextBox.Focus()
+        If Me.txtProjectNummer.Text = "" Then
+            Me.txtProjectNummer.Focus()
         End If
 
         Me.SecondaryComboBox.Text = curProject.ResearchType
         Me.PrimaryComboBox.Text = curProject.Phase
-        Me.GetNameTextBox.Text = curProject.FieldWorkOffice
-        Me.GetStateTextBox.Text = curProject.SponsorCompany
-        Me.FirstTextBox.Text = curProject.SponsorProjectNumber
-        Me.GetCountryTextBox.Text = curProject.SponsorContactPerson
-        Me.GetZipTextBox.Text = curProject.SponsorContactPersonMobileNumber
-        Me.GetCityTextBox.Text = curProject.ProjectLeader
-        Me.GetCodeTextBox.Text = curProject.ProjectLeaderMobileNumber
-        Me.GetZipBox.Text = curProject.LocationContactPerson
-        Me.GetCityBox.Text = curProject.LocationContactPersonMobileNumber
-        ' The sponsor company appears twice, in the editable GetStateTextBox and in this label.
+        Me.txtVeldwerkbureau.Text = curProject.FieldWorkOffice
+        Me.txtOpdrachtgever.Text = curProject.SponsorCompany
+        Me.txtOpdrachtgeverProjectNummer.Text = curProject.SponsorProjectNumber
+        Me.txtContactpersoon.Text = curProject.SponsorContactPerson
+        Me.txtOpdrgMobiel.Text = curProject.SponsorContactPersonMobileNumber
+        Me.txtProjectleider.Text = curProject.ProjectLeader
+        Me.txtPLMobiel.Text = curProject.ProjectLeaderMobileNumber
+        Me.txtCPOLNaam.Text = curProject.LocationContactPerson
+        Me.txtCPOLMobiel.Text = curProject.LocationContactPersonMobileNumber
+        ' The sponsor company appears twice, in the editable txtOpdrachtgever and in this label.
         Me.lblOpdrachtgever1.Text = curProject.SponsorCompany
-        Me.ReferenceTextBox.Text = curProject.SponsorAddress1
-        Me.NameTextBox.Text = curProject.SponsorAddress1Nr
-        Me.NotesTextBox.Text = curProject.SponsorAddress1HousLetter
-        Me.CodeTextBox.Text = curProject.SponsorAddress1LetterAddition
+        Me.txtOpdrachtgeverAdres1.Text = curProject.SponsorAddress1
+        Me.txtOpdrachtgeverAdres1Nr.Text = curProject.SponsorAddress1Nr
+        Me.txtOpdrachtgeverAdres1Letter.Text = curProject.SponsorAddress1HousLetter
+        Me.txtOpdrachtgeverAdres1Toevoeging.Text = curProject.SponsorAddress1LetterAddition
         Me.SponsorAddress2TextBox.Text = curProject.SponsorAddress2
-        Me.QuantityTextBox.Text = curProject.SponsorAddress1ZipCode
-        Me.AmountTextBox.Text = curProject.SponsorAddress1City
-        Me.SearchTextBox.Text = curProject.SponsorAddress1Country
-        Me.GetPhoneBox.Text = curProject.LocationName
-        Me.GetEmailBox.Text = curProject.LocationAddress1
-        Me.GetCommentBox.Text = curProject.LocationAddress1Nr
-        Me.GetStateBox.Text = curProject.LocationAddress1HouseLetter
-        Me.GetCountryBox.Text = curProject.LocationAddress1LetterAddition
-        Me.GetNotesBox.Text = curProject.LocationAddress2
-        Me.GetLastNameBox.Text = curProject.LocationZipCode
-        Me.GetNoteTextBox.Text = curProject.LocationCity
-        Me.EntryTextBox.Text = curProject.LocationGemCode
-        Me.GetValueTextBox.Text = curProject.LocationCountry
-        Me.ChoiceComboBox.Text = curProject.SecurityLevel
+        Me.txtOpdrachtgeverAdres1Postcode.Text = curProject.SponsorAddress1ZipCode
+        Me.txtOpdrachtgeverAdres1Plaats.Text = curProject.SponsorAddress1City
+        Me.txtOpdrachtgeverAdres1Land.Text = curProject.SponsorAddress1Country
+        Me.txtLocatieNaam.Text = curProject.LocationName
+        Me.txtLocatieAdres1.Text = curProject.LocationAddress1
+        Me.txtLocatieAdres1Nr.Text = curProject.LocationAddress1Nr
+        Me.txtLocatieAdres1Letter.Text = curProject.LocationAddress1HouseLetter
+        Me.txtLocatieAdres1Toevoeging.Text = curProject.LocationAddress1LetterAddition
+        Me.txtLocatieAdres2.Text = curProject.LocationAddress2
+        Me.txtLocatiePostcode.Text = curProject.LocationZipCode
+        Me.txtLocatiePlaats.Text = curProject.LocationCity
+        Me.txtGemeenteCode.Text = curProject.LocationGemCode
+        Me.txtLocatieLand.Text = curProject.LocationCountry
+        Me.cboVeiligheidsniveau.Text = curProject.SecurityLevel
 
         ' The match is exact, so any other value, including Nothing, takes the Else branch and
         ' enables all four panels. For example, "voluit" in lower case leaves the form editable.
         If curProject.HandheldEditLock = "Voluit" Then
-            Call DisableInputControls(Me.GetActionPanel)
-            Call DisableInputControls(Me.GetFooterPanel)
-            Call DisableInputControls(Me.GetToolbarPanel)
-            Call DisableInputControls(Me.ContentPanel)
+            Call DisableInputControls(Me.ProjectPanel)
+            Call DisableInputControls(Me.ContactPanel)
+            Call DisableInputControls(Me.SponsorPanel)
+            Call DisableInputControls(Me.LocationPanel)
         Else
-            Call EnableInputControls(Me.GetActionPanel)
-            Call EnableInputControls(Me.GetFooterPanel)
-            Call EnableInputControls(Me.GetToolbarPanel)
-            Call EnableInputControls(Me.ContentPanel)
+            Call EnableInputControls(Me.ProjectPanel)
+            Call EnableInputControls(Me.ContactPanel)
+            Call EnableInputControls(Me.SponsorPanel)
+            Call EnableInputControls(Me.LocationPanel)
         End If
     End Sub
 
@@ -187,32 +187,32 @@ Partial Public Class SmartFieldForm2
     Private Sub PopulateComboBoxes()
         ' Each list is cleared before it is filled, so a repeated call does not add the entries a
         ' second time.
-        Me.ChoiceComboBox.Items.Clear()
-        Me.ChoiceComboBox.Text = "aaa"
-        Me.ChoiceComboBox.Items.Add("A.B.C.")
-        Me.ChoiceComboBox.Items.Add("A.P.A.")
-        Me.ChoiceComboBox.Items.Add("APX")
-        Me.ChoiceComboBox.Items.Add("aaa")
-        Me.ChoiceComboBox.Items.Add("ABC")
-        Me.ChoiceComboBox.Items.Add("APA")
-        Me.ChoiceComboBox.Items.Add("BlK")
-        Me.ChoiceComboBox.Items.Add("aab")
-        Me.ChoiceComboBox.Items.Add("A/m")
-        Me.ChoiceComboBox.Items.Add("AAC")
-        Me.ChoiceComboBox.Items.Add("CRM")
-        Me.ChoiceComboBox.Items.Add("aac")
-        Me.ChoiceComboBox.Items.Add("APe")
-        Me.ChoiceComboBox.Items.Add("aad")
-        Me.ChoiceComboBox.Items.Add("PAA")
-        Me.ChoiceComboBox.Items.Add("aae")
-        Me.ChoiceComboBox.Items.Add("AMA")
+        Me.cboVeiligheidsniveau.Items.Clear()
+        Me.cboVeiligheidsniveau.Text = "aaa"
+        Me.cboVeiligheidsniveau.Items.Add("A.B.C.")
+        Me.cboVeiligheidsniveau.Items.Add("A.P.A.")
+        Me.cboVeiligheidsniveau.Items.Add("APX")
+        Me.cboVeiligheidsniveau.Items.Add("aaa")
+        Me.cboVeiligheidsniveau.Items.Add("ABC")
+        Me.cboVeiligheidsniveau.Items.Add("APA")
+        Me.cboVeiligheidsniveau.Items.Add("BlK")
+        Me.cboVeiligheidsniveau.Items.Add("aab")
+        Me.cboVeiligheidsniveau.Items.Add("A/m")
+        Me.cboVeiligheidsniveau.Items.Add("AAC")
+        Me.cboVeiligheidsniveau.Items.Add("CRM")
+        Me.cboVeiligheidsniveau.Items.Add("aac")
+        Me.cboVeiligheidsniveau.Items.Add("APe")
+        Me.cboVeiligheidsniveau.Items.Add("aad")
+        Me.cboVeiligheidsniveau.Items.Add("PAA")
+        Me.cboVeiligheidsniveau.Items.Add("aae")
+        Me.cboVeiligheidsniveau.Items.Add("AMA")
         ' Receives the list and curProject after the fixed entries, so anything it adds falls
         ' between "AMA" and "Anders naar film".
-        Call FillSecurityLevelList(Me.ChoiceComboBox, curProject)
-        Me.ChoiceComboBox.Items.Add("Anders naar film")
+        Call FillSecurityLevelList(Me.cboVeiligheidsniveau, curProject)
+        Me.cboVeiligheidsniveau.Items.Add("Anders naar film")
         ' Replaces the earlier "aaa" text; DisplayProjectInfo later overwrites it with the
         ' project's SecurityLevel.
-        Me.ChoiceComboBox.Text = "Onbekend"
+        Me.cboVeiligheidsniveau.Text = "Onbekend"
 
 
         Me.SecondaryComboBox.Items.Clear()

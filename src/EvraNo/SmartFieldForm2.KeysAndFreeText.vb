@@ -9,7 +9,7 @@ Partial Public Class SmartFieldForm2
     ''' another tab, and other arrow presses inside one of the four tab panels are passed on to
     ''' Navigate. Right and Left cycle through all four tabs, wrapping from 3 to 0 and from 0 to 3.
     ''' Down and Up move one tab without wrapping. For example, Right with tab 3 selected and the
-    ''' choice combo box focused selects tab 0 and focuses the search text box.
+    ''' security level combo box focused selects tab 0 and focuses the project number box.
     ''' </summary>
     Private Sub HandleArrowKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
@@ -21,21 +21,21 @@ Partial Public Class SmartFieldForm2
         If e.KeyCode = Keys.Right Then
             ' And does not short-circuit, so every branch evaluates both the tab index test and
             ' the Focused test.
-            If GetMainTabs().SelectedIndex = 0 And GetNameTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 1
-                GetStateTextBox().Focus()
+            If MainTabs().SelectedIndex = 0 And txtVeldwerkbureau().Focused = True Then
+                MainTabs().SelectedIndex = 1
+                txtOpdrachtgever().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 1 And GetCityBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 2
-                ReferenceTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 1 And txtCPOLMobiel().Focused = True Then
+                MainTabs().SelectedIndex = 2
+                txtOpdrachtgeverAdres1().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 2 And SearchTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 3
-                GetPhoneBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 2 And txtOpdrachtgeverAdres1Land().Focused = True Then
+                MainTabs().SelectedIndex = 3
+                txtLocatieNaam().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 3 And GetChoiceComboBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 0
-                GetSearchTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 3 And cboVeiligheidsniveau().Focused = True Then
+                MainTabs().SelectedIndex = 0
+                txtProjectNummer().Focus()
                 blnCursorMovedAlready = True
             End If
         End If
@@ -43,23 +43,23 @@ Partial Public Class SmartFieldForm2
         ' Code for the left arrow key.
         If e.KeyCode = Keys.Left Then
             ' Left from a field that Right lands on goes back to the field Right lands on in the
-            ' previous tab. So the state box on tab 1 returns to the search text box, not to the
-            ' name box that Right leaves from.
-            If GetMainTabs().SelectedIndex = 0 And GetSearchTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 3
-                GetPhoneBox().Focus()
+            ' previous tab. So the sponsor box on tab 1 returns to the project number box, not to
+            ' the field office box that Right leaves from.
+            If MainTabs().SelectedIndex = 0 And txtProjectNummer().Focused = True Then
+                MainTabs().SelectedIndex = 3
+                txtLocatieNaam().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 1 And GetStateTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 0
-                GetSearchTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 1 And txtOpdrachtgever().Focused = True Then
+                MainTabs().SelectedIndex = 0
+                txtProjectNummer().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 2 And ReferenceTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 1
-                GetStateTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 2 And txtOpdrachtgeverAdres1().Focused = True Then
+                MainTabs().SelectedIndex = 1
+                txtOpdrachtgever().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 3 And GetPhoneBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 2
-                ReferenceTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 3 And txtLocatieNaam().Focused = True Then
+                MainTabs().SelectedIndex = 2
+                txtOpdrachtgeverAdres1().Focus()
                 blnCursorMovedAlready = True
             End If
         End If
@@ -68,17 +68,17 @@ Partial Public Class SmartFieldForm2
         If e.KeyCode = Keys.Down Then
             ' Same moves as Right, but there is no branch for tab 3. Down on the last tab
             ' therefore falls through to the Navigate step.
-            If GetMainTabs().SelectedIndex = 0 And GetNameTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 1
-                GetStateTextBox().Focus()
+            If MainTabs().SelectedIndex = 0 And txtVeldwerkbureau().Focused = True Then
+                MainTabs().SelectedIndex = 1
+                txtOpdrachtgever().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 1 And GetCityBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 2
-                ReferenceTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 1 And txtCPOLMobiel().Focused = True Then
+                MainTabs().SelectedIndex = 2
+                txtOpdrachtgeverAdres1().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 2 And SearchTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 3
-                GetPhoneBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 2 And txtOpdrachtgeverAdres1Land().Focused = True Then
+                MainTabs().SelectedIndex = 3
+                txtLocatieNaam().Focus()
                 blnCursorMovedAlready = True
             End If
         End If
@@ -86,19 +86,19 @@ Partial Public Class SmartFieldForm2
         ' Code for the up arrow key.
         If e.KeyCode = Keys.Up Then
             ' Up from a tab's landing field returns to the field that Down leaves from on the
-            ' previous tab. For example, the state box on tab 1 goes back to the name box on tab
+            ' previous tab. For example, the sponsor box on tab 1 goes back to the field office box on tab
             ' 0.
-            If GetMainTabs().SelectedIndex = 1 And GetStateTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 0
-                GetNameTextBox().Focus()
+            If MainTabs().SelectedIndex = 1 And txtOpdrachtgever().Focused = True Then
+                MainTabs().SelectedIndex = 0
+                txtVeldwerkbureau().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 2 And ReferenceTextBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 1
-                GetCityBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 2 And txtOpdrachtgeverAdres1().Focused = True Then
+                MainTabs().SelectedIndex = 1
+                txtCPOLMobiel().Focus()
                 blnCursorMovedAlready = True
-            ElseIf GetMainTabs().SelectedIndex = 3 And GetPhoneBox().Focused = True Then
-                GetMainTabs().SelectedIndex = 2
-                SearchTextBox().Focus()
+            ElseIf MainTabs().SelectedIndex = 3 And txtLocatieNaam().Focused = True Then
+                MainTabs().SelectedIndex = 2
+                txtOpdrachtgeverAdres1Land().Focus()
                 blnCursorMovedAlready = True
             End If
 
@@ -106,17 +106,17 @@ Partial Public Class SmartFieldForm2
             ' FindFocusedChild returns Nothing for that tab's panel, focus goes to the tab's
             ' default field. They do not set blnCursorMovedAlready, so the Navigate step below
             ' still runs for this key.
-            If GetMainTabs().SelectedIndex = 0 And DrillingHelpers.FindFocusedChild(GetActionPanel()) Is Nothing Then
-                GetSearchTextBox().Focus()
+            If MainTabs().SelectedIndex = 0 And DrillingHelpers.FindFocusedChild(ProjectPanel()) Is Nothing Then
+                txtProjectNummer().Focus()
             End If
-            If GetMainTabs().SelectedIndex = 1 And DrillingHelpers.FindFocusedChild(GetFooterPanel()) Is Nothing Then
-                GetStateTextBox().Focus()
+            If MainTabs().SelectedIndex = 1 And DrillingHelpers.FindFocusedChild(ContactPanel()) Is Nothing Then
+                txtOpdrachtgever().Focus()
             End If
-            If GetMainTabs().SelectedIndex = 2 And DrillingHelpers.FindFocusedChild(GetToolbarPanel()) Is Nothing Then
-                ReferenceTextBox().Focus()
+            If MainTabs().SelectedIndex = 2 And DrillingHelpers.FindFocusedChild(SponsorPanel()) Is Nothing Then
+                txtOpdrachtgeverAdres1().Focus()
             End If
-            If GetMainTabs().SelectedIndex = 3 And DrillingHelpers.FindFocusedChild(ContentPanel()) Is Nothing Then
-                GetPhoneBox().Focus()
+            If MainTabs().SelectedIndex = 3 And DrillingHelpers.FindFocusedChild(LocationPanel()) Is Nothing Then
+                txtLocatieNaam().Focus()
             End If
         End If
 
@@ -126,28 +126,28 @@ Partial Public Class SmartFieldForm2
             Dim WhichControl As New Panel
             ' Only the direct children in each panel's Controls are examined. If more than one
             ' panel matches, a later loop overrides an earlier one.
-            For Each textbox As Control In GetActionPanel().Controls
+            For Each textbox As Control In ProjectPanel().Controls
                 If textbox.Focused = True Then
-                    WhichControl = GetActionPanel()
+                    WhichControl = ProjectPanel()
                 End If
             Next
-            For Each textbox As Control In GetFooterPanel().Controls
+            For Each textbox As Control In ContactPanel().Controls
                 If textbox.Focused = True Then
-                    WhichControl = GetFooterPanel()
+                    WhichControl = ContactPanel()
                 End If
             Next
-            For Each textbox As Control In GetToolbarPanel().Controls
+            For Each textbox As Control In SponsorPanel().Controls
                 If textbox.Focused = True Then
-                    WhichControl = GetToolbarPanel()
+                    WhichControl = SponsorPanel()
                 End If
             Next
-            For Each textbox As Control In ContentPanel().Controls
+            For Each textbox As Control In LocationPanel().Controls
                 If textbox.Focused = True Then
-                    WhichControl = ContentPanel()
+                    WhichControl = LocationPanel()
                 End If
             Next
 
-            If (WhichControl Is GetActionPanel() Or WhichControl Is GetFooterPanel() Or WhichControl Is GetToolbarPanel() Or WhichControl Is ContentPanel()) AndAlso (e.KeyCode = Keys.Left Or _
+            If (WhichControl Is ProjectPanel() Or WhichControl Is ContactPanel() Or WhichControl Is SponsorPanel() Or WhichControl Is LocationPanel()) AndAlso (e.KeyCode = Keys.Left Or _
                 e.KeyCode = Keys.Up Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down) Then
                 ' e.Handled takes the Boolean returned by the Navigate method for the pressed
                 ' direction.
@@ -161,10 +161,10 @@ Partial Public Class SmartFieldForm2
     End Sub
 
     ''' <summary>
-    ''' Swaps the first combo box for its text box so a new entry can be typed. While
+    ''' Swaps the security level combo box for its text box so a new entry can be typed. While
     ''' SharedState.blnComboBoxChanged is False, it does nothing but reset the cursor and menu.
     ''' </summary>
-    Private Sub ResetFirstEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceComboBox.SelectedIndexChanged
+    Private Sub ResetFirstEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVeiligheidsniveau.SelectedIndexChanged
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -172,26 +172,26 @@ Partial Public Class SmartFieldForm2
 
             ' The text box takes over the combo box's tab position, and the hidden combo box is
             ' moved to tab index 1000.
-            If GetChoiceComboBox().Text = "Select a Date Range" Then
-                GetStreetBox().Text = "New Choice"
-                GetChoiceComboBox().Visible = False
-                GetStreetBox().TabIndex = GetChoiceComboBox().TabIndex
-                GetChoiceComboBox().TabIndex = 1000
-                GetStreetBox().Visible = True
+            If cboVeiligheidsniveau().Text = "Select a Date Range" Then
+                txtVeiligheidsniveau().Text = "New Choice"
+                cboVeiligheidsniveau().Visible = False
+                txtVeiligheidsniveau().TabIndex = cboVeiligheidsniveau().TabIndex
+                cboVeiligheidsniveau().TabIndex = 1000
+                txtVeiligheidsniveau().Visible = True
             End If
 
-            If GetChoiceComboBox().Text = "Change Frequency" Then
-                GetStreetBox().Text = "Select an Item"
+            If cboVeiligheidsniveau().Text = "Change Frequency" Then
+                txtVeiligheidsniveau().Text = "Select an Item"
             End If
 
-            GetMainPanel().Focus()
+            BackgroundPanel().Focus()
 
             ' Focus goes to the text box only when the combo box text is "Change Frequency". Any
             ' other value puts focus on the combo box.
-            If GetChoiceComboBox().Text = "Change Frequency" Then
-                GetStreetBox().Focus()
+            If cboVeiligheidsniveau().Text = "Change Frequency" Then
+                txtVeiligheidsniveau().Focus()
             Else
-                GetChoiceComboBox().Focus()
+                cboVeiligheidsniveau().Focus()
             End If
 
         End If
@@ -203,51 +203,51 @@ Partial Public Class SmartFieldForm2
     End Sub
 
     ''' <summary>
-    ''' Folds the text typed in the first text box back into its combo box and shows the combo box
+    ''' Folds the text typed in the security level text box back into its combo box and shows the combo box
     ''' again. The flag is held False for the whole method, so the reset handlers, which act only
     ''' while it is True, make no swap in response to list changes made here. It is set back to True
     ''' at the end.
     ''' </summary>
-    Private Sub CommitFirstEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStreetBox.LostFocus
+    Private Sub CommitFirstEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVeiligheidsniveau.LostFocus
         SharedState.blnComboBoxChanged = False
         ResizeLayout()
         Dim BlnWasItemChanged As Boolean = False
         ' BlnWasItemChanged ends True when the typed text equals the ToString of an existing item,
         ' which is an exact, case-sensitive match. In that case the list and the selection are
         ' left as they are.
-        For Each iTem As Object In GetChoiceComboBox().Items
-            If iTem.ToString = GetStreetBox().Text Then
+        For Each iTem As Object In cboVeiligheidsniveau().Items
+            If iTem.ToString = txtVeiligheidsniveau().Text Then
                 BlnWasItemChanged = True
             End If
         Next
 
-        GetStreetBox().Visible = False
-        GetChoiceComboBox().Visible = True
+        txtVeiligheidsniveau().Visible = False
+        cboVeiligheidsniveau().Visible = True
 
         ' For new text, one fixed entry is removed, the typed text is appended, a fixed entry is
         ' appended after it, and the typed text becomes the selection.
-        If BlnWasItemChanged = False And Not GetStreetBox().Text = "Change Freq<>uency" Then
-            GetChoiceComboBox().Items.Remove("New Choice")
-            GetChoiceComboBox().Items.Add(GetStreetBox().Text)
-            GetChoiceComboBox().Items.Add("Select a Date Range")
-            GetChoiceComboBox().SelectedItem = GetStreetBox().Text
+        If BlnWasItemChanged = False And Not txtVeiligheidsniveau().Text = "Change Freq<>uency" Then
+            cboVeiligheidsniveau().Items.Remove("New Choice")
+            cboVeiligheidsniveau().Items.Add(txtVeiligheidsniveau().Text)
+            cboVeiligheidsniveau().Items.Add("Select a Date Range")
+            cboVeiligheidsniveau().SelectedItem = txtVeiligheidsniveau().Text
         End If
 
-        GetChoiceComboBox().TabIndex = GetStreetBox().TabIndex
-        GetStreetBox().TabIndex = 1001
+        cboVeiligheidsniveau().TabIndex = txtVeiligheidsniveau().TabIndex
+        txtVeiligheidsniveau().TabIndex = 1001
         ' Puts the hidden text box back to its placeholder so the next swap starts from a known
         ' value.
-        GetStreetBox().Text = "Select an Item"
+        txtVeiligheidsniveau().Text = "Select an Item"
 
-        If GetChoiceComboBox().Text = "Select a Choice" Then
-            GetChoiceComboBox().Text = "Select an Item"
+        If cboVeiligheidsniveau().Text = "Select a Choice" Then
+            cboVeiligheidsniveau().Text = "Select an Item"
         End If
 
         SharedState.blnComboBoxChanged = True
     End Sub
 
     ''' <summary>
-    ''' Same swap as ResetFirstEntryBox, here for the secondary combo box and the search box. It is
+    ''' Same swap as ResetFirstEntryBox, here for the research type combo box and its text box. It is
     ''' triggered by "New Choice" and moves the combo box to tab index 1011.
     ''' </summary>
     Private Sub ConfirmEntryText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryComboBox.SelectedIndexChanged
@@ -257,21 +257,21 @@ Partial Public Class SmartFieldForm2
         If SharedState.blnComboBoxChanged = True Then
 
             If SecondaryComboBox().Text = "New Choice" Then
-                GetSearchBox().Text = "Select a Choice"
+                txtTypeOnderzoek().Text = "Select a Choice"
                 SecondaryComboBox().Visible = False
-                GetSearchBox().TabIndex = SecondaryComboBox().TabIndex
+                txtTypeOnderzoek().TabIndex = SecondaryComboBox().TabIndex
                 SecondaryComboBox().TabIndex = 1011
-                GetSearchBox().Visible = True
+                txtTypeOnderzoek().Visible = True
             End If
 
             If SecondaryComboBox().Text = "Change Freq<>uency" Then
-                GetSearchBox().Text = "Select an Item"
+                txtTypeOnderzoek().Text = "Select an Item"
             End If
 
-            GetMainPanel().Focus()
+            BackgroundPanel().Focus()
 
             If SecondaryComboBox().Text = "New Choice" Then
-                GetSearchBox().Focus()
+                txtTypeOnderzoek().Focus()
             Else
                 SecondaryComboBox().Focus()
             End If
@@ -288,31 +288,31 @@ Partial Public Class SmartFieldForm2
     ''' Commit counterpart of ConfirmEntryText. The typed text is not added when it is still the
     ''' "Select an Item" placeholder or is already in the list.
     ''' </summary>
-    Private Sub CommitSecondEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetSearchBox.LostFocus
+    Private Sub CommitSecondEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTypeOnderzoek.LostFocus
         SharedState.blnComboBoxChanged = False
         ResizeLayout()
         Dim BlnWasItemChanged As Boolean = False
         For Each iTem As Object In SecondaryComboBox().Items
-            If iTem.ToString = GetSearchBox().Text Then
+            If iTem.ToString = txtTypeOnderzoek().Text Then
                 BlnWasItemChanged = True
             End If
         Next
 
-        GetSearchBox().Visible = False
+        txtTypeOnderzoek().Visible = False
         SecondaryComboBox().Visible = True
 
         ' Here the removed entry is "Select a Date Range" and "New Choice" is appended after the
         ' typed text.
-        If BlnWasItemChanged = False And Not GetSearchBox().Text = "Select an Item" Then
+        If BlnWasItemChanged = False And Not txtTypeOnderzoek().Text = "Select an Item" Then
             SecondaryComboBox().Items.Remove("Select a Date Range")
-            SecondaryComboBox().Items.Add(GetSearchBox().Text)
+            SecondaryComboBox().Items.Add(txtTypeOnderzoek().Text)
             SecondaryComboBox().Items.Add("New Choice")
-            SecondaryComboBox().SelectedItem = GetSearchBox().Text
+            SecondaryComboBox().SelectedItem = txtTypeOnderzoek().Text
         End If
 
-        SecondaryComboBox().TabIndex = GetSearchBox().TabIndex
-        GetSearchBox().TabIndex = 1011
-        GetSearchBox().Text = "Select an Item"
+        SecondaryComboBox().TabIndex = txtTypeOnderzoek().TabIndex
+        txtTypeOnderzoek().TabIndex = 1011
+        txtTypeOnderzoek().Text = "Select an Item"
 
         If SecondaryComboBox().Text = "Change Frequency" Then
             SecondaryComboBox().Text = "Change Frequency"
@@ -322,7 +322,7 @@ Partial Public Class SmartFieldForm2
     End Sub
 
     ''' <summary>
-    ''' Same swap for the primary combo box and the title box. It is triggered by "New Choice" and
+    ''' Same swap for the phase combo box and its text box. It is triggered by "New Choice" and
     ''' moves the combo box to tab index 1012.
     ''' </summary>
     Private Sub ResetThirdEntryBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrimaryComboBox.SelectedIndexChanged
@@ -332,23 +332,23 @@ Partial Public Class SmartFieldForm2
         If SharedState.blnComboBoxChanged = True Then
 
             If PrimaryComboBox().Text = "New Choice" Then
-                GetTitleBox().Text = "Select a Choice"
+                txtFase().Text = "Select a Choice"
                 PrimaryComboBox().Visible = False
-                GetTitleBox().TabIndex = PrimaryComboBox().TabIndex
+                txtFase().TabIndex = PrimaryComboBox().TabIndex
                 PrimaryComboBox().TabIndex = 1012
-                GetTitleBox().Visible = True
+                txtFase().Visible = True
             End If
 
             If PrimaryComboBox().Text = "Select an Item" Then
-                GetTitleBox().Text = "Change Frequency"
+                txtFase().Text = "Change Frequency"
             End If
 
-            GetMainPanel().Focus()
+            BackgroundPanel().Focus()
 
-            ' Focus goes to the title box only when the combo box text is "Select a Choice".
+            ' Focus goes to the phase text box only when the combo box text is "Select a Choice".
             ' Otherwise it stays on the combo box.
             If PrimaryComboBox().Text = "Select a Choice" Then
-                GetTitleBox().Focus()
+                txtFase().Focus()
             Else
                 PrimaryComboBox().Focus()
             End If
@@ -365,32 +365,32 @@ Partial Public Class SmartFieldForm2
     ''' Commit counterpart of ResetThirdEntryBox. It follows the same steps and flag handling as
     ''' CommitFirstEditedItem.
     ''' </summary>
-    Private Sub CommitThirdEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetTitleBox.LostFocus
+    Private Sub CommitThirdEditedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFase.LostFocus
         SharedState.blnComboBoxChanged = False
         ResizeLayout()
         Dim BlnWasItemChanged As Boolean = False
         For Each iTem As Object In PrimaryComboBox().Items
-            If iTem.ToString = GetTitleBox().Text Then
+            If iTem.ToString = txtFase().Text Then
                 BlnWasItemChanged = True
             End If
         Next
 
-        GetTitleBox().Visible = False
+        txtFase().Visible = False
         PrimaryComboBox().Visible = True
 
         ' For example, with items "Auger" and "New Choice" and "Probe" typed, the list becomes
         ' "Auger", "Probe", "New Choice" with "Probe" selected. "New Choice" stays the last entry.
-        If BlnWasItemChanged = False And Not GetTitleBox().Text = "Select an Item" Then
+        If BlnWasItemChanged = False And Not txtFase().Text = "Select an Item" Then
             PrimaryComboBox().Items.Remove("New Choice")
-            PrimaryComboBox().Items.Add(GetTitleBox().Text)
+            PrimaryComboBox().Items.Add(txtFase().Text)
             PrimaryComboBox().Items.Add("New Choice")
-            PrimaryComboBox().SelectedItem = GetTitleBox().Text
+            PrimaryComboBox().SelectedItem = txtFase().Text
         End If
 
-        PrimaryComboBox().TabIndex = GetTitleBox().TabIndex
-        GetTitleBox().TabIndex = 1012
-        ' Resets the hidden title box to the placeholder text that ResetThirdEntryBox also writes.
-        GetTitleBox().Text = "Change Frequency"
+        PrimaryComboBox().TabIndex = txtFase().TabIndex
+        txtFase().TabIndex = 1012
+        ' Resets the hidden phase text box to the placeholder text that ResetThirdEntryBox also writes.
+        txtFase().Text = "Change Frequency"
 
         If PrimaryComboBox().Text = "Change Frequency" Then
             PrimaryComboBox().Text = "Change Freq<>uency"
@@ -399,13 +399,13 @@ Partial Public Class SmartFieldForm2
     End Sub
 
     ''' <summary>
-    ''' Moves focus to the phone box when it sits in one of the three text boxes that the commit
+    ''' Moves focus to the location name box when it sits in one of the three text boxes that the commit
     ''' handlers hide. Focus anywhere else is left alone.
     ''' </summary>
     Private Sub FocusFallbackControl()
 
-        If GetStreetBox().Focused = True Or GetSearchBox().Focused = True Or GetTitleBox().Focused = True Then
-            GetPhoneBox().Focus()
+        If txtVeiligheidsniveau().Focused = True Or txtTypeOnderzoek().Focused = True Or txtFase().Focused = True Then
+            txtLocatieNaam().Focus()
         End If
 
     End Sub
@@ -416,7 +416,7 @@ Partial Public Class SmartFieldForm2
     ''' pass through, and every other character is marked handled so it is not inserted.
     ''' Char.IsDigit accepts any Unicode decimal digit, not only 0 to 9.
     ''' </summary>
-    Private Sub FilterDigitKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NameTextBox.KeyPress, GetCommentBox.KeyPress
+    Private Sub FilterDigitKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOpdrachtgeverAdres1Nr.KeyPress, txtLocatieAdres1Nr.KeyPress
         If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
             ' allow digits and control chars
         Else

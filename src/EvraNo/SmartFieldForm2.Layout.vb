@@ -5,51 +5,30 @@ Partial Public Class SmartFieldForm2
 #Region " Layout "
 
     ''' <summary>
-    ''' The controls the code uses that no other part of the class declares. The project number,
-    ''' field office and project leader's mobile number boxes are GetSearchTextBox, GetNameTextBox and
-    ''' GetCodeTextBox; SearchTextBox, NameTextBox and CodeTextBox are sponsor address fields.
+    ''' The controls the code uses that no other part of the class declares.
     ''' </summary>
-    Friend WithEvents GetMainPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetMainTabs As System.Windows.Forms.TabControl
+    Friend WithEvents BackgroundPanel As System.Windows.Forms.Panel
+    Friend WithEvents MainTabs As System.Windows.Forms.TabControl
     Friend WithEvents ProjectTabPage As System.Windows.Forms.TabPage
     Friend WithEvents ContactTabPage As System.Windows.Forms.TabPage
     Friend WithEvents SponsorTabPage As System.Windows.Forms.TabPage
     Friend WithEvents LocationTabPage As System.Windows.Forms.TabPage
-    Friend WithEvents GetActionPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetFooterPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetToolbarPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetInputPanel As Microsoft.WindowsCE.Forms.InputPanel
-    Friend WithEvents TitleLabel2 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel2 As System.Windows.Forms.Label
-    Friend WithEvents GetSearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetSearchBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetTitleBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetNameTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetStateTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetCountryTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetZipTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetCityTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetCodeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetZipBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetCityBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetPhoneBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetEmailBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetCommentBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetStateBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetCountryBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetNotesBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetLastNameBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetNoteTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetValueTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetStreetBox As System.Windows.Forms.TextBox
-    Friend WithEvents ChoiceComboBox As System.Windows.Forms.ComboBox
-
-    ''' <summary>
-    ''' The security level combo box, under the name the save, key and swap routines use.
-    ''' </summary>
-    Friend Function GetChoiceComboBox() As System.Windows.Forms.ComboBox
-        Return ChoiceComboBox
-    End Function
+    Friend WithEvents ProjectPanel As System.Windows.Forms.Panel
+    Friend WithEvents ContactPanel As System.Windows.Forms.Panel
+    Friend WithEvents SponsorPanel As System.Windows.Forms.Panel
+    Friend WithEvents SoftInputPanel As Microsoft.WindowsCE.Forms.InputPanel
+    Friend WithEvents lblBestandsnaam As System.Windows.Forms.Label
+    Friend WithEvents lblProjectID As System.Windows.Forms.Label
+    Friend WithEvents txtProjectNummer As System.Windows.Forms.TextBox
+    Friend WithEvents txtVeldwerkbureau As System.Windows.Forms.TextBox
+    Friend WithEvents txtOpdrachtgever As System.Windows.Forms.TextBox
+    Friend WithEvents txtContactpersoon As System.Windows.Forms.TextBox
+    Friend WithEvents txtOpdrgMobiel As System.Windows.Forms.TextBox
+    Friend WithEvents txtProjectleider As System.Windows.Forms.TextBox
+    Friend WithEvents txtPLMobiel As System.Windows.Forms.TextBox
+    Friend WithEvents txtLocatiePlaats As System.Windows.Forms.TextBox
+    Friend WithEvents txtLocatieLand As System.Windows.Forms.TextBox
+    Friend WithEvents cboVeiligheidsniveau As System.Windows.Forms.ComboBox
 
     ''' <summary>
     ''' Builds the form: a background panel holding four tabs (project, contacts, sponsor address,
@@ -62,57 +41,57 @@ Partial Public Class SmartFieldForm2
         Me._mainMenu = New System.Windows.Forms.MainMenu
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
         Me.cmdBestandOpslaan = New System.Windows.Forms.MenuItem
-        Me.GetInputPanel = New Microsoft.WindowsCE.Forms.InputPanel(Me._components)
-        Me.GetMainPanel = New System.Windows.Forms.Panel
-        Me.GetMainTabs = New System.Windows.Forms.TabControl
+        Me.SoftInputPanel = New Microsoft.WindowsCE.Forms.InputPanel(Me._components)
+        Me.BackgroundPanel = New System.Windows.Forms.Panel
+        Me.MainTabs = New System.Windows.Forms.TabControl
         Me.ProjectTabPage = New System.Windows.Forms.TabPage
         Me.ContactTabPage = New System.Windows.Forms.TabPage
         Me.SponsorTabPage = New System.Windows.Forms.TabPage
         Me.LocationTabPage = New System.Windows.Forms.TabPage
-        Me.GetActionPanel = New System.Windows.Forms.Panel
-        Me.GetFooterPanel = New System.Windows.Forms.Panel
-        Me.GetToolbarPanel = New System.Windows.Forms.Panel
-        Me.ContentPanel = New System.Windows.Forms.Panel
-        Me.TitleLabel2 = New System.Windows.Forms.Label
-        Me.StatusLabel2 = New System.Windows.Forms.Label
-        Me.GetSearchTextBox = New System.Windows.Forms.TextBox
+        Me.ProjectPanel = New System.Windows.Forms.Panel
+        Me.ContactPanel = New System.Windows.Forms.Panel
+        Me.SponsorPanel = New System.Windows.Forms.Panel
+        Me.LocationPanel = New System.Windows.Forms.Panel
+        Me.lblBestandsnaam = New System.Windows.Forms.Label
+        Me.lblProjectID = New System.Windows.Forms.Label
+        Me.txtProjectNummer = New System.Windows.Forms.TextBox
         Me.SecondaryComboBox = New System.Windows.Forms.ComboBox
-        Me.ActionButton = New System.Windows.Forms.Button
-        Me.GetSearchBox = New System.Windows.Forms.TextBox
+        Me.cmdTypeOnderzoekVraag = New System.Windows.Forms.Button
+        Me.txtTypeOnderzoek = New System.Windows.Forms.TextBox
         Me.PrimaryComboBox = New System.Windows.Forms.ComboBox
-        Me.GetTitleBox = New System.Windows.Forms.TextBox
-        Me.GetNameTextBox = New System.Windows.Forms.TextBox
-        Me.GetStateTextBox = New System.Windows.Forms.TextBox
-        Me.FirstTextBox = New System.Windows.Forms.TextBox
-        Me.GetCountryTextBox = New System.Windows.Forms.TextBox
-        Me.GetZipTextBox = New System.Windows.Forms.TextBox
-        Me.GetCityTextBox = New System.Windows.Forms.TextBox
-        Me.GetCodeTextBox = New System.Windows.Forms.TextBox
-        Me.GetZipBox = New System.Windows.Forms.TextBox
-        Me.GetCityBox = New System.Windows.Forms.TextBox
+        Me.txtFase = New System.Windows.Forms.TextBox
+        Me.txtVeldwerkbureau = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgever = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverProjectNummer = New System.Windows.Forms.TextBox
+        Me.txtContactpersoon = New System.Windows.Forms.TextBox
+        Me.txtOpdrgMobiel = New System.Windows.Forms.TextBox
+        Me.txtProjectleider = New System.Windows.Forms.TextBox
+        Me.txtPLMobiel = New System.Windows.Forms.TextBox
+        Me.txtCPOLNaam = New System.Windows.Forms.TextBox
+        Me.txtCPOLMobiel = New System.Windows.Forms.TextBox
         Me.lblOpdrachtgever1 = New System.Windows.Forms.Label
-        Me.ReferenceTextBox = New System.Windows.Forms.TextBox
-        Me.NameTextBox = New System.Windows.Forms.TextBox
-        Me.NotesTextBox = New System.Windows.Forms.TextBox
-        Me.CodeTextBox = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverAdres1 = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverAdres1Nr = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverAdres1Letter = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverAdres1Toevoeging = New System.Windows.Forms.TextBox
         Me.SponsorAddress2TextBox = New System.Windows.Forms.TextBox
-        Me.QuantityTextBox = New System.Windows.Forms.TextBox
-        Me.AmountTextBox = New System.Windows.Forms.TextBox
-        Me.SearchTextBox = New System.Windows.Forms.TextBox
-        Me.GetPhoneBox = New System.Windows.Forms.TextBox
-        Me.GetEmailBox = New System.Windows.Forms.TextBox
-        Me.GetCommentBox = New System.Windows.Forms.TextBox
-        Me.GetStateBox = New System.Windows.Forms.TextBox
-        Me.GetCountryBox = New System.Windows.Forms.TextBox
-        Me.GetNotesBox = New System.Windows.Forms.TextBox
-        Me.GetLastNameBox = New System.Windows.Forms.TextBox
-        Me.GetNoteTextBox = New System.Windows.Forms.TextBox
-        Me.EntryTextBox = New System.Windows.Forms.TextBox
-        Me.GetValueTextBox = New System.Windows.Forms.TextBox
-        Me.ChoiceComboBox = New System.Windows.Forms.ComboBox
-        Me.GetStreetBox = New System.Windows.Forms.TextBox
-        Me.GetMainPanel.SuspendLayout()
-        Me.GetMainTabs.SuspendLayout()
+        Me.txtOpdrachtgeverAdres1Postcode = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverAdres1Plaats = New System.Windows.Forms.TextBox
+        Me.txtOpdrachtgeverAdres1Land = New System.Windows.Forms.TextBox
+        Me.txtLocatieNaam = New System.Windows.Forms.TextBox
+        Me.txtLocatieAdres1 = New System.Windows.Forms.TextBox
+        Me.txtLocatieAdres1Nr = New System.Windows.Forms.TextBox
+        Me.txtLocatieAdres1Letter = New System.Windows.Forms.TextBox
+        Me.txtLocatieAdres1Toevoeging = New System.Windows.Forms.TextBox
+        Me.txtLocatieAdres2 = New System.Windows.Forms.TextBox
+        Me.txtLocatiePostcode = New System.Windows.Forms.TextBox
+        Me.txtLocatiePlaats = New System.Windows.Forms.TextBox
+        Me.txtGemeenteCode = New System.Windows.Forms.TextBox
+        Me.txtLocatieLand = New System.Windows.Forms.TextBox
+        Me.cboVeiligheidsniveau = New System.Windows.Forms.ComboBox
+        Me.txtVeiligheidsniveau = New System.Windows.Forms.TextBox
+        Me.BackgroundPanel.SuspendLayout()
+        Me.MainTabs.SuspendLayout()
         Me.SuspendLayout()
         '
         'menu
@@ -122,26 +101,26 @@ Partial Public Class SmartFieldForm2
         Me.MenuItem1.Text = "Menu"
         Me.cmdBestandOpslaan.Text = "Bestand opslaan"
         '
-        'GetMainPanel, GetMainTabs and the four tab pages
+        'BackgroundPanel, MainTabs and the four tab pages
         '
-        Me.GetMainPanel.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GetMainPanel.AutoScroll = True
-        Me.GetMainPanel.Controls.Add(Me.GetMainTabs)
-        Me.GetMainTabs.Location = New System.Drawing.Point(0, 0)
-        Me.GetMainTabs.Size = New System.Drawing.Size(240, 268)
-        Me.GetMainTabs.Controls.Add(Me.ProjectTabPage)
-        Me.GetMainTabs.Controls.Add(Me.ContactTabPage)
-        Me.GetMainTabs.Controls.Add(Me.SponsorTabPage)
-        Me.GetMainTabs.Controls.Add(Me.LocationTabPage)
+        Me.BackgroundPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.BackgroundPanel.AutoScroll = True
+        Me.BackgroundPanel.Controls.Add(Me.MainTabs)
+        Me.MainTabs.Location = New System.Drawing.Point(0, 0)
+        Me.MainTabs.Size = New System.Drawing.Size(240, 268)
+        Me.MainTabs.Controls.Add(Me.ProjectTabPage)
+        Me.MainTabs.Controls.Add(Me.ContactTabPage)
+        Me.MainTabs.Controls.Add(Me.SponsorTabPage)
+        Me.MainTabs.Controls.Add(Me.LocationTabPage)
         Me.ProjectTabPage.Text = "Project"
-        Me.ProjectTabPage.Controls.Add(Me.GetActionPanel)
+        Me.ProjectTabPage.Controls.Add(Me.ProjectPanel)
         Me.ContactTabPage.Text = "Contact"
-        Me.ContactTabPage.Controls.Add(Me.GetFooterPanel)
+        Me.ContactTabPage.Controls.Add(Me.ContactPanel)
         Me.SponsorTabPage.Text = "Opdrachtgever"
-        Me.SponsorTabPage.Controls.Add(Me.GetToolbarPanel)
+        Me.SponsorTabPage.Controls.Add(Me.SponsorPanel)
         Me.LocationTabPage.Text = "Locatie"
-        Me.LocationTabPage.Controls.Add(Me.ContentPanel)
-        For Each pnlTab As System.Windows.Forms.Panel In New System.Windows.Forms.Panel() {Me.GetActionPanel, Me.GetFooterPanel, Me.GetToolbarPanel, Me.ContentPanel}
+        Me.LocationTabPage.Controls.Add(Me.LocationPanel)
+        For Each pnlTab As System.Windows.Forms.Panel In New System.Windows.Forms.Panel() {Me.ProjectPanel, Me.ContactPanel, Me.SponsorPanel, Me.LocationPanel}
             pnlTab.Location = New System.Drawing.Point(0, 0)
             pnlTab.Size = New System.Drawing.Size(232, 242)
             pnlTab.AutoScroll = True
@@ -149,67 +128,67 @@ Partial Public Class SmartFieldForm2
         '
         'tab 0: project
         '
-        AddField(Me.GetActionPanel, "Bestandsnaam", Me.TitleLabel2)
-        AddField(Me.GetActionPanel, "Project ID", Me.StatusLabel2)
-        AddField(Me.GetActionPanel, "Projectnummer", Me.GetSearchTextBox)
-        AddField(Me.GetActionPanel, "Type onderzoek", Me.SecondaryComboBox)
+        AddField(Me.ProjectPanel, "Bestandsnaam", Me.lblBestandsnaam)
+        AddField(Me.ProjectPanel, "Project ID", Me.lblProjectID)
+        AddField(Me.ProjectPanel, "Projectnummer", Me.txtProjectNummer)
+        AddField(Me.ProjectPanel, "Type onderzoek", Me.SecondaryComboBox)
         Me.SecondaryComboBox.Width = 184
-        Me.ActionButton.Text = "?"
-        Me.ActionButton.Bounds = New System.Drawing.Rectangle(192, Me.SecondaryComboBox.Top, 24, 21)
-        Me.GetActionPanel.Controls.Add(Me.ActionButton)
-        AddFreeTextBox(Me.GetActionPanel, Me.GetSearchBox, Me.SecondaryComboBox)
-        AddField(Me.GetActionPanel, "Fase", Me.PrimaryComboBox)
-        AddFreeTextBox(Me.GetActionPanel, Me.GetTitleBox, Me.PrimaryComboBox)
-        AddField(Me.GetActionPanel, "Veldwerkbureau", Me.GetNameTextBox)
+        Me.cmdTypeOnderzoekVraag.Text = "?"
+        Me.cmdTypeOnderzoekVraag.Bounds = New System.Drawing.Rectangle(192, Me.SecondaryComboBox.Top, 24, 21)
+        Me.ProjectPanel.Controls.Add(Me.cmdTypeOnderzoekVraag)
+        AddFreeTextBox(Me.ProjectPanel, Me.txtTypeOnderzoek, Me.SecondaryComboBox)
+        AddField(Me.ProjectPanel, "Fase", Me.PrimaryComboBox)
+        AddFreeTextBox(Me.ProjectPanel, Me.txtFase, Me.PrimaryComboBox)
+        AddField(Me.ProjectPanel, "Veldwerkbureau", Me.txtVeldwerkbureau)
         '
         'tab 1: contacts
         '
-        AddField(Me.GetFooterPanel, "Opdrachtgever", Me.GetStateTextBox)
-        AddField(Me.GetFooterPanel, "Projectnummer opdrachtgever", Me.FirstTextBox)
-        AddField(Me.GetFooterPanel, "Contactpersoon opdrachtgever", Me.GetCountryTextBox)
-        AddField(Me.GetFooterPanel, "Mobiel contactpersoon", Me.GetZipTextBox)
-        AddField(Me.GetFooterPanel, "Projectleider", Me.GetCityTextBox)
-        AddField(Me.GetFooterPanel, "Mobiel projectleider", Me.GetCodeTextBox)
-        AddField(Me.GetFooterPanel, "Contactpersoon locatie", Me.GetZipBox)
-        AddField(Me.GetFooterPanel, "Mobiel contactpersoon locatie", Me.GetCityBox)
+        AddField(Me.ContactPanel, "Opdrachtgever", Me.txtOpdrachtgever)
+        AddField(Me.ContactPanel, "Projectnummer opdrachtgever", Me.txtOpdrachtgeverProjectNummer)
+        AddField(Me.ContactPanel, "Contactpersoon opdrachtgever", Me.txtContactpersoon)
+        AddField(Me.ContactPanel, "Mobiel contactpersoon", Me.txtOpdrgMobiel)
+        AddField(Me.ContactPanel, "Projectleider", Me.txtProjectleider)
+        AddField(Me.ContactPanel, "Mobiel projectleider", Me.txtPLMobiel)
+        AddField(Me.ContactPanel, "Contactpersoon locatie", Me.txtCPOLNaam)
+        AddField(Me.ContactPanel, "Mobiel contactpersoon locatie", Me.txtCPOLMobiel)
         '
         'tab 2: sponsor address
         '
-        AddField(Me.GetToolbarPanel, "Opdrachtgever", Me.lblOpdrachtgever1)
-        AddField(Me.GetToolbarPanel, "Adres", Me.ReferenceTextBox)
-        AddField(Me.GetToolbarPanel, "Huisnummer", Me.NameTextBox)
-        AddField(Me.GetToolbarPanel, "Huisletter", Me.NotesTextBox)
-        AddField(Me.GetToolbarPanel, "Toevoeging", Me.CodeTextBox)
-        AddField(Me.GetToolbarPanel, "Adres 2", Me.SponsorAddress2TextBox)
-        AddField(Me.GetToolbarPanel, "Postcode", Me.QuantityTextBox)
-        AddField(Me.GetToolbarPanel, "Plaats", Me.AmountTextBox)
-        AddField(Me.GetToolbarPanel, "Land", Me.SearchTextBox)
+        AddField(Me.SponsorPanel, "Opdrachtgever", Me.lblOpdrachtgever1)
+        AddField(Me.SponsorPanel, "Adres", Me.txtOpdrachtgeverAdres1)
+        AddField(Me.SponsorPanel, "Huisnummer", Me.txtOpdrachtgeverAdres1Nr)
+        AddField(Me.SponsorPanel, "Huisletter", Me.txtOpdrachtgeverAdres1Letter)
+        AddField(Me.SponsorPanel, "Toevoeging", Me.txtOpdrachtgeverAdres1Toevoeging)
+        AddField(Me.SponsorPanel, "Adres 2", Me.SponsorAddress2TextBox)
+        AddField(Me.SponsorPanel, "Postcode", Me.txtOpdrachtgeverAdres1Postcode)
+        AddField(Me.SponsorPanel, "Plaats", Me.txtOpdrachtgeverAdres1Plaats)
+        AddField(Me.SponsorPanel, "Land", Me.txtOpdrachtgeverAdres1Land)
         '
         'tab 3: location
         '
-        AddField(Me.ContentPanel, "Locatienaam", Me.GetPhoneBox)
-        AddField(Me.ContentPanel, "Adres", Me.GetEmailBox)
-        AddField(Me.ContentPanel, "Huisnummer", Me.GetCommentBox)
-        AddField(Me.ContentPanel, "Huisletter", Me.GetStateBox)
-        AddField(Me.ContentPanel, "Toevoeging", Me.GetCountryBox)
-        AddField(Me.ContentPanel, "Adres 2", Me.GetNotesBox)
-        AddField(Me.ContentPanel, "Postcode", Me.GetLastNameBox)
-        AddField(Me.ContentPanel, "Plaats", Me.GetNoteTextBox)
-        AddField(Me.ContentPanel, "Gemeentecode", Me.EntryTextBox)
-        AddField(Me.ContentPanel, "Land", Me.GetValueTextBox)
-        AddField(Me.ContentPanel, "Veiligheidsniveau", Me.ChoiceComboBox)
-        AddFreeTextBox(Me.ContentPanel, Me.GetStreetBox, Me.ChoiceComboBox)
+        AddField(Me.LocationPanel, "Locatienaam", Me.txtLocatieNaam)
+        AddField(Me.LocationPanel, "Adres", Me.txtLocatieAdres1)
+        AddField(Me.LocationPanel, "Huisnummer", Me.txtLocatieAdres1Nr)
+        AddField(Me.LocationPanel, "Huisletter", Me.txtLocatieAdres1Letter)
+        AddField(Me.LocationPanel, "Toevoeging", Me.txtLocatieAdres1Toevoeging)
+        AddField(Me.LocationPanel, "Adres 2", Me.txtLocatieAdres2)
+        AddField(Me.LocationPanel, "Postcode", Me.txtLocatiePostcode)
+        AddField(Me.LocationPanel, "Plaats", Me.txtLocatiePlaats)
+        AddField(Me.LocationPanel, "Gemeentecode", Me.txtGemeenteCode)
+        AddField(Me.LocationPanel, "Land", Me.txtLocatieLand)
+        AddField(Me.LocationPanel, "Veiligheidsniveau", Me.cboVeiligheidsniveau)
+        AddFreeTextBox(Me.LocationPanel, Me.txtVeiligheidsniveau, Me.cboVeiligheidsniveau)
         '
         'SmartFieldForm2
         '
         Me.ClientSize = New System.Drawing.Size(240, 268)
-        Me.Controls.Add(Me.GetMainPanel)
+        Me.Controls.Add(Me.BackgroundPanel)
         Me.KeyPreview = True
         Me.Menu = Me._mainMenu
         Me.Name = "SmartFieldForm2"
         Me.Text = "Projectgegevens"
-        Me.GetMainTabs.ResumeLayout(False)
-        Me.GetMainPanel.ResumeLayout(False)
+        Me.MainTabs.ResumeLayout(False)
+        Me.BackgroundPanel.ResumeLayout(False)
         Me.ResumeLayout(False)
     End Sub
 

@@ -14,11 +14,11 @@ Partial Public Class SmartFieldForm2
         ' screen stays only on screen.
         If curProject.HandheldEditLock <> "1" Then
             'save field info into field
-            If Me.GetSearchTextBox.Text <> curProject.ProjectNumber Then
+            If Me.txtProjectNummer.Text <> curProject.ProjectNumber Then
                 ' VB's <> treats Nothing and an empty string as equal. So if ProjectNumber is
                 ' Nothing and the box is empty, nothing is assigned, MarkDataChanged is not
                 ' called, and ProjectNumber stays Nothing rather than becoming an empty string.
-                curProject.ProjectNumber = Me.GetSearchTextBox.Text
+                curProject.ProjectNumber = Me.txtProjectNummer.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
@@ -32,71 +32,71 @@ Partial Public Class SmartFieldForm2
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetNameTextBox.Text <> curProject.FieldWorkOffice Then
-                curProject.FieldWorkOffice = Me.GetNameTextBox.Text
+            If Me.txtVeldwerkbureau.Text <> curProject.FieldWorkOffice Then
+                curProject.FieldWorkOffice = Me.txtVeldwerkbureau.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetStateTextBox.Text <> curProject.SponsorCompany Then
-                curProject.SponsorCompany = Me.GetStateTextBox.Text
+            If Me.txtOpdrachtgever.Text <> curProject.SponsorCompany Then
+                curProject.SponsorCompany = Me.txtOpdrachtgever.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.FirstTextBox.Text <> curProject.SponsorProjectNumber Then
-                curProject.SponsorProjectNumber = Me.FirstTextBox.Text
+            If Me.txtOpdrachtgeverProjectNummer.Text <> curProject.SponsorProjectNumber Then
+                curProject.SponsorProjectNumber = Me.txtOpdrachtgeverProjectNummer.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetCountryTextBox.Text <> curProject.SponsorContactPerson Then
-                curProject.SponsorContactPerson = Me.GetCountryTextBox.Text
+            If Me.txtContactpersoon.Text <> curProject.SponsorContactPerson Then
+                curProject.SponsorContactPerson = Me.txtContactpersoon.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
             ' Controls map to properties by these assignments, not by their names. For example,
-            ' GetZipTextBox feeds SponsorContactPersonMobileNumber and GetCityTextBox feeds
+            ' txtOpdrgMobiel feeds SponsorContactPersonMobileNumber and txtProjectleider feeds
             ' ProjectLeader. When moving or renaming controls, check these pairs.
-            If Me.GetZipTextBox.Text <> curProject.SponsorContactPersonMobileNumber Then
-                curProject.SponsorContactPersonMobileNumber = Me.GetZipTextBox.Text
+            If Me.txtOpdrgMobiel.Text <> curProject.SponsorContactPersonMobileNumber Then
+                curProject.SponsorContactPersonMobileNumber = Me.txtOpdrgMobiel.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetCityTextBox.Text <> curProject.ProjectLeader Then
-                curProject.ProjectLeader = Me.GetCityTextBox.Text
+            If Me.txtProjectleider.Text <> curProject.ProjectLeader Then
+                curProject.ProjectLeader = Me.txtProjectleider.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetCodeTextBox.Text <> curProject.ProjectLeaderMobileNumber Then
-                curProject.ProjectLeaderMobileNumber = Me.GetCodeTextBox.Text
+            If Me.txtPLMobiel.Text <> curProject.ProjectLeaderMobileNumber Then
+                curProject.ProjectLeaderMobileNumber = Me.txtPLMobiel.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetZipBox.Text <> curProject.LocationContactPerson Then
-                curProject.LocationContactPerson = Me.GetZipBox.Text
+            If Me.txtCPOLNaam.Text <> curProject.LocationContactPerson Then
+                curProject.LocationContactPerson = Me.txtCPOLNaam.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetCityBox.Text <> curProject.LocationContactPersonMobileNumber Then
-                curProject.LocationContactPersonMobileNumber = Me.GetCityBox.Text
+            If Me.txtCPOLMobiel.Text <> curProject.LocationContactPersonMobileNumber Then
+                curProject.LocationContactPersonMobileNumber = Me.txtCPOLMobiel.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.ReferenceTextBox.Text <> curProject.SponsorAddress1 Then
-                curProject.SponsorAddress1 = Me.ReferenceTextBox.Text
+            If Me.txtOpdrachtgeverAdres1.Text <> curProject.SponsorAddress1 Then
+                curProject.SponsorAddress1 = Me.txtOpdrachtgeverAdres1.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.NameTextBox.Text <> curProject.SponsorAddress1Nr Then
-                curProject.SponsorAddress1Nr = Me.NameTextBox.Text
+            If Me.txtOpdrachtgeverAdres1Nr.Text <> curProject.SponsorAddress1Nr Then
+                curProject.SponsorAddress1Nr = Me.txtOpdrachtgeverAdres1Nr.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.NotesTextBox.Text <> curProject.SponsorAddress1HousLetter Then
-                curProject.SponsorAddress1HousLetter = Me.NotesTextBox.Text
+            If Me.txtOpdrachtgeverAdres1Letter.Text <> curProject.SponsorAddress1HousLetter Then
+                curProject.SponsorAddress1HousLetter = Me.txtOpdrachtgeverAdres1Letter.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.CodeTextBox.Text <> curProject.SponsorAddress1LetterAddition Then
-                curProject.SponsorAddress1LetterAddition = Me.CodeTextBox.Text
+            If Me.txtOpdrachtgeverAdres1Toevoeging.Text <> curProject.SponsorAddress1LetterAddition Then
+                curProject.SponsorAddress1LetterAddition = Me.txtOpdrachtgeverAdres1Toevoeging.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
@@ -105,77 +105,77 @@ Partial Public Class SmartFieldForm2
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.QuantityTextBox.Text <> curProject.SponsorAddress1ZipCode Then
-                curProject.SponsorAddress1ZipCode = Me.QuantityTextBox.Text
+            If Me.txtOpdrachtgeverAdres1Postcode.Text <> curProject.SponsorAddress1ZipCode Then
+                curProject.SponsorAddress1ZipCode = Me.txtOpdrachtgeverAdres1Postcode.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.AmountTextBox.Text <> curProject.SponsorAddress1City Then
-                curProject.SponsorAddress1City = Me.AmountTextBox.Text
+            If Me.txtOpdrachtgeverAdres1Plaats.Text <> curProject.SponsorAddress1City Then
+                curProject.SponsorAddress1City = Me.txtOpdrachtgeverAdres1Plaats.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.SearchTextBox.Text <> curProject.SponsorAddress1Country Then
-                curProject.SponsorAddress1Country = Me.SearchTextBox.Text
+            If Me.txtOpdrachtgeverAdres1Land.Text <> curProject.SponsorAddress1Country Then
+                curProject.SponsorAddress1Country = Me.txtOpdrachtgeverAdres1Land.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetPhoneBox.Text <> curProject.LocationName Then
-                curProject.LocationName = Me.GetPhoneBox.Text
+            If Me.txtLocatieNaam.Text <> curProject.LocationName Then
+                curProject.LocationName = Me.txtLocatieNaam.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetEmailBox.Text <> curProject.LocationAddress1 Then
-                curProject.LocationAddress1 = Me.GetEmailBox.Text
+            If Me.txtLocatieAdres1.Text <> curProject.LocationAddress1 Then
+                curProject.LocationAddress1 = Me.txtLocatieAdres1.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetCommentBox.Text <> curProject.LocationAddress1Nr Then
-                curProject.LocationAddress1Nr = Me.GetCommentBox.Text
+            If Me.txtLocatieAdres1Nr.Text <> curProject.LocationAddress1Nr Then
+                curProject.LocationAddress1Nr = Me.txtLocatieAdres1Nr.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetStateBox.Text <> curProject.LocationAddress1HouseLetter Then
-                curProject.LocationAddress1HouseLetter = Me.GetStateBox.Text
+            If Me.txtLocatieAdres1Letter.Text <> curProject.LocationAddress1HouseLetter Then
+                curProject.LocationAddress1HouseLetter = Me.txtLocatieAdres1Letter.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetCountryBox.Text <> curProject.LocationAddress1LetterAddition Then
-                curProject.LocationAddress1LetterAddition = Me.GetCountryBox.Text
+            If Me.txtLocatieAdres1Toevoeging.Text <> curProject.LocationAddress1LetterAddition Then
+                curProject.LocationAddress1LetterAddition = Me.txtLocatieAdres1Toevoeging.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetNotesBox.Text <> curProject.LocationAddress2 Then
-                curProject.LocationAddress2 = Me.GetNotesBox.Text
+            If Me.txtLocatieAdres2.Text <> curProject.LocationAddress2 Then
+                curProject.LocationAddress2 = Me.txtLocatieAdres2.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetLastNameBox.Text <> curProject.LocationZipCode Then
-                curProject.LocationZipCode = Me.GetLastNameBox.Text
+            If Me.txtLocatiePostcode.Text <> curProject.LocationZipCode Then
+                curProject.LocationZipCode = Me.txtLocatiePostcode.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetNoteTextBox.Text <> curProject.LocationCity Then
-                curProject.LocationCity = Me.GetNoteTextBox.Text
+            If Me.txtLocatiePlaats.Text <> curProject.LocationCity Then
+                curProject.LocationCity = Me.txtLocatiePlaats.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
             ' LocationGemCode is written here, but ClearPlaceholderValues never checks or clears
             ' it.
-            If Me.EntryTextBox.Text <> curProject.LocationGemCode Then
-                curProject.LocationGemCode = Me.EntryTextBox.Text
+            If Me.txtGemeenteCode.Text <> curProject.LocationGemCode Then
+                curProject.LocationGemCode = Me.txtGemeenteCode.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
-            If Me.GetValueTextBox.Text <> curProject.LocationCountry Then
-                curProject.LocationCountry = Me.GetValueTextBox.Text
+            If Me.txtLocatieLand.Text <> curProject.LocationCountry Then
+                curProject.LocationCountry = Me.txtLocatieLand.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
 
             End If
             ' The combo box's Text is stored, not its selected index, so SecurityLevel holds
             ' whatever text the combo shows when the method runs.
-            If Me.GetChoiceComboBox.Text <> curProject.SecurityLevel Then
-                curProject.SecurityLevel = Me.GetChoiceComboBox.Text
+            If Me.cboVeiligheidsniveau.Text <> curProject.SecurityLevel Then
+                curProject.SecurityLevel = Me.cboVeiligheidsniveau.Text
                 Global.[Shared].DrillingHelpers.MarkDataChanged()
             End If
         End If

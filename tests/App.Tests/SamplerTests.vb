@@ -381,17 +381,17 @@ Public Class SamplerTests
                          Dim shownNumber As String = Nothing
                          TestHost.Answer(Sub(f)
                                              Dim info = DirectCast(f, SmartFieldForm2)
-                                             shownNumber = info.GetSearchTextBox.Text
-                                             info.GetSearchTextBox.Text = "P-2024-17"
+                                             shownNumber = info.txtProjectNummer.Text
+                                             info.txtProjectNummer.Text = "P-2024-17"
                                              info.SecondaryComboBox.Text = "Vooronderzoek"
                                              info.PrimaryComboBox.Text = "Archeologie"
-                                             info.GetNameTextBox.Text = "Veldwerk Oost"
-                                             info.GetStateTextBox.Text = "Gemeente X"
-                                             info.GetCountryTextBox.Text = "De Vries"
-                                             info.GetCityTextBox.Text = "Bakker"
-                                             info.GetCodeTextBox.Text = "0612345678"
-                                             info.GetPhoneBox.Text = "Marktplein"
-                                             info.ChoiceComboBox.Text = "CRM"
+                                             info.txtVeldwerkbureau.Text = "Veldwerk Oost"
+                                             info.txtOpdrachtgever.Text = "Gemeente X"
+                                             info.txtContactpersoon.Text = "De Vries"
+                                             info.txtProjectleider.Text = "Bakker"
+                                             info.txtPLMobiel.Text = "0612345678"
+                                             info.txtLocatieNaam.Text = "Marktplein"
+                                             info.cboVeiligheidsniveau.Text = "CRM"
                                              info.Close()
                                          End Sub)
 
