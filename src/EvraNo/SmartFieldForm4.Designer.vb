@@ -1142,24 +1142,5 @@ Partial Class SmartFieldForm4
     Friend Shadows WithEvents ContextMenu As System.Windows.Forms.MenuItem
     Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
 
-    ''' <summary>
-    ''' The Get names SmartFieldForm4.OtherDeviations.vb uses for the deviation combos and free-text boxes.
-    ''' </summary>
-    Friend Function GetOtherDeviation1Combo() As System.Windows.Forms.ComboBox
-        Return OtherDeviation1Combo
-    End Function
-    Friend Function GetOtherDeviation2Combo() As System.Windows.Forms.ComboBox
-        Return OtherDeviation2Combo
-    End Function
-    Friend Function GetOtherDeviation3Combo() As System.Windows.Forms.ComboBox
-        Return OtherDeviation3Combo
-    End Function
-    Friend Function GetOtherDeviation2Text() As System.Windows.Forms.TextBox
-        Return OtherDeviation2Text
-    End Function
-    Friend Function GetOtherDeviation3Text() As System.Windows.Forms.TextBox
-        Return OtherDeviation3Text
-    End Function
-
 End Class
 End Namespace
