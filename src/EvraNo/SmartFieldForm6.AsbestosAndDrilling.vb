@@ -224,15 +224,15 @@ Partial Public Class SmartFieldForm6
         AddHandler GetFirstTextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler TenthTextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler GetSecondTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler get_Perc2TextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Perc2TextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler GetThirdTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler get_Perc3TextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Perc3TextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler GetFourthTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler get_Perc4TextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Perc4TextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler FourthTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler get_Perc5TextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Perc5TextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler SixthTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler get_Perc6TextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Perc6TextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler NinthTextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler EleventhTextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler GetFifthTextBox.TextChanged, AddressOf OnFieldTextChanged

@@ -303,7 +303,7 @@ Partial Public Class SmartFieldForm6
         KdPercBijmenging2Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(2, _batchForm).LowerLimit = [Shared].StringDecoder.Decode(490695049), Resources.CharTable.Decrypt(1261223425), Resources.StringDecoder2.Decode(1261222983))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(2, _batchForm).Percentage
         GetSecondTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
-        get_Perc2TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
+        Perc2TextBox.Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         ' From row 3 on, each row's combo box Text is set to the stored MixedInAdditionName.
         ' FindMixedInAdditionById is called again for each property read rather than being held in
@@ -312,25 +312,25 @@ Partial Public Class SmartFieldForm6
         KdPercBijmenging3Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(3, _batchForm).LowerLimit = Resources.StringDecoder3.GetString(1261223134), [Shared].StringDecoder.Decode(490695641), [Shared].StringDecoder2.DecodeString(490695055))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(3, _batchForm).Percentage
         GetThirdTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
-        get_Perc3TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
+        Perc3TextBox.Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         GetSecondComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).MixedInAdditionName
         KdPercBijmenging4Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).LowerLimit = Resources.StringDecoder2.Decode(1261222982), Resources.StringDecoder3.GetString(1261223537), Resources.StringDecoder.GetString(1261222976))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(4, _batchForm).Percentage
         GetFourthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
-        get_Perc4TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
+        Perc4TextBox.Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         FirstComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).MixedInAdditionName
         KdPercBijmenging5Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).LowerLimit = [Shared].StringDecoder2.DecodeString(490695054), Resources.StringDecoder2.Decode(1261223430), [Shared].StringDecoder3.DecodeString(490695052))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(5, _batchForm).Percentage
         FourthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
-        get_Perc5TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
+        Perc5TextBox.Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         SecondComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).MixedInAdditionName
         KdPercBijmenging6Button().Text = If([Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).LowerLimit = Resources.StringDecoder.GetString(1261222979), [Shared].StringDecoder2.DecodeString(490695594), [Shared].StringDecryptor.DecodeString(1261222979))
         percentage = [Shared].DrillingHelpers.FindMixedInAdditionById(6, _batchForm).Percentage
         SixthTextBox().Text = [Shared].DrillingHelpers.ExtractIdentifier(percentage)
-        get_Perc6TextBox().Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
+        Perc6TextBox.Text = [Shared].DrillingHelpers.ExtractSegment(percentage, 1)
 
         ThirdComboBox().Text = [Shared].DrillingHelpers.FindMixedInAdditionById(7, _batchForm).MixedInAdditionName
         ' The last row, id 7, writes its combo text to ThirdComboBox and its percentage parts to

@@ -95,10 +95,10 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            ' Second row, built the same way from GetSecondTextBox and get_Perc2TextBox. Like the
+            ' Second row, built the same way from GetSecondTextBox and Perc2TextBox. Like the
             ' first row, it has only the upper-limit check and no combo pairing.
             If GetSecondTextBox.Text <> StringDecoder2.DecodeString(490695055) Then
-                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), GetSecondTextBox.Text, get_Perc2TextBox.Text, StringDecryptor.DecodeString(1261223532))) > 100 Then
+                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), GetSecondTextBox.Text, Perc2TextBox.Text, StringDecryptor.DecodeString(1261223532))) > 100 Then
                     MsgBox(Resources.StringDecoder.GetString(1261223536), 48, SharedState.strDialogTitle)
                     GetSecondTextBox.Focus()
                     GetSecondTextBox.SelectAll()
@@ -111,8 +111,8 @@ Partial Public Class SmartFieldForm6
             ' Rows 3 to 7 each get three checks in this order: combo chosen but joined amount
             ' equal to a constant (focus the amount box), amount given but combo equal to a
             ' constant (focus the combo), then the limit of 100. Here GetFirstComboBox pairs with
-            ' GetThirdTextBox and get_Perc3TextBox.
-            If Not (GetFirstComboBox.Text = StringDecoder2.DecodeString(490695055)) And DrillingHelpers.JoinParts(StringDecryptor.DecodeString(1261222979), GetThirdTextBox.Text, get_Perc3TextBox.Text, Resources.CharTable.Decrypt(1261222980)) = StringDecoder3.DecodeString(490695052) Then
+            ' GetThirdTextBox and Perc3TextBox.
+            If Not (GetFirstComboBox.Text = StringDecoder2.DecodeString(490695055)) And DrillingHelpers.JoinParts(StringDecryptor.DecodeString(1261222979), GetThirdTextBox.Text, Perc3TextBox.Text, Resources.CharTable.Decrypt(1261222980)) = StringDecoder3.DecodeString(490695052) Then
                 MsgBox(StringDecoder.Decode(490695643), 48, SharedState.strDialogTitle)
                 GetThirdTextBox.Focus()
                 isValid = False
@@ -123,7 +123,7 @@ Partial Public Class SmartFieldForm6
             ' This is the mirror of the previous check. Together they catch a combo without an
             ' amount and an amount without a combo, each time putting focus on the field that is
             ' missing.
-            If Not (DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), GetThirdTextBox.Text, get_Perc3TextBox.Text, StringDecoder.Decode(490695054)) = StringDecryptor.DecodeString(1261222979)) And GetFirstComboBox.Text = Resources.StringDecoder2.Decode(1261222983) Then
+            If Not (DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), GetThirdTextBox.Text, Perc3TextBox.Text, StringDecoder.Decode(490695054)) = StringDecryptor.DecodeString(1261222979)) And GetFirstComboBox.Text = Resources.StringDecoder2.Decode(1261222983) Then
                 MsgBox(StringDecoder3.DecodeString(490695617), 48, SharedState.strDialogTitle)
                 GetFirstComboBox.Focus()
                 isValid = False
@@ -134,7 +134,7 @@ Partial Public Class SmartFieldForm6
             ' Limit check for the third row. It uses the same failure handling as the first row,
             ' with a different message id.
             If GetThirdTextBox.Text <> StringDecoder3.DecodeString(490695052) Then
-                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), GetThirdTextBox.Text, get_Perc3TextBox.Text, StringDecoder.Decode(490695642))) > 100 Then
+                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), GetThirdTextBox.Text, Perc3TextBox.Text, StringDecoder.Decode(490695642))) > 100 Then
                     MsgBox(StringDecryptor.DecodeString(1261223535), 48, SharedState.strDialogTitle)
                     GetThirdTextBox.Focus()
                     GetThirdTextBox.SelectAll()
@@ -144,9 +144,9 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            ' The fourth row pairs GetSecondComboBox with GetFourthTextBox and get_Perc4TextBox,
+            ' The fourth row pairs GetSecondComboBox with GetFourthTextBox and Perc4TextBox,
             ' and follows the same three-step pattern.
-            If Not (GetSecondComboBox.Text = StringDecoder3.DecodeString(490695052)) And DrillingHelpers.JoinParts(StringDecoder.Decode(490695054), GetFourthTextBox.Text, get_Perc4TextBox.Text, Resources.StringDecoder3.GetString(1261222982)) = Resources.CharTable.Decrypt(1261222980) Then
+            If Not (GetSecondComboBox.Text = StringDecoder3.DecodeString(490695052)) And DrillingHelpers.JoinParts(StringDecoder.Decode(490695054), GetFourthTextBox.Text, Perc4TextBox.Text, Resources.StringDecoder3.GetString(1261222982)) = Resources.CharTable.Decrypt(1261222980) Then
                 MsgBox(Resources.StringDecoder2.Decode(1261223444), 48, SharedState.strDialogTitle)
                 GetFourthTextBox.Focus()
                 isValid = False
@@ -154,7 +154,7 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            If Not (DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetFourthTextBox.Text, get_Perc4TextBox.Text, Resources.StringDecoder2.Decode(1261222983)) = StringDecoder.Decode(490695054)) And GetSecondComboBox.Text = Resources.StringDecoder.GetString(1261222976) Then
+            If Not (DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetFourthTextBox.Text, Perc4TextBox.Text, Resources.StringDecoder2.Decode(1261222983)) = StringDecoder.Decode(490695054)) And GetSecondComboBox.Text = Resources.StringDecoder.GetString(1261222976) Then
                 MsgBox(Resources.CharTable.Decrypt(1261223426), 48, SharedState.strDialogTitle)
                 GetSecondComboBox.Focus()
                 isValid = False
@@ -163,7 +163,7 @@ Partial Public Class SmartFieldForm6
 
         If isValid Then
             If GetFourthTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
-                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetFourthTextBox.Text, get_Perc4TextBox.Text, Resources.StringDecoder2.Decode(1261223283))) > 100 Then
+                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetFourthTextBox.Text, Perc4TextBox.Text, Resources.StringDecoder2.Decode(1261223283))) > 100 Then
                     MsgBox(StringDecoder.Decode(490695637), 48, SharedState.strDialogTitle)
                     GetFourthTextBox.Focus()
                     GetFourthTextBox.SelectAll()
@@ -173,9 +173,9 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            ' The fifth row pairs FirstComboBox with FourthTextBox and get_Perc5TextBox. Note that
+            ' The fifth row pairs FirstComboBox with FourthTextBox and Perc5TextBox. Note that
             ' the text box names do not follow the combo numbering.
-            If Not (FirstComboBox.Text = Resources.CharTable.Decrypt(1261222980)) And DrillingHelpers.JoinParts(Resources.StringDecoder2.Decode(1261222983), FourthTextBox.Text, get_Perc5TextBox.Text, StringDecoder2.DecodeString(490695055)) = Resources.StringDecoder3.GetString(1261222982) Then
+            If Not (FirstComboBox.Text = Resources.CharTable.Decrypt(1261222980)) And DrillingHelpers.JoinParts(Resources.StringDecoder2.Decode(1261222983), FourthTextBox.Text, Perc5TextBox.Text, StringDecoder2.DecodeString(490695055)) = Resources.StringDecoder3.GetString(1261222982) Then
                 MsgBox(Resources.StringDecoder.GetString(1261223539), 48, SharedState.strDialogTitle)
                 FourthTextBox.Focus()
                 isValid = False
@@ -183,7 +183,7 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            If Not (DrillingHelpers.JoinParts(StringDecoder2.DecodeString(490695055), FourthTextBox.Text, get_Perc5TextBox.Text, Resources.StringDecoder.GetString(1261222976)) = Resources.StringDecoder2.Decode(1261222983)) And FirstComboBox.Text = StringDecryptor.DecodeString(1261222979) Then
+            If Not (DrillingHelpers.JoinParts(StringDecoder2.DecodeString(490695055), FourthTextBox.Text, Perc5TextBox.Text, Resources.StringDecoder.GetString(1261222976)) = Resources.StringDecoder2.Decode(1261222983)) And FirstComboBox.Text = StringDecryptor.DecodeString(1261222979) Then
                 MsgBox(Resources.StringDecoder3.GetString(1261223545), 48, SharedState.strDialogTitle)
                 FirstComboBox.Focus()
                 isValid = False
@@ -192,7 +192,7 @@ Partial Public Class SmartFieldForm6
 
         If isValid Then
             If FourthTextBox.Text <> Resources.StringDecoder3.GetString(1261222982) Then
-                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder2.DecodeString(490695055), FourthTextBox.Text, get_Perc5TextBox.Text, Resources.StringDecoder.GetString(1261223538))) > 100 Then
+                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder2.DecodeString(490695055), FourthTextBox.Text, Perc5TextBox.Text, Resources.StringDecoder.GetString(1261223538))) > 100 Then
                     MsgBox(Resources.StringDecoder2.Decode(1261223447), 48, SharedState.strDialogTitle)
                     FourthTextBox.Focus()
                     FourthTextBox.SelectAll()
@@ -202,8 +202,8 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            ' The sixth row pairs SecondComboBox with SixthTextBox and get_Perc6TextBox.
-            If Not (SecondComboBox.Text = Resources.StringDecoder3.GetString(1261222982)) And DrillingHelpers.JoinParts(Resources.StringDecoder.GetString(1261222976), SixthTextBox.Text, get_Perc6TextBox.Text, StringDecoder3.DecodeString(490695052)) = StringDecoder2.DecodeString(490695055) Then
+            ' The sixth row pairs SecondComboBox with SixthTextBox and Perc6TextBox.
+            If Not (SecondComboBox.Text = Resources.StringDecoder3.GetString(1261222982)) And DrillingHelpers.JoinParts(Resources.StringDecoder.GetString(1261222976), SixthTextBox.Text, Perc6TextBox.Text, StringDecoder3.DecodeString(490695052)) = StringDecoder2.DecodeString(490695055) Then
                 MsgBox(StringDecryptor.DecodeString(1261223534), 48, SharedState.strDialogTitle)
                 SixthTextBox.Focus()
                 isValid = False
@@ -211,7 +211,7 @@ Partial Public Class SmartFieldForm6
         End If
 
         If isValid Then
-            If Not (DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), SixthTextBox.Text, get_Perc6TextBox.Text, StringDecryptor.DecodeString(1261222979)) = Resources.StringDecoder.GetString(1261222976)) And SecondComboBox.Text = StringDecoder.Decode(490695054) Then
+            If Not (DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), SixthTextBox.Text, Perc6TextBox.Text, StringDecryptor.DecodeString(1261222979)) = Resources.StringDecoder.GetString(1261222976)) And SecondComboBox.Text = StringDecoder.Decode(490695054) Then
                 MsgBox(StringDecoder2.DecodeString(490695588), 48, SharedState.strDialogTitle)
                 SecondComboBox.Focus()
                 isValid = False
@@ -220,7 +220,7 @@ Partial Public Class SmartFieldForm6
 
         If isValid Then
             If SixthTextBox.Text <> StringDecoder2.DecodeString(490695055) Then
-                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), SixthTextBox.Text, get_Perc6TextBox.Text, StringDecryptor.DecodeString(1261223532))) > 100 Then
+                If DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), SixthTextBox.Text, Perc6TextBox.Text, StringDecryptor.DecodeString(1261223532))) > 100 Then
                     MsgBox(Resources.StringDecoder.GetString(1261223536), 48, SharedState.strDialogTitle)
                     SixthTextBox.Focus()
                     SixthTextBox.SelectAll()
@@ -268,11 +268,11 @@ Partial Public Class SmartFieldForm6
             ' rows are read regardless of their combo state, and whatever ParseDoubleSafe returns
             ' for each one is added in.
             A = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), GetFirstTextBox.Text, TenthTextBox.Text, StringDecryptor.DecodeString(1261223532)))
-            b = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetSecondTextBox.Text, get_Perc2TextBox.Text, Resources.StringDecoder2.Decode(1261223283)))
-            C = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), GetThirdTextBox.Text, get_Perc3TextBox.Text, StringDecryptor.DecodeString(1261223532)))
-            D = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetFourthTextBox.Text, get_Perc4TextBox.Text, Resources.StringDecoder2.Decode(1261223283)))
-            E = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), FourthTextBox.Text, get_Perc5TextBox.Text, StringDecryptor.DecodeString(1261223532)))
-            F = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), SixthTextBox.Text, get_Perc6TextBox.Text, Resources.StringDecoder2.Decode(1261223283)))
+            b = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetSecondTextBox.Text, Perc2TextBox.Text, Resources.StringDecoder2.Decode(1261223283)))
+            C = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), GetThirdTextBox.Text, Perc3TextBox.Text, StringDecryptor.DecodeString(1261223532)))
+            D = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetFourthTextBox.Text, Perc4TextBox.Text, Resources.StringDecoder2.Decode(1261223283)))
+            E = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), FourthTextBox.Text, Perc5TextBox.Text, StringDecryptor.DecodeString(1261223532)))
+            F = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), SixthTextBox.Text, Perc6TextBox.Text, Resources.StringDecoder2.Decode(1261223283)))
             G = DrillingHelpers.ParseDoubleSafe(DrillingHelpers.JoinParts(StringDecoder3.DecodeString(490695052), NinthTextBox.Text, EleventhTextBox.Text, StringDecryptor.DecodeString(1261223532)))
 
             ' Worked example: rows giving 40, 30, 20 and 15 with the rest at 0 sum to 105. Since

@@ -104,27 +104,6 @@ Partial Public Class SmartFieldForm6
     ''' </summary>
     Private Const SimpleBooleanNo As String = "Nee"
 
-    ''' <summary>
-    ''' The code reaches the decimal boxes of rows 2 to 6 as get_X(). They are declared without
-    ''' WithEvents (whose property would already own the name get_X); their TextChanged handler is
-    ''' attached by AttachTextChangedHandlers.
-    ''' </summary>
-    Friend Function get_Perc2TextBox() As TextBox
-        Return Perc2TextBox
-    End Function
-    Friend Function get_Perc3TextBox() As TextBox
-        Return Perc3TextBox
-    End Function
-    Friend Function get_Perc4TextBox() As TextBox
-        Return Perc4TextBox
-    End Function
-    Friend Function get_Perc5TextBox() As TextBox
-        Return Perc5TextBox
-    End Function
-    Friend Function get_Perc6TextBox() As TextBox
-        Return Perc6TextBox
-    End Function
-
 #Region " Windows Form Designer generated code "
 
     ''' <summary>
