@@ -40,10 +40,10 @@ Namespace EvraNo
         End Sub
 
         Private Sub FocusFirstCheckBox()
-            ' Focus moves to GetCheckBox14, the first entry of _firstCheckBoxes, only when one of
+            ' Focus moves to CheckBox14, the first entry of _firstCheckBoxes, only when one of
             ' the two Pid text boxes has focus; otherwise nothing changes.
             If PidTextBox.Focused Or PidUnitTextBox.Focused Then
-                GetCheckBox14.Focus()
+                CheckBox14.Focus()
             End If
         End Sub
 
@@ -88,8 +88,8 @@ Namespace EvraNo
 
             If passValidationCheck = True Then
                 ' First rule: when GeurTextBox holds either of the two compared values, none of
-                ' GeurZCheck, GeurMCheck, GeurSCheck or GetCheckBox15 may be ticked.
-                If (GeurTextBox.Text = [Shared].StringDecryptor.DecodeString(1261223109) Or GeurTextBox.Text = Resources.StringDecoder3.GetString(1261222982)) And (GeurZCheck.Checked Or GeurMCheck.Checked Or GeurSCheck.Checked Or GetCheckBox15.Checked) Then
+                ' GeurZCheck, GeurMCheck, GeurSCheck or GeurUCheck may be ticked.
+                If (GeurTextBox.Text = [Shared].StringDecryptor.DecodeString(1261223109) Or GeurTextBox.Text = Resources.StringDecoder3.GetString(1261222982)) And (GeurZCheck.Checked Or GeurMCheck.Checked Or GeurSCheck.Checked Or GeurUCheck.Checked) Then
                     MsgBox(Resources.StringDecoder.GetString(1261223093), MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
                     GeurTextBox.Focus()
 
@@ -102,7 +102,7 @@ Namespace EvraNo
                 ' the same four boxes must be ticked. The warning text includes what was typed in
                 ' GeurTextBox.
                 If GeurTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) AndAlso GeurTextBox.Text <> Resources.StringDecoder3.GetString(1261223005) Then
-                    If Not GeurZCheck.Checked And Not GeurMCheck.Checked And Not GeurSCheck.Checked And Not GetCheckBox15.Checked Then
+                    If Not GeurZCheck.Checked And Not GeurMCheck.Checked And Not GeurSCheck.Checked And Not GeurUCheck.Checked Then
                         MsgBox(Resources.StringDecoder2.Decode(1261223084) + GeurTextBox.Text + Resources.StringDecoder2.Decode(1261223087), MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
                         GeurZCheck.Focus()
 
@@ -136,9 +136,9 @@ Namespace EvraNo
             Dim flag As Boolean
 
             ' Group whose Click events go to OnUnitCheckClicked.
-            _firstCheckBoxes(1) = GetCheckBox14
-            _firstCheckBoxes(2) = GetCheckBox09
-            _firstCheckBoxes(3) = GetCheckBox04
+            _firstCheckBoxes(1) = CheckBox14
+            _firstCheckBoxes(2) = CheckBox09
+            _firstCheckBoxes(3) = CheckBox04
             _firstCheckBoxes(4) = ThirtyFifthCheckBox
             _firstCheckBoxes(5) = ThirtiethCheckBox
             _firstCheckBoxes(6) = TwentyFifthCheckBox
@@ -188,7 +188,7 @@ Namespace EvraNo
             _allBoxes(37) = GeurZCheck
             _allBoxes(38) = GeurMCheck
             _allBoxes(39) = GeurSCheck
-            _allBoxes(40) = GetCheckBox15
+            _allBoxes(40) = GeurUCheck
             _allBoxes(41) = FourthCheckBox
             _allBoxes(42) = SecondCheckBox
             _allBoxes(43) = ThirdCheckBox

@@ -14,15 +14,15 @@ Partial Class SmartFieldForm3
         Me.PidUnitTextBox = New System.Windows.Forms.TextBox
         Me.PidUnitComboBox = New System.Windows.Forms.ComboBox
         Me.PidTextBox = New System.Windows.Forms.TextBox
-        Me.ComboBox01 = New System.Windows.Forms.ComboBox
+        Me.PidComboBox = New System.Windows.Forms.ComboBox
         Me.Label21 = New System.Windows.Forms.Label
         Me.GeurUCheck = New System.Windows.Forms.CheckBox
         Me.GeurMCheck = New System.Windows.Forms.CheckBox
         Me.GeurTextBox = New System.Windows.Forms.TextBox
         Me.GeurSCheck = New System.Windows.Forms.CheckBox
         Me.GeurZCheck = New System.Windows.Forms.CheckBox
-        Me.Button02 = New System.Windows.Forms.Button
-        Me.Button01 = New System.Windows.Forms.Button
+        Me.SecondaryIntensityButton = New System.Windows.Forms.Button
+        Me.PrimaryIntensityButton = New System.Windows.Forms.Button
         Me.FirstCheckBox = New System.Windows.Forms.CheckBox
         Me.SecondCheckBox = New System.Windows.Forms.CheckBox
         Me.ThirdCheckBox = New System.Windows.Forms.CheckBox
@@ -142,15 +142,15 @@ Partial Class SmartFieldForm3
         Me.ContentPanel.Controls.Add(Me.PidUnitTextBox)
         Me.ContentPanel.Controls.Add(Me.PidUnitComboBox)
         Me.ContentPanel.Controls.Add(Me.PidTextBox)
-        Me.ContentPanel.Controls.Add(Me.ComboBox01)
+        Me.ContentPanel.Controls.Add(Me.PidComboBox)
         Me.ContentPanel.Controls.Add(Me.Label21)
         Me.ContentPanel.Controls.Add(Me.GeurUCheck)
         Me.ContentPanel.Controls.Add(Me.GeurMCheck)
         Me.ContentPanel.Controls.Add(Me.GeurTextBox)
         Me.ContentPanel.Controls.Add(Me.GeurSCheck)
         Me.ContentPanel.Controls.Add(Me.GeurZCheck)
-        Me.ContentPanel.Controls.Add(Me.Button02)
-        Me.ContentPanel.Controls.Add(Me.Button01)
+        Me.ContentPanel.Controls.Add(Me.SecondaryIntensityButton)
+        Me.ContentPanel.Controls.Add(Me.PrimaryIntensityButton)
         Me.ContentPanel.Controls.Add(Me.FirstCheckBox)
         Me.ContentPanel.Controls.Add(Me.SecondCheckBox)
         Me.ContentPanel.Controls.Add(Me.ThirdCheckBox)
@@ -276,12 +276,12 @@ Partial Class SmartFieldForm3
         Me.PidTextBox.Size = New System.Drawing.Size(63, 20)
         Me.PidTextBox.TabIndex = 58
         '
-        'ComboBox01
+        'PidComboBox
         '
-        Me.ComboBox01.Location = New System.Drawing.Point(70, 246)
-        Me.ComboBox01.Name = "ComboBox01"
-        Me.ComboBox01.Size = New System.Drawing.Size(77, 22)
-        Me.ComboBox01.TabIndex = 57
+        Me.PidComboBox.Location = New System.Drawing.Point(70, 246)
+        Me.PidComboBox.Name = "PidComboBox"
+        Me.PidComboBox.Size = New System.Drawing.Size(77, 22)
+        Me.PidComboBox.TabIndex = 57
         '
         'Label21
         '
@@ -333,27 +333,27 @@ Partial Class SmartFieldForm3
         Me.GeurZCheck.Size = New System.Drawing.Size(19, 19)
         Me.GeurZCheck.TabIndex = 48
         '
-        'Button02
+        'SecondaryIntensityButton
         '
-        Me.Button02.BackColor = System.Drawing.SystemColors.ControlLight
-        Me.Button02.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Button02.Location = New System.Drawing.Point(4, 240)
-        Me.Button02.Name = "Button02"
-        Me.Button02.Size = New System.Drawing.Size(22, 15)
-        Me.Button02.TabIndex = 140
-        Me.Button02.Text = "Key"
-        Me.Button02.Visible = False
+        Me.SecondaryIntensityButton.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.SecondaryIntensityButton.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.SecondaryIntensityButton.Location = New System.Drawing.Point(4, 240)
+        Me.SecondaryIntensityButton.Name = "SecondaryIntensityButton"
+        Me.SecondaryIntensityButton.Size = New System.Drawing.Size(22, 15)
+        Me.SecondaryIntensityButton.TabIndex = 140
+        Me.SecondaryIntensityButton.Text = "Key"
+        Me.SecondaryIntensityButton.Visible = False
         '
-        'Button01
+        'PrimaryIntensityButton
         '
-        Me.Button01.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.Button01.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Button01.Location = New System.Drawing.Point(4, 224)
-        Me.Button01.Name = "Button01"
-        Me.Button01.Size = New System.Drawing.Size(37, 15)
-        Me.Button01.TabIndex = 139
-        Me.Button01.Text = "Key"
-        Me.Button01.Visible = False
+        Me.PrimaryIntensityButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.PrimaryIntensityButton.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.PrimaryIntensityButton.Location = New System.Drawing.Point(4, 224)
+        Me.PrimaryIntensityButton.Name = "PrimaryIntensityButton"
+        Me.PrimaryIntensityButton.Size = New System.Drawing.Size(37, 15)
+        Me.PrimaryIntensityButton.TabIndex = 139
+        Me.PrimaryIntensityButton.Text = "Key"
+        Me.PrimaryIntensityButton.Visible = False
         '
         'FirstCheckBox
         '
@@ -1081,10 +1081,10 @@ Partial Class SmartFieldForm3
     Friend WithEvents MenuItem01 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem02 As System.Windows.Forms.MenuItem
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
-    Friend WithEvents ComboBox01 As System.Windows.Forms.ComboBox
+    Friend WithEvents PidComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label21 As System.Windows.Forms.Label
-    Friend WithEvents Button02 As System.Windows.Forms.Button
-    Friend WithEvents Button01 As System.Windows.Forms.Button
+    Friend WithEvents SecondaryIntensityButton As System.Windows.Forms.Button
+    Friend WithEvents PrimaryIntensityButton As System.Windows.Forms.Button
     Friend WithEvents FirstCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents SecondCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents ThirdCheckBox As System.Windows.Forms.CheckBox
@@ -1172,33 +1172,6 @@ Partial Class SmartFieldForm3
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents Label30 As System.Windows.Forms.Label
-
-    ''' <summary>
-    ''' The code reaches some controls under Get names: GetCheckBox04/09/14, GetButton01/02 and
-    ''' GetComboBox01 return the control of the same number, and GetCheckBox15 is the fourth odour
-    ''' box, GeurUCheck (the U column of the GeurZ/M/S row).
-    ''' </summary>
-    Friend Function GetCheckBox04() As System.Windows.Forms.CheckBox
-        Return CheckBox04
-    End Function
-    Friend Function GetCheckBox09() As System.Windows.Forms.CheckBox
-        Return CheckBox09
-    End Function
-    Friend Function GetCheckBox14() As System.Windows.Forms.CheckBox
-        Return CheckBox14
-    End Function
-    Friend Function GetCheckBox15() As System.Windows.Forms.CheckBox
-        Return GeurUCheck
-    End Function
-    Friend Function GetButton01() As System.Windows.Forms.Button
-        Return Button01
-    End Function
-    Friend Function GetButton02() As System.Windows.Forms.Button
-        Return Button02
-    End Function
-    Friend Function GetComboBox01() As System.Windows.Forms.ComboBox
-        Return ComboBox01
-    End Function
 
 #End Region
 

@@ -96,8 +96,8 @@ Partial Public Class SmartFieldForm3
 
     ''' <summary>
     ''' This handler lets the user pick two units in order. Ticking box A sets _lookupOne, hides A,
-    ''' and puts GetButton01 on A's row with A's tab index, while A's index grows by 100. Ticking B
-    ''' then does the same with _lookupTwo and GetButton02. A third click finds both set and undoes
+    ''' and puts PrimaryIntensityButton on A's row with A's tab index, while A's index grows by 100. Ticking B
+    ''' then does the same with _lookupTwo and SecondaryIntensityButton. A third click finds both set and undoes
     ''' everything before it is handled as a new first pick.
     ''' </summary>
     Private Sub OnUnitCheckClicked(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -112,11 +112,11 @@ Partial Public Class SmartFieldForm3
             _pendingCheckBox = Nothing
             _lastCheckBox = Nothing
 
-            GetButton01.Visible = False
-            GetButton01.Font = New Font(GetButton01.Font.Name, GetButton01.Font.Size, FontStyle.Regular)
+            PrimaryIntensityButton.Visible = False
+            PrimaryIntensityButton.Font = New Font(PrimaryIntensityButton.Font.Name, PrimaryIntensityButton.Font.Size, FontStyle.Regular)
 
-            GetButton02.Visible = False
-            GetButton02.Font = New Font(GetButton02.Font.Name, GetButton02.Font.Size, FontStyle.Regular)
+            SecondaryIntensityButton.Visible = False
+            SecondaryIntensityButton.Font = New Font(SecondaryIntensityButton.Font.Name, SecondaryIntensityButton.Font.Size, FontStyle.Regular)
 
             ' This shows every hidden box again and takes back the 100 added to its tab index. The
             ' test for greater than 100 leaves boxes that were never shifted alone.
@@ -129,8 +129,8 @@ Partial Public Class SmartFieldForm3
             Next tel1
 
             ' The fixed indexes 98 and 99 apply while both buttons are hidden.
-            GetButton01.TabIndex = 98
-            GetButton02.TabIndex = 99
+            PrimaryIntensityButton.TabIndex = 98
+            SecondaryIntensityButton.TabIndex = 99
 
         End If
 
@@ -144,27 +144,27 @@ Partial Public Class SmartFieldForm3
             _lookupOne = Mid(CType(sender, CheckBox).Name, 4, Len(CType(sender, CheckBox).Name))
             ' Offsets scale with intPixelFactor. For example, with factor 2 and a box at Y 50, the
             ' button goes to Top 54 and Left 80.
-            GetButton01.Top = CType(sender, CheckBox).Location.Y + 2 * SharedState.intPixelFactor
-            GetButton01.Left = 40 * SharedState.intPixelFactor
-            GetButton01.Visible = True
+            PrimaryIntensityButton.Top = CType(sender, CheckBox).Location.Y + 2 * SharedState.intPixelFactor
+            PrimaryIntensityButton.Left = 40 * SharedState.intPixelFactor
+            PrimaryIntensityButton.Visible = True
             CType(sender, CheckBox).Visible = False
-            GetButton01.TabIndex = CType(sender, CheckBox).TabIndex
+            PrimaryIntensityButton.TabIndex = CType(sender, CheckBox).TabIndex
             CType(sender, CheckBox).TabIndex = CType(sender, CheckBox).TabIndex + 100
-            GetButton01.ForeColor = Color.Black
-            GetButton01.BackColor = Color.White
-            GetButton01.Focus()
+            PrimaryIntensityButton.ForeColor = Color.Black
+            PrimaryIntensityButton.BackColor = Color.White
+            PrimaryIntensityButton.Focus()
         ElseIf _lookupOne <> "" And _lookupTwo = "" And CType(sender, CheckBox).Checked Then
             _lastCheckBox = CType(sender, CheckBox)
             _lookupTwo = Mid(CType(sender, CheckBox).Name, 4, Len(CType(sender, CheckBox).Name))
-            GetButton02.Top = CType(sender, CheckBox).Location.Y + 2 * SharedState.intPixelFactor
-            GetButton02.Left = 40 * SharedState.intPixelFactor
-            GetButton02.Visible = True
+            SecondaryIntensityButton.Top = CType(sender, CheckBox).Location.Y + 2 * SharedState.intPixelFactor
+            SecondaryIntensityButton.Left = 40 * SharedState.intPixelFactor
+            SecondaryIntensityButton.Visible = True
             CType(sender, CheckBox).Visible = False
-            GetButton02.TabIndex = CType(sender, CheckBox).TabIndex
+            SecondaryIntensityButton.TabIndex = CType(sender, CheckBox).TabIndex
             CType(sender, CheckBox).TabIndex = CType(sender, CheckBox).TabIndex + 100
-            GetButton02.ForeColor = Color.Black
-            GetButton02.BackColor = Color.White
-            GetButton02.Focus()
+            SecondaryIntensityButton.ForeColor = Color.Black
+            SecondaryIntensityButton.BackColor = Color.White
+            SecondaryIntensityButton.Focus()
         End If
 
         Menu = _mainMenu
@@ -184,17 +184,17 @@ Partial Public Class SmartFieldForm3
 
     End Sub
 
-    Private Sub OnPrimaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button01.Click
+    Private Sub OnPrimaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrimaryIntensityButton.Click
 
         ' Both unit buttons funnel into UpdateButtonHighlight, each passing its own button.
-        UpdateButtonHighlight(GetButton01)
+        UpdateButtonHighlight(PrimaryIntensityButton)
         Menu = _mainMenu
 
     End Sub
 
-    Private Sub OnSecondaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button02.Click
+    Private Sub OnSecondaryUnitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondaryIntensityButton.Click
 
-        UpdateButtonHighlight(GetButton02)
+        UpdateButtonHighlight(SecondaryIntensityButton)
         Menu = _mainMenu
 
     End Sub

@@ -30,17 +30,17 @@ Partial Public Class SmartFieldForm3
 	
 	
 	''' <summary>
-	''' Copies the GetComboBox01 choice into PidTextBox and substitutes a replacement text when one
+	''' Copies the PidComboBox choice into PidTextBox and substitutes a replacement text when one
 	''' specific entry is chosen.
 	''' </summary>
-	Private Sub OnEntryEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox01.SelectedIndexChanged
-		Me.PidTextBox.Text = Me.GetComboBox01.Text
-		If Me.GetComboBox01.Text = Resources.StringDecoder.GetString(1261223135) Then
+	Private Sub OnEntryEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PidComboBox.SelectedIndexChanged
+		Me.PidTextBox.Text = Me.PidComboBox.Text
+		If Me.PidComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then
 			Me.PidTextBox.Text = [Shared].StringDecoder.Decode(490695054)
 		End If
 		' Focus moves only when the shared blnComboBoxChanged flag is set and the combo shows a
 		' second specific entry, so the user can keep typing in the box.
-		If [Shared].SharedState.blnComboBoxChanged And Me.GetComboBox01.Text = Resources.StringDecoder3.GetString(1261223005) Then
+		If [Shared].SharedState.blnComboBoxChanged And Me.PidComboBox.Text = Resources.StringDecoder3.GetString(1261223005) Then
 			Me.PidTextBox.Focus()
 			' Puts the caret after the last character, so new typing appends; for text "12" the
 			' caret lands at 2.
@@ -66,18 +66,18 @@ Partial Public Class SmartFieldForm3
 	
 	
 	''' <summary>
-	''' Fills GetComboBox01 with seven fixed entries and then sets its shown text. PidUnitComboBox
+	''' Fills PidComboBox with seven fixed entries and then sets its shown text. PidUnitComboBox
 	''' gets three fixed entries plus the remembered unit.
 	''' </summary>
 	Private Sub LoadUnitItems()
-		Me.GetComboBox01.Items.Add([Shared].StringDecoder3.DecodeString(490694961))
-		Me.GetComboBox01.Items.Add(Resources.CharTable.Decrypt(1261223069))
-		Me.GetComboBox01.Items.Add(Resources.StringDecoder3.GetString(1261223050))
-		Me.GetComboBox01.Items.Add([Shared].StringDecoder2.DecodeString(490694981))
-		Me.GetComboBox01.Items.Add([Shared].StringDecoder3.DecodeString(490694960))
-		Me.GetComboBox01.Items.Add(Resources.CharTable.Decrypt(1261223109))
-		Me.GetComboBox01.Items.Add(Resources.StringDecoder3.GetString(1261222982))
-		Me.GetComboBox01.Text = Resources.StringDecoder.GetString(1261222976)
+		Me.PidComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490694961))
+		Me.PidComboBox.Items.Add(Resources.CharTable.Decrypt(1261223069))
+		Me.PidComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223050))
+		Me.PidComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490694981))
+		Me.PidComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490694960))
+		Me.PidComboBox.Items.Add(Resources.CharTable.Decrypt(1261223109))
+		Me.PidComboBox.Items.Add(Resources.StringDecoder3.GetString(1261222982))
+		Me.PidComboBox.Text = Resources.StringDecoder.GetString(1261222976)
 		Me.PidUnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223076))
 		' The remembered unit is compared only with the first entry, so the list has three or four
 		' items depending on strPIDLastUsedUnit.
@@ -109,16 +109,16 @@ Partial Public Class SmartFieldForm3
 		If curDrillingLevel.PrimaryColour = [Shared].StringDecryptor.DecodeString(1261223079) Then
 			' The tests are separate If blocks, not ElseIf. Each colour value ticks one box, and
 			' neighbouring boxes are tested with the same number through two different decoders.
-			Me.GetCheckBox14.Checked = True
-			OnUnitCheckClicked(Me.GetCheckBox14, args)
+			Me.CheckBox14.Checked = True
+			OnUnitCheckClicked(Me.CheckBox14, args)
 		End If
 		If curDrillingLevel.PrimaryColour = Resources.StringDecoder2.Decode(1261223079) Then
-			Me.GetCheckBox09.Checked = True
-			OnUnitCheckClicked(Me.GetCheckBox09, args)
+			Me.CheckBox09.Checked = True
+			OnUnitCheckClicked(Me.CheckBox09, args)
 		End If
 		If curDrillingLevel.PrimaryColour = [Shared].StringDecryptor.DecodeString(1261223078) Then
-			Me.GetCheckBox04.Checked = True
-			OnUnitCheckClicked(Me.GetCheckBox04, args)
+			Me.CheckBox04.Checked = True
+			OnUnitCheckClicked(Me.CheckBox04, args)
 		End If
 		If curDrillingLevel.PrimaryColour = Resources.StringDecoder2.Decode(1261223078) Then
 			Me.ThirtyFifthCheckBox.Checked = True
@@ -153,16 +153,16 @@ Partial Public Class SmartFieldForm3
 		If curDrillingLevel.SecundairyColour = [Shared].StringDecryptor.DecodeString(1261223079) Then
 			' The secondary colour uses the same value-to-box mapping, so two boxes may end up
 			' ticked, or one box ticked and its handler called twice.
-			Me.GetCheckBox14.Checked = True
-			OnUnitCheckClicked(Me.GetCheckBox14, args)
+			Me.CheckBox14.Checked = True
+			OnUnitCheckClicked(Me.CheckBox14, args)
 		End If
 		If curDrillingLevel.SecundairyColour = Resources.StringDecoder2.Decode(1261223079) Then
-			Me.GetCheckBox09.Checked = True
-			OnUnitCheckClicked(Me.GetCheckBox09, args)
+			Me.CheckBox09.Checked = True
+			OnUnitCheckClicked(Me.CheckBox09, args)
 		End If
 		If curDrillingLevel.SecundairyColour = [Shared].StringDecryptor.DecodeString(1261223078) Then
-			Me.GetCheckBox04.Checked = True
-			OnUnitCheckClicked(Me.GetCheckBox04, args)
+			Me.CheckBox04.Checked = True
+			OnUnitCheckClicked(Me.CheckBox04, args)
 		End If
 		If curDrillingLevel.SecundairyColour = Resources.StringDecoder2.Decode(1261223078) Then
 			Me.ThirtyFifthCheckBox.Checked = True
@@ -195,26 +195,26 @@ Partial Public Class SmartFieldForm3
 		
 		' Primary intensity
 		If curDrillingLevel.PrimaryColourIntensity = [Shared].StringDecryptor.DecodeString(1261223074) Then
-			' Primary intensity styles GetButton01 through ApplyButtonStyle with a decoded
+			' Primary intensity styles PrimaryIntensityButton through ApplyButtonStyle with a decoded
 			' argument. If no value matches, the button keeps its current look.
-			ApplyButtonStyle([Shared].StringDecoder2.DecodeString(490694980), Me.GetButton01)
+			ApplyButtonStyle([Shared].StringDecoder2.DecodeString(490694980), Me.PrimaryIntensityButton)
 		End If
 		If curDrillingLevel.PrimaryColourIntensity = Resources.CharTable.Decrypt(1261222980) Then
-			ApplyButtonStyle(Resources.StringDecoder.GetString(1261222976), Me.GetButton01)
+			ApplyButtonStyle(Resources.StringDecoder.GetString(1261222976), Me.PrimaryIntensityButton)
 		End If
 		If curDrillingLevel.PrimaryColourIntensity = [Shared].StringDecoder.Decode(490695028) Then
-			ApplyButtonStyle([Shared].StringDecoder3.DecodeString(490694963), Me.GetButton01)
+			ApplyButtonStyle([Shared].StringDecoder3.DecodeString(490694963), Me.PrimaryIntensityButton)
 		End If
 		
 		' Secondary intensity
 		If curDrillingLevel.SecundairyColourIntensity = Resources.StringDecoder3.GetString(1261223061) Then
-			ApplyButtonStyle([Shared].StringDecryptor.DecodeString(1261223085), Me.GetButton02)
+			ApplyButtonStyle([Shared].StringDecryptor.DecodeString(1261223085), Me.SecondaryIntensityButton)
 		End If
 		If curDrillingLevel.SecundairyColourIntensity = Resources.StringDecoder2.Decode(1261222983) Then
-			ApplyButtonStyle(Resources.CharTable.Decrypt(1261222980), Me.GetButton02)
+			ApplyButtonStyle(Resources.CharTable.Decrypt(1261222980), Me.SecondaryIntensityButton)
 		End If
 		If curDrillingLevel.SecundairyColourIntensity = [Shared].StringDecoder2.DecodeString(490694983) Then
-			ApplyButtonStyle([Shared].StringDecoder.Decode(490695031), Me.GetButton02)
+			ApplyButtonStyle([Shared].StringDecoder.Decode(490695031), Me.SecondaryIntensityButton)
 		End If
 		
 		' Smell observations

@@ -7,7 +7,7 @@ Namespace EvraNo
         ''' ValidateSelection passes and the drilling is not edit-locked. The primary and secondary
         ''' colour sections each take the first matching checkbox branch, driven by _pendingCheckBox
         ''' and _lastCheckBox respectively. The colour intensities come from the background colours
-        ''' of GetButton01 and GetButton02, which are held in the _lookupThree and _lookupFour
+        ''' of PrimaryIntensityButton and SecondaryIntensityButton, which are held in the _lookupThree and _lookupFour
         ''' fields. The smell, contamination and oil-pan flags all come from one array returned by
         ''' DrillingHelpers.CollectCheckedLabels, and the PID value and unit come from their text
         ''' boxes. Nearly every changed value triggers DrillingHelpers.MarkDataChanged, so callers
@@ -24,19 +24,19 @@ Namespace EvraNo
                     Exit Sub
                 End If
 
-                ' When GetButton01 is hidden, the primary colour is forced to a fixed value
+                ' When PrimaryIntensityButton is hidden, the primary colour is forced to a fixed value
                 ' without calling MarkDataChanged, so this reset alone never flags the record.
                 ' Otherwise the ElseIf chain stops at the first checked box whose name matches
                 ' _pendingCheckBox and whose target differs from the stored colour.
-                If Not GetButton01.Visible Then
+                If Not PrimaryIntensityButton.Visible Then
                     curDrillingLevel.PrimaryColour = Global.[Shared].StringDecoder3.DecodeString(490695052)
-                ElseIf GetCheckBox14.Checked And _pendingCheckBox.Name = Global.Resources.StringDecoder3.GetString(1261223060) And curDrillingLevel.PrimaryColour <> Global.Resources.CharTable.Decrypt(1261223068) Then
+                ElseIf CheckBox14.Checked And _pendingCheckBox.Name = Global.Resources.StringDecoder3.GetString(1261223060) And curDrillingLevel.PrimaryColour <> Global.Resources.CharTable.Decrypt(1261223068) Then
                     curDrillingLevel.PrimaryColour = Global.[Shared].StringDecoder3.DecodeString(490694962)
                     Global.[Shared].DrillingHelpers.MarkDataChanged()
-                ElseIf GetCheckBox09.Checked And _pendingCheckBox.Name = Global.Resources.StringDecoder.GetString(1261223084) And curDrillingLevel.PrimaryColour <> Global.Resources.StringDecoder2.Decode(1261223079) Then
+                ElseIf CheckBox09.Checked And _pendingCheckBox.Name = Global.Resources.StringDecoder.GetString(1261223084) And curDrillingLevel.PrimaryColour <> Global.Resources.StringDecoder2.Decode(1261223079) Then
                     curDrillingLevel.PrimaryColour = Global.[Shared].StringDecoder.Decode(490695025)
                     Global.[Shared].DrillingHelpers.MarkDataChanged()
-                ElseIf GetCheckBox04.Checked And _pendingCheckBox.Name = Global.Resources.CharTable.Decrypt(1261223071) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder3.DecodeString(490694989) Then
+                ElseIf CheckBox04.Checked And _pendingCheckBox.Name = Global.Resources.CharTable.Decrypt(1261223071) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder3.DecodeString(490694989) Then
                     curDrillingLevel.PrimaryColour = Global.[Shared].StringDecoder2.DecodeString(490694982)
                     Global.[Shared].DrillingHelpers.MarkDataChanged()
                 ElseIf ThirtyFifthCheckBox.Checked And _pendingCheckBox.Name = Global.Resources.StringDecoder2.Decode(1261223057) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder.Decode(490695024) Then
@@ -64,16 +64,16 @@ Namespace EvraNo
 
                 ' The secondary colour mirrors the primary chain but is keyed on _lastCheckBox.
                 ' Each branch also requires the primary colour to differ from a given value. A
-                ' hidden GetButton02 resets the colour without marking data as changed.
-                If Not GetButton02.Visible Then
+                ' hidden SecondaryIntensityButton resets the colour without marking data as changed.
+                If Not SecondaryIntensityButton.Visible Then
                     curDrillingLevel.SecundairyColour = Global.[Shared].StringDecoder3.DecodeString(490695052)
-                ElseIf GetCheckBox14.Checked And _lastCheckBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694991) And curDrillingLevel.PrimaryColour <> Global.Resources.StringDecoder3.GetString(1261223059) And curDrillingLevel.SecundairyColour <> Global.[Shared].StringDecoder.Decode(490695026) Then
+                ElseIf CheckBox14.Checked And _lastCheckBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694991) And curDrillingLevel.PrimaryColour <> Global.Resources.StringDecoder3.GetString(1261223059) And curDrillingLevel.SecundairyColour <> Global.[Shared].StringDecoder.Decode(490695026) Then
                     curDrillingLevel.SecundairyColour = Global.[Shared].StringDecryptor.DecodeString(1261223079)
                     Global.[Shared].DrillingHelpers.MarkDataChanged()
-                ElseIf GetCheckBox09.Checked And _lastCheckBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694990) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder2.DecodeString(490694979) And curDrillingLevel.SecundairyColour <> Global.Resources.StringDecoder2.Decode(1261223079) Then
+                ElseIf CheckBox09.Checked And _lastCheckBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694990) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder2.DecodeString(490694979) And curDrillingLevel.SecundairyColour <> Global.Resources.StringDecoder2.Decode(1261223079) Then
                     curDrillingLevel.SecundairyColour = Global.[Shared].StringDecoder.Decode(490695025)
                     Global.[Shared].DrillingHelpers.MarkDataChanged()
-                ElseIf GetCheckBox04.Checked And _lastCheckBox.Name = Global.Resources.CharTable.Decrypt(1261223071) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder3.DecodeString(490694989) And curDrillingLevel.SecundairyColour <> Global.Resources.StringDecoder.GetString(1261223081) Then
+                ElseIf CheckBox04.Checked And _lastCheckBox.Name = Global.Resources.CharTable.Decrypt(1261223071) And curDrillingLevel.PrimaryColour <> Global.[Shared].StringDecoder3.DecodeString(490694989) And curDrillingLevel.SecundairyColour <> Global.Resources.StringDecoder.GetString(1261223081) Then
                     curDrillingLevel.SecundairyColour = Global.Resources.StringDecoder2.Decode(1261223074)
                     Global.[Shared].DrillingHelpers.MarkDataChanged()
                 ElseIf ThirtyFifthCheckBox.Checked And _lastCheckBox.Name = Global.Resources.StringDecoder3.GetString(1261223058) And curDrillingLevel.PrimaryColour <> Global.Resources.CharTable.Decrypt(1261223067) And curDrillingLevel.SecundairyColour <> Global.[Shared].StringDecryptor.DecodeString(1261223084) Then
@@ -102,13 +102,13 @@ Namespace EvraNo
                 ' Only Black, White and WhiteSmoke map to an intensity. If the button is hidden or
                 ' has any other background colour, _lookupThree keeps the value from an earlier
                 ' call, because it is a field and not a local.
-                If GetButton01.Visible And GetButton01.BackColor = Color.Black Then
+                If PrimaryIntensityButton.Visible And PrimaryIntensityButton.BackColor = Color.Black Then
                     _lookupThree = Global.[Shared].StringDecoder3.DecodeString(490694987)
                 End If
-                If GetButton01.Visible And GetButton01.BackColor = Color.White Then
+                If PrimaryIntensityButton.Visible And PrimaryIntensityButton.BackColor = Color.White Then
                     _lookupThree = Global.Resources.CharTable.Decrypt(1261222980)
                 End If
-                If GetButton01.Visible And GetButton01.BackColor = Color.WhiteSmoke Then
+                If PrimaryIntensityButton.Visible And PrimaryIntensityButton.BackColor = Color.WhiteSmoke Then
                     _lookupThree = Global.Resources.StringDecoder3.GetString(1261223071)
                 End If
                 ' Unlike the colour and flag fields, an intensity change does not call
@@ -118,14 +118,14 @@ Namespace EvraNo
                 End If
 
                 ' The same three-colour mapping is used for the secondary intensity. With
-                ' GetButton02 hidden, _lookupFour carries over from the previous refresh.
-                If GetButton02.Visible And GetButton02.BackColor = Color.Black Then
+                ' SecondaryIntensityButton hidden, _lookupFour carries over from the previous refresh.
+                If SecondaryIntensityButton.Visible And SecondaryIntensityButton.BackColor = Color.Black Then
                     _lookupFour = Global.Resources.CharTable.Decrypt(1261223076)
                 End If
-                If GetButton02.Visible And GetButton02.BackColor = Color.White Then
+                If SecondaryIntensityButton.Visible And SecondaryIntensityButton.BackColor = Color.White Then
                     _lookupFour = Global.Resources.StringDecoder3.GetString(1261222982)
                 End If
-                If GetButton02.Visible And GetButton02.BackColor = Color.WhiteSmoke Then
+                If SecondaryIntensityButton.Visible And SecondaryIntensityButton.BackColor = Color.WhiteSmoke Then
                     _lookupFour = Global.[Shared].StringDecoder2.DecodeString(490694983)
                 End If
                 ' As with the primary intensity, this assignment leaves the changed state
