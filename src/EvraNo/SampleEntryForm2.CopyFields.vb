@@ -20,10 +20,10 @@ Namespace EvraNo
                 Exit Sub
             End If
 
-            ' SampleName takes PhoneTextBox2 text as it is, with no formatting, like the other
+            ' SampleName takes txtName text as it is, with no formatting, like the other
             ' plain copies below.
-            If _currentSample.SampleName <> PhoneTextBox2.Text Then
-                _currentSample.SampleName = PhoneTextBox2.Text
+            If _currentSample.SampleName <> txtName.Text Then
+                _currentSample.SampleName = txtName.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
@@ -56,9 +56,9 @@ Namespace EvraNo
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' Description is a direct copy of EmailTextBox2.
-            If _currentSample.Description <> EmailTextBox2.Text Then
-                _currentSample.Description = EmailTextBox2.Text
+            ' Description is a direct copy of txtDescription.
+            If _currentSample.Description <> txtDescription.Text Then
+                _currentSample.Description = txtDescription.Text
                 DrillingHelpers.MarkDataChanged()
             End If
 
@@ -233,9 +233,9 @@ Namespace EvraNo
                 DrillingHelpers.MarkDataChanged()
             End If
 
-            ' AsbestosSuspected is stored as one of two decoded strings chosen by AgreeCheckBox,
+            ' AsbestosSuspected is stored as one of two decoded strings chosen by chkAsbestSuspected,
             ' not as a Boolean. Each branch marks a change only when the stored string differs.
-            If AgreeCheckBox.Checked Then
+            If chkAsbestSuspected.Checked Then
                 If _currentSample.AsbestosSuspected <> Global.Resources.StringDecoder.GetString(1261222979) Then
                     _currentSample.AsbestosSuspected = StringDecoder.Decode(490695049)
                     DrillingHelpers.MarkDataChanged()

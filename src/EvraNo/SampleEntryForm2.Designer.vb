@@ -40,7 +40,7 @@ InitializeComponent()
         Me.CommentLabel = New System.Windows.Forms.Label
         Me.StatusLabel = New System.Windows.Forms.Label
         Me.HintLabel = New System.Windows.Forms.Label
-        Me.AgreeCheckBox = New System.Windows.Forms.CheckBox
+        Me.chkAsbestSuspected = New System.Windows.Forms.CheckBox
         Me.AgreeLabel = New System.Windows.Forms.Label
         Me.ReferralTextBox = New System.Windows.Forms.TextBox
         Me.NotesTextBox = New System.Windows.Forms.TextBox
@@ -48,13 +48,13 @@ InitializeComponent()
         Me.StatusLabel2 = New System.Windows.Forms.Label
         Me.TitleLabel2 = New System.Windows.Forms.Label
         Me.NameTextBox2 = New System.Windows.Forms.TextBox
-        Me.SubmitButton2 = New System.Windows.Forms.Button
+        Me.CmdBarcodes = New System.Windows.Forms.Button
         Me.ErrorLabel = New System.Windows.Forms.Label
         Me.CountryComboBox2 = New System.Windows.Forms.ComboBox
         Me.PostalLabel = New System.Windows.Forms.Label
         Me.PhoneLabel2 = New System.Windows.Forms.Label
-        Me.PhoneTextBox2 = New System.Windows.Forms.TextBox
-        Me.EmailTextBox2 = New System.Windows.Forms.TextBox
+        Me.txtName = New System.Windows.Forms.TextBox
+        Me.txtDescription = New System.Windows.Forms.TextBox
         Me.StateComboBox = New System.Windows.Forms.ComboBox
         Me.CityComboBox = New System.Windows.Forms.ComboBox
         Me.RegionComboBox = New System.Windows.Forms.ComboBox
@@ -322,13 +322,13 @@ InitializeComponent()
         Me.HintLabel.Size = New System.Drawing.Size(38, 21)
         Me.HintLabel.Text = "Total "
         '
-        'AgreeCheckBox
+        'chkAsbestSuspected
         '
-        Me.AgreeCheckBox.Location = New System.Drawing.Point(7, 244)
-        Me.AgreeCheckBox.Name = "CheckBox12"
-        Me.AgreeCheckBox.Size = New System.Drawing.Size(127, 20)
-        Me.AgreeCheckBox.TabIndex = 35
-        Me.AgreeCheckBox.Text = "Pocket Money "
+        Me.chkAsbestSuspected.Location = New System.Drawing.Point(7, 244)
+        Me.chkAsbestSuspected.Name = "CheckBox12"
+        Me.chkAsbestSuspected.Size = New System.Drawing.Size(127, 20)
+        Me.chkAsbestSuspected.TabIndex = 35
+        Me.chkAsbestSuspected.Text = "Pocket Money "
         '
         'AgreeLabel
         '
@@ -391,13 +391,13 @@ InitializeComponent()
         Me.NameTextBox2.TabIndex = 32
         Me.NameTextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'SubmitButton2
+        'CmdBarcodes
         '
-        Me.SubmitButton2.Location = New System.Drawing.Point(161, 245)
-        Me.SubmitButton2.Name = "Button6"
-        Me.SubmitButton2.Size = New System.Drawing.Size(76, 20)
-        Me.SubmitButton2.TabIndex = 36
-        Me.SubmitButton2.Text = "Calculate"
+        Me.CmdBarcodes.Location = New System.Drawing.Point(161, 245)
+        Me.CmdBarcodes.Name = "Button6"
+        Me.CmdBarcodes.Size = New System.Drawing.Size(76, 20)
+        Me.CmdBarcodes.TabIndex = 36
+        Me.CmdBarcodes.Text = "Calculate"
         '
         'ErrorLabel
         '
@@ -427,25 +427,25 @@ InitializeComponent()
         Me.PhoneLabel2.Size = New System.Drawing.Size(61, 21)
         Me.PhoneLabel2.Text = "Currency"
         '
-        'PhoneTextBox2
+        'txtName
         '
-        Me.PhoneTextBox2.Location = New System.Drawing.Point(148, 5)
-        Me.PhoneTextBox2.MaxLength = 100
-        Me.PhoneTextBox2.Name = "TextBox42"
-        Me.PhoneTextBox2.Size = New System.Drawing.Size(91, 21)
-        Me.PhoneTextBox2.TabIndex = 2
+        Me.txtName.Location = New System.Drawing.Point(148, 5)
+        Me.txtName.MaxLength = 100
+        Me.txtName.Name = "TextBox42"
+        Me.txtName.Size = New System.Drawing.Size(91, 21)
+        Me.txtName.TabIndex = 2
         '
-        'EmailTextBox2
+        'txtDescription
         '
-        Me.EmailTextBox2.AcceptsReturn = True
-        Me.EmailTextBox2.AcceptsTab = True
-        Me.EmailTextBox2.Location = New System.Drawing.Point(84, 43)
-        Me.EmailTextBox2.MaxLength = 250
-        Me.EmailTextBox2.Multiline = True
-        Me.EmailTextBox2.Name = "TextBox43"
-        Me.EmailTextBox2.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.EmailTextBox2.Size = New System.Drawing.Size(155, 38)
-        Me.EmailTextBox2.TabIndex = 4
+        Me.txtDescription.AcceptsReturn = True
+        Me.txtDescription.AcceptsTab = True
+        Me.txtDescription.Location = New System.Drawing.Point(84, 43)
+        Me.txtDescription.MaxLength = 250
+        Me.txtDescription.Multiline = True
+        Me.txtDescription.Name = "TextBox43"
+        Me.txtDescription.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtDescription.Size = New System.Drawing.Size(155, 38)
+        Me.txtDescription.TabIndex = 4
         '
         'StateComboBox
         '
@@ -633,13 +633,13 @@ InitializeComponent()
         Me.PnlAchtergrond.Controls.Add(Me.RegionComboBox)
         Me.PnlAchtergrond.Controls.Add(Me.CityComboBox)
         Me.PnlAchtergrond.Controls.Add(Me.StateComboBox)
-        Me.PnlAchtergrond.Controls.Add(Me.EmailTextBox2)
-        Me.PnlAchtergrond.Controls.Add(Me.PhoneTextBox2)
+        Me.PnlAchtergrond.Controls.Add(Me.txtDescription)
+        Me.PnlAchtergrond.Controls.Add(Me.txtName)
         Me.PnlAchtergrond.Controls.Add(Me.PhoneLabel2)
         Me.PnlAchtergrond.Controls.Add(Me.PostalLabel)
         Me.PnlAchtergrond.Controls.Add(Me.CountryComboBox2)
         Me.PnlAchtergrond.Controls.Add(Me.ErrorLabel)
-        Me.PnlAchtergrond.Controls.Add(Me.SubmitButton2)
+        Me.PnlAchtergrond.Controls.Add(Me.CmdBarcodes)
         Me.PnlAchtergrond.Controls.Add(Me.NameTextBox2)
         Me.PnlAchtergrond.Controls.Add(Me.TitleLabel2)
         Me.PnlAchtergrond.Controls.Add(Me.StatusLabel2)
@@ -647,7 +647,7 @@ InitializeComponent()
         Me.PnlAchtergrond.Controls.Add(Me.NotesTextBox)
         Me.PnlAchtergrond.Controls.Add(Me.ReferralTextBox)
         Me.PnlAchtergrond.Controls.Add(Me.AgreeLabel)
-        Me.PnlAchtergrond.Controls.Add(Me.AgreeCheckBox)
+        Me.PnlAchtergrond.Controls.Add(Me.chkAsbestSuspected)
         Me.PnlAchtergrond.Controls.Add(Me.HintLabel)
         Me.PnlAchtergrond.Controls.Add(Me.StatusLabel)
         Me.PnlAchtergrond.Controls.Add(Me.CommentLabel)
@@ -790,7 +790,7 @@ InitializeComponent()
     Friend WithEvents CommentLabel As System.Windows.Forms.Label
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents HintLabel As System.Windows.Forms.Label
-    Friend WithEvents AgreeCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAsbestSuspected As System.Windows.Forms.CheckBox
     Friend WithEvents AgreeLabel As System.Windows.Forms.Label
     Friend WithEvents ReferralTextBox As System.Windows.Forms.TextBox
     Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
@@ -798,13 +798,13 @@ InitializeComponent()
     Friend WithEvents StatusLabel2 As System.Windows.Forms.Label
     Friend WithEvents TitleLabel2 As System.Windows.Forms.Label
     Friend WithEvents NameTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents SubmitButton2 As System.Windows.Forms.Button
+    Friend WithEvents CmdBarcodes As System.Windows.Forms.Button
     Friend WithEvents ErrorLabel As System.Windows.Forms.Label
     Friend WithEvents CountryComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents PostalLabel As System.Windows.Forms.Label
     Friend WithEvents PhoneLabel2 As System.Windows.Forms.Label
-    Friend WithEvents PhoneTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents EmailTextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
     Friend WithEvents StateComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents CityComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents RegionComboBox As System.Windows.Forms.ComboBox

@@ -129,7 +129,7 @@ Partial Public Class SampleEntryForm2
     ''' <summary>
     ''' Any edit made while tracking is on clears _ignoreSampleChanges.
     ''' </summary>
-    Private Sub ResetSampleFlag(ByVal sender As Object, ByVal e As EventArgs) Handles PhoneTextBox2.TextChanged
+    Private Sub ResetSampleFlag(ByVal sender As Object, ByVal e As EventArgs) Handles txtName.TextChanged
         If SharedState.blnTextBoxChanged Then
             _ignoreSampleChanges = False
         End If

@@ -171,9 +171,9 @@ Partial Public Class SampleEntryForm2
                 LoadSampleDetails(CInt(CityComboBox.Text))
 
                 ' Focus and select-all let the user type over the copy's text at once.
-                PhoneTextBox2.Focus()
+                txtName.Focus()
 
-                PhoneTextBox2.SelectAll()
+                txtName.SelectAll()
 
                 _lastComboIndex = CityComboBox.SelectedIndex
 
@@ -272,7 +272,7 @@ Partial Public Class SampleEntryForm2
     ''' Opens SampleBarcodeForm for the current sample. It refuses, with a warning and focus on
     ''' StateComboBox, while the matrix text matches either of the two values checked here.
     ''' </summary>
-    Private Sub EditMatrix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubmitButton2.Click
+    Private Sub EditMatrix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdBarcodes.Click
 
         If ValidateInput() Then
 
@@ -402,8 +402,8 @@ Partial Public Class SampleEntryForm2
         StateComboBox.TabIndex = 3
         ReferenceTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         ReferenceTextBox.Visible = False
-        EmailTextBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
-        PhoneTextBox2.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        txtDescription.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        txtName.Text = Global.Resources.CharTable.Decrypt(1261222980)
         CountryComboBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         CountryComboBox.Visible = False
         CancelButton.Visible = False
@@ -441,7 +441,7 @@ Partial Public Class SampleEntryForm2
         PhoneTextBox.Text = StringDecryptor.DecodeString(1261222979)
         CountryComboBox2.Items.Clear()
         CountryComboBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
-        AgreeCheckBox.Checked = False
+        chkAsbestSuspected.Checked = False
 
         SharedState.blnComboBoxChanged = True
 

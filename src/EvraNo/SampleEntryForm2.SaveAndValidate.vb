@@ -141,10 +141,10 @@ EndTest:
 
             If blnInputOk = True Then
                 'blank fields are not allowed
-                If PhoneTextBox2.Text = vbNullString Then
+                If txtName.Text = vbNullString Then
                     MsgBox("Gelieve een naam in te geven!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    PhoneTextBox2.Focus()
-                    PhoneTextBox2.SelectAll()
+                    txtName.Focus()
+                    txtName.SelectAll()
                     blnInputOk = False
                 End If
             End If
@@ -153,12 +153,12 @@ EndTest:
                 ' The uniqueness check runs until it first succeeds; after that the flag stays
                 ' True, so a name changed later is not checked again.
                 If _ignoreSampleChanges = False Then
-                    If DrillingHelpers.IsIndividualSampleNameUnique(PhoneTextBox2.Text, _currentSample, curProject) = True Then
+                    If DrillingHelpers.IsIndividualSampleNameUnique(txtName.Text, _currentSample, curProject) = True Then
                         _ignoreSampleChanges = True
                     Else
-                        MsgBox("De naam " & PhoneTextBox2.Text & " is reeds in gebruik!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        PhoneTextBox2.Focus()
-                        With PhoneTextBox2
+                        MsgBox("De naam " & txtName.Text & " is reeds in gebruik!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                        txtName.Focus()
+                        With txtName
                             .SelectAll()
                         End With
                         blnInputOk = False
@@ -221,7 +221,7 @@ EndTest:
     ''' </summary>
     Private Sub SetInitialFocus()
         If ReferenceTextBox.Focused = True Then
-            PhoneTextBox2.Focus()
+            txtName.Focus()
         End If
     End Sub
 
@@ -236,15 +236,15 @@ EndTest:
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PhoneTextBox2.GotFocus
+    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.GotFocus
         DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PhoneTextBox2.LostFocus
+    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnPreviousClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox2.GotFocus
+    Private Sub OnPreviousClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescription.GotFocus
         DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
     End Sub
 
@@ -285,7 +285,7 @@ EndTest:
         DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
     End Sub
 
-    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox2.LostFocus
+    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescription.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, PnlAchtergrond)
     End Sub
 

@@ -112,10 +112,9 @@ Partial Public Class SampleEntryForm2
         End If
         ' Assigned again because the item list may have changed since the first assignment.
         StateComboBox.Text = _currentSample.Matrix
-        ' Description goes into EmailTextBox2 and SampleName into PhoneTextBox2, whatever the
-        ' control names suggest.
-        EmailTextBox2.Text = _currentSample.Description
-        PhoneTextBox2.Text = _currentSample.SampleName
+        ' Description goes into txtDescription and SampleName into txtName.
+        txtDescription.Text = _currentSample.Description
+        txtName.Text = _currentSample.SampleName
         ' Any NormalizeFileName result other than the compared constant, including an unexpected
         ' one, takes the else text.
         If DrillingHelpers.NormalizeFileName(_currentSample.Lattitude) = Global.[Shared].StringDecoder.Decode(490694987) Then
@@ -218,9 +217,9 @@ Partial Public Class SampleEntryForm2
         ' Checked only on an exact match with one constant. Every other stored value clears the
         ' box.
         If _currentSample.AsbestosSuspected = Global.Resources.StringDecoder.GetString(1261222979) Then
-            AgreeCheckBox.Checked = True
+            chkAsbestSuspected.Checked = True
         Else
-            AgreeCheckBox.Checked = False
+            chkAsbestSuspected.Checked = False
         End If
         ' Set back to True before the lock step, so the panel is enabled or disabled with the flag
         ' already True.

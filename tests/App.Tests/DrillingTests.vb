@@ -754,7 +754,7 @@ Public Class DrillingTests
                                                                                         ' "New" runs only while no message panel is open; Start disposes the
                                                                                         ' setup's panel behind its checks (the test host does not).
                                                                                         SharedState.MessagePanel.Dispose()
-                                                                                        f.PhoneTextBox2.Text = "M1"
+                                                                                        f.txtName.Text = "M1"
                                                                                         TestHost.Answer(DialogResult.OK)
                                                                                         f.SaveMenuItem.PerformClick()
                                                                                         newRefused = Messages().Count = 1
