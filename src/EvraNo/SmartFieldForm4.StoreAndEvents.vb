@@ -13,7 +13,7 @@ Namespace EvraNo
         ''' decoded value compared below. Checkbox labels are stored first, then the three deviation
         ''' text and flag pairs, then ShiftDeviationValues runs, and Asbestos is stored last.
         ''' </summary>
-        Private Sub LoadDrillingLevel()
+        Private Sub SaveDrillingLevel()
             If ValidateInput() = True Then
                 If curDrilling.HandheldEditLock <> Resources.StringDecoder3.GetString(1261223134) Then
                     Dim values(77) As String
@@ -257,7 +257,7 @@ Namespace EvraNo
 
             If ValidateInput() Then
                 Cursor.Current = Cursors.WaitCursor
-                LoadDrillingLevel()
+                SaveDrillingLevel()
                 [Shared].SharedState.blnCloseCallingForm = True
                 Cursor.Current = Cursors.Default
             Else
