@@ -180,12 +180,12 @@ Partial Public Class MainForm3
 
             If _levelList.AngleUnit = "-" Then
 
-                SaveButton.Text = "Gon"
+                DegreesGonsButton.Text = "Gon"
                 SharedState.strGradenGons = "Gon"
 
             Else
 
-                SaveButton.Text = "Grader (°)"
+                DegreesGonsButton.Text = "Grader (°)"
                 SharedState.strGradenGons = "Grader"
 
             End If
@@ -371,35 +371,35 @@ Partial Public Class MainForm3
 
             DrillingHelpers.ResetEmptyTextBoxes(MainPanel)
 
-            If CodeBox.Text = "-" Or DescriptionBox.Text = "-" Or QuantityBox.Text = "-" Or LevelTextBox.Text = "-" Then
+            If AngleTextBox.Text = "-" Or AngleDecTextBox.Text = "-" Or UpperThreadTextBox.Text = "-" Or LowerThreadTextBox.Text = "-" Then
 
                 MsgBox("Ikke alle felt er fylt ut korrekt.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
                 f = False
 
-                ' Focus goes to the first box whose text is "-", checked in the order code,
-                ' description, quantity, level. If none holds "-", no box is focused.
-                If CodeBox.Text = "-" Then
+                ' Focus goes to the first box whose text is "-", checked in the order angle,
+                ' angle decimals, upper thread, lower thread. If none holds "-", no box is focused.
+                If AngleTextBox.Text = "-" Then
 
-                    CodeBox.Focus()
+                    AngleTextBox.Focus()
 
                 Else
 
-                    If DescriptionBox.Text = "-" Then
+                    If AngleDecTextBox.Text = "-" Then
 
-                        DescriptionBox.Focus()
+                        AngleDecTextBox.Focus()
 
                     Else
 
-                        If QuantityBox.Text = "-" Then
+                        If UpperThreadTextBox.Text = "-" Then
 
-                            QuantityBox.Focus()
+                            UpperThreadTextBox.Focus()
 
                         Else
 
-                            If LevelTextBox.Text = "-" Then
+                            If LowerThreadTextBox.Text = "-" Then
 
-                                LevelTextBox.Focus()
+                                LowerThreadTextBox.Focus()
 
                             End If
 

@@ -188,40 +188,40 @@ Namespace EvraNo
 
             If blnOK = True Then
                 ' At least one of the three check boxes must be ticked. If none is, focus goes to
-                ' the read-only check box.
-                If Not GetVisibleCheck.Checked And Not GetReadOnlyCheck.Checked And Not GetActiveCheck.Checked Then
+                ' the side sight check box.
+                If Not GetBacksightCheckBox.Checked And Not GetSideSightCheckBox.Checked And Not GetForesightCheckBox.Checked Then
                     MsgBox([Shared].StringDecryptor.DecodeString(1261223770), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    GetReadOnlyCheck.Focus()
+                    GetSideSightCheckBox.Focus()
                     blnOK = False
                 End If
             End If
 
-            ' The note and amount angle checks run only while this box is checked. The code and
-            ' description checks further down always run.
-            If GetVisibleCheck.Checked Then
+            ' The north direction checks run only while this box is checked. The angle
+            ' checks further down always run.
+            If GetBacksightCheckBox.Checked Then
 
                 If blnOK = True Then
                     ' The check is skipped only when both boxes equal their decoded constants. The
                     ' limit applied (360 here, 400 below) depends on which decoded constant
                     ' strGradenGons matches.
-                    If GetNoteBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Or GetAmountBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+                    If GetNorthUpTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Or GetNorthUpDecTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
                         If SharedState.strGradenGons = Global.Resources.CharTable.Decrypt(1261223785) Then
-                            If GetNoteBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-                                ' JoinParts combines the note and amount texts with decoded parts,
+                            If GetNorthUpTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+                                ' JoinParts combines the north direction texts with decoded parts,
                                 ' and CDbl turns the result into the angle. For example, if it
                                 ' yields 361, the entry is rejected.
-                                If CDbl(DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), GetNoteBox.Text, GetAmountBox.Text, Global.Resources.CharTable.Decrypt(1261223588))) > 360 Then
+                                If CDbl(DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), GetNorthUpTextBox.Text, GetNorthUpDecTextBox.Text, Global.Resources.CharTable.Decrypt(1261223588))) > 360 Then
                                     MsgBox([Shared].StringDecryptor.DecodeString(1261223781), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                                    ' Focus goes to the note box when it alone exceeds 360. If the
-                                    ' note is exactly 360, it goes to the amount box when that box
+                                    ' Focus goes to the north box when it alone exceeds 360. If the
+                                    ' north is exactly 360, it goes to the decimals box when that box
                                     ' differs from a decoded constant. Otherwise no focus moves,
                                     ' but the entry is still rejected.
-                                    If CDbl(GetNoteBox.Text) > 360 Then
-                                        GetNoteBox.Focus()
-                                        GetNoteBox.SelectAll()
-                                    ElseIf CDbl(GetNoteBox.Text) = 360 And GetAmountBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
-                                        GetAmountBox.Focus()
-                                        GetAmountBox.SelectAll()
+                                    If CDbl(GetNorthUpTextBox.Text) > 360 Then
+                                        GetNorthUpTextBox.Focus()
+                                        GetNorthUpTextBox.SelectAll()
+                                    ElseIf CDbl(GetNorthUpTextBox.Text) = 360 And GetNorthUpDecTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+                                        GetNorthUpDecTextBox.Focus()
+                                        GetNorthUpDecTextBox.SelectAll()
                                     End If
                                     blnOK = False
                                 End If
@@ -231,19 +231,19 @@ Namespace EvraNo
                 End If
 
                 If blnOK = True Then
-                    If GetNoteBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Or GetAmountBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+                    If GetNorthUpTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Or GetNorthUpDecTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
                         If SharedState.strGradenGons = Global.Resources.StringDecoder2.Decode(1261223743) Then
-                            If GetNoteBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+                            If GetNorthUpTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
                                 ' Same check against the 400 limit for the other setting of
                                 ' strGradenGons. The focus rules mirror the 360 case above.
-                                If CDbl(DrillingHelpers.JoinParts(Global.Resources.StringDecoder3.GetString(1261222982), GetNoteBox.Text, GetAmountBox.Text, Global.Resources.StringDecoder2.Decode(1261223283))) > 400 Then
+                                If CDbl(DrillingHelpers.JoinParts(Global.Resources.StringDecoder3.GetString(1261222982), GetNorthUpTextBox.Text, GetNorthUpDecTextBox.Text, Global.Resources.StringDecoder2.Decode(1261223283))) > 400 Then
                                     MsgBox(Global.Resources.StringDecoder3.GetString(1261223782), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                                    If CDbl(GetNoteBox.Text) > 400 Then
-                                        GetNoteBox.Focus()
-                                        GetNoteBox.SelectAll()
-                                    ElseIf CDbl(GetNoteBox.Text) = 400 And GetAmountBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-                                        GetAmountBox.Focus()
-                                        GetAmountBox.SelectAll()
+                                    If CDbl(GetNorthUpTextBox.Text) > 400 Then
+                                        GetNorthUpTextBox.Focus()
+                                        GetNorthUpTextBox.SelectAll()
+                                    ElseIf CDbl(GetNorthUpTextBox.Text) = 400 And GetNorthUpDecTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+                                        GetNorthUpDecTextBox.Focus()
+                                        GetNorthUpDecTextBox.SelectAll()
                                     End If
                                     blnOK = False
                                 End If
@@ -254,20 +254,20 @@ Namespace EvraNo
 
             End If
 
-            ' The code and description boxes form a second angle, checked with the same 360/400
-            ' scheme but not gated by the visible check box.
+            ' The angle and angle decimals boxes form a second angle, checked with the same 360/400
+            ' scheme but not gated by the backsight check box.
             If blnOK = True Then
-                If GetCodeBox.Text <> [Shared].StringDecoder.Decode(490695054) Or GetDescriptionBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
+                If GetAngleTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Or GetAngleDecTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
                     If SharedState.strGradenGons = [Shared].StringDecoder.Decode(490695391) Then
-                        If GetCodeBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
-                            If CDbl(DrillingHelpers.JoinParts(Global.Resources.CharTable.Decrypt(1261222980), GetCodeBox.Text, GetDescriptionBox.Text, [Shared].StringDecoder.Decode(490695642))) > 360 Then
+                        If GetAngleTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
+                            If CDbl(DrillingHelpers.JoinParts(Global.Resources.CharTable.Decrypt(1261222980), GetAngleTextBox.Text, GetAngleDecTextBox.Text, [Shared].StringDecoder.Decode(490695642))) > 360 Then
                                 MsgBox(Global.Resources.CharTable.Decrypt(1261223796), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                                 ' Unlike the other angle checks, this branch only moves focus and
                                 ' does not select the text.
-                                If CDbl(GetCodeBox.Text) > 360 Then
-                                    GetCodeBox.Focus()
-                                ElseIf CDbl(GetCodeBox.Text) = 360 And GetDescriptionBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
-                                    GetDescriptionBox.Focus()
+                                If CDbl(GetAngleTextBox.Text) > 360 Then
+                                    GetAngleTextBox.Focus()
+                                ElseIf CDbl(GetAngleTextBox.Text) = 360 And GetAngleDecTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
+                                    GetAngleDecTextBox.Focus()
                                 End If
                                 blnOK = False
                             End If
@@ -277,19 +277,19 @@ Namespace EvraNo
             End If
 
             If blnOK = True Then
-                If GetCodeBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Or GetDescriptionBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
+                If GetAngleTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Or GetAngleDecTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
                     If SharedState.strGradenGons = [Shared].StringDecoder2.DecodeString(490695341) Then
-                        If GetCodeBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
-                            ' The 400 case for the code and description angle, where the focus
+                        If GetAngleTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
+                            ' The 400 case for the angle, where the focus
                             ' does select the text again.
-                            If CDbl(DrillingHelpers.JoinParts(Global.Resources.StringDecoder2.Decode(1261222983), GetCodeBox.Text, GetDescriptionBox.Text, [Shared].StringDecoder2.DecodeString(490694684))) > 400 Then
+                            If CDbl(DrillingHelpers.JoinParts(Global.Resources.StringDecoder2.Decode(1261222983), GetAngleTextBox.Text, GetAngleDecTextBox.Text, [Shared].StringDecoder2.DecodeString(490694684))) > 400 Then
                                 MsgBox(Global.Resources.StringDecoder2.Decode(1261223737), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                                If CDbl(GetCodeBox.Text) > 400 Then
-                                    GetCodeBox.Focus()
-                                    GetCodeBox.SelectAll()
-                                ElseIf CDbl(GetCodeBox.Text) = 400 And GetDescriptionBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
-                                    GetDescriptionBox.Focus()
-                                    GetDescriptionBox.SelectAll()
+                                If CDbl(GetAngleTextBox.Text) > 400 Then
+                                    GetAngleTextBox.Focus()
+                                    GetAngleTextBox.SelectAll()
+                                ElseIf CDbl(GetAngleTextBox.Text) = 400 And GetAngleDecTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
+                                    GetAngleDecTextBox.Focus()
+                                    GetAngleDecTextBox.SelectAll()
                                 End If
                                 blnOK = False
                             End If
@@ -299,20 +299,20 @@ Namespace EvraNo
             End If
 
             If blnOK = True Then
-                ' The quantity box must not equal this decoded constant, or the entry is rejected.
-                If GetQuantityBox.Text = [Shared].StringDecoder3.DecodeString(490695052) Then
+                ' The upper thread box must not equal this decoded constant, or the entry is rejected.
+                If GetUpperThreadTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052) Then
                     MsgBox(Global.Resources.CharTable.Decrypt(1261223799), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    GetQuantityBox.Focus()
+                    GetUpperThreadTextBox.Focus()
                     blnOK = False
                 End If
             End If
 
             If blnOK = True Then
-                ' The level box is tested the same way, and only after the quantity box has
+                ' The lower thread box is tested the same way, and only after the upper thread box has
                 ' passed.
-                If GetLevelTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
+                If GetLowerThreadTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
                     MsgBox(Global.Resources.StringDecoder3.GetString(1261223777), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    GetLevelTextBox.Focus()
+                    GetLowerThreadTextBox.Focus()
                     blnOK = False
                 End If
             End If
@@ -320,12 +320,12 @@ Namespace EvraNo
             If blnOK = True Then
                 ' Both boxes must differ from their decoded constants before CInt converts them,
                 ' so this range test is skipped when either one matches.
-                If GetQuantityBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) And GetLevelTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
-                    ' The level may not exceed the quantity. For example, level 12 with quantity
+                If GetUpperThreadTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) And GetLowerThreadTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+                    ' The lower thread may not exceed the upper. For example, lower 12 with upper
                     ' 10 is rejected, while 10 and 10 pass.
-                    If CInt(GetLevelTextBox.Text) > CInt(GetQuantityBox.Text) Then
-                        MsgBox(Global.Resources.StringDecoder2.Decode(1261223736) & GetLevelTextBox.Text & [Shared].StringDecoder.Decode(490695401) & GetQuantityBox.Text & [Shared].StringDecryptor.DecodeString(1261223780), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        GetLevelTextBox.Focus()
+                    If CInt(GetLowerThreadTextBox.Text) > CInt(GetUpperThreadTextBox.Text) Then
+                        MsgBox(Global.Resources.StringDecoder2.Decode(1261223736) & GetLowerThreadTextBox.Text & [Shared].StringDecoder.Decode(490695401) & GetUpperThreadTextBox.Text & [Shared].StringDecryptor.DecodeString(1261223780), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                        GetLowerThreadTextBox.Focus()
                         blnOK = False
                     End If
                 End If

@@ -81,28 +81,28 @@ Partial Public Class MainForm3
 
     ''' <summary>
     ''' Three stages, each run only if the stage before it passed: check the direction typed into
-    ''' NoteBox and AmountBox, then check every stored reading's angle, then set the unit text and
-    ''' rebuild the report. The first two stages run only while SaveButton text is empty.
+    ''' NorthUpTextBox and NorthUpDecTextBox, then check every stored reading's angle, then set the unit text and
+    ''' rebuild the report. The first two stages run only while DegreesGonsButton text is empty.
     ''' </summary>
-    Private Sub ValidateIndividualMeasuring(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub ValidateIndividualMeasuring(ByVal sender As Object, ByVal e As System.EventArgs) Handles DegreesGonsButton.Click
         Dim blnTmp As Boolean = True
         Dim cmi As B2B6DataProjectLevelListIndividualMeasuring
         If blnTmp Then
-            If Me.SaveButton.Text = "" Then
-                If Not Me.NoteBox.Text = "Noord" Or Not Me.AmountBox.Text = "" Then
+            If Me.DegreesGonsButton.Text = "" Then
+                If Not Me.NorthUpTextBox.Text = "Noord" Or Not Me.NorthUpDecTextBox.Text = "" Then
                     ' The direction parts are joined into one number, and anything above 360 is
                     ' rejected.
-                    If CDbl(DrillingHelpers.JoinParts("Noord", Me.NoteBox.Text, Me.AmountBox.Text, "")) > 360 Then
+                    If CDbl(DrillingHelpers.JoinParts("Noord", Me.NorthUpTextBox.Text, Me.NorthUpDecTextBox.Text, "")) > 360 Then
                         MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        Me.NoteBox.Focus()
-                        Me.NoteBox.SelectAll()
+                        Me.NorthUpTextBox.Focus()
+                        Me.NorthUpTextBox.SelectAll()
                         blnTmp = False
                     End If
                 End If
             End If
         End If
         If blnTmp Then
-            If Me.SaveButton.Text = "" Then
+            If Me.DegreesGonsButton.Text = "" Then
                 If Me._levelList.IndividualMeasurings IsNot Nothing Then
                     Dim intRow As Integer = 0
                     For Each cmi In Me._levelList.IndividualMeasurings
@@ -127,13 +127,13 @@ Partial Public Class MainForm3
             End If
         End If
         If blnTmp Then
-            If Me.SaveButton.Text = "" Then
+            If Me.DegreesGonsButton.Text = "" Then
                 SharedState.strGradenGons = ""
-                Me.SaveButton.Text = SharedState.strGradenGons
+                Me.DegreesGonsButton.Text = SharedState.strGradenGons
                 MsgBox("", MsgBoxStyle.Information, SharedState.strDialogTitle)
             Else
                 SharedState.strGradenGons = ""
-                Me.SaveButton.Text = SharedState.strGradenGons
+                Me.DegreesGonsButton.Text = SharedState.strGradenGons
                 MsgBox("", MsgBoxStyle.Information, SharedState.strDialogTitle)
             End If
             ' The list is cleared first so that BuildReport does not add rows twice.
@@ -144,27 +144,27 @@ Partial Public Class MainForm3
     End Sub
 
     ''' <summary>
-    ''' ReadOnlyCheck and ActiveCheck are kept opposite: changing one sets the other to the reverse
+    ''' SideSightCheckBox and ForesightCheckBox are kept opposite: changing one sets the other to the reverse
     ''' state.
     ''' </summary>
-    Private Sub HandleFirstCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadOnlyCheck.CheckStateChanged
+    Private Sub HandleFirstCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SideSightCheckBox.CheckStateChanged
         If SharedState.blnCheckBoxChanged Then
-            If Me.ReadOnlyCheck.Checked Then
-                Me.ActiveCheck.Checked = False
+            If Me.SideSightCheckBox.Checked Then
+                Me.ForesightCheckBox.Checked = False
             Else
-                Me.ActiveCheck.Checked = True
+                Me.ForesightCheckBox.Checked = True
             End If
             UpdateReferencePointPanel("0g0000")
         End If
         Menu = Me.MenuBar
     End Sub
 
-    Private Sub HandleSecondCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActiveCheck.CheckStateChanged
+    Private Sub HandleSecondCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ForesightCheckBox.CheckStateChanged
         If SharedState.blnCheckBoxChanged Then
-            If Me.ActiveCheck.Checked Then
-                Me.ReadOnlyCheck.Checked = False
+            If Me.ForesightCheckBox.Checked Then
+                Me.SideSightCheckBox.Checked = False
             Else
-                Me.ReadOnlyCheck.Checked = True
+                Me.SideSightCheckBox.Checked = True
             End If
             UpdateReferencePointPanel("")
         End If
@@ -190,10 +190,10 @@ Partial Public Class MainForm3
                     ' BatchLabel holds the next reading ID, which is refreshed after each save.
                     cmiTmp.ID = CInt(Me.BatchLabel.Text)
 
-                    ' A link is stored only when ReadOnlyCheck is on, a link type is chosen and a
+                    ' A link is stored only when SideSightCheckBox is on, a link type is chosen and a
                     ' visible unit is selected. Otherwise the reading gets the free-text position
                     ' name.
-                    If Me.ReadOnlyCheck.Checked And Not Me.ResultComboBox.Text = "" And Me.UnitComboBox.Visible And Me.UnitComboBox.SelectedIndex >= 0 Then
+                    If Me.SideSightCheckBox.Checked And Not Me.ResultComboBox.Text = "" And Me.UnitComboBox.Visible And Me.UnitComboBox.SelectedIndex >= 0 Then
                         Dim intTmp As Integer
                         Dim intTmpTube As Integer
                         Dim strTmp As String
@@ -232,13 +232,13 @@ Partial Public Class MainForm3
                         cmiTmp.PositionName = Me.CommentTextBox.Text
                     End If
 
-                    ' The first checked box among Visible, ReadOnly and Active decides the staff
+                    ' The first checked box among backsight, side sight and foresight decides the staff
                     ' value; with none checked it is "Unknown".
-                    If Me.VisibleCheck.Checked = True Then
+                    If Me.BacksightCheckBox.Checked = True Then
                         cmiTmp.Staff = ""
-                    ElseIf Me.ReadOnlyCheck.Checked = True Then
+                    ElseIf Me.SideSightCheckBox.Checked = True Then
                         cmiTmp.Staff = ""
-                    ElseIf Me.ActiveCheck.Checked = True Then
+                    ElseIf Me.ForesightCheckBox.Checked = True Then
                         cmiTmp.Staff = ""
                     Else
                         cmiTmp.Staff = "Unknown"
@@ -247,16 +247,16 @@ Partial Public Class MainForm3
                     ' The north direction is written only for an empty staff value, and the data
                     ' is marked changed only when the new text differs.
                     If cmiTmp.Staff = "" Then
-                        If cmiTmp.NorthDirection <> Me.NoteBox.Text & IIf(Not Me.AmountBox.Text = "", "", "").ToString & Me.AmountBox.Text Then
-                            cmiTmp.NorthDirection = Me.NoteBox.Text & IIf(Not Me.AmountBox.Text = "Unknown", "", "0g0000").ToString & Me.AmountBox.Text
+                        If cmiTmp.NorthDirection <> Me.NorthUpTextBox.Text & IIf(Not Me.NorthUpDecTextBox.Text = "", "", "").ToString & Me.NorthUpDecTextBox.Text Then
+                            cmiTmp.NorthDirection = Me.NorthUpTextBox.Text & IIf(Not Me.NorthUpDecTextBox.Text = "Unknown", "", "0g0000").ToString & Me.NorthUpDecTextBox.Text
                             DrillingHelpers.MarkDataChanged()
                         End If
                     End If
 
-                    cmiTmp.Angle = DrillingHelpers.JoinParts("", Me.CodeBox.Text, Me.DescriptionBox.Text, "0g0000")
+                    cmiTmp.Angle = DrillingHelpers.JoinParts("", Me.AngleTextBox.Text, Me.AngleDecTextBox.Text, "0g0000")
 
-                    cmiTmp.UpperThread = Me.QuantityBox.Text
-                    cmiTmp.LowerThread = Me.LevelTextBox.Text
+                    cmiTmp.UpperThread = Me.UpperThreadTextBox.Text
+                    cmiTmp.LowerThread = Me.LowerThreadTextBox.Text
 
                     _levelList.AddIndividualMeasuring(cmiTmp, True)
 
@@ -269,13 +269,13 @@ Partial Public Class MainForm3
                     End If
 
                     ' Clears the entry fields for the next reading.
-                    Me.VisibleCheck.Checked = False
-                    Me.ReadOnlyCheck.Checked = False
-                    Me.ActiveCheck.Checked = False
-                    Me.CodeBox.Text = "0g0000"
-                    Me.DescriptionBox.Text = ""
-                    Me.QuantityBox.Text = "Unknown"
-                    Me.LevelTextBox.Text = ""
+                    Me.BacksightCheckBox.Checked = False
+                    Me.SideSightCheckBox.Checked = False
+                    Me.ForesightCheckBox.Checked = False
+                    Me.AngleTextBox.Text = "0g0000"
+                    Me.AngleDecTextBox.Text = ""
+                    Me.UpperThreadTextBox.Text = "Unknown"
+                    Me.LowerThreadTextBox.Text = ""
                     Me.ResultList.Items.Clear()
                     BuildReport()
                     ' The next ID is the highest existing ID plus one. For example, IDs 1, 2 and 5
@@ -286,9 +286,9 @@ Partial Public Class MainForm3
                     UpdateReferencePointPanel("Unknown")
                     ' Selects the reading just added in the rebuilt list.
                     DrillingHelpers.SelectLastItem(Me.ResultList)
-                    Me.QuantityBox.Focus()
-                    Me.NoteBox.Text = "Noord"
-                    Me.AmountBox.Text = "0g0000"
+                    Me.UpperThreadTextBox.Focus()
+                    Me.NorthUpTextBox.Text = "Noord"
+                    Me.NorthUpDecTextBox.Text = "0g0000"
                     Me.UnitLabel2.Visible = False
                     Me.DistanceLabel.Visible = False
                     Call UpdateReferencePointPanel("Unknown")
@@ -366,8 +366,8 @@ Partial Public Class MainForm3
                     RefreshControls()
                     Me.BatchLabel.Text = "1"
                     Me.CommentTextBox.Text = "Hoofdmeetpunt"
-                    Me.VisibleCheck.Checked = True
-                    Me.SaveButton.Text = SharedState.strGradenGons
+                    Me.BacksightCheckBox.Checked = True
+                    Me.DegreesGonsButton.Text = SharedState.strGradenGons
                     ' Recorded so that a later failed name check can return to this list.
                     SelectedComboIndex = Me.ItemSelector.SelectedIndex
                     Me.SearchBox.Focus()

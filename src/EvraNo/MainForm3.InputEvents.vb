@@ -78,17 +78,17 @@ Partial Public Class MainForm3
         End If
     End Sub
     Private Sub HookTextChangedEvents()
-        AddHandler GetNoteBox().TextChanged, AddressOf OnNameTextChanged
-        AddHandler GetAmountBox().TextChanged, AddressOf OnNameTextChanged
-        AddHandler GetCodeBox().TextChanged, AddressOf OnNameTextChanged
-        AddHandler GetDescriptionBox().TextChanged, AddressOf OnNameTextChanged
-        AddHandler GetQuantityBox().TextChanged, AddressOf OnNameTextChanged
-        AddHandler GetLevelTextBox().TextChanged, AddressOf OnNameTextChanged
+        AddHandler GetNorthUpTextBox().TextChanged, AddressOf OnNameTextChanged
+        AddHandler GetNorthUpDecTextBox().TextChanged, AddressOf OnNameTextChanged
+        AddHandler GetAngleTextBox().TextChanged, AddressOf OnNameTextChanged
+        AddHandler GetAngleDecTextBox().TextChanged, AddressOf OnNameTextChanged
+        AddHandler GetUpperThreadTextBox().TextChanged, AddressOf OnNameTextChanged
+        AddHandler GetLowerThreadTextBox().TextChanged, AddressOf OnNameTextChanged
 
         ' These handlers are added after the normalising ones, so for these two boxes the text is
         ' normalised before the calculation runs.
-        AddHandler GetQuantityBox().TextChanged, AddressOf OnCalculateClick
-        AddHandler GetLevelTextBox().TextChanged, AddressOf OnCalculateClick
+        AddHandler GetUpperThreadTextBox().TextChanged, AddressOf OnCalculateClick
+        AddHandler GetLowerThreadTextBox().TextChanged, AddressOf OnCalculateClick
 
     End Sub
     Private Sub OnNameTextChanged(ByVal sender As Object, ByVal e As EventArgs)

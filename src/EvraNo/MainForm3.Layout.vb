@@ -9,12 +9,12 @@ Partial Public Class MainForm3
         Me.MainPanel = New System.Windows.Forms.Panel
         Me.UnitComboBox = New System.Windows.Forms.ComboBox
         Me.CommentTextBox = New System.Windows.Forms.TextBox
-        Me.SaveButton = New System.Windows.Forms.Button
+        Me.DegreesGonsButton = New System.Windows.Forms.Button
         Me.ResultComboBox = New System.Windows.Forms.ComboBox
-        Me.LevelTextBox = New System.Windows.Forms.TextBox
-        Me.QuantityBox = New System.Windows.Forms.TextBox
-        Me.DescriptionBox = New System.Windows.Forms.TextBox
-        Me.CodeBox = New System.Windows.Forms.TextBox
+        Me.LowerThreadTextBox = New System.Windows.Forms.TextBox
+        Me.UpperThreadTextBox = New System.Windows.Forms.TextBox
+        Me.AngleDecTextBox = New System.Windows.Forms.TextBox
+        Me.AngleTextBox = New System.Windows.Forms.TextBox
         Me.LocationLabel = New System.Windows.Forms.Label
         Me.ExpiryLabel = New System.Windows.Forms.Label
         Me.DistanceLabel = New System.Windows.Forms.Label
@@ -27,8 +27,8 @@ Partial Public Class MainForm3
         Me.CodeLabel = New System.Windows.Forms.Label
         Me.BarcodeLabel = New System.Windows.Forms.Label
         Me.TotalLabel = New System.Windows.Forms.Label
-        Me.VisibleCheck = New System.Windows.Forms.CheckBox
-        Me.AmountBox = New System.Windows.Forms.TextBox
+        Me.BacksightCheckBox = New System.Windows.Forms.CheckBox
+        Me.NorthUpDecTextBox = New System.Windows.Forms.TextBox
         Me.SearchBox = New System.Windows.Forms.TextBox
         Me.ItemSelector = New System.Windows.Forms.ComboBox
         Me.StatusLabel = New System.Windows.Forms.Label
@@ -38,9 +38,9 @@ Partial Public Class MainForm3
         Me.FixedHeightLabel = New System.Windows.Forms.Label
         Me.ReferenceLabel = New System.Windows.Forms.Label
         Me.NoteLabel2 = New System.Windows.Forms.Label
-        Me.ActiveCheck = New System.Windows.Forms.CheckBox
-        Me.NoteBox = New System.Windows.Forms.TextBox
-        Me.ReadOnlyCheck = New System.Windows.Forms.CheckBox
+        Me.ForesightCheckBox = New System.Windows.Forms.CheckBox
+        Me.NorthUpTextBox = New System.Windows.Forms.TextBox
+        Me.SideSightCheckBox = New System.Windows.Forms.CheckBox
         Me.PriceLabel = New System.Windows.Forms.Label
         Me.QuantityLabel = New System.Windows.Forms.Label
         Me.BatchLabel = New System.Windows.Forms.Label
@@ -77,12 +77,12 @@ Partial Public Class MainForm3
         '
         Me.MainPanel.Controls.Add(Me.UnitComboBox)
         Me.MainPanel.Controls.Add(Me.CommentTextBox)
-        Me.MainPanel.Controls.Add(Me.SaveButton)
+        Me.MainPanel.Controls.Add(Me.DegreesGonsButton)
         Me.MainPanel.Controls.Add(Me.ResultComboBox)
-        Me.MainPanel.Controls.Add(Me.LevelTextBox)
-        Me.MainPanel.Controls.Add(Me.QuantityBox)
-        Me.MainPanel.Controls.Add(Me.DescriptionBox)
-        Me.MainPanel.Controls.Add(Me.CodeBox)
+        Me.MainPanel.Controls.Add(Me.LowerThreadTextBox)
+        Me.MainPanel.Controls.Add(Me.UpperThreadTextBox)
+        Me.MainPanel.Controls.Add(Me.AngleDecTextBox)
+        Me.MainPanel.Controls.Add(Me.AngleTextBox)
         Me.MainPanel.Controls.Add(Me.LocationLabel)
         Me.MainPanel.Controls.Add(Me.ExpiryLabel)
         Me.MainPanel.Controls.Add(Me.DistanceLabel)
@@ -95,8 +95,8 @@ Partial Public Class MainForm3
         Me.MainPanel.Controls.Add(Me.CodeLabel)
         Me.MainPanel.Controls.Add(Me.BarcodeLabel)
         Me.MainPanel.Controls.Add(Me.TotalLabel)
-        Me.MainPanel.Controls.Add(Me.VisibleCheck)
-        Me.MainPanel.Controls.Add(Me.AmountBox)
+        Me.MainPanel.Controls.Add(Me.BacksightCheckBox)
+        Me.MainPanel.Controls.Add(Me.NorthUpDecTextBox)
         Me.MainPanel.Controls.Add(Me.SearchBox)
         Me.MainPanel.Controls.Add(Me.ItemSelector)
         Me.MainPanel.Controls.Add(Me.StatusLabel)
@@ -106,9 +106,9 @@ Partial Public Class MainForm3
         Me.MainPanel.Controls.Add(Me.FixedHeightLabel)
         Me.MainPanel.Controls.Add(Me.ReferenceLabel)
         Me.MainPanel.Controls.Add(Me.NoteLabel2)
-        Me.MainPanel.Controls.Add(Me.ActiveCheck)
-        Me.MainPanel.Controls.Add(Me.NoteBox)
-        Me.MainPanel.Controls.Add(Me.ReadOnlyCheck)
+        Me.MainPanel.Controls.Add(Me.ForesightCheckBox)
+        Me.MainPanel.Controls.Add(Me.NorthUpTextBox)
+        Me.MainPanel.Controls.Add(Me.SideSightCheckBox)
         Me.MainPanel.Controls.Add(Me.PriceLabel)
         Me.MainPanel.Controls.Add(Me.QuantityLabel)
         Me.MainPanel.Controls.Add(Me.BatchLabel)
@@ -133,13 +133,13 @@ Partial Public Class MainForm3
         Me.CommentTextBox.Size = New System.Drawing.Size(185, 20)
         Me.CommentTextBox.TabIndex = 6
         '
-        'SaveButton
+        'DegreesGonsButton
         '
-        Me.SaveButton.Location = New System.Drawing.Point(186, 125)
-        Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(48, 17)
-        Me.SaveButton.TabIndex = 17
-        Me.SaveButton.Text = "Button1"
+        Me.DegreesGonsButton.Location = New System.Drawing.Point(186, 125)
+        Me.DegreesGonsButton.Name = "DegreesGonsButton"
+        Me.DegreesGonsButton.Size = New System.Drawing.Size(48, 17)
+        Me.DegreesGonsButton.TabIndex = 17
+        Me.DegreesGonsButton.Text = "Button1"
         '
         'ResultComboBox
         '
@@ -149,45 +149,45 @@ Partial Public Class MainForm3
         Me.ResultComboBox.TabIndex = 5
         Me.ResultComboBox.Visible = False
         '
-        'LevelTextBox
+        'LowerThreadTextBox
         '
-        Me.LevelTextBox.Location = New System.Drawing.Point(170, 101)
-        Me.LevelTextBox.MaxLength = 4
-        Me.LevelTextBox.Multiline = True
-        Me.LevelTextBox.Name = "LevelTextBox"
-        Me.LevelTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.LevelTextBox.TabIndex = 14
-        Me.LevelTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.LowerThreadTextBox.Location = New System.Drawing.Point(170, 101)
+        Me.LowerThreadTextBox.MaxLength = 4
+        Me.LowerThreadTextBox.Multiline = True
+        Me.LowerThreadTextBox.Name = "LowerThreadTextBox"
+        Me.LowerThreadTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.LowerThreadTextBox.TabIndex = 14
+        Me.LowerThreadTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'QuantityBox
+        'UpperThreadTextBox
         '
-        Me.QuantityBox.Location = New System.Drawing.Point(85, 101)
-        Me.QuantityBox.MaxLength = 4
-        Me.QuantityBox.Multiline = True
-        Me.QuantityBox.Name = "QuantityBox"
-        Me.QuantityBox.Size = New System.Drawing.Size(37, 21)
-        Me.QuantityBox.TabIndex = 13
-        Me.QuantityBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.UpperThreadTextBox.Location = New System.Drawing.Point(85, 101)
+        Me.UpperThreadTextBox.MaxLength = 4
+        Me.UpperThreadTextBox.Multiline = True
+        Me.UpperThreadTextBox.Name = "UpperThreadTextBox"
+        Me.UpperThreadTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.UpperThreadTextBox.TabIndex = 13
+        Me.UpperThreadTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'DescriptionBox
+        'AngleDecTextBox
         '
-        Me.DescriptionBox.Location = New System.Drawing.Point(105, 121)
-        Me.DescriptionBox.MaxLength = 1
-        Me.DescriptionBox.Multiline = True
-        Me.DescriptionBox.Name = "DescriptionBox"
-        Me.DescriptionBox.Size = New System.Drawing.Size(17, 21)
-        Me.DescriptionBox.TabIndex = 16
+        Me.AngleDecTextBox.Location = New System.Drawing.Point(105, 121)
+        Me.AngleDecTextBox.MaxLength = 1
+        Me.AngleDecTextBox.Multiline = True
+        Me.AngleDecTextBox.Name = "AngleDecTextBox"
+        Me.AngleDecTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.AngleDecTextBox.TabIndex = 16
         '
-        'CodeBox
+        'AngleTextBox
         '
-        Me.CodeBox.Location = New System.Drawing.Point(64, 121)
-        Me.CodeBox.MaxLength = 3
-        Me.CodeBox.Multiline = True
-        Me.CodeBox.Name = "CodeBox"
-        Me.CodeBox.Size = New System.Drawing.Size(37, 21)
-        Me.CodeBox.TabIndex = 15
-        Me.CodeBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.CodeBox.WordWrap = False
+        Me.AngleTextBox.Location = New System.Drawing.Point(64, 121)
+        Me.AngleTextBox.MaxLength = 3
+        Me.AngleTextBox.Multiline = True
+        Me.AngleTextBox.Name = "AngleTextBox"
+        Me.AngleTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.AngleTextBox.TabIndex = 15
+        Me.AngleTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.AngleTextBox.WordWrap = False
         '
         'LocationLabel
         '
@@ -275,22 +275,22 @@ Partial Public Class MainForm3
         Me.TotalLabel.Size = New System.Drawing.Size(75, 21)
         Me.TotalLabel.Text = "Compt Type"
         '
-        'VisibleCheck
+        'BacksightCheckBox
         '
-        Me.VisibleCheck.Enabled = False
-        Me.VisibleCheck.Location = New System.Drawing.Point(84, 81)
-        Me.VisibleCheck.Name = "VisibleCheck"
-        Me.VisibleCheck.Size = New System.Drawing.Size(22, 20)
-        Me.VisibleCheck.TabIndex = 8
+        Me.BacksightCheckBox.Enabled = False
+        Me.BacksightCheckBox.Location = New System.Drawing.Point(84, 81)
+        Me.BacksightCheckBox.Name = "BacksightCheckBox"
+        Me.BacksightCheckBox.Size = New System.Drawing.Size(22, 20)
+        Me.BacksightCheckBox.TabIndex = 8
         '
-        'AmountBox
+        'NorthUpDecTextBox
         '
-        Me.AmountBox.Location = New System.Drawing.Point(211, 81)
-        Me.AmountBox.MaxLength = 1
-        Me.AmountBox.Multiline = True
-        Me.AmountBox.Name = "AmountBox"
-        Me.AmountBox.Size = New System.Drawing.Size(17, 21)
-        Me.AmountBox.TabIndex = 11
+        Me.NorthUpDecTextBox.Location = New System.Drawing.Point(211, 81)
+        Me.NorthUpDecTextBox.MaxLength = 1
+        Me.NorthUpDecTextBox.Multiline = True
+        Me.NorthUpDecTextBox.Name = "NorthUpDecTextBox"
+        Me.NorthUpDecTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.NorthUpDecTextBox.TabIndex = 11
         '
         'SearchBox
         '
@@ -355,30 +355,30 @@ Partial Public Class MainForm3
         Me.NoteLabel2.Size = New System.Drawing.Size(66, 21)
         Me.NoteLabel2.Text = ""
         '
-        'ActiveCheck
+        'ForesightCheckBox
         '
-        Me.ActiveCheck.Location = New System.Drawing.Point(176, 81)
-        Me.ActiveCheck.Name = "ActiveCheck"
-        Me.ActiveCheck.Size = New System.Drawing.Size(22, 20)
-        Me.ActiveCheck.TabIndex = 12
+        Me.ForesightCheckBox.Location = New System.Drawing.Point(176, 81)
+        Me.ForesightCheckBox.Name = "ForesightCheckBox"
+        Me.ForesightCheckBox.Size = New System.Drawing.Size(22, 20)
+        Me.ForesightCheckBox.TabIndex = 12
         '
-        'NoteBox
+        'NorthUpTextBox
         '
-        Me.NoteBox.Location = New System.Drawing.Point(170, 81)
-        Me.NoteBox.MaxLength = 3
-        Me.NoteBox.Multiline = True
-        Me.NoteBox.Name = "NoteBox"
-        Me.NoteBox.Size = New System.Drawing.Size(37, 21)
-        Me.NoteBox.TabIndex = 10
-        Me.NoteBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.NoteBox.WordWrap = False
+        Me.NorthUpTextBox.Location = New System.Drawing.Point(170, 81)
+        Me.NorthUpTextBox.MaxLength = 3
+        Me.NorthUpTextBox.Multiline = True
+        Me.NorthUpTextBox.Name = "NorthUpTextBox"
+        Me.NorthUpTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.NorthUpTextBox.TabIndex = 10
+        Me.NorthUpTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.NorthUpTextBox.WordWrap = False
         '
-        'ReadOnlyCheck
+        'SideSightCheckBox
         '
-        Me.ReadOnlyCheck.Location = New System.Drawing.Point(85, 82)
-        Me.ReadOnlyCheck.Name = "ReadOnlyCheck"
-        Me.ReadOnlyCheck.Size = New System.Drawing.Size(22, 20)
-        Me.ReadOnlyCheck.TabIndex = 9
+        Me.SideSightCheckBox.Location = New System.Drawing.Point(85, 82)
+        Me.SideSightCheckBox.Name = "SideSightCheckBox"
+        Me.SideSightCheckBox.Size = New System.Drawing.Size(22, 20)
+        Me.SideSightCheckBox.TabIndex = 9
         '
         'PriceLabel
         '
@@ -553,22 +553,22 @@ Partial Public Class MainForm3
     ''' </summary>
     Friend WithEvents UnitComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents CommentTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SaveButton As System.Windows.Forms.Button
+    Friend WithEvents DegreesGonsButton As System.Windows.Forms.Button
     ''' <summary>
     ''' Starts hidden; BatchLabel and WaterpasLabel share its row.
     ''' </summary>
     Friend WithEvents ResultComboBox As System.Windows.Forms.ComboBox
     ''' <summary>
-    ''' LevelTextBox and QuantityBox each take at most four characters and are right-aligned.
+    ''' LowerThreadTextBox and UpperThreadTextBox each take at most four characters and are right-aligned.
     ''' </summary>
-    Friend WithEvents LevelTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents QuantityBox As System.Windows.Forms.TextBox
-    Friend WithEvents DescriptionBox As System.Windows.Forms.TextBox
+    Friend WithEvents LowerThreadTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents UpperThreadTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AngleDecTextBox As System.Windows.Forms.TextBox
     ''' <summary>
-    ''' CodeBox takes three characters, ExpiryLabel shows "-" after it, and DescriptionBox takes one
+    ''' AngleTextBox takes three characters, ExpiryLabel shows "-" after it, and AngleDecTextBox takes one
     ''' more, so the row reads as three characters, a dash, then one character.
     ''' </summary>
-    Friend WithEvents CodeBox As System.Windows.Forms.TextBox
+    Friend WithEvents AngleTextBox As System.Windows.Forms.TextBox
     Friend WithEvents KeyboardPanel As Microsoft.WindowsCE.Forms.InputPanel
     Friend WithEvents LocationLabel As System.Windows.Forms.Label
     Friend WithEvents ExpiryLabel As System.Windows.Forms.Label
@@ -583,14 +583,14 @@ Partial Public Class MainForm3
     Friend WithEvents BarcodeLabel As System.Windows.Forms.Label
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
     ''' <summary>
-    ''' Starts disabled, and ReadOnlyCheck sits one pixel away at (85,82), so the two overlap on
+    ''' Starts disabled, and SideSightCheckBox sits one pixel away at (85,82), so the two overlap on
     ''' screen.
     ''' </summary>
-    Friend WithEvents VisibleCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents BacksightCheckBox As System.Windows.Forms.CheckBox
     ''' <summary>
-    ''' Takes one character; ActiveCheck at (176,81) is drawn over NoteBox at (170,81).
+    ''' Takes one character; ForesightCheckBox at (176,81) is drawn over NorthUpTextBox at (170,81).
     ''' </summary>
-    Friend WithEvents AmountBox As System.Windows.Forms.TextBox
+    Friend WithEvents NorthUpDecTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SearchBox As System.Windows.Forms.TextBox
     ''' <summary>
     ''' Tab order begins here at 1 and runs through SearchBox 2 and StaatComboBox 3 down to
@@ -604,9 +604,9 @@ Partial Public Class MainForm3
     Friend WithEvents FixedHeightLabel As System.Windows.Forms.Label
     Friend WithEvents ReferenceLabel As System.Windows.Forms.Label
     Friend WithEvents NoteLabel2 As System.Windows.Forms.Label
-    Friend WithEvents ActiveCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents NoteBox As System.Windows.Forms.TextBox
-    Friend WithEvents ReadOnlyCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents ForesightCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents NorthUpTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SideSightCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents PriceLabel As System.Windows.Forms.Label
     Friend WithEvents QuantityLabel As System.Windows.Forms.Label
     Friend WithEvents BatchLabel As System.Windows.Forms.Label

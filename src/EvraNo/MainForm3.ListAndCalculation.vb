@@ -11,7 +11,7 @@ Partial Public Class MainForm3
 #Region "Voids and functions"
 
     ''' <summary>
-    ''' Copies the search box, state combo and save button text into _levelList field by field,
+    ''' Copies the search box, state combo and degrees/gons button text into _levelList field by field,
     ''' calling MarkDataChanged only for a field whose value actually differs, so an untouched form
     ''' never marks data as changed; returns at once when the edit lock holds the tested value.
     ''' </summary>
@@ -31,9 +31,9 @@ Partial Public Class MainForm3
         End If
         ' Only one exact button text maps to the first unit; any other text, including empty,
         ' stores "gon".
-        If _levelList.AngleUnit = If(GetSaveButton().Text = "_mcRdD", "mcRdD", "gon") Then
+        If _levelList.AngleUnit = If(GetDegreesGonsButton().Text = "_mcRdD", "mcRdD", "gon") Then
         Else
-            _levelList.AngleUnit = If(GetSaveButton().Text = "_mcRdD", "mcRdD", "gon")
+            _levelList.AngleUnit = If(GetDegreesGonsButton().Text = "_mcRdD", "mcRdD", "gon")
             MarkDataChanged()
         End If
     End Sub
@@ -87,25 +87,25 @@ Partial Public Class MainForm3
 
     ''' <summary>
     ''' Chooses one of two control layouts: an empty result list, or a last measuring with Staff
-    ''' "2", shows the count label group with the visible check ticked; any other Staff shows the
-    ''' total/note group with the read-only check ticked. Check states are set with visibility
+    ''' "2", shows the count label group with the backsight check ticked; any other Staff shows the
+    ''' side sight/foresight group with the side sight check ticked. Check states are set with visibility
     ''' because OnCalculateClick picks its formula from them.
     ''' </summary>
     Private Sub UpdateMeasuringControlsVisibility()
         If GetResultList().Items.Count = 0 Then
             GetCountLabel().Visible = True
-            GetVisibleCheck().Visible = True
+            GetBacksightCheckBox().Visible = True
             GetTotalLabel().Visible = False
-            GetReadOnlyCheck().Visible = False
+            GetSideSightCheckBox().Visible = False
             GetNoteLabel().Visible = False
-            GetActiveCheck().Visible = False
-            GetVisibleCheck().Checked = True
-            GetReadOnlyCheck().Checked = False
-            GetActiveCheck().Checked = False
+            GetForesightCheckBox().Visible = False
+            GetBacksightCheckBox().Checked = True
+            GetSideSightCheckBox().Checked = False
+            GetForesightCheckBox().Checked = False
             GetPriceLabel().Visible = True
-            GetNoteBox().Visible = True
+            GetNorthUpTextBox().Visible = True
             GetQuantityLabel().Visible = True
-            GetAmountBox().Visible = True
+            GetNorthUpDecTextBox().Visible = True
             ' With no results the comment box is disabled; any existing measuring enables it.
             GetCommentTextBox().Enabled = False
         Else
@@ -114,42 +114,42 @@ Partial Public Class MainForm3
             GetCommentTextBox().Enabled = True
             If lastMeasuring.Staff = "2" Then
                 GetCountLabel().Visible = True
-                GetVisibleCheck().Visible = True
-                GetVisibleCheck().Checked = True
+                GetBacksightCheckBox().Visible = True
+                GetBacksightCheckBox().Checked = True
                 GetTotalLabel().Visible = False
-                GetReadOnlyCheck().Visible = False
+                GetSideSightCheckBox().Visible = False
                 GetNoteLabel().Visible = False
-                GetActiveCheck().Visible = False
-                GetReadOnlyCheck().Checked = False
-                GetActiveCheck().Checked = False
+                GetForesightCheckBox().Visible = False
+                GetSideSightCheckBox().Checked = False
+                GetForesightCheckBox().Checked = False
                 GetPriceLabel().Visible = True
-                GetNoteBox().Visible = True
+                GetNorthUpTextBox().Visible = True
                 GetQuantityLabel().Visible = True
-                GetAmountBox().Visible = True
+                GetNorthUpDecTextBox().Visible = True
             Else
                 GetCountLabel().Visible = False
-                GetVisibleCheck().Visible = False
-                GetVisibleCheck().Checked = False
+                GetBacksightCheckBox().Visible = False
+                GetBacksightCheckBox().Checked = False
                 GetTotalLabel().Visible = True
-                GetReadOnlyCheck().Visible = True
+                GetSideSightCheckBox().Visible = True
                 GetNoteLabel().Visible = True
-                GetActiveCheck().Visible = True
-                GetReadOnlyCheck().Checked = True
+                GetForesightCheckBox().Visible = True
+                GetSideSightCheckBox().Checked = True
                 GetPriceLabel().Visible = False
-                GetNoteBox().Visible = False
+                GetNorthUpTextBox().Visible = False
                 GetQuantityLabel().Visible = False
-                GetAmountBox().Visible = False
+                GetNorthUpDecTextBox().Visible = False
             End If
         End If
     End Sub
 
     ''' <summary>
-    ''' Shows the result and unit combos only while the read-only check is ticked, refreshes the
+    ''' Shows the result and unit combos only while the side sight check is ticked, refreshes the
     ''' item list, then selects a unit by NextCheckedIndex for "??" or by text otherwise (empty by
     ''' default).
     ''' </summary>
     Private Sub UpdateReferencePointPanel(Optional ByVal LevelListID As String = "")
-        If GetReadOnlyCheck().Checked = True Then
+        If GetSideSightCheckBox().Checked = True Then
             GetResultComboBox().Visible = True
             GetUnitComboBox().Visible = True
             RefreshItemList()
@@ -172,10 +172,10 @@ Partial Public Class MainForm3
             GetUnitComboBox().Visible = False
         End If
         ' Runs after either branch, so "?" or "??" in the result combo always hides the unit combo
-        ' and moves focus to the quantity box.
+        ' and moves focus to the upper thread box.
         If GetResultComboBox().Text = "?" Or GetResultComboBox().Text = "??" Then
             GetUnitComboBox().Visible = False
-            GetQuantityBox().Focus()
+            GetUpperThreadTextBox().Focus()
         End If
     End Sub
 
@@ -185,7 +185,7 @@ Partial Public Class MainForm3
     ''' </summary>
     Private Sub OnCalculateClick(ByVal sender As Object, ByVal e As System.EventArgs)
         If blnTextBoxChanged = False Then Exit Sub
-        If GetQuantityBox().Text <> "msa" And GetLevelTextBox().Text <> "_uzr" Then
+        If GetUpperThreadTextBox().Text <> "msa" And GetLowerThreadTextBox().Text <> "_uzr" Then
         Else
             GetUnitLabel2().Visible = False
             GetDistanceLabel().Visible = False
@@ -193,7 +193,7 @@ Partial Public Class MainForm3
         End If
         ' Both boxes must hold integer text, as CInt throws otherwise; e.g. 1500 against 1200
         ' continues, while 1200 against 1500 or equal readings hide the labels.
-        If CInt(GetQuantityBox().Text) <= CInt(GetLevelTextBox().Text) Then
+        If CInt(GetUpperThreadTextBox().Text) <= CInt(GetLowerThreadTextBox().Text) Then
             GetUnitLabel2().Visible = False
             GetDistanceLabel().Visible = False
             Exit Sub
@@ -206,22 +206,22 @@ Partial Public Class MainForm3
         Dim thirdDifference As Double
         ' CalculateHeights runs before GetLastFixedHeight reads the height arrays further down.
         CalculateHeights()
-        Dim difference As String = CStr(GetDifferenceInTenths(GetQuantityBox().Text, GetLevelTextBox().Text))
+        Dim difference As String = CStr(GetDifferenceInTenths(GetUpperThreadTextBox().Text, GetLowerThreadTextBox().Text))
         heightText = ExtractIdentifier(difference) & Rds & ExtractSegment(difference, 2)
         ' The three checks are tested in order and each overwrites distanceText, so the last
         ' ticked one decides the result.
-        If GetVisibleCheck().Checked = True Then
+        If GetBacksightCheckBox().Checked = True Then
             ' Span of the latest matching measuring minus the span of the two boxes plus the fixed
             ' height; e.g. 1400 - 1300 + 5000 = 5100, shown through 5100 / 1000 = 5.1 with Rds as
             ' separator.
             firstDifference = GetFirstMeasuringSpan() - CalculateTextThreadSpan() + GetLastFixedHeight()
             distanceText = StripLeadingSeparator(CStr(firstDifference)) & ExtractIdentifier(CStr(firstDifference / 1000)) & Rds & ExtractSegment(CStr(firstDifference / 1000), 2)
         End If
-        If GetReadOnlyCheck().Checked = True Then
+        If GetSideSightCheckBox().Checked = True Then
             secondDifference = GetLastMeasuringSpan() - CalculateSecondTextThreadSpan() + GetLastFixedHeight()
             distanceText = StripLeadingSeparator(CStr(secondDifference)) & ExtractIdentifier(CStr(secondDifference / 1000)) & Rds & ExtractSegment(CStr(secondDifference / 1000), 2)
         End If
-        If GetActiveCheck().Checked = True Then
+        If GetForesightCheckBox().Checked = True Then
             thirdDifference = GetLastMeasuringSpan() - CalculateThirdTextThreadSpan() + GetLastFixedHeight()
             distanceText = StripLeadingSeparator(CStr(thirdDifference)) & ExtractIdentifier(CStr(thirdDifference / 1000)) & Rds & ExtractSegment(CStr(thirdDifference / 1000), 2)
         End If
@@ -262,15 +262,15 @@ Partial Public Class MainForm3
     ''' three differences in OnCalculateClick differ only in which measuring span they use.
     ''' </summary>
     Private Function CalculateTextThreadSpan() As Double
-        Return ComputeAverage(GetQuantityBox().Text, GetLevelTextBox().Text)
+        Return ComputeAverage(GetUpperThreadTextBox().Text, GetLowerThreadTextBox().Text)
     End Function
 
     Private Function CalculateSecondTextThreadSpan() As Double
-        Return ComputeAverage(GetQuantityBox().Text, GetLevelTextBox().Text)
+        Return ComputeAverage(GetUpperThreadTextBox().Text, GetLowerThreadTextBox().Text)
     End Function
 
     Private Function CalculateThirdTextThreadSpan() As Double
-        Return ComputeAverage(GetQuantityBox().Text, GetLevelTextBox().Text)
+        Return ComputeAverage(GetUpperThreadTextBox().Text, GetLowerThreadTextBox().Text)
     End Function
 
     ''' <summary>

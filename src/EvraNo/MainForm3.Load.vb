@@ -22,12 +22,12 @@ Partial Public Class MainForm3
         HookTextChangedEvents()
 
         ' With no level lists in the project, a first list with ID 1 is built from stored strings
-        ' and added. Its angle unit is picked by comparing the save button's current text, which
+        ' and added. Its angle unit is picked by comparing the degrees/gons button's current text, which
         ' is overwritten with strGradenGons only near the end of this handler.
         If curProject.LevelLists Is Nothing Then
             _levelList.ID = 1
             _levelList.LevelListName = Global.Resources.StringDecoder.GetString(1261223682)
-            _levelList.AngleUnit = If(GetSaveButton().Text = Global.[Shared].StringDecoder.Decode(490695391), Global.Resources.CharTable.Decrypt(1261223763), Global.Resources.StringDecoder2.Decode(1261223722))
+            _levelList.AngleUnit = If(GetDegreesGonsButton().Text = Global.[Shared].StringDecoder.Decode(490695391), Global.Resources.CharTable.Decrypt(1261223763), Global.Resources.StringDecoder2.Decode(1261223722))
             ' The new list's name starts out marked as not validated.
             blnWaterpasStaatNaamIsValidated = False
             curProject.AddLevelList(_levelList, False)
@@ -62,9 +62,9 @@ Partial Public Class MainForm3
             GetCommentTextBox().Text = Global.Resources.StringDecoder.GetString(1261223565)
         End If
 
-        ' The save button text is replaced only after the angle-unit check above has read its old
+        ' The degrees/gons button text is replaced only after the angle-unit check above has read its old
         ' value.
-        GetSaveButton().Text = Global.[Shared].SharedState.strGradenGons
+        GetDegreesGonsButton().Text = Global.[Shared].SharedState.strGradenGons
         Global.[Shared].SharedState.blnTextBoxChanged = True
         Global.[Shared].SharedState.blnComboBoxChanged = True
         Global.[Shared].SharedState.blnCheckBoxChanged = True

@@ -58,7 +58,7 @@ Namespace EvraNo
                             UpdateMeasuringControlsVisibility()
                             UpdateReferencePointPanel(StringDecryptor.DecodeString(1261222979))
                             SelectLastItem(ResultList)
-                            QuantityBox.Focus()
+                            UpperThreadTextBox.Focus()
                         End If
                     End With
                 End If
@@ -109,7 +109,7 @@ Namespace EvraNo
                         BuildReport()
                         UpdateMeasuringControlsVisibility()
                         UpdateReferencePointPanel(StringDecryptor.DecodeString(1261222979))
-                        QuantityBox.Focus()
+                        UpperThreadTextBox.Focus()
                     End If
                 End If
             Else
@@ -154,7 +154,7 @@ Namespace EvraNo
                     Else
                         CommentTextBox.Text = Global.Resources.StringDecoder3.GetString(1261223274) & CStr(GetMaxMeasuringId(_levelList) + 1)
                     End If
-                    QuantityBox.Focus()
+                    UpperThreadTextBox.Focus()
                 End If
             End If
             blnCheckBoxChanged = True
@@ -190,7 +190,7 @@ Namespace EvraNo
                     UpdateReferencePointPanel(Global.Resources.StringDecoder.GetString(1261222976))
                     BatchLabel.Text = Global.Resources.CharTable.Decrypt(1261222997)
                     CommentTextBox.Text = Global.Resources.StringDecoder2.Decode(1261223740)
-                    QuantityBox.Focus()
+                    UpperThreadTextBox.Focus()
                 End If
             End If
             blnCheckBoxChanged = True
@@ -265,7 +265,7 @@ Namespace EvraNo
                 If ResultComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223113) Or ResultComboBox.Text = StringDecoder3.DecodeString(490695052) Then
                     UnitComboBox.Visible = False
                     UnitComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-                    QuantityBox.Focus()
+                    UpperThreadTextBox.Focus()
                 End If
             End If
             blnCheckBoxChanged = True
@@ -274,24 +274,24 @@ Namespace EvraNo
 #Region "Hoogten"
 
         ''' <summary>
-        ''' Puts the edit fields back to their starting texts and the checkboxes to Visible on,
-        ''' ReadOnly off and Active off; ResultList is emptied without being rebuilt.
+        ''' Puts the edit fields back to their starting texts and the checkboxes to backsight on,
+        ''' side sight off and foresight off; ResultList is emptied without being rebuilt.
         ''' </summary>
         Private Sub ResetFormFields()
             SearchBox.Text = StringDecoder2.DecodeString(490695055)
-            NoteBox.Text = StringDecryptor.DecodeString(1261222979)
-            AmountBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+            NorthUpTextBox.Text = StringDecryptor.DecodeString(1261222979)
+            NorthUpDecTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
             BatchLabel.Text = Global.Resources.StringDecoder.GetString(1261223000)
             CommentTextBox.Text = Global.Resources.CharTable.Decrypt(1261223791)
 
-            VisibleCheck.Checked = True
-            ReadOnlyCheck.Checked = False
-            ActiveCheck.Checked = False
+            BacksightCheckBox.Checked = True
+            SideSightCheckBox.Checked = False
+            ForesightCheckBox.Checked = False
 
-            CodeBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
-            DescriptionBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-            QuantityBox.Text = StringDecoder3.DecodeString(490695052)
-            LevelTextBox.Text = StringDecoder.Decode(490695054)
+            AngleTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
+            AngleDecTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+            UpperThreadTextBox.Text = StringDecoder3.DecodeString(490695052)
+            LowerThreadTextBox.Text = StringDecoder.Decode(490695054)
             ResultList.Items.Clear()
         End Sub
 

@@ -342,21 +342,21 @@ Partial Public Class MainForm3
                 End If
 
                 ' NorthDirection is split into its identifier and segment 1 for the two boxes.
-                NoteBox.Text = DrillingHelpers.ExtractIdentifier(idiCurrentMeasuring.NorthDirection)
-                AmountBox.Text = DrillingHelpers.ExtractSegment(idiCurrentMeasuring.NorthDirection, 1)
+                NorthUpTextBox.Text = DrillingHelpers.ExtractIdentifier(idiCurrentMeasuring.NorthDirection)
+                NorthUpDecTextBox.Text = DrillingHelpers.ExtractSegment(idiCurrentMeasuring.NorthDirection, 1)
 
                 ' Each check box is ticked only when Staff equals its own value, so at most one of
                 ' the three is ticked.
-                VisibleCheck.Checked = (idiCurrentMeasuring.Staff = StringDecoder3.DecodeString(490695362))
-                ReadOnlyCheck.Checked = (idiCurrentMeasuring.Staff = Global.Resources.StringDecoder.GetString(1261223701))
-                ActiveCheck.Checked = (idiCurrentMeasuring.Staff = StringDecoder2.DecodeString(490695461))
+                BacksightCheckBox.Checked = (idiCurrentMeasuring.Staff = StringDecoder3.DecodeString(490695362))
+                SideSightCheckBox.Checked = (idiCurrentMeasuring.Staff = Global.Resources.StringDecoder.GetString(1261223701))
+                ForesightCheckBox.Checked = (idiCurrentMeasuring.Staff = StringDecoder2.DecodeString(490695461))
 
                 ' Angle is split into its identifier and segment 1 only when it differs from the
                 ' compared value. Otherwise both boxes receive fixed texts.
-                CodeBox.Text = If(idiCurrentMeasuring.Angle <> Global.Resources.StringDecoder2.Decode(1261222983), DrillingHelpers.ExtractIdentifier(idiCurrentMeasuring.Angle), Global.Resources.StringDecoder.GetString(1261222976))
-                DescriptionBox.Text = If(idiCurrentMeasuring.Angle <> StringDecryptor.DecodeString(1261222979), DrillingHelpers.ExtractSegment(idiCurrentMeasuring.Angle, 1), StringDecoder.Decode(490695054))
-                QuantityBox.Text = idiCurrentMeasuring.UpperThread
-                LevelTextBox.Text = idiCurrentMeasuring.LowerThread
+                AngleTextBox.Text = If(idiCurrentMeasuring.Angle <> Global.Resources.StringDecoder2.Decode(1261222983), DrillingHelpers.ExtractIdentifier(idiCurrentMeasuring.Angle), Global.Resources.StringDecoder.GetString(1261222976))
+                AngleDecTextBox.Text = If(idiCurrentMeasuring.Angle <> StringDecryptor.DecodeString(1261222979), DrillingHelpers.ExtractSegment(idiCurrentMeasuring.Angle, 1), StringDecoder.Decode(490695054))
+                UpperThreadTextBox.Text = idiCurrentMeasuring.UpperThread
+                LowerThreadTextBox.Text = idiCurrentMeasuring.LowerThread
 
                 'the last individual measuring is taken back from the list to be entered again
                 DrillingHelpers.ApplyDrillingReference(idiSelectedMeasuring, _levelList, curProject)
@@ -373,12 +373,12 @@ Partial Public Class MainForm3
 
                 ' These two check boxes are assigned again after the rebuild, compared against
                 ' other values. These later values are the ones that remain.
-                ActiveCheck.Checked = (idiCurrentMeasuring.Staff = Global.Resources.StringDecoder2.Decode(1261223741))
-                ReadOnlyCheck.Checked = (idiCurrentMeasuring.Staff = Global.Resources.StringDecoder3.GetString(1261223774))
+                ForesightCheckBox.Checked = (idiCurrentMeasuring.Staff = Global.Resources.StringDecoder2.Decode(1261223741))
+                SideSightCheckBox.Checked = (idiCurrentMeasuring.Staff = Global.Resources.StringDecoder3.GetString(1261223774))
 
-                QuantityBox.Focus()
+                UpperThreadTextBox.Focus()
                 ' The caret is placed at the end of the upper thread value, ready for editing.
-                QuantityBox.SelectionStart = Len(QuantityBox.Text)
+                UpperThreadTextBox.SelectionStart = Len(UpperThreadTextBox.Text)
             End If
         End If
 
@@ -414,7 +414,7 @@ Partial Public Class MainForm3
                 ' After the rebuild the last item is selected again and the focus returns to the
                 ' upper thread box.
                 DrillingHelpers.SelectLastItem(ResultList)
-                QuantityBox.Focus()
+                UpperThreadTextBox.Focus()
             End If
         End If
 

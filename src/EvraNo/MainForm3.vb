@@ -88,17 +88,17 @@ Partial Public Class MainForm3
     ''' Accessors for the controls InitializeComponent (MainForm3.2.vb) creates; the code in
     ''' MainForm3.4.vb to MainForm3.12.vb reaches those controls through them.
     ''' </summary>
-    Friend Function GetActiveCheck() As System.Windows.Forms.CheckBox
-        Return ActiveCheck
+    Friend Function GetForesightCheckBox() As System.Windows.Forms.CheckBox
+        Return ForesightCheckBox
     End Function
-    Friend Function GetAmountBox() As System.Windows.Forms.TextBox
-        Return AmountBox
+    Friend Function GetNorthUpDecTextBox() As System.Windows.Forms.TextBox
+        Return NorthUpDecTextBox
     End Function
     Friend Function GetBatchLabel() As System.Windows.Forms.Label
         Return BatchLabel
     End Function
-    Friend Function GetCodeBox() As System.Windows.Forms.TextBox
-        Return CodeBox
+    Friend Function GetAngleTextBox() As System.Windows.Forms.TextBox
+        Return AngleTextBox
     End Function
     Friend Function GetCommentTextBox() As System.Windows.Forms.TextBox
         Return CommentTextBox
@@ -106,8 +106,8 @@ Partial Public Class MainForm3
     Friend Function GetCountLabel() As System.Windows.Forms.Label
         Return CountLabel
     End Function
-    Friend Function GetDescriptionBox() As System.Windows.Forms.TextBox
-        Return DescriptionBox
+    Friend Function GetAngleDecTextBox() As System.Windows.Forms.TextBox
+        Return AngleDecTextBox
     End Function
     Friend Function GetDistanceLabel() As System.Windows.Forms.Label
         Return DistanceLabel
@@ -124,8 +124,8 @@ Partial Public Class MainForm3
     Friend Function GetKeyboardPanel() As Microsoft.WindowsCE.Forms.InputPanel
         Return KeyboardPanel
     End Function
-    Friend Function GetLevelTextBox() As System.Windows.Forms.TextBox
-        Return LevelTextBox
+    Friend Function GetLowerThreadTextBox() As System.Windows.Forms.TextBox
+        Return LowerThreadTextBox
     End Function
     Friend Function GetMainPanel() As System.Windows.Forms.Panel
         Return MainPanel
@@ -133,8 +133,8 @@ Partial Public Class MainForm3
     Friend Function GetMenuBar() As System.Windows.Forms.MainMenu
         Return MenuBar
     End Function
-    Friend Function GetNoteBox() As System.Windows.Forms.TextBox
-        Return NoteBox
+    Friend Function GetNorthUpTextBox() As System.Windows.Forms.TextBox
+        Return NorthUpTextBox
     End Function
     Friend Function GetNoteLabel() As System.Windows.Forms.Label
         Return NoteLabel
@@ -142,14 +142,14 @@ Partial Public Class MainForm3
     Friend Function GetPriceLabel() As System.Windows.Forms.Label
         Return PriceLabel
     End Function
-    Friend Function GetQuantityBox() As System.Windows.Forms.TextBox
-        Return QuantityBox
+    Friend Function GetUpperThreadTextBox() As System.Windows.Forms.TextBox
+        Return UpperThreadTextBox
     End Function
     Friend Function GetQuantityLabel() As System.Windows.Forms.Label
         Return QuantityLabel
     End Function
-    Friend Function GetReadOnlyCheck() As System.Windows.Forms.CheckBox
-        Return ReadOnlyCheck
+    Friend Function GetSideSightCheckBox() As System.Windows.Forms.CheckBox
+        Return SideSightCheckBox
     End Function
     Friend Function GetResultComboBox() As System.Windows.Forms.ComboBox
         Return ResultComboBox
@@ -157,8 +157,8 @@ Partial Public Class MainForm3
     Friend Function GetResultList() As System.Windows.Forms.ListBox
         Return ResultList
     End Function
-    Friend Function GetSaveButton() As System.Windows.Forms.Button
-        Return SaveButton
+    Friend Function GetDegreesGonsButton() As System.Windows.Forms.Button
+        Return DegreesGonsButton
     End Function
     Friend Function GetSearchBox() As System.Windows.Forms.TextBox
         Return SearchBox
@@ -175,8 +175,8 @@ Partial Public Class MainForm3
     Friend Function GetUnitLabel2() As System.Windows.Forms.Label
         Return UnitLabel2
     End Function
-    Friend Function GetVisibleCheck() As System.Windows.Forms.CheckBox
-        Return VisibleCheck
+    Friend Function GetBacksightCheckBox() As System.Windows.Forms.CheckBox
+        Return BacksightCheckBox
     End Function
 
 End Class
