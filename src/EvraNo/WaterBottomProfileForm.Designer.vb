@@ -4,28 +4,28 @@ Partial Public Class WaterBottomProfileForm
 
     Private _components As System.ComponentModel.IContainer
     Private _mainMenu As System.Windows.Forms.MainMenu
-    Friend WithEvents CommandItem01 As System.Windows.Forms.MenuItem
-    Friend WithEvents CommandItem02 As System.Windows.Forms.MenuItem
-    Friend WithEvents CommandItem03 As System.Windows.Forms.MenuItem
-    Friend WithEvents CommandItem04 As System.Windows.Forms.MenuItem
-    Friend WithEvents FirstMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents SecondMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents ThirdMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents NewProfileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuRootItem As System.Windows.Forms.MenuItem
+    Friend WithEvents FileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ProfileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents CopyCurrentProfileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents DeleteProfileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents SaveFileMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents MainMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents GpsSettingsMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents ConvertGpsLocation1MenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents ConvertGpsLocation2MenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
-    Friend WithEvents FirstButton As System.Windows.Forms.Button
-    Friend WithEvents SecondButton As System.Windows.Forms.Button
-    Friend WithEvents ThirdButton As System.Windows.Forms.Button
-    Friend WithEvents FourthButton As System.Windows.Forms.Button
+    Friend WithEvents Bank1LatitudeNsButton As System.Windows.Forms.Button
+    Friend WithEvents Bank1LongitudeEwButton As System.Windows.Forms.Button
+    Friend WithEvents Bank1GpsButton As System.Windows.Forms.Button
+    Friend WithEvents LatitudeNsButton As System.Windows.Forms.Button
     Friend WithEvents GpsButton As System.Windows.Forms.Button
     Friend WithEvents LongitudeEwButton As System.Windows.Forms.Button
-    Friend WithEvents FirstTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ThirdTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FourthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Bank1LongitudeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Bank1LongitudeDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Bank1LatitudeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Bank1LatitudeDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents LatitudeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents LatitudeDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents LongitudeTextBox As System.Windows.Forms.TextBox
@@ -161,17 +161,17 @@ Partial Public Class WaterBottomProfileForm
     <System.Diagnostics.DebuggerStepThrough()> Private Sub BuildControls()
         Me._components = New System.ComponentModel.Container()
         Me._mainMenu = New System.Windows.Forms.MainMenu()
-        Me.CommandItem01 = New System.Windows.Forms.MenuItem()
-        Me.CommandItem02 = New System.Windows.Forms.MenuItem()
-        Me.CommandItem04 = New System.Windows.Forms.MenuItem()
-        Me.FirstMenuItem = New System.Windows.Forms.MenuItem()
-        Me.SecondMenuItem = New System.Windows.Forms.MenuItem()
+        Me.NewProfileMenuItem = New System.Windows.Forms.MenuItem()
+        Me.MenuRootItem = New System.Windows.Forms.MenuItem()
+        Me.ProfileMenuItem = New System.Windows.Forms.MenuItem()
+        Me.CopyCurrentProfileMenuItem = New System.Windows.Forms.MenuItem()
+        Me.DeleteProfileMenuItem = New System.Windows.Forms.MenuItem()
         Me.MainMenuItem = New System.Windows.Forms.MenuItem()
         Me.GpsSettingsMenuItem = New System.Windows.Forms.MenuItem()
         Me.ConvertGpsLocation1MenuItem = New System.Windows.Forms.MenuItem()
         Me.ConvertGpsLocation2MenuItem = New System.Windows.Forms.MenuItem()
-        Me.CommandItem03 = New System.Windows.Forms.MenuItem()
-        Me.ThirdMenuItem = New System.Windows.Forms.MenuItem()
+        Me.FileMenuItem = New System.Windows.Forms.MenuItem()
+        Me.SaveFileMenuItem = New System.Windows.Forms.MenuItem()
         Me.ContentPanel = New System.Windows.Forms.Panel()
         Me.CaptionLabel17 = New System.Windows.Forms.Label()
         Me.CaptionLabel18 = New System.Windows.Forms.Label()
@@ -181,7 +181,7 @@ Partial Public Class WaterBottomProfileForm
         Me.Label27 = New System.Windows.Forms.Label()
         Me.CaptionLabel08 = New System.Windows.Forms.Label()
         Me.CaptionLabel09 = New System.Windows.Forms.Label()
-        Me.FourthButton = New System.Windows.Forms.Button()
+        Me.LatitudeNsButton = New System.Windows.Forms.Button()
         Me.LongitudeEwButton = New System.Windows.Forms.Button()
         Me.LongitudeTextBox = New System.Windows.Forms.TextBox()
         Me.LongitudeDecimalTextBox = New System.Windows.Forms.TextBox()
@@ -192,13 +192,13 @@ Partial Public Class WaterBottomProfileForm
         Me.LatitudeHintLabel = New System.Windows.Forms.Label()
         Me.LongitudeDecimalHintLabel = New System.Windows.Forms.Label()
         Me.LatitudeDecimalHintLabel = New System.Windows.Forms.Label()
-        Me.FirstButton = New System.Windows.Forms.Button()
-        Me.SecondButton = New System.Windows.Forms.Button()
-        Me.FirstTextBox = New System.Windows.Forms.TextBox()
-        Me.SecondTextBox = New System.Windows.Forms.TextBox()
-        Me.ThirdTextBox = New System.Windows.Forms.TextBox()
-        Me.FourthTextBox = New System.Windows.Forms.TextBox()
-        Me.ThirdButton = New System.Windows.Forms.Button()
+        Me.Bank1LatitudeNsButton = New System.Windows.Forms.Button()
+        Me.Bank1LongitudeEwButton = New System.Windows.Forms.Button()
+        Me.Bank1LongitudeTextBox = New System.Windows.Forms.TextBox()
+        Me.Bank1LongitudeDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.Bank1LatitudeTextBox = New System.Windows.Forms.TextBox()
+        Me.Bank1LatitudeDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.Bank1GpsButton = New System.Windows.Forms.Button()
         Me.FifteenthLabel = New System.Windows.Forms.Label()
         Me.SixteenthLabel = New System.Windows.Forms.Label()
         Me.SeventeenthLabel = New System.Windows.Forms.Label()
@@ -318,33 +318,33 @@ Partial Public Class WaterBottomProfileForm
         '
         '_mainMenu
         '
-        Me._mainMenu.MenuItems.Add(Me.CommandItem01)
-        Me._mainMenu.MenuItems.Add(Me.CommandItem02)
+        Me._mainMenu.MenuItems.Add(Me.NewProfileMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.MenuRootItem)
         '
-        'CommandItem01
+        'NewProfileMenuItem
         '
-        Me.CommandItem01.Text = Global.Resources.StringDecoder.GetString(1261223457)
+        Me.NewProfileMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223457)
         '
-        'CommandItem02
+        'MenuRootItem
         '
-        Me.CommandItem02.MenuItems.Add(Me.CommandItem04)
-        Me.CommandItem02.MenuItems.Add(Me.MainMenuItem)
-        Me.CommandItem02.MenuItems.Add(Me.CommandItem03)
-        Me.CommandItem02.Text = Global.[Shared].StringDecryptor.DecodeString(1261222927)
+        Me.MenuRootItem.MenuItems.Add(Me.ProfileMenuItem)
+        Me.MenuRootItem.MenuItems.Add(Me.MainMenuItem)
+        Me.MenuRootItem.MenuItems.Add(Me.FileMenuItem)
+        Me.MenuRootItem.Text = Global.[Shared].StringDecryptor.DecodeString(1261222927)
         '
-        'CommandItem04
+        'ProfileMenuItem
         '
-        Me.CommandItem04.MenuItems.Add(Me.FirstMenuItem)
-        Me.CommandItem04.MenuItems.Add(Me.SecondMenuItem)
-        Me.CommandItem04.Text = Global.[Shared].StringDecoder2.DecodeString(490695645)
+        Me.ProfileMenuItem.MenuItems.Add(Me.CopyCurrentProfileMenuItem)
+        Me.ProfileMenuItem.MenuItems.Add(Me.DeleteProfileMenuItem)
+        Me.ProfileMenuItem.Text = Global.[Shared].StringDecoder2.DecodeString(490695645)
         '
-        'FirstMenuItem
+        'CopyCurrentProfileMenuItem
         '
-        Me.FirstMenuItem.Text = Global.[Shared].StringDecryptor.DecodeString(1261223435)
+        Me.CopyCurrentProfileMenuItem.Text = Global.[Shared].StringDecryptor.DecodeString(1261223435)
         '
-        'SecondMenuItem
+        'DeleteProfileMenuItem
         '
-        Me.SecondMenuItem.Text = Global.Resources.StringDecoder3.GetString(1261223458)
+        Me.DeleteProfileMenuItem.Text = Global.Resources.StringDecoder3.GetString(1261223458)
         '
         'MainMenuItem
         '
@@ -365,14 +365,14 @@ Partial Public Class WaterBottomProfileForm
         '
         Me.ConvertGpsLocation2MenuItem.Text = Global.Resources.StringDecoder.GetString(1261223456)
         '
-        'CommandItem03
+        'FileMenuItem
         '
-        Me.CommandItem03.MenuItems.Add(Me.ThirdMenuItem)
-        Me.CommandItem03.Text = Global.Resources.StringDecoder.GetString(1261222958)
+        Me.FileMenuItem.MenuItems.Add(Me.SaveFileMenuItem)
+        Me.FileMenuItem.Text = Global.Resources.StringDecoder.GetString(1261222958)
         '
-        'ThirdMenuItem
+        'SaveFileMenuItem
         '
-        Me.ThirdMenuItem.Text = Global.Resources.CharTable.Decrypt(1261223013)
+        Me.SaveFileMenuItem.Text = Global.Resources.CharTable.Decrypt(1261223013)
         '
         'ContentPanel
         '
@@ -384,7 +384,7 @@ Partial Public Class WaterBottomProfileForm
         Me.ContentPanel.Controls.Add(Me.Label27)
         Me.ContentPanel.Controls.Add(Me.CaptionLabel08)
         Me.ContentPanel.Controls.Add(Me.CaptionLabel09)
-        Me.ContentPanel.Controls.Add(Me.FourthButton)
+        Me.ContentPanel.Controls.Add(Me.LatitudeNsButton)
         Me.ContentPanel.Controls.Add(Me.LongitudeEwButton)
         Me.ContentPanel.Controls.Add(Me.LongitudeTextBox)
         Me.ContentPanel.Controls.Add(Me.LongitudeDecimalTextBox)
@@ -395,13 +395,13 @@ Partial Public Class WaterBottomProfileForm
         Me.ContentPanel.Controls.Add(Me.LatitudeHintLabel)
         Me.ContentPanel.Controls.Add(Me.LongitudeDecimalHintLabel)
         Me.ContentPanel.Controls.Add(Me.LatitudeDecimalHintLabel)
-        Me.ContentPanel.Controls.Add(Me.FirstButton)
-        Me.ContentPanel.Controls.Add(Me.SecondButton)
-        Me.ContentPanel.Controls.Add(Me.FirstTextBox)
-        Me.ContentPanel.Controls.Add(Me.SecondTextBox)
-        Me.ContentPanel.Controls.Add(Me.ThirdTextBox)
-        Me.ContentPanel.Controls.Add(Me.FourthTextBox)
-        Me.ContentPanel.Controls.Add(Me.ThirdButton)
+        Me.ContentPanel.Controls.Add(Me.Bank1LatitudeNsButton)
+        Me.ContentPanel.Controls.Add(Me.Bank1LongitudeEwButton)
+        Me.ContentPanel.Controls.Add(Me.Bank1LongitudeTextBox)
+        Me.ContentPanel.Controls.Add(Me.Bank1LongitudeDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.Bank1LatitudeTextBox)
+        Me.ContentPanel.Controls.Add(Me.Bank1LatitudeDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.Bank1GpsButton)
         Me.ContentPanel.Controls.Add(Me.FifteenthLabel)
         Me.ContentPanel.Controls.Add(Me.SixteenthLabel)
         Me.ContentPanel.Controls.Add(Me.SeventeenthLabel)
@@ -571,14 +571,14 @@ Partial Public Class WaterBottomProfileForm
         Me.CaptionLabel09.Size = New System.Drawing.Size(31, 17)
         Me.CaptionLabel09.Text = Global.Resources.StringDecoder3.GetString(1261223471)
         '
-        'FourthButton
+        'LatitudeNsButton
         '
-        Me.FourthButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FourthButton.Location = New System.Drawing.Point(34, 245)
-        Me.FourthButton.Name = Global.Resources.StringDecoder.GetString(1261223469)
-        Me.FourthButton.Size = New System.Drawing.Size(18, 19)
-        Me.FourthButton.TabIndex = 49
-        Me.FourthButton.Text = Global.Resources.StringDecoder.GetString(1261223255)
+        Me.LatitudeNsButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LatitudeNsButton.Location = New System.Drawing.Point(34, 245)
+        Me.LatitudeNsButton.Name = Global.Resources.StringDecoder.GetString(1261223469)
+        Me.LatitudeNsButton.Size = New System.Drawing.Size(18, 19)
+        Me.LatitudeNsButton.TabIndex = 49
+        Me.LatitudeNsButton.Text = Global.Resources.StringDecoder.GetString(1261223255)
         '
         'LongitudeEwButton
         '
@@ -668,74 +668,74 @@ Partial Public Class WaterBottomProfileForm
         Me.LatitudeDecimalHintLabel.Size = New System.Drawing.Size(10, 21)
         Me.LatitudeDecimalHintLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261223444)
         '
-        'FirstButton
+        'Bank1LatitudeNsButton
         '
-        Me.FirstButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FirstButton.Location = New System.Drawing.Point(34, 65)
-        Me.FirstButton.Name = Global.[Shared].StringDecoder.Decode(490695437)
-        Me.FirstButton.Size = New System.Drawing.Size(18, 19)
-        Me.FirstButton.TabIndex = 6
-        Me.FirstButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694831)
+        Me.Bank1LatitudeNsButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1LatitudeNsButton.Location = New System.Drawing.Point(34, 65)
+        Me.Bank1LatitudeNsButton.Name = Global.[Shared].StringDecoder.Decode(490695437)
+        Me.Bank1LatitudeNsButton.Size = New System.Drawing.Size(18, 19)
+        Me.Bank1LatitudeNsButton.TabIndex = 6
+        Me.Bank1LatitudeNsButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694831)
         '
-        'SecondButton
+        'Bank1LongitudeEwButton
         '
-        Me.SecondButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.SecondButton.Location = New System.Drawing.Point(136, 65)
-        Me.SecondButton.Name = Global.[Shared].StringDecoder.Decode(490695436)
-        Me.SecondButton.Size = New System.Drawing.Size(18, 19)
-        Me.SecondButton.TabIndex = 9
-        Me.SecondButton.Text = Global.[Shared].StringDecoder.Decode(490694858)
+        Me.Bank1LongitudeEwButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1LongitudeEwButton.Location = New System.Drawing.Point(136, 65)
+        Me.Bank1LongitudeEwButton.Name = Global.[Shared].StringDecoder.Decode(490695436)
+        Me.Bank1LongitudeEwButton.Size = New System.Drawing.Size(18, 19)
+        Me.Bank1LongitudeEwButton.TabIndex = 9
+        Me.Bank1LongitudeEwButton.Text = Global.[Shared].StringDecoder.Decode(490694858)
         '
-        'FirstTextBox
+        'Bank1LongitudeTextBox
         '
-        Me.FirstTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder2.DecodeString(490695076), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FirstTextBox.Location = New System.Drawing.Point(152, 65)
-        Me.FirstTextBox.MaxLength = 3
-        Me.FirstTextBox.Multiline = True
-        Me.FirstTextBox.Name = Global.Resources.StringDecoder3.GetString(1261223465)
-        Me.FirstTextBox.Size = New System.Drawing.Size(30, 19)
-        Me.FirstTextBox.TabIndex = 10
-        Me.FirstTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Bank1LongitudeTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder2.DecodeString(490695076), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1LongitudeTextBox.Location = New System.Drawing.Point(152, 65)
+        Me.Bank1LongitudeTextBox.MaxLength = 3
+        Me.Bank1LongitudeTextBox.Multiline = True
+        Me.Bank1LongitudeTextBox.Name = Global.Resources.StringDecoder3.GetString(1261223465)
+        Me.Bank1LongitudeTextBox.Size = New System.Drawing.Size(30, 19)
+        Me.Bank1LongitudeTextBox.TabIndex = 10
+        Me.Bank1LongitudeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'SecondTextBox
+        'Bank1LongitudeDecimalTextBox
         '
-        Me.SecondTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.SecondTextBox.Location = New System.Drawing.Point(187, 65)
-        Me.SecondTextBox.MaxLength = 6
-        Me.SecondTextBox.Multiline = True
-        Me.SecondTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223447)
-        Me.SecondTextBox.Size = New System.Drawing.Size(42, 19)
-        Me.SecondTextBox.TabIndex = 11
+        Me.Bank1LongitudeDecimalTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1LongitudeDecimalTextBox.Location = New System.Drawing.Point(187, 65)
+        Me.Bank1LongitudeDecimalTextBox.MaxLength = 6
+        Me.Bank1LongitudeDecimalTextBox.Multiline = True
+        Me.Bank1LongitudeDecimalTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223447)
+        Me.Bank1LongitudeDecimalTextBox.Size = New System.Drawing.Size(42, 19)
+        Me.Bank1LongitudeDecimalTextBox.TabIndex = 11
         '
-        'ThirdTextBox
+        'Bank1LatitudeTextBox
         '
-        Me.ThirdTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecryptor.DecodeString(1261223138), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.ThirdTextBox.Location = New System.Drawing.Point(51, 65)
-        Me.ThirdTextBox.MaxLength = 2
-        Me.ThirdTextBox.Multiline = True
-        Me.ThirdTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695643)
-        Me.ThirdTextBox.Size = New System.Drawing.Size(30, 19)
-        Me.ThirdTextBox.TabIndex = 7
-        Me.ThirdTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Bank1LatitudeTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecryptor.DecodeString(1261223138), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1LatitudeTextBox.Location = New System.Drawing.Point(51, 65)
+        Me.Bank1LatitudeTextBox.MaxLength = 2
+        Me.Bank1LatitudeTextBox.Multiline = True
+        Me.Bank1LatitudeTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695643)
+        Me.Bank1LatitudeTextBox.Size = New System.Drawing.Size(30, 19)
+        Me.Bank1LatitudeTextBox.TabIndex = 7
+        Me.Bank1LatitudeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'FourthTextBox
+        'Bank1LatitudeDecimalTextBox
         '
-        Me.FourthTextBox.Font = New System.Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FourthTextBox.Location = New System.Drawing.Point(86, 65)
-        Me.FourthTextBox.MaxLength = 6
-        Me.FourthTextBox.Multiline = True
-        Me.FourthTextBox.Name = Global.Resources.StringDecoder.GetString(1261223468)
-        Me.FourthTextBox.Size = New System.Drawing.Size(42, 19)
-        Me.FourthTextBox.TabIndex = 8
+        Me.Bank1LatitudeDecimalTextBox.Font = New System.Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1LatitudeDecimalTextBox.Location = New System.Drawing.Point(86, 65)
+        Me.Bank1LatitudeDecimalTextBox.MaxLength = 6
+        Me.Bank1LatitudeDecimalTextBox.Multiline = True
+        Me.Bank1LatitudeDecimalTextBox.Name = Global.Resources.StringDecoder.GetString(1261223468)
+        Me.Bank1LatitudeDecimalTextBox.Size = New System.Drawing.Size(42, 19)
+        Me.Bank1LatitudeDecimalTextBox.TabIndex = 8
         '
-        'ThirdButton
+        'Bank1GpsButton
         '
-        Me.ThirdButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.ThirdButton.Location = New System.Drawing.Point(1, 65)
-        Me.ThirdButton.Name = Global.[Shared].StringDecoder3.DecodeString(490695666)
-        Me.ThirdButton.Size = New System.Drawing.Size(30, 19)
-        Me.ThirdButton.TabIndex = 5
-        Me.ThirdButton.Text = Global.Resources.StringDecoder2.Decode(1261223391)
+        Me.Bank1GpsButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.Bank1GpsButton.Location = New System.Drawing.Point(1, 65)
+        Me.Bank1GpsButton.Name = Global.[Shared].StringDecoder3.DecodeString(490695666)
+        Me.Bank1GpsButton.Size = New System.Drawing.Size(30, 19)
+        Me.Bank1GpsButton.TabIndex = 5
+        Me.Bank1GpsButton.Text = Global.Resources.StringDecoder2.Decode(1261223391)
         '
         'FifteenthLabel
         '

@@ -110,9 +110,9 @@ Partial Public Class WaterBottomProfileForm
                 ByVal e As System.EventArgs) Handles ConvertGpsLocation1MenuItem.Click
 
         'Convert the position format
-        [Shared].DrillingHelpers.OnConvertClick(FirstButton, ThirdTextBox, _
-                                FourthTextBox, SecondButton, _
-                                FirstTextBox, SecondTextBox)
+        [Shared].DrillingHelpers.OnConvertClick(Bank1LatitudeNsButton, Bank1LatitudeTextBox, _
+                                Bank1LatitudeDecimalTextBox, Bank1LongitudeEwButton, _
+                                Bank1LongitudeTextBox, Bank1LongitudeDecimalTextBox)
 
         ' The conversion above passes the location 1 controls in the order N/S button, latitude
         ' text, latitude decimal text, E/W button, longitude text, longitude decimal text.
@@ -129,7 +129,7 @@ Partial Public Class WaterBottomProfileForm
                 ByVal e As System.EventArgs) Handles ConvertGpsLocation2MenuItem.Click
 
         'Convert the position format
-        [Shared].DrillingHelpers.OnConvertClick(FourthButton, LatitudeTextBox, _
+        [Shared].DrillingHelpers.OnConvertClick(LatitudeNsButton, LatitudeTextBox, _
                                 LatitudeDecimalTextBox, LongitudeEwButton, _
                                 LongitudeTextBox, LongitudeDecimalTextBox)
 
@@ -141,7 +141,7 @@ Partial Public Class WaterBottomProfileForm
     ' Purpose: Get location 1
     '***************************************************************************
     Private Sub ReadGpsLocation1Click(ByVal sender As System.Object, _
-                                      ByVal e As System.EventArgs) Handles ThirdButton.Click
+                                      ByVal e As System.EventArgs) Handles Bank1GpsButton.Click
 
         ' When the required files are missing, no GPS dialog opens and only the menu is restored.
         If [Shared].DrillingHelpers.CheckRequiredFilesExist() Then
@@ -325,7 +325,7 @@ Partial Public Class WaterBottomProfileForm
 #Region "Dwars Profile"
 
     Private Sub AddNewProfile(ByVal sender As System.Object, _
-                              ByVal e As System.EventArgs) Handles CommandItem01.Click
+                              ByVal e As System.EventArgs) Handles NewProfileMenuItem.Click
 
         Dim intId As Integer
         Dim newProfile As B2B6DataProjectWaterBottomTraverseProfile

@@ -88,8 +88,8 @@ Partial Public Class WaterBottomProfileForm
         Next
         ' Opening either menu runs the same check, so menus cannot be used while this form's
         ' message is up.
-        AddHandler Me.CommandItem01.Popup, New EventHandler(AddressOf OnControlFocused)
-        AddHandler Me.CommandItem02.Popup, New EventHandler(AddressOf OnControlFocused)
+        AddHandler Me.NewProfileMenuItem.Popup, New EventHandler(AddressOf OnControlFocused)
+        AddHandler Me.MenuRootItem.Popup, New EventHandler(AddressOf OnControlFocused)
     End Sub
 
     ''' <summary>
@@ -100,7 +100,7 @@ Partial Public Class WaterBottomProfileForm
         ' A disposed panel means the message was closed, so the menus come back and nothing else
         ' is checked.
         If [Shared].SharedState.MessagePanel.IsDisposed Then
-            [Shared].DrillingHelpers.EnableMenuItems(Me.CommandItem01, Me.CommandItem02)
+            [Shared].DrillingHelpers.EnableMenuItems(Me.NewProfileMenuItem, Me.MenuRootItem)
             Exit Sub
         End If
         ' The panel counts as this form's only if its name is the form name plus a fixed suffix
@@ -109,7 +109,7 @@ Partial Public Class WaterBottomProfileForm
         If [Shared].SharedState.MessagePanel.Name = Me.Name & [Shared].StringDecoder3.DecodeString(490694694) And _
                [Shared].SharedState.MessagePanel.Visible Then
             [Shared].DrillingHelpers.FocusOkButton([Shared].SharedState.MessagePanel)
-            [Shared].DrillingHelpers.DisableMenuItems(Me.CommandItem01, Me.CommandItem02)
+            [Shared].DrillingHelpers.DisableMenuItems(Me.NewProfileMenuItem, Me.MenuRootItem)
         End If
 
     End Sub
@@ -188,10 +188,10 @@ Partial Public Class WaterBottomProfileForm
         ' filter.
         AddHandler Me.TextBox2.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.InputBox19.KeyPress, AddressOf Me.OnDigitKeyPress
-        AddHandler Me.ThirdTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
-        AddHandler Me.FourthTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
-        AddHandler Me.FirstTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
-        AddHandler Me.SecondTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
+        AddHandler Me.Bank1LatitudeTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
+        AddHandler Me.Bank1LatitudeDecimalTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
+        AddHandler Me.Bank1LongitudeTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
+        AddHandler Me.Bank1LongitudeDecimalTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.LatitudeTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.LatitudeDecimalTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
         AddHandler Me.LongitudeTextBox.KeyPress, AddressOf Me.OnDigitKeyPress
@@ -216,15 +216,15 @@ Partial Public Class WaterBottomProfileForm
     End Sub
 
     ''' <summary>
-    ''' Chooses FirstButton's new caption based on its current caption, then shows the matching
+    ''' Chooses Bank1LatitudeNsButton's new caption based on its current caption, then shows the matching
     ''' information message under the shared dialog title.
     ''' </summary>
-    Private Sub OnValidateFieldA(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
-        If Me.FirstButton.Text = [Shared].StringDecoder2.DecodeString(490694662) Then
-            Me.FirstButton.Text = Global.Resources.CharTable.Decrypt(1261223084)
+    Private Sub OnBank1LatitudeNsClick(ByVal sender As Object, ByVal e As EventArgs) Handles Bank1LatitudeNsButton.Click
+        If Me.Bank1LatitudeNsButton.Text = [Shared].StringDecoder2.DecodeString(490694662) Then
+            Me.Bank1LatitudeNsButton.Text = Global.Resources.CharTable.Decrypt(1261223084)
             MsgBox([Shared].StringDecoder.Decode(490694719), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         Else
-            Me.FirstButton.Text = Global.Resources.StringDecoder3.GetString(1261223414)
+            Me.Bank1LatitudeNsButton.Text = Global.Resources.StringDecoder3.GetString(1261223414)
             MsgBox(Global.Resources.StringDecoder2.Decode(1261223415), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         End If
 
@@ -232,15 +232,15 @@ Partial Public Class WaterBottomProfileForm
 
 
     ''' <summary>
-    ''' Same caption switch and message for SecondButton, with its own pair of texts.
+    ''' Same caption switch and message for Bank1LongitudeEwButton, with its own pair of texts.
     ''' </summary>
-    Private Sub OnValidateFieldB(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButton.Click
+    Private Sub OnBank1LongitudeEwClick(ByVal sender As Object, ByVal e As EventArgs) Handles Bank1LongitudeEwButton.Click
 
-        If Me.SecondButton.Text = [Shared].StringDecryptor.DecodeString(1261223277) Then
-            Me.SecondButton.Text = Global.Resources.StringDecoder2.Decode(1261223264)
+        If Me.Bank1LongitudeEwButton.Text = [Shared].StringDecryptor.DecodeString(1261223277) Then
+            Me.Bank1LongitudeEwButton.Text = Global.Resources.StringDecoder2.Decode(1261223264)
             MsgBox([Shared].StringDecoder2.DecodeString(490694685), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         Else
-            Me.SecondButton.Text = Global.Resources.StringDecoder.GetString(1261223395)
+            Me.Bank1LongitudeEwButton.Text = Global.Resources.StringDecoder.GetString(1261223395)
             MsgBox([Shared].StringDecoder3.DecodeString(490694695), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         End If
     End Sub
@@ -250,13 +250,13 @@ Partial Public Class WaterBottomProfileForm
     ''' The test is inverted here: any caption other than the compared text takes the first branch.
     ''' For example, a caption left blank or unexpected also switches.
     ''' </summary>
-    Private Sub OnValidateFieldC(ByVal sender As Object, ByVal e As EventArgs) Handles FourthButton.Click
+    Private Sub OnLatitudeNsClick(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeNsButton.Click
 
-        If Me.FourthButton.Text <> Global.Resources.StringDecoder3.GetString(1261223414) Then
-            Me.FourthButton.Text = Global.Resources.CharTable.Decrypt(1261223267)
+        If Me.LatitudeNsButton.Text <> Global.Resources.StringDecoder3.GetString(1261223414) Then
+            Me.LatitudeNsButton.Text = Global.Resources.CharTable.Decrypt(1261223267)
             MsgBox([Shared].StringDecoder.Decode(490695454), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         Else
-            Me.FourthButton.Text = [Shared].StringDecoder3.DecodeString(490694812)
+            Me.LatitudeNsButton.Text = [Shared].StringDecoder3.DecodeString(490694812)
             MsgBox([Shared].StringDecryptor.DecodeString(1261223468), MsgBoxStyle.Information, [Shared].SharedState.strDialogTitle)
         End If
 
@@ -264,10 +264,10 @@ Partial Public Class WaterBottomProfileForm
 
 
     ''' <summary>
-    ''' Same inverted test for LongitudeEwButton, compared against the resource text SecondButton receives
+    ''' Same inverted test for LongitudeEwButton, compared against the resource text Bank1LongitudeEwButton receives
     ''' in its else branch.
     ''' </summary>
-    Private Sub OnValidateFieldD(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeEwButton.Click
+    Private Sub OnLongitudeEwClick(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeEwButton.Click
 
         If Me.LongitudeEwButton.Text <> Global.Resources.StringDecoder.GetString(1261223395) Then
             Me.LongitudeEwButton.Text = Global.Resources.StringDecoder2.Decode(1261223280)
@@ -283,25 +283,25 @@ Partial Public Class WaterBottomProfileForm
     ''' Counts as an edit only while the shared blnTextBoxChanged flag is True. With it False,
     ''' setting Text programmatically leaves the markers, time and fonts alone.
     ''' </summary>
-    Private Sub OnFieldAChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdTextBox.TextChanged
+    Private Sub OnBank1LatitudeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Bank1LatitudeTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged = True Then
-            _bank2LatitudeChanged = True
+            _bank1LatitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
             ' False selects the regular style, so every group A field shows upright text after any
             ' one of them is edited.
-            SetFontBoldGroupA(False)
+            SetFontItalicGroupA(False)
         End If
     End Sub
 
 
     ''' <summary>
-    ''' Same effect as OnFieldAChanged: it sets the same marker and the bank 1 time.
+    ''' Same effect as OnBank1LatitudeChanged: it sets the same marker and the bank 1 time.
     ''' </summary>
-    Private Sub OnFieldBChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FourthTextBox.TextChanged
+    Private Sub OnBank1LatitudeDecimalChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Bank1LatitudeDecimalTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged = True Then
-            _bank2LatitudeChanged = True
+            _bank1LatitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupA(False)
+            SetFontItalicGroupA(False)
         End If
 
     End Sub
@@ -310,22 +310,22 @@ Partial Public Class WaterBottomProfileForm
     ''' Sets the bank 1 longitude marker but shares the bank 1 time and group A font reset with the
     ''' two handlers above.
     ''' </summary>
-    Private Sub OnFieldCChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FirstTextBox.TextChanged
+    Private Sub OnBank1LongitudeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Bank1LongitudeTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged = True Then
             _bank1LongitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupA(False)
+            SetFontItalicGroupA(False)
         End If
 
     End Sub
 
 
-    Private Sub OnFieldDChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SecondTextBox.TextChanged
+    Private Sub OnBank1LongitudeDecimalChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Bank1LongitudeDecimalTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank1LongitudeChanged = True
             _bank1MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupA(False)
+            SetFontItalicGroupA(False)
         End If
     End Sub
 
@@ -334,21 +334,21 @@ Partial Public Class WaterBottomProfileForm
     ''' The group B handlers stamp _bank2MeasuringTime and reset the latitude and longitude boxes'
     ''' style.
     ''' </summary>
-    Private Sub OnFieldEChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeTextBox.TextChanged
+    Private Sub OnLatitudeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
-            _bank1LatitudeChanged = True
+            _bank2LatitudeChanged = True
             _bank2MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupB(False)
+            SetFontItalicGroupB(False)
         End If
     End Sub
 
-    Private Sub OnFieldFChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeDecimalTextBox.TextChanged
+    Private Sub OnLatitudeDecimalChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeDecimalTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
-            _bank1LatitudeChanged = True
+            _bank2LatitudeChanged = True
             _bank2MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupB(False)
+            SetFontItalicGroupB(False)
         End If
     End Sub
 
@@ -356,22 +356,22 @@ Partial Public Class WaterBottomProfileForm
     ''' <summary>
     ''' Same as the two handlers above except for which marker is set.
     ''' </summary>
-    Private Sub OnFieldGChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeTextBox.TextChanged
+    Private Sub OnLongitudeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank2LongitudeChanged = True
             _bank2MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupB(False)
+            SetFontItalicGroupB(False)
         End If
     End Sub
 
 
-    Private Sub OnFieldHChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeDecimalTextBox.TextChanged
+    Private Sub OnLongitudeDecimalChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeDecimalTextBox.TextChanged
         If [Shared].SharedState.blnTextBoxChanged Then
 
             _bank2LongitudeChanged = True
             _bank2MeasuringTime = System.DateTime.Now
-            SetFontBoldGroupB(False)
+            SetFontItalicGroupB(False)
         End If
     End Sub
 
@@ -380,22 +380,22 @@ Partial Public Class WaterBottomProfileForm
     ''' True sets all four group A boxes to italic and False sets them to regular. Size is always 8
     ''' and the current font family is kept.
     ''' </summary>
-    Private Sub SetFontBoldGroupA(ByVal blnDateTimeEntryEnabled As Boolean)
-        If blnDateTimeEntryEnabled Then
+    Private Sub SetFontItalicGroupA(ByVal blnItalic As Boolean)
+        If blnItalic Then
 
             ' A new Font is built each time because a control's Font style cannot be changed in
             ' place.
-            Me.ThirdTextBox.Font = New Font(Me.ThirdTextBox.Font.Name, 8, FontStyle.Italic)
-            Me.FourthTextBox.Font = New Font(Me.FourthTextBox.Font.Name, 8, FontStyle.Italic)
-            Me.FirstTextBox.Font = New Font(Me.FirstTextBox.Font.Name, 8, FontStyle.Italic)
-            Me.SecondTextBox.Font = New Font(Me.SecondTextBox.Font.Name, 8, FontStyle.Italic)
+            Me.Bank1LatitudeTextBox.Font = New Font(Me.Bank1LatitudeTextBox.Font.Name, 8, FontStyle.Italic)
+            Me.Bank1LatitudeDecimalTextBox.Font = New Font(Me.Bank1LatitudeDecimalTextBox.Font.Name, 8, FontStyle.Italic)
+            Me.Bank1LongitudeTextBox.Font = New Font(Me.Bank1LongitudeTextBox.Font.Name, 8, FontStyle.Italic)
+            Me.Bank1LongitudeDecimalTextBox.Font = New Font(Me.Bank1LongitudeDecimalTextBox.Font.Name, 8, FontStyle.Italic)
 
 
         Else
-            Me.ThirdTextBox.Font = New Font(Me.ThirdTextBox.Font.Name, 8, FontStyle.Regular)
-            Me.FourthTextBox.Font = New Font(Me.FourthTextBox.Font.Name, 8, FontStyle.Regular)
-            Me.FirstTextBox.Font = New Font(Me.FirstTextBox.Font.Name, 8, FontStyle.Regular)
-            Me.SecondTextBox.Font = New Font(Me.SecondTextBox.Font.Name, 8, FontStyle.Regular)
+            Me.Bank1LatitudeTextBox.Font = New Font(Me.Bank1LatitudeTextBox.Font.Name, 8, FontStyle.Regular)
+            Me.Bank1LatitudeDecimalTextBox.Font = New Font(Me.Bank1LatitudeDecimalTextBox.Font.Name, 8, FontStyle.Regular)
+            Me.Bank1LongitudeTextBox.Font = New Font(Me.Bank1LongitudeTextBox.Font.Name, 8, FontStyle.Regular)
+            Me.Bank1LongitudeDecimalTextBox.Font = New Font(Me.Bank1LongitudeDecimalTextBox.Font.Name, 8, FontStyle.Regular)
         End If
 
     End Sub
@@ -404,8 +404,8 @@ Partial Public Class WaterBottomProfileForm
     ''' Group B counterpart covering the latitude and longitude whole and decimal boxes, with the
     ''' same True-italic, False-regular rule at size 8.
     ''' </summary>
-    Private Sub SetFontBoldGroupB(ByVal blnDateTimeEntryEnabled As Boolean)
-        If blnDateTimeEntryEnabled Then
+    Private Sub SetFontItalicGroupB(ByVal blnItalic As Boolean)
+        If blnItalic Then
 
             Me.LatitudeTextBox.Font = New Font(Me.LatitudeTextBox.Font.Name, 8, FontStyle.Italic)
             Me.LatitudeDecimalTextBox.Font = New Font(Me.LatitudeDecimalTextBox.Font.Name, 8, FontStyle.Italic)

@@ -14,7 +14,7 @@ Namespace EvraNo
         ''' shows it. It does nothing unless the inputs validate and the project already holds at
         ''' least one profile.
         ''' </summary>
-        Private Sub AddProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstMenuItem.Click
+        Private Sub CopyProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyCurrentProfileMenuItem.Click
             Cursor.Current = Cursors.WaitCursor
             SharedState.blnTextBoxChanged = False
 
@@ -92,11 +92,11 @@ Namespace EvraNo
         End Sub
 
         ''' <summary>
-        ''' Despite its name, this handler deletes the current profile after a confirmation panel; a
+        ''' Deletes the current profile after a confirmation panel; a
         ''' profile locked with "&lt;Selectie&gt;" skips everything except resetting the cursor and
         ''' menu.
         ''' </summary>
-        Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
+        Private Sub DeleteProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteProfileMenuItem.Click
             Dim profielCounter As Double
             Dim CheckData As String
 
@@ -155,7 +155,7 @@ Namespace EvraNo
         ''' Validates, stores the form into the current profile, then runs the main menu's project
         ''' save; failed validation saves nothing but still restores the menu.
         ''' </summary>
-        Private Sub Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdMenuItem.Click
+        Private Sub Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click
             If Not ValidateInputs() Then
                 Menu = _mainMenu
                 Exit Sub
@@ -247,31 +247,31 @@ Namespace EvraNo
             If DrillingHelpers.NormalizeFileName(_currentProfile.Bank1Lattitude) <> "  °  ,  ''" Then
                 ' Each coordinate button reads "Wijzig" when its normalized value differs from the
                 ' fixed pattern, and "GPS" otherwise.
-                FirstButton.Text = "Wijzig"
+                Bank1LatitudeNsButton.Text = "Wijzig"
             Else
-                FirstButton.Text = "GPS"
+                Bank1LatitudeNsButton.Text = "GPS"
             End If
-            ThirdTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentProfile.Bank1Lattitude)
-            FourthTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank1Lattitude, 6)
+            Bank1LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentProfile.Bank1Lattitude)
+            Bank1LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank1Lattitude, 6)
 
             If DrillingHelpers.NormalizeFileName(_currentProfile.Bank1Longitude) <> "  °  ,  ''" Then
-                SecondButton.Text = "Wijzig"
+                Bank1LongitudeEwButton.Text = "Wijzig"
             Else
-                SecondButton.Text = "GPS"
+                Bank1LongitudeEwButton.Text = "GPS"
             End If
-            FirstTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentProfile.Bank1Longitude)
-            SecondTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank1Longitude, 6)
+            Bank1LongitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentProfile.Bank1Longitude)
+            Bank1LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank1Longitude, 6)
 
             If DrillingHelpers.BuildMeasurementStatus(2, _currentProfile, 1) <> "  °  ,  ''" Then
-                SetFontBoldGroupA(False)
+                SetFontItalicGroupA(False)
             Else
-                SetFontBoldGroupA(True)
+                SetFontItalicGroupA(True)
             End If
 
             If DrillingHelpers.NormalizeFileName(_currentProfile.Bank2Lattitude) <> "  °  ,  ''" Then
-                FourthButton.Text = "Wijzig"
+                LatitudeNsButton.Text = "Wijzig"
             Else
-                FourthButton.Text = "GPS"
+                LatitudeNsButton.Text = "GPS"
             End If
             LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(_currentProfile.Bank2Lattitude)
             LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank2Lattitude, 6)
@@ -285,9 +285,9 @@ Namespace EvraNo
             LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_currentProfile.Bank2Longitude, 6)
 
             If DrillingHelpers.BuildMeasurementStatus(2, _currentProfile, 2) <> "  °  ,  ''" Then
-                SetFontBoldGroupB(False)
+                SetFontItalicGroupB(False)
             Else
-                SetFontBoldGroupB(True)
+                SetFontItalicGroupB(True)
             End If
 
             If _currentProfile.Soundings IsNot Nothing Then

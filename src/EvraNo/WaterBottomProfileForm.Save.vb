@@ -24,14 +24,14 @@ Partial Public Class WaterBottomProfileForm
                 DrillingHelpers.MarkDataChanged()
             End If
             'Save bank 1 latitude
-            If _bank2LatitudeChanged = True Then
-                ' Builds the coordinate text. If FirstButton's text starts with "N", the result is
-                ' "N" & ThirdTextBox & separator & FourthTextBox, where the separator is "_"
-                ' unless FourthTextBox is "Minuten". For example, "51" and "12" give "N51_12". The
+            If _bank1LatitudeChanged = True Then
+                ' Builds the coordinate text. If Bank1LatitudeNsButton's text starts with "N", the result is
+                ' "N" & Bank1LatitudeTextBox & separator & Bank1LatitudeDecimalTextBox, where the separator is "_"
+                ' unless Bank1LatitudeDecimalTextBox is "Minuten". For example, "51" and "12" give "N51_12". The
                 ' other branch tests for "Secondes" instead. IIf evaluates both branches and
                 ' returns Object, hence the ToString calls.
-                If _currentProfile.Bank1Lattitude <> IIf(Mid(FirstButton.Text, 1, 1) = "N", "N" & ThirdTextBox.Text & IIf(FourthTextBox.Text <> "Minuten", "_", "Minutes").ToString & FourthTextBox.Text, ThirdTextBox.Text & IIf(FourthTextBox.Text <> "Secondes", "_", "Seconds").ToString & FourthTextBox.Text).ToString Then
-                    _currentProfile.Bank1Lattitude = IIf(Mid(FirstButton.Text, 1, 1) = "N", "N" & ThirdTextBox.Text & IIf(FourthTextBox.Text <> "Minuten", "_", "Minutes").ToString & FourthTextBox.Text, ThirdTextBox.Text & IIf(FourthTextBox.Text <> "Secondes", "_", "Seconds").ToString & FourthTextBox.Text).ToString
+                If _currentProfile.Bank1Lattitude <> IIf(Mid(Bank1LatitudeNsButton.Text, 1, 1) = "N", "N" & Bank1LatitudeTextBox.Text & IIf(Bank1LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & Bank1LatitudeDecimalTextBox.Text, Bank1LatitudeTextBox.Text & IIf(Bank1LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & Bank1LatitudeDecimalTextBox.Text).ToString Then
+                    _currentProfile.Bank1Lattitude = IIf(Mid(Bank1LatitudeNsButton.Text, 1, 1) = "N", "N" & Bank1LatitudeTextBox.Text & IIf(Bank1LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & Bank1LatitudeDecimalTextBox.Text, Bank1LatitudeTextBox.Text & IIf(Bank1LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & Bank1LatitudeDecimalTextBox.Text).ToString
                     DrillingHelpers.MarkDataChanged()
                 End If
                 ' These run whenever the flag is set, even if the coordinate text is unchanged,
@@ -43,10 +43,10 @@ Partial Public Class WaterBottomProfileForm
             End If
             'Save bank 1 longitude
             If _bank1LongitudeChanged = True Then
-                ' Same pattern with SecondButton and an "E" prefix. FirstTextBox "4" and
-                ' SecondTextBox "30" give "E4_30".
-                If _currentProfile.Bank1Longitude <> IIf(Mid(SecondButton.Text, 1, 1) = "E", "E" & FirstTextBox.Text & IIf(SecondTextBox.Text <> "Minuten", "_", "Minutes").ToString & SecondTextBox.Text, FirstTextBox.Text & IIf(SecondTextBox.Text <> "Secondes", "_", "Seconds").ToString & SecondTextBox.Text).ToString Then
-                    _currentProfile.Bank1Longitude = IIf(Mid(SecondButton.Text, 1, 1) = "E", "E" & FirstTextBox.Text & IIf(SecondTextBox.Text <> "Minuten", "_", "Minutes").ToString & SecondTextBox.Text, FirstTextBox.Text & IIf(SecondTextBox.Text <> "Secondes", "_", "Seconds").ToString & SecondTextBox.Text).ToString
+                ' Same pattern with Bank1LongitudeEwButton and an "E" prefix. Bank1LongitudeTextBox "4" and
+                ' Bank1LongitudeDecimalTextBox "30" give "E4_30".
+                If _currentProfile.Bank1Longitude <> IIf(Mid(Bank1LongitudeEwButton.Text, 1, 1) = "E", "E" & Bank1LongitudeTextBox.Text & IIf(Bank1LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & Bank1LongitudeDecimalTextBox.Text, Bank1LongitudeTextBox.Text & IIf(Bank1LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & Bank1LongitudeDecimalTextBox.Text).ToString Then
+                    _currentProfile.Bank1Longitude = IIf(Mid(Bank1LongitudeEwButton.Text, 1, 1) = "E", "E" & Bank1LongitudeTextBox.Text & IIf(Bank1LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & Bank1LongitudeDecimalTextBox.Text, Bank1LongitudeTextBox.Text & IIf(Bank1LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & Bank1LongitudeDecimalTextBox.Text).ToString
                     DrillingHelpers.MarkDataChanged()
                 End If
                 ' The literal strings written to Grid, Norhting and Easting differ from block to
@@ -58,11 +58,11 @@ Partial Public Class WaterBottomProfileForm
                 _currentProfile.Bank1Easting = "Lambert 1972"
             End If
             'Save bank 2 latitude
-            If _bank1LatitudeChanged = True Then
-                ' Same construction for bank 2 from FourthButton and the latitude boxes, with an
+            If _bank2LatitudeChanged = True Then
+                ' Same construction for bank 2 from LatitudeNsButton and the latitude boxes, with an
                 ' "N" prefix and the "Minuten"/"Secondes" tests deciding the separator.
-                If _currentProfile.Bank2Lattitude <> IIf(Mid(FourthButton.Text, 1, 1) = "N", "N" & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LatitudeDecimalTextBox.Text, LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LatitudeDecimalTextBox.Text).ToString Then
-                    _currentProfile.Bank2Lattitude = IIf(Mid(FourthButton.Text, 1, 1) = "N", "N" & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LatitudeDecimalTextBox.Text, LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LatitudeDecimalTextBox.Text).ToString
+                If _currentProfile.Bank2Lattitude <> IIf(Mid(LatitudeNsButton.Text, 1, 1) = "N", "N" & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LatitudeDecimalTextBox.Text, LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LatitudeDecimalTextBox.Text).ToString Then
+                    _currentProfile.Bank2Lattitude = IIf(Mid(LatitudeNsButton.Text, 1, 1) = "N", "N" & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LatitudeDecimalTextBox.Text, LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LatitudeDecimalTextBox.Text).ToString
                     DrillingHelpers.MarkDataChanged()
                 End If
                 ' Uses _bank2MeasuringTime. The bank 2 longitude block below overwrites these grid

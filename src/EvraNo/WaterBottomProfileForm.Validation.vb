@@ -181,7 +181,7 @@ Namespace EvraNo
             If ValidateInputs Then
                 ' A False from the helper fails validation; no message or focus change is made in
                 ' this method.
-                If Not DrillingHelpers.ValidateCoordinateRanges(ThirdTextBox, FourthTextBox, FirstTextBox, SecondTextBox) Then
+                If Not DrillingHelpers.ValidateCoordinateRanges(Bank1LatitudeTextBox, Bank1LatitudeDecimalTextBox, Bank1LongitudeTextBox, Bank1LongitudeDecimalTextBox) Then
                     ValidateInputs = False
                 End If
             End If
@@ -251,16 +251,16 @@ Namespace EvraNo
         ''' </summary>
         Private Sub FillCoordinates(ByVal intLocation As Integer)
             If intLocation = 1 Then
-                FirstButton.Text = Mid(SharedState.strLatitude, 1, 1)
+                Bank1LatitudeNsButton.Text = Mid(SharedState.strLatitude, 1, 1)
                 ' Substring(1) needs SharedState.strLatitude and strLongitude to hold at least one
                 ' character.
-                ThirdTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLatitude.Substring(1))
-                FourthTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLatitude.Substring(1), 6)
-                SecondButton.Text = Mid(SharedState.strLongitude, 1, 1)
-                FirstTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLongitude.Substring(1))
-                SecondTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLongitude.Substring(1), 6)
+                Bank1LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLatitude.Substring(1))
+                Bank1LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLatitude.Substring(1), 6)
+                Bank1LongitudeEwButton.Text = Mid(SharedState.strLongitude, 1, 1)
+                Bank1LongitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLongitude.Substring(1))
+                Bank1LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLongitude.Substring(1), 6)
             ElseIf intLocation = 2 Then
-                FourthButton.Text = Mid(SharedState.strLatitude, 1, 1)
+                LatitudeNsButton.Text = Mid(SharedState.strLatitude, 1, 1)
                 LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLatitude.Substring(1))
                 LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLatitude.Substring(1), 6)
                 LongitudeEwButton.Text = Mid(SharedState.strLongitude, 1, 1)

@@ -54,9 +54,9 @@ Partial Public Class WaterBottomProfileForm
     ''' One flag for each bank and axis, all False at start, so an edit to one coordinate cannot
     ''' mark any of the other three as changed.
     ''' </summary>
-    Private _bank2LatitudeChanged As Boolean = False
-    Private _bank1LongitudeChanged As Boolean = False
     Private _bank1LatitudeChanged As Boolean = False
+    Private _bank1LongitudeChanged As Boolean = False
+    Private _bank2LatitudeChanged As Boolean = False
     Private _bank2LongitudeChanged As Boolean = False
 
     ''' <summary>

@@ -125,9 +125,9 @@ Public Class SurveyTests
                                                 Dim before = L.Messages().Count
                                                 TestHost.Answer(DialogResult.OK)
                                                 Select Case action
-                                                    Case "new" : f.CommandItem01.PerformClick()
-                                                    Case "copy" : f.FirstMenuItem.PerformClick()
-                                                    Case "save" : f.ThirdMenuItem.PerformClick()
+                                                    Case "new" : f.NewProfileMenuItem.PerformClick()
+                                                    Case "copy" : f.CopyCurrentProfileMenuItem.PerformClick()
+                                                    Case "save" : f.SaveFileMenuItem.PerformClick()
                                                     Case "close" : f.Close()
                                                 End Select
                                                 refusals = L.Messages().Skip(before).ToList()
@@ -156,9 +156,9 @@ Public Class SurveyTests
                          TestHost.AnswerPanel(6)
                          TestHost.AnswerPanel(6)
                          OpenProfiles(proj, Sub(f)
-                                                f.SecondMenuItem.PerformClick()
+                                                f.DeleteProfileMenuItem.PerformClick()
                                                 shown.Add(String.Join(",", proj.WaterBottomTraverseProfiles.Select(Function(p) p.ID & "=" & p.ProfileName)) & " on screen " & f.TextBox1.Text)
-                                                f.SecondMenuItem.PerformClick()
+                                                f.DeleteProfileMenuItem.PerformClick()
                                                 shown.Add(String.Join(",", proj.WaterBottomTraverseProfiles.Select(Function(p) p.ID & "=" & p.ProfileName)) & " on screen " & f.TextBox1.Text)
                                                 L.CloseScreen(f)
                                             End Sub)
