@@ -98,7 +98,7 @@ Partial Public Class MainForm2
             SelectProjectIndex(0)
             SelectProjectById(CInt(SelectionComboBox.Text))
             FillFormFromProject()
-            FifthLabel.Text = strFilename
+            FileNameLabel.Text = strFilename
             DrillingHelpers.LoadAdditionalLabs()
             DrillingHelpers.ClearRecoveryData()
             blnLoaded = True
@@ -213,18 +213,18 @@ Partial Public Class MainForm2
     ''' </summary>
     Private Sub FillFormFromProject()
 
-        FourthLabel.Text = curProject.ProjectNumber
+        ProjectNumberLabel.Text = curProject.ProjectNumber
         Label32.Text = curProject.ResearchType
         Label30.Text = curProject.Phase
 
-        ThirdLabel.Text = curProject.FieldWorkOffice
+        FieldWorkOfficeLabel.Text = curProject.FieldWorkOffice
         Label7.Text = curProject.SponsorCompany
         lblOpdrachtgeverProjectNummer.Text = curProject.SponsorProjectNumber
         Label5.Text = curProject.SponsorContactPerson
         Label3.Text = curProject.SponsorContactPersonMobileNumber
 
-        SixteenthLabel.Text = curProject.ProjectLeader
-        FourteenthLabel.Text = curProject.ProjectLeaderMobileNumber
+        ProjectLeaderLabel.Text = curProject.ProjectLeader
+        ProjectLeaderMobileLabel.Text = curProject.ProjectLeaderMobileNumber
         Label26.Text = curProject.LocationContactPerson
         Label25.Text = curProject.LocationContactPersonMobileNumber
 
@@ -286,7 +286,7 @@ Partial Public Class MainForm2
     End Sub
 
     Public Sub ClearForm()
-        FifthLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        FileNameLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
 
         ' The DataSource must be removed before Items.Clear, because the items of a bound ComboBox
         ' cannot be changed.
@@ -294,8 +294,8 @@ Partial Public Class MainForm2
         SelectionComboBox.Items.Clear()
         SelectionComboBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
 
-        FourthLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        ThirdLabel.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        ProjectNumberLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        FieldWorkOfficeLabel.Text = Global.[Shared].StringDecoder.Decode(490695054)
         ActionButton.Visible = True
 
 
@@ -303,8 +303,8 @@ Partial Public Class MainForm2
         Label5.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
         Label3.Text = Global.[Shared].StringDecoder.Decode(490695054)
 
-        SixteenthLabel.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
-        FourteenthLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        ProjectLeaderLabel.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        ProjectLeaderMobileLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
         Label26.Text = Global.Resources.StringDecoder3.GetString(1261222982)
         Label25.Text = Global.Resources.StringDecoder.GetString(1261222976)
 
@@ -340,7 +340,7 @@ Partial Public Class MainForm2
     ''' The second dialog opens only if blnCloseCallingForm is still False after the first dialog
     ''' closes. The flag is reset afterwards so the next call starts from False.
     ''' </summary>
-    Private Sub OpenFormsAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeventhMenuItem.Click
+    Private Sub OnAddSamplerClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddSamplerMenuItem.Click
 
         Using frmMonsternemersOvernemen As New EntryForm
 
@@ -361,7 +361,7 @@ Partial Public Class MainForm2
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub OpenMonsternemersForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EighthMenuItem.Click
+    Private Sub OnEditSamplersClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditSamplersMenuItem.Click
 
         ' The first sampler entry chooses the form. SmartFieldForm opens when the entry differs
         ' from the resource string, and EntryForm opens otherwise.
@@ -387,7 +387,7 @@ Partial Public Class MainForm2
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub OpenOtherForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NinthMenuItem.Click
+    Private Sub OnChooseSamplersClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChooseSamplersMenuItem.Click
 
         If strMonsternemersArray(1, 1) <> Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
             Using frmProjectleider As New MonsterNameForm
@@ -433,7 +433,7 @@ Partial Public Class MainForm2
     ''' method only resets the data. If both comparisons on strFilespec hold, both prompts appear
     ''' and only the second answer counts.
     ''' </summary>
-    Private Sub RunSaveWorkflow(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
+    Private Sub OnNewDataFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewDataFileMenuItem.Click
 
         Dim dModalReturnValue As Double
 

@@ -14,7 +14,7 @@ Partial Public Class MainForm2
     '=========================================================================
     ' Menu events
     '=========================================================================
-    Private Sub OnSaveChangesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdMenuItem.Click
+    Private Sub OnOpenDataFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenDataFileMenuItem.Click
 
         ' iBtn stays at its default of zero when no prompt is shown, so the blnCurrentDataChanged
         ' checks further down decide the path in that case.
@@ -56,7 +56,7 @@ Partial Public Class MainForm2
 
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenthMenuItem.Click
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
         Close()
         Menu = _mainMenu
     End Sub
@@ -87,7 +87,7 @@ Partial Public Class MainForm2
     ''' Always asks for a name through PickProject. It then saves only if that dialog set
     ''' blnSaveDataFile and the spec differs from the compared value.
     ''' </summary>
-    Private Sub AfterSave(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthMenuItem.Click
+    Private Sub OnSaveAsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsMenuItem.Click
         PickProject()
         If SharedState.strFilespec <> [Shared].StringDecoder.Decode(490695054) And SharedState.blnSaveDataFile = True Then
             TrySaveData()
@@ -101,7 +101,7 @@ Partial Public Class MainForm2
     ''' EmailForm opens only when ConfirmDiscardChanges returns True. The Using block disposes the
     ''' form after its modal dialog closes.
     ''' </summary>
-    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdVerzendenPerEmail.Click
+    Private Sub OnSendByEmailClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdVerzendenPerEmail.Click
         If ConfirmDiscardChanges() Then
             Using frm As New EmailForm
                 frm.curProject = curProject
@@ -168,7 +168,7 @@ Partial Public Class MainForm2
 
 
 #Region "MIP events of form MainForm2"
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthMenuItem.Click
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseMenuItem.Click
         Close()
         Menu = _mainMenu
     End Sub
@@ -179,7 +179,7 @@ Partial Public Class MainForm2
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnNewProjectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EleventhMenuItem.Click
+    Private Sub OnNewProjectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewProjectMenuItem.Click
         ' New ID is the highest existing ID plus one. For example, IDs 1, 4 and 2 give 5. With no
         ' Projects list the new ID is 1.
         Dim newProjectNr As Integer = 0
@@ -200,7 +200,7 @@ Partial Public Class MainForm2
         item.ProjectNumber = Resources.StringDecoder3.GetString(1261222951) & newProjectNr.ToString
         SharedState.myB2B6Data.AddProject(item, False)
         ClearForm()
-        FifthLabel.Text = SharedState.strFilename
+        FileNameLabel.Text = SharedState.strFilename
         ' Selects the last index of Projects, then reads the combo text back as an integer ID to
         ' set curProject. CInt throws if that text is not numeric.
         SelectProjectIndex(SharedState.myB2B6Data.Projects.Count - 1)
@@ -214,7 +214,7 @@ Partial Public Class MainForm2
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnEditProjectsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TwelfthMenuItem.Click
+    Private Sub OnEditProjectsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditProjectMenuItem.Click
 
         ShowProjectEditor()
         Menu = _mainMenu
@@ -283,7 +283,7 @@ Partial Public Class MainForm2
         'Create a new datafile
         SharedState.strFilespec = Resources.CharTable.Decrypt(1261222980)
         ' Location, folder and file name are reset to decoded defaults. The filespec value set
-        ' just above is the one OnSaveChangesClick and ConfirmDiscardChanges compare against
+        ' just above is the one OnOpenDataFileClick and ConfirmDiscardChanges compare against
         ' before calling PickProject.
         SharedState.strLocation = [Shared].StringDecoder3.DecodeString(490695052)
         SharedState.strFolder = [Shared].StringDecoder2.DecodeString(490695055)
@@ -386,7 +386,7 @@ Partial Public Class MainForm2
             ' OK sets blnSaveDataFile and shows the file name. Any other result clears the flag,
             ' so callers skip TrySaveData.
             If frm.DialogResult = Windows.Forms.DialogResult.OK Then
-                FifthLabel.Text = SharedState.strFilename
+                FileNameLabel.Text = SharedState.strFilename
                 SharedState.blnSaveDataFile = True
             Else
                 SharedState.blnSaveDataFile = False
@@ -501,7 +501,7 @@ Partial Public Class MainForm2
                     SharedState.strFolder = Resources.CharTable.Decrypt(1261222980)
                 End If
 
-                FifthLabel.Text = SharedState.strFilename
+                FileNameLabel.Text = SharedState.strFilename
 
             Else
                 ' This suffix marks a cancelled browse for RefreshForm, which removes it again.
@@ -534,7 +534,7 @@ Partial Public Class MainForm2
             Catch ex As Exception
                 MsgBox([Shared].StringDecoder3.DecodeString(490695129), MsgBoxStyle.Critical, SharedState.strDialogTitle)
                 SharedState.strFilename = [Shared].StringDecoder2.DecodeString(490695055)
-                FifthLabel.Text = [Shared].StringDecoder2.DecodeString(490695055)
+                FileNameLabel.Text = [Shared].StringDecoder2.DecodeString(490695055)
                 blnResult = False
             End Try
         End If

@@ -273,10 +273,10 @@ Stap0:
             AddHandler MainTabControl.GotFocus, AddressOf OnControlFocusChanged
 
             'Menu
-            AddHandler FirstMenuItem.Popup, AddressOf OnControlFocusChanged
+            AddHandler FileMenuItem.Popup, AddressOf OnControlFocusChanged
             ' Opening a menu runs the same check, so menus can be disabled while a message is
             ' showing.
-            AddHandler SixthMenuItem.Popup, AddressOf OnControlFocusChanged
+            AddHandler ProjectDataMenuItem.Popup, AddressOf OnControlFocusChanged
 
         End Sub
 
@@ -287,12 +287,12 @@ Stap0:
         ''' </summary>
         Private Sub OnControlFocusChanged(ByVal sender As Object, ByVal e As EventArgs)
             If SharedState.MessagePanel.IsDisposed Then
-                DrillingHelpers.EnableMenuItems(FirstMenuItem, SixthMenuItem)
+                DrillingHelpers.EnableMenuItems(FileMenuItem, ProjectDataMenuItem)
                 Exit Sub
             Else
                 If (SharedState.MessagePanel.Name = Me.Name & Global.Resources.StringDecoder.GetString(1261223422) And SharedState.MessagePanel.Visible = True) Then
                     DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
-                    DrillingHelpers.DisableMenuItems(FirstMenuItem, SixthMenuItem)
+                    DrillingHelpers.DisableMenuItems(FileMenuItem, ProjectDataMenuItem)
                 End If
             End If
 

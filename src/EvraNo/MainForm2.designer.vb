@@ -8,23 +8,23 @@ Partial Class MainForm2
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me._mainMenu = New System.Windows.Forms.MainMenu
-        Me.FirstMenuItem = New System.Windows.Forms.MenuItem
-        Me.SecondMenuItem = New System.Windows.Forms.MenuItem
-        Me.ThirdMenuItem = New System.Windows.Forms.MenuItem
-        Me.FourthMenuItem = New System.Windows.Forms.MenuItem
+        Me.FileMenuItem = New System.Windows.Forms.MenuItem
+        Me.NewDataFileMenuItem = New System.Windows.Forms.MenuItem
+        Me.OpenDataFileMenuItem = New System.Windows.Forms.MenuItem
+        Me.CloseMenuItem = New System.Windows.Forms.MenuItem
         Me.SaveMenuItem = New System.Windows.Forms.MenuItem
-        Me.FifthMenuItem = New System.Windows.Forms.MenuItem
+        Me.SaveAsMenuItem = New System.Windows.Forms.MenuItem
         Me.cmdVerzendenPerEmail = New System.Windows.Forms.MenuItem
-        Me.TenthMenuItem = New System.Windows.Forms.MenuItem
-        Me.SixthMenuItem = New System.Windows.Forms.MenuItem
+        Me.ExitMenuItem = New System.Windows.Forms.MenuItem
+        Me.ProjectDataMenuItem = New System.Windows.Forms.MenuItem
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.TwelfthMenuItem = New System.Windows.Forms.MenuItem
-        Me.EleventhMenuItem = New System.Windows.Forms.MenuItem
+        Me.EditProjectMenuItem = New System.Windows.Forms.MenuItem
+        Me.NewProjectMenuItem = New System.Windows.Forms.MenuItem
         Me.MenuItem3 = New System.Windows.Forms.MenuItem
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
-        Me.SeventhMenuItem = New System.Windows.Forms.MenuItem
-        Me.EighthMenuItem = New System.Windows.Forms.MenuItem
-        Me.NinthMenuItem = New System.Windows.Forms.MenuItem
+        Me.AddSamplerMenuItem = New System.Windows.Forms.MenuItem
+        Me.EditSamplersMenuItem = New System.Windows.Forms.MenuItem
+        Me.ChooseSamplersMenuItem = New System.Windows.Forms.MenuItem
         Me.MainPanel = New System.Windows.Forms.Panel
         Me.MainTabControl = New System.Windows.Forms.TabControl
         Me.FirstTabPage = New System.Windows.Forms.TabPage
@@ -37,8 +37,8 @@ Partial Class MainForm2
         Me.ActionButton = New System.Windows.Forms.Button
         Me.FirstLabel = New System.Windows.Forms.Label
         Me.SecondLabel = New System.Windows.Forms.Label
-        Me.ThirdLabel = New System.Windows.Forms.Label
-        Me.FourthLabel = New System.Windows.Forms.Label
+        Me.FieldWorkOfficeLabel = New System.Windows.Forms.Label
+        Me.ProjectNumberLabel = New System.Windows.Forms.Label
         Me.SixthLabel = New System.Windows.Forms.Label
         Me.SeventhLabel = New System.Windows.Forms.Label
         Me.EighthLabel = New System.Windows.Forms.Label
@@ -48,7 +48,7 @@ Partial Class MainForm2
         Me.TwelfthLabel = New System.Windows.Forms.Label
         Me.ThirteenthLabel = New System.Windows.Forms.Label
         Me.SelectionComboBox = New System.Windows.Forms.ComboBox
-        Me.FifthLabel = New System.Windows.Forms.Label
+        Me.FileNameLabel = New System.Windows.Forms.Label
         Me.ThirdTabPage = New System.Windows.Forms.TabPage
         Me.FooterPanel = New System.Windows.Forms.Panel
         Me.lblOpdrachtgeverProjectNummer = New System.Windows.Forms.Label
@@ -58,9 +58,9 @@ Partial Class MainForm2
         Me.DataRxLabel = New System.Windows.Forms.Label
         Me.Label28 = New System.Windows.Forms.Label
         Me.Label29 = New System.Windows.Forms.Label
-        Me.FourteenthLabel = New System.Windows.Forms.Label
+        Me.ProjectLeaderMobileLabel = New System.Windows.Forms.Label
         Me.FifteenthLabel = New System.Windows.Forms.Label
-        Me.SixteenthLabel = New System.Windows.Forms.Label
+        Me.ProjectLeaderLabel = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
@@ -115,57 +115,57 @@ Partial Class MainForm2
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '_mainMenu
-        Me._mainMenu.MenuItems.Add(Me.FirstMenuItem)
-        Me._mainMenu.MenuItems.Add(Me.SixthMenuItem)
-        'FirstMenuItem
-        Me.FirstMenuItem.MenuItems.Add(Me.SecondMenuItem)
-        Me.FirstMenuItem.MenuItems.Add(Me.ThirdMenuItem)
-        Me.FirstMenuItem.MenuItems.Add(Me.FourthMenuItem)
-        Me.FirstMenuItem.MenuItems.Add(Me.SaveMenuItem)
-        Me.FirstMenuItem.MenuItems.Add(Me.FifthMenuItem)
-        Me.FirstMenuItem.MenuItems.Add(Me.cmdVerzendenPerEmail)
-        Me.FirstMenuItem.MenuItems.Add(Me.TenthMenuItem)
-        Me.FirstMenuItem.Text = "Menu"
-        'SecondMenuItem
-        Me.SecondMenuItem.Text = "Display"
-        'ThirdMenuItem
-        Me.ThirdMenuItem.Text = "About"
-        'FourthMenuItem
-        Me.FourthMenuItem.Text = "End Program"
+        Me._mainMenu.MenuItems.Add(Me.FileMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.ProjectDataMenuItem)
+        'FileMenuItem
+        Me.FileMenuItem.MenuItems.Add(Me.NewDataFileMenuItem)
+        Me.FileMenuItem.MenuItems.Add(Me.OpenDataFileMenuItem)
+        Me.FileMenuItem.MenuItems.Add(Me.CloseMenuItem)
+        Me.FileMenuItem.MenuItems.Add(Me.SaveMenuItem)
+        Me.FileMenuItem.MenuItems.Add(Me.SaveAsMenuItem)
+        Me.FileMenuItem.MenuItems.Add(Me.cmdVerzendenPerEmail)
+        Me.FileMenuItem.MenuItems.Add(Me.ExitMenuItem)
+        Me.FileMenuItem.Text = "Menu"
+        'NewDataFileMenuItem
+        Me.NewDataFileMenuItem.Text = "Display"
+        'OpenDataFileMenuItem
+        Me.OpenDataFileMenuItem.Text = "About"
+        'CloseMenuItem
+        Me.CloseMenuItem.Text = "End Program"
         'SaveMenuItem
         Me.SaveMenuItem.Text = "Screen Change"
-        'FifthMenuItem
-        Me.FifthMenuItem.Text = "Send Data"
+        'SaveAsMenuItem
+        Me.SaveAsMenuItem.Text = "Send Data"
         'cmdVerzendenPerEmail
         Me.cmdVerzendenPerEmail.Text = ""
-        'TenthMenuItem
-        Me.TenthMenuItem.Text = ""
-        'SixthMenuItem
-        Me.SixthMenuItem.MenuItems.Add(Me.MenuItem1)
-        Me.SixthMenuItem.MenuItems.Add(Me.MenuItem2)
-        Me.SixthMenuItem.Text = "Setting"
+        'ExitMenuItem
+        Me.ExitMenuItem.Text = ""
+        'ProjectDataMenuItem
+        Me.ProjectDataMenuItem.MenuItems.Add(Me.MenuItem1)
+        Me.ProjectDataMenuItem.MenuItems.Add(Me.MenuItem2)
+        Me.ProjectDataMenuItem.Text = "Setting"
         'MenuItem1
-        Me.MenuItem1.MenuItems.Add(Me.TwelfthMenuItem)
-        Me.MenuItem1.MenuItems.Add(Me.EleventhMenuItem)
+        Me.MenuItem1.MenuItems.Add(Me.EditProjectMenuItem)
+        Me.MenuItem1.MenuItems.Add(Me.NewProjectMenuItem)
         Me.MenuItem1.MenuItems.Add(Me.MenuItem3)
         Me.MenuItem1.Text = "GPS"
-        'TwelfthMenuItem
-        Me.TwelfthMenuItem.Text = "GPS ON"
-        'EleventhMenuItem
-        Me.EleventhMenuItem.Text = "GPS OFF"
+        'EditProjectMenuItem
+        Me.EditProjectMenuItem.Text = "GPS ON"
+        'NewProjectMenuItem
+        Me.NewProjectMenuItem.Text = "GPS OFF"
         'MenuItem3
         Me.MenuItem3.Text = "Sattelit"
         'MenuItem2
-        Me.MenuItem2.MenuItems.Add(Me.SeventhMenuItem)
-        Me.MenuItem2.MenuItems.Add(Me.EighthMenuItem)
-        Me.MenuItem2.MenuItems.Add(Me.NinthMenuItem)
+        Me.MenuItem2.MenuItems.Add(Me.AddSamplerMenuItem)
+        Me.MenuItem2.MenuItems.Add(Me.EditSamplersMenuItem)
+        Me.MenuItem2.MenuItems.Add(Me.ChooseSamplersMenuItem)
         Me.MenuItem2.Text = "Runn. Time"
-        'SeventhMenuItem
-        Me.SeventhMenuItem.Text = "Minimum"
-        'EighthMenuItem
-        Me.EighthMenuItem.Text = "Maximal"
-        'NinthMenuItem
-        Me.NinthMenuItem.Text = "Medium"
+        'AddSamplerMenuItem
+        Me.AddSamplerMenuItem.Text = "Minimum"
+        'EditSamplersMenuItem
+        Me.EditSamplersMenuItem.Text = "Maximal"
+        'ChooseSamplersMenuItem
+        Me.ChooseSamplersMenuItem.Text = "Medium"
         'MainPanel
         Me.MainPanel.Controls.Add(Me.MainTabControl)
         Me.MainPanel.Location = New System.Drawing.Point(0, 0)
@@ -196,8 +196,8 @@ Partial Class MainForm2
         Me.HeaderPanel.Controls.Add(Me.ActionButton)
         Me.HeaderPanel.Controls.Add(Me.FirstLabel)
         Me.HeaderPanel.Controls.Add(Me.SecondLabel)
-        Me.HeaderPanel.Controls.Add(Me.ThirdLabel)
-        Me.HeaderPanel.Controls.Add(Me.FourthLabel)
+        Me.HeaderPanel.Controls.Add(Me.FieldWorkOfficeLabel)
+        Me.HeaderPanel.Controls.Add(Me.ProjectNumberLabel)
         Me.HeaderPanel.Controls.Add(Me.SixthLabel)
         Me.HeaderPanel.Controls.Add(Me.SeventhLabel)
         Me.HeaderPanel.Controls.Add(Me.EighthLabel)
@@ -207,7 +207,7 @@ Partial Class MainForm2
         Me.HeaderPanel.Controls.Add(Me.TwelfthLabel)
         Me.HeaderPanel.Controls.Add(Me.ThirteenthLabel)
         Me.HeaderPanel.Controls.Add(Me.SelectionComboBox)
-        Me.HeaderPanel.Controls.Add(Me.FifthLabel)
+        Me.HeaderPanel.Controls.Add(Me.FileNameLabel)
         Me.HeaderPanel.Location = New System.Drawing.Point(0, 0)
         Me.HeaderPanel.Name = "pnl3"
         Me.HeaderPanel.Size = New System.Drawing.Size(240, 245)
@@ -252,15 +252,15 @@ Partial Class MainForm2
         Me.SecondLabel.Name = "labinf1"
         Me.SecondLabel.Size = New System.Drawing.Size(160, 16)
         Me.SecondLabel.Text = "1"
-        'ThirdLabel
-        Me.ThirdLabel.Location = New System.Drawing.Point(107, 133)
-        Me.ThirdLabel.Name = "labinf3"
-        Me.ThirdLabel.Size = New System.Drawing.Size(126, 16)
-        Me.ThirdLabel.Text = "1"
-        'FourthLabel
-        Me.FourthLabel.Location = New System.Drawing.Point(106, 66)
-        Me.FourthLabel.Name = "labinf5"
-        Me.FourthLabel.Size = New System.Drawing.Size(126, 20)
+        'FieldWorkOfficeLabel
+        Me.FieldWorkOfficeLabel.Location = New System.Drawing.Point(107, 133)
+        Me.FieldWorkOfficeLabel.Name = "labinf3"
+        Me.FieldWorkOfficeLabel.Size = New System.Drawing.Size(126, 16)
+        Me.FieldWorkOfficeLabel.Text = "1"
+        'ProjectNumberLabel
+        Me.ProjectNumberLabel.Location = New System.Drawing.Point(106, 66)
+        Me.ProjectNumberLabel.Name = "labinf5"
+        Me.ProjectNumberLabel.Size = New System.Drawing.Size(126, 20)
         'SixthLabel
         Me.SixthLabel.Location = New System.Drawing.Point(3, 200)
         Me.SixthLabel.Name = "labinf7"
@@ -307,10 +307,10 @@ Partial Class MainForm2
         Me.SelectionComboBox.Name = "cbocola2"
         Me.SelectionComboBox.Size = New System.Drawing.Size(98, 22)
         Me.SelectionComboBox.TabIndex = 1
-        'FifthLabel
-        Me.FifthLabel.Location = New System.Drawing.Point(107, 26)
-        Me.FifthLabel.Name = "Label12"
-        Me.FifthLabel.Size = New System.Drawing.Size(126, 16)
+        'FileNameLabel
+        Me.FileNameLabel.Location = New System.Drawing.Point(107, 26)
+        Me.FileNameLabel.Name = "Label12"
+        Me.FileNameLabel.Size = New System.Drawing.Size(126, 16)
         'ThirdTabPage
         Me.ThirdTabPage.Controls.Add(Me.FooterPanel)
         Me.ThirdTabPage.Location = New System.Drawing.Point(0, 0)
@@ -325,9 +325,9 @@ Partial Class MainForm2
         Me.FooterPanel.Controls.Add(Me.DataRxLabel)
         Me.FooterPanel.Controls.Add(Me.Label28)
         Me.FooterPanel.Controls.Add(Me.Label29)
-        Me.FooterPanel.Controls.Add(Me.FourteenthLabel)
+        Me.FooterPanel.Controls.Add(Me.ProjectLeaderMobileLabel)
         Me.FooterPanel.Controls.Add(Me.FifteenthLabel)
-        Me.FooterPanel.Controls.Add(Me.SixteenthLabel)
+        Me.FooterPanel.Controls.Add(Me.ProjectLeaderLabel)
         Me.FooterPanel.Controls.Add(Me.Label2)
         Me.FooterPanel.Controls.Add(Me.Label3)
         Me.FooterPanel.Controls.Add(Me.Label4)
@@ -374,21 +374,21 @@ Partial Class MainForm2
         Me.Label29.Name = "Label19"
         Me.Label29.Size = New System.Drawing.Size(170, 20)
         Me.Label29.Text = "Twinstar Statistic"
-        'FourteenthLabel
-        Me.FourteenthLabel.Location = New System.Drawing.Point(108, 134)
-        Me.FourteenthLabel.Name = "Label20"
-        Me.FourteenthLabel.Size = New System.Drawing.Size(126, 16)
-        Me.FourteenthLabel.Text = ":"
+        'ProjectLeaderMobileLabel
+        Me.ProjectLeaderMobileLabel.Location = New System.Drawing.Point(108, 134)
+        Me.ProjectLeaderMobileLabel.Name = "Label20"
+        Me.ProjectLeaderMobileLabel.Size = New System.Drawing.Size(126, 16)
+        Me.ProjectLeaderMobileLabel.Text = ":"
         'FifteenthLabel
         Me.FifteenthLabel.Location = New System.Drawing.Point(4, 134)
         Me.FifteenthLabel.Name = "Label21"
         Me.FifteenthLabel.Size = New System.Drawing.Size(97, 20)
         Me.FifteenthLabel.Text = "Protocol"
-        'SixteenthLabel
-        Me.SixteenthLabel.Location = New System.Drawing.Point(108, 114)
-        Me.SixteenthLabel.Name = "Label22"
-        Me.SixteenthLabel.Size = New System.Drawing.Size(126, 16)
-        Me.SixteenthLabel.Text = ":"
+        'ProjectLeaderLabel
+        Me.ProjectLeaderLabel.Location = New System.Drawing.Point(108, 114)
+        Me.ProjectLeaderLabel.Name = "Label22"
+        Me.ProjectLeaderLabel.Size = New System.Drawing.Size(126, 16)
+        Me.ProjectLeaderLabel.Text = ":"
         'Label2
         Me.Label2.Location = New System.Drawing.Point(4, 114)
         Me.Label2.Name = "Label23"
@@ -652,23 +652,23 @@ Partial Class MainForm2
 
     End Sub
     Private _mainMenu As System.Windows.Forms.MainMenu
-    Friend WithEvents FirstMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents SecondMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents ThirdMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents FourthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents FileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents NewDataFileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents OpenDataFileMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents CloseMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents FifthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents SaveAsMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents cmdVerzendenPerEmail As System.Windows.Forms.MenuItem
-    Friend WithEvents TenthMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents SixthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ProjectDataMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents TwelfthMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents EleventhMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents EditProjectMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents NewProjectMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents SeventhMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents EighthMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents NinthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents AddSamplerMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents EditSamplersMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ChooseSamplersMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents MainPanel As System.Windows.Forms.Panel
     Friend WithEvents MainTabControl As System.Windows.Forms.TabControl
     Friend WithEvents FirstTabPage As System.Windows.Forms.TabPage
@@ -681,8 +681,8 @@ Partial Class MainForm2
     Friend WithEvents ActionButton As System.Windows.Forms.Button
     Friend WithEvents FirstLabel As System.Windows.Forms.Label
     Friend WithEvents SecondLabel As System.Windows.Forms.Label
-    Friend WithEvents ThirdLabel As System.Windows.Forms.Label
-    Friend WithEvents FourthLabel As System.Windows.Forms.Label
+    Friend WithEvents FieldWorkOfficeLabel As System.Windows.Forms.Label
+    Friend WithEvents ProjectNumberLabel As System.Windows.Forms.Label
     Friend WithEvents SixthLabel As System.Windows.Forms.Label
     Friend WithEvents SeventhLabel As System.Windows.Forms.Label
     Friend WithEvents EighthLabel As System.Windows.Forms.Label
@@ -692,7 +692,7 @@ Partial Class MainForm2
     Friend WithEvents TwelfthLabel As System.Windows.Forms.Label
     Friend WithEvents ThirteenthLabel As System.Windows.Forms.Label
     Friend WithEvents SelectionComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents FifthLabel As System.Windows.Forms.Label
+    Friend WithEvents FileNameLabel As System.Windows.Forms.Label
     Friend WithEvents ThirdTabPage As System.Windows.Forms.TabPage
     Friend WithEvents FooterPanel As System.Windows.Forms.Panel
     Friend WithEvents lblOpdrachtgeverProjectNummer As System.Windows.Forms.Label
@@ -702,9 +702,9 @@ Partial Class MainForm2
     Friend WithEvents DataRxLabel As System.Windows.Forms.Label
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents Label29 As System.Windows.Forms.Label
-    Friend WithEvents FourteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents ProjectLeaderMobileLabel As System.Windows.Forms.Label
     Friend WithEvents FifteenthLabel As System.Windows.Forms.Label
-    Friend WithEvents SixteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents ProjectLeaderLabel As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label

@@ -169,7 +169,7 @@ Public Class MainTests
                             Dim f = ShowWorkScreen()
                             Dim old = SharedState.myB2B6Data
                             old.AddProject(New B2B6DataProject With {.ID = 2, .ProjectNumber = "P-2"}, False)
-                            f.SecondMenuItem.PerformClick()
+                            f.NewDataFileMenuItem.PerformClick()
                             Assert.NotSame(old, SharedState.myB2B6Data)
                             Dim project = Assert.Single(SharedState.myB2B6Data.Projects)
                             Assert.Equal(1, project.ID)
@@ -185,7 +185,7 @@ Public Class MainTests
                             Dim first = f.curProject
                             ' The list's display member is a hidden name, so it shows the project
                             ' objects and the id read back from it is no number.
-                            Assert.Throws(Of InvalidCastException)(Sub() f.EleventhMenuItem.PerformClick())
+                            Assert.Throws(Of InvalidCastException)(Sub() f.NewProjectMenuItem.PerformClick())
                             Assert.Equal(2, SharedState.myB2B6Data.Projects.Length)
                             Dim added = SharedState.myB2B6Data.Projects(1)
                             Assert.Equal(2, added.ID)
@@ -254,13 +254,13 @@ Public Class MainTests
                                                                           End Sub))
                                             End Sub)
                             TestHost.Answer(DialogResult.OK)
-                            f.FifthMenuItem.PerformClick()
+                            f.SaveAsMenuItem.PerformClick()
                             Assert.Equal("< No folder >", firstFolder)
                             Assert.Contains("tmain", folders)
                             ' At open the list is already My Documents' own.
                             Assert.Subset(New HashSet(Of String)(folders), New HashSet(Of String)(openFolders))
                             Assert.Equal("\My Documents\job3.txt", SharedState.strFilespec)
-                            Assert.Equal("job3.txt", f.FifthLabel.Text)
+                            Assert.Equal("job3.txt", f.FileNameLabel.Text)
                             Assert.Contains(My.Resources.strfout8, TestHost.Dialogs.Last())
                             Assert.False(File.Exists("/My Documents/job3.txt"))
                         End Sub)
@@ -270,7 +270,7 @@ Public Class MainTests
     Public Sub Close_DropsUnchangedDataAndClosesTheWorkScreen()
         RunBehindChecks(Sub()
                             Dim f = ShowWorkScreen()
-                            f.FourthMenuItem.PerformClick()
+                            f.CloseMenuItem.PerformClick()
                             Assert.True(f.IsDisposed)
                             Assert.Null(SharedState.myB2B6Data)
                             Assert.Empty(TestHost.Dialogs)
@@ -292,7 +292,7 @@ Public Class MainTests
                             SharedState.strFilespec = "\Storage Card\job7.txt"
                             TestHost.AnswerPanel(6)
                             TestHost.Answer(DialogResult.OK)
-                            f.FourthMenuItem.PerformClick()
+                            f.CloseMenuItem.PerformClick()
                             Assert.Contains(My.Resources.strfout8, Assert.Single(TestHost.Dialogs))
                             Assert.False(f.IsDisposed)
                             Assert.Same(data, SharedState.myB2B6Data)

@@ -65,7 +65,7 @@ Public Class SamplerTests
                                              f.Close()
                                          End Sub)
 
-                         main.SeventhMenuItem.PerformClick()
+                         main.AddSamplerMenuItem.PerformClick()
 
                          Dim params = "JNJ" & New String("N"c, 24)
                          Assert.Equal(name, SharedState.strMonsternemersArray(1, 1))
@@ -108,7 +108,7 @@ Public Class SamplerTests
                                          End Sub)
                          TestHost.Answer(DialogResult.OK)
 
-                         main.SeventhMenuItem.PerformClick()
+                         main.AddSamplerMenuItem.PerformClick()
 
                          Assert.True(stayedOpen)
                          Assert.Contains(TestHost.Dialogs, Function(d) d.EndsWith(": " & warning))
@@ -171,7 +171,7 @@ Public Class SamplerTests
                                              edit.Close()
                                          End Sub)
 
-                         main.EighthMenuItem.PerformClick()
+                         main.EditSamplersMenuItem.PerformClick()
 
                          Dim params = "NNNNJ" & New String("N"c, 22)
                          Assert.Equal("Co " & second, shownCompany)
@@ -205,7 +205,7 @@ Public Class SamplerTests
                                              closed = Not edit.Visible
                                          End Sub)
 
-                         main.EighthMenuItem.PerformClick()
+                         main.EditSamplersMenuItem.PerformClick()
 
                          Assert.True(closed)
                          Assert.Equal("Jansen", SharedState.strMonsternemersArray(1, 1))
@@ -237,7 +237,7 @@ Public Class SamplerTests
                                              edit.Close()
                                          End Sub)
 
-                         main.EighthMenuItem.PerformClick()
+                         main.EditSamplersMenuItem.PerformClick()
 
                          Dim left = names.Where(Function(n, i) i <> deleted - 1).ToList()
                          For slot As Integer = 1 To 10
@@ -270,7 +270,7 @@ Public Class SamplerTests
                                              edit.Close()
                                          End Sub)
 
-                         main.EighthMenuItem.PerformClick()
+                         main.EditSamplersMenuItem.PerformClick()
 
                          For slot As Integer = 1 To 3
                              Assert.Equal("S" & slot, SharedState.strMonsternemersArray(slot, 1))
@@ -298,7 +298,7 @@ Public Class SamplerTests
                                              choose.Close()
                                          End Sub)
 
-                         main.NinthMenuItem.PerformClick()
+                         main.ChooseSamplersMenuItem.PerformClick()
 
                          Assert.Equal(third, SharedState.strMonsternemersArray(1, 1))
                          Assert.Equal("Co " & third, SharedState.strMonsternemersArray(1, 2))
@@ -395,7 +395,7 @@ Public Class SamplerTests
                                              info.Close()
                                          End Sub)
 
-                         main.TwelfthMenuItem.PerformClick()
+                         main.EditProjectMenuItem.PerformClick()
 
                          Assert.Equal("P-1", shownNumber)
                          Assert.Equal("P-2024-17", project.ProjectNumber)
@@ -409,8 +409,8 @@ Public Class SamplerTests
                          Assert.Equal("Marktplein", project.LocationName)
                          Assert.Equal("CRM", project.SecurityLevel)
                          Assert.True(SharedState.blnCurrentDataChanged)
-                         Assert.Equal("P-2024-17", main.FourthLabel.Text)
-                         Assert.Equal("Veldwerk Oost", main.ThirdLabel.Text)
+                         Assert.Equal("P-2024-17", main.ProjectNumberLabel.Text)
+                         Assert.Equal("Veldwerk Oost", main.FieldWorkOfficeLabel.Text)
                          Assert.Equal(0, TestHost.Unexpected)
                      End Sub)
     End Sub
