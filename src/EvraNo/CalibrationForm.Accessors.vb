@@ -8,14 +8,14 @@ Partial Public Class CalibrationForm
     Friend Function GetAmountTextBox() As TextBox
         Return AmountTextBox
     End Function
-    Friend Function GetCancelButton() As Button
-        Return CancelButton
+    Friend Function GetLongitudeEwButton() As Button
+        Return LongitudeEwButton
     End Function
     Friend Function GetCaptionLabel() As Label
         Return CaptionLabel
     End Function
-    Friend Function GetCategoryComboBox() As ComboBox
-        Return CategoryComboBox
+    Friend Function GetPointIdComboBox() As ComboBox
+        Return PointIdComboBox
     End Function
     Friend Function GetCodeTextBox() As TextBox
         Return CodeTextBox
@@ -29,11 +29,11 @@ Partial Public Class CalibrationForm
     Friend Function GetDiscountLabel() As Label
         Return DiscountLabel
     End Function
-    Friend Function GetEmailTextBox() As TextBox
-        Return EmailTextBox
+    Friend Function GetPointNameTextBox() As TextBox
+        Return PointNameTextBox
     End Function
-    Friend Function GetNameTextBox() As TextBox
-        Return NameTextBox
+    Friend Function GetDescriptionTextBox() As TextBox
+        Return DescriptionTextBox
     End Function
     Friend Function GetNotesTextBox() As TextBox
         Return NotesTextBox
@@ -62,8 +62,8 @@ Partial Public Class CalibrationForm
     Friend Function GetSoftKeyboard() As Microsoft.WindowsCE.Forms.InputPanel
         Return LocalSip
     End Function
-    Friend Function GetSubmitButton() As Button
-        Return SubmitButton
+    Friend Function GetLatitudeNsButton() As Button
+        Return LatitudeNsButton
     End Function
     Friend Function GetTaxLabel() As Label
         Return TaxLabel

@@ -21,15 +21,15 @@ Partial Public Class CalibrationForm
 
         If _gpsUpdatePending Then
             If _activeGridMode = [Shared].StringDecoder3.DecodeString(490695309) Then
-                ' The hemisphere prefix is chosen by comparing the submit button's caption with a
+                ' The hemisphere prefix is chosen by comparing the latitude N/S button's caption with a
                 ' decoded value and taking one of two decoded prefixes.
-                strHemisphere = If(GetSubmitButton().Text = [Shared].StringDecoder.Decode(490694861), Resources.CharTable.Decrypt(1261223052), Resources.StringDecoder2.Decode(1261222983))
+                strHemisphere = If(GetLatitudeNsButton().Text = [Shared].StringDecoder.Decode(490694861), Resources.CharTable.Decrypt(1261223052), Resources.StringDecoder2.Decode(1261222983))
                 strCoordinate = DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetNotesTextBox().Text, GetSearchTextBox().Text, Resources.StringDecoder2.Decode(1261222983))
                 _latitudeText = strHemisphere & strCoordinate
             End If
 
             If _activeGridMode = Resources.CharTable.Decrypt(1261223591) Then
-                strHemisphere = If(GetSubmitButton().Text = [Shared].StringDecoder2.DecodeString(490694808), Resources.StringDecoder2.Decode(1261223156), [Shared].StringDecoder3.DecodeString(490695052))
+                strHemisphere = If(GetLatitudeNsButton().Text = [Shared].StringDecoder2.DecodeString(490694808), Resources.StringDecoder2.Decode(1261223156), [Shared].StringDecoder3.DecodeString(490695052))
                 ' Dividing by 60 turns the parsed minutes into a fraction of a degree, so 30
                 ' becomes 0.5. The latitude branches pass -1 to ExtractSegment, while the
                 ' longitude branches pass 6.
@@ -40,7 +40,7 @@ Partial Public Class CalibrationForm
             End If
 
             If _activeGridMode = Resources.CharTable.Decrypt(1261223590) Then
-                strHemisphere = If(GetSubmitButton().Text = [Shared].StringDecoder2.DecodeString(490694808), Resources.StringDecoder2.Decode(1261223156), [Shared].StringDecoder3.DecodeString(490695052))
+                strHemisphere = If(GetLatitudeNsButton().Text = [Shared].StringDecoder2.DecodeString(490694808), Resources.StringDecoder2.Decode(1261223156), [Shared].StringDecoder3.DecodeString(490695052))
                 ' Seconds are divided by 60 and added to the whole minutes before a second
                 ' division by 60. For example, if this text parses to 36 and the search box holds
                 ' 30, dblSec = 0.6 and dblMin = 30.6 / 60 = 0.51.
@@ -67,15 +67,15 @@ Partial Public Class CalibrationForm
 
         If _calibrationActive Then
             If _activeGridMode = [Shared].StringDecoder2.DecodeString(490695533) Then
-                ' The longitude hemisphere is chosen from the cancel button's caption, in the same
-                ' way the latitude branches use the submit button.
-                strHemisphere = If(GetCancelButton().Text = [Shared].StringDecryptor.DecodeString(1261223294), [Shared].StringDecoder3.DecodeString(490694915), [Shared].StringDecoder.Decode(490695054))
+                ' The longitude hemisphere is chosen from the longitude E/W button's caption, in the same
+                ' way the latitude branches use the N/S button.
+                strHemisphere = If(GetLongitudeEwButton().Text = [Shared].StringDecryptor.DecodeString(1261223294), [Shared].StringDecoder3.DecodeString(490694915), [Shared].StringDecoder.Decode(490695054))
                 strCoordinate = DrillingHelpers.JoinParts(Resources.StringDecoder2.Decode(1261222983), GetCodeTextBox().Text, GetAmountTextBox().Text, [Shared].StringDecoder2.DecodeString(490695055))
                 _longitudeText = strHemisphere & strCoordinate
             End If
 
             If _activeGridMode = Resources.StringDecoder3.GetString(1261223589) Then
-                strHemisphere = If(GetCancelButton().Text = [Shared].StringDecoder3.DecodeString(490695424), Resources.StringDecoder.GetString(1261223295), Resources.CharTable.Decrypt(1261222980))
+                strHemisphere = If(GetLongitudeEwButton().Text = [Shared].StringDecoder3.DecodeString(490695424), Resources.StringDecoder.GetString(1261223295), Resources.CharTable.Decrypt(1261222980))
                 dblMin = CDbl(DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), GetAmountTextBox().Text, GetQuantityTextBox().Text, Resources.StringDecoder2.Decode(1261223283))) / 60
                 strMin = DrillingHelpers.ExtractSegment(CStr(dblMin), 6)
                 strDegrees = GetCodeTextBox().Text & Resources.StringDecoder3.GetString(1261223240) & strMin
@@ -83,7 +83,7 @@ Partial Public Class CalibrationForm
             End If
 
             If _activeGridMode = [Shared].StringDecoder3.DecodeString(490695300) Then
-                strHemisphere = If(GetCancelButton().Text = Resources.StringDecoder3.GetString(1261223272), [Shared].StringDecoder.Decode(490694987), [Shared].StringDecoder2.DecodeString(490695055))
+                strHemisphere = If(GetLongitudeEwButton().Text = Resources.StringDecoder3.GetString(1261223272), [Shared].StringDecoder.Decode(490694987), [Shared].StringDecoder2.DecodeString(490695055))
                 dblSec = ParseOrZero(DrillingHelpers.JoinParts([Shared].StringDecoder3.DecodeString(490695052), GetQuantityTextBox().Text, LongitudeBox.Text, [Shared].StringDecryptor.DecodeString(1261223532))) / 60
                 dblMin = (ParseOrZero(GetAmountTextBox().Text) + dblSec) / 60
                 strMin = DrillingHelpers.ExtractSegment(CStr(dblMin), 6)
@@ -126,24 +126,24 @@ Partial Public Class CalibrationForm
 
         If blnValid Then
             ' The name is rejected when it equals a decoded value.
-            If GetEmailTextBox().Text = Resources.StringDecoder3.GetString(1261222982) Then
+            If GetPointNameTextBox().Text = Resources.StringDecoder3.GetString(1261222982) Then
                 MsgBox([Shared].StringDecoder2.DecodeString(490695532), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                 ' Focus and SelectAll leave the rejected name highlighted, so typing replaces it.
-                GetEmailTextBox().Focus()
-                GetEmailTextBox().SelectAll()
+                GetPointNameTextBox().Focus()
+                GetPointNameTextBox().SelectAll()
                 blnValid = False
             End If
         End If
 
         If blnValid Then
             If Not _isFlagOne Then
-                If DrillingHelpers.IsCalibrationPointNameUnique(GetEmailTextBox().Text, _calibrationPoint, SharedState.myB2B6Data) Then
+                If DrillingHelpers.IsCalibrationPointNameUnique(GetPointNameTextBox().Text, _calibrationPoint, SharedState.myB2B6Data) Then
                     _isFlagOne = True
                 Else
                     ' The message places the rejected name between two decoded fragments.
-                    MsgBox([Shared].StringDecoder3.DecodeString(490695297) & GetEmailTextBox().Text & [Shared].StringDecoder3.DecodeString(490695486), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    GetEmailTextBox().Focus()
-                    GetEmailTextBox().SelectAll()
+                    MsgBox([Shared].StringDecoder3.DecodeString(490695297) & GetPointNameTextBox().Text & [Shared].StringDecoder3.DecodeString(490695486), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                    GetPointNameTextBox().Focus()
+                    GetPointNameTextBox().SelectAll()
                     blnValid = False
                 End If
             End If

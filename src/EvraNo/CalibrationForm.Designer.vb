@@ -14,16 +14,16 @@ Namespace EvraNo
         Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
         Friend WithEvents ClearMenuItem As System.Windows.Forms.MenuItem
         Friend LongitudeLabel As System.Windows.Forms.Label
-        Friend WithEvents EmailTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
+        Friend WithEvents PointNameTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents PointIdComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents RequiredLabel As System.Windows.Forms.Label
         Friend WithEvents ErrorLabel As System.Windows.Forms.Label
         Friend WithEvents ConfirmButton As System.Windows.Forms.Button
         Friend WithEvents RateTextBox As System.Windows.Forms.TextBox
         Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents SubmitButton As System.Windows.Forms.Button
-        Friend WithEvents CancelButton As System.Windows.Forms.Button
+        Friend WithEvents DescriptionTextBox As System.Windows.Forms.TextBox
+        Friend WithEvents LatitudeNsButton As System.Windows.Forms.Button
+        Friend WithEvents LongitudeEwButton As System.Windows.Forms.Button
         Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
         Friend WithEvents AmountTextBox As System.Windows.Forms.TextBox
         Friend WithEvents CaptionLabel As System.Windows.Forms.Label
@@ -61,16 +61,16 @@ Namespace EvraNo
             Me.LatitudeBox = New System.Windows.Forms.TextBox
             Me.LongitudeBox = New System.Windows.Forms.TextBox
             Me.LongitudeLabel = New System.Windows.Forms.Label
-            Me.EmailTextBox = New System.Windows.Forms.TextBox
-            Me.CategoryComboBox = New System.Windows.Forms.ComboBox
+            Me.PointNameTextBox = New System.Windows.Forms.TextBox
+            Me.PointIdComboBox = New System.Windows.Forms.ComboBox
             Me.RequiredLabel = New System.Windows.Forms.Label
             Me.ErrorLabel = New System.Windows.Forms.Label
             Me.ConfirmButton = New System.Windows.Forms.Button
             Me.RateTextBox = New System.Windows.Forms.TextBox
             Me.QuantityTextBox = New System.Windows.Forms.TextBox
-            Me.NameTextBox = New System.Windows.Forms.TextBox
-            Me.SubmitButton = New System.Windows.Forms.Button
-            Me.CancelButton = New System.Windows.Forms.Button
+            Me.DescriptionTextBox = New System.Windows.Forms.TextBox
+            Me.LatitudeNsButton = New System.Windows.Forms.Button
+            Me.LongitudeEwButton = New System.Windows.Forms.Button
             Me.CodeTextBox = New System.Windows.Forms.TextBox
             Me.AmountTextBox = New System.Windows.Forms.TextBox
             Me.CaptionLabel = New System.Windows.Forms.Label
@@ -149,16 +149,16 @@ Namespace EvraNo
             Me.BackgroundPanel.Controls.Add(Me.LatitudeBox)
             Me.BackgroundPanel.Controls.Add(Me.LongitudeBox)
             Me.BackgroundPanel.Controls.Add(Me.LongitudeLabel)
-            Me.BackgroundPanel.Controls.Add(Me.EmailTextBox)
-            Me.BackgroundPanel.Controls.Add(Me.CategoryComboBox)
+            Me.BackgroundPanel.Controls.Add(Me.PointNameTextBox)
+            Me.BackgroundPanel.Controls.Add(Me.PointIdComboBox)
             Me.BackgroundPanel.Controls.Add(Me.RequiredLabel)
             Me.BackgroundPanel.Controls.Add(Me.ErrorLabel)
             Me.BackgroundPanel.Controls.Add(Me.ConfirmButton)
             Me.BackgroundPanel.Controls.Add(Me.RateTextBox)
             Me.BackgroundPanel.Controls.Add(Me.QuantityTextBox)
-            Me.BackgroundPanel.Controls.Add(Me.NameTextBox)
-            Me.BackgroundPanel.Controls.Add(Me.SubmitButton)
-            Me.BackgroundPanel.Controls.Add(Me.CancelButton)
+            Me.BackgroundPanel.Controls.Add(Me.DescriptionTextBox)
+            Me.BackgroundPanel.Controls.Add(Me.LatitudeNsButton)
+            Me.BackgroundPanel.Controls.Add(Me.LongitudeEwButton)
             Me.BackgroundPanel.Controls.Add(Me.CodeTextBox)
             Me.BackgroundPanel.Controls.Add(Me.AmountTextBox)
             Me.BackgroundPanel.Controls.Add(Me.CaptionLabel)
@@ -206,20 +206,20 @@ Namespace EvraNo
             Me.LongitudeLabel.Size = New System.Drawing.Size(76, 21)
             Me.LongitudeLabel.Text = Resources.StringDecoder3.GetString(1261223569)
             '
-            'EmailTextBox
+            'PointNameTextBox
             '
-            Me.EmailTextBox.Location = New System.Drawing.Point(146, 4)
-            Me.EmailTextBox.MaxLength = 100
-            Me.EmailTextBox.Name = Resources.CharTable.Decrypt(1261223406)
-            Me.EmailTextBox.Size = New System.Drawing.Size(82, 21)
-            Me.EmailTextBox.TabIndex = 2
+            Me.PointNameTextBox.Location = New System.Drawing.Point(146, 4)
+            Me.PointNameTextBox.MaxLength = 100
+            Me.PointNameTextBox.Name = Resources.CharTable.Decrypt(1261223406)
+            Me.PointNameTextBox.Size = New System.Drawing.Size(82, 21)
+            Me.PointNameTextBox.TabIndex = 2
             '
-            'CategoryComboBox
+            'PointIdComboBox
             '
-            Me.CategoryComboBox.Location = New System.Drawing.Point(49, 4)
-            Me.CategoryComboBox.Name = "txtKlantenNummer"
-            Me.CategoryComboBox.Size = New System.Drawing.Size(52, 22)
-            Me.CategoryComboBox.TabIndex = 1
+            Me.PointIdComboBox.Location = New System.Drawing.Point(49, 4)
+            Me.PointIdComboBox.Name = "txtKlantenNummer"
+            Me.PointIdComboBox.Size = New System.Drawing.Size(52, 22)
+            Me.PointIdComboBox.TabIndex = 1
             '
             'RequiredLabel
             '
@@ -264,32 +264,32 @@ Namespace EvraNo
             Me.QuantityTextBox.TabIndex = 12
             Me.QuantityTextBox.Visible = False
             '
-            'NameTextBox
+            'DescriptionTextBox
             '
-            Me.NameTextBox.Location = New System.Drawing.Point(5, 146)
-            Me.NameTextBox.MaxLength = 512
-            Me.NameTextBox.Multiline = True
-            Me.NameTextBox.Name = "txtOpmerkingen"
-            Me.NameTextBox.Size = New System.Drawing.Size(223, 116)
-            Me.NameTextBox.TabIndex = 14
+            Me.DescriptionTextBox.Location = New System.Drawing.Point(5, 146)
+            Me.DescriptionTextBox.MaxLength = 512
+            Me.DescriptionTextBox.Multiline = True
+            Me.DescriptionTextBox.Name = "txtOpmerkingen"
+            Me.DescriptionTextBox.Size = New System.Drawing.Size(223, 116)
+            Me.DescriptionTextBox.TabIndex = 14
             '
-            'SubmitButton
+            'LatitudeNsButton
             '
-            Me.SubmitButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-            Me.SubmitButton.Location = New System.Drawing.Point(85, 77)
-            Me.SubmitButton.Name = "cmdZoekPostCode"
-            Me.SubmitButton.Size = New System.Drawing.Size(18, 21)
-            Me.SubmitButton.TabIndex = 4
-            Me.SubmitButton.Text = "&>"
+            Me.LatitudeNsButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+            Me.LatitudeNsButton.Location = New System.Drawing.Point(85, 77)
+            Me.LatitudeNsButton.Name = "cmdZoekPostCode"
+            Me.LatitudeNsButton.Size = New System.Drawing.Size(18, 21)
+            Me.LatitudeNsButton.TabIndex = 4
+            Me.LatitudeNsButton.Text = "&>"
             '
-            'CancelButton
+            'LongitudeEwButton
             '
-            Me.CancelButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-            Me.CancelButton.Location = New System.Drawing.Point(85, 97)
-            Me.CancelButton.Name = "btnLijst"
-            Me.CancelButton.Size = New System.Drawing.Size(18, 21)
-            Me.CancelButton.TabIndex = 9
-            Me.CancelButton.Text = "..."
+            Me.LongitudeEwButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+            Me.LongitudeEwButton.Location = New System.Drawing.Point(85, 97)
+            Me.LongitudeEwButton.Name = "btnLijst"
+            Me.LongitudeEwButton.Size = New System.Drawing.Size(18, 21)
+            Me.LongitudeEwButton.TabIndex = 9
+            Me.LongitudeEwButton.Text = "..."
             '
             'CodeTextBox
             '

@@ -40,16 +40,16 @@ Partial Public Class CalibrationForm
         If (IntIDIJklocatie > 0) Then
             ' The combo text holds the point id as a string, and later code reads it back with
             ' CInt.
-            GetCategoryComboBox.Text = CStr(IntIDIJklocatie)
-            _counter = GetCategoryComboBox.SelectedIndex
+            GetPointIdComboBox.Text = CStr(IntIDIJklocatie)
+            _counter = GetPointIdComboBox.SelectedIndex
         End If
 
-        _calibrationPoint = FindPointById(CInt(GetCategoryComboBox.Text), SharedState.myB2B6Data)
+        _calibrationPoint = FindPointById(CInt(GetPointIdComboBox.Text), SharedState.myB2B6Data)
 
-        Call LoadPointDetails(CInt(GetCategoryComboBox.Text))
+        Call LoadPointDetails(CInt(GetPointIdComboBox.Text))
 
-        If GetNameTextBox.Text = Resources.StringDecoder.GetString(1261222976) Then
-            GetNameTextBox.Text = _originalText
+        If GetDescriptionTextBox.Text = Resources.StringDecoder.GetString(1261222976) Then
+            GetDescriptionTextBox.Text = _originalText
         End If
 
         ' Change handling is switched on only after the fields hold the loaded point.
@@ -67,8 +67,8 @@ Partial Public Class CalibrationForm
 
             Cursor.Current = Cursors.WaitCursor
 
-            If (DrillingHelpers.IsBracketedText(GetNameTextBox) = True) Then
-                GetNameTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
+            If (DrillingHelpers.IsBracketedText(GetDescriptionTextBox) = True) Then
+                GetDescriptionTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
             End If
 
             ' The fields are copied into _calibrationPoint first, so the store update by id below
@@ -80,7 +80,7 @@ Partial Public Class CalibrationForm
 
             Cursor.Current = Cursors.Default
 
-            IntIDIJklocatie = CInt(GetCategoryComboBox.Text)
+            IntIDIJklocatie = CInt(GetPointIdComboBox.Text)
         Else
             e.Cancel = True
         End If
@@ -92,7 +92,7 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub OnLocationComboChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
+    Private Sub OnLocationComboChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PointIdComboBox.SelectedIndexChanged
 
         Dim blnComboBoxChangedBack As Boolean
 
@@ -103,7 +103,7 @@ Partial Public Class CalibrationForm
             If (ValidateCoordinateInput() = False) Then
                 blnComboBoxChangedBack = SharedState.blnComboBoxChanged
                 SharedState.blnComboBoxChanged = False
-                GetCategoryComboBox.SelectedIndex = _counter
+                GetPointIdComboBox.SelectedIndex = _counter
                 SharedState.blnComboBoxChanged = blnComboBoxChangedBack
             Else
                 Cursor.Current = Cursors.WaitCursor
@@ -113,16 +113,16 @@ Partial Public Class CalibrationForm
                 ' before the new point is looked up.
                 Call SavePointDetails()
 
-                _calibrationPoint = FindPointById(CInt(GetCategoryComboBox.Text), SharedState.myB2B6Data)
+                _calibrationPoint = FindPointById(CInt(GetPointIdComboBox.Text), SharedState.myB2B6Data)
 
                 Call ClearFields()
 
-                Call LoadPointDetails(CInt(GetCategoryComboBox.Text))
+                Call LoadPointDetails(CInt(GetPointIdComboBox.Text))
 
-                GetCategoryComboBox.Focus()
+                GetPointIdComboBox.Focus()
                 SharedState.blnTextBoxChanged = True
                 ' The new index becomes the one to revert to when a later switch is refused.
-                _counter = GetCategoryComboBox.SelectedIndex
+                _counter = GetPointIdComboBox.SelectedIndex
                 Cursor.Current = Cursors.Default
             End If
         End If

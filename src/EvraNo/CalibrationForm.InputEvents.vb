@@ -41,26 +41,27 @@ Partial Public Class CalibrationForm
     End Sub
 
     ''' <summary>
-    ''' Apply, Reset and Next call CollapseSipPanel, while Cancel and Close call EnableSipLayout;
-    ''' each passes the form and BackgroundPanel to the helper.
+    ''' The LostFocus handlers and the combo box GotFocus handler call CollapseSipPanel, while the
+    ''' text box GotFocus handlers call EnableSipLayout; each passes the form and BackgroundPanel
+    ''' to the helper.
     ''' </summary>
-    Private Sub OnApplyClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox.LostFocus, NameTextBox.LostFocus
+    Private Sub OnNameBoxesLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PointNameTextBox.LostFocus, DescriptionTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailTextBox.GotFocus, NameTextBox.GotFocus
+    Private Sub OnNameBoxesGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PointNameTextBox.GotFocus, DescriptionTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnResetClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.LostFocus, SearchTextBox.LostFocus, RateTextBox.LostFocus, CodeTextBox.LostFocus, AmountTextBox.LostFocus, QuantityTextBox.LostFocus
+    Private Sub OnCoordinateBoxesLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.LostFocus, SearchTextBox.LostFocus, RateTextBox.LostFocus, CodeTextBox.LostFocus, AmountTextBox.LostFocus, QuantityTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.GotFocus, SearchTextBox.GotFocus, RateTextBox.GotFocus, CodeTextBox.GotFocus, AmountTextBox.GotFocus, QuantityTextBox.GotFocus
+    Private Sub OnCoordinateBoxesGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.GotFocus, SearchTextBox.GotFocus, RateTextBox.GotFocus, CodeTextBox.GotFocus, AmountTextBox.GotFocus, QuantityTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
     End Sub
 
-    Private Sub OnNextClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CategoryComboBox.GotFocus
+    Private Sub OnPointComboGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PointIdComboBox.GotFocus
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
     End Sub
 
@@ -152,32 +153,32 @@ Partial Public Class CalibrationForm
 
 #Region " LEAVE EVENTS "
 
-    Private Sub WarnOnInvalidText(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
+    Private Sub OnLatitudeNsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LatitudeNsButton.Click
 
         ' The button's text serves as a yes/no state. If it reads "NO", it becomes FloatingShape1
         ' and the under-calibration message appears; any other text becomes GPSValidationYes and
         ' the completion message appears. MsgBox is modal, so the handler returns only after the
         ' user dismisses it.
-        If GetSubmitButton.Text = "NO" Then
-            GetSubmitButton.Text = My.Resources.ResourceString.FloatingShape1
+        If GetLatitudeNsButton.Text = "NO" Then
+            GetLatitudeNsButton.Text = My.Resources.ResourceString.FloatingShape1
             MsgBox(My.Resources.ResourceString.GPSValidationUnderCalibration, MsgBoxStyle.Information, SharedState.strDialogTitle)
         Else
-            GetSubmitButton.Text = My.Resources.ResourceString.GPSValidationYes
+            GetLatitudeNsButton.Text = My.Resources.ResourceString.GPSValidationYes
             MsgBox(My.Resources.ResourceString.GPSValidationComplete, MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
 
     End Sub
 
-    Private Sub WarnOnEmptyText(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub OnLongitudeEwClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LongitudeEwButton.Click
 
-        ' This follows the same text-as-state pattern on the cancel button. "NO" is replaced with
+        ' This follows the same text-as-state pattern on the longitude E/W button. "NO" is replaced with
         ' ResourceString.No and the insert-device message appears; anything else becomes
         ' ResourceString.Yes and the installation-complete message appears.
-        If GetCancelButton.Text = "NO" Then
-            GetCancelButton.Text = My.Resources.ResourceString.No
+        If GetLongitudeEwButton.Text = "NO" Then
+            GetLongitudeEwButton.Text = My.Resources.ResourceString.No
             MsgBox(My.Resources.ResourceString.InsertDevice, MsgBoxStyle.Information, SharedState.strDialogTitle)
         Else
-            GetCancelButton.Text = My.Resources.ResourceString.Yes
+            GetLongitudeEwButton.Text = My.Resources.ResourceString.Yes
             MsgBox(My.Resources.ResourceString.GPSDeviceInstallationComplete, MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
 

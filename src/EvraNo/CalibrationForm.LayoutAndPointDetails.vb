@@ -35,8 +35,8 @@ Partial Public Class CalibrationForm
             GetTotalLabel.Visible = True
             GetReferenceLabel.Visible = False
             GetDiscountLabel.Visible = False
-            GetSubmitButton.Visible = True
-            GetCancelButton.Visible = True
+            GetLatitudeNsButton.Visible = True
+            GetLongitudeEwButton.Visible = True
             ' Each label is placed right after a box. GetNotesTextBox starts at 102 and is 30
             ' wide, so it ends at 132, where GetUnitLabel starts. GetSearchTextBox starts at 137
             ' and is 50 wide, so it ends at 187, and GetDateLabel sits at 186.
@@ -91,8 +91,8 @@ Partial Public Class CalibrationForm
             GetTotalLabel.Visible = True
             GetReferenceLabel.Visible = True
             GetDiscountLabel.Visible = False
-            GetSubmitButton.Visible = True
-            GetCancelButton.Visible = True
+            GetLatitudeNsButton.Visible = True
+            GetLongitudeEwButton.Visible = True
             GetNotesTextBox.Width = 30 * SharedState.intPixelFactor                       ' Set Text Width
             GetSearchTextBox.Width = 25 * SharedState.intPixelFactor
             ' Widths here are 30, 25 and 30.
@@ -152,8 +152,8 @@ Partial Public Class CalibrationForm
             GetTotalLabel.Visible = True
             GetReferenceLabel.Visible = True
             GetDiscountLabel.Visible = True
-            GetSubmitButton.Visible = True
-            GetCancelButton.Visible = True
+            GetLatitudeNsButton.Visible = True
+            GetLongitudeEwButton.Visible = True
             GetNotesTextBox.Width = 30 * SharedState.intPixelFactor                       ' Set Text Width
             GetSearchTextBox.Width = 25 * SharedState.intPixelFactor
             GetRateTextBox.Width = 25 * SharedState.intPixelFactor
@@ -203,7 +203,7 @@ Partial Public Class CalibrationForm
         End If
 
         ' Fourth mode has one wide and one narrow box per row. Unlike every other mode, it hides
-        ' GetSubmitButton and GetCancelButton.
+        ' GetLatitudeNsButton and GetLongitudeEwButton.
         If sFlag = [Shared].StringDecoder.Decode(490695642) Then
             GetNotesTextBox.Visible = True
             GetSearchTextBox.Visible = True
@@ -222,8 +222,8 @@ Partial Public Class CalibrationForm
             GetTotalLabel.Visible = False
             GetReferenceLabel.Visible = False
             GetDiscountLabel.Visible = False
-            GetSubmitButton.Visible = False
-            GetCancelButton.Visible = False
+            GetLatitudeNsButton.Visible = False
+            GetLongitudeEwButton.Visible = False
             ' The first column grows to 70 wide and 8 characters and moves to 85. It ends at
             ' 85+70=155, where GetUnitLabel and GetCaptionLabel sit, and the 2-character box
             ' starts at 160.
@@ -277,8 +277,8 @@ Partial Public Class CalibrationForm
     ''' </summary>
     Private Sub LoadPointDetails(ByVal iRecordPosition As Integer)
 
-        ' The point name goes to GetEmailTextBox, which SavePointDetails reads back as the name.
-        GetEmailTextBox.Text = _calibrationPoint.CalibrationPointName
+        ' The point name goes to GetPointNameTextBox, which SavePointDetails reads back as the name.
+        GetPointNameTextBox.Text = _calibrationPoint.CalibrationPointName
 
 
         ' The raw coordinate strings are kept in fields so SavePointDetails can compare them with
@@ -286,12 +286,12 @@ Partial Public Class CalibrationForm
         _latitudeText = _calibrationPoint.RealLattitude
         _longitudeText = _calibrationPoint.RealLongitude
 
-        ' The Submit button's caption is one of two decoded strings. Which one depends on whether
+        ' The latitude N/S button's caption is one of two decoded strings. Which one depends on whether
         ' the normalized latitude equals a given decoded value.
         If DrillingHelpers.NormalizeFileName(_latitudeText) = [Shared].StringDecoder.Decode(490694987) Then
-            GetSubmitButton.Text = Global.Resources.StringDecoder.GetString(1261223078)
+            GetLatitudeNsButton.Text = Global.Resources.StringDecoder.GetString(1261223078)
         Else
-            GetSubmitButton.Text = [Shared].StringDecoder.Decode(490694698)
+            GetLatitudeNsButton.Text = [Shared].StringDecoder.Decode(490694698)
         End If
 
         ' ExtractIdentifier fills the first column, and ExtractSegment with argument 6 fills the
@@ -299,18 +299,18 @@ Partial Public Class CalibrationForm
         GetNotesTextBox.Text = DrillingHelpers.ExtractIdentifier(_latitudeText)
         GetSearchTextBox.Text = DrillingHelpers.ExtractSegment(_latitudeText, 6)
 
-        ' Same choice for the longitude, shown on the Cancel button's caption.
+        ' Same choice for the longitude, shown on the longitude E/W button's caption.
         If DrillingHelpers.NormalizeFileName(_longitudeText) = Global.Resources.CharTable.Decrypt(1261223052) Then
-            GetCancelButton.Text = [Shared].StringDecoder2.DecodeString(490695663)
+            GetLongitudeEwButton.Text = [Shared].StringDecoder2.DecodeString(490695663)
         Else
-            GetCancelButton.Text = Global.Resources.CharTable.Decrypt(1261223621)
+            GetLongitudeEwButton.Text = Global.Resources.CharTable.Decrypt(1261223621)
         End If
 
         ' Same split for the longitude row: GetCodeTextBox gets the identifier and
         ' GetAmountTextBox the segment.
         GetCodeTextBox.Text = DrillingHelpers.ExtractIdentifier(_longitudeText)
         GetAmountTextBox.Text = DrillingHelpers.ExtractSegment(_longitudeText, 6)
-        GetNameTextBox.Text = _calibrationPoint.Description
+        GetDescriptionTextBox.Text = _calibrationPoint.Description
 
     End Sub
 
@@ -324,9 +324,9 @@ Partial Public Class CalibrationForm
     Private Sub SavePointDetails()
 
         If _calibrationPoint.HandheldEditLock <> [Shared].StringDecoder.Decode(490695049) Then
-            ' The name is read straight from GetEmailTextBox, mirroring LoadPointDetails.
-            If _calibrationPoint.CalibrationPointName <> GetEmailTextBox.Text Then
-                _calibrationPoint.CalibrationPointName = GetEmailTextBox.Text
+            ' The name is read straight from GetPointNameTextBox, mirroring LoadPointDetails.
+            If _calibrationPoint.CalibrationPointName <> GetPointNameTextBox.Text Then
+                _calibrationPoint.CalibrationPointName = GetPointNameTextBox.Text
                 DrillingHelpers.MarkDataChanged()
             End If
             ' RefreshCoordinateText runs after the name check and before the two coordinate
@@ -341,9 +341,9 @@ Partial Public Class CalibrationForm
                 _calibrationPoint.RealLongitude = _longitudeText
                 DrillingHelpers.MarkDataChanged()
             End If
-            ' The description comes from GetNameTextBox, the box LoadPointDetails filled with it.
-            If _calibrationPoint.Description <> GetNameTextBox.Text Then
-                _calibrationPoint.Description = GetNameTextBox.Text
+            ' The description comes from GetDescriptionTextBox, the box LoadPointDetails filled with it.
+            If _calibrationPoint.Description <> GetDescriptionTextBox.Text Then
+                _calibrationPoint.Description = GetDescriptionTextBox.Text
                 DrillingHelpers.MarkDataChanged()
             End If
         End If

@@ -47,12 +47,12 @@ Partial Public Class CalibrationForm
                 ' otherwise only the layout and button text change and the boxes keep their old
                 ' content.
                 If _latitudeText <> Global.Resources.CharTable.Decrypt(1261222980) And _longitudeText <> Global.Resources.StringDecoder.GetString(1261222976) Then
-                    ' The normalized latitude text selects one of two labels for the submit
-                    ' button.
+                    ' The normalized latitude text selects one of two labels for the latitude
+                    ' N/S button.
                     If DrillingHelpers.NormalizeFileName(_latitudeText) = Global.Resources.StringDecoder2.Decode(1261223156) Then
-                        Me.GetSubmitButton().Text = [Shared].StringDecryptor.DecodeString(1261223266)
+                        Me.GetLatitudeNsButton().Text = [Shared].StringDecryptor.DecodeString(1261223266)
                     Else
-                        Me.GetSubmitButton().Text = Global.Resources.StringDecoder2.Decode(1261223255)
+                        Me.GetLatitudeNsButton().Text = Global.Resources.StringDecoder2.Decode(1261223255)
                     End If
                     Me.GetNotesTextBox().Text = DrillingHelpers.ExtractIdentifier(_latitudeText)
                     ' The digits after the separator are joined back into a number and multiplied
@@ -63,12 +63,12 @@ Partial Public Class CalibrationForm
                     Me.GetSearchTextBox().Text = DrillingHelpers.ExtractIdentifier(CStr(dblCoordinate1))
                     Me.GetRateTextBox().Text = DrillingHelpers.ExtractSegment(CStr(dblCoordinate1), 3)
 
-                    ' Longitude follows the same steps as latitude, using the cancel button and
+                    ' Longitude follows the same steps as latitude, using the E/W button and
                     ' the code, amount and quantity boxes.
                     If DrillingHelpers.NormalizeFileName(_longitudeText) = [Shared].StringDecryptor.DecodeString(1261223247) Then
-                        Me.GetCancelButton().Text = Global.Resources.StringDecoder2.Decode(1261223264)
+                        Me.GetLongitudeEwButton().Text = Global.Resources.StringDecoder2.Decode(1261223264)
                     Else
-                        Me.GetCancelButton().Text = [Shared].StringDecryptor.DecodeString(1261223277)
+                        Me.GetLongitudeEwButton().Text = [Shared].StringDecryptor.DecodeString(1261223277)
                     End If
                     Me.GetCodeTextBox().Text = DrillingHelpers.ExtractIdentifier(_longitudeText)
                     dblCoordinate2 = CDbl(DrillingHelpers.JoinParts(Global.Resources.StringDecoder.GetString(1261222976), [Shared].StringDecoder2.DecodeString(490695064), DrillingHelpers.ExtractSegment(_longitudeText, -1), [Shared].StringDecryptor.DecodeString(1261223532))) * 60
@@ -87,9 +87,9 @@ Partial Public Class CalibrationForm
 
                 If _latitudeText <> [Shared].StringDecoder3.DecodeString(490695052) And _longitudeText <> Global.Resources.StringDecoder2.Decode(1261222983) Then
                     If DrillingHelpers.NormalizeFileName(_latitudeText) = [Shared].StringDecoder.Decode(490694987) Then
-                        Me.GetSubmitButton().Text = Global.Resources.StringDecoder.GetString(1261223078)
+                        Me.GetLatitudeNsButton().Text = Global.Resources.StringDecoder.GetString(1261223078)
                     Else
-                        Me.GetSubmitButton().Text = [Shared].StringDecoder.Decode(490694698)
+                        Me.GetLatitudeNsButton().Text = [Shared].StringDecoder.Decode(490694698)
                     End If
                     Me.GetNotesTextBox().Text = DrillingHelpers.ExtractIdentifier(_latitudeText)
                     dblCoordinate1 = CDbl(DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), [Shared].StringDecoder3.DecodeString(490695042), DrillingHelpers.ExtractSegment(_latitudeText, -1), [Shared].StringDecoder.Decode(490695642))) * 60
@@ -103,9 +103,9 @@ Partial Public Class CalibrationForm
                     Me.get_LatitudeBox().Text = DrillingHelpers.ExtractSegment(CStr(dblSeconds1), 3)
 
                     If DrillingHelpers.NormalizeFileName(_longitudeText) = Global.Resources.StringDecoder3.GetString(1261223261) Then
-                        Me.GetCancelButton().Text = [Shared].StringDecoder3.DecodeString(490695424)
+                        Me.GetLongitudeEwButton().Text = [Shared].StringDecoder3.DecodeString(490695424)
                     Else
-                        Me.GetCancelButton().Text = Global.Resources.StringDecoder3.GetString(1261223499)
+                        Me.GetLongitudeEwButton().Text = Global.Resources.StringDecoder3.GetString(1261223499)
                     End If
                     Me.GetCodeTextBox().Text = DrillingHelpers.ExtractIdentifier(_longitudeText)
                     dblCoordinate2 = CDbl(DrillingHelpers.JoinParts(Global.Resources.CharTable.Decrypt(1261222980), [Shared].StringDecryptor.DecodeString(1261222978), DrillingHelpers.ExtractSegment(_longitudeText, -1), Global.Resources.StringDecoder3.GetString(1261223576))) * 60
@@ -172,17 +172,17 @@ Partial Public Class CalibrationForm
 
                 If _latitudeText <> Global.Resources.StringDecoder.GetString(1261222976) And _longitudeText <> Global.Resources.StringDecoder3.GetString(1261222982) Then
                     If DrillingHelpers.NormalizeFileName(_latitudeText) = Global.Resources.CharTable.Decrypt(1261223052) Then
-                        Me.GetSubmitButton().Text = [Shared].StringDecoder2.DecodeString(490694808)
+                        Me.GetLatitudeNsButton().Text = [Shared].StringDecoder2.DecodeString(490694808)
                     Else
-                        Me.GetSubmitButton().Text = Global.Resources.CharTable.Decrypt(1261223267)
+                        Me.GetLatitudeNsButton().Text = Global.Resources.CharTable.Decrypt(1261223267)
                     End If
                     Me.GetNotesTextBox().Text = DrillingHelpers.ExtractIdentifier(_latitudeText)
                     Me.GetSearchTextBox().Text = DrillingHelpers.ExtractSegment(_latitudeText, 6)
 
                     If DrillingHelpers.NormalizeFileName(_longitudeText) = [Shared].StringDecryptor.DecodeString(1261223247) Then
-                        Me.GetCancelButton().Text = Global.Resources.StringDecoder2.Decode(1261223264)
+                        Me.GetLongitudeEwButton().Text = Global.Resources.StringDecoder2.Decode(1261223264)
                     Else
-                        Me.GetCancelButton().Text = [Shared].StringDecryptor.DecodeString(1261223277)
+                        Me.GetLongitudeEwButton().Text = [Shared].StringDecryptor.DecodeString(1261223277)
                     End If
                     Me.GetCodeTextBox().Text = DrillingHelpers.ExtractIdentifier(_longitudeText)
                     Me.GetAmountTextBox().Text = DrillingHelpers.ExtractSegment(_longitudeText, 6)
@@ -235,9 +235,9 @@ Partial Public Class CalibrationForm
                     Me.BindPointList(SharedState.myB2B6Data.GPSCalibrationPoints.Count() - 1)
                     ' After the list is rebound with the last index selected, the combo text is
                     ' parsed as the id; CInt throws if that text is not numeric.
-                    _calibrationPoint = Me.FindPointById(CInt(Me.GetCategoryComboBox().Text), SharedState.myB2B6Data)
-                    Me.LoadPointDetails(CInt(Me.GetCategoryComboBox().Text))
-                    _counter = Me.GetCategoryComboBox().SelectedIndex
+                    _calibrationPoint = Me.FindPointById(CInt(Me.GetPointIdComboBox().Text), SharedState.myB2B6Data)
+                    Me.LoadPointDetails(CInt(Me.GetPointIdComboBox().Text))
+                    _counter = Me.GetPointIdComboBox().SelectedIndex
                 End If
 
                 ' Reached only when the message panel is disposed, which is also the only path

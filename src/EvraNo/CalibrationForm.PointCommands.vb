@@ -71,10 +71,10 @@ Partial Public Class CalibrationForm
                 ' Selects the last list entry, where the added point is expected to sit.
                 BindPointList(myB2B6Data.GPSCalibrationPoints.Count - 1)
                 ' The combo box text must parse as an integer ID; CInt throws otherwise.
-                LoadPointDetails(CInt(GetCategoryComboBox().Text))
-                GetEmailTextBox().Focus()
-                GetEmailTextBox().SelectAll()
-                _counter = GetCategoryComboBox().SelectedIndex
+                LoadPointDetails(CInt(GetPointIdComboBox().Text))
+                GetPointNameTextBox().Focus()
+                GetPointNameTextBox().SelectAll()
+                _counter = GetPointIdComboBox().SelectedIndex
 
             End If
         End If
@@ -97,7 +97,7 @@ Partial Public Class CalibrationForm
 
             ' Any result other than the decoded value compared on the next line means the point is
             ' in use; the usages are shown and nothing is deleted.
-            strCanDeleteCalibrationPoint = DrillingHelpers.DescribeCalibrationPointUsages(CInt(GetCategoryComboBox().Text))
+            strCanDeleteCalibrationPoint = DrillingHelpers.DescribeCalibrationPointUsages(CInt(GetPointIdComboBox().Text))
             If strCanDeleteCalibrationPoint <> Global.Resources.StringDecoder.GetString(1261222976) Then
                 MsgBox(StringDecryptor.DecodeString(1261223574) & strCanDeleteCalibrationPoint, MsgBoxStyle.Exclamation, strDialogTitle)
             Else
@@ -141,12 +141,12 @@ Partial Public Class CalibrationForm
                     ' Rebinds and selects the first entry, then reloads the current point and
                     ' fields from its ID.
                     BindPointList(0)
-                    _calibrationPoint = FindPointById(CInt(GetCategoryComboBox().Text), myB2B6Data)
+                    _calibrationPoint = FindPointById(CInt(GetPointIdComboBox().Text), myB2B6Data)
 
                     'Selected the first cal point
 
-                    LoadPointDetails(CInt(GetCategoryComboBox().Text))
-                    _counter = GetCategoryComboBox().SelectedIndex
+                    LoadPointDetails(CInt(GetPointIdComboBox().Text))
+                    _counter = GetPointIdComboBox().SelectedIndex
                 End If
             End If
         End If
@@ -171,7 +171,7 @@ Partial Public Class CalibrationForm
 
         ' Uses the same usage helper as Delete but only reports; the in-use message omits the
         ' style and title the other messages pass.
-        strCanViewCalibrationPoint = DrillingHelpers.DescribeCalibrationPointUsages(CInt(GetCategoryComboBox().Text))
+        strCanViewCalibrationPoint = DrillingHelpers.DescribeCalibrationPointUsages(CInt(GetPointIdComboBox().Text))
         If strCanViewCalibrationPoint = Global.Resources.StringDecoder.GetString(1261222976) Then
             MsgBox(StringDecryptor.DecodeString(1261223569), MsgBoxStyle.Information, strDialogTitle)
         Else
@@ -183,25 +183,25 @@ Partial Public Class CalibrationForm
 
     End Sub
 
-    Private Sub SetEmptyTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.GotFocus
-        ' Name text that the helper reports as bracketed is replaced with a decoded value.
-        If DrillingHelpers.IsBracketedText(GetNameTextBox()) Then
-            GetNameTextBox().Text = StringDecoder2.DecodeString(490695055)
+    Private Sub SetEmptyTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptionTextBox.GotFocus
+        ' Description text that the helper reports as bracketed is replaced with a decoded value.
+        If DrillingHelpers.IsBracketedText(GetDescriptionTextBox()) Then
+            GetDescriptionTextBox().Text = StringDecoder2.DecodeString(490695055)
         End If
         Menu = _mainMenu
     End Sub
 
-    Private Sub RestoreTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
-        ' Puts back _originalText only when the name box holds exactly this decoded value.
-        If GetNameTextBox().Text = StringDecryptor.DecodeString(1261222979) Then
-            GetNameTextBox().Text = _originalText
+    Private Sub RestoreTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptionTextBox.LostFocus
+        ' Puts back _originalText only when the description box holds exactly this decoded value.
+        If GetDescriptionTextBox().Text = StringDecryptor.DecodeString(1261222979) Then
+            GetDescriptionTextBox().Text = _originalText
         End If
         Menu = _mainMenu
     End Sub
 
 #Region "Private Methods"
     Private Sub ClearFields()
-        GetEmailTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        GetPointNameTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
         ' The grid mode, confirm button caption and layout are all set from one decoded value,
         ' keeping them in step.
         _activeGridMode = StringDecryptor.DecodeString(1261223568)
@@ -215,7 +215,7 @@ Partial Public Class CalibrationForm
         GetAmountTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
         GetQuantityTextBox().Text = StringDecoder3.DecodeString(490695052)
         LongitudeBox.Text = StringDecoder.Decode(490695054)
-        GetNameTextBox().Text = StringDecoder2.DecodeString(490695055)
+        GetDescriptionTextBox().Text = StringDecoder2.DecodeString(490695055)
 
     End Sub
 
@@ -223,11 +223,11 @@ Partial Public Class CalibrationForm
 
         ' Clearing the data source first forces the list to be rebuilt even when the same array is
         ' assigned again.
-        GetCategoryComboBox().DataSource = Nothing
-        GetCategoryComboBox().DataSource = myB2B6Data.GPSCalibrationPoints
-        GetCategoryComboBox().DisplayMember = StringDecryptor.DecodeString(1261223469)
+        GetPointIdComboBox().DataSource = Nothing
+        GetPointIdComboBox().DataSource = myB2B6Data.GPSCalibrationPoints
+        GetPointIdComboBox().DisplayMember = StringDecryptor.DecodeString(1261223469)
 
-        GetCategoryComboBox().SelectedIndex = intInitialSelectedIndex
+        GetPointIdComboBox().SelectedIndex = intInitialSelectedIndex
 
     End Sub
 

@@ -437,8 +437,8 @@ Public Class GpsTests
                          Dim point = AddCalibrationPoint()
                          Dim screen As New CalibrationForm
                          screen.Show()
-                         Assert.Equal("Kerk", screen.EmailTextBox.Text)
-                         Assert.Equal("toren", screen.NameTextBox.Text)
+                         Assert.Equal("Kerk", screen.PointNameTextBox.Text)
+                         Assert.Equal("toren", screen.DescriptionTextBox.Text)
 
                          Dim mode As String = screen.ConfirmButton.Text
                          Dim latitude As String = screen.NotesTextBox.Text
@@ -446,8 +446,8 @@ Public Class GpsTests
                          Assert.Equal(mode, screen.ConfirmButton.Text)
                          Assert.Equal(latitude, screen.NotesTextBox.Text)
 
-                         screen.EmailTextBox.Text = "Kerktoren"
-                         screen.NameTextBox.Text = "spits"
+                         screen.PointNameTextBox.Text = "Kerktoren"
+                         screen.DescriptionTextBox.Text = "spits"
                          SharedState.strFilespec = Path.Combine(TestHost.Folder, "data.xml")
                          TestHost.Answer(DialogResult.OK)
                          TestHost.Answer(DialogResult.OK)
@@ -458,7 +458,7 @@ Public Class GpsTests
                          ' file's folder check rests on a hidden text.
                          Assert.Contains(StringDecoder2.DecodeString(490695368), TestHost.Dialogs(0))
 
-                         screen.NameTextBox.Text = "haan"
+                         screen.DescriptionTextBox.Text = "haan"
                          screen.Close()
                          Assert.True(screen.IsDisposed)
                          Assert.Equal("haan", SharedState.myB2B6Data.GPSCalibrationPoints.Single().Description)
