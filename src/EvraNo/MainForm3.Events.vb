@@ -84,7 +84,7 @@ Partial Public Class MainForm3
     ''' NorthUpTextBox and NorthUpDecTextBox, then check every stored reading's angle, then set the unit text and
     ''' rebuild the report. The first two stages run only while DegreesGonsButton text is empty.
     ''' </summary>
-    Private Sub ValidateIndividualMeasuring(ByVal sender As Object, ByVal e As System.EventArgs) Handles DegreesGonsButton.Click
+    Private Sub OnDegreesGonsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DegreesGonsButton.Click
         Dim blnTmp As Boolean = True
         Dim cmi As B2B6DataProjectLevelListIndividualMeasuring
         If blnTmp Then
@@ -147,7 +147,7 @@ Partial Public Class MainForm3
     ''' SideSightCheckBox and ForesightCheckBox are kept opposite: changing one sets the other to the reverse
     ''' state.
     ''' </summary>
-    Private Sub HandleFirstCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SideSightCheckBox.CheckStateChanged
+    Private Sub OnSideSightCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SideSightCheckBox.CheckStateChanged
         If SharedState.blnCheckBoxChanged Then
             If Me.SideSightCheckBox.Checked Then
                 Me.ForesightCheckBox.Checked = False
@@ -159,7 +159,7 @@ Partial Public Class MainForm3
         Menu = Me.MenuBar
     End Sub
 
-    Private Sub HandleSecondCheckBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ForesightCheckBox.CheckStateChanged
+    Private Sub OnForesightCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ForesightCheckBox.CheckStateChanged
         If SharedState.blnCheckBoxChanged Then
             If Me.ForesightCheckBox.Checked Then
                 Me.SideSightCheckBox.Checked = False

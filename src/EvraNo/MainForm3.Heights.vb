@@ -4,13 +4,13 @@ Namespace EvraNo
 Partial Public Class MainForm3
     Inherits System.Windows.Forms.Form
 
-    Private Sub RefreshWaterpassingView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainPanel.Click
+    Private Sub OnMainPanelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, GetMainPanel())
     End Sub
-    Private Sub RecalculateWaterpassing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchBox.GotFocus
+    Private Sub OnListNameGotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, GetMainPanel())
     End Sub
-    Private Sub RefreshWaterpassingTable(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchBox.LostFocus
+    Private Sub OnListNameLostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, GetMainPanel())
     End Sub
     ''' <summary>

@@ -18,7 +18,7 @@ Namespace EvraNo
         ''' value, the user is told and must confirm; otherwise the update goes ahead without a
         ''' question.
         ''' </summary>
-        Private Sub ValidateAndSave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseMenuItem.Click
+        Private Sub UnlinkLastReadingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseMenuItem.Click
             ' Lowered for the whole handler and raised again at the end; there is no early return,
             ' so it is restored on every path that does not throw.
             blnCheckBoxChanged = False

@@ -279,7 +279,7 @@ Partial Public Class MainForm3
     ''' check box and combo box flags are held False during this work. OnCalculateClick runs
     ''' afterwards even when nothing was taken back.
     ''' </summary>
-    Private Sub SelectIndividualMeasuringChanged(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
+    Private Sub TakeBackLastReadingClick(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         Dim strTempText As String
         Dim intResponse As Double
         Dim idiSelectedMeasuring As B2B6DataProjectLevelListIndividualMeasuring
