@@ -85,7 +85,7 @@ Namespace EvraNo
 
                                                 ' A return of 2 or 7 rejects the entry. Any other
                                                 ' value lets validation continue to the next block.
-                                                If iResult2 = 2 Or iResult2 = 7 Then
+                                                If iResult2 = MsgBoxResult.Cancel Or iResult2 = MsgBoxResult.No Then
                                                     'Eingabe verwerfen
                                                     blnOK = False
                                                 End If
@@ -126,7 +126,7 @@ Namespace EvraNo
                         If Not GetUnitComboBox.Text.Contains([Shared].StringDecoder.Decode(490695379)) Then
                             iResult3 = DrillingHelpers.CloseMessagePanel(Me, Global.Resources.CharTable.Decrypt(1261223797), [Shared].StringDecryptor.DecodeString(1261223017), SharedState.strDialogTitle)
                             ' Same rule as above: 2 or 7 rejects, anything else continues.
-                            If iResult3 = 2 Or iResult3 = 7 Then
+                            If iResult3 = MsgBoxResult.Cancel Or iResult3 = MsgBoxResult.No Then
                                 blnOK = False
                             End If
                         End If
@@ -178,7 +178,7 @@ Namespace EvraNo
                         ' matched, because the loop stops at the first match.
                         If blnFound2 = True Then
                             iResult4 = DrillingHelpers.CloseMessagePanel(Me, Global.Resources.StringDecoder3.GetString(1261223780) & GetUnitComboBox.Text & Global.Resources.StringDecoder3.GetString(1261223783), Global.Resources.CharTable.Decrypt(1261223143), SharedState.strDialogTitle)
-                            If iResult4 = 2 Or iResult4 = 7 Then
+                            If iResult4 = MsgBoxResult.Cancel Or iResult4 = MsgBoxResult.No Then
                                 blnOK = False
                             End If
                         End If

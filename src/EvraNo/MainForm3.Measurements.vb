@@ -29,12 +29,12 @@ Namespace EvraNo
                 Dim strReason As String = GetMeasurementLocation(measuring, curProject)
                 ' Starts at 6, the MsgBoxResult.Yes value, so the update runs as if confirmed when
                 ' no confirmation is asked.
-                Dim answer As Double = 6
+                Dim answer As Double = MsgBoxResult.Yes
                 If strReason <> StringDecoder2.DecodeString(490695055) Then
                     MsgBox(StringDecoder3.DecodeString(490695360) & strReason & Global.Resources.CharTable.Decrypt(1261223140), MsgBoxStyle.Information, strDialogTitle)
                     answer = CloseMessagePanel(Me, Global.Resources.CharTable.Decrypt(1261223779), StringDecryptor.DecodeString(1261223017), strDialogTitle)
                 End If
-                If answer = 6 Then
+                If answer = MsgBoxResult.Yes Then
                     ' Repeats the lookup above with the same parsed ID; the linked fields below
                     ' are set on this result.
                     With GetWaterpassingIndividualMeasuringByID(ParseLabCode(ResultList.Items(ResultList.Items.Count - 1).ToString), _levelList)
@@ -96,7 +96,7 @@ Namespace EvraNo
                     ' Here the confirmation is asked in every case; the location notice above is
                     ' only informational.
                     Dim answer As Double = CloseMessagePanel(Me, Global.Resources.StringDecoder.GetString(1261223703), StringDecoder2.DecodeString(490695103), strDialogTitle)
-                    If answer = 6 Then
+                    If answer = MsgBoxResult.Yes Then
                         ApplyDrillingReference(previousMeasuring, _levelList, curProject)
                         _levelList.DeleteIndividualMeasurement(measuring, True)
                         ' Renumbering comes before GetMaxMeasuringId so that the next number shown
@@ -133,7 +133,7 @@ Namespace EvraNo
                     MsgBox(StringDecoder3.DecodeString(490695360) & strReason & Global.Resources.CharTable.Decrypt(1261223140), MsgBoxStyle.Information, strDialogTitle)
                 End If
                 Dim answer As Double = CloseMessagePanel(Me, Global.Resources.CharTable.Decrypt(1261223788), StringDecryptor.DecodeString(1261223017), strDialogTitle)
-                If answer = 6 Then
+                If answer = MsgBoxResult.Yes Then
                     ' verwijder de laatste meting
                     Dim lastMeasuring As B2B6DataProjectLevelListIndividualMeasuring
                     lastMeasuring = GetWaterpassingIndividualMeasuringByID(ParseLabCode(ResultList.Items(ResultList.Items.Count - 1).ToString), _levelList)
@@ -174,7 +174,7 @@ Namespace EvraNo
                     MsgBox(Global.Resources.StringDecoder.GetString(1261223702) & strReason & StringDecryptor.DecodeString(1261223154), MsgBoxStyle.Information, strDialogTitle)
                 End If
                 Dim answer As Double = CloseMessagePanel(Me, StringDecryptor.DecodeString(1261223767), StringDecoder3.DecodeString(490695134), strDialogTitle)
-                If answer = 6 Then
+                If answer = MsgBoxResult.Yes Then
                     ' Runs while all measurings still exist, before the loop below removes them.
                     ProcessIndividualMeasurings(_levelList, curProject)
                     ' alles verwijderen
