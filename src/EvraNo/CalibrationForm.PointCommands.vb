@@ -107,7 +107,7 @@ Partial Public Class CalibrationForm
 
                 ' Only an answer of 6 from the panel proceeds; any other answer leaves the point
                 ' in place.
-                If intAnswer = 6 Then
+                If intAnswer = MsgBoxResult.Yes Then
 
                     'Proceed with the delete logic
 
