@@ -189,7 +189,7 @@ Partial Public Class MainForm2
 
         If curProject.ProjectNumber = Global.[Shared].StringDecoder3.DecodeString(490695052) Then dModalReturnValue = DrillingHelpers.CloseMessagePanel(Me, Global.Resources.StringDecoder2.Decode(1261222964), Global.Resources.StringDecoder3.GetString(1261223012), strDialogTitle)
 
-        If dModalReturnValue = 7 Or curProject.ProjectNumber <> Global.Resources.StringDecoder3.GetString(1261222982) Then
+        If dModalReturnValue = MsgBoxResult.No Or curProject.ProjectNumber <> Global.Resources.StringDecoder3.GetString(1261222982) Then
 
             Dim curB2B6Data As New B2B6Data
 
@@ -202,7 +202,7 @@ Partial Public Class MainForm2
             End Using
         End If
 
-        If dModalReturnValue = 6 Then ShowProjectEditor()
+        If dModalReturnValue = MsgBoxResult.Yes Then ShowProjectEditor()
 
         Me.Menu = _mainMenu
     End Sub
@@ -452,7 +452,7 @@ Partial Public Class MainForm2
         ' On answer 6 a project is picked first when strFilespec matches the resource string. The
         ' data is then saved if blnSaveDataFile is True, and reset only when the save succeeded;
         ' otherwise the current data is kept.
-        If dModalReturnValue = 6 Then
+        If dModalReturnValue = MsgBoxResult.Yes Then
 
             If strFilespec = Global.Resources.StringDecoder.GetString(1261222976) Then
                 PickProject()
@@ -468,7 +468,7 @@ Partial Public Class MainForm2
 
         ' Answer 7 discards the changes by resetting. The same reset runs when nothing had
         ' changed.
-        If dModalReturnValue = 7 Or Not blnCurrentDataChanged Then
+        If dModalReturnValue = MsgBoxResult.No Or Not blnCurrentDataChanged Then
             ResetToNewData()
         End If
 
