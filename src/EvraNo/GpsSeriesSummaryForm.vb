@@ -963,7 +963,7 @@ Public Class GpsSeriesSummaryForm
                         ' measured again.
                         If dblAfstand >= 2 Then
                             Dim dblAntwoord As Double = DrillingHelpers.CloseMessagePanel(Me, "De afstand tussen de begin- en eindmeting op de ijklocatie is " & strAfstand & " m. Wilt u opnieuw meten?", "YesNo", SharedState.strDialogTitle)
-                            If dblAntwoord = 6 Then
+                            If dblAntwoord = MsgBoxResult.Yes Then
                                 blnOpslaan = False
                             Else
                                 blnOpslaan = True
@@ -1131,14 +1131,14 @@ Public Class GpsSeriesSummaryForm
         If Mid(SelectedLocationsListBox.Items(SelectedLocationsListBox.Items.Count - 1).ToString(), Len(SelectedLocationsListBox.Items(SelectedLocationsListBox.Items.Count - 1).ToString()) - 1, 1) = " " Then
             dblAntwoord = DrillingHelpers.CloseMessagePanel(Me, "De validatie is nog niet afgerond. Wilt u stoppen?", "YesNoCancel", SharedState.strDialogTitle)
 
-            If dblAntwoord = 6 Then
+            If dblAntwoord = MsgBoxResult.Yes Then
                 ChangeMyControlsG()
                 CorrectedButton.Visible = True
                 blnResult = True
             End If
 
             ' A False result is what makes the closing handler cancel.
-            If dblAntwoord = 2 Or dblAntwoord = 7 Then
+            If dblAntwoord = MsgBoxResult.Cancel Or dblAntwoord = MsgBoxResult.No Then
                 blnResult = False
             End If
         Else
