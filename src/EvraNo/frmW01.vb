@@ -337,7 +337,7 @@ Public Class frmW01
                 MsgBox("Dit referentiepunt wordt niet gebruikt.", MsgBoxStyle.Information, SharedState.strDialogTitle)
                 ' Only an answer of 6 from the confirmation panel goes on to delete.
                 dblAnswer = DrillingHelpers.CloseMessagePanel(Me, "Weet u zeker dat u dit referentiepunt wilt verwijderen?", "Verwijderen", SharedState.strDialogTitle)
-                If dblAnswer = 6 Then
+                If dblAnswer = MsgBoxResult.Yes Then
                     Cursor.Current = Cursors.WaitCursor
                     ClearControls()
 
@@ -723,7 +723,7 @@ Public Class frmW01
                     strUsages = DrillingHelpers.DescribeHeightReferenceUsages(myB2B6DataHeightReferencepoint.ReferencePointId)
                     If strUsages <> "" Then
                         dblAnswer = DrillingHelpers.CloseMessagePanel(Me, "Dit referentiepunt wordt gebruikt in: " & strUsages & ". Wilt u de wijzigingen doorvoeren?", "Wijzigen", SharedState.strDialogTitle)
-                        If dblAnswer = 2 Or dblAnswer = 7 Then
+                        If dblAnswer = MsgBoxResult.Cancel Or dblAnswer = MsgBoxResult.No Then
                             blnOK = False
                         End If
                     End If
