@@ -85,8 +85,8 @@ Partial Public Class MainForm3
     End Sub
 
     ''' <summary>
-    ''' Accessors for the controls InitializeComponent (MainForm3.2.vb) creates; the code in
-    ''' MainForm3.4.vb to MainForm3.12.vb reaches those controls through them.
+    ''' Accessors for the controls InitializeComponent (MainForm3.Layout.vb) creates; the code in
+    ''' the other partial files reaches those controls through them.
     ''' </summary>
     Friend Function GetForesightCheckBox() As System.Windows.Forms.CheckBox
         Return ForesightCheckBox
