@@ -75,28 +75,28 @@ Partial Public Class SieveTestForm
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub ShowDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub ShowDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultGrabCountButton.Click
         Call ResetGrappings()
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub ResetDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
+    Private Sub ResetDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultDrillGrabDiameterButton.Click
         Call UpdateDrillGrab()
         Me.Menu = _mainMenu
     End Sub
 
     ''' <summary>
-    ''' Whatever ValidateInput returns, cmdD95UitPlan stays regular; only SubmitButton's weight and
+    ''' Whatever ValidateInput returns, cmdD95UitPlan stays regular; only CalculateD95Button's weight and
     ''' the cached value depend on the result.
     ''' </summary>
-    Private Sub ApplyFontState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
+    Private Sub ApplyFontState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculateD95Button.Click
         If ValidateInput() Then
             Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder.Decode(490694962), 9, FontStyle.Regular)
-            Me.SubmitButton.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Bold)
+            Me.CalculateD95Button.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Bold)
             _cachedSampleName = Resources.StringDecoder3.GetString(1261223516)
         Else
             Me.cmdD95UitPlan.Font = New Font(Resources.StringDecoder2.Decode(1261222988), 9, FontStyle.Regular)
-            Me.SubmitButton.Font = New Font([Shared].StringDecryptor.DecodeString(1261223138), 9, FontStyle.Regular)
+            Me.CalculateD95Button.Font = New Font([Shared].StringDecryptor.DecodeString(1261223138), 9, FontStyle.Regular)
             _cachedSampleName = [Shared].StringDecoder2.DecodeString(490694971)
         End If
 
@@ -104,19 +104,19 @@ Partial Public Class SieveTestForm
     End Sub
 
     ''' <summary>
-    ''' When ExpectedD95 equals the fixed comparison value, a message is shown and NameTextBox is
+    ''' When ExpectedD95 equals the fixed comparison value, a message is shown and D95TextBox is
     ''' left alone; otherwise the plan value is copied in. In both cases cmdD95UitPlan becomes bold
-    ''' and SubmitButton regular.
+    ''' and CalculateD95Button regular.
     ''' </summary>
     Private Sub ApplyExpectedState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdD95UitPlan.Click
         If _batchPlan.ExpectedD95 = Resources.StringDecoder2.Decode(1261222983) Then
             MsgBox(Resources.StringDecoder2.Decode(1261223523), vbInformation, [Shared].SharedState.strDialogTitle)
         Else
-            Me.NameTextBox.Text = _batchPlan.ExpectedD95
+            Me.D95TextBox.Text = _batchPlan.ExpectedD95
         End If
 
         Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder3.DecodeString(490695080), 9, FontStyle.Bold)
-        Me.SubmitButton.Font = New Font(Resources.StringDecoder3.GetString(1261223018), 9, FontStyle.Regular)
+        Me.CalculateD95Button.Font = New Font(Resources.StringDecoder3.GetString(1261223018), 9, FontStyle.Regular)
         _cachedSampleName = [Shared].StringDecryptor.DecodeString(1261222995)
         Me.Menu = _mainMenu
     End Sub
@@ -150,18 +150,18 @@ Partial Public Class SieveTestForm
     ''' </summary>
     Private Sub ValidateInputs()
         If [Shared].SharedState.blnTextBoxChanged = True Then
-            ' WebTextBox is checked against the header text.
-            If [Shared].DrillingHelpers.ParseNumber([Shared].DrillingHelpers.GetHeaderText(), -1) = [Shared].DrillingHelpers.ParseNumber(Me.WebTextBox.Text, -1) Then
-                Me.WebTextBox.BackColor = Color.FromArgb(192, 255, 192)
+            ' GrabCountTextBox is checked against the header text.
+            If [Shared].DrillingHelpers.ParseNumber([Shared].DrillingHelpers.GetHeaderText(), -1) = [Shared].DrillingHelpers.ParseNumber(Me.GrabCountTextBox.Text, -1) Then
+                Me.GrabCountTextBox.BackColor = Color.FromArgb(192, 255, 192)
             Else
-                Me.WebTextBox.BackColor = Color.FromArgb(255, 255, 255)
+                Me.GrabCountTextBox.BackColor = Color.FromArgb(255, 255, 255)
             End If
 
-            ' EmailTextBox is checked against ExpectedD95 converted through the plan's protocol.
-            If [Shared].DrillingHelpers.ParseNumber([Shared].DrillingHelpers.ConvertValue(_batchPlan.Protocol, _batchPlan.ExpectedD95), -1) = [Shared].DrillingHelpers.ParseNumber(Me.EmailTextBox.Text, -1) Then
-                Me.EmailTextBox.BackColor = Color.FromArgb(192, 255, 192)
+            ' DrillGrabDiameterTextBox is checked against ExpectedD95 converted through the plan's protocol.
+            If [Shared].DrillingHelpers.ParseNumber([Shared].DrillingHelpers.ConvertValue(_batchPlan.Protocol, _batchPlan.ExpectedD95), -1) = [Shared].DrillingHelpers.ParseNumber(Me.DrillGrabDiameterTextBox.Text, -1) Then
+                Me.DrillGrabDiameterTextBox.BackColor = Color.FromArgb(192, 255, 192)
             Else
-                Me.EmailTextBox.BackColor = Color.FromArgb(255, 255, 255)
+                Me.DrillGrabDiameterTextBox.BackColor = Color.FromArgb(255, 255, 255)
             End If
 
             Dim strStor1 As String = Me.txtZeef1Diameter.Text
@@ -173,13 +173,13 @@ Partial Public Class SieveTestForm
             Dim strResult As String
 
             ' Each JoinParts call wraps a pair of text boxes between two fixed strings. The four
-            ' results, the first sieve diameter and CodeTextBox are then passed to
+            ' results, the first sieve diameter and LargestParticleTextBox are then passed to
             ' SolveParameters.
-            strStor1Boring = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), Me.SupplierTextBox.Text, Me.CustomerTextBox.Text, Resources.StringDecoder2.Decode(1261222983))
-            strStor1Expected = [Shared].DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), Me.FilterTextBox.Text, Me.SearchTextBox.Text, Resources.CharTable.Decrypt(1261222980))
-            strStor1Partij = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder2.DecodeString(490695055), Me.UnitTextBox.Text, Me.ValueTextBox.Text, Resources.StringDecoder.GetString(1261222976))
-            strStor1Ahn = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder.Decode(490695054), Me.PhoneTextBox.Text, Me.PostalTextBox.Text, Resources.StringDecoder3.GetString(1261222982))
-            strStor1Partijkeuring = Me.CodeTextBox.Text
+            strStor1Boring = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), Me.MassFractionGt8mmTextBox.Text, Me.MassFractionGt8mmDecimalTextBox.Text, Resources.StringDecoder2.Decode(1261222983))
+            strStor1Expected = [Shared].DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), Me.MassFractionGt16mmTextBox.Text, Me.MassFractionGt16mmDecimalTextBox.Text, Resources.CharTable.Decrypt(1261222980))
+            strStor1Partij = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder2.DecodeString(490695055), Me.MassFractionGt40mmTextBox.Text, Me.MassFractionGt40mmDecimalTextBox.Text, Resources.StringDecoder.GetString(1261222976))
+            strStor1Ahn = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder.Decode(490695054), Me.SieveSampleMassTextBox.Text, Me.SieveSampleMassDecimalTextBox.Text, Resources.StringDecoder3.GetString(1261222982))
+            strStor1Partijkeuring = Me.LargestParticleTextBox.Text
 
             strResult = [Shared].DrillingHelpers.SolveParameters(strStor1, strStor1Boring, strStor1Expected, strStor1Partij, strStor1Ahn, strStor1Partijkeuring)
 
@@ -189,20 +189,20 @@ Partial Public Class SieveTestForm
                 strResult = [Shared].StringDecryptor.DecodeString(1261223488)
             End If
 
-            ' When NameTextBox starts with the fixed marker character, a fixed replacement text is
+            ' When D95TextBox starts with the fixed marker character, a fixed replacement text is
             ' compared instead of the box contents; an empty box gives an empty Mid result and is
             ' compared as is.
-            If [Shared].DrillingHelpers.ParseNumber(strResult, -1) = [Shared].DrillingHelpers.ParseNumber(If(Mid(Me.NameTextBox.Text, 1, 1) = Resources.StringDecoder.GetString(1261223141), [Shared].StringDecoder3.DecodeString(490694943), Me.NameTextBox.Text), -1) Then
-                Me.NameTextBox.BackColor = Color.FromArgb(192, 255, 192)
+            If [Shared].DrillingHelpers.ParseNumber(strResult, -1) = [Shared].DrillingHelpers.ParseNumber(If(Mid(Me.D95TextBox.Text, 1, 1) = Resources.StringDecoder.GetString(1261223141), [Shared].StringDecoder3.DecodeString(490694943), Me.D95TextBox.Text), -1) Then
+                Me.D95TextBox.BackColor = Color.FromArgb(192, 255, 192)
             Else
-                Me.NameTextBox.BackColor = Color.FromArgb(255, 255, 255)
+                Me.D95TextBox.BackColor = Color.FromArgb(255, 255, 255)
 
-                ' Only while the user is typing in NameTextBox does a mismatch reset both buttons
+                ' Only while the user is typing in D95TextBox does a mismatch reset both buttons
                 ' to regular and change the cached value.
-                If Me.NameTextBox.Focused Then
+                If Me.D95TextBox.Focused Then
                     _cachedSampleName = [Shared].StringDecoder.Decode(490695091)
                     Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder.Decode(490694962), 9, FontStyle.Regular)
-                    Me.SubmitButton.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Regular)
+                    Me.CalculateD95Button.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Regular)
                 End If
             End If
         End If

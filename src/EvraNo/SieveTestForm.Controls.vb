@@ -8,7 +8,7 @@ Partial Public Class SieveTestForm
     ''' handlers on this class can attach with a Handles clause; assigning a new control to a field
     ''' unhooks those handlers from the old one and hooks them to the new one.
     ''' </summary>
-    Friend WithEvents PrimaryMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents NextMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents SecondaryMenuItem As System.Windows.Forms.MenuItem
     ''' <summary>
     ''' A Panel is a container, so moving, hiding or disabling it also affects every control added
@@ -23,9 +23,9 @@ Partial Public Class SieveTestForm
     ''' A TextBox holds its input as a String in Text, so any mass, volume or size typed here must
     ''' be parsed before it can be used in arithmetic.
     ''' </summary>
-    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents D95TextBox As System.Windows.Forms.TextBox
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
-    Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LargestParticleTextBox As System.Windows.Forms.TextBox
     ''' <summary>
     ''' Labels only display text and take no input from the user.
     ''' </summary>
@@ -33,31 +33,31 @@ Partial Public Class SieveTestForm
     Friend WithEvents WarningLabel As System.Windows.Forms.Label
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents NoteLabel As System.Windows.Forms.Label
-    Friend WithEvents ValueTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents UnitTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MassFractionGt40mmDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MassFractionGt40mmTextBox As System.Windows.Forms.TextBox
     Friend WithEvents DateLabel As System.Windows.Forms.Label
     Friend WithEvents TimeLabel As System.Windows.Forms.Label
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
-    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MassFractionGt16mmDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MassFractionGt16mmTextBox As System.Windows.Forms.TextBox
     Friend WithEvents StockLabel As System.Windows.Forms.Label
     Friend WithEvents QuantityLabel As System.Windows.Forms.Label
     Friend WithEvents PriceLabel As System.Windows.Forms.Label
-    Friend WithEvents CustomerTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SupplierTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MassFractionGt8mmDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MassFractionGt8mmTextBox As System.Windows.Forms.TextBox
     Friend WithEvents RemarksLabel As System.Windows.Forms.Label
     Friend WithEvents ReferenceLabel As System.Windows.Forms.Label
     Friend WithEvents OwnerLabel As System.Windows.Forms.Label
-    Friend WithEvents ContactTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents AddressTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SieveSampleVolumeDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SieveSampleVolumeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ZoneLabel As System.Windows.Forms.Label
     Friend WithEvents RegionLabel As System.Windows.Forms.Label
     Friend WithEvents CountryLabel As System.Windows.Forms.Label
-    Friend WithEvents PostalTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents PhoneTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SieveSampleMassDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SieveSampleMassTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FaxLabel As System.Windows.Forms.Label
-    Friend WithEvents EmailTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents WebTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DrillGrabDiameterTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GrabCountTextBox As System.Windows.Forms.TextBox
     Friend WithEvents HeadingLabel As System.Windows.Forms.Label
     ''' <summary>
     ''' A MenuItem raises Click when chosen from the menu, and WithEvents lets a handler on this
@@ -68,14 +68,14 @@ Partial Public Class SieveTestForm
     ''' <summary>
     ''' Each Button raises Click when tapped.
     ''' </summary>
-    Friend WithEvents SubmitButton As System.Windows.Forms.Button
+    Friend WithEvents CalculateD95Button As System.Windows.Forms.Button
     ''' <summary>
     ''' InputPanel controls the Windows CE on-screen keyboard: its Enabled property shows or hides
     ''' it, and EnabledChanged fires whenever that changes.
     ''' </summary>
     Friend WithEvents KeyboardPanel As Microsoft.WindowsCE.Forms.InputPanel
-    Friend WithEvents CancelButton As System.Windows.Forms.Button
-    Friend WithEvents OkButton As System.Windows.Forms.Button
+    Friend WithEvents DefaultGrabCountButton As System.Windows.Forms.Button
+    Friend WithEvents DefaultDrillGrabDiameterButton As System.Windows.Forms.Button
     Friend WithEvents ResetButton As System.Windows.Forms.Button
 End Class
 End Namespace

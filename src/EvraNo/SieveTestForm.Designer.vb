@@ -9,7 +9,7 @@ Partial Class SieveTestForm
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Me._mainMenu = New System.Windows.Forms.MainMenu()
-        Me.PrimaryMenuItem = New System.Windows.Forms.MenuItem()
+        Me.NextMenuItem = New System.Windows.Forms.MenuItem()
         Me.SecondaryMenuItem = New System.Windows.Forms.MenuItem()
         Me.MenuItem3 = New System.Windows.Forms.MenuItem()
         Me.cmdBekijkMonsternamePlan = New System.Windows.Forms.MenuItem()
@@ -28,37 +28,37 @@ Partial Class SieveTestForm
         Me.cboBoringID = New System.Windows.Forms.ComboBox()
         Me.lblBoringText = New System.Windows.Forms.Label()
         Me.cmdNieuweProefboring = New System.Windows.Forms.Button()
-        Me.OkButton = New System.Windows.Forms.Button()
-        Me.CancelButton = New System.Windows.Forms.Button()
-        Me.SubmitButton = New System.Windows.Forms.Button()
+        Me.DefaultDrillGrabDiameterButton = New System.Windows.Forms.Button()
+        Me.DefaultGrabCountButton = New System.Windows.Forms.Button()
+        Me.CalculateD95Button = New System.Windows.Forms.Button()
         Me.HintLabel = New System.Windows.Forms.Label()
         Me.CaptionLabel = New System.Windows.Forms.Label()
-        Me.NameTextBox = New System.Windows.Forms.TextBox()
+        Me.D95TextBox = New System.Windows.Forms.TextBox()
         Me.DescriptionLabel = New System.Windows.Forms.Label()
-        Me.CodeTextBox = New System.Windows.Forms.TextBox()
+        Me.LargestParticleTextBox = New System.Windows.Forms.TextBox()
         Me.WarningLabel = New System.Windows.Forms.Label()
         Me.InfoLabel = New System.Windows.Forms.Label()
-        Me.ValueTextBox = New System.Windows.Forms.TextBox()
-        Me.UnitTextBox = New System.Windows.Forms.TextBox()
+        Me.MassFractionGt40mmDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.MassFractionGt40mmTextBox = New System.Windows.Forms.TextBox()
         Me.DateLabel = New System.Windows.Forms.Label()
         Me.TimeLabel = New System.Windows.Forms.Label()
-        Me.SearchTextBox = New System.Windows.Forms.TextBox()
-        Me.FilterTextBox = New System.Windows.Forms.TextBox()
+        Me.MassFractionGt16mmDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.MassFractionGt16mmTextBox = New System.Windows.Forms.TextBox()
         Me.StockLabel = New System.Windows.Forms.Label()
         Me.QuantityLabel = New System.Windows.Forms.Label()
-        Me.CustomerTextBox = New System.Windows.Forms.TextBox()
-        Me.SupplierTextBox = New System.Windows.Forms.TextBox()
+        Me.MassFractionGt8mmDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.MassFractionGt8mmTextBox = New System.Windows.Forms.TextBox()
         Me.RemarksLabel = New System.Windows.Forms.Label()
         Me.ReferenceLabel = New System.Windows.Forms.Label()
-        Me.ContactTextBox = New System.Windows.Forms.TextBox()
-        Me.AddressTextBox = New System.Windows.Forms.TextBox()
+        Me.SieveSampleVolumeDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.SieveSampleVolumeTextBox = New System.Windows.Forms.TextBox()
         Me.ZoneLabel = New System.Windows.Forms.Label()
         Me.RegionLabel = New System.Windows.Forms.Label()
-        Me.PostalTextBox = New System.Windows.Forms.TextBox()
-        Me.PhoneTextBox = New System.Windows.Forms.TextBox()
+        Me.SieveSampleMassDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.SieveSampleMassTextBox = New System.Windows.Forms.TextBox()
         Me.FaxLabel = New System.Windows.Forms.Label()
-        Me.EmailTextBox = New System.Windows.Forms.TextBox()
-        Me.WebTextBox = New System.Windows.Forms.TextBox()
+        Me.DrillGrabDiameterTextBox = New System.Windows.Forms.TextBox()
+        Me.GrabCountTextBox = New System.Windows.Forms.TextBox()
         Me.HeadingLabel = New System.Windows.Forms.Label()
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.SubtitleLabel = New System.Windows.Forms.Label()
@@ -80,12 +80,12 @@ Partial Class SieveTestForm
         '
         '_mainMenu
         '
-        Me._mainMenu.MenuItems.Add(Me.PrimaryMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.NextMenuItem)
         Me._mainMenu.MenuItems.Add(Me.SecondaryMenuItem)
         '
-        'PrimaryMenuItem
+        'NextMenuItem
         '
-        Me.PrimaryMenuItem.Text = "邸名指定処理"
+        Me.NextMenuItem.Text = "邸名指定処理"
         '
         'SecondaryMenuItem
         '
@@ -137,37 +137,37 @@ Partial Class SieveTestForm
         Me.ContentPanel.Controls.Add(Me.cboBoringID)
         Me.ContentPanel.Controls.Add(Me.lblBoringText)
         Me.ContentPanel.Controls.Add(Me.cmdNieuweProefboring)
-        Me.ContentPanel.Controls.Add(Me.OkButton)
-        Me.ContentPanel.Controls.Add(Me.CancelButton)
-        Me.ContentPanel.Controls.Add(Me.SubmitButton)
+        Me.ContentPanel.Controls.Add(Me.DefaultDrillGrabDiameterButton)
+        Me.ContentPanel.Controls.Add(Me.DefaultGrabCountButton)
+        Me.ContentPanel.Controls.Add(Me.CalculateD95Button)
         Me.ContentPanel.Controls.Add(Me.HintLabel)
         Me.ContentPanel.Controls.Add(Me.CaptionLabel)
-        Me.ContentPanel.Controls.Add(Me.NameTextBox)
+        Me.ContentPanel.Controls.Add(Me.D95TextBox)
         Me.ContentPanel.Controls.Add(Me.DescriptionLabel)
-        Me.ContentPanel.Controls.Add(Me.CodeTextBox)
+        Me.ContentPanel.Controls.Add(Me.LargestParticleTextBox)
         Me.ContentPanel.Controls.Add(Me.WarningLabel)
         Me.ContentPanel.Controls.Add(Me.InfoLabel)
-        Me.ContentPanel.Controls.Add(Me.ValueTextBox)
-        Me.ContentPanel.Controls.Add(Me.UnitTextBox)
+        Me.ContentPanel.Controls.Add(Me.MassFractionGt40mmDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.MassFractionGt40mmTextBox)
         Me.ContentPanel.Controls.Add(Me.DateLabel)
         Me.ContentPanel.Controls.Add(Me.TimeLabel)
-        Me.ContentPanel.Controls.Add(Me.SearchTextBox)
-        Me.ContentPanel.Controls.Add(Me.FilterTextBox)
+        Me.ContentPanel.Controls.Add(Me.MassFractionGt16mmDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.MassFractionGt16mmTextBox)
         Me.ContentPanel.Controls.Add(Me.StockLabel)
         Me.ContentPanel.Controls.Add(Me.QuantityLabel)
-        Me.ContentPanel.Controls.Add(Me.CustomerTextBox)
-        Me.ContentPanel.Controls.Add(Me.SupplierTextBox)
+        Me.ContentPanel.Controls.Add(Me.MassFractionGt8mmDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.MassFractionGt8mmTextBox)
         Me.ContentPanel.Controls.Add(Me.RemarksLabel)
         Me.ContentPanel.Controls.Add(Me.ReferenceLabel)
-        Me.ContentPanel.Controls.Add(Me.ContactTextBox)
-        Me.ContentPanel.Controls.Add(Me.AddressTextBox)
+        Me.ContentPanel.Controls.Add(Me.SieveSampleVolumeDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.SieveSampleVolumeTextBox)
         Me.ContentPanel.Controls.Add(Me.ZoneLabel)
         Me.ContentPanel.Controls.Add(Me.RegionLabel)
-        Me.ContentPanel.Controls.Add(Me.PostalTextBox)
-        Me.ContentPanel.Controls.Add(Me.PhoneTextBox)
+        Me.ContentPanel.Controls.Add(Me.SieveSampleMassDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.SieveSampleMassTextBox)
         Me.ContentPanel.Controls.Add(Me.FaxLabel)
-        Me.ContentPanel.Controls.Add(Me.EmailTextBox)
-        Me.ContentPanel.Controls.Add(Me.WebTextBox)
+        Me.ContentPanel.Controls.Add(Me.DrillGrabDiameterTextBox)
+        Me.ContentPanel.Controls.Add(Me.GrabCountTextBox)
         Me.ContentPanel.Controls.Add(Me.HeadingLabel)
         Me.ContentPanel.Controls.Add(Me.TitleLabel)
         Me.ContentPanel.Controls.Add(Me.SubtitleLabel)
@@ -261,32 +261,32 @@ Partial Class SieveTestForm
         Me.cmdNieuweProefboring.TabIndex = 1
         Me.cmdNieuweProefboring.Text = "補正作成"
         '
-        'OkButton
+        'DefaultDrillGrabDiameterButton
         '
-        Me.OkButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.OkButton.Location = New System.Drawing.Point(3, 105)
-        Me.OkButton.Name = "OkButton"
-        Me.OkButton.Size = New System.Drawing.Size(150, 18)
-        Me.OkButton.TabIndex = 6
-        Me.OkButton.Text = "町域の順　表示"
+        Me.DefaultDrillGrabDiameterButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.DefaultDrillGrabDiameterButton.Location = New System.Drawing.Point(3, 105)
+        Me.DefaultDrillGrabDiameterButton.Name = "DefaultDrillGrabDiameterButton"
+        Me.DefaultDrillGrabDiameterButton.Size = New System.Drawing.Size(150, 18)
+        Me.DefaultDrillGrabDiameterButton.TabIndex = 6
+        Me.DefaultDrillGrabDiameterButton.Text = "町域の順　表示"
         '
-        'CancelButton
+        'DefaultGrabCountButton
         '
-        Me.CancelButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.CancelButton.Location = New System.Drawing.Point(3, 85)
-        Me.CancelButton.Name = "CancelButton"
-        Me.CancelButton.Size = New System.Drawing.Size(150, 18)
-        Me.CancelButton.TabIndex = 4
-        Me.CancelButton.Text = "地図補正"
+        Me.DefaultGrabCountButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.DefaultGrabCountButton.Location = New System.Drawing.Point(3, 85)
+        Me.DefaultGrabCountButton.Name = "DefaultGrabCountButton"
+        Me.DefaultGrabCountButton.Size = New System.Drawing.Size(150, 18)
+        Me.DefaultGrabCountButton.TabIndex = 4
+        Me.DefaultGrabCountButton.Text = "地図補正"
         '
-        'SubmitButton
+        'CalculateD95Button
         '
-        Me.SubmitButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.SubmitButton.Location = New System.Drawing.Point(98, 245)
-        Me.SubmitButton.Name = "SubmitButton"
-        Me.SubmitButton.Size = New System.Drawing.Size(55, 18)
-        Me.SubmitButton.TabIndex = 21
-        Me.SubmitButton.Text = "次へ"
+        Me.CalculateD95Button.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.CalculateD95Button.Location = New System.Drawing.Point(98, 245)
+        Me.CalculateD95Button.Name = "CalculateD95Button"
+        Me.CalculateD95Button.Size = New System.Drawing.Size(55, 18)
+        Me.CalculateD95Button.TabIndex = 21
+        Me.CalculateD95Button.Text = "次へ"
         '
         'HintLabel
         '
@@ -302,17 +302,17 @@ Partial Class SieveTestForm
         Me.CaptionLabel.Size = New System.Drawing.Size(49, 16)
         Me.CaptionLabel.Text = "郵便番号"
         '
-        'NameTextBox
+        'D95TextBox
         '
-        Me.NameTextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.NameTextBox.Location = New System.Drawing.Point(157, 244)
-        Me.NameTextBox.MaxLength = 3
-        Me.NameTextBox.Multiline = True
-        Me.NameTextBox.Name = "NameTextBox"
-        Me.NameTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.NameTextBox.TabIndex = 22
-        Me.NameTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.NameTextBox.WordWrap = False
+        Me.D95TextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.D95TextBox.Location = New System.Drawing.Point(157, 244)
+        Me.D95TextBox.MaxLength = 3
+        Me.D95TextBox.Multiline = True
+        Me.D95TextBox.Name = "D95TextBox"
+        Me.D95TextBox.Size = New System.Drawing.Size(32, 21)
+        Me.D95TextBox.TabIndex = 22
+        Me.D95TextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.D95TextBox.WordWrap = False
         '
         'DescriptionLabel
         '
@@ -321,16 +321,16 @@ Partial Class SieveTestForm
         Me.DescriptionLabel.Size = New System.Drawing.Size(25, 20)
         Me.DescriptionLabel.Text = "色"
         '
-        'CodeTextBox
+        'LargestParticleTextBox
         '
-        Me.CodeTextBox.Location = New System.Drawing.Point(157, 224)
-        Me.CodeTextBox.MaxLength = 3
-        Me.CodeTextBox.Multiline = True
-        Me.CodeTextBox.Name = "CodeTextBox"
-        Me.CodeTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.CodeTextBox.TabIndex = 19
-        Me.CodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.CodeTextBox.WordWrap = False
+        Me.LargestParticleTextBox.Location = New System.Drawing.Point(157, 224)
+        Me.LargestParticleTextBox.MaxLength = 3
+        Me.LargestParticleTextBox.Multiline = True
+        Me.LargestParticleTextBox.Name = "LargestParticleTextBox"
+        Me.LargestParticleTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.LargestParticleTextBox.TabIndex = 19
+        Me.LargestParticleTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.LargestParticleTextBox.WordWrap = False
         '
         'WarningLabel
         '
@@ -346,25 +346,25 @@ Partial Class SieveTestForm
         Me.InfoLabel.Size = New System.Drawing.Size(25, 20)
         Me.InfoLabel.Text = "geo"
         '
-        'ValueTextBox
+        'MassFractionGt40mmDecimalTextBox
         '
-        Me.ValueTextBox.Location = New System.Drawing.Point(193, 204)
-        Me.ValueTextBox.MaxLength = 2
-        Me.ValueTextBox.Multiline = True
-        Me.ValueTextBox.Name = "ValueTextBox"
-        Me.ValueTextBox.Size = New System.Drawing.Size(21, 21)
-        Me.ValueTextBox.TabIndex = 18
+        Me.MassFractionGt40mmDecimalTextBox.Location = New System.Drawing.Point(193, 204)
+        Me.MassFractionGt40mmDecimalTextBox.MaxLength = 2
+        Me.MassFractionGt40mmDecimalTextBox.Multiline = True
+        Me.MassFractionGt40mmDecimalTextBox.Name = "MassFractionGt40mmDecimalTextBox"
+        Me.MassFractionGt40mmDecimalTextBox.Size = New System.Drawing.Size(21, 21)
+        Me.MassFractionGt40mmDecimalTextBox.TabIndex = 18
         '
-        'UnitTextBox
+        'MassFractionGt40mmTextBox
         '
-        Me.UnitTextBox.Location = New System.Drawing.Point(157, 204)
-        Me.UnitTextBox.MaxLength = 3
-        Me.UnitTextBox.Multiline = True
-        Me.UnitTextBox.Name = "UnitTextBox"
-        Me.UnitTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.UnitTextBox.TabIndex = 17
-        Me.UnitTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.UnitTextBox.WordWrap = False
+        Me.MassFractionGt40mmTextBox.Location = New System.Drawing.Point(157, 204)
+        Me.MassFractionGt40mmTextBox.MaxLength = 3
+        Me.MassFractionGt40mmTextBox.Multiline = True
+        Me.MassFractionGt40mmTextBox.Name = "MassFractionGt40mmTextBox"
+        Me.MassFractionGt40mmTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.MassFractionGt40mmTextBox.TabIndex = 17
+        Me.MassFractionGt40mmTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.MassFractionGt40mmTextBox.WordWrap = False
         '
         'DateLabel
         '
@@ -380,25 +380,25 @@ Partial Class SieveTestForm
         Me.TimeLabel.Size = New System.Drawing.Size(25, 20)
         Me.TimeLabel.Text = "geo"
         '
-        'SearchTextBox
+        'MassFractionGt16mmDecimalTextBox
         '
-        Me.SearchTextBox.Location = New System.Drawing.Point(193, 184)
-        Me.SearchTextBox.MaxLength = 2
-        Me.SearchTextBox.Multiline = True
-        Me.SearchTextBox.Name = "SearchTextBox"
-        Me.SearchTextBox.Size = New System.Drawing.Size(21, 21)
-        Me.SearchTextBox.TabIndex = 16
+        Me.MassFractionGt16mmDecimalTextBox.Location = New System.Drawing.Point(193, 184)
+        Me.MassFractionGt16mmDecimalTextBox.MaxLength = 2
+        Me.MassFractionGt16mmDecimalTextBox.Multiline = True
+        Me.MassFractionGt16mmDecimalTextBox.Name = "MassFractionGt16mmDecimalTextBox"
+        Me.MassFractionGt16mmDecimalTextBox.Size = New System.Drawing.Size(21, 21)
+        Me.MassFractionGt16mmDecimalTextBox.TabIndex = 16
         '
-        'FilterTextBox
+        'MassFractionGt16mmTextBox
         '
-        Me.FilterTextBox.Location = New System.Drawing.Point(157, 184)
-        Me.FilterTextBox.MaxLength = 3
-        Me.FilterTextBox.Multiline = True
-        Me.FilterTextBox.Name = "FilterTextBox"
-        Me.FilterTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.FilterTextBox.TabIndex = 15
-        Me.FilterTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.FilterTextBox.WordWrap = False
+        Me.MassFractionGt16mmTextBox.Location = New System.Drawing.Point(157, 184)
+        Me.MassFractionGt16mmTextBox.MaxLength = 3
+        Me.MassFractionGt16mmTextBox.Multiline = True
+        Me.MassFractionGt16mmTextBox.Name = "MassFractionGt16mmTextBox"
+        Me.MassFractionGt16mmTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.MassFractionGt16mmTextBox.TabIndex = 15
+        Me.MassFractionGt16mmTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.MassFractionGt16mmTextBox.WordWrap = False
         '
         'StockLabel
         '
@@ -414,25 +414,25 @@ Partial Class SieveTestForm
         Me.QuantityLabel.Size = New System.Drawing.Size(25, 20)
         Me.QuantityLabel.Text = "geo"
         '
-        'CustomerTextBox
+        'MassFractionGt8mmDecimalTextBox
         '
-        Me.CustomerTextBox.Location = New System.Drawing.Point(193, 164)
-        Me.CustomerTextBox.MaxLength = 2
-        Me.CustomerTextBox.Multiline = True
-        Me.CustomerTextBox.Name = "CustomerTextBox"
-        Me.CustomerTextBox.Size = New System.Drawing.Size(21, 21)
-        Me.CustomerTextBox.TabIndex = 14
+        Me.MassFractionGt8mmDecimalTextBox.Location = New System.Drawing.Point(193, 164)
+        Me.MassFractionGt8mmDecimalTextBox.MaxLength = 2
+        Me.MassFractionGt8mmDecimalTextBox.Multiline = True
+        Me.MassFractionGt8mmDecimalTextBox.Name = "MassFractionGt8mmDecimalTextBox"
+        Me.MassFractionGt8mmDecimalTextBox.Size = New System.Drawing.Size(21, 21)
+        Me.MassFractionGt8mmDecimalTextBox.TabIndex = 14
         '
-        'SupplierTextBox
+        'MassFractionGt8mmTextBox
         '
-        Me.SupplierTextBox.Location = New System.Drawing.Point(157, 164)
-        Me.SupplierTextBox.MaxLength = 3
-        Me.SupplierTextBox.Multiline = True
-        Me.SupplierTextBox.Name = "SupplierTextBox"
-        Me.SupplierTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.SupplierTextBox.TabIndex = 13
-        Me.SupplierTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.SupplierTextBox.WordWrap = False
+        Me.MassFractionGt8mmTextBox.Location = New System.Drawing.Point(157, 164)
+        Me.MassFractionGt8mmTextBox.MaxLength = 3
+        Me.MassFractionGt8mmTextBox.Multiline = True
+        Me.MassFractionGt8mmTextBox.Name = "MassFractionGt8mmTextBox"
+        Me.MassFractionGt8mmTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.MassFractionGt8mmTextBox.TabIndex = 13
+        Me.MassFractionGt8mmTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.MassFractionGt8mmTextBox.WordWrap = False
         '
         'RemarksLabel
         '
@@ -448,25 +448,25 @@ Partial Class SieveTestForm
         Me.ReferenceLabel.Size = New System.Drawing.Size(25, 20)
         Me.ReferenceLabel.Text = "パス"
         '
-        'ContactTextBox
+        'SieveSampleVolumeDecimalTextBox
         '
-        Me.ContactTextBox.Location = New System.Drawing.Point(193, 144)
-        Me.ContactTextBox.MaxLength = 1
-        Me.ContactTextBox.Multiline = True
-        Me.ContactTextBox.Name = "ContactTextBox"
-        Me.ContactTextBox.Size = New System.Drawing.Size(21, 21)
-        Me.ContactTextBox.TabIndex = 11
+        Me.SieveSampleVolumeDecimalTextBox.Location = New System.Drawing.Point(193, 144)
+        Me.SieveSampleVolumeDecimalTextBox.MaxLength = 1
+        Me.SieveSampleVolumeDecimalTextBox.Multiline = True
+        Me.SieveSampleVolumeDecimalTextBox.Name = "SieveSampleVolumeDecimalTextBox"
+        Me.SieveSampleVolumeDecimalTextBox.Size = New System.Drawing.Size(21, 21)
+        Me.SieveSampleVolumeDecimalTextBox.TabIndex = 11
         '
-        'AddressTextBox
+        'SieveSampleVolumeTextBox
         '
-        Me.AddressTextBox.Location = New System.Drawing.Point(157, 144)
-        Me.AddressTextBox.MaxLength = 3
-        Me.AddressTextBox.Multiline = True
-        Me.AddressTextBox.Name = "AddressTextBox"
-        Me.AddressTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.AddressTextBox.TabIndex = 10
-        Me.AddressTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.AddressTextBox.WordWrap = False
+        Me.SieveSampleVolumeTextBox.Location = New System.Drawing.Point(157, 144)
+        Me.SieveSampleVolumeTextBox.MaxLength = 3
+        Me.SieveSampleVolumeTextBox.Multiline = True
+        Me.SieveSampleVolumeTextBox.Name = "SieveSampleVolumeTextBox"
+        Me.SieveSampleVolumeTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.SieveSampleVolumeTextBox.TabIndex = 10
+        Me.SieveSampleVolumeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.SieveSampleVolumeTextBox.WordWrap = False
         '
         'ZoneLabel
         '
@@ -482,25 +482,25 @@ Partial Class SieveTestForm
         Me.RegionLabel.Size = New System.Drawing.Size(25, 20)
         Me.RegionLabel.Text = "自宅"
         '
-        'PostalTextBox
+        'SieveSampleMassDecimalTextBox
         '
-        Me.PostalTextBox.Location = New System.Drawing.Point(193, 124)
-        Me.PostalTextBox.MaxLength = 1
-        Me.PostalTextBox.Multiline = True
-        Me.PostalTextBox.Name = "PostalTextBox"
-        Me.PostalTextBox.Size = New System.Drawing.Size(21, 21)
-        Me.PostalTextBox.TabIndex = 9
+        Me.SieveSampleMassDecimalTextBox.Location = New System.Drawing.Point(193, 124)
+        Me.SieveSampleMassDecimalTextBox.MaxLength = 1
+        Me.SieveSampleMassDecimalTextBox.Multiline = True
+        Me.SieveSampleMassDecimalTextBox.Name = "SieveSampleMassDecimalTextBox"
+        Me.SieveSampleMassDecimalTextBox.Size = New System.Drawing.Size(21, 21)
+        Me.SieveSampleMassDecimalTextBox.TabIndex = 9
         '
-        'PhoneTextBox
+        'SieveSampleMassTextBox
         '
-        Me.PhoneTextBox.Location = New System.Drawing.Point(157, 124)
-        Me.PhoneTextBox.MaxLength = 3
-        Me.PhoneTextBox.Multiline = True
-        Me.PhoneTextBox.Name = "PhoneTextBox"
-        Me.PhoneTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.PhoneTextBox.TabIndex = 8
-        Me.PhoneTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.PhoneTextBox.WordWrap = False
+        Me.SieveSampleMassTextBox.Location = New System.Drawing.Point(157, 124)
+        Me.SieveSampleMassTextBox.MaxLength = 3
+        Me.SieveSampleMassTextBox.Multiline = True
+        Me.SieveSampleMassTextBox.Name = "SieveSampleMassTextBox"
+        Me.SieveSampleMassTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.SieveSampleMassTextBox.TabIndex = 8
+        Me.SieveSampleMassTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.SieveSampleMassTextBox.WordWrap = False
         '
         'FaxLabel
         '
@@ -509,29 +509,29 @@ Partial Class SieveTestForm
         Me.FaxLabel.Size = New System.Drawing.Size(10, 20)
         Me.FaxLabel.Text = "/"
         '
-        'EmailTextBox
+        'DrillGrabDiameterTextBox
         '
-        Me.EmailTextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.EmailTextBox.Location = New System.Drawing.Point(157, 104)
-        Me.EmailTextBox.MaxLength = 3
-        Me.EmailTextBox.Multiline = True
-        Me.EmailTextBox.Name = "EmailTextBox"
-        Me.EmailTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.EmailTextBox.TabIndex = 7
-        Me.EmailTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.EmailTextBox.WordWrap = False
+        Me.DrillGrabDiameterTextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DrillGrabDiameterTextBox.Location = New System.Drawing.Point(157, 104)
+        Me.DrillGrabDiameterTextBox.MaxLength = 3
+        Me.DrillGrabDiameterTextBox.Multiline = True
+        Me.DrillGrabDiameterTextBox.Name = "DrillGrabDiameterTextBox"
+        Me.DrillGrabDiameterTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.DrillGrabDiameterTextBox.TabIndex = 7
+        Me.DrillGrabDiameterTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.DrillGrabDiameterTextBox.WordWrap = False
         '
-        'WebTextBox
+        'GrabCountTextBox
         '
-        Me.WebTextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.WebTextBox.Location = New System.Drawing.Point(157, 84)
-        Me.WebTextBox.MaxLength = 3
-        Me.WebTextBox.Multiline = True
-        Me.WebTextBox.Name = "WebTextBox"
-        Me.WebTextBox.Size = New System.Drawing.Size(32, 21)
-        Me.WebTextBox.TabIndex = 5
-        Me.WebTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.WebTextBox.WordWrap = False
+        Me.GrabCountTextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.GrabCountTextBox.Location = New System.Drawing.Point(157, 84)
+        Me.GrabCountTextBox.MaxLength = 3
+        Me.GrabCountTextBox.Multiline = True
+        Me.GrabCountTextBox.Name = "GrabCountTextBox"
+        Me.GrabCountTextBox.Size = New System.Drawing.Size(32, 21)
+        Me.GrabCountTextBox.TabIndex = 5
+        Me.GrabCountTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GrabCountTextBox.WordWrap = False
         '
         'HeadingLabel
         '

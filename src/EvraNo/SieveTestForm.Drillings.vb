@@ -123,7 +123,7 @@ Partial Public Class SieveTestForm
     ''' validation and be pushed into the data before BatchDefinitionForm opens, so that dialog sees
     ''' the current values.
     ''' </summary>
-    Private Sub RefreshAfterEdit(sender As Object, e As EventArgs) Handles PrimaryMenuItem.Click
+    Private Sub RefreshAfterEdit(sender As Object, e As EventArgs) Handles NextMenuItem.Click
 
         If SharedState.MessagePanel.IsDisposed Then
             SharedState.blnTextBoxChanged = False

@@ -53,8 +53,8 @@ Partial Public Class SieveTestForm
             If value2 <> Global.Resources.StringDecoder3.GetString(1261222982) And value5 <> Global.Resources.StringDecoder2.Decode(1261222983) Then
                 If number2 > number5 Then
                     MsgBox(Global.Resources.StringDecoder3.GetString(1261223519) & number2 & Global.[Shared].StringDecoder2.DecodeString(490695563) & number5 & Global.[Shared].StringDecoder3.DecodeString(490695594), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    SupplierTextBox.Focus()
-                    SupplierTextBox.SelectAll()
+                    MassFractionGt8mmTextBox.Focus()
+                    MassFractionGt8mmTextBox.SelectAll()
                     ValidateFields2 = False
                 End If
             End If
@@ -63,25 +63,25 @@ Partial Public Class SieveTestForm
         If ValidateFields2 Then
             ' Together with the rules before and after it, this enforces the chain number5 >=
             ' number2 >= number3 >= number4, and each link is skipped when either string matches
-            ' its decoded constant. For example, 3 after 2 fails here and focuses FilterTextBox.
+            ' its decoded constant. For example, 3 after 2 fails here and focuses MassFractionGt16mmTextBox.
             If value3 <> Global.Resources.StringDecoder2.Decode(1261222983) And value2 <> Global.[Shared].StringDecoder.Decode(490695054) Then
                 If number3 > number2 Then
                     MsgBox(Global.Resources.StringDecoder.GetString(1261223497) & number3 & Global.[Shared].StringDecoder2.DecodeString(490695562) & number2 & Global.[Shared].StringDecoder3.DecodeString(490695589), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    FilterTextBox.Focus()
-                    FilterTextBox.SelectAll()
+                    MassFractionGt16mmTextBox.Focus()
+                    MassFractionGt16mmTextBox.SelectAll()
                     ValidateFields2 = False
                 End If
             End If
         End If
 
         If ValidateFields2 Then
-            ' The last link in the chain: number4 may not exceed number3, otherwise UnitTextBox is
+            ' The last link in the chain: number4 may not exceed number3, otherwise MassFractionGt40mmTextBox is
             ' focused and selected.
             If value4 <> Global.[Shared].StringDecoder3.DecodeString(490695052) And value3 <> Global.[Shared].StringDecoder2.DecodeString(490695055) Then
                 If number4 > number3 Then
                     MsgBox(Global.Resources.StringDecoder.GetString(1261223496) & number4 & Global.[Shared].StringDecoder2.DecodeString(490695557) & number3 & Global.Resources.StringDecoder2.Decode(1261223533), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    UnitTextBox.Focus()
-                    UnitTextBox.SelectAll()
+                    MassFractionGt40mmTextBox.Focus()
+                    MassFractionGt40mmTextBox.SelectAll()
                     ValidateFields2 = False
                 End If
             End If
@@ -90,12 +90,12 @@ Partial Public Class SieveTestForm
         If ValidateFields2 Then
             ' The minimum for number6 depends on which size field is the furthest one set. When
             ' value2 is set and positive while value3 and value4 match the decoded constants,
-            ' number6 must be at least 8, so 7.5 fails and CodeTextBox is focused.
+            ' number6 must be at least 8, so 7.5 fails and LargestParticleTextBox is focused.
             If value2 <> Global.Resources.CharTable.Decrypt(1261222980) And number2 > 0 And value3 = Global.Resources.CharTable.Decrypt(1261222980) And value4 = Global.Resources.StringDecoder2.Decode(1261222983) And value6 <> Global.[Shared].StringDecoder3.DecodeString(490695052) Then
                 If number6 < 8 Then
                     MsgBox(Global.[Shared].StringDecoder3.DecodeString(490695588) & number6 & Global.[Shared].StringDecryptor.DecodeString(1261223501), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    CodeTextBox.Focus()
-                    CodeTextBox.SelectAll()
+                    LargestParticleTextBox.Focus()
+                    LargestParticleTextBox.SelectAll()
                     ValidateFields2 = False
                 End If
             End If
@@ -108,8 +108,8 @@ Partial Public Class SieveTestForm
             If value3 <> Global.Resources.CharTable.Decrypt(1261222980) And number3 > 0 And value4 = Global.Resources.CharTable.Decrypt(1261222980) And value6 <> Global.Resources.StringDecoder2.Decode(1261222983) Then
                 If number6 < 16 Then
                     MsgBox(Global.Resources.StringDecoder2.Decode(1261223532) & number6 & Global.[Shared].StringDecoder2.DecodeString(490695556), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    CodeTextBox.Focus()
-                    CodeTextBox.SelectAll()
+                    LargestParticleTextBox.Focus()
+                    LargestParticleTextBox.SelectAll()
                     ValidateFields2 = False
                 End If
             End If
@@ -121,8 +121,8 @@ Partial Public Class SieveTestForm
             If value4 <> Global.Resources.CharTable.Decrypt(1261222980) And number4 > 0 And value6 <> Global.Resources.CharTable.Decrypt(1261222980) Then
                 If number6 < 40 Then
                     MsgBox(Global.Resources.CharTable.Decrypt(1261223521) & number6 & Global.[Shared].StringDecoder.Decode(490695590), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    CodeTextBox.Focus()
-                    CodeTextBox.SelectAll()
+                    LargestParticleTextBox.Focus()
+                    LargestParticleTextBox.SelectAll()
                     ValidateFields2 = False
                 End If
             End If

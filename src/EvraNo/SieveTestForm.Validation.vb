@@ -7,8 +7,8 @@ Partial Public Class SieveTestForm
 
     ''' <summary>
     ''' Returns True only when ValidateFields and then ValidateFields2 accept the diameter, the four
-    ''' joined ranges and the code. On success NameTextBox gets the result of SolveParameters. On
-    ''' failure NameTextBox is overwritten with a fixed decoded string, so an earlier computed value
+    ''' joined ranges and the code. On success D95TextBox gets the result of SolveParameters. On
+    ''' failure D95TextBox is overwritten with a fixed decoded string, so an earlier computed value
     ''' does not survive.
     ''' </summary>
     Private Function ValidateInput() As Boolean
@@ -19,20 +19,20 @@ Partial Public Class SieveTestForm
         ' Each range is built by JoinParts from a decoded leading piece, the two boxes of one pair
         ' and a decoded trailing piece. The validators compare these joined strings, so changing a
         ' prefix or suffix here changes which entries match their rules.
-        Dim strRange1 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder2.Decode(1261222983), SupplierTextBox.Text, CustomerTextBox.Text, [Shared].StringDecoder2.DecodeString(490695055))
-        Dim strRange2 As String = [Shared].DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), FilterTextBox.Text, SearchTextBox.Text, [Shared].StringDecoder.Decode(490695054))
-        Dim strRange3 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), UnitTextBox.Text, ValueTextBox.Text, Resources.StringDecoder2.Decode(1261222983))
-        Dim strRange4 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder2.DecodeString(490695055), PhoneTextBox.Text, PostalTextBox.Text, Resources.StringDecoder.GetString(1261222976))
-        Dim strCode As String = CodeTextBox.Text
+        Dim strRange1 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder2.Decode(1261222983), MassFractionGt8mmTextBox.Text, MassFractionGt8mmDecimalTextBox.Text, [Shared].StringDecoder2.DecodeString(490695055))
+        Dim strRange2 As String = [Shared].DrillingHelpers.JoinParts(Resources.CharTable.Decrypt(1261222980), MassFractionGt16mmTextBox.Text, MassFractionGt16mmDecimalTextBox.Text, [Shared].StringDecoder.Decode(490695054))
+        Dim strRange3 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), MassFractionGt40mmTextBox.Text, MassFractionGt40mmDecimalTextBox.Text, Resources.StringDecoder2.Decode(1261222983))
+        Dim strRange4 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder2.DecodeString(490695055), SieveSampleMassTextBox.Text, SieveSampleMassDecimalTextBox.Text, Resources.StringDecoder.GetString(1261222976))
+        Dim strCode As String = LargestParticleTextBox.Text
 
         ' Because of the ElseIf, ValidateFields2 is called only after ValidateFields returns True,
         ' and SolveParameters only after both do.
         If Not ValidateFields(strDiameter, strRange1, strRange2, strRange3, strRange4, strCode) Then
-            NameTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+            D95TextBox.Text = [Shared].StringDecoder.Decode(490695054)
         ElseIf Not ValidateFields2(strDiameter, strRange1, strRange2, strRange3, strRange4, strCode) Then
-            NameTextBox.Text = Resources.StringDecoder3.GetString(1261222982)
+            D95TextBox.Text = Resources.StringDecoder3.GetString(1261222982)
         Else
-            NameTextBox.Text = [Shared].DrillingHelpers.SolveParameters(strDiameter, strRange1, strRange2, strRange3, strRange4, strCode)
+            D95TextBox.Text = [Shared].DrillingHelpers.SolveParameters(strDiameter, strRange1, strRange2, strRange3, strRange4, strCode)
             blnResult = True
         End If
 
@@ -73,10 +73,10 @@ Partial Public Class SieveTestForm
         '' While this form's message panel is open, keep the focus on its OK button
 
         If ([Shared].SharedState.MessagePanel.IsDisposed = True) Then
-            [Shared].DrillingHelpers.EnableMenuItems(PrimaryMenuItem, SecondaryMenuItem)
+            [Shared].DrillingHelpers.EnableMenuItems(NextMenuItem, SecondaryMenuItem)
         ElseIf ([Shared].SharedState.MessagePanel.Name = Me.Name & Resources.CharTable.Decrypt(1261223159) And [Shared].SharedState.MessagePanel.Visible) Then
             [Shared].DrillingHelpers.FocusOkButton([Shared].SharedState.MessagePanel)
-            [Shared].DrillingHelpers.DisableMenuItems(PrimaryMenuItem, SecondaryMenuItem)
+            [Shared].DrillingHelpers.DisableMenuItems(NextMenuItem, SecondaryMenuItem)
         End If
 
     End Sub
@@ -86,38 +86,38 @@ Partial Public Class SieveTestForm
     ''' means the text is normalized before the refresh check sees it.
     ''' </summary>
     Private Sub WireTextChangedHandlers()
-        AddHandler WebTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler EmailTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler PhoneTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler PostalTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler AddressTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler ContactTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler GrabCountTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler DrillGrabDiameterTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler SieveSampleMassTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler SieveSampleMassDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler SieveSampleVolumeTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler SieveSampleVolumeDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
         AddHandler txtZeef1Diameter.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler SupplierTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler CustomerTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler FilterTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler SearchTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler UnitTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler ValueTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler CodeTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler NameTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler MassFractionGt8mmTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler MassFractionGt8mmDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler MassFractionGt16mmTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler MassFractionGt16mmDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler MassFractionGt40mmTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler MassFractionGt40mmDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler LargestParticleTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler D95TextBox.TextChanged, AddressOf OnFieldTextChanged
 
         ' txtZeef1Diameter is left out of this list, so editing the diameter normalizes its text
         ' but never triggers ValidateInputs.
-        AddHandler WebTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler EmailTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler PhoneTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler PostalTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler AddressTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler ContactTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler SupplierTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler CustomerTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler FilterTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler SearchTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler UnitTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler ValueTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler CodeTextBox.TextChanged, AddressOf OnFieldChangedRefresh
-        AddHandler NameTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler GrabCountTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler DrillGrabDiameterTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler SieveSampleMassTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler SieveSampleMassDecimalTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler SieveSampleVolumeTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler SieveSampleVolumeDecimalTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler MassFractionGt8mmTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler MassFractionGt8mmDecimalTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler MassFractionGt16mmTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler MassFractionGt16mmDecimalTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler MassFractionGt40mmTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler MassFractionGt40mmDecimalTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler LargestParticleTextBox.TextChanged, AddressOf OnFieldChangedRefresh
+        AddHandler D95TextBox.TextChanged, AddressOf OnFieldChangedRefresh
 
     End Sub
 
@@ -138,8 +138,8 @@ Partial Public Class SieveTestForm
     End Sub
 
     ''' <summary>
-    ''' Checks WebTextBox first, then ValidateFields2, and never calls ValidateFields or writes
-    ''' NameTextBox. Its ranges use different decoded pieces than ValidateInput, so the same boxes
+    ''' Checks GrabCountTextBox first, then ValidateFields2, and never calls ValidateFields or writes
+    ''' D95TextBox. Its ranges use different decoded pieces than ValidateInput, so the same boxes
     ''' can join differently here.
     ''' </summary>
     Private Function ValidateEntries() As Boolean
@@ -147,22 +147,22 @@ Partial Public Class SieveTestForm
         blnResult = True
 
         Dim strDiameter As String = txtZeef1Diameter.Text
-        Dim strRange1 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder.GetString(1261222976), SupplierTextBox.Text, CustomerTextBox.Text, [Shared].StringDecoder3.DecodeString(490695052))
-        Dim strRange2 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), FilterTextBox.Text, SearchTextBox.Text, Resources.StringDecoder2.Decode(1261222983))
-        Dim strRange3 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder2.DecodeString(490695055), UnitTextBox.Text, ValueTextBox.Text, Resources.StringDecoder.GetString(1261222976))
-        Dim strRange4 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder3.DecodeString(490695052), PhoneTextBox.Text, PostalTextBox.Text, [Shared].StringDecryptor.DecodeString(1261222979))
-        Dim strCode As String = CodeTextBox.Text
+        Dim strRange1 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder.GetString(1261222976), MassFractionGt8mmTextBox.Text, MassFractionGt8mmDecimalTextBox.Text, [Shared].StringDecoder3.DecodeString(490695052))
+        Dim strRange2 As String = [Shared].DrillingHelpers.JoinParts(Resources.StringDecoder3.GetString(1261222982), MassFractionGt16mmTextBox.Text, MassFractionGt16mmDecimalTextBox.Text, Resources.StringDecoder2.Decode(1261222983))
+        Dim strRange3 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder2.DecodeString(490695055), MassFractionGt40mmTextBox.Text, MassFractionGt40mmDecimalTextBox.Text, Resources.StringDecoder.GetString(1261222976))
+        Dim strRange4 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder3.DecodeString(490695052), SieveSampleMassTextBox.Text, SieveSampleMassDecimalTextBox.Text, [Shared].StringDecryptor.DecodeString(1261222979))
+        Dim strCode As String = LargestParticleTextBox.Text
 
         ' blnResult is always True at this point, so the web check runs on every call.
         If blnResult Then
             ' Text equal to the decoded comparison string is not checked. Any other value must be
             ' at least 12 after CInt; for example 11 warns and 12 passes.
-            If WebTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
-                If CInt(WebTextBox.Text) < 12 Then
+            If GrabCountTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+                If CInt(GrabCountTextBox.Text) < 12 Then
                     MsgBox([Shared].StringDecryptor.DecodeString(1261223491), MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
                     ' SelectAll lets the user overwrite the rejected value straight away.
-                    WebTextBox.Focus()
-                    WebTextBox.SelectAll()
+                    GrabCountTextBox.Focus()
+                    GrabCountTextBox.SelectAll()
                     blnResult = False
                 End If
             End If
@@ -197,7 +197,7 @@ Partial Public Class SieveTestForm
                 strMessage += [Shared].StringDecoder2.DecodeString(490695561)
                 strMessage += Resources.CharTable.Decrypt(1261223525)
                 MsgBox(strMessage, MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
-                CodeTextBox.Focus()
+                LargestParticleTextBox.Focus()
                 blnResult = False
             End If
         End If
@@ -214,23 +214,23 @@ Partial Public Class SieveTestForm
 
         If blnResult Then
             ' A strRange4 other than its reference, together with this pattern in the first three
-            ' ranges, sends focus to SupplierTextBox, the first box of strRange1.
+            ' ranges, sends focus to MassFractionGt8mmTextBox, the first box of strRange1.
             If (strRange4 <> Resources.StringDecoder.GetString(1261222976) And strRange1 = Resources.StringDecoder2.Decode(1261222983) And strRange2 = Resources.StringDecoder2.Decode(1261222983) And strRange3 = [Shared].StringDecoder3.DecodeString(490695052)) Then
                 strMessage += [Shared].StringDecoder2.DecodeString(490695560)
                 MsgBox(strMessage, MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
-                SupplierTextBox.Focus()
+                MassFractionGt8mmTextBox.Focus()
                 blnResult = False
             End If
         End If
 
         If blnResult Then
             ' Fires when strRange4 equals its reference but any one of the other three ranges
-            ' differs from its own, e.g. only strRange2 changed. Focus goes to PhoneTextBox, the
+            ' differs from its own, e.g. only strRange2 changed. Focus goes to SieveSampleMassTextBox, the
             ' first box of strRange4.
             If (strRange4 = [Shared].StringDecoder3.DecodeString(490695052) And (strRange1 <> Resources.StringDecoder2.Decode(1261222983) Or strRange2 <> [Shared].StringDecoder.Decode(490695054) Or strRange3 <> Resources.StringDecoder.GetString(1261222976))) Then
                 strMessage += [Shared].StringDecryptor.DecodeString(1261223490)
                 MsgBox(strMessage, MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
-                PhoneTextBox.Focus()
+                SieveSampleMassTextBox.Focus()
                 blnResult = False
             End If
         End If
@@ -241,7 +241,7 @@ Partial Public Class SieveTestForm
             If (strRange3 <> [Shared].StringDecoder.Decode(490695054) And strCode = Resources.StringDecoder3.GetString(1261222982)) Then
                 strMessage += Resources.CharTable.Decrypt(1261223527)
                 MsgBox(strMessage, MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
-                CodeTextBox.Focus()
+                LargestParticleTextBox.Focus()
                 blnResult = False
             End If
         End If

@@ -20,113 +20,113 @@ Partial Public Class SieveTestForm
         If _sieveTest.GrappingsForSieveTest = Global.Resources.CharTable.Decrypt(1261222980) Then
             ResetGrappings()
         Else
-            WebTextBox.Text = _sieveTest.GrappingsForSieveTest
+            GrabCountTextBox.Text = _sieveTest.GrappingsForSieveTest
         End If
         If _sieveTest.DiameterDrillGrab = StringDecoder3.DecodeString(490695052) Then
             UpdateDrillGrab()
         Else
-            EmailTextBox.Text = _sieveTest.DiameterDrillGrab
+            DrillGrabDiameterTextBox.Text = _sieveTest.DiameterDrillGrab
         End If
         If _batchName = Global.Resources.StringDecoder.GetString(1261223332) Then
-            CancelButton.Visible = False
-            WebTextBox.Visible = False
-            OkButton.Visible = False
-            EmailTextBox.Visible = False
+            DefaultGrabCountButton.Visible = False
+            GrabCountTextBox.Visible = False
+            DefaultDrillGrabDiameterButton.Visible = False
+            DrillGrabDiameterTextBox.Visible = False
             HeadingLabel.Visible = False
             CountryLabel.Visible = False
-            PhoneTextBox.Visible = False
+            SieveSampleMassTextBox.Visible = False
             FaxLabel.Visible = False
-            PostalTextBox.Visible = False
+            SieveSampleMassDecimalTextBox.Visible = False
             RegionLabel.Visible = False
             OwnerLabel.Visible = False
-            AddressTextBox.Visible = False
+            SieveSampleVolumeTextBox.Visible = False
             ZoneLabel.Visible = False
-            ContactTextBox.Visible = False
+            SieveSampleVolumeDecimalTextBox.Visible = False
             ReferenceLabel.Visible = False
             PriceLabel.Visible = False
-            SupplierTextBox.Visible = False
+            MassFractionGt8mmTextBox.Visible = False
             RemarksLabel.Visible = False
-            CustomerTextBox.Visible = False
+            MassFractionGt8mmDecimalTextBox.Visible = False
             QuantityLabel.Visible = False
             TotalLabel.Visible = False
-            FilterTextBox.Visible = False
+            MassFractionGt16mmTextBox.Visible = False
             StockLabel.Visible = False
-            SearchTextBox.Visible = False
+            MassFractionGt16mmDecimalTextBox.Visible = False
             TimeLabel.Visible = False
             NoteLabel.Visible = False
-            UnitTextBox.Visible = False
+            MassFractionGt40mmTextBox.Visible = False
             DateLabel.Visible = False
-            ValueTextBox.Visible = False
+            MassFractionGt40mmDecimalTextBox.Visible = False
             InfoLabel.Visible = False
             lblD95Text.Visible = False
             cmdD95UitPlan.Visible = False
-            SubmitButton.Visible = False
-            NameTextBox.Visible = False
+            CalculateD95Button.Visible = False
+            D95TextBox.Visible = False
             DescriptionLabel.Visible = False
             lblZeefproefTitel.Text = Global.Resources.StringDecoder.GetString(1261223502)
             ' Moves the three remaining controls into the positions of hidden ones, so the reduced
             ' layout starts at the top of the form.
-            ErrorLabel.Location = CancelButton.Location
-            CodeTextBox.Location = WebTextBox.Location
+            ErrorLabel.Location = DefaultGrabCountButton.Location
+            LargestParticleTextBox.Location = GrabCountTextBox.Location
             WarningLabel.Location = lblAantalGrepenZeefproefEenheid.Location
             Exit Sub
         End If
         ' Each compound value is split into two textboxes: ExtractIdentifier gives the first part
         ' and ExtractSegment gives the second. The sample mass and volume use segment 1, while the
         ' mass fractions below use segment 2. PushControlValues joins the parts back together.
-        PhoneTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassSieveSample)
-        PostalTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassSieveSample, 1)
-        AddressTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.FictitiousVolumeSieveSample)
-        ContactTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.FictitiousVolumeSieveSample, 1)
+        SieveSampleMassTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassSieveSample)
+        SieveSampleMassDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassSieveSample, 1)
+        SieveSampleVolumeTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.FictitiousVolumeSieveSample)
+        SieveSampleVolumeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.FictitiousVolumeSieveSample, 1)
         txtZeef1Diameter.Text = _sieveTest.Sieve1Diameter
         ' When the stored diameter matches a decoded value, it is read from the registry instead.
         ' PushControlValues writes it back, so the last diameter entered carries over to the next
         ' test.
         If txtZeef1Diameter.Text = StringDecoder2.DecodeString(490695055) Then txtZeef1Diameter.Text = DrillingHelpers.ReadRegistryValue(Global.Resources.CharTable.Decrypt(1261223514))
-        SupplierTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT8mm)
-        CustomerTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT8mm, 2)
-        FilterTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT16mm)
-        SearchTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT16mm, 2)
-        UnitTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT40mm)
-        ValueTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT40mm, 2)
-        CodeTextBox.Text = _sieveTest.DiameterBiggestParticle
+        MassFractionGt8mmTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT8mm)
+        MassFractionGt8mmDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT8mm, 2)
+        MassFractionGt16mmTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT16mm)
+        MassFractionGt16mmDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT16mm, 2)
+        MassFractionGt40mmTextBox.Text = DrillingHelpers.ExtractIdentifier(_sieveTest.MassFractionGT40mm)
+        MassFractionGt40mmDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_sieveTest.MassFractionGT40mm, 2)
+        LargestParticleTextBox.Text = _sieveTest.DiameterBiggestParticle
         ' When all nine loaded values match their decoded comparison values and the cached status
         ' matches a given value, the status is switched and the D95 textbox is prefilled from the
         ' plan's ExpectedD95.
-        If PhoneTextBox.Text = StringDecryptor.DecodeString(1261222979) And PostalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And SupplierTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And CustomerTextBox.Text = StringDecoder3.DecodeString(490695052) And FilterTextBox.Text = StringDecoder2.DecodeString(490695055) And SearchTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And UnitTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And ValueTextBox.Text = StringDecoder3.DecodeString(490695052) And CodeTextBox.Text = StringDecoder2.DecodeString(490695055) Then
+        If SieveSampleMassTextBox.Text = StringDecryptor.DecodeString(1261222979) And SieveSampleMassDecimalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And MassFractionGt8mmTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And MassFractionGt8mmDecimalTextBox.Text = StringDecoder3.DecodeString(490695052) And MassFractionGt16mmTextBox.Text = StringDecoder2.DecodeString(490695055) And MassFractionGt16mmDecimalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And MassFractionGt40mmTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And MassFractionGt40mmDecimalTextBox.Text = StringDecoder3.DecodeString(490695052) And LargestParticleTextBox.Text = StringDecoder2.DecodeString(490695055) Then
             If _cachedSampleName = StringDecoder.Decode(490695054) Then
                 _cachedSampleName = StringDecoder3.DecodeString(490695069)
-                NameTextBox.Text = _batchPlan.ExpectedD95
+                D95TextBox.Text = _batchPlan.ExpectedD95
             End If
         End If
         ' A different cached status value also prefills D95 from the plan.
-        If _cachedSampleName = StringDecoder.Decode(490695066) Then NameTextBox.Text = _batchPlan.ExpectedD95
+        If _cachedSampleName = StringDecoder.Decode(490695066) Then D95TextBox.Text = _batchPlan.ExpectedD95
         ' Runs after the plan prefills, so a stored D95 that differs from the decoded value always
         ' overrides ExpectedD95.
-        If _sieveTest.D95 <> StringDecoder.Decode(490695054) Then NameTextBox.Text = _sieveTest.D95
+        If _sieveTest.D95 <> StringDecoder.Decode(490695054) Then D95TextBox.Text = _sieveTest.D95
         ' Each status branch sets the cached status and the button fonts. The first branch makes
-        ' cmdD95UitPlan bold, the second makes SubmitButton bold, and the last two leave both
+        ' cmdD95UitPlan bold, the second makes CalculateD95Button bold, and the last two leave both
         ' buttons regular. The branches are separate Ifs, so the last one that matches decides the
         ' result.
         If _sieveTest.D95Status = StringDecoder2.DecodeString(490695067) Or _cachedSampleName = Global.Resources.CharTable.Decrypt(1261222997) Then
             _cachedSampleName = StringDecoder3.DecodeString(490695069)
             cmdD95UitPlan.Font = New Drawing.Font(StringDecoder3.DecodeString(490695080), 9, FontStyle.Bold)
-            SubmitButton.Font = New Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 9, FontStyle.Regular)
+            CalculateD95Button.Font = New Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 9, FontStyle.Regular)
         End If
         If _sieveTest.D95Status = Global.Resources.CharTable.Decrypt(1261223509) Then
             _cachedSampleName = Global.Resources.StringDecoder.GetString(1261223026)
             cmdD95UitPlan.Font = New Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Regular)
-            SubmitButton.Font = New Drawing.Font(StringDecoder.Decode(490694962), 9, FontStyle.Bold)
+            CalculateD95Button.Font = New Drawing.Font(StringDecoder.Decode(490694962), 9, FontStyle.Bold)
         End If
         If _sieveTest.D95Status = StringDecryptor.DecodeString(1261223022) Then
             _cachedSampleName = StringDecoder2.DecodeString(490694971)
             cmdD95UitPlan.Font = New Drawing.Font(StringDecoder2.DecodeString(490695076), 9, FontStyle.Regular)
-            SubmitButton.Font = New Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 9, FontStyle.Regular)
+            CalculateD95Button.Font = New Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 9, FontStyle.Regular)
         End If
         If _sieveTest.D95Status = StringDecoder3.DecodeString(490695576) Then
             _cachedSampleName = Global.Resources.StringDecoder2.Decode(1261222914)
             cmdD95UitPlan.Font = New Drawing.Font(Global.Resources.StringDecoder2.Decode(1261222988), 9, FontStyle.Regular)
-            SubmitButton.Font = New Drawing.Font(StringDecryptor.DecodeString(1261223138), 9, FontStyle.Regular)
+            CalculateD95Button.Font = New Drawing.Font(StringDecryptor.DecodeString(1261223138), 9, FontStyle.Regular)
         End If
     End Sub
 
@@ -136,23 +136,23 @@ Partial Public Class SieveTestForm
     ''' compares against the same joined string that it would assign.
     ''' </summary>
     Private Sub PushControlValues()
-        If _sieveTest.GrappingsForSieveTest <> WebTextBox.Text Then
-            _sieveTest.GrappingsForSieveTest = WebTextBox.Text
+        If _sieveTest.GrappingsForSieveTest <> GrabCountTextBox.Text Then
+            _sieveTest.GrappingsForSieveTest = GrabCountTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
-        If _sieveTest.DiameterDrillGrab <> EmailTextBox.Text Then
-            _sieveTest.DiameterDrillGrab = EmailTextBox.Text
+        If _sieveTest.DiameterDrillGrab <> DrillGrabDiameterTextBox.Text Then
+            _sieveTest.DiameterDrillGrab = DrillGrabDiameterTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
         ' The separator is inserted only when the second textbox differs from a decoded value. For
         ' example, parts 12 and 3 are stored as 12, the separator, then 3. When the second part
         ' matches the decoded value, the two texts are concatenated without a separator.
-        If _sieveTest.MassSieveSample <> PhoneTextBox.Text + IIf(PostalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), StringDecryptor.DecodeString(1261222979)).ToString() + PostalTextBox.Text Then
-            _sieveTest.MassSieveSample = PhoneTextBox.Text + IIf(PostalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() + PostalTextBox.Text
+        If _sieveTest.MassSieveSample <> SieveSampleMassTextBox.Text + IIf(SieveSampleMassDecimalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), StringDecryptor.DecodeString(1261222979)).ToString() + SieveSampleMassDecimalTextBox.Text Then
+            _sieveTest.MassSieveSample = SieveSampleMassTextBox.Text + IIf(SieveSampleMassDecimalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() + SieveSampleMassDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
-        If _sieveTest.FictitiousVolumeSieveSample <> AddressTextBox.Text + IIf(ContactTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() + ContactTextBox.Text Then
-            _sieveTest.FictitiousVolumeSieveSample = AddressTextBox.Text + IIf(ContactTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() + ContactTextBox.Text
+        If _sieveTest.FictitiousVolumeSieveSample <> SieveSampleVolumeTextBox.Text + IIf(SieveSampleVolumeDecimalTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() + SieveSampleVolumeDecimalTextBox.Text Then
+            _sieveTest.FictitiousVolumeSieveSample = SieveSampleVolumeTextBox.Text + IIf(SieveSampleVolumeDecimalTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() + SieveSampleVolumeDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
         ' Sieve 1 diameter is stored as typed, with no splitting.
@@ -163,21 +163,21 @@ Partial Public Class SieveTestForm
         ' Saves the diameter to the registry on every call whenever it differs from the decoded
         ' value, even if it did not change. UpdateD95Display reads it back as the default.
         If _sieveTest.Sieve1Diameter <> StringDecryptor.DecodeString(1261222979) Then DrillingHelpers.WriteRegistryValue(StringDecoder.Decode(490695588), txtZeef1Diameter.Text)
-        If _sieveTest.MassFractionGT8mm <> SupplierTextBox.Text + IIf(CustomerTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() + CustomerTextBox.Text Then
-            _sieveTest.MassFractionGT8mm = SupplierTextBox.Text + IIf(CustomerTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() + CustomerTextBox.Text
+        If _sieveTest.MassFractionGT8mm <> MassFractionGt8mmTextBox.Text + IIf(MassFractionGt8mmDecimalTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() + MassFractionGt8mmDecimalTextBox.Text Then
+            _sieveTest.MassFractionGT8mm = MassFractionGt8mmTextBox.Text + IIf(MassFractionGt8mmDecimalTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() + MassFractionGt8mmDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
-        If _sieveTest.MassFractionGT16mm <> FilterTextBox.Text + IIf(SearchTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), StringDecryptor.DecodeString(1261222979)).ToString() + SearchTextBox.Text Then
-            _sieveTest.MassFractionGT16mm = FilterTextBox.Text + IIf(SearchTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() + SearchTextBox.Text
+        If _sieveTest.MassFractionGT16mm <> MassFractionGt16mmTextBox.Text + IIf(MassFractionGt16mmDecimalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), StringDecryptor.DecodeString(1261222979)).ToString() + MassFractionGt16mmDecimalTextBox.Text Then
+            _sieveTest.MassFractionGT16mm = MassFractionGt16mmTextBox.Text + IIf(MassFractionGt16mmDecimalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() + MassFractionGt16mmDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
-        If _sieveTest.MassFractionGT40mm <> UnitTextBox.Text + IIf(ValueTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() + ValueTextBox.Text Then
-            _sieveTest.MassFractionGT40mm = UnitTextBox.Text + IIf(ValueTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() + ValueTextBox.Text
+        If _sieveTest.MassFractionGT40mm <> MassFractionGt40mmTextBox.Text + IIf(MassFractionGt40mmDecimalTextBox.Text <> StringDecoder.Decode(490695054), StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() + MassFractionGt40mmDecimalTextBox.Text Then
+            _sieveTest.MassFractionGT40mm = MassFractionGt40mmTextBox.Text + IIf(MassFractionGt40mmDecimalTextBox.Text <> StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), StringDecoder.Decode(490695054)).ToString() + MassFractionGt40mmDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
         ' Largest particle diameter is a single value, copied directly.
-        If _sieveTest.DiameterBiggestParticle <> CodeTextBox.Text Then
-            _sieveTest.DiameterBiggestParticle = CodeTextBox.Text
+        If _sieveTest.DiameterBiggestParticle <> LargestParticleTextBox.Text Then
+            _sieveTest.DiameterBiggestParticle = LargestParticleTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
         ' The status is persisted before D95 because the D95 rule below reads the new D95Status.
@@ -186,10 +186,10 @@ Partial Public Class SieveTestForm
             DrillingHelpers.MarkDataChanged()
         End If
         ' For a given status, D95 is forced to a decoded value instead of the textbox text.
-        ' Otherwise it comes from NameTextBox, which may hold the plan's ExpectedD95 prefilled in
+        ' Otherwise it comes from D95TextBox, which may hold the plan's ExpectedD95 prefilled in
         ' UpdateD95Display.
-        If _sieveTest.D95 <> If(_sieveTest.D95Status = StringDecoder3.DecodeString(490695069), StringDecryptor.DecodeString(1261222979), NameTextBox.Text) Then
-            _sieveTest.D95 = If(_sieveTest.D95Status = StringDecoder2.DecodeString(490695067), Global.Resources.StringDecoder.GetString(1261222976), NameTextBox.Text)
+        If _sieveTest.D95 <> If(_sieveTest.D95Status = StringDecoder3.DecodeString(490695069), StringDecryptor.DecodeString(1261222979), D95TextBox.Text) Then
+            _sieveTest.D95 = If(_sieveTest.D95Status = StringDecoder2.DecodeString(490695067), Global.Resources.StringDecoder.GetString(1261222976), D95TextBox.Text)
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -219,7 +219,7 @@ Partial Public Class SieveTestForm
     ''' Default grappings text, used when the stored value matches the decoded value.
     ''' </summary>
     Private Sub ResetGrappings()
-        WebTextBox.Text = DrillingHelpers.GetHeaderText()
+        GrabCountTextBox.Text = DrillingHelpers.GetHeaderText()
     End Sub
 
     ''' <summary>
@@ -227,7 +227,7 @@ Partial Public Class SieveTestForm
     ''' ConvertValue.
     ''' </summary>
     Private Sub UpdateDrillGrab()
-        EmailTextBox.Text = DrillingHelpers.ConvertValue(_batchName, _batchPlan.ExpectedD95)
+        DrillGrabDiameterTextBox.Text = DrillingHelpers.ConvertValue(_batchName, _batchPlan.ExpectedD95)
     End Sub
 
 #End Region
