@@ -119,9 +119,9 @@ Partial Public Class BatchPlanForm
     End Sub
 
     Private Sub UpdateControlVisibility()
-        ' One value of SecondCombo hides the two labels and the text box between them. Any other
+        ' One value of ProtocolCombo hides the two labels and the text box between them. Any other
         ' value shows all three.
-        If SecondCombo.Text = Resources.CharTable.Decrypt(1261223414) Then
+        If ProtocolCombo.Text = Resources.CharTable.Decrypt(1261223414) Then
             ' Hide everything
             Me.Label27.Visible = False
             Me.SecondTextBox.Visible = False
@@ -139,14 +139,14 @@ Partial Public Class BatchPlanForm
         ' all hidden, depending on whether IsSupportedUnit accepts the selected text.
         If DrillingHelpers.IsSupportedUnit(SelectionComboBox.Text) Then
             Me.CityLabel.Visible = True
-            Me.PostalCodeTextBox.Visible = True
+            Me.FlowText.Visible = True
             Me.PostalCodeLabel.Visible = True
             Me.DetailLabel.Visible = True
             Me.ResultLabel.Visible = True
             Me.AddressLabel.Visible = True
         Else
             Me.CityLabel.Visible = False
-            Me.PostalCodeTextBox.Visible = False
+            Me.FlowText.Visible = False
             Me.PostalCodeLabel.Visible = False
             Me.DetailLabel.Visible = False
             Me.ResultLabel.Visible = False
@@ -205,7 +205,7 @@ Partial Public Class BatchPlanForm
         ' The selection is replaced only when both combos hold the specific compared values.
         ' Setting SelectionComboBox.Text from here raises that control's TextChanged event.
         If SelectionComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055) Then
-            If SecondCombo.Text = [Shared].StringDecryptor.DecodeString(1261223320) Then
+            If ProtocolCombo.Text = [Shared].StringDecryptor.DecodeString(1261223320) Then
                 SelectionComboBox.Text = Resources.StringDecoder2.Decode(1261223351)
             End If
         End If
@@ -216,16 +216,16 @@ Partial Public Class BatchPlanForm
 
         ' All three inputs must differ from their compared values. Otherwise the label is reset to
         ' a fixed text.
-        If SecondCombo.Text <> Resources.CharTable.Decrypt(1261222980) And _
+        If ProtocolCombo.Text <> Resources.CharTable.Decrypt(1261222980) And _
             ThirdTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) And _
             SecondTextBox.Text <> Resources.StringDecoder2.Decode(1261222983) Then
             ' First pass: EstimateFee is called three times with the same arguments. The label is
             ' built from the result's identifier part, then a separator that is SharedState.Rds
             ' unless segment 1 equals the compared value, then segment 2.
-            DiscountLabel.Text = DrillingHelpers.ExtractIdentifier(DrillingHelpers.EstimateFee(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text)) + _
-                If(DrillingHelpers.ExtractSegment(DrillingHelpers.EstimateFee(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 1) <> [Shared].StringDecryptor.DecodeString(1261222979), _
+            DiscountLabel.Text = DrillingHelpers.ExtractIdentifier(DrillingHelpers.EstimateFee(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text)) + _
+                If(DrillingHelpers.ExtractSegment(DrillingHelpers.EstimateFee(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 1) <> [Shared].StringDecryptor.DecodeString(1261222979), _
                 SharedState.Rds, [Shared].StringDecoder.Decode(490695054)) + _
-                DrillingHelpers.ExtractSegment(DrillingHelpers.EstimateFee(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 2)
+                DrillingHelpers.ExtractSegment(DrillingHelpers.EstimateFee(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 2)
             ' The second pass reads back the text written just above, so the two assignments must
             ' stay in this order. Segment 2 of that text is either replaced by a fixed value or
             ' re-appended after SharedState.Rds.
@@ -245,7 +245,7 @@ Partial Public Class BatchPlanForm
         If SecondTextBox.Text = Resources.StringDecoder3.GetString(1261222982) Then
             TimeLabel.Text = [Shared].StringDecoder2.DecodeString(490695055)
         Else
-            TimeLabel.Text = DrillingHelpers.ConvertValue(SecondCombo.Text, SecondTextBox.Text)
+            TimeLabel.Text = DrillingHelpers.ConvertValue(ProtocolCombo.Text, SecondTextBox.Text)
         End If
     End Sub
 
@@ -254,13 +254,13 @@ Partial Public Class BatchPlanForm
 
         ' Same two-pass build as the fee label, using ComputeWeight and writing CountryLabel. The
         ' second pass again depends on the first having written the label.
-        If SecondCombo.Text <> [Shared].StringDecoder3.DecodeString(490695052) And _
+        If ProtocolCombo.Text <> [Shared].StringDecoder3.DecodeString(490695052) And _
             ThirdTextBox.Text <> Resources.StringDecoder3.GetString(1261222982) And _
             SecondTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
-            CountryLabel.Text = DrillingHelpers.ExtractIdentifier(DrillingHelpers.ComputeWeight(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text)) + _
-                If(DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeWeight(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 1) <> Resources.StringDecoder.GetString(1261222976), _
+            CountryLabel.Text = DrillingHelpers.ExtractIdentifier(DrillingHelpers.ComputeWeight(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text)) + _
+                If(DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeWeight(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 1) <> Resources.StringDecoder.GetString(1261222976), _
                 SharedState.Rds, [Shared].StringDecryptor.DecodeString(1261222979)) + _
-                DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeWeight(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 2)
+                DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeWeight(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 2)
             CountryLabel.Text = DrillingHelpers.ExtractIdentifier(CountryLabel.Text) + _
                 If(DrillingHelpers.ExtractSegment(CountryLabel.Text, 2) = Resources.StringDecoder.GetString(1261223334), _
                 [Shared].StringDecoder3.DecodeString(490695052), SharedState.Rds + DrillingHelpers.ExtractSegment(CountryLabel.Text, 2))
@@ -274,13 +274,13 @@ Partial Public Class BatchPlanForm
 
         ' Same two-pass pattern, with ComputeFactor writing ErrorLabel. The second assignment
         ' reads the first one's output, so their order matters here too.
-        If SecondCombo.Text <> [Shared].StringDecoder.Decode(490695054) And _
+        If ProtocolCombo.Text <> [Shared].StringDecoder.Decode(490695054) And _
             ThirdTextBox.Text <> Resources.StringDecoder.GetString(1261222976) And _
             SecondTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-            ErrorLabel.Text = DrillingHelpers.ExtractIdentifier(DrillingHelpers.ComputeFactor(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text)) + _
-                If(DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeFactor(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 1) <> Resources.CharTable.Decrypt(1261222980), _
+            ErrorLabel.Text = DrillingHelpers.ExtractIdentifier(DrillingHelpers.ComputeFactor(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text)) + _
+                If(DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeFactor(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 1) <> Resources.CharTable.Decrypt(1261222980), _
                 SharedState.Rds, Resources.StringDecoder3.GetString(1261222982)) + _
-                DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeFactor(SecondCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 2)
+                DrillingHelpers.ExtractSegment(DrillingHelpers.ComputeFactor(ProtocolCombo.Text, SecondTextBox.Text, ThirdTextBox.Text), 2)
             ErrorLabel.Text = DrillingHelpers.ExtractIdentifier(ErrorLabel.Text) + _
                 If(DrillingHelpers.ExtractSegment(ErrorLabel.Text, 2) = Resources.CharTable.Decrypt(1261223342), _
                 [Shared].StringDecoder.Decode(490695054), SharedState.Rds + DrillingHelpers.ExtractSegment(ErrorLabel.Text, 2))
@@ -293,14 +293,14 @@ Partial Public Class BatchPlanForm
         ' The description is refreshed only while the shared flag is set, but the save caption
         ' below is updated on every call.
         If SharedState.blnTextBoxChanged Then
-            If SecondCombo.Text = Resources.StringDecoder2.Decode(1261222983) Then
-                EmailTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
+            If ProtocolCombo.Text = Resources.StringDecoder2.Decode(1261222983) Then
+                GrabCountText.Text = [Shared].StringDecoder2.DecodeString(490695055)
             Else
-                EmailTextBox.Text = DrillingHelpers.GetDescription(SecondCombo.Text)
+                GrabCountText.Text = DrillingHelpers.GetDescription(ProtocolCombo.Text)
             End If
         End If
 
-        ShowStatusMessage(SecondCombo.Text)
+        ShowStatusMessage(ProtocolCombo.Text)
     End Sub
 
     ''' <summary>
@@ -318,15 +318,15 @@ Partial Public Class BatchPlanForm
     Private Sub UpdateSummaryText()
         If Not SharedState.blnTextBoxChanged Then Return
 
-        ' Requires PostalCodeTextBox, FirstTextBox and ThirdTextBox all to differ from their
+        ' Requires FlowText, FirstTextBox and ThirdTextBox all to differ from their
         ' compared values. The minutes come from the converted deviation, the postal code text and
         ' the description of the combo text saved in _savedText.
-        If PostalCodeTextBox.Text <> Resources.StringDecoder.GetString(1261222976) And _
+        If FlowText.Text <> Resources.StringDecoder.GetString(1261222976) And _
             FirstTextBox.Text <> [Shared].StringDecoder.Decode(490695054) And _
             ThirdTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
-            _savedText = SecondCombo.Text
+            _savedText = ProtocolCombo.Text
             ResultLabel.Text = DrillingHelpers.CalculateMinutes(DrillingHelpers.ConvertDeviationValue(FirstTextBox.Text, ThirdTextBox.Text), _
-                PostalCodeTextBox.Text, DrillingHelpers.GetDescription(_savedText))
+                FlowText.Text, DrillingHelpers.GetDescription(_savedText))
         Else
             ResultLabel.Text = Resources.CharTable.Decrypt(1261222980)
         End If
@@ -336,10 +336,10 @@ Partial Public Class BatchPlanForm
         If Not SharedState.blnTextBoxChanged Then Return
 
         ' NoteLabel gets a fixed text for one combo value and GetLabel's result for any other.
-        If SecondCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
+        If ProtocolCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
             NoteLabel.Text = Resources.CharTable.Decrypt(1261223348)
         Else
-            NoteLabel.Text = DrillingHelpers.GetLabel(SecondCombo.Text)
+            NoteLabel.Text = DrillingHelpers.GetLabel(ProtocolCombo.Text)
         End If
     End Sub
 
@@ -348,10 +348,10 @@ Partial Public Class BatchPlanForm
 
         ' NameLabel follows the same rule as NoteLabel, with its own compared value and fixed
         ' text.
-        If SecondCombo.Text = Resources.StringDecoder3.GetString(1261222982) Then
+        If ProtocolCombo.Text = Resources.StringDecoder3.GetString(1261222982) Then
             NameLabel.Text = Resources.StringDecoder2.Decode(1261223344)
         Else
-            NameLabel.Text = DrillingHelpers.GetLabel(SecondCombo.Text)
+            NameLabel.Text = DrillingHelpers.GetLabel(ProtocolCombo.Text)
         End If
     End Sub
 

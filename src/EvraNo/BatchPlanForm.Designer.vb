@@ -49,11 +49,11 @@ Partial Class BatchPlanForm
         Me.SixthLabel = New System.Windows.Forms.Label()
         Me.Label20 = New System.Windows.Forms.Label()
         Me.Label21 = New System.Windows.Forms.Label()
-        Me.FirstCombo = New System.Windows.Forms.ComboBox()
+        Me.MaterialCombo = New System.Windows.Forms.ComboBox()
         Me.FirstTextBox = New System.Windows.Forms.TextBox()
         Me.ThirdTextBox = New System.Windows.Forms.TextBox()
-        Me.SecondCombo = New System.Windows.Forms.ComboBox()
-        Me.ThirdCombo = New System.Windows.Forms.ComboBox()
+        Me.ProtocolCombo = New System.Windows.Forms.ComboBox()
+        Me.LayingCombo = New System.Windows.Forms.ComboBox()
         Me.Label23 = New System.Windows.Forms.Label()
         Me.GradeLabel = New System.Windows.Forms.Label()
         Me.Label24 = New System.Windows.Forms.Label()
@@ -118,19 +118,19 @@ Partial Class BatchPlanForm
         Me.SubtitleLabel = New System.Windows.Forms.Label()
         Me.SecondTabPage = New System.Windows.Forms.TabPage()
         Me.ActionPanel = New System.Windows.Forms.Panel()
-        Me.NameTextBox = New System.Windows.Forms.TextBox()
+        Me.MachineText = New System.Windows.Forms.TextBox()
         Me.ActionButton = New System.Windows.Forms.Button()
-        Me.EmailTextBox = New System.Windows.Forms.TextBox()
-        Me.CountryComboBox = New System.Windows.Forms.ComboBox()
+        Me.GrabCountText = New System.Windows.Forms.TextBox()
+        Me.MachineCombo = New System.Windows.Forms.ComboBox()
         Me.NameLabel = New System.Windows.Forms.Label()
         Me.EmailLabel = New System.Windows.Forms.Label()
         Me.PhoneLabel = New System.Windows.Forms.Label()
-        Me.PhoneTextBox = New System.Windows.Forms.TextBox()
-        Me.RegionComboBox = New System.Windows.Forms.ComboBox()
+        Me.LabText = New System.Windows.Forms.TextBox()
+        Me.LabCombo = New System.Windows.Forms.ComboBox()
         Me.RegionLabel = New System.Windows.Forms.Label()
         Me.AddressLabel = New System.Windows.Forms.Label()
         Me.PostalCodeLabel = New System.Windows.Forms.Label()
-        Me.PostalCodeTextBox = New System.Windows.Forms.TextBox()
+        Me.FlowText = New System.Windows.Forms.TextBox()
         Me.CityLabel = New System.Windows.Forms.Label()
         Me.StateLabel = New System.Windows.Forms.Label()
         Me.CountryLabel = New System.Windows.Forms.Label()
@@ -155,7 +155,7 @@ Partial Class BatchPlanForm
         Me.CommentTextBox = New System.Windows.Forms.TextBox()
         Me.CommentTitleLabel = New System.Windows.Forms.Label()
         Me.ProductLabel = New System.Windows.Forms.Label()
-        Me.ProductListBox = New System.Windows.Forms.ListBox()
+        Me.ActivityListBox = New System.Windows.Forms.ListBox()
         Me.ClearButton = New System.Windows.Forms.Button()
         Me.CommentCaptionLabel = New System.Windows.Forms.Label()
         Me.PriceLabel = New System.Windows.Forms.Label()
@@ -452,11 +452,11 @@ Partial Class BatchPlanForm
         Me.DetailPanel.Controls.Add(Me.SixthLabel)
         Me.DetailPanel.Controls.Add(Me.Label20)
         Me.DetailPanel.Controls.Add(Me.Label21)
-        Me.DetailPanel.Controls.Add(Me.FirstCombo)
+        Me.DetailPanel.Controls.Add(Me.MaterialCombo)
         Me.DetailPanel.Controls.Add(Me.FirstTextBox)
         Me.DetailPanel.Controls.Add(Me.ThirdTextBox)
-        Me.DetailPanel.Controls.Add(Me.SecondCombo)
-        Me.DetailPanel.Controls.Add(Me.ThirdCombo)
+        Me.DetailPanel.Controls.Add(Me.ProtocolCombo)
+        Me.DetailPanel.Controls.Add(Me.LayingCombo)
         Me.DetailPanel.Controls.Add(Me.Label23)
         Me.DetailPanel.Controls.Add(Me.GradeLabel)
         Me.DetailPanel.Controls.Add(Me.Label24)
@@ -557,12 +557,12 @@ Partial Class BatchPlanForm
         Me.Label21.Size = New System.Drawing.Size(49, 16)
         Me.Label21.Text = Global.[Shared].StringDecoder.Decode(490694924)
         '
-        'FirstCombo
+        'MaterialCombo
         '
-        Me.FirstCombo.Location = New System.Drawing.Point(76, 41)
-        Me.FirstCombo.Name = Global.[Shared].StringDecryptor.DecodeString(1261223416)
-        Me.FirstCombo.Size = New System.Drawing.Size(157, 22)
-        Me.FirstCombo.TabIndex = 1
+        Me.MaterialCombo.Location = New System.Drawing.Point(76, 41)
+        Me.MaterialCombo.Name = Global.[Shared].StringDecryptor.DecodeString(1261223416)
+        Me.MaterialCombo.Size = New System.Drawing.Size(157, 22)
+        Me.MaterialCombo.TabIndex = 1
         '
         'FirstTextBox
         '
@@ -584,19 +584,19 @@ Partial Class BatchPlanForm
         Me.ThirdTextBox.TabIndex = 10
         Me.ThirdTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'SecondCombo
+        'ProtocolCombo
         '
-        Me.SecondCombo.Location = New System.Drawing.Point(76, 79)
-        Me.SecondCombo.Name = Global.Resources.StringDecoder3.GetString(1261223307)
-        Me.SecondCombo.Size = New System.Drawing.Size(157, 22)
-        Me.SecondCombo.TabIndex = 3
+        Me.ProtocolCombo.Location = New System.Drawing.Point(76, 79)
+        Me.ProtocolCombo.Name = Global.Resources.StringDecoder3.GetString(1261223307)
+        Me.ProtocolCombo.Size = New System.Drawing.Size(157, 22)
+        Me.ProtocolCombo.TabIndex = 3
         '
-        'ThirdCombo
+        'LayingCombo
         '
-        Me.ThirdCombo.Location = New System.Drawing.Point(76, 60)
-        Me.ThirdCombo.Name = Global.Resources.StringDecoder2.Decode(1261223325)
-        Me.ThirdCombo.Size = New System.Drawing.Size(157, 22)
-        Me.ThirdCombo.TabIndex = 2
+        Me.LayingCombo.Location = New System.Drawing.Point(76, 60)
+        Me.LayingCombo.Name = Global.Resources.StringDecoder2.Decode(1261223325)
+        Me.LayingCombo.Size = New System.Drawing.Size(157, 22)
+        Me.LayingCombo.TabIndex = 2
         '
         'Label23
         '
@@ -1117,19 +1117,19 @@ Partial Class BatchPlanForm
         'ActionPanel
         '
         Me.ActionPanel.AutoScroll = True
-        Me.ActionPanel.Controls.Add(Me.NameTextBox)
+        Me.ActionPanel.Controls.Add(Me.MachineText)
         Me.ActionPanel.Controls.Add(Me.ActionButton)
-        Me.ActionPanel.Controls.Add(Me.EmailTextBox)
-        Me.ActionPanel.Controls.Add(Me.CountryComboBox)
+        Me.ActionPanel.Controls.Add(Me.GrabCountText)
+        Me.ActionPanel.Controls.Add(Me.MachineCombo)
         Me.ActionPanel.Controls.Add(Me.NameLabel)
         Me.ActionPanel.Controls.Add(Me.EmailLabel)
         Me.ActionPanel.Controls.Add(Me.PhoneLabel)
-        Me.ActionPanel.Controls.Add(Me.PhoneTextBox)
-        Me.ActionPanel.Controls.Add(Me.RegionComboBox)
+        Me.ActionPanel.Controls.Add(Me.LabText)
+        Me.ActionPanel.Controls.Add(Me.LabCombo)
         Me.ActionPanel.Controls.Add(Me.RegionLabel)
         Me.ActionPanel.Controls.Add(Me.AddressLabel)
         Me.ActionPanel.Controls.Add(Me.PostalCodeLabel)
-        Me.ActionPanel.Controls.Add(Me.PostalCodeTextBox)
+        Me.ActionPanel.Controls.Add(Me.FlowText)
         Me.ActionPanel.Controls.Add(Me.CityLabel)
         Me.ActionPanel.Controls.Add(Me.StateLabel)
         Me.ActionPanel.Controls.Add(Me.CountryLabel)
@@ -1153,14 +1153,14 @@ Partial Class BatchPlanForm
         Me.ActionPanel.Name = Global.Resources.StringDecoder3.GetString(1261223327)
         Me.ActionPanel.Size = New System.Drawing.Size(240, 245)
         '
-        'NameTextBox
+        'MachineText
         '
-        Me.NameTextBox.Location = New System.Drawing.Point(68, 202)
-        Me.NameTextBox.MaxLength = 100
-        Me.NameTextBox.Name = Global.Resources.CharTable.Decrypt(1261223324)
-        Me.NameTextBox.Size = New System.Drawing.Size(169, 21)
-        Me.NameTextBox.TabIndex = 1005
-        Me.NameTextBox.Visible = False
+        Me.MachineText.Location = New System.Drawing.Point(68, 202)
+        Me.MachineText.MaxLength = 100
+        Me.MachineText.Name = Global.Resources.CharTable.Decrypt(1261223324)
+        Me.MachineText.Size = New System.Drawing.Size(169, 21)
+        Me.MachineText.TabIndex = 1005
+        Me.MachineText.Visible = False
         '
         'ActionButton
         '
@@ -1171,24 +1171,24 @@ Partial Class BatchPlanForm
         Me.ActionButton.TabIndex = 19
         Me.ActionButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694766)
         '
-        'EmailTextBox
+        'GrabCountText
         '
-        Me.EmailTextBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.EmailTextBox.Location = New System.Drawing.Point(202, 121)
-        Me.EmailTextBox.MaxLength = 3
-        Me.EmailTextBox.Multiline = True
-        Me.EmailTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223320)
-        Me.EmailTextBox.Size = New System.Drawing.Size(36, 20)
-        Me.EmailTextBox.TabIndex = 20
-        Me.EmailTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.EmailTextBox.WordWrap = False
+        Me.GrabCountText.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.GrabCountText.Location = New System.Drawing.Point(202, 121)
+        Me.GrabCountText.MaxLength = 3
+        Me.GrabCountText.Multiline = True
+        Me.GrabCountText.Name = Global.Resources.StringDecoder2.Decode(1261223320)
+        Me.GrabCountText.Size = New System.Drawing.Size(36, 20)
+        Me.GrabCountText.TabIndex = 20
+        Me.GrabCountText.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GrabCountText.WordWrap = False
         '
-        'CountryComboBox
+        'MachineCombo
         '
-        Me.CountryComboBox.Location = New System.Drawing.Point(68, 202)
-        Me.CountryComboBox.Name = Global.Resources.StringDecoder.GetString(1261223317)
-        Me.CountryComboBox.Size = New System.Drawing.Size(169, 22)
-        Me.CountryComboBox.TabIndex = 22
+        Me.MachineCombo.Location = New System.Drawing.Point(68, 202)
+        Me.MachineCombo.Name = Global.Resources.StringDecoder.GetString(1261223317)
+        Me.MachineCombo.Size = New System.Drawing.Size(169, 22)
+        Me.MachineCombo.TabIndex = 22
         '
         'NameLabel
         '
@@ -1211,21 +1211,21 @@ Partial Class BatchPlanForm
         Me.PhoneLabel.Size = New System.Drawing.Size(49, 16)
         Me.PhoneLabel.Text = Global.Resources.StringDecoder2.Decode(1261223007)
         '
-        'PhoneTextBox
+        'LabText
         '
-        Me.PhoneTextBox.Location = New System.Drawing.Point(68, 221)
-        Me.PhoneTextBox.MaxLength = 100
-        Me.PhoneTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694728)
-        Me.PhoneTextBox.Size = New System.Drawing.Size(169, 21)
-        Me.PhoneTextBox.TabIndex = 1006
-        Me.PhoneTextBox.Visible = False
+        Me.LabText.Location = New System.Drawing.Point(68, 221)
+        Me.LabText.MaxLength = 100
+        Me.LabText.Name = Global.[Shared].StringDecoder2.DecodeString(490694728)
+        Me.LabText.Size = New System.Drawing.Size(169, 21)
+        Me.LabText.TabIndex = 1006
+        Me.LabText.Visible = False
         '
-        'RegionComboBox
+        'LabCombo
         '
-        Me.RegionComboBox.Location = New System.Drawing.Point(68, 221)
-        Me.RegionComboBox.Name = Global.[Shared].StringDecoder.Decode(490694786)
-        Me.RegionComboBox.Size = New System.Drawing.Size(169, 22)
-        Me.RegionComboBox.TabIndex = 23
+        Me.LabCombo.Location = New System.Drawing.Point(68, 221)
+        Me.LabCombo.Name = Global.[Shared].StringDecoder.Decode(490694786)
+        Me.LabCombo.Size = New System.Drawing.Size(169, 22)
+        Me.LabCombo.TabIndex = 23
         '
         'RegionLabel
         '
@@ -1248,15 +1248,15 @@ Partial Class BatchPlanForm
         Me.PostalCodeLabel.Size = New System.Drawing.Size(65, 20)
         Me.PostalCodeLabel.Text = Global.Resources.StringDecoder.GetString(1261223316)
         '
-        'PostalCodeTextBox
+        'FlowText
         '
-        Me.PostalCodeTextBox.Location = New System.Drawing.Point(109, 143)
-        Me.PostalCodeTextBox.MaxLength = 4
-        Me.PostalCodeTextBox.Multiline = True
-        Me.PostalCodeTextBox.Name = Global.Resources.StringDecoder3.GetString(1261223321)
-        Me.PostalCodeTextBox.Size = New System.Drawing.Size(53, 21)
-        Me.PostalCodeTextBox.TabIndex = 21
-        Me.PostalCodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.FlowText.Location = New System.Drawing.Point(109, 143)
+        Me.FlowText.MaxLength = 4
+        Me.FlowText.Multiline = True
+        Me.FlowText.Name = Global.Resources.StringDecoder3.GetString(1261223321)
+        Me.FlowText.Size = New System.Drawing.Size(53, 21)
+        Me.FlowText.TabIndex = 21
+        Me.FlowText.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'CityLabel
         '
@@ -1415,7 +1415,7 @@ Partial Class BatchPlanForm
         Me.CommentPanel.Controls.Add(Me.CommentTextBox)
         Me.CommentPanel.Controls.Add(Me.CommentTitleLabel)
         Me.CommentPanel.Controls.Add(Me.ProductLabel)
-        Me.CommentPanel.Controls.Add(Me.ProductListBox)
+        Me.CommentPanel.Controls.Add(Me.ActivityListBox)
         Me.CommentPanel.Controls.Add(Me.ClearButton)
         Me.CommentPanel.Controls.Add(Me.CommentCaptionLabel)
         Me.CommentPanel.Controls.Add(Me.PriceLabel)
@@ -1448,12 +1448,12 @@ Partial Class BatchPlanForm
         Me.ProductLabel.Size = New System.Drawing.Size(49, 16)
         Me.ProductLabel.Text = Global.[Shared].StringDecoder.Decode(490694924)
         '
-        'ProductListBox
+        'ActivityListBox
         '
-        Me.ProductListBox.Location = New System.Drawing.Point(4, 128)
-        Me.ProductListBox.Name = Global.Resources.StringDecoder.GetString(1261223312)
-        Me.ProductListBox.Size = New System.Drawing.Size(233, 114)
-        Me.ProductListBox.TabIndex = 26
+        Me.ActivityListBox.Location = New System.Drawing.Point(4, 128)
+        Me.ActivityListBox.Name = Global.Resources.StringDecoder.GetString(1261223312)
+        Me.ActivityListBox.Size = New System.Drawing.Size(233, 114)
+        Me.ActivityListBox.TabIndex = 26
         '
         'ClearButton
         '
@@ -1649,16 +1649,16 @@ Partial Class BatchPlanForm
     Friend WithEvents SecondTabPage As System.Windows.Forms.TabPage
     Friend WithEvents ActionPanel As System.Windows.Forms.Panel
     Friend WithEvents ActionButton As System.Windows.Forms.Button
-    Friend WithEvents EmailTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GrabCountText As System.Windows.Forms.TextBox
     Friend WithEvents NameLabel As System.Windows.Forms.Label
     Friend WithEvents EmailLabel As System.Windows.Forms.Label
     Friend WithEvents PhoneLabel As System.Windows.Forms.Label
-    Friend WithEvents PhoneTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents RegionComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents LabText As System.Windows.Forms.TextBox
+    Friend WithEvents LabCombo As System.Windows.Forms.ComboBox
     Friend WithEvents RegionLabel As System.Windows.Forms.Label
     Friend WithEvents AddressLabel As System.Windows.Forms.Label
     Friend WithEvents PostalCodeLabel As System.Windows.Forms.Label
-    Friend WithEvents PostalCodeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FlowText As System.Windows.Forms.TextBox
     Friend WithEvents CityLabel As System.Windows.Forms.Label
     Friend WithEvents StateLabel As System.Windows.Forms.Label
     Friend WithEvents CountryLabel As System.Windows.Forms.Label
@@ -1683,7 +1683,7 @@ Partial Class BatchPlanForm
     Friend WithEvents CommentTextBox As System.Windows.Forms.TextBox
     Friend WithEvents CommentTitleLabel As System.Windows.Forms.Label
     Friend WithEvents ProductLabel As System.Windows.Forms.Label
-    Friend WithEvents ProductListBox As System.Windows.Forms.ListBox
+    Friend WithEvents ActivityListBox As System.Windows.Forms.ListBox
     Friend WithEvents ClearButton As System.Windows.Forms.Button
     Friend WithEvents CommentCaptionLabel As System.Windows.Forms.Label
     Friend WithEvents PriceLabel As System.Windows.Forms.Label

@@ -5,7 +5,7 @@ Partial Public Class BatchPlanForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Recolours EmailTextBox only when SharedState.blnTextBoxChanged is set. Both values go
+    ''' Recolours GrabCountText only when SharedState.blnTextBoxChanged is set. Both values go
     ''' through DrillingHelpers.ParseNumber with -1 as the second argument, and the two results are
     ''' compared as Doubles.
     ''' </summary>
@@ -14,16 +14,16 @@ Partial Public Class BatchPlanForm
         Dim n2 As Double
 
         If SharedState.blnTextBoxChanged Then
-            ' The description of SecondCombo's text is what gets parsed, not the raw combo text.
-            n1 = DrillingHelpers.ParseNumber(DrillingHelpers.GetDescription(SecondCombo.Text), -1)
-            n2 = DrillingHelpers.ParseNumber(EmailTextBox.Text, -1)
+            ' The description of ProtocolCombo's text is what gets parsed, not the raw combo text.
+            n1 = DrillingHelpers.ParseNumber(DrillingHelpers.GetDescription(ProtocolCombo.Text), -1)
+            n2 = DrillingHelpers.ParseNumber(GrabCountText.Text, -1)
 
             ' The light green and white colours here match the ones ValidateEntry uses for
             ' RemarksText.
             If n1 = n2 Then
-                EmailTextBox.BackColor = System.Drawing.Color.FromArgb(192, 255, 192)
+                GrabCountText.BackColor = System.Drawing.Color.FromArgb(192, 255, 192)
             Else
-                EmailTextBox.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
+                GrabCountText.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
             End If
         End If
     End Sub
@@ -125,10 +125,10 @@ Partial Public Class BatchPlanForm
             If _pageIndex <> Me.MainTabs.SelectedIndex Then
                 If SharedState.MessagePanel.IsDisposed Then
                     _pageIndex = Me.MainTabs.SelectedIndex
-                    ' Any accepted switch to a page other than index 4 clears the ProductListBox
+                    ' Any accepted switch to a page other than index 4 clears the ActivityListBox
                     ' selection.
                     If Me.MainTabs.SelectedIndex <> 4 Then
-                        ProductListBox.SelectedIndex = -1
+                        ActivityListBox.SelectedIndex = -1
                     End If
                 Else
                     If SharedState.MessagePanel.Name = Me.Name & ":3000" And SharedState.MessagePanel.Visible = True Then
@@ -142,7 +142,7 @@ Partial Public Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Handlers for one event run in the order they are added. For example, a change in SecondCombo
+    ''' Handlers for one event run in the order they are added. For example, a change in ProtocolCombo
     ''' runs OnStatusFieldChanged first and OnTab2Click last. Reordering these lines changes which
     ''' handler sees which state.
     ''' </summary>
@@ -156,8 +156,8 @@ Partial Public Class BatchPlanForm
         AddHandler RemarksText.TextChanged, AddressOf OnTextBoxChanged
         AddHandler SecondTextBox.TextChanged, AddressOf OnTextBoxChanged
         AddHandler FifthTextBox.TextChanged, AddressOf OnTextBoxChanged
-        AddHandler EmailTextBox.TextChanged, AddressOf OnTextBoxChanged
-        AddHandler PostalCodeTextBox.TextChanged, AddressOf OnTextBoxChanged
+        AddHandler GrabCountText.TextChanged, AddressOf OnTextBoxChanged
+        AddHandler FlowText.TextChanged, AddressOf OnTextBoxChanged
 
         ' FirstTextBox and ThirdTextBox already got OnTextBoxChanged above, so their text is
         ' normalised before these extra handlers run.
@@ -170,16 +170,16 @@ Partial Public Class BatchPlanForm
         AddHandler ThirdTextBox.TextChanged, AddressOf OnDetailChanged
         AddHandler ThirdTextBox.TextChanged, AddressOf OnTab2Click
 
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnStatusFieldChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnComputedTextChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnSampleTakerChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnSummaryChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnDetailChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnInputTextCheck
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnResultChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnRemarkChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnNoteChanged
-        AddHandler Me.SecondCombo.SelectedIndexChanged, AddressOf OnTab2Click
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnStatusFieldChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnComputedTextChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnSampleTakerChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnSummaryChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnDetailChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnInputTextCheck
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnResultChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnRemarkChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnNoteChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnTab2Click
 
         AddHandler Me.SecondTextBox.TextChanged, AddressOf OnComputedTextChanged
         AddHandler Me.SecondTextBox.TextChanged, AddressOf OnSampleTakerChanged
@@ -193,9 +193,9 @@ Partial Public Class BatchPlanForm
         AddHandler Me.CancelButton.Click, AddressOf OnProjectLeaderSignClick
         AddHandler Me.NextButton.Click, AddressOf OnSampleTakerSignClick
 
-        AddHandler Me.EmailTextBox.TextChanged, AddressOf OnSignatureTextChanged
+        AddHandler Me.GrabCountText.TextChanged, AddressOf OnSignatureTextChanged
         AddHandler Me.RemarksText.TextChanged, AddressOf OnSignatureNameChanged
-        AddHandler Me.PostalCodeTextBox.TextChanged, AddressOf OnTab2Click
+        AddHandler Me.FlowText.TextChanged, AddressOf OnTab2Click
     End Sub
 
     Private Sub OnTextBoxChanged(ByVal sender As Object, ByVal e As EventArgs)

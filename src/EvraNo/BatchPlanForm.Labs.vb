@@ -7,12 +7,12 @@ Partial Public Class BatchPlanForm
 #Region "Event Sinks"
 
     ''' <summary>
-    ''' Turns the text typed in NameTextBox into a CountryComboBox entry, then hides the text box
+    ''' Turns the text typed in MachineText into a MachineCombo entry, then hides the text box
     ''' and shows the combo again. The combo items are changed while SharedState.blnComboBoxChanged
     ''' is false, so handlers that test that flag, such as ShowLabPicker, do nothing for these
     ''' changes.
     ''' </summary>
-    Private Sub CommitLabEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
+    Private Sub CommitLabEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles MachineText.LostFocus
         SharedState.blnComboBoxChanged = False
 
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
@@ -20,62 +20,62 @@ Partial Public Class BatchPlanForm
         Dim blnItemMatch As Boolean = False
 
         Dim itm As Object
-        For Each itm In CountryComboBox.Items 'loop through combobox items
+        For Each itm In MachineCombo.Items 'loop through combobox items
             ' The match is an exact, case-sensitive string compare. The loop runs over every item
             ' even after a match is found.
-            If itm.ToString = NameTextBox.Text Then blnItemMatch = True
+            If itm.ToString = MachineText.Text Then blnItemMatch = True
         Next
-        NameTextBox.Visible = False
-        CountryComboBox.Visible = True
+        MachineText.Visible = False
+        MachineCombo.Visible = True
 
         'If the text is not in the list then add it to the combobox, add other, and select it
-        If Not blnItemMatch And Not NameTextBox.Text = "     Choose or type one.....     " Then
+        If Not blnItemMatch And Not MachineText.Text = "     Choose or type one.....     " Then
             ' The separator item is removed. Then the typed name is appended and "Other" is
             ' appended after it, and the new name is selected. For example, typing "Acme" leaves
             ' the items ending in "Acme", "Other".
-            CountryComboBox.Items.Remove("------------------------------")
-            CountryComboBox.Items.Add(NameTextBox.Text)
-            CountryComboBox.Items.Add("Other")
-            CountryComboBox.SelectedItem = NameTextBox.Text
+            MachineCombo.Items.Remove("------------------------------")
+            MachineCombo.Items.Add(MachineText.Text)
+            MachineCombo.Items.Add("Other")
+            MachineCombo.SelectedItem = MachineText.Text
         End If
         ' The combo takes back the text box's tab slot and the hidden text box is parked at 1005.
-        CountryComboBox.TabIndex = NameTextBox.TabIndex
-        NameTextBox.TabIndex = 1005
+        MachineCombo.TabIndex = MachineText.TabIndex
+        MachineText.TabIndex = 1005
         ' Resets the text box to its prompt text, ready for the next time it is shown.
-        NameTextBox.Text = "(Bill Recipient if shipper is other than"
+        MachineText.Text = "(Bill Recipient if shipper is other than"
         ' If the combo still shows its choose prompt, that prompt is replaced by the same text now
         ' put in the text box.
-        If CountryComboBox.Text = "     Choose one or type ship method.....     " Then
-            CountryComboBox.Text = "(Bill Recipient if shipper is other than"
+        If MachineCombo.Text = "     Choose one or type ship method.....     " Then
+            MachineCombo.Text = "(Bill Recipient if shipper is other than"
         End If
         SharedState.blnComboBoxChanged = True
     End Sub
 
     ''' <summary>
     ''' Runs only while SharedState.blnComboBoxChanged is true, so the combo changes made inside
-    ''' CommitLabEntry and ShowLabEditor are ignored. Picking "Other" swaps RegionComboBox for
-    ''' PhoneTextBox so a new lab name can be typed. Any other pick is stored in SharedState.strLab.
+    ''' CommitLabEntry and ShowLabEditor are ignored. Picking "Other" swaps LabCombo for
+    ''' LabText so a new lab name can be typed. Any other pick is stored in SharedState.strLab.
     ''' </summary>
-    Private Sub ShowLabPicker(ByVal sender As Object, ByVal e As System.EventArgs) Handles RegionComboBox.SelectedIndexChanged
+    Private Sub ShowLabPicker(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabCombo.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             Cursor.Current = Cursors.WaitCursor
 
-            If RegionComboBox.Text = "Other" Then
-                PhoneTextBox.Text = "     Type lab name if lab is not listed..... "
-                RegionComboBox.Visible = False
+            If LabCombo.Text = "Other" Then
+                LabText.Text = "     Type lab name if lab is not listed..... "
+                LabCombo.Visible = False
                 ' The text box takes over the combo's tab slot, and the hidden combo is parked at
                 ' 1000.
-                PhoneTextBox.TabIndex = RegionComboBox.TabIndex
-                RegionComboBox.TabIndex = 1000
-                PhoneTextBox.Visible = True
-                PhoneTextBox.Enabled = True
+                LabText.TabIndex = LabCombo.TabIndex
+                LabCombo.TabIndex = 1000
+                LabText.Visible = True
+                LabText.Enabled = True
                 ' Focus goes to the panel first and then to the text box, which was just made
                 ' visible and enabled.
                 ContentPanel.Focus()
-                PhoneTextBox.Focus()
+                LabText.Focus()
             Else
-                SharedState.strLab = RegionComboBox.Text
-                RegionComboBox.Focus()
+                SharedState.strLab = LabCombo.Text
+                LabCombo.Focus()
             End If
             Cursor.Current = Cursors.Default
         End If
@@ -83,30 +83,30 @@ Partial Public Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Commits a typed lab name and swaps PhoneTextBox back to RegionComboBox rebound to the
+    ''' Commits a typed lab name and swaps LabText back to LabCombo rebound to the
     ''' updated lab list. The flag stays false throughout, so any handler call triggered by the
     ''' rebinding or by setting the text does nothing.
     ''' </summary>
-    Private Sub ShowLabEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles PhoneTextBox.LostFocus
+    Private Sub ShowLabEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabText.LostFocus
         SharedState.blnComboBoxChanged = False
 
-        If Not PhoneTextBox.Text = "     Type lab name if lab is not listed..... " Then
+        If Not LabText.Text = "     Type lab name if lab is not listed..... " Then
             AddAdditionalLab()
-            DrillingHelpers.SaveLabToRegistry(PhoneTextBox.Text)
+            DrillingHelpers.SaveLabToRegistry(LabText.Text)
         End If
 
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
-        PhoneTextBox.Visible = False
-        PhoneTextBox.Enabled = False
+        LabText.Visible = False
+        LabText.Enabled = False
         ' The combo takes back the text box's tab slot and the hidden text box is parked at 1000.
-        RegionComboBox.TabIndex = PhoneTextBox.TabIndex
-        PhoneTextBox.TabIndex = 1000
-        RegionComboBox.Visible = True
+        LabCombo.TabIndex = LabText.TabIndex
+        LabText.TabIndex = 1000
+        LabCombo.Visible = True
         ' Rebinding to strLabArray picks up the lab that AddAdditionalLab may have just appended.
         ' Setting Text afterwards shows the typed name in the combo.
-        RegionComboBox.DataSource = SharedState.strLabArray
-        RegionComboBox.Text = PhoneTextBox.Text
-        PhoneTextBox.Text = "     Type lab name if lab is not listed..... "
+        LabCombo.DataSource = SharedState.strLabArray
+        LabCombo.Text = LabText.Text
+        LabText.Text = "     Type lab name if lab is not listed..... "
 
         SharedState.blnComboBoxChanged = True
 
@@ -116,15 +116,15 @@ Partial Public Class BatchPlanForm
 #End Region
 
     ''' <summary>
-    ''' Adds the name typed in PhoneTextBox to both shared lab arrays, unless the text box is
-    ''' hidden, holds "(select one)", or the name already exactly matches a RegionComboBox item.
+    ''' Adds the name typed in LabText to both shared lab arrays, unless the text box is
+    ''' hidden, holds "(select one)", or the name already exactly matches a LabCombo item.
     ''' </summary>
     Private Sub AddAdditionalLab()
-        If PhoneTextBox.Visible And Not PhoneTextBox.Text = "(select one)" Then
+        If LabText.Visible And Not LabText.Text = "(select one)" Then
             Dim blnItemMatch As Boolean = False
             Dim itm As Object
-            For Each itm In RegionComboBox.Items 'loop through combobox items
-                If itm.ToString = PhoneTextBox.Text Then
+            For Each itm In LabCombo.Items 'loop through combobox items
+                If itm.ToString = LabText.Text Then
                     blnItemMatch = True
                 End If
             Next
@@ -137,7 +137,7 @@ Partial Public Class BatchPlanForm
                 Else
                     ReDim Preserve SharedState.strAdditionalLabsArray(UBound(SharedState.strAdditionalLabsArray) + 1)
                 End If
-                SharedState.strAdditionalLabsArray(UBound(SharedState.strAdditionalLabsArray)) = PhoneTextBox.Text
+                SharedState.strAdditionalLabsArray(UBound(SharedState.strAdditionalLabsArray)) = LabText.Text
                 ' The data object is handed the same array, now holding the new name.
                 SharedState.myB2B6Data.AdditionalLabs = SharedState.strAdditionalLabsArray
 
@@ -145,7 +145,7 @@ Partial Public Class BatchPlanForm
                 ' last slot, and the prompt moves to the new last slot. For example, [A, B,
                 ' prompt] becomes [A, B, New, prompt], so the prompt always stays last.
                 ReDim Preserve SharedState.strLabArray(UBound(SharedState.strLabArray) + 1)
-                SharedState.strLabArray(UBound(SharedState.strLabArray) - 1) = PhoneTextBox.Text
+                SharedState.strLabArray(UBound(SharedState.strLabArray) - 1) = LabText.Text
                 SharedState.strLabArray(UBound(SharedState.strLabArray)) = "     Type lab name if lab is not listed..... "
             End If
         End If
@@ -155,7 +155,7 @@ Partial Public Class BatchPlanForm
     ''' If any of the listed text inputs has focus, focus is moved to FirstTextBox.
     ''' </summary>
     Private Sub EnsureControlFocus()
-        If SecondHiddenTextBox.Focused Or FirstHiddenTextBox.Focused Or FourthTextBox.Focused Or ThirdHiddenTextBox.Focused Or NameTextBox.Focused Or CountText.Focused Or PhoneTextBox.Focused Then
+        If SecondHiddenTextBox.Focused Or FirstHiddenTextBox.Focused Or FourthTextBox.Focused Or ThirdHiddenTextBox.Focused Or MachineText.Focused Or CountText.Focused Or LabText.Focused Then
             FirstTextBox.Focus()
         End If
     End Sub
@@ -180,7 +180,7 @@ Partial Public Class BatchPlanForm
             ' tab's listed last input has focus. Tab 5 wraps to tab 0 without focusing a control.
             If MainTabs.SelectedIndex = 0 Then
                 MainTabs.SelectedIndex = 1
-                FirstCombo.Focus()
+                MaterialCombo.Focus()
                 blnTab = True
 
             ElseIf MainTabs.SelectedIndex = 1 And FifthTextBox.Focused Then
@@ -191,7 +191,7 @@ Partial Public Class BatchPlanForm
                 MainTabs.SelectedIndex = 3
                 PlanCombo.Focus()
                 blnTab = True
-            ElseIf MainTabs.SelectedIndex = 3 And RegionComboBox.Focused Then
+            ElseIf MainTabs.SelectedIndex = 3 And LabCombo.Focused Then
                 MainTabs.SelectedIndex = 4
                 CommentTextBox.Focus()
                 blnTab = True
@@ -217,7 +217,7 @@ Partial Public Class BatchPlanForm
                 TenthTextBox.Focus()
                 blnTab = True
 
-            ElseIf MainTabs.SelectedIndex = 1 And FirstCombo.Focused Then
+            ElseIf MainTabs.SelectedIndex = 1 And MaterialCombo.Focused Then
                 MainTabs.SelectedIndex = 0
 
                 blnTab = True
@@ -225,13 +225,13 @@ Partial Public Class BatchPlanForm
                 MainTabs.SelectedIndex = 1
                 FifthTextBox.Focus()
                 blnTab = True
-            ElseIf MainTabs.SelectedIndex = 3 And (SaveButton.Focused Or EmailTextBox.Focused) Then
+            ElseIf MainTabs.SelectedIndex = 3 And (SaveButton.Focused Or GrabCountText.Focused) Then
                 MainTabs.SelectedIndex = 2
                 NotesText.Focus()
                 blnTab = True
             ElseIf MainTabs.SelectedIndex = 4 And CommentTextBox.Focused Then
                 MainTabs.SelectedIndex = 3
-                RegionComboBox.Focus()
+                LabCombo.Focus()
                 blnTab = True
             ElseIf MainTabs.SelectedIndex = 5 And TenthTextBox.Focused Then
                 MainTabs.SelectedIndex = 4
@@ -240,7 +240,7 @@ Partial Public Class BatchPlanForm
             End If
 
             ' This block checks the index the block above may have just set. For example, Up from
-            ' tab 1 with FirstCombo focused lands on tab 0 with nothing focused there, so it goes
+            ' tab 1 with MaterialCombo focused lands on tab 0 with nothing focused there, so it goes
             ' on to tab 5 and focuses TenthTextBox. For the other tabs, if nothing on the current
             ' tab's panel has focus, that tab's entry control is focused.
             If MainTabs.SelectedIndex = 0 And DrillingHelpers.FindFocusedChild(FooterPanel) Is Nothing Then
@@ -254,7 +254,7 @@ Partial Public Class BatchPlanForm
                 NotesText.Focus()
                 blnTab = True
             ElseIf MainTabs.SelectedIndex = 3 And DrillingHelpers.FindFocusedChild(ActionPanel) Is Nothing Then
-                RegionComboBox.Focus()
+                LabCombo.Focus()
                 blnTab = True
             ElseIf MainTabs.SelectedIndex = 4 And DrillingHelpers.FindFocusedChild(CommentPanel) Is Nothing Then
                 CommentTextBox.Focus()

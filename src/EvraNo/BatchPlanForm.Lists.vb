@@ -14,69 +14,69 @@ Partial Public Class BatchPlanForm
 
         ' The lab list is filled by data binding rather than through Items, so its entries follow
         ' strLabArray.
-        RegionComboBox.DataSource = Global.[Shared].SharedState.strLabArray
+        LabCombo.DataSource = Global.[Shared].SharedState.strLabArray
         ' The stored lab is shown only when it differs from this value, which is also
-        ' SecondCombo's first entry; otherwise Text is left as the binding set it.
+        ' ProtocolCombo's first entry; otherwise Text is left as the binding set it.
         If Global.[Shared].SharedState.strLab <> Global.Resources.StringDecoder2.Decode(1261222983) Then
-            RegionComboBox.Text = Global.[Shared].SharedState.strLab
+            LabCombo.Text = Global.[Shared].SharedState.strLab
         End If
 
-        ' Leading entry, the same value used later as ThirdCombo's default text and as
-        ' CountryComboBox's first entry.
-        FirstCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490695054))
+        ' Leading entry, the same value used later as LayingCombo's default text and as
+        ' MachineCombo's first entry.
+        MaterialCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490695054))
         Dim arrPartijkeuringMaterial As String(,) = Global.[Shared].DrillingHelpers.BuildMethodTable()
         ' Takes row 1 of the table for columns 1 through the upper bound of dimension 2, skipping
         ' column 0; with an upper bound of 3 it adds (1,1), (1,2) and (1,3).
         For materialCounter = 1 To UBound(arrPartijkeuringMaterial, 2)
-            FirstCombo.Items.Add(arrPartijkeuringMaterial(1, materialCounter))
+            MaterialCombo.Items.Add(arrPartijkeuringMaterial(1, materialCounter))
         Next
         ' The plan's value is added before the form definition's value is checked, so the second
         ' check already sees it; the later lists repeat this pattern.
-        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(FirstCombo, curPartijkeuringPlan.Material, False) Then
-            FirstCombo.Items.Add(curPartijkeuringPlan.Material)
+        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(MaterialCombo, curPartijkeuringPlan.Material, False) Then
+            MaterialCombo.Items.Add(curPartijkeuringPlan.Material)
         End If
-        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(FirstCombo, _batchFormDefinition.Material, False) Then
-            FirstCombo.Items.Add(_batchFormDefinition.Material)
+        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(MaterialCombo, _batchFormDefinition.Material, False) Then
+            MaterialCombo.Items.Add(_batchFormDefinition.Material)
         End If
         ' Trailing entry placed after any stored values; PlanCombo ends with the same entry.
-        FirstCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223135))
+        MaterialCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223135))
         ' The default text is the same value as GradeCombo's first entry.
-        FirstCombo.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        MaterialCombo.Text = Global.Resources.CharTable.Decrypt(1261222980)
 
         ' Eleven fixed entries come before the stored volume situations.
-        ThirdCombo.Items.Add(Global.Resources.StringDecoder3.GetString(1261222982))
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490694749))
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490694753))
-        ThirdCombo.Items.Add(Global.Resources.CharTable.Decrypt(1261223328))
-        ThirdCombo.Items.Add(Global.Resources.StringDecoder3.GetString(1261223343))
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490694748))
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490694752))
-        ThirdCombo.Items.Add(Global.Resources.CharTable.Decrypt(1261223331))
-        ThirdCombo.Items.Add(Global.Resources.StringDecoder3.GetString(1261223342))
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490694751))
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490694755))
-        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(ThirdCombo, curPartijkeuringPlan.VolumeSituation, False) Then
-            ThirdCombo.Items.Add(curPartijkeuringPlan.VolumeSituation)
+        LayingCombo.Items.Add(Global.Resources.StringDecoder3.GetString(1261222982))
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490694749))
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490694753))
+        LayingCombo.Items.Add(Global.Resources.CharTable.Decrypt(1261223328))
+        LayingCombo.Items.Add(Global.Resources.StringDecoder3.GetString(1261223343))
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490694748))
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490694752))
+        LayingCombo.Items.Add(Global.Resources.CharTable.Decrypt(1261223331))
+        LayingCombo.Items.Add(Global.Resources.StringDecoder3.GetString(1261223342))
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder2.DecodeString(490694751))
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490694755))
+        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(LayingCombo, curPartijkeuringPlan.VolumeSituation, False) Then
+            LayingCombo.Items.Add(curPartijkeuringPlan.VolumeSituation)
         End If
-        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(ThirdCombo, _batchFormDefinition.VolumeSituation, False) Then
-            ThirdCombo.Items.Add(_batchFormDefinition.VolumeSituation)
+        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(LayingCombo, _batchFormDefinition.VolumeSituation, False) Then
+            LayingCombo.Items.Add(_batchFormDefinition.VolumeSituation)
         End If
-        ThirdCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490695142))
-        ' The default text matches FirstCombo's leading entry.
-        ThirdCombo.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        LayingCombo.Items.Add(Global.[Shared].StringDecoder3.DecodeString(490695142))
+        ' The default text matches MaterialCombo's leading entry.
+        LayingCombo.Text = Global.[Shared].StringDecoder.Decode(490695054)
 
         ' Ten fixed entries, with no stored plan value appended to this list.
-        SecondCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261222983))
-        SecondCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223326))
-        SecondCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223317))
-        SecondCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490694779))
-        SecondCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261223341))
-        SecondCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223321))
-        SecondCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223316))
-        SecondCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490695070))
-        SecondCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261223340))
-        SecondCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223320))
-        SecondCombo.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        ProtocolCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261222983))
+        ProtocolCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223326))
+        ProtocolCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223317))
+        ProtocolCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490694779))
+        ProtocolCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261223341))
+        ProtocolCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223321))
+        ProtocolCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223316))
+        ProtocolCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490695070))
+        ProtocolCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261223340))
+        ProtocolCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223320))
+        ProtocolCombo.Text = Global.Resources.CharTable.Decrypt(1261222980)
 
         SelectionComboBox.Items.Add(Global.Resources.StringDecoder3.GetString(1261222982))
         ' The loop starts at index 1, so element 0 of arrPartijkeuringMethode never appears; an
@@ -124,23 +124,23 @@ Partial Public Class BatchPlanForm
         BatchCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223323))
         BatchCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223319))
 
-        CountryComboBox.Items.Add(Global.[Shared].StringDecoder.Decode(490695054))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder2.Decode(1261223342))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder.GetString(1261223322))
-        CountryComboBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223318))
-        CountryComboBox.Items.Add(Global.[Shared].StringDecoder.Decode(490694773))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder2.Decode(1261223337))
-        CountryComboBox.Items.Add(Global.Resources.StringDecoder.GetString(1261223333))
-        CountryComboBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223313))
+        MachineCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490695054))
+        MachineCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261223342))
+        MachineCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223322))
+        MachineCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223318))
+        MachineCombo.Items.Add(Global.[Shared].StringDecoder.Decode(490694773))
+        MachineCombo.Items.Add(Global.Resources.StringDecoder2.Decode(1261223337))
+        MachineCombo.Items.Add(Global.Resources.StringDecoder.GetString(1261223333))
+        MachineCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223313))
         ' The tool list checks the plan first and then the tools record rather than the form
         ' definition, and it ends with its own trailing entry; no default is set.
-        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(CountryComboBox, curPartijkeuringPlan.MechanicalTool, False) Then
-            CountryComboBox.Items.Add(curPartijkeuringPlan.MechanicalTool)
+        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(MachineCombo, curPartijkeuringPlan.MechanicalTool, False) Then
+            MachineCombo.Items.Add(curPartijkeuringPlan.MechanicalTool)
         End If
-        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(CountryComboBox, _batchFormTools.MechanicalTool, False) Then
-            CountryComboBox.Items.Add(_batchFormTools.MechanicalTool)
+        If Not Global.[Shared].DrillingHelpers.ComboContainsItem(MachineCombo, _batchFormTools.MechanicalTool, False) Then
+            MachineCombo.Items.Add(_batchFormTools.MechanicalTool)
         End If
-        CountryComboBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223109))
+        MachineCombo.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223109))
 
     End Sub
 

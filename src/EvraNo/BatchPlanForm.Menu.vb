@@ -139,7 +139,7 @@ Partial Public Class BatchPlanForm
                     RefreshActivityList()
                     ' Selects the newly appended activity, which is the last list entry after the
                     ' refresh.
-                    DrillingHelpers.SelectLastItem(ProductListBox)
+                    DrillingHelpers.SelectLastItem(ActivityListBox)
                     CommentTextBox.Focus()
                 End If
             End If
@@ -175,14 +175,14 @@ Partial Public Class BatchPlanForm
     ''' </summary>
     Private Sub ShowSelectionWarningClick(ByVal sender As Object, ByVal e As System.EventArgs)
         'Verify change
-        If Not MainTabs.SelectedIndex = 4 Or ProductListBox.Text = "Test" Then
+        If Not MainTabs.SelectedIndex = 4 Or ActivityListBox.Text = "Test" Then
             ' Switches to tab 4 and pumps pending messages so the tab is drawn before the modal
             ' message box blocks the UI thread.
             MainTabs.SelectedIndex = 4
             Application.DoEvents()
             MsgBox("Verander eerst het tabblad om verschillende onderdelen te vermijden.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         Else
-            MsgBox(ProductListBox.Text, MsgBoxStyle.Information, SharedState.strDialogTitle)
+            MsgBox(ActivityListBox.Text, MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
 
         Menu = _mainMenu
@@ -193,21 +193,21 @@ Partial Public Class BatchPlanForm
     ''' AddActivityClick can add it back with changes.
     ''' </summary>
     Private Sub DeleteActivityClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not MainTabs.SelectedIndex = 4 Or ProductListBox.Text = "[Selecteer Afwijking]" Then
+        If Not MainTabs.SelectedIndex = 4 Or ActivityListBox.Text = "[Selecteer Afwijking]" Then
             'Verify Change
             MainTabs.SelectedIndex = 4
             Application.DoEvents()
             MsgBox("Verander eerst het tabblad om verschillende onderdelen te vermijden.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
         Else
-            If DrillingHelpers.ExtractBetweenDelimiters(ProductListBox.Text) = FirstActivityDescription Then
+            If DrillingHelpers.ExtractBetweenDelimiters(ActivityListBox.Text) = FirstActivityDescription Then
                 MsgBox("Selecteer eerst een element van de lijst.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
-            ElseIf ProductListBox.Items.Count > 0 AndAlso ProductListBox.SelectedItem IsNot Nothing Then
+            ElseIf ActivityListBox.Items.Count > 0 AndAlso ActivityListBox.SelectedItem IsNot Nothing Then
 
                 Dim i As Integer
                 ' The number that ParseLabCode reads from the selected item is used as the
                 ' activity ID.
-                i = DrillingHelpers.ParseLabCode(ProductListBox.SelectedItem.ToString())
+                i = DrillingHelpers.ParseLabCode(ActivityListBox.SelectedItem.ToString())
                 Dim activity As B2B6DataProjectSIKB1000BatchPlanActivity
 
                 activity = DrillingHelpers.FindActivityById(i, curPartijkeuringPlan)
@@ -218,7 +218,7 @@ Partial Public Class BatchPlanForm
                 ' positions.
                 RenumberActivities()
 
-                ProductListBox.Items.Clear()
+                ActivityListBox.Items.Clear()
                 RefreshActivityList()
             End If
             Menu = _mainMenu
@@ -236,7 +236,7 @@ Partial Public Class BatchPlanForm
 
         Dim i As Integer
 
-        If Not MainTabs.SelectedIndex = 4 Or ProductListBox.Text = "[Selecteer Afwijking]" Then
+        If Not MainTabs.SelectedIndex = 4 Or ActivityListBox.Text = "[Selecteer Afwijking]" Then
             'Verify Change
             MainTabs.SelectedIndex = 4
             Application.DoEvents()
@@ -245,7 +245,7 @@ Partial Public Class BatchPlanForm
             Exit Sub
         End If
 
-        i = DrillingHelpers.ParseLabCode(ProductListBox.Text)
+        i = DrillingHelpers.ParseLabCode(ActivityListBox.Text)
         Dim previousActivity, currentActivity As B2B6DataProjectSIKB1000BatchPlanActivity
         previousActivity = New B2B6DataProjectSIKB1000BatchPlanActivity
         currentActivity = New B2B6DataProjectSIKB1000BatchPlanActivity
@@ -267,7 +267,7 @@ Partial Public Class BatchPlanForm
             curPartijkeuringPlan.Activities(i - 1) = previousActivity
 
         End If
-        ProductListBox.Items.Clear()
+        ActivityListBox.Items.Clear()
         RefreshActivityList()
 
         _isDirty = True
@@ -281,7 +281,7 @@ Partial Public Class BatchPlanForm
     ''' equals the item count, nothing is swapped.
     ''' </summary>
     Private Sub MoveDownClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If (Not MainTabs.SelectedIndex = 4) Or ProductListBox.Text = "[Selecteer Afwijking]" Then
+        If (Not MainTabs.SelectedIndex = 4) Or ActivityListBox.Text = "[Selecteer Afwijking]" Then
             'Verify Change
             MainTabs.SelectedIndex = 4
             Application.DoEvents()
@@ -291,14 +291,14 @@ Partial Public Class BatchPlanForm
         End If
 
         Dim i2 As Integer
-        i2 = DrillingHelpers.ParseLabCode(ProductListBox.Text)
+        i2 = DrillingHelpers.ParseLabCode(ActivityListBox.Text)
         Dim currentActivity, nextActivity As B2B6DataProjectSIKB1000BatchPlanActivity
         currentActivity = New B2B6DataProjectSIKB1000BatchPlanActivity
         nextActivity = New B2B6DataProjectSIKB1000BatchPlanActivity
 
         ' The count check makes sure an activity with ID i2 + 1 exists below the selection before
         ' it is looked up.
-        If i2 >= 1 And ProductListBox.Items.Count > i2 Then
+        If i2 >= 1 And ActivityListBox.Items.Count > i2 Then
 
             currentActivity = DeepCloner.CloneAs(Of B2B6DataProjectSIKB1000BatchPlanActivity)(DrillingHelpers.FindActivityById(i2, curPartijkeuringPlan))
             currentActivity.ID = currentActivity.ID + 1
@@ -312,7 +312,7 @@ Partial Public Class BatchPlanForm
 
         End If
 
-        ProductListBox.Items.Clear()
+        ActivityListBox.Items.Clear()
         RefreshActivityList()
 
         _isDirty = True
@@ -330,17 +330,17 @@ Partial Public Class BatchPlanForm
         Dim activities() As B2B6DataProjectSIKB1000BatchPlanActivity
 
 
-        If (Not MainTabs.SelectedIndex = 4) Or ProductListBox.Text = "[Selecteer Afwijking]" Then
+        If (Not MainTabs.SelectedIndex = 4) Or ActivityListBox.Text = "[Selecteer Afwijking]" Then
             'Verify Change
             MainTabs.SelectedIndex = 4
             Application.DoEvents()
             MsgBox("Verander eerst het tabblad om verschillende onderdelen te vermijden.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
-        ElseIf DrillingHelpers.ExtractBetweenDelimiters(ProductListBox.Text) = FirstActivityDescription Then
+        ElseIf DrillingHelpers.ExtractBetweenDelimiters(ActivityListBox.Text) = FirstActivityDescription Then
             MsgBox(StringDecryptor.DecodeString(1261223304), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
         Else
-            i = DrillingHelpers.ParseLabCode(ProductListBox.Text)
+            i = DrillingHelpers.ParseLabCode(ActivityListBox.Text)
 
             ' The reply from CloseMessagePanel is compared with MsgBoxResult.Yes. Any other answer
             ' leaves the plan unchanged.
@@ -369,7 +369,7 @@ Partial Public Class BatchPlanForm
                 End If
 
                 ' The list is cleared and rebuilt so its entries show the new IDs.
-                ProductListBox.Items.Clear()
+                ActivityListBox.Items.Clear()
                 RefreshActivityList()
             End If
         End If

@@ -9,23 +9,23 @@ Partial Class BatchPlanForm
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
     ''' <summary>
     ''' Each combo is paired with a text box that stands in for it while a new value is typed:
-    ''' FirstCombo with SecondHiddenTextBox, ThirdCombo with FirstHiddenTextBox, SecondCombo with FourthTextBox,
-    ''' SelectionComboBox with ThirdHiddenTextBox, PlanCombo with CountText and CountryComboBox with
-    ''' NameTextBox. The handlers always show one control of a pair and hide the other.
+    ''' MaterialCombo with SecondHiddenTextBox, LayingCombo with FirstHiddenTextBox, ProtocolCombo with FourthTextBox,
+    ''' SelectionComboBox with ThirdHiddenTextBox, PlanCombo with CountText and MachineCombo with
+    ''' MachineText. The handlers always show one control of a pair and hide the other.
     ''' </summary>
-    Friend WithEvents FirstCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents MaterialCombo As System.Windows.Forms.ComboBox
     Friend WithEvents SecondTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ThirdCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents LayingCombo As System.Windows.Forms.ComboBox
     Friend WithEvents FirstTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents ProtocolCombo As System.Windows.Forms.ComboBox
     Friend WithEvents FourthTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SelectionComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents ThirdTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CountryComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MachineCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents MachineText As System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Puts FirstCombo back in place of SecondHiddenTextBox and, when needed, turns the typed text into a
+    ''' Puts MaterialCombo back in place of SecondHiddenTextBox and, when needed, turns the typed text into a
     ''' new list item. For example, with items A, B, X and typed text C, the list becomes A, B, C
     ''' plus the re-added entry, and C is selected.
     ''' </summary>
@@ -39,62 +39,62 @@ Partial Class BatchPlanForm
         ' Compares every item's ToString with the typed text. Because of this, a value already in
         ' the list is only selected and never added a second time. With an empty list, found stays
         ' False.
-        For Each item As Object In FirstCombo.Items
+        For Each item As Object In MaterialCombo.Items
             If item.ToString() = SecondHiddenTextBox.Text Then found = True
         Next
         SecondHiddenTextBox.Visible = False
-        FirstCombo.Visible = True
+        MaterialCombo.Visible = True
         ' Adds nothing when the text matches an existing item or equals the decoded value. Both
         ' sides of And are always evaluated.
         If Not found And SecondHiddenTextBox.Text <> Resources.StringDecoder2.Decode(1261222983) Then
             ' The removal comes before the Add calls so that the entry added back on the next line
             ' but one follows the new value. If the removed and added texts match, that entry ends
             ' up last.
-            FirstCombo.Items.Remove(Resources.CharTable.Decrypt(1261223109))
-            FirstCombo.Items.Add(SecondHiddenTextBox.Text)
-            FirstCombo.Items.Add([Shared].StringDecoder3.DecodeString(490695142))
-            FirstCombo.SelectedItem = SecondHiddenTextBox.Text
+            MaterialCombo.Items.Remove(Resources.CharTable.Decrypt(1261223109))
+            MaterialCombo.Items.Add(SecondHiddenTextBox.Text)
+            MaterialCombo.Items.Add([Shared].StringDecoder3.DecodeString(490695142))
+            MaterialCombo.SelectedItem = SecondHiddenTextBox.Text
         End If
         ' The combo takes back the text box's tab slot and the hidden text box is parked at 1001.
-        ' For example, if SecondHiddenTextBox held 5, FirstCombo returns to 5.
-        FirstCombo.TabIndex = SecondHiddenTextBox.TabIndex
+        ' For example, if SecondHiddenTextBox held 5, MaterialCombo returns to 5.
+        MaterialCombo.TabIndex = SecondHiddenTextBox.TabIndex
         SecondHiddenTextBox.TabIndex = 1001
         ' Resets the text box so the next time it is shown it does not carry the previous typed
         ' value.
         SecondHiddenTextBox.Text = [Shared].StringDecoder.Decode(490695054)
-        If FirstCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then FirstCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979)
+        If MaterialCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then MaterialCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979)
         [Shared].SharedState.blnComboBoxChanged = True
     End Sub
 
     ''' <summary>
-    ''' When ThirdCombo's text equals one decoded value, hides the combo and shows FirstHiddenTextBox in
+    ''' When LayingCombo's text equals one decoded value, hides the combo and shows FirstHiddenTextBox in
     ''' its tab slot so a new value can be typed. It then focuses the text box or the combo,
     ''' depending on the text.
     ''' </summary>
-    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs) Handles ThirdCombo.SelectedIndexChanged
+    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs) Handles LayingCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         ' Skipped while the flag is False, which is the case while a fold-back handler is
         ' rewriting the combo's items.
         If [Shared].SharedState.blnComboBoxChanged Then
-            If ThirdCombo.Text = Resources.StringDecoder3.GetString(1261223005) Then
+            If LayingCombo.Text = Resources.StringDecoder3.GetString(1261223005) Then
                 FirstHiddenTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
-                ThirdCombo.Visible = False
-                ' Tab order swap. If ThirdCombo held 5, FirstHiddenTextBox gets 5 and the hidden combo
+                LayingCombo.Visible = False
+                ' Tab order swap. If LayingCombo held 5, FirstHiddenTextBox gets 5 and the hidden combo
                 ' is parked at 1000. OnOptionThreeChanged later reverses this.
-                FirstHiddenTextBox.TabIndex = ThirdCombo.TabIndex
-                ThirdCombo.TabIndex = 1000
+                FirstHiddenTextBox.TabIndex = LayingCombo.TabIndex
+                LayingCombo.TabIndex = 1000
                 FirstHiddenTextBox.Visible = True
             End If
-            If ThirdCombo.Text = [Shared].StringDecoder.Decode(490695054) Then
+            If LayingCombo.Text = [Shared].StringDecoder.Decode(490695054) Then
                 FirstHiddenTextBox.Text = Resources.StringDecoder.GetString(1261222976)
             End If
             ' Focus passes through the panel before it lands on one of the pair. The target is
             ' chosen by a separate comparison of the combo's text.
             ContentPanel.Focus()
-            If ThirdCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then
+            If LayingCombo.Text = Resources.StringDecoder2.Decode(1261223113) Then
                 FirstHiddenTextBox.Focus()
             Else
-                ThirdCombo.Focus()
+                LayingCombo.Focus()
             End If
         End If
         Cursor.Current = Cursors.Default
@@ -102,53 +102,53 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Fold-back for ThirdCombo and FirstHiddenTextBox, following the same steps as OnOptionOneChanged.
+    ''' Fold-back for LayingCombo and FirstHiddenTextBox, following the same steps as OnOptionOneChanged.
     ''' The text box is parked at tab index 1002.
     ''' </summary>
     Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs) Handles FirstHiddenTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
-        For Each item As Object In ThirdCombo.Items
+        For Each item As Object In LayingCombo.Items
             If item.ToString() = FirstHiddenTextBox.Text Then found = True
         Next
         FirstHiddenTextBox.Visible = False
-        ThirdCombo.Visible = True
+        LayingCombo.Visible = True
         If Not found And FirstHiddenTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
-            ThirdCombo.Items.Remove([Shared].StringDecoder3.DecodeString(490695142))
-            ThirdCombo.Items.Add(FirstHiddenTextBox.Text)
-            ThirdCombo.Items.Add([Shared].StringDecoder2.DecodeString(490694915))
-            ThirdCombo.SelectedItem = FirstHiddenTextBox.Text
+            LayingCombo.Items.Remove([Shared].StringDecoder3.DecodeString(490695142))
+            LayingCombo.Items.Add(FirstHiddenTextBox.Text)
+            LayingCombo.Items.Add([Shared].StringDecoder2.DecodeString(490694915))
+            LayingCombo.SelectedItem = FirstHiddenTextBox.Text
         End If
-        ThirdCombo.TabIndex = FirstHiddenTextBox.TabIndex
+        LayingCombo.TabIndex = FirstHiddenTextBox.TabIndex
         FirstHiddenTextBox.TabIndex = 1002
         FirstHiddenTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979)
-        If ThirdCombo.Text = [Shared].StringDecoder.Decode(490695074) Then ThirdCombo.Text = Resources.StringDecoder.GetString(1261222976)
+        If LayingCombo.Text = [Shared].StringDecoder.Decode(490695074) Then LayingCombo.Text = Resources.StringDecoder.GetString(1261222976)
         [Shared].SharedState.blnComboBoxChanged = True
     End Sub
 
     ''' <summary>
-    ''' Show-text-box handler for SecondCombo and FourthTextBox. Unlike its siblings, it also calls
+    ''' Show-text-box handler for ProtocolCombo and FourthTextBox. Unlike its siblings, it also calls
     ''' UpdateControlVisibility on every change, whatever the state of the flag.
     ''' </summary>
-    Private Sub OnOptionFourChanged(sender As Object, e As EventArgs) Handles SecondCombo.SelectedIndexChanged
+    Private Sub OnOptionFourChanged(sender As Object, e As EventArgs) Handles ProtocolCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
-            If SecondCombo.Text = Resources.CharTable.Decrypt(1261223109) Then
+            If ProtocolCombo.Text = Resources.CharTable.Decrypt(1261223109) Then
                 FourthTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
-                SecondCombo.Visible = False
-                FourthTextBox.TabIndex = SecondCombo.TabIndex
-                SecondCombo.TabIndex = 1000
+                ProtocolCombo.Visible = False
+                FourthTextBox.TabIndex = ProtocolCombo.TabIndex
+                ProtocolCombo.TabIndex = 1000
                 FourthTextBox.Visible = True
             End If
-            If SecondCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
+            If ProtocolCombo.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
                 FourthTextBox.Text = Resources.StringDecoder2.Decode(1261222983)
             End If
             ContentPanel.Focus()
-            If SecondCombo.Text = [Shared].StringDecoder.Decode(490695074) Then
+            If ProtocolCombo.Text = [Shared].StringDecoder.Decode(490695074) Then
                 FourthTextBox.Focus()
             Else
-                SecondCombo.Focus()
+                ProtocolCombo.Focus()
             End If
         End If
         ' Runs outside the flag test, so it still happens while a fold-back handler has the flag
@@ -159,27 +159,27 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Fold-back for SecondCombo and FourthTextBox. The text box is parked at tab index 1003.
+    ''' Fold-back for ProtocolCombo and FourthTextBox. The text box is parked at tab index 1003.
     ''' </summary>
     Private Sub OnOptionFiveChanged(sender As Object, e As EventArgs) Handles FourthTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
-        For Each item As Object In SecondCombo.Items
+        For Each item As Object In ProtocolCombo.Items
             If item.ToString() = FourthTextBox.Text Then found = True
         Next
         FourthTextBox.Visible = False
-        SecondCombo.Visible = True
+        ProtocolCombo.Visible = True
         If Not found And FourthTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
-            SecondCombo.Items.Remove([Shared].StringDecoder2.DecodeString(490694915))
-            SecondCombo.Items.Add(FourthTextBox.Text)
-            SecondCombo.Items.Add(Resources.StringDecoder3.GetString(1261223005))
-            SecondCombo.SelectedItem = FourthTextBox.Text
+            ProtocolCombo.Items.Remove([Shared].StringDecoder2.DecodeString(490694915))
+            ProtocolCombo.Items.Add(FourthTextBox.Text)
+            ProtocolCombo.Items.Add(Resources.StringDecoder3.GetString(1261223005))
+            ProtocolCombo.SelectedItem = FourthTextBox.Text
         End If
-        SecondCombo.TabIndex = FourthTextBox.TabIndex
+        ProtocolCombo.TabIndex = FourthTextBox.TabIndex
         FourthTextBox.TabIndex = 1003
         FourthTextBox.Text = Resources.StringDecoder.GetString(1261222976)
-        If SecondCombo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then SecondCombo.Text = Resources.StringDecoder2.Decode(1261222983)
+        If ProtocolCombo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then ProtocolCombo.Text = Resources.StringDecoder2.Decode(1261222983)
         [Shared].SharedState.blnComboBoxChanged = True
     End Sub
 
@@ -325,27 +325,27 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Show-text-box handler for CountryComboBox and NameTextBox. NameTextBox takes the combo's tab
+    ''' Show-text-box handler for MachineCombo and MachineText. MachineText takes the combo's tab
     ''' slot and the combo is parked at 1000.
     ''' </summary>
-    Private Sub OnOptionElevenChanged(sender As Object, e As EventArgs) Handles CountryComboBox.SelectedIndexChanged
+    Private Sub OnOptionElevenChanged(sender As Object, e As EventArgs) Handles MachineCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
-            If CountryComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then
-                NameTextBox.Text = [Shared].StringDecoder.Decode(490695054)
-                CountryComboBox.Visible = False
-                NameTextBox.TabIndex = CountryComboBox.TabIndex
-                CountryComboBox.TabIndex = 1000
-                NameTextBox.Visible = True
+            If MachineCombo.Text = Resources.StringDecoder.GetString(1261223135) Then
+                MachineText.Text = [Shared].StringDecoder.Decode(490695054)
+                MachineCombo.Visible = False
+                MachineText.TabIndex = MachineCombo.TabIndex
+                MachineCombo.TabIndex = 1000
+                MachineText.Visible = True
             End If
-            If CountryComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055) Then
-                NameTextBox.Text = Resources.CharTable.Decrypt(1261222980)
+            If MachineCombo.Text = [Shared].StringDecoder2.DecodeString(490695055) Then
+                MachineText.Text = Resources.CharTable.Decrypt(1261222980)
             End If
             ContentPanel.Focus()
-            If CountryComboBox.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
-                NameTextBox.Focus()
+            If MachineCombo.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
+                MachineText.Focus()
             Else
-                CountryComboBox.Focus()
+                MachineCombo.Focus()
             End If
         End If
         Cursor.Current = Cursors.Default

@@ -46,13 +46,13 @@ Namespace EvraNo
                     curPartijkeuringPlan.CertificatesSampletaker1 = SharedState.strMonsternemersArray(1, 3)
                 End If
 
-                ' FirstCombo feeds Material. The comparison is a plain string inequality, so any
+                ' MaterialCombo feeds Material. The comparison is a plain string inequality, so any
                 ' textual difference, including case or spacing, counts as a change.
-                If curPartijkeuringPlan.Material <> FirstCombo.Text Then
+                If curPartijkeuringPlan.Material <> MaterialCombo.Text Then
                     ' The old value is saved before the assignment on the next line; after that,
                     ' the previous Material is no longer available to pass to LogPlanChange.
                     id = curPartijkeuringPlan.Material
-                    curPartijkeuringPlan.Material = FirstCombo.Text
+                    curPartijkeuringPlan.Material = MaterialCombo.Text
                     DrillingHelpers.MarkDataChanged()
                     ' The plan is assigned to the batch before IsBatchEditable is called, so that
                     ' call receives the batch already carrying the updated plan.
@@ -61,7 +61,7 @@ Namespace EvraNo
                         ' LogPlanChange gets the current Sampletaker1, the name from row 1, column
                         ' 1 of strMonsternemersArray, a decoded string that differs per field, the
                         ' old value and the new form text, in that order.
-                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecryptor.DecodeString(1261223314), id, FirstCombo.Text)
+                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecryptor.DecodeString(1261223314), id, MaterialCombo.Text)
                         ' _isCompleted is set only in the editable branch, so a non-editable batch
                         ' leaves it unchanged for this field.
                         _isCompleted = True
@@ -74,29 +74,29 @@ Namespace EvraNo
                     End If
                 End If
 
-                ' ThirdCombo feeds VolumeSituation, with the same compare, assign, log-or-stamp
+                ' LayingCombo feeds VolumeSituation, with the same compare, assign, log-or-stamp
                 ' steps as Material.
-                If curPartijkeuringPlan.VolumeSituation <> ThirdCombo.Text Then
+                If curPartijkeuringPlan.VolumeSituation <> LayingCombo.Text Then
                     id = curPartijkeuringPlan.VolumeSituation
-                    curPartijkeuringPlan.VolumeSituation = ThirdCombo.Text
+                    curPartijkeuringPlan.VolumeSituation = LayingCombo.Text
                     DrillingHelpers.MarkDataChanged()
                     curPartijkeuring.Plan = curPartijkeuringPlan
                     If IsBatchEditable(curPartijkeuring) Then
-                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecoder.Decode(490694775), id, ThirdCombo.Text)
+                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecoder.Decode(490694775), id, LayingCombo.Text)
                         _isCompleted = True
                     Else
                         curPartijkeuringPlan.LastSaveDateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
                     End If
                 End If
 
-                ' SecondCombo feeds Protocol.
-                If curPartijkeuringPlan.Protocol <> SecondCombo.Text Then
+                ' ProtocolCombo feeds Protocol.
+                If curPartijkeuringPlan.Protocol <> ProtocolCombo.Text Then
                     id = curPartijkeuringPlan.Protocol
-                    curPartijkeuringPlan.Protocol = SecondCombo.Text
+                    curPartijkeuringPlan.Protocol = ProtocolCombo.Text
                     DrillingHelpers.MarkDataChanged()
                     curPartijkeuring.Plan = curPartijkeuringPlan
                     If IsBatchEditable(curPartijkeuring) Then
-                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), Global.Resources.StringDecoder2.Decode(1261223336), id, SecondCombo.Text)
+                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), Global.Resources.StringDecoder2.Decode(1261223336), id, ProtocolCombo.Text)
                         _isCompleted = True
                     Else
                         curPartijkeuringPlan.LastSaveDateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
@@ -455,31 +455,31 @@ Namespace EvraNo
                     End If
                 End If
 
-                ' EmailTextBox feeds NumberOfGrabbings, stored as text.
-                If curPartijkeuringPlan.NumberOfGrabbings <> EmailTextBox.Text Then
+                ' GrabCountText feeds NumberOfGrabbings, stored as text.
+                If curPartijkeuringPlan.NumberOfGrabbings <> GrabCountText.Text Then
                     id = curPartijkeuringPlan.NumberOfGrabbings
-                    curPartijkeuringPlan.NumberOfGrabbings = EmailTextBox.Text
+                    curPartijkeuringPlan.NumberOfGrabbings = GrabCountText.Text
                     DrillingHelpers.MarkDataChanged()
                     curPartijkeuring.Plan = curPartijkeuringPlan
                     If IsBatchEditable(curPartijkeuring) Then
-                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecoder.Decode(490694768), id, EmailTextBox.Text)
+                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecoder.Decode(490694768), id, GrabCountText.Text)
                         _isCompleted = True
                     Else
                         curPartijkeuringPlan.LastSaveDateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
                     End If
                 End If
 
-                ' Debiet follows PostalCodeTextBox only when IsSupportedUnit accepts the Method
+                ' Debiet follows FlowText only when IsSupportedUnit accepts the Method
                 ' text from SelectionComboBox. Since Method was already updated above, the check
                 ' uses the value just saved.
                 If DrillingHelpers.IsSupportedUnit(SelectionComboBox.Text) Then
                     id = curPartijkeuringPlan.Debiet
-                    If curPartijkeuringPlan.Debiet <> PostalCodeTextBox.Text Then
-                        curPartijkeuringPlan.Debiet = PostalCodeTextBox.Text
+                    If curPartijkeuringPlan.Debiet <> FlowText.Text Then
+                        curPartijkeuringPlan.Debiet = FlowText.Text
                         DrillingHelpers.MarkDataChanged()
                         curPartijkeuring.Plan = curPartijkeuringPlan
                         If IsBatchEditable(curPartijkeuring) Then
-                            LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), Global.Resources.StringDecoder3.GetString(1261223348), id, PostalCodeTextBox.Text)
+                            LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), Global.Resources.StringDecoder3.GetString(1261223348), id, FlowText.Text)
                             _isCompleted = True
                         Else
                             curPartijkeuringPlan.LastSaveDateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
@@ -503,28 +503,28 @@ Namespace EvraNo
                     End If
                 End If
 
-                ' CountryComboBox feeds MechanicalTool.
-                If curPartijkeuringPlan.MechanicalTool <> CountryComboBox.Text Then
+                ' MachineCombo feeds MechanicalTool.
+                If curPartijkeuringPlan.MechanicalTool <> MachineCombo.Text Then
                     id = curPartijkeuringPlan.MechanicalTool
-                    curPartijkeuringPlan.MechanicalTool = CountryComboBox.Text
+                    curPartijkeuringPlan.MechanicalTool = MachineCombo.Text
                     DrillingHelpers.MarkDataChanged()
                     curPartijkeuring.Plan = curPartijkeuringPlan
                     If IsBatchEditable(curPartijkeuring) Then
-                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecryptor.DecodeString(1261223321), id, CountryComboBox.Text)
+                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecryptor.DecodeString(1261223321), id, MachineCombo.Text)
                         _isCompleted = True
                     Else
                         curPartijkeuringPlan.LastSaveDateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)
                     End If
                 End If
 
-                ' RegionComboBox feeds Lab.
-                If curPartijkeuringPlan.Lab <> RegionComboBox.Text Then
+                ' LabCombo feeds Lab.
+                If curPartijkeuringPlan.Lab <> LabCombo.Text Then
                     id = curPartijkeuringPlan.Lab
-                    curPartijkeuringPlan.Lab = RegionComboBox.Text
+                    curPartijkeuringPlan.Lab = LabCombo.Text
                     DrillingHelpers.MarkDataChanged()
                     curPartijkeuring.Plan = curPartijkeuringPlan
                     If IsBatchEditable(curPartijkeuring) Then
-                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecoder.Decode(490694771), id, RegionComboBox.Text)
+                        LogPlanChange(curPartijkeuringPlan.Sampletaker1, SharedState.strMonsternemersArray(1, 1), StringDecoder.Decode(490694771), id, LabCombo.Text)
                         _isCompleted = True
                     Else
                         curPartijkeuringPlan.LastSaveDateTime = DrillingHelpers.FormatDateTimeWithSeconds(DateTime.Now)

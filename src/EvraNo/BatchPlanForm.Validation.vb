@@ -17,7 +17,7 @@ Partial Public Class BatchPlanForm
         Dim intEntered, intRequired As Integer
 
         ValidateFields = True
-        _savedText = SecondCombo.Text
+        _savedText = ProtocolCombo.Text
 
         If ValidateFields Then
             ' Each side joins two text boxes between decoded prefix and suffix strings into one
@@ -42,13 +42,13 @@ Partial Public Class BatchPlanForm
         End If
 
         If ValidateFields Then
-            ' Links EmailTextBox to the SecondCombo selection: a mismatch between the entry and
+            ' Links GrabCountText to the ProtocolCombo selection: a mismatch between the entry and
             ' the selection sends focus to the combo on tab 1.
-            If EmailTextBox.Text <> StringDecoder3.DecodeString(490695052) And _
-               SecondCombo.Text = Resources.StringDecoder3.GetString(1261222982) Then
+            If GrabCountText.Text <> StringDecoder3.DecodeString(490695052) And _
+               ProtocolCombo.Text = Resources.StringDecoder3.GetString(1261222982) Then
                 MsgBox(Resources.StringDecoder.GetString(1261223329), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, SharedState.strDialogTitle)
                 MainTabs.SelectedIndex = 1
-                SecondCombo.Focus()
+                ProtocolCombo.Focus()
                 ValidateFields = False
             End If
         End If
@@ -77,13 +77,13 @@ Partial Public Class BatchPlanForm
         If ValidateFields Then
             ' All three conditions are evaluated, because VB's And does not short-circuit; only
             ' then are the two integers parsed and compared.
-            If EmailTextBox.Text <> Resources.StringDecoder2.Decode(1261222983) And _
-               SecondCombo.Text <> StringDecryptor.DecodeString(1261222979) And _
+            If GrabCountText.Text <> Resources.StringDecoder2.Decode(1261222983) And _
+               ProtocolCombo.Text <> StringDecryptor.DecodeString(1261222979) And _
                _savedText <> StringDecryptor.DecodeString(1261223320) Then
-                intEntered = DrillingHelpers.ParseIntegerSafe(EmailTextBox.Text)
+                intEntered = DrillingHelpers.ParseIntegerSafe(GrabCountText.Text)
                 ' The required count is parsed from the description text that GetDescription
                 ' returns for the current combo selection, not from the combo text itself.
-                intRequired = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.GetDescription(SecondCombo.Text))
+                intRequired = DrillingHelpers.ParseIntegerSafe(DrillingHelpers.GetDescription(ProtocolCombo.Text))
                 ' For example, entered 3 with required 5 warns; entered 5 with required 5 passes.
                 If intEntered < intRequired Then
                     MsgBox(StringDecoder.Decode(490695566) & CStr(intEntered) & _
@@ -91,9 +91,9 @@ Partial Public Class BatchPlanForm
                            Resources.StringDecoder2.Decode(1261223358) & CStr(intRequired) & _
                            StringDecoder2.DecodeString(490694737), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, SharedState.strDialogTitle)
                     MainTabs.SelectedIndex = 2
-                    EmailTextBox.Focus()
+                    GrabCountText.Focus()
                     ' SelectAll highlights the rejected number so the next keystroke replaces it.
-                    EmailTextBox.SelectAll()
+                    GrabCountText.SelectAll()
                     ValidateFields = False
                 End If
             End If
@@ -117,10 +117,10 @@ Partial Public Class BatchPlanForm
         If ValidateFields Then
             ' Mirrors the second check but with different comparison values, and focus goes to the
             ' combo without changing tabs.
-            If EmailTextBox.Text <> Resources.StringDecoder3.GetString(1261222982) And _
-               SecondCombo.Text = StringDecoder3.DecodeString(490695052) Then
+            If GrabCountText.Text <> Resources.StringDecoder3.GetString(1261222982) And _
+               ProtocolCombo.Text = StringDecoder3.DecodeString(490695052) Then
                 MsgBox(StringDecoder.Decode(490695561), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, SharedState.strDialogTitle)
-                SecondCombo.Focus()
+                ProtocolCombo.Focus()
                 ValidateFields = False
             End If
         End If
@@ -184,7 +184,7 @@ Partial Public Class BatchPlanForm
     ''' nothing.
     ''' </summary>
     Private Sub OnInputTextCheck(ByVal sender As Object, ByVal e As System.EventArgs)
-        If EmailTextBox.Text <> StringDecoder.Decode(490695054) Then
+        If GrabCountText.Text <> StringDecoder.Decode(490695054) Then
             MsgBox(Resources.StringDecoder2.Decode(1261223353), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, SharedState.strDialogTitle)
         End If
     End Sub
@@ -296,7 +296,7 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstCombo.SelectedIndexChanged
+    Private Sub OnComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialCombo.SelectedIndexChanged
         ' The wait cursor is reset at the end of the handler on every path, including when the
         ' flag is off.
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -305,25 +305,25 @@ Partial Public Class BatchPlanForm
             ' Replaces the combo with SecondHiddenTextBox. The text box takes the combo's tab position
             ' and the combo moves to tab index 1000, so tabbing reaches the text box where the
             ' combo was.
-            If FirstCombo.Text = StringDecoder2.DecodeString(490694915) Then
+            If MaterialCombo.Text = StringDecoder2.DecodeString(490694915) Then
                 SecondHiddenTextBox.Text = Resources.CharTable.Decrypt(1261222980)
-                FirstCombo.Visible = False
-                SecondHiddenTextBox.TabIndex = FirstCombo.TabIndex
-                FirstCombo.TabIndex = 1000
+                MaterialCombo.Visible = False
+                SecondHiddenTextBox.TabIndex = MaterialCombo.TabIndex
+                MaterialCombo.TabIndex = 1000
                 SecondHiddenTextBox.Visible = True
             End If
 
-            If FirstCombo.Text = Resources.StringDecoder2.Decode(1261222983) Then
+            If MaterialCombo.Text = Resources.StringDecoder2.Decode(1261222983) Then
                 SecondHiddenTextBox.Text = StringDecryptor.DecodeString(1261222979)
             End If
 
             ' Focus passes through ContentPanel before landing on one of the two fields.
             ContentPanel.Focus()
 
-            If FirstCombo.Text = Resources.StringDecoder.GetString(1261223135) Then
+            If MaterialCombo.Text = Resources.StringDecoder.GetString(1261223135) Then
                 SecondHiddenTextBox.Focus()
             Else
-                FirstCombo.Focus()
+                MaterialCombo.Focus()
             End If
         End If
 

@@ -28,9 +28,9 @@ Partial Public Class BatchPlanForm
 
         FirstLabel.Text = curPartijkeuring.ID.ToString
         Label20.Text = curPartijkeuring.BatchName
-        FirstCombo.Text = curPartijkeuringPlan.Material
-        ThirdCombo.Text = curPartijkeuringPlan.VolumeSituation
-        SecondCombo.Text = curPartijkeuringPlan.Protocol
+        MaterialCombo.Text = curPartijkeuringPlan.Material
+        LayingCombo.Text = curPartijkeuringPlan.VolumeSituation
+        ProtocolCombo.Text = curPartijkeuringPlan.Protocol
         SelectionComboBox.Text = curPartijkeuringPlan.Method
 
         ' Each depth is split into the ExtractIdentifier part and segment 2, so top and bottom
@@ -231,28 +231,28 @@ Partial Public Class BatchPlanForm
         ErrorLabel.Text = If(ErrorLabel.Text = SharedState.Rds, Global.Resources.StringDecoder.GetString(1261222976), ErrorLabel.Text)
         NameLabel.Text = DrillingHelpers.GetLabel(curPartijkeuringPlan.Protocol)
 
-        ' Takes the protocol from SecondCombo, which was filled above, so this call must stay
+        ' Takes the protocol from ProtocolCombo, which was filled above, so this call must stay
         ' after that assignment.
-        ShowStatusMessage(SecondCombo.Text)
+        ShowStatusMessage(ProtocolCombo.Text)
 
         ' When the stored count equals this value, the protocol's default from GetDescription is
         ' shown instead.
         If curPartijkeuringPlan.NumberOfGrabbings = StringDecoder.Decode(490695054) Then
 
-            EmailTextBox.Text = DrillingHelpers.GetDescription(curPartijkeuringPlan.Protocol)
+            GrabCountText.Text = DrillingHelpers.GetDescription(curPartijkeuringPlan.Protocol)
 
         Else
 
-            EmailTextBox.Text = curPartijkeuringPlan.NumberOfGrabbings
+            GrabCountText.Text = curPartijkeuringPlan.NumberOfGrabbings
 
         End If
 
-        CountryComboBox.Text = curPartijkeuringPlan.MechanicalTool
+        MachineCombo.Text = curPartijkeuringPlan.MechanicalTool
         ' Debiet is loaded only for methods IsSupportedUnit accepts; this depends on
         ' SelectionComboBox being set earlier in the load.
         If DrillingHelpers.IsSupportedUnit(SelectionComboBox.Text) Then
 
-            PostalCodeTextBox.Text = curPartijkeuringPlan.Debiet
+            FlowText.Text = curPartijkeuringPlan.Debiet
             UpdateSummaryText()
 
         End If
@@ -260,7 +260,7 @@ Partial Public Class BatchPlanForm
         ' Runs after the tool and Debiet fields are filled, so the button state reflects the
         ' loaded values.
         UpdateButtonVisibility()
-        RegionComboBox.Text = curPartijkeuringPlan.Lab
+        LabCombo.Text = curPartijkeuringPlan.Lab
 
         PlanLabel.Text = curPartijkeuring.ID.ToString
         ReferenceLabel.Text = curPartijkeuring.BatchName
@@ -314,13 +314,13 @@ Partial Public Class BatchPlanForm
     ''' </summary>
     Private Sub RefreshActivityList()
 
-        ProductListBox.Items.Clear()
+        ActivityListBox.Items.Clear()
 
         If curPartijkeuringPlan.Activities Is Nothing Then Exit Sub
 
         For Each a As B2B6DataProjectSIKB1000BatchPlanActivity In curPartijkeuringPlan.Activities
 
-            ProductListBox.Items.Add(a.ID & ": " & a.Description)
+            ActivityListBox.Items.Add(a.ID & ": " & a.Description)
 
         Next
 
