@@ -75,12 +75,12 @@ Partial Public Class SieveTestForm
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub ShowDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultGrabCountButton.Click
+    Private Sub DefaultGrabCountClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultGrabCountButton.Click
         Call ResetGrappings()
         Me.Menu = _mainMenu
     End Sub
 
-    Private Sub ResetDrillingList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultDrillGrabDiameterButton.Click
+    Private Sub DefaultDrillGrabDiameterClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultDrillGrabDiameterButton.Click
         Call UpdateDrillGrab()
         Me.Menu = _mainMenu
     End Sub
@@ -89,15 +89,15 @@ Partial Public Class SieveTestForm
     ''' Whatever ValidateInput returns, cmdD95UitPlan stays regular; only CalculateD95Button's weight and
     ''' the cached value depend on the result.
     ''' </summary>
-    Private Sub ApplyFontState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculateD95Button.Click
+    Private Sub CalculateD95Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculateD95Button.Click
         If ValidateInput() Then
             Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder.Decode(490694962), 9, FontStyle.Regular)
             Me.CalculateD95Button.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Bold)
-            _cachedSampleName = Resources.StringDecoder3.GetString(1261223516)
+            _d95Status = Resources.StringDecoder3.GetString(1261223516)
         Else
             Me.cmdD95UitPlan.Font = New Font(Resources.StringDecoder2.Decode(1261222988), 9, FontStyle.Regular)
             Me.CalculateD95Button.Font = New Font([Shared].StringDecryptor.DecodeString(1261223138), 9, FontStyle.Regular)
-            _cachedSampleName = [Shared].StringDecoder2.DecodeString(490694971)
+            _d95Status = [Shared].StringDecoder2.DecodeString(490694971)
         End If
 
         Me.Menu = _mainMenu
@@ -108,7 +108,7 @@ Partial Public Class SieveTestForm
     ''' left alone; otherwise the plan value is copied in. In both cases cmdD95UitPlan becomes bold
     ''' and CalculateD95Button regular.
     ''' </summary>
-    Private Sub ApplyExpectedState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdD95UitPlan.Click
+    Private Sub D95FromPlanClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdD95UitPlan.Click
         If _batchPlan.ExpectedD95 = Resources.StringDecoder2.Decode(1261222983) Then
             MsgBox(Resources.StringDecoder2.Decode(1261223523), vbInformation, [Shared].SharedState.strDialogTitle)
         Else
@@ -117,7 +117,7 @@ Partial Public Class SieveTestForm
 
         Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder3.DecodeString(490695080), 9, FontStyle.Bold)
         Me.CalculateD95Button.Font = New Font(Resources.StringDecoder3.GetString(1261223018), 9, FontStyle.Regular)
-        _cachedSampleName = [Shared].StringDecryptor.DecodeString(1261222995)
+        _d95Status = [Shared].StringDecryptor.DecodeString(1261222995)
         Me.Menu = _mainMenu
     End Sub
 
@@ -200,7 +200,7 @@ Partial Public Class SieveTestForm
                 ' Only while the user is typing in D95TextBox does a mismatch reset both buttons
                 ' to regular and change the cached value.
                 If Me.D95TextBox.Focused Then
-                    _cachedSampleName = [Shared].StringDecoder.Decode(490695091)
+                    _d95Status = [Shared].StringDecoder.Decode(490695091)
                     Me.cmdD95UitPlan.Font = New Font([Shared].StringDecoder.Decode(490694962), 9, FontStyle.Regular)
                     Me.CalculateD95Button.Font = New Font(Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Regular)
                 End If

@@ -49,7 +49,7 @@ Partial Public Class SieveTestForm
         _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
         _sieveTest = DrillingHelpers.GetOrCreateSieveTest(_batchForm)
         _batchDrilling = DrillingHelpers.FindBatchDrillingById(0, _batchForm)
-        _batchName = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
+        _batchProtocol = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
         BindDrillingList(0)
 
@@ -123,7 +123,7 @@ Partial Public Class SieveTestForm
     ''' validation and be pushed into the data before BatchDefinitionForm opens, so that dialog sees
     ''' the current values.
     ''' </summary>
-    Private Sub RefreshAfterEdit(sender As Object, e As EventArgs) Handles NextMenuItem.Click
+    Private Sub OpenDefinitionClick(sender As Object, e As EventArgs) Handles NextMenuItem.Click
 
         If SharedState.MessagePanel.IsDisposed Then
             SharedState.blnTextBoxChanged = False
@@ -172,7 +172,7 @@ Partial Public Class SieveTestForm
 
                 _batchForm = DrillingHelpers.GetOrCreateForm(curPartijkeuring)
 
-                _batchName = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
+                _batchProtocol = DrillingHelpers.GetSIKB1000BatchProtocol(curPartijkeuring)
 
                 RefreshBatchView()
 
@@ -373,7 +373,7 @@ Partial Public Class SieveTestForm
 
     End Sub
 
-    Private Sub LinkBatchesClick(sender As Object, e As EventArgs) Handles cmdKoppelBoorstaten.Click
+    Private Sub LinkDrillingsClick(sender As Object, e As EventArgs) Handles cmdKoppelBoorstaten.Click
 
         ' When validation fails nothing is opened, and only the menu is reset.
         If Not ValidateEntries() Then

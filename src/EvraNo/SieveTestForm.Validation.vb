@@ -153,7 +153,7 @@ Partial Public Class SieveTestForm
         Dim strRange4 As String = [Shared].DrillingHelpers.JoinParts([Shared].StringDecoder3.DecodeString(490695052), SieveSampleMassTextBox.Text, SieveSampleMassDecimalTextBox.Text, [Shared].StringDecryptor.DecodeString(1261222979))
         Dim strCode As String = LargestParticleTextBox.Text
 
-        ' blnResult is always True at this point, so the web check runs on every call.
+        ' blnResult is always True at this point, so the grab count check runs on every call.
         If blnResult Then
             ' Text equal to the decoded comparison string is not checked. Any other value must be
             ' at least 12 after CInt; for example 11 warns and 12 passes.

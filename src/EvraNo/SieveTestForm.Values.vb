@@ -14,7 +14,7 @@ Partial Public Class SieveTestForm
     ''' Loads the sieve test into the controls and picks the layout. Grappings and drill grab fall
     ''' back to defaults when their stored value matches a decoded value. For the matching batch
     ''' name, most fields are hidden and the method returns before the mass, diameter and D95
-    ''' controls are loaded. In that case _cachedSampleName is not set from D95Status.
+    ''' controls are loaded. In that case _d95Status is not set from D95Status.
     ''' </summary>
     Private Sub UpdateD95Display()
         If _sieveTest.GrappingsForSieveTest = Global.Resources.CharTable.Decrypt(1261222980) Then
@@ -27,7 +27,7 @@ Partial Public Class SieveTestForm
         Else
             DrillGrabDiameterTextBox.Text = _sieveTest.DiameterDrillGrab
         End If
-        If _batchName = Global.Resources.StringDecoder.GetString(1261223332) Then
+        If _batchProtocol = Global.Resources.StringDecoder.GetString(1261223332) Then
             DefaultGrabCountButton.Visible = False
             GrabCountTextBox.Visible = False
             DefaultDrillGrabDiameterButton.Visible = False
@@ -94,13 +94,13 @@ Partial Public Class SieveTestForm
         ' matches a given value, the status is switched and the D95 textbox is prefilled from the
         ' plan's ExpectedD95.
         If SieveSampleMassTextBox.Text = StringDecryptor.DecodeString(1261222979) And SieveSampleMassDecimalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And MassFractionGt8mmTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And MassFractionGt8mmDecimalTextBox.Text = StringDecoder3.DecodeString(490695052) And MassFractionGt16mmTextBox.Text = StringDecoder2.DecodeString(490695055) And MassFractionGt16mmDecimalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And MassFractionGt40mmTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And MassFractionGt40mmDecimalTextBox.Text = StringDecoder3.DecodeString(490695052) And LargestParticleTextBox.Text = StringDecoder2.DecodeString(490695055) Then
-            If _cachedSampleName = StringDecoder.Decode(490695054) Then
-                _cachedSampleName = StringDecoder3.DecodeString(490695069)
+            If _d95Status = StringDecoder.Decode(490695054) Then
+                _d95Status = StringDecoder3.DecodeString(490695069)
                 D95TextBox.Text = _batchPlan.ExpectedD95
             End If
         End If
         ' A different cached status value also prefills D95 from the plan.
-        If _cachedSampleName = StringDecoder.Decode(490695066) Then D95TextBox.Text = _batchPlan.ExpectedD95
+        If _d95Status = StringDecoder.Decode(490695066) Then D95TextBox.Text = _batchPlan.ExpectedD95
         ' Runs after the plan prefills, so a stored D95 that differs from the decoded value always
         ' overrides ExpectedD95.
         If _sieveTest.D95 <> StringDecoder.Decode(490695054) Then D95TextBox.Text = _sieveTest.D95
@@ -108,23 +108,23 @@ Partial Public Class SieveTestForm
         ' cmdD95UitPlan bold, the second makes CalculateD95Button bold, and the last two leave both
         ' buttons regular. The branches are separate Ifs, so the last one that matches decides the
         ' result.
-        If _sieveTest.D95Status = StringDecoder2.DecodeString(490695067) Or _cachedSampleName = Global.Resources.CharTable.Decrypt(1261222997) Then
-            _cachedSampleName = StringDecoder3.DecodeString(490695069)
+        If _sieveTest.D95Status = StringDecoder2.DecodeString(490695067) Or _d95Status = Global.Resources.CharTable.Decrypt(1261222997) Then
+            _d95Status = StringDecoder3.DecodeString(490695069)
             cmdD95UitPlan.Font = New Drawing.Font(StringDecoder3.DecodeString(490695080), 9, FontStyle.Bold)
             CalculateD95Button.Font = New Drawing.Font(Global.Resources.StringDecoder3.GetString(1261223018), 9, FontStyle.Regular)
         End If
         If _sieveTest.D95Status = Global.Resources.CharTable.Decrypt(1261223509) Then
-            _cachedSampleName = Global.Resources.StringDecoder.GetString(1261223026)
+            _d95Status = Global.Resources.StringDecoder.GetString(1261223026)
             cmdD95UitPlan.Font = New Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 9, FontStyle.Regular)
             CalculateD95Button.Font = New Drawing.Font(StringDecoder.Decode(490694962), 9, FontStyle.Bold)
         End If
         If _sieveTest.D95Status = StringDecryptor.DecodeString(1261223022) Then
-            _cachedSampleName = StringDecoder2.DecodeString(490694971)
+            _d95Status = StringDecoder2.DecodeString(490694971)
             cmdD95UitPlan.Font = New Drawing.Font(StringDecoder2.DecodeString(490695076), 9, FontStyle.Regular)
             CalculateD95Button.Font = New Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 9, FontStyle.Regular)
         End If
         If _sieveTest.D95Status = StringDecoder3.DecodeString(490695576) Then
-            _cachedSampleName = Global.Resources.StringDecoder2.Decode(1261222914)
+            _d95Status = Global.Resources.StringDecoder2.Decode(1261222914)
             cmdD95UitPlan.Font = New Drawing.Font(Global.Resources.StringDecoder2.Decode(1261222988), 9, FontStyle.Regular)
             CalculateD95Button.Font = New Drawing.Font(StringDecryptor.DecodeString(1261223138), 9, FontStyle.Regular)
         End If
@@ -181,8 +181,8 @@ Partial Public Class SieveTestForm
             DrillingHelpers.MarkDataChanged()
         End If
         ' The status is persisted before D95 because the D95 rule below reads the new D95Status.
-        If _sieveTest.D95Status <> _cachedSampleName Then
-            _sieveTest.D95Status = _cachedSampleName
+        If _sieveTest.D95Status <> _d95Status Then
+            _sieveTest.D95Status = _d95Status
             DrillingHelpers.MarkDataChanged()
         End If
         ' For a given status, D95 is forced to a decoded value instead of the textbox text.
@@ -227,7 +227,7 @@ Partial Public Class SieveTestForm
     ''' ConvertValue.
     ''' </summary>
     Private Sub UpdateDrillGrab()
-        DrillGrabDiameterTextBox.Text = DrillingHelpers.ConvertValue(_batchName, _batchPlan.ExpectedD95)
+        DrillGrabDiameterTextBox.Text = DrillingHelpers.ConvertValue(_batchProtocol, _batchPlan.ExpectedD95)
     End Sub
 
 #End Region

@@ -40,8 +40,8 @@ Partial Public Class SieveTestForm
     ''' <summary>
     ''' Starts as Nothing until it is assigned.
     ''' </summary>
-    Private _batchName As String
-    Private _cachedSampleName As String
+    Private _batchProtocol As String
+    Private _d95Status As String
 
     ''' <summary>
     ''' Builds all the controls and menus through InitializeComponent; the data objects already
