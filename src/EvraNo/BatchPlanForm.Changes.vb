@@ -169,7 +169,7 @@ Partial Public Class BatchPlanForm
 
     End Function
 
-    Private Sub RefreshTextBox()
+    Private Sub UpdateMass()
         ' blnTextBoxChanged is shared state that gates this refresh and every handler below. While
         ' it is False, the derived fields keep their current text.
         If SharedState.blnTextBoxChanged Then
@@ -211,7 +211,7 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnComputedTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateMinGrabMass(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not SharedState.blnTextBoxChanged Then Return
 
         ' All three inputs must differ from their compared values. Otherwise the label is reset to
@@ -237,7 +237,7 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnSampleTakerChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateGrabDiameter(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not SharedState.blnTextBoxChanged Then Return
 
         ' When SecondTextBox holds the compared value, TimeLabel gets a fixed text instead of a
@@ -249,7 +249,7 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnSummaryChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateMinSampleMass(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not SharedState.blnTextBoxChanged Then Return
 
         ' Same two-pass build as the fee label, using ComputeWeight and writing CountryLabel. The
@@ -315,7 +315,7 @@ Partial Public Class BatchPlanForm
         SaveButton.Text = Resources.StringDecoder2.Decode(1261223345) + value
     End Sub
 
-    Private Sub UpdateSummaryText()
+    Private Sub UpdateGrabInterval()
         If Not SharedState.blnTextBoxChanged Then Return
 
         ' Requires FlowText, FirstTextBox and ThirdTextBox all to differ from their

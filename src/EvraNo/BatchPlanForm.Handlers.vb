@@ -44,8 +44,8 @@ Partial Public Class BatchPlanForm
                 ' FirstTextBox and ThirdTextBox with decoded resource text.
                 RemarksText.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
                 ' These assignments raise the TextChanged handlers that RegisterEventHandlers
-                ' attached to FirstTextBox and ThirdTextBox, so OnTab1Click, OnTab2Click,
-                ' OnSummaryChanged and the rest run from inside this method.
+                ' attached to FirstTextBox and ThirdTextBox, so OnMassInputChanged, OnIntervalInputChanged,
+                ' UpdateMinSampleMass and the rest run from inside this method.
                 FirstTextBox.Text = Resources.StringDecoder.GetString(1261222976)
                 ThirdTextBox.Text = Resources.CharTable.Decrypt(1261222980)
             End If
@@ -143,7 +143,7 @@ Partial Public Class BatchPlanForm
 
     ''' <summary>
     ''' Handlers for one event run in the order they are added. For example, a change in ProtocolCombo
-    ''' runs OnStatusFieldChanged first and OnTab2Click last. Reordering these lines changes which
+    ''' runs OnStatusFieldChanged first and OnIntervalInputChanged last. Reordering these lines changes which
     ''' handler sees which state.
     ''' </summary>
     Private Sub RegisterEventHandlers()
@@ -161,29 +161,29 @@ Partial Public Class BatchPlanForm
 
         ' FirstTextBox and ThirdTextBox already got OnTextBoxChanged above, so their text is
         ' normalised before these extra handlers run.
-        AddHandler FirstTextBox.TextChanged, AddressOf OnTab1Click
-        AddHandler FirstTextBox.TextChanged, AddressOf OnTab2Click
+        AddHandler FirstTextBox.TextChanged, AddressOf OnMassInputChanged
+        AddHandler FirstTextBox.TextChanged, AddressOf OnIntervalInputChanged
 
-        AddHandler ThirdTextBox.TextChanged, AddressOf OnTab1Click
-        AddHandler ThirdTextBox.TextChanged, AddressOf OnComputedTextChanged
-        AddHandler ThirdTextBox.TextChanged, AddressOf OnSummaryChanged
+        AddHandler ThirdTextBox.TextChanged, AddressOf OnMassInputChanged
+        AddHandler ThirdTextBox.TextChanged, AddressOf UpdateMinGrabMass
+        AddHandler ThirdTextBox.TextChanged, AddressOf UpdateMinSampleMass
         AddHandler ThirdTextBox.TextChanged, AddressOf OnDetailChanged
-        AddHandler ThirdTextBox.TextChanged, AddressOf OnTab2Click
+        AddHandler ThirdTextBox.TextChanged, AddressOf OnIntervalInputChanged
 
         AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnStatusFieldChanged
-        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnComputedTextChanged
-        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnSampleTakerChanged
-        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnSummaryChanged
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf UpdateMinGrabMass
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf UpdateGrabDiameter
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf UpdateMinSampleMass
         AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnDetailChanged
         AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnInputTextCheck
         AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnResultChanged
         AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnRemarkChanged
         AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnNoteChanged
-        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnTab2Click
+        AddHandler Me.ProtocolCombo.SelectedIndexChanged, AddressOf OnIntervalInputChanged
 
-        AddHandler Me.SecondTextBox.TextChanged, AddressOf OnComputedTextChanged
-        AddHandler Me.SecondTextBox.TextChanged, AddressOf OnSampleTakerChanged
-        AddHandler Me.SecondTextBox.TextChanged, AddressOf OnSummaryChanged
+        AddHandler Me.SecondTextBox.TextChanged, AddressOf UpdateMinGrabMass
+        AddHandler Me.SecondTextBox.TextChanged, AddressOf UpdateGrabDiameter
+        AddHandler Me.SecondTextBox.TextChanged, AddressOf UpdateMinSampleMass
         AddHandler Me.SecondTextBox.TextChanged, AddressOf OnDetailChanged
 
         AddHandler Me.SelectionComboBox.SelectedIndexChanged, AddressOf OnBatchSelectionChanged
@@ -195,7 +195,7 @@ Partial Public Class BatchPlanForm
 
         AddHandler Me.GrabCountText.TextChanged, AddressOf OnSignatureTextChanged
         AddHandler Me.RemarksText.TextChanged, AddressOf OnSignatureNameChanged
-        AddHandler Me.FlowText.TextChanged, AddressOf OnTab2Click
+        AddHandler Me.FlowText.TextChanged, AddressOf OnIntervalInputChanged
     End Sub
 
     Private Sub OnTextBoxChanged(ByVal sender As Object, ByVal e As EventArgs)

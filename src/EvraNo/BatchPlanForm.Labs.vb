@@ -9,10 +9,10 @@ Partial Public Class BatchPlanForm
     ''' <summary>
     ''' Turns the text typed in MachineText into a MachineCombo entry, then hides the text box
     ''' and shows the combo again. The combo items are changed while SharedState.blnComboBoxChanged
-    ''' is false, so handlers that test that flag, such as ShowLabPicker, do nothing for these
+    ''' is false, so handlers that test that flag, such as ShowLabEntry, do nothing for these
     ''' changes.
     ''' </summary>
-    Private Sub CommitLabEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles MachineText.LostFocus
+    Private Sub CommitMachineEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles MachineText.LostFocus
         SharedState.blnComboBoxChanged = False
 
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
@@ -53,10 +53,10 @@ Partial Public Class BatchPlanForm
 
     ''' <summary>
     ''' Runs only while SharedState.blnComboBoxChanged is true, so the combo changes made inside
-    ''' CommitLabEntry and ShowLabEditor are ignored. Picking "Other" swaps LabCombo for
+    ''' CommitMachineEntry and CommitLabEntry are ignored. Picking "Other" swaps LabCombo for
     ''' LabText so a new lab name can be typed. Any other pick is stored in SharedState.strLab.
     ''' </summary>
-    Private Sub ShowLabPicker(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabCombo.SelectedIndexChanged
+    Private Sub ShowLabEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabCombo.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             Cursor.Current = Cursors.WaitCursor
 
@@ -87,7 +87,7 @@ Partial Public Class BatchPlanForm
     ''' updated lab list. The flag stays false throughout, so any handler call triggered by the
     ''' rebinding or by setting the text does nothing.
     ''' </summary>
-    Private Sub ShowLabEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabText.LostFocus
+    Private Sub CommitLabEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabText.LostFocus
         SharedState.blnComboBoxChanged = False
 
         If Not LabText.Text = "     Type lab name if lab is not listed..... " Then

@@ -46,7 +46,7 @@ Partial Public Class BatchPlanForm
     ''' <summary>
     ''' Shows the wait cursor and selects the first tab before anything else runs. The three
     ''' SharedState change flags are held False while the form's lists and fields are filled, so
-    ''' handlers that check them, such as OnTabIndexChanged, ignore those programmatic changes.
+    ''' handlers that check them, such as OnSelectedTabChanged, ignore those programmatic changes.
     ''' </summary>
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
@@ -94,7 +94,7 @@ Partial Public Class BatchPlanForm
     ''' e.Cancel keeps the form open. The plan is saved before the user is asked anything, so a
     ''' later answer can only revert the plan, not skip the save.
     ''' </summary>
-    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         Dim intAction As Double
         Dim blnDiscard As Boolean
@@ -154,7 +154,7 @@ Partial Public Class BatchPlanForm
     ''' <summary>
     ''' Skipped while OnFormLoad holds blnTabIndexChanged False.
     ''' </summary>
-    Private Sub OnTabIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MainTabs.SelectedIndexChanged
+    Private Sub OnSelectedTabChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MainTabs.SelectedIndexChanged
         If SharedState.blnTabIndexChanged Then
             BuildMenu()
         End If

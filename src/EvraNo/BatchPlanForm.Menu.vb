@@ -46,17 +46,17 @@ Partial Public Class BatchPlanForm
             activityPanelItem.Text = "Foto's maken"
             ' Handlers are attached to freshly created items on every rebuild. Items removed above
             ' take their handlers with them.
-            AddHandler activityPanelItem.Click, AddressOf ShowActivityPanelClick
+            AddHandler activityPanelItem.Click, AddressOf ClearExecutionDateClick
 
             leaderSignatureItem = New MenuItem
             editMenu.MenuItems.Add(leaderSignatureItem)
             leaderSignatureItem.Text = "Sla op"
-            AddHandler leaderSignatureItem.Click, AddressOf ShowProjectLeaderSignatureClick
+            AddHandler leaderSignatureItem.Click, AddressOf ClearLeaderSignatureClick
 
             sampleTakerSignatureItem = New MenuItem
             editMenu.MenuItems.Add(sampleTakerSignatureItem)
             sampleTakerSignatureItem.Text = "Herstel"
-            AddHandler sampleTakerSignatureItem.Click, AddressOf ShowSampleTakerSignatureClick
+            AddHandler sampleTakerSignatureItem.Click, AddressOf ClearSampleTakerSignatureClick
         End If
 
         If MainTabs.SelectedIndex = 4 Then
@@ -67,14 +67,14 @@ Partial Public Class BatchPlanForm
             showItem = New MenuItem
             deviationMenu.MenuItems.Add(showItem)
             showItem.Text = "Omschrijving toevoegen"
-            AddHandler showItem.Click, AddressOf ShowSelectionWarningClick
+            AddHandler showItem.Click, AddressOf ShowActivityClick
 
             editItem = New MenuItem
             deviationMenu.MenuItems.Add(editItem)
             editItem.Text = "Wijzigen"
-            ' The "Wijzigen" entry runs DeleteActivityClick. That handler copies the activity's
+            ' The "Wijzigen" entry runs EditActivityClick. That handler copies the activity's
             ' description into CommentTextBox and then removes the activity.
-            AddHandler editItem.Click, AddressOf DeleteActivityClick
+            AddHandler editItem.Click, AddressOf EditActivityClick
 
             moveUpItem = New MenuItem
             deviationMenu.MenuItems.Add(moveUpItem)
@@ -89,9 +89,9 @@ Partial Public Class BatchPlanForm
             deleteItem = New MenuItem
             deviationMenu.MenuItems.Add(deleteItem)
             deleteItem.Text = "Verwijderen"
-            ' The "Verwijderen" entry runs RenumberActivitiesClick, which asks for confirmation,
+            ' The "Verwijderen" entry runs DeleteActivityClick, which asks for confirmation,
             ' deletes the selection and renumbers the remaining IDs.
-            AddHandler deleteItem.Click, AddressOf RenumberActivitiesClick
+            AddHandler deleteItem.Click, AddressOf DeleteActivityClick
         End If
 
         'Make new menu entry
@@ -149,11 +149,11 @@ Partial Public Class BatchPlanForm
         Menu = _mainMenu
     End Sub
 
-    Private Sub ShowActivityPanelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearExecutionDateClick(ByVal sender As Object, ByVal e As System.EventArgs)
         SaveButton.Visible = True
     End Sub
 
-    Private Sub ShowProjectLeaderSignatureClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearLeaderSignatureClick(ByVal sender As Object, ByVal e As System.EventArgs)
         CancelButton.Visible = True
         ApproveButton.Visible = False
         ' Stores a fixed one-character value as the project leader signature and swaps which
@@ -162,7 +162,7 @@ Partial Public Class BatchPlanForm
 
     End Sub
 
-    Private Sub ShowSampleTakerSignatureClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearSampleTakerSignatureClick(ByVal sender As Object, ByVal e As System.EventArgs)
         NextButton.Visible = True
         RejectButton.Visible = False
         ' Stores a fixed one-character value as the first sample taker signature and swaps which
@@ -173,7 +173,7 @@ Partial Public Class BatchPlanForm
     ''' <summary>
     ''' Shows the selected list entry's text in a message box, but only when tab 4 is active.
     ''' </summary>
-    Private Sub ShowSelectionWarningClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowActivityClick(ByVal sender As Object, ByVal e As System.EventArgs)
         'Verify change
         If Not MainTabs.SelectedIndex = 4 Or ActivityListBox.Text = "Test" Then
             ' Switches to tab 4 and pumps pending messages so the tab is drawn before the modal
@@ -192,7 +192,7 @@ Partial Public Class BatchPlanForm
     ''' Removes the selected activity but first puts its description into CommentTextBox, so
     ''' AddActivityClick can add it back with changes.
     ''' </summary>
-    Private Sub DeleteActivityClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EditActivityClick(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not MainTabs.SelectedIndex = 4 Or ActivityListBox.Text = "[Selecteer Afwijking]" Then
             'Verify Change
             MainTabs.SelectedIndex = 4
@@ -324,7 +324,7 @@ Partial Public Class BatchPlanForm
     ''' Deletes the selected activity after a yes/no prompt, then numbers the remaining activities
     ''' 1..n in array order.
     ''' </summary>
-    Private Sub RenumberActivitiesClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteActivityClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim answer As Double
         Dim i, a As Integer
         Dim activities() As B2B6DataProjectSIKB1000BatchPlanActivity

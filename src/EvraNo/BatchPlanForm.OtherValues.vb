@@ -29,7 +29,7 @@ Partial Class BatchPlanForm
     ''' new list item. For example, with items A, B, X and typed text C, the list becomes A, B, C
     ''' plus the re-added entry, and C is selected.
     ''' </summary>
-    Private Sub OnOptionOneChanged(sender As Object, e As EventArgs) Handles SecondHiddenTextBox.LostFocus
+    Private Sub CommitMaterialEntry(sender As Object, e As EventArgs) Handles SecondHiddenTextBox.LostFocus
         ' Clearing the shared flag makes any handler that tests it, such as the combo handlers
         ' here, ignore the item and selection changes made below. The flag is set again at the
         ' end.
@@ -71,7 +71,7 @@ Partial Class BatchPlanForm
     ''' its tab slot so a new value can be typed. It then focuses the text box or the combo,
     ''' depending on the text.
     ''' </summary>
-    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs) Handles LayingCombo.SelectedIndexChanged
+    Private Sub ShowLayingEntry(sender As Object, e As EventArgs) Handles LayingCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         ' Skipped while the flag is False, which is the case while a fold-back handler is
         ' rewriting the combo's items.
@@ -80,7 +80,7 @@ Partial Class BatchPlanForm
                 FirstHiddenTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
                 LayingCombo.Visible = False
                 ' Tab order swap. If LayingCombo held 5, FirstHiddenTextBox gets 5 and the hidden combo
-                ' is parked at 1000. OnOptionThreeChanged later reverses this.
+                ' is parked at 1000. CommitLayingEntry later reverses this.
                 FirstHiddenTextBox.TabIndex = LayingCombo.TabIndex
                 LayingCombo.TabIndex = 1000
                 FirstHiddenTextBox.Visible = True
@@ -102,10 +102,10 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Fold-back for LayingCombo and FirstHiddenTextBox, following the same steps as OnOptionOneChanged.
+    ''' Fold-back for LayingCombo and FirstHiddenTextBox, following the same steps as CommitMaterialEntry.
     ''' The text box is parked at tab index 1002.
     ''' </summary>
-    Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs) Handles FirstHiddenTextBox.LostFocus
+    Private Sub CommitLayingEntry(sender As Object, e As EventArgs) Handles FirstHiddenTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
@@ -131,7 +131,7 @@ Partial Class BatchPlanForm
     ''' Show-text-box handler for ProtocolCombo and FourthTextBox. Unlike its siblings, it also calls
     ''' UpdateControlVisibility on every change, whatever the state of the flag.
     ''' </summary>
-    Private Sub OnOptionFourChanged(sender As Object, e As EventArgs) Handles ProtocolCombo.SelectedIndexChanged
+    Private Sub ShowProtocolEntry(sender As Object, e As EventArgs) Handles ProtocolCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If ProtocolCombo.Text = Resources.CharTable.Decrypt(1261223109) Then
@@ -161,7 +161,7 @@ Partial Class BatchPlanForm
     ''' <summary>
     ''' Fold-back for ProtocolCombo and FourthTextBox. The text box is parked at tab index 1003.
     ''' </summary>
-    Private Sub OnOptionFiveChanged(sender As Object, e As EventArgs) Handles FourthTextBox.LostFocus
+    Private Sub CommitProtocolEntry(sender As Object, e As EventArgs) Handles FourthTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
@@ -184,10 +184,10 @@ Partial Class BatchPlanForm
     End Sub
 
     ''' <summary>
-    ''' Show-text-box handler for SelectionComboBox and ThirdHiddenTextBox. SaveBatchSettings reads the
+    ''' Show-text-box handler for SelectionComboBox and ThirdHiddenTextBox. ClearSubSectionsForMethod reads the
     ''' text this combo ends up with.
     ''' </summary>
-    Private Sub OnOptionSixChanged(sender As Object, e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
+    Private Sub ShowMethodEntry(sender As Object, e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If SelectionComboBox.Text = [Shared].StringDecoder3.DecodeString(490695142) Then
@@ -216,7 +216,7 @@ Partial Class BatchPlanForm
     ''' IsSupportedUnit and, if a definition exists, its Method equals the decoded value. Any failed
     ''' check leaves the sub-sections untouched.
     ''' </summary>
-    Private Sub SaveBatchSettings(sender As Object, e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
+    Private Sub ClearSubSectionsForMethod(sender As Object, e As EventArgs) Handles SelectionComboBox.SelectedIndexChanged
         Dim isValid As Boolean
         ' Does nothing while a fold-back handler is rewriting a combo, so a selection changed by
         ' code cannot clear the sub-sections.
@@ -246,7 +246,7 @@ Partial Class BatchPlanForm
     ''' <summary>
     ''' Fold-back for SelectionComboBox and ThirdHiddenTextBox. The text box is parked at tab index 1004.
     ''' </summary>
-    Private Sub OnOptionEightChanged(sender As Object, e As EventArgs) Handles ThirdHiddenTextBox.LostFocus
+    Private Sub CommitMethodEntry(sender As Object, e As EventArgs) Handles ThirdHiddenTextBox.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
@@ -272,9 +272,9 @@ Partial Class BatchPlanForm
 
     ''' <summary>
     ''' Show-text-box handler for PlanCombo and CountText, with the same steps as
-    ''' OnOptionTwoChanged. It restores the cursor and menu even when the flag makes it skip.
+    ''' ShowLayingEntry. It restores the cursor and menu even when the flag makes it skip.
     ''' </summary>
-    Private Sub ReturnFocusToSelector(sender As Object, e As EventArgs) Handles PlanCombo.SelectedIndexChanged
+    Private Sub ShowClientTypeEntry(sender As Object, e As EventArgs) Handles PlanCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If PlanCombo.Text = [Shared].StringDecryptor.DecodeString(1261223109) Then
@@ -301,7 +301,7 @@ Partial Class BatchPlanForm
     ''' <summary>
     ''' Fold-back for PlanCombo and CountText.
     ''' </summary>
-    Private Sub OnOptionTenChanged(sender As Object, e As EventArgs) Handles CountText.LostFocus
+    Private Sub CommitClientTypeEntry(sender As Object, e As EventArgs) Handles CountText.LostFocus
         [Shared].SharedState.blnComboBoxChanged = False
         [Shared].DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         Dim found As Boolean = False
@@ -317,7 +317,7 @@ Partial Class BatchPlanForm
             PlanCombo.SelectedItem = CountText.Text
         End If
         PlanCombo.TabIndex = CountText.TabIndex
-        ' Parked at 1001, the same slot that OnOptionOneChanged uses for SecondHiddenTextBox.
+        ' Parked at 1001, the same slot that CommitMaterialEntry uses for SecondHiddenTextBox.
         CountText.TabIndex = 1001
         CountText.Text = [Shared].StringDecoder2.DecodeString(490695055)
         If PlanCombo.Text = [Shared].StringDecoder3.DecodeString(490695142) Then PlanCombo.Text = Resources.StringDecoder3.GetString(1261222982)
@@ -328,7 +328,7 @@ Partial Class BatchPlanForm
     ''' Show-text-box handler for MachineCombo and MachineText. MachineText takes the combo's tab
     ''' slot and the combo is parked at 1000.
     ''' </summary>
-    Private Sub OnOptionElevenChanged(sender As Object, e As EventArgs) Handles MachineCombo.SelectedIndexChanged
+    Private Sub ShowMachineEntry(sender As Object, e As EventArgs) Handles MachineCombo.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         If [Shared].SharedState.blnComboBoxChanged Then
             If MachineCombo.Text = Resources.StringDecoder.GetString(1261223135) Then

@@ -171,12 +171,12 @@ Partial Public Class BatchPlanForm
 
     End Function
 
-    Private Sub OnTab1Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        RefreshTextBox()
+    Private Sub OnMassInputChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateMass()
     End Sub
 
-    Private Sub OnTab2Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        UpdateSummaryText()
+    Private Sub OnIntervalInputChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateGrabInterval()
     End Sub
 
     ''' <summary>
@@ -189,11 +189,11 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnTab4Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionPanel.Click
+    Private Sub OnActionPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
-    Private Sub OnTab5Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommentTextBox.GotFocus
+    Private Sub OnActivityBoxFocused(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommentTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
     End Sub
 
@@ -201,7 +201,7 @@ Partial Public Class BatchPlanForm
     ''' The keyboard layout is enabled first, so the scroll step below works on the rearranged
     ''' panel.
     ''' </summary>
-    Private Sub OnTab3Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SupplierText.GotFocus, NotesText.GotFocus, CountText.GotFocus
+    Private Sub OnTab3BoxFocused(ByVal sender As Object, ByVal e As System.EventArgs) Handles SupplierText.GotFocus, NotesText.GotFocus, CountText.GotFocus
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         PanelTab3PositionManagement()
     End Sub
@@ -245,7 +245,7 @@ Partial Public Class BatchPlanForm
         Next
     End Sub
 
-    Private Sub OnTab6Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstPanel.Click
+    Private Sub OnFirstPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
@@ -296,7 +296,7 @@ Partial Public Class BatchPlanForm
         End If
     End Sub
 
-    Private Sub OnComboBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialCombo.SelectedIndexChanged
+    Private Sub ShowMaterialEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialCombo.SelectedIndexChanged
         ' The wait cursor is reset at the end of the handler on every path, including when the
         ' flag is off.
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor

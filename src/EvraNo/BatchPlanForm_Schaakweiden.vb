@@ -253,7 +253,7 @@ Partial Public Class BatchPlanForm
         If DrillingHelpers.IsSupportedUnit(SelectionComboBox.Text) Then
 
             FlowText.Text = curPartijkeuringPlan.Debiet
-            UpdateSummaryText()
+            UpdateGrabInterval()
 
         End If
 
