@@ -180,34 +180,34 @@ Partial Public Class SmartFieldForm5
     ''' <summary>
     ''' The input panel InitializeComponent creates as InputPanel1, under the name the SIP code uses.
     ''' </summary>
-    Friend Function LocalSipCheckBox() As Microsoft.WindowsCE.Forms.InputPanel
+    Friend Function LocalSipPanel() As Microsoft.WindowsCE.Forms.InputPanel
         Return InputPanel1
     End Function
     ''' <summary>
-    ''' Adjusts the keyboard layout to match LocalSipCheckBox. When the shared flag is set, it is
+    ''' Adjusts the keyboard layout to match LocalSipPanel. When the shared flag is set, it is
     ''' held false while the helper runs and restored to true afterwards.
     ''' </summary>
     Private Sub OnLocalSipChanged(sender As Object, e As EventArgs) Handles InputPanel1.EnabledChanged
         If SharedState.blnLocalSIPChanged Then
-            If Me.LocalSipCheckBox.Enabled Then
+            If Me.LocalSipPanel.Enabled Then
                 SharedState.blnLocalSIPChanged = False
-                Me.LocalSipCheckBox.Enabled = False
+                Me.LocalSipPanel.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, Me.ContentPanel)
                 SharedState.blnLocalSIPChanged = True
             End If
-            ' This test runs after the block above. If that block already disabled the checkbox,
-            ' this block also runs, so with the flag set the path always ends with the checkbox
+            ' This test runs after the block above. If that block already disabled the input panel,
+            ' this block also runs, so with the flag set the path always ends with the input panel
             ' disabled, the panel collapsed and the flag true.
-            If Not Me.LocalSipCheckBox.Enabled Then
+            If Not Me.LocalSipPanel.Enabled Then
                 SharedState.blnLocalSIPChanged = False
-                Me.LocalSipCheckBox.Enabled = False
+                Me.LocalSipPanel.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)
                 SharedState.blnLocalSIPChanged = True
             End If
         Else
-            ' When the flag is clear, the checkbox state is only read and never changed. Enabled
+            ' When the flag is clear, the input panel state is only read and never changed. Enabled
             ' means expand the layout, disabled means collapse it.
-            If Me.LocalSipCheckBox.Enabled Then
+            If Me.LocalSipPanel.Enabled Then
                 DrillingHelpers.EnableSipLayout(Me, Me.ContentPanel)
             Else
                 DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)
