@@ -84,7 +84,7 @@ Partial Public Class SmartFieldForm5
     ''' <summary>
     ''' The cancel handler does no cancelling of its own and only calls HighlightResult.
     ''' </summary>
-    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCountTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         HighlightResult()
     End Sub
 
@@ -174,7 +174,7 @@ Partial Public Class SmartFieldForm5
     ''' <summary>
     ''' Collapses the on-screen keyboard panel around ContentPanel.
     ''' </summary>
-    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
+    Private Sub OnContentPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)
     End Sub
     ''' <summary>

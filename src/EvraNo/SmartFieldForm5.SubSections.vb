@@ -202,7 +202,7 @@ Partial Public Class SmartFieldForm5
     ''' Both change flags are held False while the defaults are applied and are set to True only at
     ''' the end.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, _
+    Private Sub SelectSecondCheckBoxClick(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles FourteenthButton.Click
         SharedState.blnCheckBoxChanged = False
         SharedState.blnTextBoxChanged = False
@@ -278,7 +278,7 @@ Partial Public Class SmartFieldForm5
     ''' Acts only when SharedState.MessagePanel has been disposed; otherwise only the menu is
     ''' restored.
     ''' </summary>
-    Private Sub EditBatchDetails(ByVal sender As Object, _
+    Private Sub OpenSieveTestClick(ByVal sender As Object, _
        ByVal e As System.EventArgs) Handles FirstMenuItem.Click
 
         If SharedState.MessagePanel.IsDisposed = True Then
@@ -336,7 +336,7 @@ Partial Public Class SmartFieldForm5
     ''' Writes the sub-sections and calls MainForm2's save handler only when validation passes;
     ''' either way the menu is restored and the form stays open.
     ''' </summary>
-    Private Sub SaveAndClose(ByVal sender As Object, _
+    Private Sub SaveClick(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles SixthMenuItem.Click
 
         If ValidateInputs() Then

@@ -6,7 +6,7 @@ Partial Class SmartFieldForm5
     ''' Wires TextChanged handlers to the form's entry boxes so that each edit runs a chain of
     ''' handlers. Every box first runs OnFieldTextChanged, which hands the box to a shared text
     ''' normalizer. Depending on the box, OnMenuItemClick, font shrinking, OnTextBoxChanged and
-    ''' validation follow, and the count box runs OnCancelClick and then ResetCheckBoxes. Handlers
+    ''' validation follow, and the count box runs OnCountTextChanged and then ResetCheckBoxes. Handlers
     ''' on one event fire in the order they were added, so normalization always runs before any
     ''' other handler reads the text. Each AddHandler call adds a new subscription, so calling this
     ''' method a second time would make every handler fire twice per edit.
@@ -79,9 +79,9 @@ Partial Class SmartFieldForm5
         AddHandler FieldTextBox1.TextChanged, AddressOf ShrinkFontsForLongText
 
         ' The count box gets none of the handlers above, so its text is not normalized. Its two
-        ' handlers run in the order shown: OnCancelClick first, then ResetCheckBoxes. Swapping
+        ' handlers run in the order shown: OnCountTextChanged first, then ResetCheckBoxes. Swapping
         ' these lines changes which handler sees the checkbox state first.
-        AddHandler CountTextBox.TextChanged, AddressOf OnCancelClick
+        AddHandler CountTextBox.TextChanged, AddressOf OnCountTextChanged
         AddHandler CountTextBox.TextChanged, AddressOf ResetCheckBoxes
 
         ' All twelve ordinal boxes run OnTextBoxChanged after normalization. The listing order
