@@ -145,10 +145,10 @@ Namespace EvraNo
         ''' </summary>
         Private Sub RefreshMessagePanel(ByVal sender As Object, ByVal e As System.EventArgs)
             If SharedState.MessagePanel.IsDisposed Then
-                DrillingHelpers.EnableMenuItems(FirstMenuItem2, SecondMenuItem)
+                DrillingHelpers.EnableMenuItems(NextMenuItem, SecondMenuItem)
             ElseIf SharedState.MessagePanel.Name = Me.Name & Resources.StringDecoder.GetString(1261223422) And SharedState.MessagePanel.Visible Then
                 DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
-                DrillingHelpers.DisableMenuItems(FirstMenuItem2, SecondMenuItem)
+                DrillingHelpers.DisableMenuItems(NextMenuItem, SecondMenuItem)
             End If
         End Sub
 

@@ -2,12 +2,12 @@ Namespace EvraNo
 Partial Class BatchDefinitionForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents FirstMenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents NextMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents SecondMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents EditMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ViewPlanMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents ThirdMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents FourthMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents SoftInputPanel As Microsoft.WindowsCE.Forms.InputPanel
     Friend WithEvents FirstLabel As System.Windows.Forms.Label
     Friend WithEvents SecondLabel As System.Windows.Forms.Label
@@ -90,12 +90,12 @@ Partial Class BatchDefinitionForm
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container
         Me._mainMenu = New System.Windows.Forms.MainMenu
-        Me.FirstMenuItem2 = New System.Windows.Forms.MenuItem
+        Me.NextMenuItem = New System.Windows.Forms.MenuItem
         Me.SecondMenuItem = New System.Windows.Forms.MenuItem
         Me.EditMenuItem = New System.Windows.Forms.MenuItem
-        Me.SaveMenuItem = New System.Windows.Forms.MenuItem
+        Me.ViewPlanMenuItem = New System.Windows.Forms.MenuItem
         Me.ThirdMenuItem = New System.Windows.Forms.MenuItem
-        Me.FourthMenuItem = New System.Windows.Forms.MenuItem
+        Me.SaveMenuItem = New System.Windows.Forms.MenuItem
         Me.SoftInputPanel = New Microsoft.WindowsCE.Forms.InputPanel(Me._components)
         Me.FirstLabel = New System.Windows.Forms.Label
         Me.SecondLabel = New System.Windows.Forms.Label
@@ -175,12 +175,12 @@ Partial Class BatchDefinitionForm
         '
         '_mainMenu
         '
-        Me._mainMenu.MenuItems.Add(Me.FirstMenuItem2)
+        Me._mainMenu.MenuItems.Add(Me.NextMenuItem)
         Me._mainMenu.MenuItems.Add(Me.SecondMenuItem)
         '
-        'FirstMenuItem2
+        'NextMenuItem
         '
-        Me.FirstMenuItem2.Text = Global.Resources.StringDecoder.GetString(1261223048)
+        Me.NextMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223048)
         '
         'SecondMenuItem
         '
@@ -190,21 +190,21 @@ Partial Class BatchDefinitionForm
         '
         'EditMenuItem
         '
-        Me.EditMenuItem.MenuItems.Add(Me.SaveMenuItem)
+        Me.EditMenuItem.MenuItems.Add(Me.ViewPlanMenuItem)
         Me.EditMenuItem.Text = Global.Resources.StringDecoder3.GetString(1261223346)
         '
-        'SaveMenuItem
+        'ViewPlanMenuItem
         '
-        Me.SaveMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223331)
+        Me.ViewPlanMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223331)
         '
         'ThirdMenuItem
         '
-        Me.ThirdMenuItem.MenuItems.Add(Me.FourthMenuItem)
+        Me.ThirdMenuItem.MenuItems.Add(Me.SaveMenuItem)
         Me.ThirdMenuItem.Text = Global.Resources.StringDecoder.GetString(1261222958)
         '
-        'FourthMenuItem
+        'SaveMenuItem
         '
-        Me.FourthMenuItem.Text = Global.Resources.CharTable.Decrypt(1261223013)
+        Me.SaveMenuItem.Text = Global.Resources.CharTable.Decrypt(1261223013)
         '
         'FirstLabel
         '

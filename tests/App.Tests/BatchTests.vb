@@ -516,9 +516,9 @@ Public Class BatchTests
                      Dim admixturesBatch As Object = Nothing
                      Drive(Of BatchDefinitionForm)(Sub(d)
                                                        TestHost.Answer(DialogResult.OK)
-                                                       d.FourthMenuItem.PerformClick()
+                                                       d.SaveMenuItem.PerformClick()
                                                        Drive(Of SmartFieldForm6)(Sub(s) admixturesBatch = s.curPartijkeuring)
-                                                       d.FirstMenuItem2.PerformClick()
+                                                       d.NextMenuItem.PerformClick()
                                                    End Sub)
                      f.FieldDefinitionButton.PerformClick()
                      Assert.Same(batch, admixturesBatch)
