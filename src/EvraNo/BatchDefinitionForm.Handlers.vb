@@ -265,17 +265,17 @@ Namespace EvraNo
 
         ''' <summary>
         ''' A tap on the panel's background closes the keyboard and collapses the panel to its
-        ''' designed height (_focusIndex).
+        ''' designed height (_panelHeight).
         ''' </summary>
-        Private Sub ApplyLayoutOnShown(ByVal sender As Object, ByVal e As EventArgs) Handles MainPanel.Click
-            DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _focusIndex)
+        Private Sub OnMainPanelClick(ByVal sender As Object, ByVal e As EventArgs) Handles MainPanel.Click
+            DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _panelHeight)
         End Sub
 
-        Private Sub OnFormResized(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumberTextBox.GotFocus, HeightTextBox.GotFocus, WidthTextBox.GotFocus, LengthTextBox.GotFocus, QuantityTextBox.GotFocus
+        Private Sub OnEntryBoxFocused(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumberTextBox.GotFocus, HeightTextBox.GotFocus, WidthTextBox.GotFocus, LengthTextBox.GotFocus, QuantityTextBox.GotFocus
             DrillingHelpers.EnableSipLayout(Me, MainPanel)
         End Sub
 
-        Private Sub OnFormActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles InspectorComboBox.GotFocus, FirstComboBox.GotFocus, SecondComboBox.GotFocus, ThirdComboBox.GotFocus, FourthComboBox.GotFocus
+        Private Sub OnComboFocused(ByVal sender As Object, ByVal e As System.EventArgs) Handles InspectorComboBox.GotFocus, FirstComboBox.GotFocus, SecondComboBox.GotFocus, ThirdComboBox.GotFocus, FourthComboBox.GotFocus
             DrillingHelpers.CollapseSipPanel(Me, MainPanel)
         End Sub
 
@@ -286,22 +286,22 @@ Namespace EvraNo
                 If SoftInputPanel.Enabled Then
                     SharedState.blnLocalSIPChanged = False
                     SoftInputPanel.Enabled = False
-                    DrillingHelpers.ExpandSipPanel(Me, MainPanel, _focusIndex)
+                    DrillingHelpers.ExpandSipPanel(Me, MainPanel, _panelHeight)
                     SharedState.blnLocalSIPChanged = True
                 End If
                 If Not SoftInputPanel.Enabled Then
                     SharedState.blnLocalSIPChanged = False
                     SoftInputPanel.Enabled = False
-                    DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _focusIndex)
+                    DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _panelHeight)
                     SharedState.blnLocalSIPChanged = True
                 End If
             Else
                 ' With no local change pending, the panel expands if the keyboard is enabled and
                 ' collapses if it is not.
                 If SoftInputPanel.Enabled Then
-                    DrillingHelpers.ExpandSipPanel(Me, MainPanel, _focusIndex)
+                    DrillingHelpers.ExpandSipPanel(Me, MainPanel, _panelHeight)
                 Else
-                    DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _focusIndex)
+                    DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _panelHeight)
                 End If
             End If
         End Sub

@@ -58,9 +58,9 @@ Namespace EvraNo
             If curPartijkeuringForm.GrabbingsCalculationMethod = StringDecoder2.DecodeString(490694781) Then
                 TitleLabel.Text = CStr(DrillingHelpers.SumDrillings(curPartijkeuringForm))
             End If
-            ' A particular material choice stored in _lastValue overrides both the label text and
+            ' A particular material choice stored in _batchProtocol overrides both the label text and
             ' the summed drillings.
-            If _lastValue = StringDecryptor.DecodeString(1261223506) Then
+            If _batchProtocol = StringDecryptor.DecodeString(1261223506) Then
                 TitleLabel.Text = Global.Resources.StringDecoder2.Decode(1261223551)
             End If
             If TitleLabel.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
@@ -72,7 +72,7 @@ Namespace EvraNo
             ' The grabbing count shown in DateLabel depends on GrabbingsCalculationMethod; these
             ' checks run in sequence, so a later match overwrites an earlier one.
             If curPartijkeuringForm.GrabbingsCalculationMethod = StringDecoder.Decode(490695067) Or curPartijkeuringForm.GrabbingsCalculationMethod = StringDecoder2.DecodeString(490695055) Then
-                DateLabel.Text = DrillingHelpers.GetDescription(_lastValue)
+                DateLabel.Text = DrillingHelpers.GetDescription(_batchProtocol)
             End If
             If curPartijkeuringForm.GrabbingsCalculationMethod = Global.Resources.CharTable.Decrypt(1261222997) Then
                 ' Uses result label 26 unless its text equals a decoded constant, in which case
@@ -255,12 +255,12 @@ Namespace EvraNo
         End Sub
 
         ''' <summary>
-        ''' Runs only after a combo box change; _lastValue and the result labels are set first
+        ''' Runs only after a combo box change; _batchProtocol and the result labels are set first
         ''' because the two refresh methods read them, and the D95 displays then follow.
         ''' </summary>
         Private Sub LoadSieveData()
             If SharedState.blnComboBoxChanged Then
-                _lastValue = ThirdComboBox.Text
+                _batchProtocol = ThirdComboBox.Text
                 _grabbingLabels = DrillingHelpers.CreateResultLabels(curPartijkeuring, _grabbingTextBoxes, _grabbingLabels)
                 RefreshSieveLabels()
                 RefreshGrabbingTextBoxes()

@@ -92,7 +92,7 @@ Partial Public Class BatchDefinitionForm
     ''' This field starts at 0, the Integer default, which is also the first valid index of the
     ''' arrays above.
     ''' </summary>
-    Private _focusIndex As Integer
+    Private _panelHeight As Integer
     ''' <summary>
     ''' This field starts as True, the opposite of the Boolean default. It stays True from
     ''' construction until some code sets it to False.
@@ -102,7 +102,7 @@ Partial Public Class BatchDefinitionForm
     ''' This field starts as Nothing, so comparing it against a control's Text before it has ever
     ''' been assigned compares against Nothing.
     ''' </summary>
-    Private _lastValue As String
+    Private _batchProtocol As String
     ''' <summary>
     ''' This field starts at -1, which lies outside the item index range of a ComboBox (0 and up).
     ''' It cannot be mistaken for a stored first item the way the Integer default 0 could.
