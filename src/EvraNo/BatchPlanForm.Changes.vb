@@ -44,7 +44,7 @@ Partial Public Class BatchPlanForm
         Dim c As New B2B6DataProjectSIKB1000BatchPlanChange
 
         'Add plan change
-        c.ID = Me.GetNextPlanChangeId(curPartijkeuringPlan) + 1
+        c.ID = Me.GetMaxPlanChangeId(curPartijkeuringPlan) + 1
         c.ChangedTag = ChangeType
         c.OldValue = OldValue
         c.NewValue = NewValue
@@ -58,7 +58,7 @@ Partial Public Class BatchPlanForm
     ''' IDs 1, 3 and 2 it returns 3, so LogPlanChange assigns 4. Gaps and duplicate IDs do not
     ''' matter because only the maximum is kept.
     ''' </summary>
-    Private Function GetNextPlanChangeId(plan As B2B6DataProjectSIKB1000BatchPlan) As Integer
+    Private Function GetMaxPlanChangeId(plan As B2B6DataProjectSIKB1000BatchPlan) As Integer
         Dim w As Integer
         Dim p As B2B6DataProjectSIKB1000BatchPlanChange
 
