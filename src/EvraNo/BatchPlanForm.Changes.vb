@@ -60,12 +60,10 @@ Partial Public Class BatchPlanForm
     ''' </summary>
     Private Function GetMaxPlanChangeId(plan As B2B6DataProjectSIKB1000BatchPlan) As Integer
         Dim w As Integer
-        Dim p As B2B6DataProjectSIKB1000BatchPlanChange
 
         w = 0
         If plan.PlanChanges IsNot Nothing Then
-            For Each pp As B2B6DataProjectSIKB1000BatchPlanChange In plan.PlanChanges
-                p = pp
+            For Each p As B2B6DataProjectSIKB1000BatchPlanChange In plan.PlanChanges
 
                 If p.ID > w Then
                     w = p.ID
@@ -85,8 +83,7 @@ Partial Public Class BatchPlanForm
 
         w = 0
         If curProjectSIKB1000BatchPlan.Activities IsNot Nothing Then
-            For Each a As B2B6DataProjectSIKB1000BatchPlanActivity In curProjectSIKB1000BatchPlan.Activities
-                Dim thisActivity As B2B6DataProjectSIKB1000BatchPlanActivity = a
+            For Each thisActivity As B2B6DataProjectSIKB1000BatchPlanActivity In curProjectSIKB1000BatchPlan.Activities
 
                 If thisActivity.ID > w Then
                     w = thisActivity.ID
@@ -104,12 +101,10 @@ Partial Public Class BatchPlanForm
     ''' </summary>
     Private Sub RenumberActivities()
         Dim w As Integer
-        Dim thisActivity As B2B6DataProjectSIKB1000BatchPlanActivity
 
         w = 1
         If curPartijkeuringPlan.Activities IsNot Nothing Then
-            For Each a As B2B6DataProjectSIKB1000BatchPlanActivity In curPartijkeuringPlan.Activities
-                thisActivity = a
+            For Each thisActivity As B2B6DataProjectSIKB1000BatchPlanActivity In curPartijkeuringPlan.Activities
                 thisActivity.ID = w
                 w += 1
             Next
