@@ -239,18 +239,16 @@ Partial Public Class SieveTestForm
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim intAftellen As Integer = 0
+        Dim intBoringID As Integer = 0
 
         lblBoringNaam.Text = [Shared].StringDecoder2.DecodeString(490695055)
         ' The new ID is the highest existing ID plus one, or 1 when there are no drillings yet.
         ' For example, IDs 1, 2 and 4 give 5, so removed IDs are never reused.
         If Not _batchForm.BatchDrillings Is Nothing Then
-            intAftellen = DrillingHelpers.GetMaxBatchDrillingId(_batchForm) + 1
+            intBoringID = DrillingHelpers.GetMaxBatchDrillingId(_batchForm) + 1
         Else
-            intAftellen = 1
+            intBoringID = 1
         End If
-
-        Dim intBoringID As Integer = intAftellen
 
         Dim curBatchDrilling As New B2B6DataProjectSIKB1000BatchFormBatchDrilling
 
