@@ -224,7 +224,7 @@ Partial Public Class SmartFieldForm5
         Const RtnKey As Integer = 13
         Dim objControl As System.Windows.Forms.Control
         ' Any key other than the four arrows or 13 (Enter) returns at once and is left unhandled.
-        If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Or e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Or e.KeyCode = RtnKey Then
         Else
             Exit Sub
         End If
