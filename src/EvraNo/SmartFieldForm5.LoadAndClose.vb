@@ -42,7 +42,7 @@ Partial Public Class SmartFieldForm5
 
     End Sub
 
-    Private Sub FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         ' When ValidateInputs fails, the close is cancelled and nothing is written, so the user
         ' stays on the screen to correct the entry.
