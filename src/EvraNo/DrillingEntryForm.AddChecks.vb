@@ -5,35 +5,35 @@ Partial Public Class DrillingEntryForm
     Inherits Form
 
     ''' <summary>
-    ''' Runs three checks in order: both depth boxes are filled, Total is not below Tax, and the
-    ''' Tax-to-Total range is tested against every bentonite layer. Each stage runs only while
+    ''' Runs three checks in order: both depth boxes are filled, the bottom is not below the top, and the
+    ''' top-to-bottom range is tested against every bentonite layer. Each stage runs only while
     ''' result is still True, so the first stage that fails skips the later ones.
     ''' </summary>
     Private Function ValidateBentonietLayers() As Boolean
         Dim result As Boolean = True
         If result Then
             ' Or evaluates both sides. When both boxes are empty, both Focus calls run and focus
-            ' ends on TaxTextBox because it is called last.
-            If TotalTextBox.Text = "" Or TaxTextBox.Text = "" Then
+            ' ends on FilterTopTextBox because it is called last.
+            If FilterBottomTextBox.Text = "" Or FilterTopTextBox.Text = "" Then
                 MsgBox("Untere Peilgrenze muss kleiner sein.", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                If TotalTextBox.Text = "" Then
-                    TotalTextBox.Focus()
+                If FilterBottomTextBox.Text = "" Then
+                    FilterBottomTextBox.Focus()
                 End If
-                If TaxTextBox.Text = "" Then
-                    TaxTextBox.Focus()
+                If FilterTopTextBox.Text = "" Then
+                    FilterTopTextBox.Focus()
                 End If
                 result = False
             End If
         End If
         If result Then
-            If Not (TotalTextBox.Text = "") And Not (TaxTextBox.Text = "") Then
-                ' CInt rounds and throws on text that is not a number. For example, Total "3" and
-                ' Tax "5" give 3 < 5, so the check fails and the Total box is selected for
+            If Not (FilterBottomTextBox.Text = "") And Not (FilterTopTextBox.Text = "") Then
+                ' CInt rounds and throws on text that is not a number. For example, bottom "3" and
+                ' top "5" give 3 < 5, so the check fails and the bottom box is selected for
                 ' re-entry.
-                If CInt(TotalTextBox.Text) < CInt(TaxTextBox.Text) Then
-                    MsgBox("Achtung Verzug im Programm: obere " & TotalTextBox.Text & " > untere Filter-Peilgrenze " & TaxTextBox.Text & " !", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    TotalTextBox.Focus()
-                    TotalTextBox.SelectAll()
+                If CInt(FilterBottomTextBox.Text) < CInt(FilterTopTextBox.Text) Then
+                    MsgBox("Achtung Verzug im Programm: obere " & FilterBottomTextBox.Text & " > untere Filter-Peilgrenze " & FilterTopTextBox.Text & " !", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                    FilterBottomTextBox.Focus()
+                    FilterBottomTextBox.SelectAll()
                     result = False
                 End If
             End If
@@ -46,8 +46,8 @@ Partial Public Class DrillingEntryForm
                     Dim tstart1, tEnd1, tstart2, tEnd2 As Double
                     tstart1 = DrillingHelpers.ParseNumber(bentoniet_layer.DepthTop, -1)
                     tEnd1 = DrillingHelpers.ParseNumber(bentoniet_layer.DepthBottom, -1)
-                    tstart2 = DrillingHelpers.ParseNumber(TaxTextBox.Text, -1)
-                    tEnd2 = DrillingHelpers.ParseNumber(TotalTextBox.Text, -1)
+                    tstart2 = DrillingHelpers.ParseNumber(FilterTopTextBox.Text, -1)
+                    tEnd2 = DrillingHelpers.ParseNumber(FilterBottomTextBox.Text, -1)
 
                     ' There is no Exit For here, so one message appears for each overlapping
                     ' layer. Once result is False, later layers cannot set it back to True.
@@ -95,11 +95,11 @@ Partial Public Class DrillingEntryForm
     End Function
 
     Private Function ValidateGaugeTubeDepth() As Boolean
-        ' Both operands test the same box, so only EmailTextBox2 decides whether the length entry
+        ' Both operands test the same box, so only GroundwaterLevelTextBox decides whether the length entry
         ' is missing.
-        If EmailTextBox2.Text = "" And EmailTextBox2.Text = "" Then
+        If GroundwaterLevelTextBox.Text = "" And GroundwaterLevelTextBox.Text = "" Then
             MsgBox("Wo befindet sich das Aufsatzrohr, das gezogen werden soll? Tragen Sie bitte eine Verfahrenslänge ein!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-            EmailTextBox2.Focus()
+            GroundwaterLevelTextBox.Focus()
             Return False
         End If
         Return True
@@ -127,7 +127,7 @@ Partial Public Class DrillingEntryForm
 
     ''' <summary>
     ''' First requires ValidateBentoniteLayers to pass. It then tests each filter gravel layer
-    ''' against the AddressTextBox2-to-NameTextBox2 range.
+    ''' against the FilterGravelTopTextBox-to-FilterGravelBottomTextBox range.
     ''' </summary>
     Private Function ValidateFilterShingleLayers2() As Boolean
         Dim result As Boolean = True
@@ -142,8 +142,8 @@ Partial Public Class DrillingEntryForm
                     Dim tstart1, tEnd1, tstart2, tEnd2 As Double
                     tstart1 = DrillingHelpers.ParseNumber(filter_layer.DepthTop, -1)
                     tEnd1 = DrillingHelpers.ParseNumber(filter_layer.DepthBottom, -1)
-                    tstart2 = DrillingHelpers.ParseNumber(AddressTextBox2.Text, -1)
-                    tEnd2 = DrillingHelpers.ParseNumber(NameTextBox2.Text, -1)
+                    tstart2 = DrillingHelpers.ParseNumber(FilterGravelTopTextBox.Text, -1)
+                    tEnd2 = DrillingHelpers.ParseNumber(FilterGravelBottomTextBox.Text, -1)
 
                     If DrillingHelpers.RangesOverlap(tstart1, tEnd1, tstart2, tEnd2) Then
                         MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
@@ -160,7 +160,7 @@ Partial Public Class DrillingEntryForm
 
     ''' <summary>
     ''' Same pattern as the filter gravel check. ValidateFilterShingleLayers must pass first, then
-    ''' each bentonite layer is tested against the LastNameTextBox-to-FirstNameTextBox range,
+    ''' each bentonite layer is tested against the BentoniteTopTextBox-to-BentoniteBottomTextBox range,
     ''' showing a message for every overlap.
     ''' </summary>
     Private Function ValidateBentonietLayerRanges() As Boolean
@@ -176,8 +176,8 @@ Partial Public Class DrillingEntryForm
                     Dim tstart1, tEnd1, tstart2, tEnd2 As Double
                     tstart1 = DrillingHelpers.ParseNumber(bentoniet_layer.DepthTop, -1)
                     tEnd1 = DrillingHelpers.ParseNumber(bentoniet_layer.DepthBottom, -1)
-                    tstart2 = DrillingHelpers.ParseNumber(LastNameTextBox.Text, -1)
-                    tEnd2 = DrillingHelpers.ParseNumber(FirstNameTextBox.Text, -1)
+                    tstart2 = DrillingHelpers.ParseNumber(BentoniteTopTextBox.Text, -1)
+                    tEnd2 = DrillingHelpers.ParseNumber(BentoniteBottomTextBox.Text, -1)
 
                     If DrillingHelpers.RangesOverlap(tstart1, tEnd1, tstart2, tEnd2) Then
                         MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)

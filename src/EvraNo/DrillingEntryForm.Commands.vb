@@ -35,13 +35,13 @@ Namespace EvraNo
             Me.HookTextChanged()
             Me.LoadDrillingData(Me.intcurDrillingID)
 
-            ' When the age box holds this resource value after loading, it is given another value
-            ' and fully selected so the first key press replaces it, and the city box is set at
+            ' When the ground level box holds this resource value after loading, it is given another value
+            ' and fully selected so the first key press replaces it, and its decimal box is set at
             ' the same time.
-            If Me.AgeTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
-                Me.AgeTextBox.Text = [Shared].StringDecoder2.DecodeString(490695064)
-                Me.AgeTextBox.SelectAll()
-                Me.CityTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222979)
+            If Me.GroundLevelTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
+                Me.GroundLevelTextBox.Text = [Shared].StringDecoder2.DecodeString(490695064)
+                Me.GroundLevelTextBox.SelectAll()
+                Me.GroundLevelDecimalTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222979)
             End If
             Me.UpdateDependentFields()
 
@@ -140,7 +140,7 @@ Namespace EvraNo
         ''' The GPS dialog opens only when CheckRequiredFilesExist passes, and the position fields
         ''' are shown only if that dialog set the shared accepted flag.
         ''' </summary>
-        Private Sub OnGpsTestClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        Private Sub OnGpsTestClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GpsButton.Click
             If DrillingHelpers.CheckRequiredFilesExist() = True Then
 
                 Using frmGps As New GpsPositionForm
@@ -169,7 +169,7 @@ Namespace EvraNo
         End Sub
 
         Private Sub OnReportClick(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
-            DrillingHelpers.OnConvertClick(Me.CancelButton, Me.ZipTextBox, Me.SearchTextBox2, Me.ResetButton, Me.PhoneTextBox, Me.AddressTextBox)
+            DrillingHelpers.OnConvertClick(Me.LatitudeNsButton, Me.LatitudeTextBox, Me.LatitudeDecimalTextBox, Me.LongitudeEwButton, Me.LongitudeTextBox, Me.LongitudeDecimalTextBox)
             Menu = _mainMenu
         End Sub
 
@@ -222,16 +222,16 @@ Namespace EvraNo
 
                     ' Comparing before assigning means MarkDataChanged is called only when the
                     ' stored value actually differs.
-                    If Not curDrilling.DepthCasingTop = Me.MiddleNameTextBox.Text Then
-                        curDrilling.DepthCasingTop = Me.MiddleNameTextBox.Text
+                    If Not curDrilling.DepthCasingTop = Me.CasingTopTextBox.Text Then
+                        curDrilling.DepthCasingTop = Me.CasingTopTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
-                    If Not curDrilling.DepthCasingBottom = Me.CommentTextBox.Text Then
-                        curDrilling.DepthCasingBottom = Me.CommentTextBox.Text
+                    If Not curDrilling.DepthCasingBottom = Me.CasingBottomTextBox.Text Then
+                        curDrilling.DepthCasingBottom = Me.CasingBottomTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
-                    Me.MiddleNameTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-                    Me.CommentTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+                    Me.CasingTopTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+                    Me.CasingBottomTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
                     myCurText = [Shared].StringDecryptor.DecodeString(1261223262)
                 End If
             End If
@@ -252,17 +252,17 @@ Namespace EvraNo
 
                     Me._statusMessage = [Shared].StringDecoder3.DecodeString(490694786) & newfilter.ID.ToString
 
-                    If Not newfilter.DepthTop = Me.AddressTextBox2.Text Then
-                        newfilter.DepthTop = Me.AddressTextBox2.Text
+                    If Not newfilter.DepthTop = Me.FilterGravelTopTextBox.Text Then
+                        newfilter.DepthTop = Me.FilterGravelTopTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
-                    If Not newfilter.DepthBottom = Me.NameTextBox2.Text Then
-                        newfilter.DepthBottom = Me.NameTextBox2.Text
+                    If Not newfilter.DepthBottom = Me.FilterGravelBottomTextBox.Text Then
+                        newfilter.DepthBottom = Me.FilterGravelBottomTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
 
-                    Me.AddressTextBox2.Text = [Shared].StringDecoder3.DecodeString(490695052)
-                    Me.NameTextBox2.Text = [Shared].StringDecoder.Decode(490695054)
+                    Me.FilterGravelTopTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+                    Me.FilterGravelBottomTextBox.Text = [Shared].StringDecoder.Decode(490695054)
                     ' The layer's ID and depths are all set before it is added to the drilling.
                     curDrilling.AddFilterShingleLayer(newfilter, True)
 
@@ -284,17 +284,17 @@ Namespace EvraNo
                     End If
                     Me._statusMessage = [Shared].StringDecoder.Decode(490694847) & newIsol.ID.ToString
 
-                    If Not newIsol.DepthTop = Me.LastNameTextBox.Text Then
-                        newIsol.DepthTop = Me.LastNameTextBox.Text
+                    If Not newIsol.DepthTop = Me.BentoniteTopTextBox.Text Then
+                        newIsol.DepthTop = Me.BentoniteTopTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
-                    If Not newIsol.DepthBottom = Me.FirstNameTextBox.Text Then
-                        newIsol.DepthBottom = Me.FirstNameTextBox.Text
+                    If Not newIsol.DepthBottom = Me.BentoniteBottomTextBox.Text Then
+                        newIsol.DepthBottom = Me.BentoniteBottomTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
 
-                    Me.LastNameTextBox.Text = [Shared].StringDecoder.Decode(490695054)
-                    Me.FirstNameTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
+                    Me.BentoniteTopTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+                    Me.BentoniteBottomTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
 
                     curDrilling.AddBentonietLayer(newIsol, True)
                     myCurText = [Shared].StringDecryptor.DecodeString(1261223257)
@@ -315,17 +315,17 @@ Namespace EvraNo
                         newFilter.ID = intI
                     End If
 
-                    If Not newFilter.DepthFilterTop = Me.TaxTextBox.Text Then
-                        newFilter.DepthFilterTop = Me.TaxTextBox.Text
+                    If Not newFilter.DepthFilterTop = Me.FilterTopTextBox.Text Then
+                        newFilter.DepthFilterTop = Me.FilterTopTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
-                    If Not newFilter.DepthFilterBottom = Me.TotalTextBox.Text Then
-                        newFilter.DepthFilterBottom = Me.TotalTextBox.Text
+                    If Not newFilter.DepthFilterBottom = Me.FilterBottomTextBox.Text Then
+                        newFilter.DepthFilterBottom = Me.FilterBottomTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
 
-                    Me.TaxTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
-                    Me.TotalTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979)
+                    Me.FilterTopTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
+                    Me.FilterBottomTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979)
 
                     Me.curDrilling.AddGaugeTube(newFilter, True)
 
@@ -350,16 +350,16 @@ Namespace EvraNo
                         Me.curGaugetube = DrillingHelpers.FindGaugeTube(Me.FindItemIndex(Me.ItemsListBox.SelectedIndex), Me.curDrilling)
                     End If
                     Me._statusMessage = Global.Resources.CharTable.Decrypt(1261223243) & Me.curGaugetube.ID.ToString & Global.Resources.StringDecoder2.Decode(1261223261)
-                    ' The stored value joins the notes and discount boxes, with a separator only
-                    ' when the discount box differs from a resource value, and gets a prefix when
-                    ' CancelButton2's first character matches a resource character. IIf evaluates
+                    ' The stored value joins the two top-of-pipe boxes, with a separator only
+                    ' when the decimal box differs from a resource value, and gets a prefix when
+                    ' TopOfPipePlusMinusButton's first character matches a resource character. IIf evaluates
                     ' both branches every time.
-                    If Not Me.curGaugetube.GaugeTubeTopRelatedToSurfaceLevel = CStr(IIf(Mid(Me.CancelButton2.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223247), [Shared].StringDecoder.Decode(490694987) & Me.NotesTextBox.Text & CStr(IIf(Not Me.DiscountTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), [Shared].StringDecoder2.DecodeString(490695055))) & Me.DiscountTextBox.Text, Me.NotesTextBox.Text & CStr(IIf(Not Me.DiscountTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983), [Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976))) & Me.DiscountTextBox.Text)) Then
-                        Me.curGaugetube.GaugeTubeTopRelatedToSurfaceLevel = CStr(IIf(Mid(Me.CancelButton2.Text, 1, 1) = [Shared].StringDecoder2.DecodeString(490694948), [Shared].StringDecoder3.DecodeString(490694915) & Me.NotesTextBox.Text & CStr(IIf(Not Me.DiscountTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), [Shared].StringDecoder.Decode(490695054))) & Me.DiscountTextBox.Text, Me.NotesTextBox.Text & CStr(IIf(Not Me.DiscountTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982))) & Me.DiscountTextBox.Text))
+                    If Not Me.curGaugetube.GaugeTubeTopRelatedToSurfaceLevel = CStr(IIf(Mid(Me.TopOfPipePlusMinusButton.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223247), [Shared].StringDecoder.Decode(490694987) & Me.TopOfPipeTextBox.Text & CStr(IIf(Not Me.TopOfPipeDecimalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), [Shared].StringDecoder2.DecodeString(490695055))) & Me.TopOfPipeDecimalTextBox.Text, Me.TopOfPipeTextBox.Text & CStr(IIf(Not Me.TopOfPipeDecimalTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983), [Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976))) & Me.TopOfPipeDecimalTextBox.Text)) Then
+                        Me.curGaugetube.GaugeTubeTopRelatedToSurfaceLevel = CStr(IIf(Mid(Me.TopOfPipePlusMinusButton.Text, 1, 1) = [Shared].StringDecoder2.DecodeString(490694948), [Shared].StringDecoder3.DecodeString(490694915) & Me.TopOfPipeTextBox.Text & CStr(IIf(Not Me.TopOfPipeDecimalTextBox.Text = [Shared].StringDecryptor.DecodeString(1261222979), Global.Resources.StringDecoder3.GetString(1261223240), [Shared].StringDecoder.Decode(490695054))) & Me.TopOfPipeDecimalTextBox.Text, Me.TopOfPipeTextBox.Text & CStr(IIf(Not Me.TopOfPipeDecimalTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982))) & Me.TopOfPipeDecimalTextBox.Text))
                         DrillingHelpers.MarkDataChanged()
                     End If
-                    Me.NotesTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-                    Me.DiscountTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+                    Me.TopOfPipeTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+                    Me.TopOfPipeDecimalTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
                     myCurText = [Shared].StringDecryptor.DecodeString(1261223256)
                 End If
             End If
@@ -415,14 +415,14 @@ Namespace EvraNo
                     Me._statusMessage = Global.Resources.StringDecoder.GetString(1261223078)
 
                     ' Built like the gauge tube value: the two boxes are joined, with a separator
-                    ' only when FaxTextBox differs from a resource value.
-                    If Not curDrilling.DepthGroundWaterLevel = Me.EmailTextBox2.Text & CStr(IIf(Not Me.FaxTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052), [Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980))) & Me.FaxTextBox.Text Then
-                        Me.curDrilling.DepthGroundWaterLevel = Me.EmailTextBox2.Text & CStr(IIf(Not Me.FaxTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055), [Shared].StringDecryptor.DecodeString(1261223154), [Shared].StringDecoder3.DecodeString(490695052))) & Me.FaxTextBox.Text
+                    ' only when GroundwaterLevelDecimalTextBox differs from a resource value.
+                    If Not curDrilling.DepthGroundWaterLevel = Me.GroundwaterLevelTextBox.Text & CStr(IIf(Not Me.GroundwaterLevelDecimalTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052), [Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980))) & Me.GroundwaterLevelDecimalTextBox.Text Then
+                        Me.curDrilling.DepthGroundWaterLevel = Me.GroundwaterLevelTextBox.Text & CStr(IIf(Not Me.GroundwaterLevelDecimalTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055), [Shared].StringDecryptor.DecodeString(1261223154), [Shared].StringDecoder3.DecodeString(490695052))) & Me.GroundwaterLevelDecimalTextBox.Text
                         DrillingHelpers.MarkDataChanged()
                     End If
 
-                    Me.EmailTextBox2.Text = [Shared].StringDecoder.Decode(490695054)
-                    Me.FaxTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
+                    Me.GroundwaterLevelTextBox.Text = [Shared].StringDecoder.Decode(490695054)
+                    Me.GroundwaterLevelDecimalTextBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
                     myCurText = Global.Resources.StringDecoder.GetString(1261223275)
                 End If
             End If

@@ -19,72 +19,72 @@ Partial Public Class DrillingEntryForm
             ' A pair fails when either box differs from its comparison value. The two inner checks
             ' then set focus, and because the second Focus call runs last, the box checked second
             ' ends up focused when both differ.
-            If EmailTextBox2.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Or FaxTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
-                If FaxTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-                    FaxTextBox.Focus()
+            If GroundwaterLevelTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Or GroundwaterLevelDecimalTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+                If GroundwaterLevelDecimalTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+                    GroundwaterLevelDecimalTextBox.Focus()
                 End If
-                If EmailTextBox2.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
-                    EmailTextBox2.Focus()
+                If GroundwaterLevelTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
+                    GroundwaterLevelTextBox.Focus()
                 End If
                 blnValid = False
             End If
         End If
 
         If CategoryComboBox.Text = [Shared].StringDecoder3.DecodeString(490694808) Then
-            If TaxTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Or TotalTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
-                If TotalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
-                    TotalTextBox.Focus()
+            If FilterTopTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Or FilterBottomTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
+                If FilterBottomTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
+                    FilterBottomTextBox.Focus()
                 End If
-                If TaxTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
-                    TaxTextBox.Focus()
+                If FilterTopTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
+                    FilterTopTextBox.Focus()
                 End If
                 blnValid = False
             End If
         End If
 
         If CategoryComboBox.Text = Global.Resources.StringDecoder.GetString(1261223292) Then
-            If NotesTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Or DiscountTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
-                If DiscountTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
-                    DiscountTextBox.Focus()
+            If TopOfPipeTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Or TopOfPipeDecimalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then
+                If TopOfPipeDecimalTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
+                    TopOfPipeDecimalTextBox.Focus()
                 End If
-                If NotesTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
-                    NotesTextBox.Focus()
+                If TopOfPipeTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+                    TopOfPipeTextBox.Focus()
                 End If
                 blnValid = False
             End If
         End If
 
         If CategoryComboBox.Text = [Shared].StringDecoder2.DecodeString(490694785) Then
-            If AddressTextBox2.Text <> Global.Resources.CharTable.Decrypt(1261222980) Or NameTextBox2.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-                If NameTextBox2.Text <> [Shared].StringDecoder.Decode(490695054) Then
-                    NameTextBox2.Focus()
+            If FilterGravelTopTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Or FilterGravelBottomTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+                If FilterGravelBottomTextBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+                    FilterGravelBottomTextBox.Focus()
                 End If
-                If AddressTextBox2.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
-                    AddressTextBox2.Focus()
+                If FilterGravelTopTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
+                    FilterGravelTopTextBox.Focus()
                 End If
                 blnValid = False
             End If
         End If
 
         If CategoryComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223263) Then
-            If LastNameTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Or FirstNameTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
-                If FirstNameTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
-                    FirstNameTextBox.Focus()
+            If BentoniteTopTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Or BentoniteBottomTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
+                If BentoniteBottomTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
+                    BentoniteBottomTextBox.Focus()
                 End If
-                If LastNameTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
-                    LastNameTextBox.Focus()
+                If BentoniteTopTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+                    BentoniteTopTextBox.Focus()
                 End If
                 blnValid = False
             End If
         End If
 
         If CategoryComboBox.Text = Global.Resources.StringDecoder3.GetString(1261223266) Then
-            If MiddleNameTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Or CommentTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
-                If CommentTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
-                    CommentTextBox.Focus()
+            If CasingTopTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Or CasingBottomTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
+                If CasingBottomTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979) Then
+                    CasingBottomTextBox.Focus()
                 End If
-                If MiddleNameTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
-                    MiddleNameTextBox.Focus()
+                If CasingTopTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
+                    CasingTopTextBox.Focus()
                 End If
                 blnValid = False
             End If
@@ -101,21 +101,21 @@ Partial Public Class DrillingEntryForm
 
     End Function
     ''' <summary>
-    ''' Switches SubmitButton's caption between "Add new" and empty text on each call. Any other
+    ''' Switches GroundLevelPlusMinusButton's caption between "Add new" and empty text on each call. Any other
     ''' caption is replaced by "Add new".
     ''' </summary>
-    Private Sub ToggleLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubmitButton.Click
-        If SubmitButton.Text = "Add new" Then
-            SubmitButton.Text = ""
+    Private Sub ToggleLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroundLevelPlusMinusButton.Click
+        If GroundLevelPlusMinusButton.Text = "Add new" Then
+            GroundLevelPlusMinusButton.Text = ""
         Else
-            SubmitButton.Text = "Add new"
+            GroundLevelPlusMinusButton.Text = "Add new"
         End If
     End Sub
-    Private Sub ToggleSecondLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton2.Click
-        If CancelButton2.Text = "Add new" Then
-            CancelButton2.Text = ""
+    Private Sub ToggleSecondLabelText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TopOfPipePlusMinusButton.Click
+        If TopOfPipePlusMinusButton.Text = "Add new" Then
+            TopOfPipePlusMinusButton.Text = ""
         Else
-            CancelButton2.Text = "Add new"
+            TopOfPipePlusMinusButton.Text = "Add new"
         End If
     End Sub
 
@@ -124,21 +124,21 @@ Partial Public Class DrillingEntryForm
     ''' direction. Clearing "Add new" explains typed entry, and restoring it warns about quote
     ''' characters.
     ''' </summary>
-    Private Sub ResetAndNotify(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
-        If CancelButton.Text = "Add new" Then
-            CancelButton.Text = ""
+    Private Sub ResetAndNotify(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeNsButton.Click
+        If LatitudeNsButton.Text = "Add new" Then
+            LatitudeNsButton.Text = ""
             MsgBox("When adding you don't have to add the field to the list,you just type of the fieldtype and it will generate a field.", MsgBoxStyle.Information, SharedState.strDialogTitle)
         Else
-            CancelButton.Text = "Add new"
+            LatitudeNsButton.Text = "Add new"
             MsgBox("Do not use a ""', it is a special characters.", MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
     End Sub
-    Private Sub ShowInfoAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetButton.Click
-        If ResetButton.Text = "Add new" Then
-            ResetButton.Text = ""
+    Private Sub ShowInfoAndReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeEwButton.Click
+        If LongitudeEwButton.Text = "Add new" Then
+            LongitudeEwButton.Text = ""
             MsgBox("When adding you don't have to add the field to the list,you just type of the Treelist  and it will generate a field.", MsgBoxStyle.Information, SharedState.strDialogTitle)
         Else
-            ResetButton.Text = "Add new"
+            LongitudeEwButton.Text = "Add new"
             MsgBox("Do not use a ""', it is a special characters.", MsgBoxStyle.Information, SharedState.strDialogTitle)
         End If
     End Sub
@@ -149,16 +149,16 @@ Partial Public Class DrillingEntryForm
     ''' </summary>
     Private Sub UpdateDependentFields()
         If CategoryComboBox2.Text = [Shared].StringDecoder3.DecodeString(490694830) Then
-            SubmitButton.Text = Global.Resources.StringDecoder3.GetString(1261223294)
-            AgeTextBox.Text = Global.Resources.StringDecoder.GetString(1261223003)
-            CityTextBox.Text = Global.Resources.CharTable.Decrypt(1261222986)
-            SubmitButton.Enabled = False
-            AgeTextBox.Enabled = False
-            CityTextBox.Enabled = False
+            GroundLevelPlusMinusButton.Text = Global.Resources.StringDecoder3.GetString(1261223294)
+            GroundLevelTextBox.Text = Global.Resources.StringDecoder.GetString(1261223003)
+            GroundLevelDecimalTextBox.Text = Global.Resources.CharTable.Decrypt(1261222986)
+            GroundLevelPlusMinusButton.Enabled = False
+            GroundLevelTextBox.Enabled = False
+            GroundLevelDecimalTextBox.Enabled = False
         Else
-            SubmitButton.Enabled = True
-            AgeTextBox.Enabled = True
-            CityTextBox.Enabled = True
+            GroundLevelPlusMinusButton.Enabled = True
+            GroundLevelTextBox.Enabled = True
+            GroundLevelDecimalTextBox.Enabled = True
         End If
     End Sub
 

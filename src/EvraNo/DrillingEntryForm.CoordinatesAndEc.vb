@@ -59,7 +59,7 @@ Partial Public Class DrillingEntryForm
     ''' Edits count only while blnTextBoxChanged is True. OnEcValueChanged clears that flag while it
     ''' writes the boxes, so its own writes are not counted.
     ''' </summary>
-    Private Sub MarkFirstFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZipTextBox.TextChanged
+    Private Sub MarkFirstFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -73,7 +73,7 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox2.TextChanged
+    Private Sub MarkFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeDecimalTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkSecondFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhoneTextBox.TextChanged
+    Private Sub MarkSecondFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -97,7 +97,7 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkThirdFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddressTextBox.TextChanged
+    Private Sub MarkThirdFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeDecimalTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
@@ -116,15 +116,15 @@ Partial Public Class DrillingEntryForm
     Private Sub SetFieldFontStyle(ByVal italic As Boolean)
 
         If italic Then
-            ReplaceFieldFont(ZipTextBox, FontStyle.Italic)
-            ReplaceFieldFont(SearchTextBox2, FontStyle.Italic)
-            ReplaceFieldFont(PhoneTextBox, FontStyle.Italic)
-            ReplaceFieldFont(AddressTextBox, FontStyle.Italic)
+            ReplaceFieldFont(LatitudeTextBox, FontStyle.Italic)
+            ReplaceFieldFont(LatitudeDecimalTextBox, FontStyle.Italic)
+            ReplaceFieldFont(LongitudeTextBox, FontStyle.Italic)
+            ReplaceFieldFont(LongitudeDecimalTextBox, FontStyle.Italic)
         Else
-            ReplaceFieldFont(ZipTextBox, FontStyle.Regular)
-            ReplaceFieldFont(SearchTextBox2, FontStyle.Regular)
-            ReplaceFieldFont(PhoneTextBox, FontStyle.Regular)
-            ReplaceFieldFont(AddressTextBox, FontStyle.Regular)
+            ReplaceFieldFont(LatitudeTextBox, FontStyle.Regular)
+            ReplaceFieldFont(LatitudeDecimalTextBox, FontStyle.Regular)
+            ReplaceFieldFont(LongitudeTextBox, FontStyle.Regular)
+            ReplaceFieldFont(LongitudeDecimalTextBox, FontStyle.Regular)
         End If
 
     End Sub
@@ -143,11 +143,11 @@ Partial Public Class DrillingEntryForm
     End Sub
 
     ''' <summary>
-    ''' OkButton.Text acts as the current EC unit label. Each branch scales the parsed EC value by
-    ''' its factor, stores it back in EC, fills SearchTextBox and FilterTextBox from
+    ''' EcUnitButton.Text acts as the current EC unit label. Each branch scales the parsed EC value by
+    ''' its factor, stores it back in EC, fills EcTextBox and EcDecimalTextBox from
     ''' ExtractIdentifier and ExtractSegment, and sets the next label and ECUnit.
     ''' </summary>
-    Private Sub OnEcValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
+    Private Sub OnEcValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcUnitButton.Click
 
         Dim value As Double
 
@@ -163,7 +163,7 @@ Partial Public Class DrillingEntryForm
             value = CDbl(DrillingHelpers.JoinParts(StringDecoder.Decode(490695054), DrillingHelpers.ExtractIdentifier(curDrilling.EC), DrillingHelpers.ExtractSegment(curDrilling.EC, -1), Resources.StringDecoder2.Decode(1261223283)))
         End If
 
-        If OkButton.Text = Resources.StringDecoder2.Decode(1261223267) Then
+        If EcUnitButton.Text = Resources.StringDecoder2.Decode(1261223267) Then
 
             ' Picks the divisor from the length of the ExtractIdentifier part of value / 10. This
             ' branch divides by 1000 (2500 becomes 2.5), and the other branch divides by 10 (25
@@ -177,14 +177,14 @@ Partial Public Class DrillingEntryForm
                 ' Replaces one decoded substring of the formatted number with another before
                 ' storing it in EC.
                 curDrilling.EC = CStr(value).Replace(Resources.StringDecoder.GetString(1261223246), StringDecoder2.DecodeString(490695034))
-                SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
-                FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                OkButton.Text = Resources.StringDecoder2.Decode(1261223266)
+                EcTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                EcDecimalTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                EcUnitButton.Text = Resources.StringDecoder2.Decode(1261223266)
                 curDrilling.ECUnit = StringDecoder3.DecodeString(490694825)
                 ' Every branch except the last keeps a 3-character box 30 pixels wide, scaled by
                 ' the pixel factor.
-                SearchTextBox.Width = 30 * SharedState.intPixelFactor
-                SearchTextBox.MaxLength = 3
+                EcTextBox.Width = 30 * SharedState.intPixelFactor
+                EcTextBox.MaxLength = 3
 
             Else
 
@@ -193,16 +193,16 @@ Partial Public Class DrillingEntryForm
                 End If
 
                 curDrilling.EC = CStr(value).Replace(Resources.StringDecoder3.GetString(1261223239), StringDecoder.Decode(490694846))
-                SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
-                FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                OkButton.Text = Resources.CharTable.Decrypt(1261223277)
+                EcTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                EcDecimalTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                EcUnitButton.Text = Resources.CharTable.Decrypt(1261223277)
                 curDrilling.ECUnit = Resources.StringDecoder2.Decode(1261223282)
-                SearchTextBox.Width = 30 * SharedState.intPixelFactor
-                SearchTextBox.MaxLength = 3
+                EcTextBox.Width = 30 * SharedState.intPixelFactor
+                EcTextBox.MaxLength = 3
 
             End If
 
-        ElseIf OkButton.Text = Resources.CharTable.Decrypt(1261223277) Then
+        ElseIf EcUnitButton.Text = Resources.CharTable.Decrypt(1261223277) Then
 
             ' The middle branch always divides by 100, for example 250 becomes 2.5.
             If Not value = 0 Then
@@ -210,14 +210,14 @@ Partial Public Class DrillingEntryForm
             End If
 
             curDrilling.EC = CStr(value).Replace(StringDecryptor.DecodeString(1261223278), StringDecoder3.DecodeString(490695027))
-            SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
-            FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-            OkButton.Text = Resources.StringDecoder.GetString(1261223168)
+            EcTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+            EcDecimalTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+            EcUnitButton.Text = Resources.StringDecoder.GetString(1261223168)
             curDrilling.ECUnit = Resources.CharTable.Decrypt(1261223276)
-            SearchTextBox.Width = 30 * SharedState.intPixelFactor
-            SearchTextBox.MaxLength = 3
+            EcTextBox.Width = 30 * SharedState.intPixelFactor
+            EcTextBox.MaxLength = 3
 
-        ElseIf OkButton.Text = StringDecryptor.DecodeString(1261223289) Then
+        ElseIf EcUnitButton.Text = StringDecryptor.DecodeString(1261223289) Then
 
             ' Prefers multiplying by 1000 unless the ExtractIdentifier part of the result would
             ' pass 6 characters; it then tries ×100, and only if that part fits in 3. When neither
@@ -231,12 +231,12 @@ Partial Public Class DrillingEntryForm
                     End If
 
                     curDrilling.EC = CStr(value).Replace(StringDecoder.Decode(490694820), Resources.CharTable.Decrypt(1261223140))
-                    SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
-                    FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                    OkButton.Text = StringDecryptor.DecodeString(1261223276)
+                    EcTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                    EcDecimalTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                    EcUnitButton.Text = StringDecryptor.DecodeString(1261223276)
                     curDrilling.ECUnit = Resources.StringDecoder3.GetString(1261223288)
-                    SearchTextBox.Width = 30 * SharedState.intPixelFactor
-                    SearchTextBox.MaxLength = 3
+                    EcTextBox.Width = 30 * SharedState.intPixelFactor
+                    EcTextBox.MaxLength = 3
 
                 End If
 
@@ -247,14 +247,14 @@ Partial Public Class DrillingEntryForm
                 End If
 
                 curDrilling.EC = CStr(value).Replace(StringDecoder3.DecodeString(490694824), Resources.StringDecoder.GetString(1261223273))
-                SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
-                FilterTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                OkButton.Text = StringDecoder2.DecodeString(490694801)
+                EcTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
+                EcDecimalTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
+                EcUnitButton.Text = StringDecoder2.DecodeString(490694801)
                 curDrilling.ECUnit = StringDecryptor.DecodeString(1261223288)
                 ' After ×1000 the whole part can be longer, so the box widens to 53 and accepts 6
                 ' characters.
-                SearchTextBox.Width = 53 * SharedState.intPixelFactor
-                SearchTextBox.MaxLength = 6
+                EcTextBox.Width = 53 * SharedState.intPixelFactor
+                EcTextBox.MaxLength = 6
 
             End If
 
@@ -263,13 +263,13 @@ Partial Public Class DrillingEntryForm
         ' Two decoded EC results are normalised to a third, and both boxes are reset to match.
         If curDrilling.EC = StringDecoder3.DecodeString(490694827) Or curDrilling.EC = StringDecoder.Decode(490695067) Then
             curDrilling.EC = StringDecoder3.DecodeString(490695052)
-            SearchTextBox.Text = StringDecoder.Decode(490695054)
-            FilterTextBox.Text = StringDecoder2.DecodeString(490695055)
+            EcTextBox.Text = StringDecoder.Decode(490695054)
+            EcDecimalTextBox.Text = StringDecoder2.DecodeString(490695055)
         End If
 
         ' Remembers the unit label in shared state, so the last unit used is available after this
         ' form.
-        SharedState.strECLastUsedUnit = OkButton.Text
+        SharedState.strECLastUsedUnit = EcUnitButton.Text
 
         Finally
         ' Turns the edit and commit handlers back on once every programmatic write is done.
@@ -279,37 +279,37 @@ Partial Public Class DrillingEntryForm
     End Sub
 
     ''' <summary>
-    ''' Rebuilds EC from the typed SearchTextBox text and EC's current last segment, joined by a
+    ''' Rebuilds EC from the typed EcTextBox text and EC's current last segment, joined by a
     ''' decoded separator. One decoded combination is stored as a different decoded value instead.
     ''' </summary>
-    Private Sub OnEcTextCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchTextBox.LostFocus
+    Private Sub OnEcTextCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcTextBox.LostFocus
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
         End If
 
-        If SearchTextBox.Text & Resources.StringDecoder.GetString(1261223273) & DrillingHelpers.ExtractSegment(curDrilling.EC, -1) = StringDecoder3.DecodeString(490695027) Then
+        If EcTextBox.Text & Resources.StringDecoder.GetString(1261223273) & DrillingHelpers.ExtractSegment(curDrilling.EC, -1) = StringDecoder3.DecodeString(490695027) Then
             curDrilling.EC = StringDecoder.Decode(490695054)
         Else
-            curDrilling.EC = SearchTextBox.Text & Resources.StringDecoder2.Decode(1261223163) & DrillingHelpers.ExtractSegment(curDrilling.EC, -1)
+            curDrilling.EC = EcTextBox.Text & Resources.StringDecoder2.Decode(1261223163) & DrillingHelpers.ExtractSegment(curDrilling.EC, -1)
         End If
 
     End Sub
 
     ''' <summary>
     ''' Mirrors OnEcTextCommitted for the other part: it keeps EC's ExtractIdentifier part and
-    ''' replaces the rest with FilterTextBox, with the same special case.
+    ''' replaces the rest with EcDecimalTextBox, with the same special case.
     ''' </summary>
-    Private Sub OnEcUnitCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterTextBox.LostFocus
+    Private Sub OnEcUnitCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcDecimalTextBox.LostFocus
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
         End If
 
-        If DrillingHelpers.ExtractIdentifier(curDrilling.EC) & StringDecryptor.DecodeString(1261223154) & FilterTextBox.Text = StringDecoder3.DecodeString(490695027) Then
+        If DrillingHelpers.ExtractIdentifier(curDrilling.EC) & StringDecryptor.DecodeString(1261223154) & EcDecimalTextBox.Text = StringDecoder3.DecodeString(490695027) Then
             curDrilling.EC = StringDecoder3.DecodeString(490695052)
         Else
-            curDrilling.EC = DrillingHelpers.ExtractIdentifier(curDrilling.EC) & Resources.StringDecoder3.GetString(1261223240) & FilterTextBox.Text
+            curDrilling.EC = DrillingHelpers.ExtractIdentifier(curDrilling.EC) & Resources.StringDecoder3.GetString(1261223240) & EcDecimalTextBox.Text
         End If
 
     End Sub

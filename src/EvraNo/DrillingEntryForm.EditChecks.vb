@@ -37,8 +37,8 @@ Partial Public Class DrillingEntryForm
 
     ''' <summary>
     ''' ValidateBentoniteLayers must pass before any layer is compared. The entered range is then
-    ''' checked against each stored filter-shingle layer, taking the top depth from AddressTextBox2
-    ''' and the bottom depth from NameTextBox2, and the first overlap ends the check.
+    ''' checked against each stored filter-shingle layer, taking the top depth from FilterGravelTopTextBox
+    ''' and the bottom depth from FilterGravelBottomTextBox, and the first overlap ends the check.
     ''' </summary>
     Private Function ValidateShingleLayers() As Boolean
 
@@ -59,8 +59,8 @@ Partial Public Class DrillingEntryForm
                     Dim intFromDepthTop = DrillingHelpers.ParseNumber(stateFromLayer.DepthTop, -1)
                     Dim intFromDepthBottom = DrillingHelpers.ParseNumber(stateFromLayer.DepthBottom, -1)
 
-                    Dim intDepthTop = DrillingHelpers.ParseNumber(AddressTextBox2.Text, -1)
-                    Dim intDepthBottom = DrillingHelpers.ParseNumber(NameTextBox2.Text, -1)
+                    Dim intDepthTop = DrillingHelpers.ParseNumber(FilterGravelTopTextBox.Text, -1)
+                    Dim intDepthBottom = DrillingHelpers.ParseNumber(FilterGravelBottomTextBox.Text, -1)
 
                     If DrillingHelpers.RangesOverlap(intFromDepthTop, intFromDepthBottom, intDepthTop, intDepthBottom) Then
                         MsgBox("Start depth and end depth overlap with a previous layer", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
@@ -75,7 +75,7 @@ Partial Public Class DrillingEntryForm
 
     ''' <summary>
     ''' Runs the same overlap comparison for bentonite layers, reading the entered range from
-    ''' LastNameTextBox (top) and FirstNameTextBox (bottom). It runs only after
+    ''' BentoniteTopTextBox (top) and BentoniteBottomTextBox (bottom). It runs only after
     ''' ValidateFilterShingleLayers passes.
     ''' </summary>
     Private Function ValidateBentonietLayers2() As Boolean
@@ -93,8 +93,8 @@ Partial Public Class DrillingEntryForm
                     Dim intFromDepthTop = DrillingHelpers.ParseNumber(stateFromLayer.DepthTop, -1)
                     Dim intFromDepthBottom = DrillingHelpers.ParseNumber(stateFromLayer.DepthBottom, -1)
 
-                    Dim intDepthTop = DrillingHelpers.ParseNumber(LastNameTextBox.Text, -1)
-                    Dim intDepthBottom = DrillingHelpers.ParseNumber(FirstNameTextBox.Text, -1)
+                    Dim intDepthTop = DrillingHelpers.ParseNumber(BentoniteTopTextBox.Text, -1)
+                    Dim intDepthBottom = DrillingHelpers.ParseNumber(BentoniteBottomTextBox.Text, -1)
 
                     If DrillingHelpers.RangesOverlap(intFromDepthTop, intFromDepthBottom, intDepthTop, intDepthBottom) Then
                         MsgBox("Start depth and end depth overlap with a previous layer", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
@@ -175,31 +175,31 @@ Partial Public Class DrillingEntryForm
         If DrillingHelpers.ContainsSubstring2("", ItemsListBox.Text) And CategoryComboBox.Text <> "" Then
             ' Resetting the combo box here also turns off every later block in this function.
             CategoryComboBox.Text = ""
-            MiddleNameTextBox.Focus()
+            CasingTopTextBox.Focus()
             blnValid = False
         End If
 
         If DrillingHelpers.ContainsSubstring2("", ItemsListBox.Text) And CategoryComboBox.Text <> "" Then
             CategoryComboBox.Text = ""
-            AddressTextBox2.Focus()
+            FilterGravelTopTextBox.Focus()
             blnValid = False
         End If
 
         If DrillingHelpers.ContainsSubstring2("", ItemsListBox.Text) And CategoryComboBox.Text <> "" Then
             CategoryComboBox.Text = ""
-            LastNameTextBox.Focus()
+            BentoniteTopTextBox.Focus()
             blnValid = False
         End If
 
         If DrillingHelpers.ContainsSubstring2("", ItemsListBox.Text) And CategoryComboBox.Text <> "" Then
             CategoryComboBox.Text = ""
-            NotesTextBox.Focus()
+            TopOfPipeTextBox.Focus()
             blnValid = False
         End If
 
         If DrillingHelpers.ContainsSubstring2("", ItemsListBox.Text) And CategoryComboBox.Text <> "" Then
             CategoryComboBox.Text = ""
-            TaxTextBox.Focus()
+            FilterTopTextBox.Focus()
             blnValid = False
         End If
 

@@ -8,12 +8,12 @@ Partial Public Class DrillingEntryForm
     ''' one click if the text holds several markers; each validates its boxes, writes only values
     ''' that differ, then resets its boxes to decoded defaults.
     ''' </summary>
-    Private Sub SaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+    Private Sub SaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditDetailItemButton.Click
         ' Only a failing validation in a matching section sets this to False, so a click that
         ' matches no section still repopulates the list.
         Dim allValid As Boolean = True
 
-        ' When this check fails, no section runs and the list is not rebuilt, but the close button
+        ' When this check fails, no section runs and the list is not rebuilt, but the edit button
         ' text, cursor and menu below are still reset.
         If ValidateEntryFields() Then
             If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.[Shared].StringDecoder.Decode(490694841), ItemsListBox.Text) Then
@@ -22,20 +22,20 @@ Partial Public Class DrillingEntryForm
                 If ValidateDepthEntries2() Then
                     ' Comparing before assigning means MarkDataChanged is called only for a real
                     ' change; saving an unchanged value leaves the change flag as it was.
-                    If curDrilling.DepthCasingTop <> MiddleNameTextBox.Text Then
-                        curDrilling.DepthCasingTop = MiddleNameTextBox.Text
+                    If curDrilling.DepthCasingTop <> CasingTopTextBox.Text Then
+                        curDrilling.DepthCasingTop = CasingTopTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    If curDrilling.DepthCasingBottom <> CommentTextBox.Text Then
-                        curDrilling.DepthCasingBottom = CommentTextBox.Text
+                    If curDrilling.DepthCasingBottom <> CasingBottomTextBox.Text Then
+                        curDrilling.DepthCasingBottom = CasingBottomTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
                     ' Resetting the boxes after the save means the next item selected starts from
                     ' the decoded defaults rather than this item's values.
-                    MiddleNameTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-                    CommentTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+                    CasingTopTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+                    CasingBottomTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
                 Else
                     allValid = False
                 End If
@@ -51,18 +51,18 @@ Partial Public Class DrillingEntryForm
 
                     _statusMessage = Global.Resources.StringDecoder3.GetString(1261223268) & FSL.ID.ToString
 
-                    If FSL.DepthTop <> AddressTextBox2.Text Then
-                        FSL.DepthTop = AddressTextBox2.Text
+                    If FSL.DepthTop <> FilterGravelTopTextBox.Text Then
+                        FSL.DepthTop = FilterGravelTopTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    If FSL.DepthBottom <> NameTextBox2.Text Then
-                        FSL.DepthBottom = NameTextBox2.Text
+                    If FSL.DepthBottom <> FilterGravelBottomTextBox.Text Then
+                        FSL.DepthBottom = FilterGravelBottomTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    AddressTextBox2.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-                    NameTextBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
+                    FilterGravelTopTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+                    FilterGravelBottomTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
                 Else
                     allValid = False
                 End If
@@ -78,18 +78,18 @@ Partial Public Class DrillingEntryForm
 
                     _statusMessage = Global.[Shared].StringDecoder.Decode(490694847) & BL.ID.ToString
 
-                    If BL.DepthTop <> LastNameTextBox.Text Then
-                        BL.DepthTop = LastNameTextBox.Text
+                    If BL.DepthTop <> BentoniteTopTextBox.Text Then
+                        BL.DepthTop = BentoniteTopTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    If BL.DepthBottom <> FirstNameTextBox.Text Then
-                        BL.DepthBottom = FirstNameTextBox.Text
+                    If BL.DepthBottom <> BentoniteBottomTextBox.Text Then
+                        BL.DepthBottom = BentoniteBottomTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    LastNameTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
-                    FirstNameTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+                    BentoniteTopTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+                    BentoniteBottomTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
                 Else
                     allValid = False
                 End If
@@ -106,18 +106,18 @@ Partial Public Class DrillingEntryForm
 
                     _statusMessage = Global.Resources.StringDecoder2.Decode(1261223262) & GT.ID.ToString
 
-                    If GT.DepthFilterTop <> TaxTextBox.Text Then
-                        GT.DepthFilterTop = TaxTextBox.Text
+                    If GT.DepthFilterTop <> FilterTopTextBox.Text Then
+                        GT.DepthFilterTop = FilterTopTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    If GT.DepthFilterBottom <> TotalTextBox.Text Then
-                        GT.DepthFilterBottom = TotalTextBox.Text
+                    If GT.DepthFilterBottom <> FilterBottomTextBox.Text Then
+                        GT.DepthFilterBottom = FilterBottomTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    TaxTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-                    TotalTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+                    FilterTopTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+                    FilterBottomTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
                 Else
                     allValid = False
                 End If
@@ -132,18 +132,18 @@ Partial Public Class DrillingEntryForm
                     _statusMessage = Global.Resources.CharTable.Decrypt(1261223243) & GT.ID.ToString & Global.[Shared].StringDecryptor.DecodeString(1261223259)
 
                     ' The stored text is built as an optional decoded prefix (only when the first
-                    ' character of CancelButton2.Text matches a decoded character), then
-                    ' NotesTextBox, then a decoded separator only when DiscountTextBox differs
-                    ' from its decoded default, then DiscountTextBox; the compared value and the
+                    ' character of TopOfPipePlusMinusButton.Text matches a decoded character), then
+                    ' TopOfPipeTextBox, then a decoded separator only when TopOfPipeDecimalTextBox differs
+                    ' from its decoded default, then TopOfPipeDecimalTextBox; the compared value and the
                     ' assigned value are built from separate decoded pieces, so any change to one
                     ' must be made to both.
-                    If GT.GaugeTubeTopRelatedToSurfaceLevel <> IIf(Mid(CancelButton2.Text, 1, 1) = Global.[Shared].StringDecryptor.DecodeString(1261223247), Global.[Shared].StringDecoder.Decode(490694987) & NotesTextBox.Text & IIf(DiscountTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), Global.[Shared].StringDecoder2.DecodeString(490695055)).ToString & DiscountTextBox.Text, NotesTextBox.Text & IIf(DiscountTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), Global.[Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString & DiscountTextBox.Text).ToString Then
-                        GT.GaugeTubeTopRelatedToSurfaceLevel = IIf(Mid(CancelButton2.Text, 1, 1) = Global.Resources.CharTable.Decrypt(1261223052), Global.Resources.StringDecoder3.GetString(1261223261) & NotesTextBox.Text & IIf(DiscountTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), Global.[Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString & DiscountTextBox.Text, NotesTextBox.Text & IIf(DiscountTextBox.Text <> Global.[Shared].StringDecoder2.DecodeString(490695055), Global.[Shared].StringDecryptor.DecodeString(1261223154), Global.[Shared].StringDecoder3.DecodeString(490695052)).ToString & DiscountTextBox.Text).ToString
+                    If GT.GaugeTubeTopRelatedToSurfaceLevel <> IIf(Mid(TopOfPipePlusMinusButton.Text, 1, 1) = Global.[Shared].StringDecryptor.DecodeString(1261223247), Global.[Shared].StringDecoder.Decode(490694987) & TopOfPipeTextBox.Text & IIf(TopOfPipeDecimalTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), Global.[Shared].StringDecoder2.DecodeString(490695055)).ToString & TopOfPipeDecimalTextBox.Text, TopOfPipeTextBox.Text & IIf(TopOfPipeDecimalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), Global.[Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString & TopOfPipeDecimalTextBox.Text).ToString Then
+                        GT.GaugeTubeTopRelatedToSurfaceLevel = IIf(Mid(TopOfPipePlusMinusButton.Text, 1, 1) = Global.Resources.CharTable.Decrypt(1261223052), Global.Resources.StringDecoder3.GetString(1261223261) & TopOfPipeTextBox.Text & IIf(TopOfPipeDecimalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), Global.[Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString & TopOfPipeDecimalTextBox.Text, TopOfPipeTextBox.Text & IIf(TopOfPipeDecimalTextBox.Text <> Global.[Shared].StringDecoder2.DecodeString(490695055), Global.[Shared].StringDecryptor.DecodeString(1261223154), Global.[Shared].StringDecoder3.DecodeString(490695052)).ToString & TopOfPipeDecimalTextBox.Text).ToString
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    NotesTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-                    DiscountTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+                    TopOfPipeTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+                    TopOfPipeDecimalTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
                 Else
                     allValid = False
                 End If
@@ -188,16 +188,16 @@ Partial Public Class DrillingEntryForm
                 ' when validation fails.
                 _statusMessage = Global.[Shared].StringDecoder3.DecodeString(490694812)
                 If ValidateNumericRange() Then
-                    ' The level is EmailTextBox2, then a decoded separator only when FaxTextBox
-                    ' differs from its decoded default, then FaxTextBox; the compare and assign
+                    ' The level is GroundwaterLevelTextBox, then a decoded separator only when GroundwaterLevelDecimalTextBox
+                    ' differs from its decoded default, then GroundwaterLevelDecimalTextBox; the compare and assign
                     ' expressions again use separately decoded pieces that must stay in step.
-                    If curDrilling.DepthGroundWaterLevel <> (EmailTextBox2.Text & IIf(FaxTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString & FaxTextBox.Text) Then
-                        curDrilling.DepthGroundWaterLevel = EmailTextBox2.Text & IIf(FaxTextBox.Text <> Global.[Shared].StringDecoder3.DecodeString(490695052), Global.[Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString & FaxTextBox.Text
+                    If curDrilling.DepthGroundWaterLevel <> (GroundwaterLevelTextBox.Text & IIf(GroundwaterLevelDecimalTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString & GroundwaterLevelDecimalTextBox.Text) Then
+                        curDrilling.DepthGroundWaterLevel = GroundwaterLevelTextBox.Text & IIf(GroundwaterLevelDecimalTextBox.Text <> Global.[Shared].StringDecoder3.DecodeString(490695052), Global.[Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString & GroundwaterLevelDecimalTextBox.Text
                         Global.[Shared].DrillingHelpers.MarkDataChanged()
                     End If
 
-                    EmailTextBox2.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-                    FaxTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+                    GroundwaterLevelTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+                    GroundwaterLevelDecimalTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
                 Else
                     allValid = False
                 End If
@@ -213,12 +213,12 @@ Partial Public Class DrillingEntryForm
             End If
         End If
 
-        ' This tests the list text after any repopulation and reselection, so the close button
+        ' This tests the list text after any repopulation and reselection, so the edit button
         ' reflects the item that is selected now.
         If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.Resources.StringDecoder.GetString(1261223284), ItemsListBox.Text) Then
-            CloseButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694786)
+            EditDetailItemButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694786)
         Else
-            CloseButton.Text = Global.Resources.CharTable.Decrypt(1261223255)
+            EditDetailItemButton.Text = Global.Resources.CharTable.Decrypt(1261223255)
         End If
 
         System.Windows.Forms.Cursor.Current = Cursors.Default

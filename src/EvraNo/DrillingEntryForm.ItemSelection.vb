@@ -125,26 +125,26 @@ Partial Public Class DrillingEntryForm
     ''' </summary>
     Private Sub ShowPositionFields()
 
-        Me.CancelButton.Text = Mid(SharedState.strLatitude, 1, 1)
-        Me.ZipTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLatitude.Substring(1))
-        Me.SearchTextBox2.Text = DrillingHelpers.ExtractSegment(SharedState.strLatitude.Substring(1), 6)
+        Me.LatitudeNsButton.Text = Mid(SharedState.strLatitude, 1, 1)
+        Me.LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLatitude.Substring(1))
+        Me.LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLatitude.Substring(1), 6)
 
-        Me.ResetButton.Text = Mid(SharedState.strLongitude, 1, 1)
-        Me.PhoneTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLongitude.Substring(1))
-        Me.AddressTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLongitude.Substring(1), 6)
+        Me.LongitudeEwButton.Text = Mid(SharedState.strLongitude, 1, 1)
+        Me.LongitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(SharedState.strLongitude.Substring(1))
+        Me.LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(SharedState.strLongitude.Substring(1), 6)
 
-        Me.SaveButton.Text = "Geodaetisches Datum WGS"
+        Me.GpsButton.Text = "Geodaetisches Datum WGS"
 
     End Sub
 
     ''' <summary>
-    ''' Moves focus to AgeTextBox only while NameTextBox or EmailTextBox has focus; from any other
+    ''' Moves focus to GroundLevelTextBox only while NameTextBox or EmailTextBox has focus; from any other
     ''' control it does nothing.
     ''' </summary>
     Private Sub FocusEmptyField()
         If (Me.NameTextBox.Focused = True) Or _
                                    (Me.EmailTextBox.Focused = True) Then
-            AgeTextBox.Focus()
+            GroundLevelTextBox.Focus()
             Exit Sub
         End If
     End Sub
@@ -168,27 +168,27 @@ Partial Public Class DrillingEntryForm
     ''' normalization would run twice per edit.
     ''' </summary>
     Private Sub HookTextChanged()
-        AddHandler Me.AgeTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.CityTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.NotesTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.DiscountTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.ZipTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.SearchTextBox2.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.PhoneTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.AddressTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.TaxTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.TotalTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.LastNameTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.FirstNameTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.MiddleNameTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.CommentTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.AddressTextBox2.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.NameTextBox2.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.PhoneTextBox2.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.SearchTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.FilterTextBox.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.EmailTextBox2.TextChanged, AddressOf OnFieldTextChanged
-        AddHandler Me.FaxTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.GroundLevelTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.GroundLevelDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.TopOfPipeTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.TopOfPipeDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.LatitudeTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.LatitudeDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.LongitudeTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.LongitudeDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.FilterTopTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.FilterBottomTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.BentoniteTopTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.BentoniteBottomTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.CasingTopTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.CasingBottomTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.FilterGravelTopTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.FilterGravelBottomTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.WorkingWaterTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.EcTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.EcDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.GroundwaterLevelTextBox.TextChanged, AddressOf OnFieldTextChanged
+        AddHandler Me.GroundwaterLevelDecimalTextBox.TextChanged, AddressOf OnFieldTextChanged
     End Sub
 
     Private Sub OnFieldTextChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -212,7 +212,7 @@ Partial Public Class DrillingEntryForm
         ' gauge tubes passes.
         ValidateDepthOverlaps = True
 
-        If Not DrillingHelpers.ValidateCoordinateRanges(Me.ZipTextBox, Me.SearchTextBox2, Me.PhoneTextBox, Me.AddressTextBox) Then
+        If Not DrillingHelpers.ValidateCoordinateRanges(Me.LatitudeTextBox, Me.LatitudeDecimalTextBox, Me.LongitudeTextBox, Me.LongitudeDecimalTextBox) Then
             ValidateDepthOverlaps = False
             Exit Function
         End If
@@ -299,7 +299,7 @@ Partial Public Class DrillingEntryForm
 
     ''' <summary>
     ''' Both filter boxes must be non-empty. Then either box equal to a fixed value passes, and
-    ''' otherwise the Comment value must be at least the MiddleName value. The CInt conversion makes
+    ''' otherwise the casing bottom must be at least the casing top. The CInt conversion makes
     ''' the comparison numeric: "10" against "9" compares 10 &gt;= 9 and passes, while "2" against
     ''' "4" is rejected.
     ''' </summary>
@@ -307,39 +307,39 @@ Partial Public Class DrillingEntryForm
 
         ValidateInputs = True
 
-        If (Me.CommentTextBox.Text = "") Or (Me.MiddleNameTextBox.Text = "") Then
+        If (Me.CasingBottomTextBox.Text = "") Or (Me.CasingTopTextBox.Text = "") Then
             MsgBox(Global.Resources.StringDecoder.GetString(1261223288), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
             ' Focus goes to whichever box equals a fixed decoded value; if both do, the second
             ' Focus call wins.
-            If (Me.CommentTextBox.Text = StringDecoder2.DecodeString(490695055)) Then
-                Me.CommentTextBox.Focus()
+            If (Me.CasingBottomTextBox.Text = StringDecoder2.DecodeString(490695055)) Then
+                Me.CasingBottomTextBox.Focus()
             End If
-            If (Me.MiddleNameTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)) Then
-                Me.MiddleNameTextBox.Focus()
+            If (Me.CasingTopTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)) Then
+                Me.CasingTopTextBox.Focus()
             End If
             ValidateInputs = False
             Exit Function
         End If
 
         ' Either box holding this fixed value is accepted without the numeric comparison.
-        If (Me.CommentTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)) Or _
-                (Me.MiddleNameTextBox.Text = StringDecoder2.DecodeString(490695055)) Then
+        If (Me.CasingBottomTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)) Or _
+                (Me.CasingTopTextBox.Text = StringDecoder2.DecodeString(490695055)) Then
             Exit Function
         End If
 
-        If (CInt(Me.CommentTextBox.Text) >= CInt(Me.MiddleNameTextBox.Text)) Then
+        If (CInt(Me.CasingBottomTextBox.Text) >= CInt(Me.CasingTopTextBox.Text)) Then
             Exit Function
         End If
 
         MsgBox("Messstelle: neue Filteroberkante " & _
-               Me.CommentTextBox.Text & _
+               Me.CasingBottomTextBox.Text & _
                " muss größer sein als neue Filterunterkante " & _
-               Me.MiddleNameTextBox.Text & "!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+               Me.CasingTopTextBox.Text & "!", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
 
-        Me.CommentTextBox.Focus()
+        Me.CasingBottomTextBox.Focus()
         ' Selecting the whole text lets the user type the corrected value straight over the old
         ' one.
-        Me.CommentTextBox.SelectAll()
+        Me.CasingBottomTextBox.SelectAll()
         Return False
     End Function
 End Class

@@ -27,40 +27,40 @@ Partial Public Class DrillingEntryForm
     ''' Takes one character only. It shares the row at y 145 with the four-character boxes that use
     ''' tab stops 22 to 34.
     ''' </summary>
-    Friend WithEvents FaxTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents EmailTextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents GroundwaterLevelDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroundwaterLevelTextBox As System.Windows.Forms.TextBox
     ''' <summary>
-    ''' With CloseButton it forms the footer row at y 246. Their tab indices, 36 and 37, are the
+    ''' With EditDetailItemButton it forms the footer row at y 246. Their tab indices, 36 and 37, are the
     ''' highest among the visible controls.
     ''' </summary>
-    Friend WithEvents ResetButton2 As System.Windows.Forms.Button
-    Friend WithEvents CloseButton As System.Windows.Forms.Button
+    Friend WithEvents RemoveDetailItemButton As System.Windows.Forms.Button
+    Friend WithEvents EditDetailItemButton As System.Windows.Forms.Button
     Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents ApplyButton As System.Windows.Forms.Button
     Friend WithEvents NotesLabel As System.Windows.Forms.Label
-    Friend WithEvents DiscountTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TopOfPipeDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TaxLabel As System.Windows.Forms.Label
-    Friend WithEvents CancelButton2 As System.Windows.Forms.Button
-    Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents TotalTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents TaxTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TopOfPipePlusMinusButton As System.Windows.Forms.Button
+    Friend WithEvents TopOfPipeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FilterBottomTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FilterTopTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
-    Friend WithEvents NameTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents AddressTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents FirstNameTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents LastNameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FilterGravelBottomTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FilterGravelTopTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents BentoniteBottomTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents BentoniteTopTextBox As System.Windows.Forms.TextBox
     Friend WithEvents AddressLabel As System.Windows.Forms.Label
-    Friend WithEvents CommentTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CasingBottomTextBox As System.Windows.Forms.TextBox
     Friend WithEvents CommentLabel As System.Windows.Forms.Label
-    Friend WithEvents MiddleNameTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents MiddleNameLabel As System.Windows.Forms.Label
-    Friend WithEvents OkButton As System.Windows.Forms.Button
-    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CasingTopTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DetailItemLabel As System.Windows.Forms.Label
+    Friend WithEvents EcUnitButton As System.Windows.Forms.Button
+    Friend WithEvents EcTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents EcDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FilterLabel As System.Windows.Forms.Label
     Friend WithEvents SearchLabel As System.Windows.Forms.Label
     Friend WithEvents AddressLabel2 As System.Windows.Forms.Label
-    Friend WithEvents PhoneTextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents WorkingWaterTextBox As System.Windows.Forms.TextBox
     Friend WithEvents NameLabel As System.Windows.Forms.Label
     ''' <summary>
     ''' Hidden at start with room for 100 characters. It sits where StatusComboBox sits, and tab
@@ -78,25 +78,25 @@ Partial Public Class DrillingEntryForm
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
     Friend WithEvents StatusComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
-    Friend WithEvents SearchTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents SaveButton As System.Windows.Forms.Button
-    Friend WithEvents CancelButton As System.Windows.Forms.Button
-    Friend WithEvents ResetButton As System.Windows.Forms.Button
-    Friend WithEvents PhoneTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents AddressTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LatitudeDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GpsButton As System.Windows.Forms.Button
+    Friend WithEvents LatitudeNsButton As System.Windows.Forms.Button
+    Friend WithEvents LongitudeEwButton As System.Windows.Forms.Button
+    Friend WithEvents LongitudeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LongitudeDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents PhoneLabel As System.Windows.Forms.Label
     ''' <summary>
     ''' Limited to two characters. It starts the row at y 79, whose boxes and buttons take tab stops
     ''' 9 to 15.
     ''' </summary>
-    Friend WithEvents ZipTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LatitudeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ZipLabel As System.Windows.Forms.Label
-    Friend WithEvents SubmitButton As System.Windows.Forms.Button
+    Friend WithEvents GroundLevelPlusMinusButton As System.Windows.Forms.Button
     Friend WithEvents EmailLabel As System.Windows.Forms.Label
     ''' <summary>
     ''' Right-aligned and limited to four characters, like most numeric boxes on this form.
     ''' </summary>
-    Friend WithEvents AgeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroundLevelTextBox As System.Windows.Forms.TextBox
     Friend WithEvents AgeLabel As System.Windows.Forms.Label
     Friend WithEvents WebsiteLabel As System.Windows.Forms.Label
     Friend WithEvents FaxLabel As System.Windows.Forms.Label
@@ -107,7 +107,7 @@ Partial Public Class DrillingEntryForm
     ''' <summary>
     ''' A one-character box and, unlike the other short entry boxes, not multiline.
     ''' </summary>
-    Friend WithEvents CityTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroundLevelDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     ''' <summary>
     ''' The on-screen keyboard panel. The form sets KeyPreview, so key presses reach the form before
@@ -129,36 +129,36 @@ Partial Public Class DrillingEntryForm
         Me.ContextMenuItem = New System.Windows.Forms.MenuItem()
         Me.ContentPanel = New System.Windows.Forms.Panel()
         Me.ItemsListBox = New System.Windows.Forms.ListBox()
-        Me.FaxTextBox = New System.Windows.Forms.TextBox()
-        Me.EmailTextBox2 = New System.Windows.Forms.TextBox()
-        Me.ResetButton2 = New System.Windows.Forms.Button()
-        Me.CloseButton = New System.Windows.Forms.Button()
+        Me.GroundwaterLevelDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.GroundwaterLevelTextBox = New System.Windows.Forms.TextBox()
+        Me.RemoveDetailItemButton = New System.Windows.Forms.Button()
+        Me.EditDetailItemButton = New System.Windows.Forms.Button()
         Me.CategoryComboBox = New System.Windows.Forms.ComboBox()
         Me.ApplyButton = New System.Windows.Forms.Button()
         Me.NotesLabel = New System.Windows.Forms.Label()
-        Me.DiscountTextBox = New System.Windows.Forms.TextBox()
+        Me.TopOfPipeDecimalTextBox = New System.Windows.Forms.TextBox()
         Me.TaxLabel = New System.Windows.Forms.Label()
-        Me.CancelButton2 = New System.Windows.Forms.Button()
-        Me.NotesTextBox = New System.Windows.Forms.TextBox()
-        Me.TotalTextBox = New System.Windows.Forms.TextBox()
-        Me.TaxTextBox = New System.Windows.Forms.TextBox()
+        Me.TopOfPipePlusMinusButton = New System.Windows.Forms.Button()
+        Me.TopOfPipeTextBox = New System.Windows.Forms.TextBox()
+        Me.FilterBottomTextBox = New System.Windows.Forms.TextBox()
+        Me.FilterTopTextBox = New System.Windows.Forms.TextBox()
         Me.TotalLabel = New System.Windows.Forms.Label()
-        Me.NameTextBox2 = New System.Windows.Forms.TextBox()
-        Me.AddressTextBox2 = New System.Windows.Forms.TextBox()
-        Me.FirstNameTextBox = New System.Windows.Forms.TextBox()
-        Me.LastNameTextBox = New System.Windows.Forms.TextBox()
+        Me.FilterGravelBottomTextBox = New System.Windows.Forms.TextBox()
+        Me.FilterGravelTopTextBox = New System.Windows.Forms.TextBox()
+        Me.BentoniteBottomTextBox = New System.Windows.Forms.TextBox()
+        Me.BentoniteTopTextBox = New System.Windows.Forms.TextBox()
         Me.AddressLabel = New System.Windows.Forms.Label()
-        Me.CommentTextBox = New System.Windows.Forms.TextBox()
+        Me.CasingBottomTextBox = New System.Windows.Forms.TextBox()
         Me.CommentLabel = New System.Windows.Forms.Label()
-        Me.MiddleNameTextBox = New System.Windows.Forms.TextBox()
-        Me.MiddleNameLabel = New System.Windows.Forms.Label()
-        Me.OkButton = New System.Windows.Forms.Button()
-        Me.SearchTextBox = New System.Windows.Forms.TextBox()
-        Me.FilterTextBox = New System.Windows.Forms.TextBox()
+        Me.CasingTopTextBox = New System.Windows.Forms.TextBox()
+        Me.DetailItemLabel = New System.Windows.Forms.Label()
+        Me.EcUnitButton = New System.Windows.Forms.Button()
+        Me.EcTextBox = New System.Windows.Forms.TextBox()
+        Me.EcDecimalTextBox = New System.Windows.Forms.TextBox()
         Me.FilterLabel = New System.Windows.Forms.Label()
         Me.SearchLabel = New System.Windows.Forms.Label()
         Me.AddressLabel2 = New System.Windows.Forms.Label()
-        Me.PhoneTextBox2 = New System.Windows.Forms.TextBox()
+        Me.WorkingWaterTextBox = New System.Windows.Forms.TextBox()
         Me.NameLabel = New System.Windows.Forms.Label()
         Me.NameTextBox = New System.Windows.Forms.TextBox()
         Me.EmailTextBox = New System.Windows.Forms.TextBox()
@@ -166,18 +166,18 @@ Partial Public Class DrillingEntryForm
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.StatusComboBox = New System.Windows.Forms.ComboBox()
         Me.DescriptionLabel = New System.Windows.Forms.Label()
-        Me.SearchTextBox2 = New System.Windows.Forms.TextBox()
-        Me.SaveButton = New System.Windows.Forms.Button()
-        Me.CancelButton = New System.Windows.Forms.Button()
-        Me.ResetButton = New System.Windows.Forms.Button()
-        Me.PhoneTextBox = New System.Windows.Forms.TextBox()
-        Me.AddressTextBox = New System.Windows.Forms.TextBox()
+        Me.LatitudeDecimalTextBox = New System.Windows.Forms.TextBox()
+        Me.GpsButton = New System.Windows.Forms.Button()
+        Me.LatitudeNsButton = New System.Windows.Forms.Button()
+        Me.LongitudeEwButton = New System.Windows.Forms.Button()
+        Me.LongitudeTextBox = New System.Windows.Forms.TextBox()
+        Me.LongitudeDecimalTextBox = New System.Windows.Forms.TextBox()
         Me.PhoneLabel = New System.Windows.Forms.Label()
-        Me.ZipTextBox = New System.Windows.Forms.TextBox()
+        Me.LatitudeTextBox = New System.Windows.Forms.TextBox()
         Me.ZipLabel = New System.Windows.Forms.Label()
-        Me.SubmitButton = New System.Windows.Forms.Button()
+        Me.GroundLevelPlusMinusButton = New System.Windows.Forms.Button()
         Me.EmailLabel = New System.Windows.Forms.Label()
-        Me.AgeTextBox = New System.Windows.Forms.TextBox()
+        Me.GroundLevelTextBox = New System.Windows.Forms.TextBox()
         Me.AgeLabel = New System.Windows.Forms.Label()
         Me.WebsiteLabel = New System.Windows.Forms.Label()
         Me.FaxLabel = New System.Windows.Forms.Label()
@@ -185,7 +185,7 @@ Partial Public Class DrillingEntryForm
         Me.CountryLabel = New System.Windows.Forms.Label()
         Me.StateLabel = New System.Windows.Forms.Label()
         Me.CityLabel = New System.Windows.Forms.Label()
-        Me.CityTextBox = New System.Windows.Forms.TextBox()
+        Me.GroundLevelDecimalTextBox = New System.Windows.Forms.TextBox()
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.InputPanel = New Microsoft.WindowsCE.Forms.InputPanel(Me._components)
         Me.ContentPanel.SuspendLayout()
@@ -232,36 +232,36 @@ Partial Public Class DrillingEntryForm
         'ContentPanel
         '
         Me.ContentPanel.Controls.Add(Me.ItemsListBox)
-        Me.ContentPanel.Controls.Add(Me.FaxTextBox)
-        Me.ContentPanel.Controls.Add(Me.EmailTextBox2)
-        Me.ContentPanel.Controls.Add(Me.ResetButton2)
-        Me.ContentPanel.Controls.Add(Me.CloseButton)
+        Me.ContentPanel.Controls.Add(Me.GroundwaterLevelDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.GroundwaterLevelTextBox)
+        Me.ContentPanel.Controls.Add(Me.RemoveDetailItemButton)
+        Me.ContentPanel.Controls.Add(Me.EditDetailItemButton)
         Me.ContentPanel.Controls.Add(Me.CategoryComboBox)
         Me.ContentPanel.Controls.Add(Me.ApplyButton)
         Me.ContentPanel.Controls.Add(Me.NotesLabel)
-        Me.ContentPanel.Controls.Add(Me.DiscountTextBox)
+        Me.ContentPanel.Controls.Add(Me.TopOfPipeDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.TaxLabel)
-        Me.ContentPanel.Controls.Add(Me.CancelButton2)
-        Me.ContentPanel.Controls.Add(Me.NotesTextBox)
-        Me.ContentPanel.Controls.Add(Me.TotalTextBox)
-        Me.ContentPanel.Controls.Add(Me.TaxTextBox)
+        Me.ContentPanel.Controls.Add(Me.TopOfPipePlusMinusButton)
+        Me.ContentPanel.Controls.Add(Me.TopOfPipeTextBox)
+        Me.ContentPanel.Controls.Add(Me.FilterBottomTextBox)
+        Me.ContentPanel.Controls.Add(Me.FilterTopTextBox)
         Me.ContentPanel.Controls.Add(Me.TotalLabel)
-        Me.ContentPanel.Controls.Add(Me.NameTextBox2)
-        Me.ContentPanel.Controls.Add(Me.AddressTextBox2)
-        Me.ContentPanel.Controls.Add(Me.FirstNameTextBox)
-        Me.ContentPanel.Controls.Add(Me.LastNameTextBox)
+        Me.ContentPanel.Controls.Add(Me.FilterGravelBottomTextBox)
+        Me.ContentPanel.Controls.Add(Me.FilterGravelTopTextBox)
+        Me.ContentPanel.Controls.Add(Me.BentoniteBottomTextBox)
+        Me.ContentPanel.Controls.Add(Me.BentoniteTopTextBox)
         Me.ContentPanel.Controls.Add(Me.AddressLabel)
-        Me.ContentPanel.Controls.Add(Me.CommentTextBox)
+        Me.ContentPanel.Controls.Add(Me.CasingBottomTextBox)
         Me.ContentPanel.Controls.Add(Me.CommentLabel)
-        Me.ContentPanel.Controls.Add(Me.MiddleNameTextBox)
-        Me.ContentPanel.Controls.Add(Me.MiddleNameLabel)
-        Me.ContentPanel.Controls.Add(Me.OkButton)
-        Me.ContentPanel.Controls.Add(Me.SearchTextBox)
-        Me.ContentPanel.Controls.Add(Me.FilterTextBox)
+        Me.ContentPanel.Controls.Add(Me.CasingTopTextBox)
+        Me.ContentPanel.Controls.Add(Me.DetailItemLabel)
+        Me.ContentPanel.Controls.Add(Me.EcUnitButton)
+        Me.ContentPanel.Controls.Add(Me.EcTextBox)
+        Me.ContentPanel.Controls.Add(Me.EcDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.FilterLabel)
         Me.ContentPanel.Controls.Add(Me.SearchLabel)
         Me.ContentPanel.Controls.Add(Me.AddressLabel2)
-        Me.ContentPanel.Controls.Add(Me.PhoneTextBox2)
+        Me.ContentPanel.Controls.Add(Me.WorkingWaterTextBox)
         Me.ContentPanel.Controls.Add(Me.NameLabel)
         Me.ContentPanel.Controls.Add(Me.NameTextBox)
         Me.ContentPanel.Controls.Add(Me.EmailTextBox)
@@ -269,18 +269,18 @@ Partial Public Class DrillingEntryForm
         Me.ContentPanel.Controls.Add(Me.TitleLabel)
         Me.ContentPanel.Controls.Add(Me.StatusComboBox)
         Me.ContentPanel.Controls.Add(Me.DescriptionLabel)
-        Me.ContentPanel.Controls.Add(Me.SearchTextBox2)
-        Me.ContentPanel.Controls.Add(Me.SaveButton)
-        Me.ContentPanel.Controls.Add(Me.CancelButton)
-        Me.ContentPanel.Controls.Add(Me.ResetButton)
-        Me.ContentPanel.Controls.Add(Me.PhoneTextBox)
-        Me.ContentPanel.Controls.Add(Me.AddressTextBox)
+        Me.ContentPanel.Controls.Add(Me.LatitudeDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.GpsButton)
+        Me.ContentPanel.Controls.Add(Me.LatitudeNsButton)
+        Me.ContentPanel.Controls.Add(Me.LongitudeEwButton)
+        Me.ContentPanel.Controls.Add(Me.LongitudeTextBox)
+        Me.ContentPanel.Controls.Add(Me.LongitudeDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.PhoneLabel)
-        Me.ContentPanel.Controls.Add(Me.ZipTextBox)
+        Me.ContentPanel.Controls.Add(Me.LatitudeTextBox)
         Me.ContentPanel.Controls.Add(Me.ZipLabel)
-        Me.ContentPanel.Controls.Add(Me.SubmitButton)
+        Me.ContentPanel.Controls.Add(Me.GroundLevelPlusMinusButton)
         Me.ContentPanel.Controls.Add(Me.EmailLabel)
-        Me.ContentPanel.Controls.Add(Me.AgeTextBox)
+        Me.ContentPanel.Controls.Add(Me.GroundLevelTextBox)
         Me.ContentPanel.Controls.Add(Me.AgeLabel)
         Me.ContentPanel.Controls.Add(Me.WebsiteLabel)
         Me.ContentPanel.Controls.Add(Me.FaxLabel)
@@ -288,7 +288,7 @@ Partial Public Class DrillingEntryForm
         Me.ContentPanel.Controls.Add(Me.CountryLabel)
         Me.ContentPanel.Controls.Add(Me.StateLabel)
         Me.ContentPanel.Controls.Add(Me.CityLabel)
-        Me.ContentPanel.Controls.Add(Me.CityTextBox)
+        Me.ContentPanel.Controls.Add(Me.GroundLevelDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.StatusLabel)
         Me.ContentPanel.Location = New System.Drawing.Point(0, 0)
         Me.ContentPanel.Name = Global.[Shared].StringDecryptor.DecodeString(1261223108)
@@ -301,40 +301,40 @@ Partial Public Class DrillingEntryForm
         Me.ItemsListBox.Size = New System.Drawing.Size(231, 72)
         Me.ItemsListBox.TabIndex = 35
         '
-        'FaxTextBox
+        'GroundwaterLevelDecimalTextBox
         '
-        Me.FaxTextBox.Location = New System.Drawing.Point(153, 145)
-        Me.FaxTextBox.MaxLength = 1
-        Me.FaxTextBox.Multiline = True
-        Me.FaxTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695025)
-        Me.FaxTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.FaxTextBox.TabIndex = 34
+        Me.GroundwaterLevelDecimalTextBox.Location = New System.Drawing.Point(153, 145)
+        Me.GroundwaterLevelDecimalTextBox.MaxLength = 1
+        Me.GroundwaterLevelDecimalTextBox.Multiline = True
+        Me.GroundwaterLevelDecimalTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695025)
+        Me.GroundwaterLevelDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.GroundwaterLevelDecimalTextBox.TabIndex = 34
         '
-        'EmailTextBox2
+        'GroundwaterLevelTextBox
         '
-        Me.EmailTextBox2.Location = New System.Drawing.Point(103, 145)
-        Me.EmailTextBox2.MaxLength = 5
-        Me.EmailTextBox2.Multiline = True
-        Me.EmailTextBox2.Name = Global.[Shared].StringDecoder3.DecodeString(490694793)
-        Me.EmailTextBox2.Size = New System.Drawing.Size(44, 21)
-        Me.EmailTextBox2.TabIndex = 33
-        Me.EmailTextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GroundwaterLevelTextBox.Location = New System.Drawing.Point(103, 145)
+        Me.GroundwaterLevelTextBox.MaxLength = 5
+        Me.GroundwaterLevelTextBox.Multiline = True
+        Me.GroundwaterLevelTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694793)
+        Me.GroundwaterLevelTextBox.Size = New System.Drawing.Size(44, 21)
+        Me.GroundwaterLevelTextBox.TabIndex = 33
+        Me.GroundwaterLevelTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'ResetButton2
+        'RemoveDetailItemButton
         '
-        Me.ResetButton2.Location = New System.Drawing.Point(125, 246)
-        Me.ResetButton2.Name = Global.[Shared].StringDecoder.Decode(490694826)
-        Me.ResetButton2.Size = New System.Drawing.Size(110, 19)
-        Me.ResetButton2.TabIndex = 37
-        Me.ResetButton2.Text = Global.[Shared].StringDecoder.Decode(490694821)
+        Me.RemoveDetailItemButton.Location = New System.Drawing.Point(125, 246)
+        Me.RemoveDetailItemButton.Name = Global.[Shared].StringDecoder.Decode(490694826)
+        Me.RemoveDetailItemButton.Size = New System.Drawing.Size(110, 19)
+        Me.RemoveDetailItemButton.TabIndex = 37
+        Me.RemoveDetailItemButton.Text = Global.[Shared].StringDecoder.Decode(490694821)
         '
-        'CloseButton
+        'EditDetailItemButton
         '
-        Me.CloseButton.Location = New System.Drawing.Point(4, 246)
-        Me.CloseButton.Name = Global.Resources.StringDecoder.GetString(1261223269)
-        Me.CloseButton.Size = New System.Drawing.Size(111, 19)
-        Me.CloseButton.TabIndex = 36
-        Me.CloseButton.Text = Global.Resources.StringDecoder.GetString(1261223268)
+        Me.EditDetailItemButton.Location = New System.Drawing.Point(4, 246)
+        Me.EditDetailItemButton.Name = Global.Resources.StringDecoder.GetString(1261223269)
+        Me.EditDetailItemButton.Size = New System.Drawing.Size(111, 19)
+        Me.EditDetailItemButton.TabIndex = 36
+        Me.EditDetailItemButton.Text = Global.Resources.StringDecoder.GetString(1261223268)
         '
         'CategoryComboBox
         '
@@ -358,14 +358,14 @@ Partial Public Class DrillingEntryForm
         Me.NotesLabel.Size = New System.Drawing.Size(88, 21)
         Me.NotesLabel.Text = Global.Resources.CharTable.Decrypt(1261223238)
         '
-        'DiscountTextBox
+        'TopOfPipeDecimalTextBox
         '
-        Me.DiscountTextBox.Location = New System.Drawing.Point(153, 145)
-        Me.DiscountTextBox.MaxLength = 1
-        Me.DiscountTextBox.Multiline = True
-        Me.DiscountTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694792)
-        Me.DiscountTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.DiscountTextBox.TabIndex = 30
+        Me.TopOfPipeDecimalTextBox.Location = New System.Drawing.Point(153, 145)
+        Me.TopOfPipeDecimalTextBox.MaxLength = 1
+        Me.TopOfPipeDecimalTextBox.Multiline = True
+        Me.TopOfPipeDecimalTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694792)
+        Me.TopOfPipeDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.TopOfPipeDecimalTextBox.TabIndex = 30
         '
         'TaxLabel
         '
@@ -374,44 +374,44 @@ Partial Public Class DrillingEntryForm
         Me.TaxLabel.Size = New System.Drawing.Size(10, 20)
         Me.TaxLabel.Text = Global.[Shared].StringDecoder.Decode(490694820)
         '
-        'CancelButton2
+        'TopOfPipePlusMinusButton
         '
-        Me.CancelButton2.Font = New System.Drawing.Font(Global.[Shared].StringDecoder2.DecodeString(490695076), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.CancelButton2.Location = New System.Drawing.Point(96, 145)
-        Me.CancelButton2.Name = Global.[Shared].StringDecoder2.DecodeString(490695024)
-        Me.CancelButton2.Size = New System.Drawing.Size(16, 21)
-        Me.CancelButton2.TabIndex = 28
-        Me.CancelButton2.Text = Global.[Shared].StringDecoder2.DecodeString(490695027)
+        Me.TopOfPipePlusMinusButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder2.DecodeString(490695076), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.TopOfPipePlusMinusButton.Location = New System.Drawing.Point(96, 145)
+        Me.TopOfPipePlusMinusButton.Name = Global.[Shared].StringDecoder2.DecodeString(490695024)
+        Me.TopOfPipePlusMinusButton.Size = New System.Drawing.Size(16, 21)
+        Me.TopOfPipePlusMinusButton.TabIndex = 28
+        Me.TopOfPipePlusMinusButton.Text = Global.[Shared].StringDecoder2.DecodeString(490695027)
         '
-        'NotesTextBox
+        'TopOfPipeTextBox
         '
-        Me.NotesTextBox.Location = New System.Drawing.Point(110, 145)
-        Me.NotesTextBox.MaxLength = 4
-        Me.NotesTextBox.Multiline = True
-        Me.NotesTextBox.Name = Global.[Shared].StringDecoder.Decode(490694823)
-        Me.NotesTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.NotesTextBox.TabIndex = 29
-        Me.NotesTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TopOfPipeTextBox.Location = New System.Drawing.Point(110, 145)
+        Me.TopOfPipeTextBox.MaxLength = 4
+        Me.TopOfPipeTextBox.Multiline = True
+        Me.TopOfPipeTextBox.Name = Global.[Shared].StringDecoder.Decode(490694823)
+        Me.TopOfPipeTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.TopOfPipeTextBox.TabIndex = 29
+        Me.TopOfPipeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TotalTextBox
+        'FilterBottomTextBox
         '
-        Me.TotalTextBox.Location = New System.Drawing.Point(144, 145)
-        Me.TotalTextBox.MaxLength = 4
-        Me.TotalTextBox.Multiline = True
-        Me.TotalTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223253)
-        Me.TotalTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.TotalTextBox.TabIndex = 32
-        Me.TotalTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.FilterBottomTextBox.Location = New System.Drawing.Point(144, 145)
+        Me.FilterBottomTextBox.MaxLength = 4
+        Me.FilterBottomTextBox.Multiline = True
+        Me.FilterBottomTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223253)
+        Me.FilterBottomTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.FilterBottomTextBox.TabIndex = 32
+        Me.FilterBottomTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TaxTextBox
+        'FilterTopTextBox
         '
-        Me.TaxTextBox.Location = New System.Drawing.Point(96, 145)
-        Me.TaxTextBox.MaxLength = 4
-        Me.TaxTextBox.Multiline = True
-        Me.TaxTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695026)
-        Me.TaxTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.TaxTextBox.TabIndex = 31
-        Me.TaxTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.FilterTopTextBox.Location = New System.Drawing.Point(96, 145)
+        Me.FilterTopTextBox.MaxLength = 4
+        Me.FilterTopTextBox.Multiline = True
+        Me.FilterTopTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695026)
+        Me.FilterTopTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.FilterTopTextBox.TabIndex = 31
+        Me.FilterTopTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TotalLabel
         '
@@ -420,45 +420,45 @@ Partial Public Class DrillingEntryForm
         Me.TotalLabel.Size = New System.Drawing.Size(55, 21)
         Me.TotalLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490694795)
         '
-        'NameTextBox2
+        'FilterGravelBottomTextBox
         '
-        Me.NameTextBox2.Location = New System.Drawing.Point(144, 145)
-        Me.NameTextBox2.MaxLength = 4
-        Me.NameTextBox2.Multiline = True
-        Me.NameTextBox2.Name = Global.[Shared].StringDecoder2.DecodeString(490694797)
-        Me.NameTextBox2.Size = New System.Drawing.Size(37, 21)
-        Me.NameTextBox2.TabIndex = 27
-        Me.NameTextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.FilterGravelBottomTextBox.Location = New System.Drawing.Point(144, 145)
+        Me.FilterGravelBottomTextBox.MaxLength = 4
+        Me.FilterGravelBottomTextBox.Multiline = True
+        Me.FilterGravelBottomTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694797)
+        Me.FilterGravelBottomTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.FilterGravelBottomTextBox.TabIndex = 27
+        Me.FilterGravelBottomTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'AddressTextBox2
+        'FilterGravelTopTextBox
         '
-        Me.AddressTextBox2.Location = New System.Drawing.Point(96, 145)
-        Me.AddressTextBox2.MaxLength = 4
-        Me.AddressTextBox2.Multiline = True
-        Me.AddressTextBox2.Name = Global.Resources.StringDecoder.GetString(1261223271)
-        Me.AddressTextBox2.Size = New System.Drawing.Size(37, 21)
-        Me.AddressTextBox2.TabIndex = 26
-        Me.AddressTextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.FilterGravelTopTextBox.Location = New System.Drawing.Point(96, 145)
+        Me.FilterGravelTopTextBox.MaxLength = 4
+        Me.FilterGravelTopTextBox.Multiline = True
+        Me.FilterGravelTopTextBox.Name = Global.Resources.StringDecoder.GetString(1261223271)
+        Me.FilterGravelTopTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.FilterGravelTopTextBox.TabIndex = 26
+        Me.FilterGravelTopTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'FirstNameTextBox
+        'BentoniteBottomTextBox
         '
-        Me.FirstNameTextBox.Location = New System.Drawing.Point(144, 145)
-        Me.FirstNameTextBox.MaxLength = 4
-        Me.FirstNameTextBox.Multiline = True
-        Me.FirstNameTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223254)
-        Me.FirstNameTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.FirstNameTextBox.TabIndex = 25
-        Me.FirstNameTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.BentoniteBottomTextBox.Location = New System.Drawing.Point(144, 145)
+        Me.BentoniteBottomTextBox.MaxLength = 4
+        Me.BentoniteBottomTextBox.Multiline = True
+        Me.BentoniteBottomTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223254)
+        Me.BentoniteBottomTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.BentoniteBottomTextBox.TabIndex = 25
+        Me.BentoniteBottomTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'LastNameTextBox
+        'BentoniteTopTextBox
         '
-        Me.LastNameTextBox.Location = New System.Drawing.Point(96, 145)
-        Me.LastNameTextBox.MaxLength = 4
-        Me.LastNameTextBox.Multiline = True
-        Me.LastNameTextBox.Name = Global.Resources.CharTable.Decrypt(1261223232)
-        Me.LastNameTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.LastNameTextBox.TabIndex = 24
-        Me.LastNameTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.BentoniteTopTextBox.Location = New System.Drawing.Point(96, 145)
+        Me.BentoniteTopTextBox.MaxLength = 4
+        Me.BentoniteTopTextBox.Multiline = True
+        Me.BentoniteTopTextBox.Name = Global.Resources.CharTable.Decrypt(1261223232)
+        Me.BentoniteTopTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.BentoniteTopTextBox.TabIndex = 24
+        Me.BentoniteTopTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AddressLabel
         '
@@ -467,15 +467,15 @@ Partial Public Class DrillingEntryForm
         Me.AddressLabel.Size = New System.Drawing.Size(52, 21)
         Me.AddressLabel.Text = Global.Resources.StringDecoder3.GetString(1261223250)
         '
-        'CommentTextBox
+        'CasingBottomTextBox
         '
-        Me.CommentTextBox.Location = New System.Drawing.Point(144, 145)
-        Me.CommentTextBox.MaxLength = 4
-        Me.CommentTextBox.Multiline = True
-        Me.CommentTextBox.Name = Global.Resources.CharTable.Decrypt(1261223235)
-        Me.CommentTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.CommentTextBox.TabIndex = 23
-        Me.CommentTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.CasingBottomTextBox.Location = New System.Drawing.Point(144, 145)
+        Me.CasingBottomTextBox.MaxLength = 4
+        Me.CasingBottomTextBox.Multiline = True
+        Me.CasingBottomTextBox.Name = Global.Resources.CharTable.Decrypt(1261223235)
+        Me.CasingBottomTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.CasingBottomTextBox.TabIndex = 23
+        Me.CasingBottomTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'CommentLabel
         '
@@ -484,50 +484,50 @@ Partial Public Class DrillingEntryForm
         Me.CommentLabel.Size = New System.Drawing.Size(11, 21)
         Me.CommentLabel.Text = Global.Resources.StringDecoder3.GetString(1261223261)
         '
-        'MiddleNameTextBox
+        'CasingTopTextBox
         '
-        Me.MiddleNameTextBox.Location = New System.Drawing.Point(96, 145)
-        Me.MiddleNameTextBox.MaxLength = 4
-        Me.MiddleNameTextBox.Multiline = True
-        Me.MiddleNameTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223249)
-        Me.MiddleNameTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.MiddleNameTextBox.TabIndex = 22
-        Me.MiddleNameTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.CasingTopTextBox.Location = New System.Drawing.Point(96, 145)
+        Me.CasingTopTextBox.MaxLength = 4
+        Me.CasingTopTextBox.Multiline = True
+        Me.CasingTopTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223249)
+        Me.CasingTopTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.CasingTopTextBox.TabIndex = 22
+        Me.CasingTopTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'MiddleNameLabel
+        'DetailItemLabel
         '
-        Me.MiddleNameLabel.Location = New System.Drawing.Point(3, 146)
-        Me.MiddleNameLabel.Name = Global.[Shared].StringDecryptor.DecodeString(1261223248)
-        Me.MiddleNameLabel.Size = New System.Drawing.Size(101, 21)
-        Me.MiddleNameLabel.Text = Global.Resources.StringDecoder.GetString(1261223270)
+        Me.DetailItemLabel.Location = New System.Drawing.Point(3, 146)
+        Me.DetailItemLabel.Name = Global.[Shared].StringDecryptor.DecodeString(1261223248)
+        Me.DetailItemLabel.Size = New System.Drawing.Size(101, 21)
+        Me.DetailItemLabel.Text = Global.Resources.StringDecoder.GetString(1261223270)
         '
-        'OkButton
+        'EcUnitButton
         '
-        Me.OkButton.Font = New System.Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.OkButton.Location = New System.Drawing.Point(192, 102)
-        Me.OkButton.Name = Global.Resources.CharTable.Decrypt(1261223234)
-        Me.OkButton.Size = New System.Drawing.Size(43, 21)
-        Me.OkButton.TabIndex = 19
-        Me.OkButton.Text = Global.Resources.CharTable.Decrypt(1261223245)
+        Me.EcUnitButton.Font = New System.Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.EcUnitButton.Location = New System.Drawing.Point(192, 102)
+        Me.EcUnitButton.Name = Global.Resources.CharTable.Decrypt(1261223234)
+        Me.EcUnitButton.Size = New System.Drawing.Size(43, 21)
+        Me.EcUnitButton.TabIndex = 19
+        Me.EcUnitButton.Text = Global.Resources.CharTable.Decrypt(1261223245)
         '
-        'SearchTextBox
+        'EcTextBox
         '
-        Me.SearchTextBox.Location = New System.Drawing.Point(141, 102)
-        Me.SearchTextBox.MaxLength = 6
-        Me.SearchTextBox.Multiline = True
-        Me.SearchTextBox.Name = Global.Resources.StringDecoder.GetString(1261223265)
-        Me.SearchTextBox.Size = New System.Drawing.Size(53, 21)
-        Me.SearchTextBox.TabIndex = 17
-        Me.SearchTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.EcTextBox.Location = New System.Drawing.Point(141, 102)
+        Me.EcTextBox.MaxLength = 6
+        Me.EcTextBox.Multiline = True
+        Me.EcTextBox.Name = Global.Resources.StringDecoder.GetString(1261223265)
+        Me.EcTextBox.Size = New System.Drawing.Size(53, 21)
+        Me.EcTextBox.TabIndex = 17
+        Me.EcTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'FilterTextBox
+        'EcDecimalTextBox
         '
-        Me.FilterTextBox.Location = New System.Drawing.Point(176, 102)
-        Me.FilterTextBox.MaxLength = 1
-        Me.FilterTextBox.Multiline = True
-        Me.FilterTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694794)
-        Me.FilterTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.FilterTextBox.TabIndex = 18
+        Me.EcDecimalTextBox.Location = New System.Drawing.Point(176, 102)
+        Me.EcDecimalTextBox.MaxLength = 1
+        Me.EcDecimalTextBox.Multiline = True
+        Me.EcDecimalTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694794)
+        Me.EcDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.EcDecimalTextBox.TabIndex = 18
         '
         'FilterLabel
         '
@@ -550,15 +550,15 @@ Partial Public Class DrillingEntryForm
         Me.AddressLabel2.Size = New System.Drawing.Size(31, 21)
         Me.AddressLabel2.Text = Global.Resources.CharTable.Decrypt(1261223244)
         '
-        'PhoneTextBox2
+        'WorkingWaterTextBox
         '
-        Me.PhoneTextBox2.Location = New System.Drawing.Point(72, 102)
-        Me.PhoneTextBox2.MaxLength = 5
-        Me.PhoneTextBox2.Multiline = True
-        Me.PhoneTextBox2.Name = Global.[Shared].StringDecoder2.DecodeString(490694793)
-        Me.PhoneTextBox2.Size = New System.Drawing.Size(37, 21)
-        Me.PhoneTextBox2.TabIndex = 16
-        Me.PhoneTextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.WorkingWaterTextBox.Location = New System.Drawing.Point(72, 102)
+        Me.WorkingWaterTextBox.MaxLength = 5
+        Me.WorkingWaterTextBox.Multiline = True
+        Me.WorkingWaterTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694793)
+        Me.WorkingWaterTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.WorkingWaterTextBox.TabIndex = 16
+        Me.WorkingWaterTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'NameLabel
         '
@@ -613,63 +613,63 @@ Partial Public Class DrillingEntryForm
         Me.DescriptionLabel.Size = New System.Drawing.Size(89, 20)
         Me.DescriptionLabel.Text = Global.Resources.StringDecoder.GetString(1261223264)
         '
-        'SearchTextBox2
+        'LatitudeDecimalTextBox
         '
-        Me.SearchTextBox2.Font = New System.Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.SearchTextBox2.Location = New System.Drawing.Point(88, 79)
-        Me.SearchTextBox2.MaxLength = 6
-        Me.SearchTextBox2.Multiline = True
-        Me.SearchTextBox2.Name = Global.Resources.StringDecoder.GetString(1261223267)
-        Me.SearchTextBox2.Size = New System.Drawing.Size(42, 21)
-        Me.SearchTextBox2.TabIndex = 12
+        Me.LatitudeDecimalTextBox.Font = New System.Drawing.Font(Global.Resources.CharTable.Decrypt(1261223021), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LatitudeDecimalTextBox.Location = New System.Drawing.Point(88, 79)
+        Me.LatitudeDecimalTextBox.MaxLength = 6
+        Me.LatitudeDecimalTextBox.Multiline = True
+        Me.LatitudeDecimalTextBox.Name = Global.Resources.StringDecoder.GetString(1261223267)
+        Me.LatitudeDecimalTextBox.Size = New System.Drawing.Size(42, 21)
+        Me.LatitudeDecimalTextBox.TabIndex = 12
         '
-        'SaveButton
+        'GpsButton
         '
-        Me.SaveButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.SaveButton.Location = New System.Drawing.Point(4, 79)
-        Me.SaveButton.Name = Global.[Shared].StringDecoder.Decode(490694819)
-        Me.SaveButton.Size = New System.Drawing.Size(29, 21)
-        Me.SaveButton.TabIndex = 9
-        Me.SaveButton.Text = Global.[Shared].StringDecoder.Decode(490694818)
+        Me.GpsButton.Font = New System.Drawing.Font(Global.Resources.StringDecoder.GetString(1261223031), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.GpsButton.Location = New System.Drawing.Point(4, 79)
+        Me.GpsButton.Name = Global.[Shared].StringDecoder.Decode(490694819)
+        Me.GpsButton.Size = New System.Drawing.Size(29, 21)
+        Me.GpsButton.TabIndex = 9
+        Me.GpsButton.Text = Global.[Shared].StringDecoder.Decode(490694818)
         '
-        'CancelButton
+        'LatitudeNsButton
         '
-        Me.CancelButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder2.DecodeString(490695076), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.CancelButton.Location = New System.Drawing.Point(36, 79)
-        Me.CancelButton.Name = Global.Resources.StringDecoder2.Decode(1261223252)
-        Me.CancelButton.Size = New System.Drawing.Size(18, 21)
-        Me.CancelButton.TabIndex = 10
-        Me.CancelButton.Text = Global.Resources.StringDecoder2.Decode(1261223255)
+        Me.LatitudeNsButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder2.DecodeString(490695076), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.LatitudeNsButton.Location = New System.Drawing.Point(36, 79)
+        Me.LatitudeNsButton.Name = Global.Resources.StringDecoder2.Decode(1261223252)
+        Me.LatitudeNsButton.Size = New System.Drawing.Size(18, 21)
+        Me.LatitudeNsButton.TabIndex = 10
+        Me.LatitudeNsButton.Text = Global.Resources.StringDecoder2.Decode(1261223255)
         '
-        'ResetButton
+        'LongitudeEwButton
         '
-        Me.ResetButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.ResetButton.Location = New System.Drawing.Point(138, 79)
-        Me.ResetButton.Name = Global.[Shared].StringDecoder3.DecodeString(490694791)
-        Me.ResetButton.Size = New System.Drawing.Size(18, 21)
-        Me.ResetButton.TabIndex = 13
-        Me.ResetButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694790)
+        Me.LongitudeEwButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.LongitudeEwButton.Location = New System.Drawing.Point(138, 79)
+        Me.LongitudeEwButton.Name = Global.[Shared].StringDecoder3.DecodeString(490694791)
+        Me.LongitudeEwButton.Size = New System.Drawing.Size(18, 21)
+        Me.LongitudeEwButton.TabIndex = 13
+        Me.LongitudeEwButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694790)
         '
-        'PhoneTextBox
+        'LongitudeTextBox
         '
-        Me.PhoneTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.PhoneTextBox.Location = New System.Drawing.Point(154, 79)
-        Me.PhoneTextBox.MaxLength = 3
-        Me.PhoneTextBox.Multiline = True
-        Me.PhoneTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223250)
-        Me.PhoneTextBox.Size = New System.Drawing.Size(30, 21)
-        Me.PhoneTextBox.TabIndex = 14
-        Me.PhoneTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.LongitudeTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LongitudeTextBox.Location = New System.Drawing.Point(154, 79)
+        Me.LongitudeTextBox.MaxLength = 3
+        Me.LongitudeTextBox.Multiline = True
+        Me.LongitudeTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223250)
+        Me.LongitudeTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.LongitudeTextBox.TabIndex = 14
+        Me.LongitudeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'AddressTextBox
+        'LongitudeDecimalTextBox
         '
-        Me.AddressTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.AddressTextBox.Location = New System.Drawing.Point(189, 79)
-        Me.AddressTextBox.MaxLength = 6
-        Me.AddressTextBox.Multiline = True
-        Me.AddressTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694795)
-        Me.AddressTextBox.Size = New System.Drawing.Size(42, 21)
-        Me.AddressTextBox.TabIndex = 15
+        Me.LongitudeDecimalTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LongitudeDecimalTextBox.Location = New System.Drawing.Point(189, 79)
+        Me.LongitudeDecimalTextBox.MaxLength = 6
+        Me.LongitudeDecimalTextBox.Multiline = True
+        Me.LongitudeDecimalTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490694795)
+        Me.LongitudeDecimalTextBox.Size = New System.Drawing.Size(42, 21)
+        Me.LongitudeDecimalTextBox.TabIndex = 15
         '
         'PhoneLabel
         '
@@ -678,16 +678,16 @@ Partial Public Class DrillingEntryForm
         Me.PhoneLabel.Size = New System.Drawing.Size(10, 20)
         Me.PhoneLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695027)
         '
-        'ZipTextBox
+        'LatitudeTextBox
         '
-        Me.ZipTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
-        Me.ZipTextBox.Location = New System.Drawing.Point(53, 79)
-        Me.ZipTextBox.MaxLength = 2
-        Me.ZipTextBox.Multiline = True
-        Me.ZipTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694785)
-        Me.ZipTextBox.Size = New System.Drawing.Size(30, 21)
-        Me.ZipTextBox.TabIndex = 11
-        Me.ZipTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.LatitudeTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LatitudeTextBox.Location = New System.Drawing.Point(53, 79)
+        Me.LatitudeTextBox.MaxLength = 2
+        Me.LatitudeTextBox.Multiline = True
+        Me.LatitudeTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694785)
+        Me.LatitudeTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.LatitudeTextBox.TabIndex = 11
+        Me.LatitudeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ZipLabel
         '
@@ -696,14 +696,14 @@ Partial Public Class DrillingEntryForm
         Me.ZipLabel.Size = New System.Drawing.Size(10, 20)
         Me.ZipLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695027)
         '
-        'SubmitButton
+        'GroundLevelPlusMinusButton
         '
-        Me.SubmitButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.SubmitButton.Location = New System.Drawing.Point(106, 59)
-        Me.SubmitButton.Name = Global.Resources.CharTable.Decrypt(1261223247)
-        Me.SubmitButton.Size = New System.Drawing.Size(16, 21)
-        Me.SubmitButton.TabIndex = 3
-        Me.SubmitButton.Text = Global.Resources.StringDecoder.GetString(1261223266)
+        Me.GroundLevelPlusMinusButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490694962), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.GroundLevelPlusMinusButton.Location = New System.Drawing.Point(106, 59)
+        Me.GroundLevelPlusMinusButton.Name = Global.Resources.CharTable.Decrypt(1261223247)
+        Me.GroundLevelPlusMinusButton.Size = New System.Drawing.Size(16, 21)
+        Me.GroundLevelPlusMinusButton.TabIndex = 3
+        Me.GroundLevelPlusMinusButton.Text = Global.Resources.StringDecoder.GetString(1261223266)
         '
         'EmailLabel
         '
@@ -712,15 +712,15 @@ Partial Public Class DrillingEntryForm
         Me.EmailLabel.Size = New System.Drawing.Size(52, 21)
         Me.EmailLabel.Text = Global.Resources.StringDecoder3.GetString(1261223263)
         '
-        'AgeTextBox
+        'GroundLevelTextBox
         '
-        Me.AgeTextBox.Location = New System.Drawing.Point(120, 59)
-        Me.AgeTextBox.MaxLength = 4
-        Me.AgeTextBox.Multiline = True
-        Me.AgeTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694784)
-        Me.AgeTextBox.Size = New System.Drawing.Size(37, 21)
-        Me.AgeTextBox.TabIndex = 4
-        Me.AgeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GroundLevelTextBox.Location = New System.Drawing.Point(120, 59)
+        Me.GroundLevelTextBox.MaxLength = 4
+        Me.GroundLevelTextBox.Multiline = True
+        Me.GroundLevelTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694784)
+        Me.GroundLevelTextBox.Size = New System.Drawing.Size(37, 21)
+        Me.GroundLevelTextBox.TabIndex = 4
+        Me.GroundLevelTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AgeLabel
         '
@@ -771,13 +771,13 @@ Partial Public Class DrillingEntryForm
         Me.CityLabel.Size = New System.Drawing.Size(10, 21)
         Me.CityLabel.Text = Global.Resources.StringDecoder.GetString(1261223279)
         '
-        'CityTextBox
+        'GroundLevelDecimalTextBox
         '
-        Me.CityTextBox.Location = New System.Drawing.Point(163, 59)
-        Me.CityTextBox.MaxLength = 1
-        Me.CityTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223254)
-        Me.CityTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.CityTextBox.TabIndex = 5
+        Me.GroundLevelDecimalTextBox.Location = New System.Drawing.Point(163, 59)
+        Me.GroundLevelDecimalTextBox.MaxLength = 1
+        Me.GroundLevelDecimalTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223254)
+        Me.GroundLevelDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.GroundLevelDecimalTextBox.TabIndex = 5
         '
         'StatusLabel
         '

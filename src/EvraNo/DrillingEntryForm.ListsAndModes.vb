@@ -4,7 +4,7 @@ Partial Public Class DrillingEntryForm
 
 
     ''' <summary>
-    ''' Toggles the list between a tall layout (Close and Reset hidden) and a short one (buttons
+    ''' Toggles the list between a tall layout (edit and remove buttons hidden) and a short one (buttons
     ''' shown), then steers the scroll position. The list box scrolls to keep the selected row
     ''' visible, so the method selects a far row first and steps back toward the current one,
     ''' leaving nearby rows in view.
@@ -22,14 +22,14 @@ Partial Public Class DrillingEntryForm
                 ' Height is scaled by the shared pixel factor while Top is not; with a factor of 2
                 ' the list becomes 506 pixels tall.
                 ItemsListBox.Height = 253 * Global.[Shared].SharedState.intPixelFactor
-                CloseButton.Visible = False
-                ResetButton2.Visible = False
+                EditDetailItemButton.Visible = False
+                RemoveDetailItemButton.Visible = False
             Case Else
                 ActionMenuItem.Text = Global.Resources.StringDecoder.GetString(1261223259)
                 ItemsListBox.Top = 169
                 ItemsListBox.Height = 72 * Global.[Shared].SharedState.intPixelFactor
-                CloseButton.Visible = True
-                ResetButton2.Visible = True
+                EditDetailItemButton.Visible = True
+                RemoveDetailItemButton.Visible = True
         End Select
         ' Clearing here makes every assignment below a real change of selection, so each one can
         ' move the scroll position.
@@ -74,12 +74,12 @@ Partial Public Class DrillingEntryForm
     End Sub
 
     ''' <summary>
-    ''' When AgeTextBox holds the one value tested here, the label shows fixed text. Otherwise it
+    ''' When GroundLevelTextBox holds the one value tested here, the label shows fixed text. Otherwise it
     ''' shows a prefix followed by the current StatusComboBox text, so the label follows the chosen
     ''' status.
     ''' </summary>
-    Private Sub UpdateCaption(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusComboBox.SelectedIndexChanged, AgeTextBox.TextChanged
-        If AgeTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
+    Private Sub UpdateCaption(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusComboBox.SelectedIndexChanged, GroundLevelTextBox.TextChanged
+        If GroundLevelTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
             AgeLabel.Text = Global.Resources.StringDecoder2.Decode(1261223258)
         Else
             AgeLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261223268) & StatusComboBox.Text
@@ -94,24 +94,24 @@ Partial Public Class DrillingEntryForm
     Private Sub ResetControlTexts()
         RegionLabel.Text = Global.Resources.StringDecoder2.Decode(1261222983)
         WebsiteLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        AgeTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
-        CityTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
-        SubmitButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223271)
-        NotesTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-        CityTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
-        CancelButton2.Text = Global.Resources.CharTable.Decrypt(1261223250)
-        TaxTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        TotalTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        LastNameTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
-        FirstNameTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
-        MiddleNameTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        CommentTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-        AddressTextBox2.Text = Global.Resources.StringDecoder.GetString(1261222976)
-        NameTextBox2.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        GroundLevelTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        GroundLevelDecimalTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        GroundLevelPlusMinusButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223271)
+        TopOfPipeTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        GroundLevelDecimalTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        TopOfPipePlusMinusButton.Text = Global.Resources.CharTable.Decrypt(1261223250)
+        FilterTopTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        FilterBottomTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        BentoniteTopTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        BentoniteBottomTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        CasingTopTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        CasingBottomTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        FilterGravelTopTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        FilterGravelBottomTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
         StatusComboBox.Items.Clear()
         StatusComboBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        ' Focus goes to AgeTextBox last, so entry restarts at that field once the texts are reset.
-        AgeTextBox.Focus()
+        ' Focus goes to GroundLevelTextBox last, so entry restarts at that field once the texts are reset.
+        GroundLevelTextBox.Focus()
     End Sub
 
     ''' <summary>
@@ -167,7 +167,7 @@ Partial Public Class DrillingEntryForm
         ' it.
         CategoryComboBox.Text = Global.Resources.CharTable.Decrypt(1261223261)
 
-        MiddleNameLabel.Text = Global.Resources.StringDecoder2.Decode(1261223270)
+        DetailItemLabel.Text = Global.Resources.StringDecoder2.Decode(1261223270)
 
     End Sub
 
@@ -179,108 +179,108 @@ Partial Public Class DrillingEntryForm
     ''' </summary>
     Private Sub ApplyModeVisibility(ByVal strMode As String)
 
-        NotesTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
-        DiscountTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
-        CancelButton2.Text = Global.[Shared].StringDecryptor.DecodeString(1261223271)
-        MiddleNameTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-        CommentTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
-        TaxTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
-        TotalTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        AddressTextBox2.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        NameTextBox2.Text = Global.[Shared].StringDecoder.Decode(490695054)
-        LastNameTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
-        FirstNameTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        EmailTextBox2.Text = Global.Resources.StringDecoder3.GetString(1261222982)
-        FaxTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        TopOfPipeTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        TopOfPipeDecimalTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        TopOfPipePlusMinusButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223271)
+        CasingTopTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        CasingBottomTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        FilterTopTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        FilterBottomTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        FilterGravelTopTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        FilterGravelBottomTextBox.Text = Global.[Shared].StringDecoder.Decode(490695054)
+        BentoniteTopTextBox.Text = Global.[Shared].StringDecoder2.DecodeString(490695055)
+        BentoniteBottomTextBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        GroundwaterLevelTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+        GroundwaterLevelDecimalTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
 
         ' This mode hides every mode-dependent input and label and blanks the caption, returning
         ' the form to its bare layout.
         If strMode = Global.[Shared].StringDecoder.Decode(490694839) Then
-            MiddleNameLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-            CancelButton2.Visible = False
-            NotesTextBox.Visible = False
+            DetailItemLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+            TopOfPipePlusMinusButton.Visible = False
+            TopOfPipeTextBox.Visible = False
             TaxLabel.Visible = False
-            DiscountTextBox.Visible = False
+            TopOfPipeDecimalTextBox.Visible = False
             TotalLabel.Visible = False
             CommentLabel.Visible = False
             AddressLabel.Visible = False
-            MiddleNameTextBox.Visible = False
-            CommentTextBox.Visible = False
-            TaxTextBox.Visible = False
-            TotalTextBox.Visible = False
-            AddressTextBox2.Visible = False
-            NameTextBox2.Visible = False
-            LastNameTextBox.Visible = False
-            FirstNameTextBox.Visible = False
-            EmailTextBox2.Visible = False
-            FaxTextBox.Visible = False
+            CasingTopTextBox.Visible = False
+            CasingBottomTextBox.Visible = False
+            FilterTopTextBox.Visible = False
+            FilterBottomTextBox.Visible = False
+            FilterGravelTopTextBox.Visible = False
+            FilterGravelBottomTextBox.Visible = False
+            BentoniteTopTextBox.Visible = False
+            BentoniteBottomTextBox.Visible = False
+            GroundwaterLevelTextBox.Visible = False
+            GroundwaterLevelDecimalTextBox.Visible = False
         End If
 
-        ' Caption is the mode text plus a suffix. This mode shows CancelButton2, NotesTextBox,
-        ' DiscountTextBox and their labels, and focuses the first input so typing can start at
+        ' Caption is the mode text plus a suffix. This mode shows TopOfPipePlusMinusButton, TopOfPipeTextBox,
+        ' TopOfPipeDecimalTextBox and their labels, and focuses the first input so typing can start at
         ' once.
         If strMode = Global.[Shared].StringDecoder2.DecodeString(490694784) Then
-            MiddleNameLabel.Text = strMode & Global.Resources.StringDecoder2.Decode(1261223265)
-            CancelButton2.Visible = True
-            NotesTextBox.Visible = True
+            DetailItemLabel.Text = strMode & Global.Resources.StringDecoder2.Decode(1261223265)
+            TopOfPipePlusMinusButton.Visible = True
+            TopOfPipeTextBox.Visible = True
             TaxLabel.Visible = True
-            DiscountTextBox.Visible = True
+            TopOfPipeDecimalTextBox.Visible = True
             TotalLabel.Visible = True
-            NotesTextBox.Focus()
+            TopOfPipeTextBox.Focus()
         End If
 
-        ' Shows MiddleNameTextBox and CommentTextBox with CommentLabel and AddressLabel. Those two
+        ' Shows CasingTopTextBox and CasingBottomTextBox with CommentLabel and AddressLabel. Those two
         ' labels are shared with the next three modes.
         If strMode = Global.Resources.CharTable.Decrypt(1261223260) Then
-            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecryptor.DecodeString(1261223264)
-            MiddleNameTextBox.Visible = True
+            DetailItemLabel.Text = strMode & Global.[Shared].StringDecryptor.DecodeString(1261223264)
+            CasingTopTextBox.Visible = True
             CommentLabel.Visible = True
-            CommentTextBox.Visible = True
+            CasingBottomTextBox.Visible = True
             AddressLabel.Visible = True
-            MiddleNameTextBox.Focus()
+            CasingTopTextBox.Focus()
         End If
 
-        ' Shows TaxTextBox and TotalTextBox with the shared labels and focuses TaxTextBox.
+        ' Shows FilterTopTextBox and FilterBottomTextBox with the shared labels and focuses FilterTopTextBox.
         If strMode = Global.Resources.StringDecoder.GetString(1261223275) Then
-            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecoder2.DecodeString(490694813)
-            TaxTextBox.Visible = True
+            DetailItemLabel.Text = strMode & Global.[Shared].StringDecoder2.DecodeString(490694813)
+            FilterTopTextBox.Visible = True
             CommentLabel.Visible = True
-            TotalTextBox.Visible = True
+            FilterBottomTextBox.Visible = True
             AddressLabel.Visible = True
-            TaxTextBox.Focus()
+            FilterTopTextBox.Focus()
         End If
 
-        ' Shows AddressTextBox2 and NameTextBox2 with the shared labels and focuses
-        ' AddressTextBox2.
+        ' Shows FilterGravelTopTextBox and FilterGravelBottomTextBox with the shared labels and focuses
+        ' FilterGravelTopTextBox.
         If strMode = Global.Resources.StringDecoder3.GetString(1261223267) Then
-            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecoder.Decode(490694838)
-            AddressTextBox2.Visible = True
+            DetailItemLabel.Text = strMode & Global.[Shared].StringDecoder.Decode(490694838)
+            FilterGravelTopTextBox.Visible = True
             CommentLabel.Visible = True
-            NameTextBox2.Visible = True
+            FilterGravelBottomTextBox.Visible = True
             AddressLabel.Visible = True
-            AddressTextBox2.Focus()
+            FilterGravelTopTextBox.Focus()
         End If
 
-        ' Shows LastNameTextBox and FirstNameTextBox with the shared labels and focuses
-        ' LastNameTextBox.
+        ' Shows BentoniteTopTextBox and BentoniteBottomTextBox with the shared labels and focuses
+        ' BentoniteTopTextBox.
         If strMode = Global.[Shared].StringDecryptor.DecodeString(1261223267) Then
-            MiddleNameLabel.Text = strMode & Global.[Shared].StringDecoder3.DecodeString(490695165)
-            LastNameTextBox.Visible = True
+            DetailItemLabel.Text = strMode & Global.[Shared].StringDecoder3.DecodeString(490695165)
+            BentoniteTopTextBox.Visible = True
             CommentLabel.Visible = True
-            FirstNameTextBox.Visible = True
+            BentoniteBottomTextBox.Visible = True
             AddressLabel.Visible = True
-            LastNameTextBox.Focus()
+            BentoniteTopTextBox.Focus()
         End If
 
         ' Uses the same caption suffix as the second mode and shares TaxLabel with it. Shows
-        ' EmailTextBox2 and FaxTextBox and focuses EmailTextBox2.
+        ' GroundwaterLevelTextBox and GroundwaterLevelDecimalTextBox and focuses GroundwaterLevelTextBox.
         If strMode = Global.[Shared].StringDecoder2.DecodeString(490694812) Then
-            MiddleNameLabel.Text = strMode & Global.Resources.StringDecoder2.Decode(1261223265)
-            EmailTextBox2.Visible = True
+            DetailItemLabel.Text = strMode & Global.Resources.StringDecoder2.Decode(1261223265)
+            GroundwaterLevelTextBox.Visible = True
             TaxLabel.Visible = True
-            FaxTextBox.Visible = True
+            GroundwaterLevelDecimalTextBox.Visible = True
             AddressLabel.Visible = True
-            EmailTextBox2.Focus()
+            GroundwaterLevelTextBox.Focus()
         End If
 
     End Sub

@@ -20,43 +20,43 @@ Partial Public Class DrillingEntryForm
         StatusComboBox.Text = If(curDrilling.SurfaceType <> [Shared].StringDecoder2.DecodeString(490695055), curDrilling.SurfaceType, If(SharedState.strMaaiveldType <> Global.Resources.StringDecoder.GetString(1261222976), SharedState.strMaaiveldType, [Shared].StringDecryptor.DecodeString(1261222979)))
         ' One stored string is split across two boxes by two helper calls. SaveDrillingData later
         ' joins the boxes back together.
-        AgeTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.SurfaceLevel)
-        CityTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.SurfaceLevel, 1)
+        GroundLevelTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.SurfaceLevel)
+        GroundLevelDecimalTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.SurfaceLevel, 1)
 
         ' The caption picked here matters beyond display: SaveDrillingData tests the first
-        ' character of SubmitButton.Text to choose how SurfaceLevel is composed.
+        ' character of GroundLevelPlusMinusButton.Text to choose how SurfaceLevel is composed.
         If DrillingHelpers.NormalizeFileName(curDrilling.SurfaceLevel) <> [Shared].StringDecryptor.DecodeString(1261223247) Then
-            SubmitButton.Text = [Shared].StringDecryptor.DecodeString(1261223271)
+            GroundLevelPlusMinusButton.Text = [Shared].StringDecryptor.DecodeString(1261223271)
         Else
-            SubmitButton.Text = Global.Resources.StringDecoder2.Decode(1261223156)
+            GroundLevelPlusMinusButton.Text = Global.Resources.StringDecoder2.Decode(1261223156)
         End If
 
         'PEILBUIS
-        NotesTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.GaugeTubeTopRelatedToSurfaceLevel)
+        TopOfPipeTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.GaugeTubeTopRelatedToSurfaceLevel)
         ' Only read back by code outside this document; SaveDrillingData does not write
         ' GaugeTubeTopRelatedToSurfaceLevel.
-        DiscountTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.GaugeTubeTopRelatedToSurfaceLevel, 1)
+        TopOfPipeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.GaugeTubeTopRelatedToSurfaceLevel, 1)
 
 
         ' Latitude tests with <> while longitude below tests with =, so the two captions are
         ' picked by opposite comparisons.
         If DrillingHelpers.NormalizeFileName(curDrilling.Lattitude) <> Global.Resources.StringDecoder2.Decode(1261223156) Then
-            CancelButton.Text = Global.Resources.StringDecoder2.Decode(1261223255)
+            LatitudeNsButton.Text = Global.Resources.StringDecoder2.Decode(1261223255)
         Else
-            CancelButton.Text = [Shared].StringDecryptor.DecodeString(1261223266)
+            LatitudeNsButton.Text = [Shared].StringDecryptor.DecodeString(1261223266)
         End If
-        ZipTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.Lattitude)
+        LatitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.Lattitude)
         ' The coordinates pass 6 to ExtractSegment, whereas the level, gauge tube and EC values
         ' pass 1.
-        SearchTextBox2.Text = DrillingHelpers.ExtractSegment(curDrilling.Lattitude, 6)
+        LatitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.Lattitude, 6)
 
         If DrillingHelpers.NormalizeFileName(curDrilling.Longitude) = [Shared].StringDecryptor.DecodeString(1261223247) Then
-            ResetButton.Text = Global.Resources.StringDecoder2.Decode(1261223264)
+            LongitudeEwButton.Text = Global.Resources.StringDecoder2.Decode(1261223264)
         Else
-            ResetButton.Text = [Shared].StringDecryptor.DecodeString(1261223277)
+            LongitudeEwButton.Text = [Shared].StringDecryptor.DecodeString(1261223277)
         End If
-        PhoneTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.Longitude)
-        AddressTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.Longitude, 6)
+        LongitudeTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.Longitude)
+        LongitudeDecimalTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.Longitude, 6)
 
         ' The status built from the drilling, with arguments 1 and 0, only chooses the font style
         ' passed to SetFieldFontStyle.
@@ -66,36 +66,36 @@ Partial Public Class DrillingEntryForm
             SetFieldFontStyle(True)
         End If
 
-        PhoneTextBox2.Text = curDrilling.UsedWorkingWater
+        WorkingWaterTextBox.Text = curDrilling.UsedWorkingWater
 
         ' These three unit checks are independent Ifs. If ECUnit matches none of them,
-        ' SearchTextBox keeps its previous width and MaxLength, and OkButton keeps its previous
+        ' EcTextBox keeps its previous width and MaxLength, and EcUnitButton keeps its previous
         ' caption. For example, with intPixelFactor 2 the box is 106 pixels wide for six
         ' characters, or 60 pixels for three.
         If curDrilling.ECUnit = Global.Resources.StringDecoder2.Decode(1261223267) Then
-            SearchTextBox.Width = 53 * SharedState.intPixelFactor
-            SearchTextBox.MaxLength = 6
-            OkButton.Text = Global.Resources.StringDecoder3.GetString(1261223279)
+            EcTextBox.Width = 53 * SharedState.intPixelFactor
+            EcTextBox.MaxLength = 6
+            EcUnitButton.Text = Global.Resources.StringDecoder3.GetString(1261223279)
         End If
 
         If curDrilling.ECUnit = [Shared].StringDecryptor.DecodeString(1261223276) Then
-            SearchTextBox.Width = 30 * SharedState.intPixelFactor
-            SearchTextBox.MaxLength = 3
-            OkButton.Text = [Shared].StringDecoder3.DecodeString(490694807)
+            EcTextBox.Width = 30 * SharedState.intPixelFactor
+            EcTextBox.MaxLength = 3
+            EcUnitButton.Text = [Shared].StringDecoder3.DecodeString(490694807)
         End If
 
         If curDrilling.ECUnit = Global.Resources.StringDecoder2.Decode(1261223266) Then
-            SearchTextBox.Width = 30 * SharedState.intPixelFactor
-            SearchTextBox.MaxLength = 3
-            OkButton.Text = Global.Resources.StringDecoder3.GetString(1261223278)
+            EcTextBox.Width = 30 * SharedState.intPixelFactor
+            EcTextBox.MaxLength = 3
+            EcUnitButton.Text = Global.Resources.StringDecoder3.GetString(1261223278)
         End If
 
-        ' Read after the unit checks, so it records whatever caption OkButton ends up with,
+        ' Read after the unit checks, so it records whatever caption EcUnitButton ends up with,
         ' including one left over from an earlier load.
-        SharedState.strECLastUsedUnit = OkButton.Text
+        SharedState.strECLastUsedUnit = EcUnitButton.Text
 
-        SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.EC)
-        FilterTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.EC, 1)
+        EcTextBox.Text = DrillingHelpers.ExtractIdentifier(curDrilling.EC)
+        EcDecimalTextBox.Text = DrillingHelpers.ExtractSegment(curDrilling.EC, 1)
 
         PopulateItems()
 
@@ -138,16 +138,16 @@ Partial Public Class DrillingEntryForm
 
         ' The value is composed twice, once to compare and once to assign. IIf is an ordinary
         ' function, so both branches and every decoder call are evaluated, and the Object it
-        ' returns needs ToString. With a prefix P and a separator S, Age 1 and City 20 give P1S20;
-        ' without the prefix they give 1S20. The separator part switches on whether CityTextBox
+        ' returns needs ToString. With a prefix P and a separator S, ground level 1 and decimals 20 give P1S20;
+        ' without the prefix they give 1S20. The separator part switches on whether GroundLevelDecimalTextBox
         ' differs from a constant.
-        If (curDrilling.SurfaceLevel <> IIf(Mid(SubmitButton.Text, 1, 1) = Global.Resources.CharTable.Decrypt(1261223052), _
-                Global.Resources.StringDecoder3.GetString(1261223261) & AgeTextBox.Text & IIf(CityTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), [Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & CityTextBox.Text, _
-                AgeTextBox.Text & IIf(CityTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055), [Shared].StringDecryptor.DecodeString(1261223154), [Shared].StringDecoder3.DecodeString(490695052)).ToString() & CityTextBox.Text).ToString()) Then
+        If (curDrilling.SurfaceLevel <> IIf(Mid(GroundLevelPlusMinusButton.Text, 1, 1) = Global.Resources.CharTable.Decrypt(1261223052), _
+                Global.Resources.StringDecoder3.GetString(1261223261) & GroundLevelTextBox.Text & IIf(GroundLevelDecimalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), [Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & GroundLevelDecimalTextBox.Text, _
+                GroundLevelTextBox.Text & IIf(GroundLevelDecimalTextBox.Text <> [Shared].StringDecoder2.DecodeString(490695055), [Shared].StringDecryptor.DecodeString(1261223154), [Shared].StringDecoder3.DecodeString(490695052)).ToString() & GroundLevelDecimalTextBox.Text).ToString()) Then
 
-            curDrilling.SurfaceLevel = IIf(Mid(SubmitButton.Text, 1, 1) = Global.Resources.StringDecoder.GetString(1261223295), _
-                [Shared].StringDecryptor.DecodeString(1261223247) & AgeTextBox.Text & IIf(CityTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & CityTextBox.Text, _
-                AgeTextBox.Text & IIf(CityTextBox.Text <> [Shared].StringDecoder.Decode(490695054), [Shared].StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() & CityTextBox.Text).ToString()
+            curDrilling.SurfaceLevel = IIf(Mid(GroundLevelPlusMinusButton.Text, 1, 1) = Global.Resources.StringDecoder.GetString(1261223295), _
+                [Shared].StringDecryptor.DecodeString(1261223247) & GroundLevelTextBox.Text & IIf(GroundLevelDecimalTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & GroundLevelDecimalTextBox.Text, _
+                GroundLevelTextBox.Text & IIf(GroundLevelDecimalTextBox.Text <> [Shared].StringDecoder.Decode(490695054), [Shared].StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() & GroundLevelDecimalTextBox.Text).ToString()
             DrillingHelpers.MarkDataChanged()
 
         End If
@@ -157,13 +157,13 @@ Partial Public Class DrillingEntryForm
         ' MarkDataChanged.
         If (_firstFieldEdited) Then
 
-            If (curDrilling.Lattitude <> IIf(Mid(CancelButton.Text, 1, 1) = Global.Resources.StringDecoder3.GetString(1261223273), _
-                    [Shared].StringDecoder2.DecodeString(490694948) & ZipTextBox.Text & IIf(SearchTextBox2.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), [Shared].StringDecryptor.DecodeString(1261222979)).ToString() & SearchTextBox2.Text, _
-                    ZipTextBox.Text & IIf(SearchTextBox2.Text <> [Shared].StringDecoder3.DecodeString(490695052), [Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & SearchTextBox2.Text).ToString()) Then
+            If (curDrilling.Lattitude <> IIf(Mid(LatitudeNsButton.Text, 1, 1) = Global.Resources.StringDecoder3.GetString(1261223273), _
+                    [Shared].StringDecoder2.DecodeString(490694948) & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), [Shared].StringDecryptor.DecodeString(1261222979)).ToString() & LatitudeDecimalTextBox.Text, _
+                    LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052), [Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & LatitudeDecimalTextBox.Text).ToString()) Then
 
-                curDrilling.Lattitude = IIf(Mid(CancelButton.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223266), _
-                    [Shared].StringDecoder.Decode(490694987) & ZipTextBox.Text & IIf(SearchTextBox2.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), [Shared].StringDecoder2.DecodeString(490695055)).ToString() & SearchTextBox2.Text, _
-                    ZipTextBox.Text & IIf(SearchTextBox2.Text <> Global.Resources.StringDecoder2.Decode(1261222983), [Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & SearchTextBox2.Text).ToString()
+                curDrilling.Lattitude = IIf(Mid(LatitudeNsButton.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223266), _
+                    [Shared].StringDecoder.Decode(490694987) & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982), Global.Resources.StringDecoder.GetString(1261223273), [Shared].StringDecoder2.DecodeString(490695055)).ToString() & LatitudeDecimalTextBox.Text, _
+                    LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983), [Shared].StringDecoder3.DecodeString(490695027), Global.Resources.StringDecoder.GetString(1261222976)).ToString() & LatitudeDecimalTextBox.Text).ToString()
                 DrillingHelpers.MarkDataChanged()
 
             End If
@@ -175,17 +175,17 @@ Partial Public Class DrillingEntryForm
 
         End If
 
-        ' Mirrors the latitude block for longitude, but uses ResetButton, PhoneTextBox and
-        ' AddressTextBox. It also rewrites the same GPS metadata fields.
+        ' Mirrors the latitude block for longitude, but uses LongitudeEwButton, LongitudeTextBox and
+        ' LongitudeDecimalTextBox. It also rewrites the same GPS metadata fields.
         If (_isDirty) Then
 
-            If (curDrilling.Longitude <> IIf(Mid(ResetButton.Text, 1, 1) = Global.Resources.StringDecoder.GetString(1261223294), _
-                    [Shared].StringDecryptor.DecodeString(1261223247) & PhoneTextBox.Text & IIf(AddressTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & AddressTextBox.Text, _
-                    PhoneTextBox.Text & IIf(AddressTextBox.Text <> [Shared].StringDecoder.Decode(490695054), [Shared].StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() & AddressTextBox.Text).ToString()) Then
+            If (curDrilling.Longitude <> IIf(Mid(LongitudeEwButton.Text, 1, 1) = Global.Resources.StringDecoder.GetString(1261223294), _
+                    [Shared].StringDecryptor.DecodeString(1261223247) & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & LongitudeDecimalTextBox.Text, _
+                    LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> [Shared].StringDecoder.Decode(490695054), [Shared].StringDecoder2.DecodeString(490695034), Global.Resources.StringDecoder2.Decode(1261222983)).ToString() & LongitudeDecimalTextBox.Text).ToString()) Then
 
-                curDrilling.Longitude = IIf(Mid(ResetButton.Text, 1, 1) = Global.Resources.StringDecoder3.GetString(1261223272), _
-                    [Shared].StringDecoder2.DecodeString(490694948) & PhoneTextBox.Text & IIf(AddressTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), [Shared].StringDecryptor.DecodeString(1261222979)).ToString() & AddressTextBox.Text, _
-                    PhoneTextBox.Text & IIf(AddressTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052), [Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & AddressTextBox.Text).ToString()
+                curDrilling.Longitude = IIf(Mid(LongitudeEwButton.Text, 1, 1) = Global.Resources.StringDecoder3.GetString(1261223272), _
+                    [Shared].StringDecoder2.DecodeString(490694948) & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), [Shared].StringDecryptor.DecodeString(1261222979)).ToString() & LongitudeDecimalTextBox.Text, _
+                    LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052), [Shared].StringDecoder.Decode(490694846), Global.Resources.CharTable.Decrypt(1261222980)).ToString() & LongitudeDecimalTextBox.Text).ToString()
                 DrillingHelpers.MarkDataChanged()
 
             End If
@@ -197,29 +197,29 @@ Partial Public Class DrillingEntryForm
 
         End If
 
-        If (curDrilling.UsedWorkingWater <> PhoneTextBox2.Text) Then
-            curDrilling.UsedWorkingWater = PhoneTextBox2.Text
+        If (curDrilling.UsedWorkingWater <> WorkingWaterTextBox.Text) Then
+            curDrilling.UsedWorkingWater = WorkingWaterTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
         ' The unit is stored only if the caption differs and at least one of the two EC boxes
         ' differs from its constant. And and Or do not short-circuit, so all the comparisons run.
-        If (curDrilling.ECUnit <> OkButton.Text And (SearchTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Or FilterTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979))) Then
-            curDrilling.ECUnit = OkButton.Text
+        If (curDrilling.ECUnit <> EcUnitButton.Text And (EcTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Or EcDecimalTextBox.Text <> [Shared].StringDecryptor.DecodeString(1261222979))) Then
+            curDrilling.ECUnit = EcUnitButton.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
-        ' For this unit caption, FilterTextBox is overwritten before EC is composed. Its old
+        ' For this unit caption, EcDecimalTextBox is overwritten before EC is composed. Its old
         ' content is therefore lost both from the saved EC and from the screen.
-        If (OkButton.Text = [Shared].StringDecoder.Decode(490694833)) Then
-            FilterTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
+        If (EcUnitButton.Text = [Shared].StringDecoder.Decode(490694833)) Then
+            EcDecimalTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
         End If
 
         ' JoinParts puts the two EC boxes between two decoded constants. The result is built once
         ' for the comparison and again for the assignment.
-        If (curDrilling.EC <> DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), SearchTextBox.Text, FilterTextBox.Text, Global.Resources.CharTable.Decrypt(1261222980))) Then
+        If (curDrilling.EC <> DrillingHelpers.JoinParts([Shared].StringDecryptor.DecodeString(1261222979), EcTextBox.Text, EcDecimalTextBox.Text, Global.Resources.CharTable.Decrypt(1261222980))) Then
 
-            curDrilling.EC = DrillingHelpers.JoinParts(Global.Resources.StringDecoder2.Decode(1261222983), SearchTextBox.Text, FilterTextBox.Text, [Shared].StringDecoder2.DecodeString(490695055))
+            curDrilling.EC = DrillingHelpers.JoinParts(Global.Resources.StringDecoder2.Decode(1261222983), EcTextBox.Text, EcDecimalTextBox.Text, [Shared].StringDecoder2.DecodeString(490695055))
             DrillingHelpers.MarkDataChanged()
 
         End If

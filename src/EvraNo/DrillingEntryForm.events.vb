@@ -6,7 +6,7 @@ Partial Public Class DrillingEntryForm
     ''' The branches are separate Ifs rather than an ElseIf chain, so their order matters: a later
     ''' branch sees any changes an earlier one made, but it still reads the same ItemsListBox.Text.
     ''' </summary>
-    Private Sub OnLayerActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetButton2.Click
+    Private Sub OnLayerActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveDetailItemButton.Click
         ' All edits and the list refresh depend on a valid selection, but the caption, cursor and
         ' menu reset at the end run either way.
         If ValidateSelectedItem() Then
@@ -197,7 +197,7 @@ Partial Public Class DrillingEntryForm
 
         ' These three resets run even when ValidateSelectedItem fails, returning the form to its
         ' normal state after the action.
-        ResetButton2.Text = Global.[Shared].StringDecoder3.DecodeString(490694810)
+        RemoveDetailItemButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694810)
         Cursor.Current = Cursors.Default
         ' Puts back the menu held in _mainMenu, which is presumably replaced while the action is
         ' pending.
@@ -217,13 +217,13 @@ Partial Public Class DrillingEntryForm
             CategoryComboBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261223258)
         End If
 
-        ' This is the only check with an Else, so CloseButton.Text is set on every call: one
+        ' This is the only check with an Else, so EditDetailItemButton.Text is set on every call: one
         ' caption when the marker is present and the default caption otherwise.
         If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.Resources.CharTable.Decrypt(1261223252), ItemsListBox.Text) Then
-            CloseButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223269)
+            EditDetailItemButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223269)
             CategoryComboBox.Text = Global.Resources.StringDecoder3.GetString(1261223264)
         Else
-            CloseButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694805)
+            EditDetailItemButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694805)
         End If
 
         If Global.[Shared].DrillingHelpers.ContainsSubstring2(Global.Resources.StringDecoder3.GetString(1261223267), ItemsListBox.Text) Then

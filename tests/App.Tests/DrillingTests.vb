@@ -302,8 +302,8 @@ Public Class DrillingTests
                          f.intcurDrillingID = drilling.ID
                          StopEndlessTextChanges(f)
                          Collecting(Sub() f.Show())
-                         f.PhoneTextBox2.Focus()
-                         Dim edit = Attempt(Sub() f.PhoneTextBox2.Text = "35")
+                         f.WorkingWaterTextBox.Focus()
+                         Dim edit = Attempt(Sub() f.WorkingWaterTextBox.Text = "35")
                          f.Hide()
                          Assert.IsType(Of InvalidOperationException)(edit)
                          Assert.StartsWith("endless TextChanged", edit.Message)
