@@ -391,7 +391,7 @@ Partial Public Class DrillingForm
     ''' Shows the current borehole's name, then runs ProcessAllLevels before UpdateControlStates.
     ''' </summary>
     Private Sub ShowDrilling(ByVal DrillingLevelId As Integer)
-        Me.InputBox.Text = _currentDrilling.DrillingName
+        Me.DrillingNameTextBox.Text = _currentDrilling.DrillingName
         Call ProcessAllLevels()
         Call UpdateControlStates()
     End Sub
@@ -401,7 +401,7 @@ Partial Public Class DrillingForm
     ''' boxes; controls are not shown again here.
     ''' </summary>
     Private Sub ClearInputs()
-        Me.InputBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
+        Me.DrillingNameTextBox.Text = [Shared].StringDecoder3.DecodeString(490695052)
 
         Dim mc As Control
         For Each mc In Me.FooterPanel.Controls

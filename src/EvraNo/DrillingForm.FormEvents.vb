@@ -205,7 +205,7 @@ Partial Public Class DrillingForm
     End Sub
 
     ''' <summary>
-    ''' The selected item is rebuilt from its parsed ID, a fixed separator and the InputBox text,
+    ''' The selected item is rebuilt from its parsed ID, a fixed separator and the DrillingNameTextBox text,
     ''' then put back at the same index. Example: index 2 holding ID 5 becomes 5, the separator and
     ''' the typed name, still at index 2. blnComboBoxChanged is off meanwhile, so reselecting the
     ''' item does not reload the drilling.
@@ -216,7 +216,7 @@ Partial Public Class DrillingForm
             Dim intcboBoorgatID As Integer = ChoiceBox.SelectedIndex
             Dim strtxtBoringNaam As String = ChoiceBox.Text
             ChoiceBox.Items.Remove(ChoiceBox.Text)
-            ChoiceBox.Items.Insert(intcboBoorgatID, CStr(DrillingHelpers.ParseLabCode(strtxtBoringNaam)) & [Shared].StringDecoder2.DecodeString(490694949) & InputBox.Text)
+            ChoiceBox.Items.Insert(intcboBoorgatID, CStr(DrillingHelpers.ParseLabCode(strtxtBoringNaam)) & [Shared].StringDecoder2.DecodeString(490694949) & DrillingNameTextBox.Text)
             ChoiceBox.SelectedIndex = intcboBoorgatID
             SharedState.blnComboBoxChanged = True
         End If

@@ -10,10 +10,10 @@ Partial Public Class DrillingForm
     Private Sub ShowLayer(ByVal levelScreen As B2B6DataProjectSIKB2000DrillingDrillingLevel, ByVal intLevel As Integer)
         Dim i As Integer
 
-        RunButton().Enabled = False
-        CancelButton().Enabled = False
-        MenuOpen().Enabled = False
-        MenuSave().Enabled = False
+        BoringDetailsButton().Enabled = False
+        NewLayerButton().Enabled = False
+        CommandsMenuItem().Enabled = False
+        NextMenuItem().Enabled = False
         ChoiceBox().Enabled = False
         If UBound(_levelButtons) < intLevel Then
             BuildLayerRow(intLevel)
@@ -77,10 +77,10 @@ Partial Public Class DrillingForm
                 _levelButtons(i).Width = 18 * Global.[Shared].SharedState.intPixelFactor
             Next
         End If
-        RunButton().Enabled = True
-        CancelButton().Enabled = True
-        MenuOpen().Enabled = True
-        MenuSave().Enabled = True
+        BoringDetailsButton().Enabled = True
+        NewLayerButton().Enabled = True
+        CommandsMenuItem().Enabled = True
+        NextMenuItem().Enabled = True
         ChoiceBox().Enabled = True
     End Sub
 

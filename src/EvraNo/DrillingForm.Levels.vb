@@ -10,8 +10,8 @@ Partial Public Class DrillingForm
         ' When the lock holds this value, nothing is written back, including the drilling name.
         If _currentDrilling.HandheldEditLock = "TECHNICUS2" Then Exit Sub
 
-        If _currentDrilling.DrillingName <> InputBox.Text Then
-            _currentDrilling.DrillingName = InputBox.Text
+        If _currentDrilling.DrillingName <> DrillingNameTextBox.Text Then
+            _currentDrilling.DrillingName = DrillingNameTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -246,7 +246,7 @@ Partial Public Class DrillingForm
         ' These controls and the layer buttons are enabled in both branches, so they remain usable
         ' even when the lock disables the panels.
         ChoiceBox.Enabled = True
-        RunButton.Enabled = True
+        BoringDetailsButton.Enabled = True
 
         Dim index3 As Integer
         For index3 = 1 To UBound(_levelButtons)

@@ -70,8 +70,8 @@ Partial Public Class DrillingForm
             ' drillings), and the selected entry's text is parsed back into the ID shown here.
             ShowDrilling(DrillingHelpers.ParseLabCode(ChoiceBox.Text))
 
-            InputBox.Focus()
-            InputBox.SelectAll()
+            DrillingNameTextBox.Focus()
+            DrillingNameTextBox.SelectAll()
 
             _activeIndex = ChoiceBox.SelectedIndex
         End If
@@ -223,7 +223,7 @@ ExitcmdDelete_Click:
         SharedState.blnTextBoxChanged = False '   To avoid KeyUp events to be triggered
 
         Cursor.Current = Cursors.WaitCursor
-        CancelButton.Enabled = False
+        NewLayerButton.Enabled = False
 
         ' When ValidateCheckedLevels returns True, the method returns before anything changes.
         If ValidateCheckedLevels() Then GoTo showuitgangsscherm
@@ -267,7 +267,7 @@ ExitcmdDelete_Click:
 
 showuitgangsscherm:
         Cursor.Current = Cursors.Default
-        CancelButton.Enabled = True
+        NewLayerButton.Enabled = True
         SharedState.blnTextBoxChanged = True
         Me.Menu = _mainMenu    'Aktivate the toolbar
 

@@ -19,8 +19,8 @@ Partial Public Class DrillingForm
 
         ' Opening either menu runs the same check, so the menus are re-disabled while this form's
         ' message panel is showing.
-        AddHandler MenuSave.Popup, AddressOf UpdateMessagePanel
-        AddHandler MenuOpen.Popup, AddressOf UpdateMessagePanel
+        AddHandler NextMenuItem.Popup, AddressOf UpdateMessagePanel
+        AddHandler CommandsMenuItem.Popup, AddressOf UpdateMessagePanel
 
     End Sub
 
@@ -31,11 +31,11 @@ Partial Public Class DrillingForm
                 ' form's name plus "_WP", and it is currently visible.
                 If SharedState.MessagePanel.Name = Me.Name & "_WP" And SharedState.MessagePanel.Visible = True Then
                     DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
-                    DrillingHelpers.DisableMenuItems(MenuSave, MenuOpen)
+                    DrillingHelpers.DisableMenuItems(NextMenuItem, CommandsMenuItem)
                 End If
             Else
                 ' A disposed message panel means it was closed, so the menus are re-enabled.
-                DrillingHelpers.EnableMenuItems(MenuSave, MenuOpen)
+                DrillingHelpers.EnableMenuItems(NextMenuItem, CommandsMenuItem)
             End If
         End If
 
@@ -71,7 +71,7 @@ Partial Public Class DrillingForm
             Or ctlFocus = txtDegree.Name _
             Or ctlFocus = txtSudut.Name _
             Or ctlFocus = cbDerajat.Name _
-            Or ctlFocus = RunButton.Name _
+            Or ctlFocus = BoringDetailsButton.Name _
             Or ctlFocus = DepthTextBox.Name Then
                 Me.ChoiceBox.Focus()
                 e.Handled = True
@@ -79,7 +79,7 @@ Partial Public Class DrillingForm
 
             If ctlFocus = LevelTextBox.Name _
             Or ctlFocus = LevelComboBox.Name Then
-                Me.InputBox.Focus()
+                Me.DrillingNameTextBox.Focus()
                 e.Handled = True
             End If
         End If
@@ -100,7 +100,7 @@ Partial Public Class DrillingForm
                 Ctrl = CInt(Mid(ctlFocus, 7, 1))
             End If
 
-            ' The jump to RunButton applies only on the row where Ctrl * 6 equals the upper bound.
+            ' The jump to BoringDetailsButton applies only on the row where Ctrl * 6 equals the upper bound.
             ' For example, Ctrl = 2 needs UBound 12, which is 13 boxes.
             If UBound(_textBoxes) = Ctrl * 6 Then
 
@@ -108,12 +108,12 @@ Partial Public Class DrillingForm
                 Or ctlFocus = LevelTextBox.Name & Ctrl & txtDegree.Name _
                 Or ctlFocus = DepthTextBox.Name & Ctrl & txtSudut.Name _
                 Or ctlFocus = LevelTextBox.Name & Ctrl & cbDerajat.Name _
-                Or ctlFocus = LevelComboBox.Name & Ctrl & InputBox.Name _
-                Or ctlFocus = InputBox.Name & Ctrl & LevelComboBox.Name _
-                Or ctlFocus = RunButton.Name & Ctrl & txtSudut.Name _
+                Or ctlFocus = LevelComboBox.Name & Ctrl & DrillingNameTextBox.Name _
+                Or ctlFocus = DrillingNameTextBox.Name & Ctrl & LevelComboBox.Name _
+                Or ctlFocus = BoringDetailsButton.Name & Ctrl & txtSudut.Name _
                 Or ctlFocus = LevelTextBox.Name & Ctrl & ChoiceBox.Name Then
 
-                    RunButton.Focus()
+                    BoringDetailsButton.Focus()
 
                     e.Handled = True
 
@@ -122,15 +122,15 @@ Partial Public Class DrillingForm
         End If
 
         'out of FooterPanel usage
-        If InputBox.Focused And e.KeyCode = Keys.Down Then
-            ' Down from InputBox always goes to the fourth text box, whichever panel holds the
+        If DrillingNameTextBox.Focused And e.KeyCode = Keys.Down Then
+            ' Down from DrillingNameTextBox always goes to the fourth text box, whichever panel holds the
             ' focus.
             _textBoxes(3).Focus()
             e.Handled = True
         End If
 
-        If RunButton.Focused And e.KeyCode = Keys.Up Then
-            ' Up from RunButton goes to the fourth box from the end. With UBound 12, that is index
+        If BoringDetailsButton.Focused And e.KeyCode = Keys.Up Then
+            ' Up from BoringDetailsButton goes to the fourth box from the end. With UBound 12, that is index
             ' 9.
             _textBoxes(UBound(_textBoxes, 1) - 3).Focus()
             e.Handled = True

@@ -10,18 +10,18 @@ Partial Public Class DrillingForm
 
         ValidateProjectName = True
 
-        If InputBox.Text = Global.Resources.StringDecoder2.Decode(1261222983) Then
+        If DrillingNameTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983) Then
             MsgBox(Global.Resources.StringDecoder.GetString(1261223040), vbExclamation, Global.[Shared].SharedState.strDialogTitle)
-            InputBox.Focus()
-            InputBox.SelectAll()
+            DrillingNameTextBox.Focus()
+            DrillingNameTextBox.SelectAll()
             ValidateProjectName = False
         End If
 
         If ValidateProjectName Then
-            If InputBox.Text.Contains(Global.[Shared].StringDecoder.Decode(490695007)) Then
+            If DrillingNameTextBox.Text.Contains(Global.[Shared].StringDecoder.Decode(490695007)) Then
                 MsgBox(Global.Resources.StringDecoder.GetString(1261223043), vbExclamation, Global.[Shared].SharedState.strDialogTitle)
-                InputBox.Focus()
-                InputBox.SelectAll()
+                DrillingNameTextBox.Focus()
+                DrillingNameTextBox.SelectAll()
                 ValidateProjectName = False
             End If
         End If
@@ -31,12 +31,12 @@ Partial Public Class DrillingForm
                 ' Uniqueness is decided by IsDrillingNameUnique from the name, the current
                 ' drilling and curProject. Success latches blnBoringnaamIsValidated, so later
                 ' calls skip this lookup while the flag stays True.
-                If Global.[Shared].DrillingHelpers.IsDrillingNameUnique(InputBox.Text, _currentDrilling, curProject) Then
+                If Global.[Shared].DrillingHelpers.IsDrillingNameUnique(DrillingNameTextBox.Text, _currentDrilling, curProject) Then
                     blnBoringnaamIsValidated = True
                 Else
-                    MsgBox(Global.Resources.StringDecoder3.GetString(1261223149) & InputBox.Text & Global.Resources.StringDecoder3.GetString(1261223148), vbExclamation, Global.[Shared].SharedState.strDialogTitle)
-                    InputBox.Focus()
-                    InputBox.SelectAll()
+                    MsgBox(Global.Resources.StringDecoder3.GetString(1261223149) & DrillingNameTextBox.Text & Global.Resources.StringDecoder3.GetString(1261223148), vbExclamation, Global.[Shared].SharedState.strDialogTitle)
+                    DrillingNameTextBox.Focus()
+                    DrillingNameTextBox.SelectAll()
                     ValidateProjectName = False
                 End If
             End If

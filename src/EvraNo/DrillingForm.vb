@@ -62,7 +62,7 @@ Partial Public Class DrillingForm
     Friend Function ChoiceBox() As ComboBox
         Return _comboDrillingId
     End Function
-    Friend Function InputBox() As TextBox
+    Friend Function DrillingNameTextBox() As TextBox
         Return _textName
     End Function
     Friend Function MainPanel() As Panel
@@ -71,16 +71,16 @@ Partial Public Class DrillingForm
     Friend Function FooterPanel() As Panel
         Return _panelLayers
     End Function
-    Friend Function RunButton() As Button
+    Friend Function BoringDetailsButton() As Button
         Return _buttonBoringDetails
     End Function
-    Friend Shadows Function CancelButton() As Button
+    Friend Function NewLayerButton() As Button
         Return _buttonNewLayer
     End Function
-    Friend Function MenuSave() As MenuItem
+    Friend Function NextMenuItem() As MenuItem
         Return _menuItemNext
     End Function
-    Friend Function MenuOpen() As MenuItem
+    Friend Function CommandsMenuItem() As MenuItem
         Return _menuItemOne
     End Function
     Friend Function SoftInputPanel() As Microsoft.WindowsCE.Forms.InputPanel
