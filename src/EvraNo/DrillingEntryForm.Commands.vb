@@ -159,7 +159,7 @@ Namespace EvraNo
             Menu = _mainMenu
         End Sub
 
-        Private Sub OnGpsInfoClick(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
+        Private Sub OnGpsSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
             ' The settings dialog is modal and the Using block disposes it once it closes.
             Using frmGps As New GpsSettingsForm
                 frmGps.ShowDialog()
@@ -168,7 +168,7 @@ Namespace EvraNo
 
         End Sub
 
-        Private Sub OnReportClick(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
+        Private Sub OnConvertGpsLocationClick(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
             DrillingHelpers.OnConvertClick(Me.LatitudeNsButton, Me.LatitudeTextBox, Me.LatitudeDecimalTextBox, Me.LongitudeEwButton, Me.LongitudeTextBox, Me.LongitudeDecimalTextBox)
             Menu = _mainMenu
         End Sub

@@ -56,16 +56,16 @@ Partial Public Class DrillingEntryForm
     End Sub
 
     ''' <summary>
-    ''' Edits count only while blnTextBoxChanged is True. OnEcValueChanged clears that flag while it
+    ''' Edits count only while blnTextBoxChanged is True. OnEcUnitClick clears that flag while it
     ''' writes the boxes, so its own writes are not counted.
     ''' </summary>
-    Private Sub MarkFirstFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeTextBox.TextChanged
+    Private Sub MarkLatitudeEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
         End If
 
-        _firstFieldEdited = True
+        _latitudeEdited = True
         _gpsMeasuringTime = Now
         ' A regular font marks the fields as edited by hand; italic is the other state
         ' SetFieldFontStyle can set.
@@ -73,37 +73,37 @@ Partial Public Class DrillingEntryForm
 
     End Sub
 
-    Private Sub MarkFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeDecimalTextBox.TextChanged
+    Private Sub MarkLatitudeDecimalEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatitudeDecimalTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
         End If
 
-        _firstFieldEdited = True
+        _latitudeEdited = True
         _gpsMeasuringTime = Now
         SetFieldFontStyle(False)
 
     End Sub
 
-    Private Sub MarkSecondFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeTextBox.TextChanged
+    Private Sub MarkLongitudeEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
         End If
 
-        _isDirty = True
+        _longitudeEdited = True
         _gpsMeasuringTime = Now
         SetFieldFontStyle(False)
 
     End Sub
 
-    Private Sub MarkThirdFieldEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeDecimalTextBox.TextChanged
+    Private Sub MarkLongitudeDecimalEdited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongitudeDecimalTextBox.TextChanged
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub
         End If
 
-        _isDirty = True
+        _longitudeEdited = True
         _gpsMeasuringTime = Now
         SetFieldFontStyle(False)
 
@@ -147,7 +147,7 @@ Partial Public Class DrillingEntryForm
     ''' its factor, stores it back in EC, fills EcTextBox and EcDecimalTextBox from
     ''' ExtractIdentifier and ExtractSegment, and sets the next label and ECUnit.
     ''' </summary>
-    Private Sub OnEcValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcUnitButton.Click
+    Private Sub OnEcUnitClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcUnitButton.Click
 
         Dim value As Double
 
@@ -300,7 +300,7 @@ Partial Public Class DrillingEntryForm
     ''' Mirrors OnEcTextCommitted for the other part: it keeps EC's ExtractIdentifier part and
     ''' replaces the rest with EcDecimalTextBox, with the same special case.
     ''' </summary>
-    Private Sub OnEcUnitCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcDecimalTextBox.LostFocus
+    Private Sub OnEcDecimalCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EcDecimalTextBox.LostFocus
 
         If SharedState.blnTextBoxChanged = False Then
             Exit Sub

@@ -155,7 +155,7 @@ Partial Public Class DrillingEntryForm
         ' The GPS time, Grid, Norhting and Easting below are overwritten whenever this flag is
         ' set, even if the latitude itself did not change. Those writes do not call
         ' MarkDataChanged.
-        If (_firstFieldEdited) Then
+        If (_latitudeEdited) Then
 
             If (curDrilling.Lattitude <> IIf(Mid(LatitudeNsButton.Text, 1, 1) = Global.Resources.StringDecoder3.GetString(1261223273), _
                     [Shared].StringDecoder2.DecodeString(490694948) & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976), Global.Resources.CharTable.Decrypt(1261223140), [Shared].StringDecryptor.DecodeString(1261222979)).ToString() & LatitudeDecimalTextBox.Text, _
@@ -177,7 +177,7 @@ Partial Public Class DrillingEntryForm
 
         ' Mirrors the latitude block for longitude, but uses LongitudeEwButton, LongitudeTextBox and
         ' LongitudeDecimalTextBox. It also rewrites the same GPS metadata fields.
-        If (_isDirty) Then
+        If (_longitudeEdited) Then
 
             If (curDrilling.Longitude <> IIf(Mid(LongitudeEwButton.Text, 1, 1) = Global.Resources.StringDecoder.GetString(1261223294), _
                     [Shared].StringDecryptor.DecodeString(1261223247) & LongitudeTextBox.Text & IIf(LongitudeDecimalTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980), Global.Resources.StringDecoder2.Decode(1261223163), Global.Resources.StringDecoder3.GetString(1261222982)).ToString() & LongitudeDecimalTextBox.Text, _

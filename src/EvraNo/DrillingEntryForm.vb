@@ -33,11 +33,11 @@ Partial Public Class DrillingEntryForm
     ''' <summary>
     ''' In VB, field initializers run after the base constructor but before the body of Sub New. Any
     ''' event raised while the designer code builds the controls therefore already sees
-    ''' _isInitialized as True, and _firstFieldEdited and _isDirty as False.
+    ''' _isInitialized as True, and _latitudeEdited and _longitudeEdited as False.
     ''' </summary>
     Dim _isInitialized As Boolean = True
-    Dim _firstFieldEdited As Boolean = False
-    Dim _isDirty As Boolean = False
+    Dim _latitudeEdited As Boolean = False
+    Dim _longitudeEdited As Boolean = False
     ''' <summary>
     ''' Until a value is stored, this holds DateTime.MinValue, the default for the Date type.
     ''' </summary>
