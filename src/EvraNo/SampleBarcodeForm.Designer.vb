@@ -25,7 +25,7 @@ Partial Class SampleBarcodeForm
         Me.mnuHoofd = New System.Windows.Forms.MainMenu
         Me.OkMenuItem = New System.Windows.Forms.MenuItem
         Me.MenuCommandItem = New System.Windows.Forms.MenuItem
-        Me.MenuItemFour = New System.Windows.Forms.MenuItem
+        Me.EditMenuItem = New System.Windows.Forms.MenuItem
         Me.MoveBarcodeToLabMenuItem = New System.Windows.Forms.MenuItem
         Me.MoveBarcodeToSavedMenuItem = New System.Windows.Forms.MenuItem
         Me.RemoveSelectedBarcodeMenuItem = New System.Windows.Forms.MenuItem
@@ -64,17 +64,17 @@ Partial Class SampleBarcodeForm
         '
         'MenuCommandItem
         '
-        Me.MenuCommandItem.MenuItems.Add(Me.MenuItemFour)
+        Me.MenuCommandItem.MenuItems.Add(Me.EditMenuItem)
         Me.MenuCommandItem.MenuItems.Add(Me.FileMenuItem)
         Me.MenuCommandItem.Text = "Menu"
         '
-        'MenuItemFour
+        'EditMenuItem
         '
-        Me.MenuItemFour.MenuItems.Add(Me.MoveBarcodeToLabMenuItem)
-        Me.MenuItemFour.MenuItems.Add(Me.MoveBarcodeToSavedMenuItem)
-        Me.MenuItemFour.MenuItems.Add(Me.RemoveSelectedBarcodeMenuItem)
-        Me.MenuItemFour.MenuItems.Add(Me.ToggleCheckDigitMenuItem)
-        Me.MenuItemFour.Text = "Bewerken"
+        Me.EditMenuItem.MenuItems.Add(Me.MoveBarcodeToLabMenuItem)
+        Me.EditMenuItem.MenuItems.Add(Me.MoveBarcodeToSavedMenuItem)
+        Me.EditMenuItem.MenuItems.Add(Me.RemoveSelectedBarcodeMenuItem)
+        Me.EditMenuItem.MenuItems.Add(Me.ToggleCheckDigitMenuItem)
+        Me.EditMenuItem.Text = "Bewerken"
         '
         'MoveBarcodeToLabMenuItem
         '
@@ -264,7 +264,7 @@ Partial Class SampleBarcodeForm
     Friend WithEvents InputPanel As Microsoft.WindowsCE.Forms.InputPanel
     Friend WithEvents FileMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents SaveFileMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItemFour As System.Windows.Forms.MenuItem
+    Friend WithEvents EditMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents RemoveSelectedBarcodeMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents SaveButton As System.Windows.Forms.Button
     Friend WithEvents ToLabButton As System.Windows.Forms.Button
