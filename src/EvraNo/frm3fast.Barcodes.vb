@@ -318,7 +318,7 @@ As B2B6DataProjectSIKB2000DrillingDrillingLevelBarcodeSample
             End If
         Next
         AddHandler FirstMenuItem.Popup, AddressOf UpdateMessagePanel
-        AddHandler SecondMenuItem.Popup, AddressOf UpdateMessagePanel
+        AddHandler CommandsMenuItem.Popup, AddressOf UpdateMessagePanel
     End Sub
     ''' <summary>
     ''' While the shared panel exists and is visible under this form's name plus a fixed suffix,
@@ -330,10 +330,10 @@ As B2B6DataProjectSIKB2000DrillingDrillingLevelBarcodeSample
         If Not SharedState.MessagePanel.IsDisposed Then
             If SharedState.MessagePanel.Name = Me.Name & Global.Resources.StringDecoder.GetString(1261223422) And SharedState.MessagePanel.Visible Then
                 DrillingHelpers.FocusOkButton(SharedState.MessagePanel)
-                DrillingHelpers.DisableMenuItems(FirstMenuItem, SecondMenuItem)
+                DrillingHelpers.DisableMenuItems(FirstMenuItem, CommandsMenuItem)
             End If
         Else
-            DrillingHelpers.EnableMenuItems(FirstMenuItem, SecondMenuItem)
+            DrillingHelpers.EnableMenuItems(FirstMenuItem, CommandsMenuItem)
         End If
     End Sub
 End Class

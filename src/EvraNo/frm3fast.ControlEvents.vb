@@ -45,7 +45,7 @@ Partial Public Class frm3fast
     ''' matches none of the values, nothing happens. Every comparison is checked, so all matching
     ''' handlers would run.
     ''' </summary>
-    Private Sub HandleActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondaryButton.Click, SecondButton.Click
+    Private Sub HandleActionButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondaryButton.Click, DeleteItemButton.Click
         If ModeBox.Text = Global.[Shared].StringDecoder3.DecodeString(490694874) Then OnButtonClick(sender)
         If ModeBox.Text = Global.Resources.CharTable.Decrypt(1261223197) Then OnDrillingButtonClick(sender)
         If ModeBox.Text = Global.Resources.StringDecoder3.GetString(1261223209) Then OnShapeButtonClick(sender)
@@ -161,7 +161,7 @@ Partial Public Class frm3fast
     ''' Works like SaveAndAdvance, but it stores a fixed decoded value instead of UnitBox.Text and
     ''' does not check UnitBox or CodeTextBox.
     ''' </summary>
-    Private Sub MoveToNextItem(ByVal sender As Object, ByVal e As EventArgs) Handles SecondCancelButton.Click
+    Private Sub MoveToNextItem(ByVal sender As Object, ByVal e As EventArgs) Handles KeepSampleButton.Click
         Global.[Shared].SharedState.blnComboBoxChanged = False
         ' Also clearing the list flag stops LoadSelectedLevel and ShowTransportedToLab from acting
         ' on the selection change made in code below.

@@ -8,25 +8,25 @@ Partial Class frm3fast
     Private _components As System.ComponentModel.IContainer
     Private _mainMenu As System.Windows.Forms.MainMenu
     Friend WithEvents FirstMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents SecondMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents CommandsMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents ThirdMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents FourthMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents FirstPanel As System.Windows.Forms.Panel
     Friend WithEvents MainTabControl As System.Windows.Forms.TabControl
     Friend WithEvents FirstTabPage As System.Windows.Forms.TabPage
     Friend WithEvents SecondPanel As System.Windows.Forms.Panel
-    Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
-    Friend WithEvents FirstButton As System.Windows.Forms.Button
+    Friend WithEvents AddLevelButton As System.Windows.Forms.Button
+    Friend WithEvents DrillingDetailsButton As System.Windows.Forms.Button
     Friend WithEvents MainListBox As System.Windows.Forms.ListBox
     Friend WithEvents FirstLabel As System.Windows.Forms.Label
     Friend WithEvents MainComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents FirstTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DrillingNameTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SecondLabel As System.Windows.Forms.Label
     Friend WithEvents ThirdLabel As System.Windows.Forms.Label
     Friend WithEvents SecondTabPage As System.Windows.Forms.TabPage
     Friend WithEvents ThirdPanel As System.Windows.Forms.Panel
     Friend WithEvents SoilComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents EleventhLabel As System.Windows.Forms.Label
+    Friend WithEvents MedianCaptionLabel As System.Windows.Forms.Label
     Friend WithEvents SummaryLabel As System.Windows.Forms.Label
     Friend WithEvents CommentTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TypeComboBox As System.Windows.Forms.ComboBox
@@ -38,7 +38,7 @@ Partial Class frm3fast
     Friend WithEvents CategoryBox As System.Windows.Forms.ComboBox
     Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
     Friend WithEvents MemoTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondButton As System.Windows.Forms.Button
+    Friend WithEvents DeleteItemButton As System.Windows.Forms.Button
     Friend WithEvents SecondaryButton As System.Windows.Forms.Button
     Friend WithEvents ItemList As System.Windows.Forms.ListBox
     Friend WithEvents SortBox As System.Windows.Forms.ComboBox
@@ -50,24 +50,24 @@ Partial Class frm3fast
     Friend WithEvents TypeBox As System.Windows.Forms.ComboBox
     Friend WithEvents LevelBox As System.Windows.Forms.ComboBox
     Friend WithEvents NoteLabel As System.Windows.Forms.Label
-    Friend WithEvents SecondTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ThirdTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FourthTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FifthTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SixthTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SeventhTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FourthLabel As System.Windows.Forms.Label
-    Friend WithEvents FifthLabel As System.Windows.Forms.Label
-    Friend WithEvents SixthLabel As System.Windows.Forms.Label
-    Friend WithEvents SeventhLabel As System.Windows.Forms.Label
+    Friend WithEvents LoamTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ClayTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PeatTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GravelTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DepthToTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DepthFromTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LoamLabel As System.Windows.Forms.Label
+    Friend WithEvents ClayLabel As System.Windows.Forms.Label
+    Friend WithEvents PeatLabel As System.Windows.Forms.Label
+    Friend WithEvents GravelLabel As System.Windows.Forms.Label
     Friend WithEvents EighthLabel As System.Windows.Forms.Label
     Friend WithEvents NinthLabel As System.Windows.Forms.Label
     Friend WithEvents TenthLabel As System.Windows.Forms.Label
-    Friend WithEvents TwelfthLabel As System.Windows.Forms.Label
+    Friend WithEvents DrillingNameLabel As System.Windows.Forms.Label
     Friend WithEvents ThirteenthLabel As System.Windows.Forms.Label
-    Friend WithEvents FourteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents LevelIdLabel As System.Windows.Forms.Label
     Friend WithEvents FifteenthLabel As System.Windows.Forms.Label
-    Friend WithEvents SixteenthLabel As System.Windows.Forms.Label
+    Friend WithEvents DrillingIdLabel As System.Windows.Forms.Label
     Friend WithEvents SeventeenthLabel As System.Windows.Forms.Label
     Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ActiveCheckBox As System.Windows.Forms.CheckBox
@@ -78,7 +78,7 @@ Partial Class frm3fast
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
     Friend WithEvents DetailList As System.Windows.Forms.ListBox
     Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondCancelButton As System.Windows.Forms.Button
+    Friend WithEvents KeepSampleButton As System.Windows.Forms.Button
     Friend WithEvents ApplyButton As System.Windows.Forms.Button
     Friend WithEvents ChoiceList As System.Windows.Forms.ListBox
     Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
@@ -101,25 +101,25 @@ Partial Class frm3fast
         Me._components = New System.ComponentModel.Container
         Me._mainMenu = New System.Windows.Forms.MainMenu
         Me.FirstMenuItem = New System.Windows.Forms.MenuItem
-        Me.SecondMenuItem = New System.Windows.Forms.MenuItem
+        Me.CommandsMenuItem = New System.Windows.Forms.MenuItem
         Me.ThirdMenuItem = New System.Windows.Forms.MenuItem
         Me.FourthMenuItem = New System.Windows.Forms.MenuItem
         Me.FirstPanel = New System.Windows.Forms.Panel
         Me.MainTabControl = New System.Windows.Forms.TabControl
         Me.FirstTabPage = New System.Windows.Forms.TabPage
         Me.SecondPanel = New System.Windows.Forms.Panel
-        Me.CancelButton = New System.Windows.Forms.Button
-        Me.FirstButton = New System.Windows.Forms.Button
+        Me.AddLevelButton = New System.Windows.Forms.Button
+        Me.DrillingDetailsButton = New System.Windows.Forms.Button
         Me.MainListBox = New System.Windows.Forms.ListBox
         Me.FirstLabel = New System.Windows.Forms.Label
         Me.MainComboBox = New System.Windows.Forms.ComboBox
-        Me.FirstTextBox = New System.Windows.Forms.TextBox
+        Me.DrillingNameTextBox = New System.Windows.Forms.TextBox
         Me.SecondLabel = New System.Windows.Forms.Label
         Me.ThirdLabel = New System.Windows.Forms.Label
         Me.SecondTabPage = New System.Windows.Forms.TabPage
         Me.ThirdPanel = New System.Windows.Forms.Panel
         Me.SoilComboBox = New System.Windows.Forms.ComboBox
-        Me.EleventhLabel = New System.Windows.Forms.Label
+        Me.MedianCaptionLabel = New System.Windows.Forms.Label
         Me.SummaryLabel = New System.Windows.Forms.Label
         Me.CommentTextBox = New System.Windows.Forms.TextBox
         Me.TypeComboBox = New System.Windows.Forms.ComboBox
@@ -131,7 +131,7 @@ Partial Class frm3fast
         Me.CategoryBox = New System.Windows.Forms.ComboBox
         Me.NameTextBox = New System.Windows.Forms.TextBox
         Me.MemoTextBox = New System.Windows.Forms.TextBox
-        Me.SecondButton = New System.Windows.Forms.Button
+        Me.DeleteItemButton = New System.Windows.Forms.Button
         Me.SecondaryButton = New System.Windows.Forms.Button
         Me.ItemList = New System.Windows.Forms.ListBox
         Me.SortBox = New System.Windows.Forms.ComboBox
@@ -143,24 +143,24 @@ Partial Class frm3fast
         Me.TypeBox = New System.Windows.Forms.ComboBox
         Me.LevelBox = New System.Windows.Forms.ComboBox
         Me.NoteLabel = New System.Windows.Forms.Label
-        Me.SecondTextBox = New System.Windows.Forms.TextBox
-        Me.ThirdTextBox = New System.Windows.Forms.TextBox
-        Me.FourthTextBox = New System.Windows.Forms.TextBox
-        Me.FifthTextBox = New System.Windows.Forms.TextBox
-        Me.SixthTextBox = New System.Windows.Forms.TextBox
-        Me.SeventhTextBox = New System.Windows.Forms.TextBox
-        Me.FourthLabel = New System.Windows.Forms.Label
-        Me.FifthLabel = New System.Windows.Forms.Label
-        Me.SixthLabel = New System.Windows.Forms.Label
-        Me.SeventhLabel = New System.Windows.Forms.Label
+        Me.LoamTextBox = New System.Windows.Forms.TextBox
+        Me.ClayTextBox = New System.Windows.Forms.TextBox
+        Me.PeatTextBox = New System.Windows.Forms.TextBox
+        Me.GravelTextBox = New System.Windows.Forms.TextBox
+        Me.DepthToTextBox = New System.Windows.Forms.TextBox
+        Me.DepthFromTextBox = New System.Windows.Forms.TextBox
+        Me.LoamLabel = New System.Windows.Forms.Label
+        Me.ClayLabel = New System.Windows.Forms.Label
+        Me.PeatLabel = New System.Windows.Forms.Label
+        Me.GravelLabel = New System.Windows.Forms.Label
         Me.EighthLabel = New System.Windows.Forms.Label
         Me.NinthLabel = New System.Windows.Forms.Label
         Me.TenthLabel = New System.Windows.Forms.Label
-        Me.TwelfthLabel = New System.Windows.Forms.Label
+        Me.DrillingNameLabel = New System.Windows.Forms.Label
         Me.ThirteenthLabel = New System.Windows.Forms.Label
-        Me.FourteenthLabel = New System.Windows.Forms.Label
+        Me.LevelIdLabel = New System.Windows.Forms.Label
         Me.FifteenthLabel = New System.Windows.Forms.Label
-        Me.SixteenthLabel = New System.Windows.Forms.Label
+        Me.DrillingIdLabel = New System.Windows.Forms.Label
         Me.SeventeenthLabel = New System.Windows.Forms.Label
         Me.NotesTextBox = New System.Windows.Forms.TextBox
         Me.ActiveCheckBox = New System.Windows.Forms.CheckBox
@@ -171,7 +171,7 @@ Partial Class frm3fast
         Me.DescriptionLabel = New System.Windows.Forms.Label
         Me.DetailList = New System.Windows.Forms.ListBox
         Me.CodeTextBox = New System.Windows.Forms.TextBox
-        Me.SecondCancelButton = New System.Windows.Forms.Button
+        Me.KeepSampleButton = New System.Windows.Forms.Button
         Me.ApplyButton = New System.Windows.Forms.Button
         Me.ChoiceList = New System.Windows.Forms.ListBox
         Me.SearchTextBox = New System.Windows.Forms.TextBox
@@ -198,16 +198,16 @@ Partial Class frm3fast
         '_mainMenu
         '
         Me._mainMenu.MenuItems.Add(Me.FirstMenuItem)
-        Me._mainMenu.MenuItems.Add(Me.SecondMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.CommandsMenuItem)
         '
         'FirstMenuItem
         '
         Me.FirstMenuItem.Text = Global.My.Resources.mainForm.menuPalete
         '
-        'SecondMenuItem
+        'CommandsMenuItem
         '
-        Me.SecondMenuItem.MenuItems.Add(Me.ThirdMenuItem)
-        Me.SecondMenuItem.Text = Global.My.Resources.mainForm.menuInfo
+        Me.CommandsMenuItem.MenuItems.Add(Me.ThirdMenuItem)
+        Me.CommandsMenuItem.Text = Global.My.Resources.mainForm.menuInfo
         '
         'ThirdMenuItem
         '
@@ -248,33 +248,33 @@ Partial Class frm3fast
         '
         'SecondPanel
         '
-        Me.SecondPanel.Controls.Add(Me.CancelButton)
-        Me.SecondPanel.Controls.Add(Me.FirstButton)
+        Me.SecondPanel.Controls.Add(Me.AddLevelButton)
+        Me.SecondPanel.Controls.Add(Me.DrillingDetailsButton)
         Me.SecondPanel.Controls.Add(Me.MainListBox)
         Me.SecondPanel.Controls.Add(Me.FirstLabel)
         Me.SecondPanel.Controls.Add(Me.MainComboBox)
-        Me.SecondPanel.Controls.Add(Me.FirstTextBox)
+        Me.SecondPanel.Controls.Add(Me.DrillingNameTextBox)
         Me.SecondPanel.Controls.Add(Me.SecondLabel)
         Me.SecondPanel.Controls.Add(Me.ThirdLabel)
         Me.SecondPanel.Location = New System.Drawing.Point(0, 0)
         Me.SecondPanel.Name = "Panel2"
         Me.SecondPanel.Size = New System.Drawing.Size(240, 245)
         '
-        'CancelButton
+        'AddLevelButton
         '
-        Me.CancelButton.Location = New System.Drawing.Point(125, 222)
-        Me.CancelButton.Name = "BtnRem"
-        Me.CancelButton.Size = New System.Drawing.Size(112, 19)
-        Me.CancelButton.TabIndex = 5
-        Me.CancelButton.Text = Global.My.Resources.frm3fast.Remove
+        Me.AddLevelButton.Location = New System.Drawing.Point(125, 222)
+        Me.AddLevelButton.Name = "BtnRem"
+        Me.AddLevelButton.Size = New System.Drawing.Size(112, 19)
+        Me.AddLevelButton.TabIndex = 5
+        Me.AddLevelButton.Text = Global.My.Resources.frm3fast.Remove
         '
-        'FirstButton
+        'DrillingDetailsButton
         '
-        Me.FirstButton.Location = New System.Drawing.Point(3, 222)
-        Me.FirstButton.Name = "BtnSave"
-        Me.FirstButton.Size = New System.Drawing.Size(112, 19)
-        Me.FirstButton.TabIndex = 4
-        Me.FirstButton.Text = Global.My.Resources.frm3fast.Save
+        Me.DrillingDetailsButton.Location = New System.Drawing.Point(3, 222)
+        Me.DrillingDetailsButton.Name = "BtnSave"
+        Me.DrillingDetailsButton.Size = New System.Drawing.Size(112, 19)
+        Me.DrillingDetailsButton.TabIndex = 4
+        Me.DrillingDetailsButton.Text = Global.My.Resources.frm3fast.Save
         '
         'MainListBox
         '
@@ -297,14 +297,14 @@ Partial Class frm3fast
         Me.MainComboBox.Size = New System.Drawing.Size(93, 22)
         Me.MainComboBox.TabIndex = 1
         '
-        'FirstTextBox
+        'DrillingNameTextBox
         '
-        Me.FirstTextBox.Location = New System.Drawing.Point(154, 2)
-        Me.FirstTextBox.MaxLength = 100
-        Me.FirstTextBox.Name = "TextDescriere"
-        Me.FirstTextBox.Size = New System.Drawing.Size(82, 21)
-        Me.FirstTextBox.TabIndex = 2
-        Me.FirstTextBox.Text = Global.My.Resources.frm3fast.descriere
+        Me.DrillingNameTextBox.Location = New System.Drawing.Point(154, 2)
+        Me.DrillingNameTextBox.MaxLength = 100
+        Me.DrillingNameTextBox.Name = "TextDescriere"
+        Me.DrillingNameTextBox.Size = New System.Drawing.Size(82, 21)
+        Me.DrillingNameTextBox.TabIndex = 2
+        Me.DrillingNameTextBox.Text = Global.My.Resources.frm3fast.descriere
         '
         'SecondLabel
         '
@@ -331,7 +331,7 @@ Partial Class frm3fast
         'ThirdPanel
         '
         Me.ThirdPanel.Controls.Add(Me.SoilComboBox)
-        Me.ThirdPanel.Controls.Add(Me.EleventhLabel)
+        Me.ThirdPanel.Controls.Add(Me.MedianCaptionLabel)
         Me.ThirdPanel.Controls.Add(Me.SummaryLabel)
         Me.ThirdPanel.Controls.Add(Me.CommentTextBox)
         Me.ThirdPanel.Controls.Add(Me.TypeComboBox)
@@ -343,7 +343,7 @@ Partial Class frm3fast
         Me.ThirdPanel.Controls.Add(Me.CategoryBox)
         Me.ThirdPanel.Controls.Add(Me.NameTextBox)
         Me.ThirdPanel.Controls.Add(Me.MemoTextBox)
-        Me.ThirdPanel.Controls.Add(Me.SecondButton)
+        Me.ThirdPanel.Controls.Add(Me.DeleteItemButton)
         Me.ThirdPanel.Controls.Add(Me.SecondaryButton)
         Me.ThirdPanel.Controls.Add(Me.ItemList)
         Me.ThirdPanel.Controls.Add(Me.SortBox)
@@ -355,24 +355,24 @@ Partial Class frm3fast
         Me.ThirdPanel.Controls.Add(Me.TypeBox)
         Me.ThirdPanel.Controls.Add(Me.LevelBox)
         Me.ThirdPanel.Controls.Add(Me.NoteLabel)
-        Me.ThirdPanel.Controls.Add(Me.SecondTextBox)
-        Me.ThirdPanel.Controls.Add(Me.ThirdTextBox)
-        Me.ThirdPanel.Controls.Add(Me.FourthTextBox)
-        Me.ThirdPanel.Controls.Add(Me.FifthTextBox)
-        Me.ThirdPanel.Controls.Add(Me.SixthTextBox)
-        Me.ThirdPanel.Controls.Add(Me.SeventhTextBox)
-        Me.ThirdPanel.Controls.Add(Me.FourthLabel)
-        Me.ThirdPanel.Controls.Add(Me.FifthLabel)
-        Me.ThirdPanel.Controls.Add(Me.SixthLabel)
-        Me.ThirdPanel.Controls.Add(Me.SeventhLabel)
+        Me.ThirdPanel.Controls.Add(Me.LoamTextBox)
+        Me.ThirdPanel.Controls.Add(Me.ClayTextBox)
+        Me.ThirdPanel.Controls.Add(Me.PeatTextBox)
+        Me.ThirdPanel.Controls.Add(Me.GravelTextBox)
+        Me.ThirdPanel.Controls.Add(Me.DepthToTextBox)
+        Me.ThirdPanel.Controls.Add(Me.DepthFromTextBox)
+        Me.ThirdPanel.Controls.Add(Me.LoamLabel)
+        Me.ThirdPanel.Controls.Add(Me.ClayLabel)
+        Me.ThirdPanel.Controls.Add(Me.PeatLabel)
+        Me.ThirdPanel.Controls.Add(Me.GravelLabel)
         Me.ThirdPanel.Controls.Add(Me.EighthLabel)
         Me.ThirdPanel.Controls.Add(Me.NinthLabel)
         Me.ThirdPanel.Controls.Add(Me.TenthLabel)
-        Me.ThirdPanel.Controls.Add(Me.TwelfthLabel)
+        Me.ThirdPanel.Controls.Add(Me.DrillingNameLabel)
         Me.ThirdPanel.Controls.Add(Me.ThirteenthLabel)
-        Me.ThirdPanel.Controls.Add(Me.FourteenthLabel)
+        Me.ThirdPanel.Controls.Add(Me.LevelIdLabel)
         Me.ThirdPanel.Controls.Add(Me.FifteenthLabel)
-        Me.ThirdPanel.Controls.Add(Me.SixteenthLabel)
+        Me.ThirdPanel.Controls.Add(Me.DrillingIdLabel)
         Me.ThirdPanel.Controls.Add(Me.SeventeenthLabel)
         Me.ThirdPanel.Controls.Add(Me.NotesTextBox)
         Me.ThirdPanel.Controls.Add(Me.ActiveCheckBox)
@@ -389,13 +389,13 @@ Partial Class frm3fast
         Me.SoilComboBox.TabIndex = 242
         Me.SoilComboBox.Visible = False
         '
-        'EleventhLabel
+        'MedianCaptionLabel
         '
-        Me.EleventhLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.DefaultFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.EleventhLabel.Location = New System.Drawing.Point(191, 29)
-        Me.EleventhLabel.Name = "LabelNumBoxs"
-        Me.EleventhLabel.Size = New System.Drawing.Size(45, 14)
-        Me.EleventhLabel.Text = Global.My.Resources.InfoHelp.Text10
+        Me.MedianCaptionLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.DefaultFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.MedianCaptionLabel.Location = New System.Drawing.Point(191, 29)
+        Me.MedianCaptionLabel.Name = "LabelNumBoxs"
+        Me.MedianCaptionLabel.Size = New System.Drawing.Size(45, 14)
+        Me.MedianCaptionLabel.Text = Global.My.Resources.InfoHelp.Text10
         '
         'SummaryLabel
         '
@@ -490,13 +490,13 @@ Partial Class frm3fast
         Me.MemoTextBox.Size = New System.Drawing.Size(234, 72)
         Me.MemoTextBox.TabIndex = 23
         '
-        'SecondButton
+        'DeleteItemButton
         '
-        Me.SecondButton.Location = New System.Drawing.Point(125, 224)
-        Me.SecondButton.Name = "BtnNext"
-        Me.SecondButton.Size = New System.Drawing.Size(112, 19)
-        Me.SecondButton.TabIndex = 26
-        Me.SecondButton.Text = Global.My.Resources.InfoHelp.Text15
+        Me.DeleteItemButton.Location = New System.Drawing.Point(125, 224)
+        Me.DeleteItemButton.Name = "BtnNext"
+        Me.DeleteItemButton.Size = New System.Drawing.Size(112, 19)
+        Me.DeleteItemButton.TabIndex = 26
+        Me.DeleteItemButton.Text = Global.My.Resources.InfoHelp.Text15
         '
         'SecondaryButton
         '
@@ -579,108 +579,108 @@ Partial Class frm3fast
         Me.NoteLabel.Size = New System.Drawing.Size(91, 21)
         Me.NoteLabel.Text = Global.My.Resources.frm3fast.deliverMannerLU
         '
-        'SecondTextBox
+        'LoamTextBox
         '
-        Me.SecondTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.LabelFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.SecondTextBox.Location = New System.Drawing.Point(163, 44)
-        Me.SecondTextBox.MaxLength = 3
-        Me.SecondTextBox.Multiline = True
-        Me.SecondTextBox.Name = "NumDenumire"
-        Me.SecondTextBox.Size = New System.Drawing.Size(23, 20)
-        Me.SecondTextBox.TabIndex = 10
-        Me.SecondTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.LoamTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.LabelFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LoamTextBox.Location = New System.Drawing.Point(163, 44)
+        Me.LoamTextBox.MaxLength = 3
+        Me.LoamTextBox.Multiline = True
+        Me.LoamTextBox.Name = "NumDenumire"
+        Me.LoamTextBox.Size = New System.Drawing.Size(23, 20)
+        Me.LoamTextBox.TabIndex = 10
+        Me.LoamTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'ThirdTextBox
+        'ClayTextBox
         '
-        Me.ThirdTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.LabelFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.ThirdTextBox.Location = New System.Drawing.Point(133, 44)
-        Me.ThirdTextBox.MaxLength = 3
-        Me.ThirdTextBox.Multiline = True
-        Me.ThirdTextBox.Name = "TextDenumire"
-        Me.ThirdTextBox.Size = New System.Drawing.Size(23, 20)
-        Me.ThirdTextBox.TabIndex = 9
-        Me.ThirdTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ClayTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.LabelFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.ClayTextBox.Location = New System.Drawing.Point(133, 44)
+        Me.ClayTextBox.MaxLength = 3
+        Me.ClayTextBox.Multiline = True
+        Me.ClayTextBox.Name = "TextDenumire"
+        Me.ClayTextBox.Size = New System.Drawing.Size(23, 20)
+        Me.ClayTextBox.TabIndex = 9
+        Me.ClayTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'FourthTextBox
+        'PeatTextBox
         '
-        Me.FourthTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.textDelivFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FourthTextBox.Location = New System.Drawing.Point(103, 44)
-        Me.FourthTextBox.MaxLength = 3
-        Me.FourthTextBox.Multiline = True
-        Me.FourthTextBox.Name = "TextDelivery"
-        Me.FourthTextBox.Size = New System.Drawing.Size(23, 20)
-        Me.FourthTextBox.TabIndex = 8
-        Me.FourthTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.PeatTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.textDelivFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.PeatTextBox.Location = New System.Drawing.Point(103, 44)
+        Me.PeatTextBox.MaxLength = 3
+        Me.PeatTextBox.Multiline = True
+        Me.PeatTextBox.Name = "TextDelivery"
+        Me.PeatTextBox.Size = New System.Drawing.Size(23, 20)
+        Me.PeatTextBox.TabIndex = 8
+        Me.PeatTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'FifthTextBox
+        'GravelTextBox
         '
-        Me.FifthTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelLato, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FifthTextBox.Location = New System.Drawing.Point(73, 44)
-        Me.FifthTextBox.MaxLength = 3
-        Me.FifthTextBox.Multiline = True
-        Me.FifthTextBox.Name = "TextLungDep"
-        Me.FifthTextBox.Size = New System.Drawing.Size(23, 20)
-        Me.FifthTextBox.TabIndex = 7
-        Me.FifthTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.GravelTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelLato, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.GravelTextBox.Location = New System.Drawing.Point(73, 44)
+        Me.GravelTextBox.MaxLength = 3
+        Me.GravelTextBox.Multiline = True
+        Me.GravelTextBox.Name = "TextLungDep"
+        Me.GravelTextBox.Size = New System.Drawing.Size(23, 20)
+        Me.GravelTextBox.TabIndex = 7
+        Me.GravelTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'SixthTextBox
+        'DepthToTextBox
         '
-        Me.SixthTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelLato, 8.0!, System.Drawing.FontStyle.Bold)
-        Me.SixthTextBox.Location = New System.Drawing.Point(35, 44)
-        Me.SixthTextBox.MaxLength = 4
-        Me.SixthTextBox.Multiline = True
-        Me.SixthTextBox.Name = "TextLung"
-        Me.SixthTextBox.Size = New System.Drawing.Size(30, 20)
-        Me.SixthTextBox.TabIndex = 6
-        Me.SixthTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.DepthToTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelLato, 8.0!, System.Drawing.FontStyle.Bold)
+        Me.DepthToTextBox.Location = New System.Drawing.Point(35, 44)
+        Me.DepthToTextBox.MaxLength = 4
+        Me.DepthToTextBox.Multiline = True
+        Me.DepthToTextBox.Name = "TextLung"
+        Me.DepthToTextBox.Size = New System.Drawing.Size(30, 20)
+        Me.DepthToTextBox.TabIndex = 6
+        Me.DepthToTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'SeventhTextBox
+        'DepthFromTextBox
         '
-        Me.SeventhTextBox.Enabled = False
-        Me.SeventhTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelLato, 8.0!, System.Drawing.FontStyle.Bold)
-        Me.SeventhTextBox.Location = New System.Drawing.Point(6, 44)
-        Me.SeventhTextBox.MaxLength = 4
-        Me.SeventhTextBox.Multiline = True
-        Me.SeventhTextBox.Name = "TextUMDelivery"
-        Me.SeventhTextBox.Size = New System.Drawing.Size(30, 20)
-        Me.SeventhTextBox.TabIndex = 122
-        Me.SeventhTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.DepthFromTextBox.Enabled = False
+        Me.DepthFromTextBox.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelLato, 8.0!, System.Drawing.FontStyle.Bold)
+        Me.DepthFromTextBox.Location = New System.Drawing.Point(6, 44)
+        Me.DepthFromTextBox.MaxLength = 4
+        Me.DepthFromTextBox.Multiline = True
+        Me.DepthFromTextBox.Name = "TextUMDelivery"
+        Me.DepthFromTextBox.Size = New System.Drawing.Size(30, 20)
+        Me.DepthFromTextBox.TabIndex = 122
+        Me.DepthFromTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'FourthLabel
+        'LoamLabel
         '
-        Me.FourthLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FourthLabel.Location = New System.Drawing.Point(159, 29)
-        Me.FourthLabel.Name = "Label21"
-        Me.FourthLabel.Size = New System.Drawing.Size(30, 21)
-        Me.FourthLabel.Text = Global.My.Resources.InfoHelp.Text21
-        Me.FourthLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.LoamLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.LoamLabel.Location = New System.Drawing.Point(159, 29)
+        Me.LoamLabel.Name = "Label21"
+        Me.LoamLabel.Size = New System.Drawing.Size(30, 21)
+        Me.LoamLabel.Text = Global.My.Resources.InfoHelp.Text21
+        Me.LoamLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        'FifthLabel
+        'ClayLabel
         '
-        Me.FifthLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.FifthLabel.Location = New System.Drawing.Point(129, 29)
-        Me.FifthLabel.Name = "Label22"
-        Me.FifthLabel.Size = New System.Drawing.Size(30, 21)
-        Me.FifthLabel.Text = Global.My.Resources.InfoHelp.Text20
-        Me.FifthLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.ClayLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.ClayLabel.Location = New System.Drawing.Point(129, 29)
+        Me.ClayLabel.Name = "Label22"
+        Me.ClayLabel.Size = New System.Drawing.Size(30, 21)
+        Me.ClayLabel.Text = Global.My.Resources.InfoHelp.Text20
+        Me.ClayLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        'SixthLabel
+        'PeatLabel
         '
-        Me.SixthLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelFont, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.SixthLabel.Location = New System.Drawing.Point(99, 29)
-        Me.SixthLabel.Name = "Label23"
-        Me.SixthLabel.Size = New System.Drawing.Size(35, 21)
-        Me.SixthLabel.Text = Global.My.Resources.frm3fast.delivery
-        Me.SixthLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.PeatLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labelFont, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.PeatLabel.Location = New System.Drawing.Point(99, 29)
+        Me.PeatLabel.Name = "Label23"
+        Me.PeatLabel.Size = New System.Drawing.Size(35, 21)
+        Me.PeatLabel.Text = Global.My.Resources.frm3fast.delivery
+        Me.PeatLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        'SeventhLabel
+        'GravelLabel
         '
-        Me.SeventhLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.UnitsMeasure, 8.0!, System.Drawing.FontStyle.Regular)
-        Me.SeventhLabel.Location = New System.Drawing.Point(68, 29)
-        Me.SeventhLabel.Name = "Label25"
-        Me.SeventhLabel.Size = New System.Drawing.Size(35, 21)
-        Me.SeventhLabel.Text = Global.My.Resources.InfoHelp.ProductUnits
-        Me.SeventhLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.GravelLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.UnitsMeasure, 8.0!, System.Drawing.FontStyle.Regular)
+        Me.GravelLabel.Location = New System.Drawing.Point(68, 29)
+        Me.GravelLabel.Name = "Label25"
+        Me.GravelLabel.Size = New System.Drawing.Size(35, 21)
+        Me.GravelLabel.Text = Global.My.Resources.InfoHelp.ProductUnits
+        Me.GravelLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'EighthLabel
         '
@@ -709,12 +709,12 @@ Partial Class frm3fast
         Me.TenthLabel.Text = Global.My.Resources.frm3fast.protocolDistr
         Me.TenthLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        'TwelfthLabel
+        'DrillingNameLabel
         '
-        Me.TwelfthLabel.Location = New System.Drawing.Point(168, 3)
-        Me.TwelfthLabel.Name = "Label8"
-        Me.TwelfthLabel.Size = New System.Drawing.Size(70, 21)
-        Me.TwelfthLabel.Text = Global.My.Resources.frm3fast.alterQuant
+        Me.DrillingNameLabel.Location = New System.Drawing.Point(168, 3)
+        Me.DrillingNameLabel.Name = "Label8"
+        Me.DrillingNameLabel.Size = New System.Drawing.Size(70, 21)
+        Me.DrillingNameLabel.Text = Global.My.Resources.frm3fast.alterQuant
         '
         'ThirteenthLabel
         '
@@ -723,13 +723,13 @@ Partial Class frm3fast
         Me.ThirteenthLabel.Size = New System.Drawing.Size(59, 21)
         Me.ThirteenthLabel.Text = Global.My.Resources.frm3fast.Asoc
         '
-        'FourteenthLabel
+        'LevelIdLabel
         '
-        Me.FourteenthLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.LabelFont, 9.0!, System.Drawing.FontStyle.Bold)
-        Me.FourteenthLabel.Location = New System.Drawing.Point(104, 3)
-        Me.FourteenthLabel.Name = "Label10"
-        Me.FourteenthLabel.Size = New System.Drawing.Size(25, 21)
-        Me.FourteenthLabel.Text = Global.My.Resources.frm3fast.delivery
+        Me.LevelIdLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.LabelFont, 9.0!, System.Drawing.FontStyle.Bold)
+        Me.LevelIdLabel.Location = New System.Drawing.Point(104, 3)
+        Me.LevelIdLabel.Name = "Label10"
+        Me.LevelIdLabel.Size = New System.Drawing.Size(25, 21)
+        Me.LevelIdLabel.Text = Global.My.Resources.frm3fast.delivery
         '
         'FifteenthLabel
         '
@@ -738,13 +738,13 @@ Partial Class frm3fast
         Me.FifteenthLabel.Size = New System.Drawing.Size(36, 21)
         Me.FifteenthLabel.Text = Global.My.Resources.InfoHelp.upperCaseLeg
         '
-        'SixteenthLabel
+        'DrillingIdLabel
         '
-        Me.SixteenthLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labeLato, 9.0!, System.Drawing.FontStyle.Bold)
-        Me.SixteenthLabel.Location = New System.Drawing.Point(52, 3)
-        Me.SixteenthLabel.Name = "Label13"
-        Me.SixteenthLabel.Size = New System.Drawing.Size(23, 21)
-        Me.SixteenthLabel.Text = Global.My.Resources.frm3fast.l
+        Me.DrillingIdLabel.Font = New System.Drawing.Font(Global.My.Resources.frm3fast.labeLato, 9.0!, System.Drawing.FontStyle.Bold)
+        Me.DrillingIdLabel.Location = New System.Drawing.Point(52, 3)
+        Me.DrillingIdLabel.Name = "Label13"
+        Me.DrillingIdLabel.Size = New System.Drawing.Size(23, 21)
+        Me.DrillingIdLabel.Text = Global.My.Resources.frm3fast.l
         '
         'SeventeenthLabel
         '
@@ -792,7 +792,7 @@ Partial Class frm3fast
         Me.FourthPanel.Controls.Add(Me.DescriptionLabel)
         Me.FourthPanel.Controls.Add(Me.DetailList)
         Me.FourthPanel.Controls.Add(Me.CodeTextBox)
-        Me.FourthPanel.Controls.Add(Me.SecondCancelButton)
+        Me.FourthPanel.Controls.Add(Me.KeepSampleButton)
         Me.FourthPanel.Controls.Add(Me.ApplyButton)
         Me.FourthPanel.Controls.Add(Me.ChoiceList)
         Me.FourthPanel.Controls.Add(Me.SearchTextBox)
@@ -838,13 +838,13 @@ Partial Class frm3fast
         Me.CodeTextBox.TabIndex = 2000
         Me.CodeTextBox.Visible = False
         '
-        'SecondCancelButton
+        'KeepSampleButton
         '
-        Me.SecondCancelButton.Location = New System.Drawing.Point(125, 152)
-        Me.SecondCancelButton.Name = "BtnDoneA"
-        Me.SecondCancelButton.Size = New System.Drawing.Size(109, 20)
-        Me.SecondCancelButton.TabIndex = 4
-        Me.SecondCancelButton.Text = Global.My.Resources.InfoHelp.Text28
+        Me.KeepSampleButton.Location = New System.Drawing.Point(125, 152)
+        Me.KeepSampleButton.Name = "BtnDoneA"
+        Me.KeepSampleButton.Size = New System.Drawing.Size(109, 20)
+        Me.KeepSampleButton.TabIndex = 4
+        Me.KeepSampleButton.Text = Global.My.Resources.InfoHelp.Text28
         '
         'ApplyButton
         '

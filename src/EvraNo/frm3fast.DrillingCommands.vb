@@ -145,9 +145,9 @@ Partial Public Class frm3fast
                     blnComboBoxChanged = blnSelectionChanged
                     InitializeView()
                     ' Give focus to the drilling name field
-                    FirstTextBox.Focus()
+                    DrillingNameTextBox.Focus()
                     ' And select the field's contents
-                    FirstTextBox.SelectAll()
+                    DrillingNameTextBox.SelectAll()
                     _pendingIndex = MainComboBox.SelectedIndex
                     ' Same level selection as after a combobox switch: the first level, or only a
                     ' tab title refresh when there are none.
@@ -281,7 +281,7 @@ Partial Public Class frm3fast
     ''' Adds a level after the highest existing ID unless ShowBouncedNotice returns True. The new
     ''' level is selected in the list afterwards.
     ''' </summary>
-    Private Sub OnAddDrillingLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub OnAddDrillingLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddLevelButton.Click
         Dim intNextID As Integer
         Dim newDrillingLevel As B2B6DataProjectSIKB2000DrillingDrillingLevel
         Dim firstDrillingLevel As B2B6DataProjectSIKB2000DrillingDrillingLevel

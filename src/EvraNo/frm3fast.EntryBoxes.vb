@@ -13,12 +13,12 @@ Partial Public Class frm3fast
         ' Sizes the array to indices 0 to 6 so the loops below can run from 1 to 6.
         ReDim Preserve _entryBoxes(6)
 
-        _entryBoxes(1) = SeventhTextBox
-        _entryBoxes(2) = SixthTextBox
-        _entryBoxes(3) = FifthTextBox
-        _entryBoxes(4) = FourthTextBox
-        _entryBoxes(5) = ThirdTextBox
-        _entryBoxes(6) = SecondTextBox
+        _entryBoxes(1) = DepthFromTextBox
+        _entryBoxes(2) = DepthToTextBox
+        _entryBoxes(3) = GravelTextBox
+        _entryBoxes(4) = PeatTextBox
+        _entryBoxes(5) = ClayTextBox
+        _entryBoxes(6) = LoamTextBox
 
         ' Handlers run in the order they were added, so for each box the input is normalized
         ' before it is formatted and before focus is restored.
@@ -227,10 +227,10 @@ Partial Public Class frm3fast
         If isValid = True Then
 
             ' The "-" placeholder counts as no name entered.
-            If FirstTextBox.Text = "-" Then
+            If DrillingNameTextBox.Text = "-" Then
                 MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                FirstTextBox.Focus()
-                FirstTextBox.SelectAll()
+                DrillingNameTextBox.Focus()
+                DrillingNameTextBox.SelectAll()
                 isValid = False
             End If
 
@@ -238,10 +238,10 @@ Partial Public Class frm3fast
 
         If isValid = True Then
 
-            If FirstTextBox.Text.Contains("") Then
+            If DrillingNameTextBox.Text.Contains("") Then
                 MsgBox("", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                FirstTextBox.Focus()
-                FirstTextBox.SelectAll()
+                DrillingNameTextBox.Focus()
+                DrillingNameTextBox.SelectAll()
                 isValid = False
             End If
 
@@ -253,12 +253,12 @@ Partial Public Class frm3fast
 
                 ' On success the flag is latched; on failure the entered name appears in the
                 ' message.
-                If DrillingHelpers.IsDrillingNameUnique(FirstTextBox.Text, _drilling, curProject) Then
+                If DrillingHelpers.IsDrillingNameUnique(DrillingNameTextBox.Text, _drilling, curProject) Then
                     blnBoringnaamIsValidated = True
                 Else
-                    MsgBox("" & FirstTextBox.Text & "", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                    FirstTextBox.Focus()
-                    FirstTextBox.SelectAll()
+                    MsgBox("" & DrillingNameTextBox.Text & "", MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
+                    DrillingNameTextBox.Focus()
+                    DrillingNameTextBox.SelectAll()
                     isValid = False
                 End If
 

@@ -17,37 +17,37 @@ Partial Public Class frm3fast
             Exit Sub
         End If
 
-        ' SeventhTextBox holds the top depth and SixthTextBox the bottom depth. They are copied
+        ' DepthFromTextBox holds the top depth and DepthToTextBox the bottom depth. They are copied
         ' independently, so a top below the bottom is not rejected here.
-        If _drillingLevel.DepthTop <> SeventhTextBox.Text Then
-            _drillingLevel.DepthTop = SeventhTextBox.Text
+        If _drillingLevel.DepthTop <> DepthFromTextBox.Text Then
+            _drillingLevel.DepthTop = DepthFromTextBox.Text
             Global.[Shared].DrillingHelpers.MarkDataChanged()
         End If
 
-        If _drillingLevel.DepthBottom <> SixthTextBox.Text Then
-            _drillingLevel.DepthBottom = SixthTextBox.Text
+        If _drillingLevel.DepthBottom <> DepthToTextBox.Text Then
+            _drillingLevel.DepthBottom = DepthToTextBox.Text
             Global.[Shared].DrillingHelpers.MarkDataChanged()
         End If
 
-        ' FifthTextBox feeds the Shingle fraction here, and the same text also decides below which
+        ' GravelTextBox feeds the Shingle fraction here, and the same text also decides below which
         ' median field receives the soil choice.
-        If _drillingLevel.Shingle <> FifthTextBox.Text Then
-            _drillingLevel.Shingle = FifthTextBox.Text
+        If _drillingLevel.Shingle <> GravelTextBox.Text Then
+            _drillingLevel.Shingle = GravelTextBox.Text
             Global.[Shared].DrillingHelpers.MarkDataChanged()
         End If
 
-        If _drillingLevel.Peat <> FourthTextBox.Text Then
-            _drillingLevel.Peat = FourthTextBox.Text
+        If _drillingLevel.Peat <> PeatTextBox.Text Then
+            _drillingLevel.Peat = PeatTextBox.Text
             Global.[Shared].DrillingHelpers.MarkDataChanged()
         End If
 
-        If _drillingLevel.Clay <> ThirdTextBox.Text Then
-            _drillingLevel.Clay = ThirdTextBox.Text
+        If _drillingLevel.Clay <> ClayTextBox.Text Then
+            _drillingLevel.Clay = ClayTextBox.Text
             Global.[Shared].DrillingHelpers.MarkDataChanged()
         End If
 
-        If _drillingLevel.Loam <> SecondTextBox.Text Then
-            _drillingLevel.Loam = SecondTextBox.Text
+        If _drillingLevel.Loam <> LoamTextBox.Text Then
+            _drillingLevel.Loam = LoamTextBox.Text
             Global.[Shared].DrillingHelpers.MarkDataChanged()
         End If
 
@@ -55,7 +55,7 @@ Partial Public Class frm3fast
         ' example, "25" parses to 25, which is at most 30, so MedianSand takes the translated name
         ' and MedianShingle a fixed decoded value. "45" parses to 45, so the second branch runs
         ' and the roles swap.
-        If Global.[Shared].DrillingHelpers.ParseIntegerSafe(FifthTextBox.Text) <= 30 Then
+        If Global.[Shared].DrillingHelpers.ParseIntegerSafe(GravelTextBox.Text) <= 30 Then
             ' TranslateDrillingName runs twice, once for the comparison and once for the stored
             ' value, so it must give the same result for the same text.
             If _drillingLevel.MedianSand <> Global.[Shared].DrillingHelpers.TranslateDrillingName(SoilComboBox.Text) Then
@@ -73,7 +73,7 @@ Partial Public Class frm3fast
 
         ' This test is the complement of the one above for the same parsed integer, so for a given
         ' parse result exactly one of the two branches runs.
-        If Global.[Shared].DrillingHelpers.ParseIntegerSafe(FifthTextBox.Text) > 30 Then
+        If Global.[Shared].DrillingHelpers.ParseIntegerSafe(GravelTextBox.Text) > 30 Then
             ' In this branch MedianSand receives a fixed decoded value and MedianShingle receives
             ' the translated soil choice.
             If _drillingLevel.MedianSand <> Global.Resources.StringDecoder3.GetString(1261222982) Then

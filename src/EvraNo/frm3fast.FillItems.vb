@@ -347,21 +347,21 @@ Partial Public Class frm3fast
 		StatusLabel.Text = [Shared].StringDecoder3.DecodeString(490694668)
 
 		' The second If runs after this one, so when both comparisons hold, its button caption and
-		' SecondButton visibility win.
+		' DeleteItemButton visibility win.
 		If _drillingLevel.ParticularLayerMaterial = Resources.CharTable.Decrypt(1261222980) Then
 			SecondaryButton.Visible = True
 			SecondaryButton.Text = Resources.StringDecoder2.Decode(1261223373)
-			SecondButton.Visible = False
+			DeleteItemButton.Visible = False
 		End If
 		If _drillingLevel.ParticularLayerMaterial <> [Shared].StringDecryptor.DecodeString(1261222979) Then
 			SecondaryButton.Visible = True
 			SecondaryButton.Text = Resources.StringDecoder3.GetString(1261223376)
-			SecondButton.Visible = True
+			DeleteItemButton.Visible = True
 		End If
 	End Sub
 
 	''' <summary>
-	''' Shows the filter and sort boxes and the secondary button. SecondButton is shown only when
+	''' Shows the filter and sort boxes and the secondary button. DeleteItemButton is shown only when
 	''' the soil-layer description differs from the comparison string.
 	''' </summary>
 	Private Sub ShowDrillingSystemControls()
@@ -373,12 +373,12 @@ Partial Public Class frm3fast
 		SecondaryButton.Text = Resources.StringDecoder3.GetString(1261223379)
 
 		If [Shared].DrillingHelpers.DescribeSoilLayers(_drillingLevel) <> [Shared].StringDecoder2.DecodeString(490695055) Then
-			SecondButton.Visible = True
+			DeleteItemButton.Visible = True
 		End If
 	End Sub
 
 	''' <summary>
-	''' Used by FillGeurItems. SecondButton appears only when the level's fluid description differs
+	''' Used by FillGeurItems. DeleteItemButton appears only when the level's fluid description differs
 	''' from the comparison string.
 	''' </summary>
 	Private Sub ShowOilpanControls()
@@ -390,7 +390,7 @@ Partial Public Class frm3fast
 		SecondaryButton.Text = Resources.StringDecoder.GetString(1261223368)
 
 		If [Shared].DrillingHelpers.DescribeFluids(_drillingLevel) <> [Shared].StringDecryptor.DecodeString(1261222979) Then
-			SecondButton.Visible = True
+			DeleteItemButton.Visible = True
 		End If
 	End Sub
 

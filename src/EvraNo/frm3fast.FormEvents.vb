@@ -186,8 +186,8 @@ Partial Public Class frm3fast
                     Else
                         Call DisplayLevelDetails()
                         Call ResetBoxFormatting()
-                        Me.SixthTextBox.Focus()
-                        Me.SixthTextBox.SelectAll()
+                        Me.DepthToTextBox.Focus()
+                        Me.DepthToTextBox.SelectAll()
                     End If
                 End If
             End If
@@ -249,7 +249,7 @@ Partial Public Class frm3fast
 
     End Sub
 
-    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstButton.Click
+    Private Sub OnEditClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrillingDetailsButton.Click
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
@@ -286,7 +286,7 @@ Partial Public Class frm3fast
 
         ' The selected combo entry is rebuilt in place: its text is removed and a new one is
         ' inserted at the same index. For example, a selected entry at index 2 whose code parses
-        ' to 3 becomes "3", the decoded separator and FirstTextBox's text, and index 2 is selected
+        ' to 3 becomes "3", the decoded separator and DrillingNameTextBox's text, and index 2 is selected
         ' again. blnComboBoxChanged is cleared meanwhile so the combo's own change handling stays
         ' quiet.
         If SharedState.blnTextBoxChanged = True Then
@@ -296,7 +296,7 @@ Partial Public Class frm3fast
             theSelectedValue = Me.MainComboBox.Text
             Me.MainComboBox.Items.Remove(Me.MainComboBox.Text)
 
-            Me.MainComboBox.Items.Insert(TheIndex, CStr(DrillingHelpers.ParseLabCode(theSelectedValue)) & StringDecoder2.DecodeString(490694949) & Me.FirstTextBox.Text)
+            Me.MainComboBox.Items.Insert(TheIndex, CStr(DrillingHelpers.ParseLabCode(theSelectedValue)) & StringDecoder2.DecodeString(490694949) & Me.DrillingNameTextBox.Text)
             Me.MainComboBox.SelectedIndex = TheIndex
 
             SharedState.blnComboBoxChanged = True

@@ -13,7 +13,7 @@ Partial Public Class frm3fast
   Private Sub ClearSoilLayers()
     ' All four text boxes must match their expected values for the first branch; if any one
     ' differs, the Else branch runs instead.
-    If FifthTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976) And FourthTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And ThirdTextBox.Text = StringDecoder3.DecodeString(490695052) And SecondTextBox.Text = StringDecoder2.DecodeString(490695055) Then
+    If GravelTextBox.Text = Global.Resources.StringDecoder.GetString(1261222976) And PeatTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) And ClayTextBox.Text = StringDecoder3.DecodeString(490695052) And LoamTextBox.Text = StringDecoder2.DecodeString(490695055) Then
       If DrillingHelpers.ComboContainsItem(ModeBox, Global.Resources.StringDecoder3.GetString(1261223219), False) Then
         ModeBox.Items.Remove(Global.Resources.StringDecoder3.GetString(1261223219))
       End If

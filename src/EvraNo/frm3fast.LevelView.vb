@@ -10,7 +10,7 @@ Partial Public Class frm3fast
     ''' selected and _drillingLevel is not read.
     ''' </summary>
     Private Sub InitializeView()
-        FirstTextBox.Text = _drilling.DrillingName
+        DrillingNameTextBox.Text = _drilling.DrillingName
         FillLevelList(_drilling)
         If MainListBox.Items.Count > 0 Then
             If MainListBox.Items.Count > _drillingLevel.ID - 1 Then
@@ -124,9 +124,9 @@ Partial Public Class frm3fast
     ''' </summary>
     Private Sub SaveDrillingName()
 
-        If _drilling.DrillingName <> FirstTextBox.Text Then
+        If _drilling.DrillingName <> DrillingNameTextBox.Text Then
 
-            _drilling.DrillingName = FirstTextBox.Text
+            _drilling.DrillingName = DrillingNameTextBox.Text
 
             DrillingHelpers.MarkDataChanged()
         End If
@@ -182,18 +182,18 @@ Partial Public Class frm3fast
     Private Sub DisplayLevelDetails()
 
 
-        SixteenthLabel.Text = _drilling.ID.ToString
-        FourteenthLabel.Text = _drillingLevel.ID.ToString
+        DrillingIdLabel.Text = _drilling.ID.ToString
+        LevelIdLabel.Text = _drillingLevel.ID.ToString
 
-        TwelfthLabel.Text = _drilling.DrillingName
+        DrillingNameLabel.Text = _drilling.DrillingName
 
-        SeventhTextBox.Text = _drillingLevel.DepthTop
-        SixthTextBox.Text = _drillingLevel.DepthBottom
+        DepthFromTextBox.Text = _drillingLevel.DepthTop
+        DepthToTextBox.Text = _drillingLevel.DepthBottom
 
-        FifthTextBox.Text = _drillingLevel.Shingle
-        FourthTextBox.Text = _drillingLevel.Peat
-        ThirdTextBox.Text = _drillingLevel.Clay
-        SecondTextBox.Text = _drillingLevel.Loam
+        GravelTextBox.Text = _drillingLevel.Shingle
+        PeatTextBox.Text = _drillingLevel.Peat
+        ClayTextBox.Text = _drillingLevel.Clay
+        LoamTextBox.Text = _drillingLevel.Loam
 
         If SharedState.strNen5104GrondCodeAanUit = "Ja" Then
             ShowSelectionPanel()
@@ -201,11 +201,11 @@ Partial Public Class frm3fast
 
         ' The Shingle value picks the median shown. For example, "20" shows MedianSand and "45"
         ' shows MedianShingle, and exactly 30 still counts as sand.
-        If DrillingHelpers.ParseIntegerSafe(FifthTextBox.Text) <= 30 Then
+        If DrillingHelpers.ParseIntegerSafe(GravelTextBox.Text) <= 30 Then
             SoilComboBox.Text = DrillingHelpers.TranslateMaterialName(_drillingLevel.MedianSand)
         End If
 
-        If DrillingHelpers.ParseIntegerSafe(FifthTextBox.Text) > 30 Then
+        If DrillingHelpers.ParseIntegerSafe(GravelTextBox.Text) > 30 Then
             SoilComboBox.Text = DrillingHelpers.TranslateMaterialName(_drillingLevel.MedianShingle)
         End If
 

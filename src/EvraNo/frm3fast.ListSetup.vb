@@ -293,7 +293,7 @@ Partial Public Class frm3fast
         ' ItemList is emptied but stays visible, unlike the other cleared lists.
         ItemList.Items.Clear()
         SecondaryButton.Visible = False
-        SecondButton.Visible = False
+        DeleteItemButton.Visible = False
         NameTextBox.Visible = False
         ActiveCheckBox.Visible = False
     End Sub

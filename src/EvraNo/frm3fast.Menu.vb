@@ -193,8 +193,8 @@ Namespace EvraNo
             If Global.[Shared].SharedState.blnTabIndexChanged Then
                 ' Removes from the front until the collection is empty. This drops the old items
                 ' together with the Click handlers that were attached to them.
-                While SecondMenuItem.MenuItems.Count > 0
-                    SecondMenuItem.MenuItems.Remove(SecondMenuItem.MenuItems(0))
+                While CommandsMenuItem.MenuItems.Count > 0
+                    CommandsMenuItem.MenuItems.Remove(CommandsMenuItem.MenuItems(0))
                 End While
 
                 ' Tab 0 gets drilling and level commands, tab 1 gets the level list and an option
@@ -202,7 +202,7 @@ Namespace EvraNo
                 ' for every tab.
                 If MainTabControl.SelectedIndex = 0 Then
                     Dim mnuDrilling As New MenuItem
-                    SecondMenuItem.MenuItems.Add(mnuDrilling)
+                    CommandsMenuItem.MenuItems.Add(mnuDrilling)
                     mnuDrilling.Text = Global.Resources.StringDecoder2.Decode(1261223206)
                     Dim mnuAddDrilling As New MenuItem
                     mnuDrilling.MenuItems.Add(mnuAddDrilling)
@@ -229,7 +229,7 @@ Namespace EvraNo
                     mnuProjectDialog.Text = Global.[Shared].StringDecoder3.DecodeString(490694870)
                     AddHandler mnuProjectDialog.Click, AddressOf OnShowProjectDialogClick
                     Dim mnuLevels As New MenuItem
-                    SecondMenuItem.MenuItems.Add(mnuLevels)
+                    CommandsMenuItem.MenuItems.Add(mnuLevels)
                     mnuLevels.Text = Global.Resources.StringDecoder3.GetString(1261223123)
                     Dim mnuSaveLevels As New MenuItem
                     mnuLevels.MenuItems.Add(mnuSaveLevels)
@@ -255,14 +255,14 @@ Namespace EvraNo
 
                 If MainTabControl.SelectedIndex = 1 Then
                     Dim mnuLevelList As New MenuItem
-                    SecondMenuItem.MenuItems.Add(mnuLevelList)
+                    CommandsMenuItem.MenuItems.Add(mnuLevelList)
                     mnuLevelList.Text = Global.Resources.StringDecoder.GetString(1261223208)
                     Dim mnuShowLevelList As New MenuItem
                     mnuLevelList.MenuItems.Add(mnuShowLevelList)
                     mnuShowLevelList.Text = Global.[Shared].StringDecoder3.DecodeString(490694865)
                     AddHandler mnuShowLevelList.Click, AddressOf ShowLevelListClick
                     Dim mnuOptions As New MenuItem
-                    SecondMenuItem.MenuItems.Add(mnuOptions)
+                    CommandsMenuItem.MenuItems.Add(mnuOptions)
                     mnuOptions.Text = Global.Resources.StringDecoder3.GetString(1261223220)
                     Dim mnuOption As New MenuItem
                     mnuOptions.MenuItems.Add(mnuOption)
@@ -280,7 +280,7 @@ Namespace EvraNo
 
                 If MainTabControl.SelectedIndex = 2 Then
                     Dim mnuSamples As New MenuItem
-                    SecondMenuItem.MenuItems.Add(mnuSamples)
+                    CommandsMenuItem.MenuItems.Add(mnuSamples)
                     mnuSamples.Text = Global.[Shared].StringDecoder3.DecodeString(490694864)
                     Dim mnuSaveSample As New MenuItem
                     mnuSamples.MenuItems.Add(mnuSaveSample)
@@ -309,7 +309,7 @@ Namespace EvraNo
                     ' Both split items run GenerateLevelsClick. That handler tells them apart only
                     ' by their text, so changing either text changes the step it picks.
                     Dim mnuGenerate As New MenuItem
-                    SecondMenuItem.MenuItems.Add(mnuGenerate)
+                    CommandsMenuItem.MenuItems.Add(mnuGenerate)
                     mnuGenerate.Text = Global.[Shared].StringDecoder2.DecodeString(490694849)
                     Dim mnuGenerateFirst As New MenuItem
                     mnuGenerate.MenuItems.Add(mnuGenerateFirst)
@@ -323,7 +323,7 @@ Namespace EvraNo
 
                 ' Built after the tab-specific groups so that File always sits last in the menu.
                 Dim mnuFile As New MenuItem
-                SecondMenuItem.MenuItems.Add(mnuFile)
+                CommandsMenuItem.MenuItems.Add(mnuFile)
                 mnuFile.Text = Global.Resources.StringDecoder2.Decode(1261223215)
                 Dim mnuSave As New MenuItem
                 mnuFile.MenuItems.Add(mnuSave)
@@ -360,7 +360,7 @@ Namespace EvraNo
         Private Sub ResetDrillingView()
             ' Resets the text box to a fixed decoded text and empties the list, leaving no
             ' drilling shown.
-            FirstTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+            DrillingNameTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
             MainListBox.Items.Clear()
         End Sub
 

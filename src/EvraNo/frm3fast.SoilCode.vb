@@ -94,20 +94,20 @@ Partial Public Class frm3fast
 
     Private Sub ShowSelectionPanel()
         'Make Special rows Invisible
-        SeventhLabel.Visible = False
-        SixthLabel.Visible = False
-        FifthLabel.Visible = False
-        FourthLabel.Visible = False
-        FifthTextBox.Visible = False
-        FourthTextBox.Visible = False
-        ThirdTextBox.Visible = False
-        SecondTextBox.Visible = False
+        GravelLabel.Visible = False
+        PeatLabel.Visible = False
+        ClayLabel.Visible = False
+        LoamLabel.Visible = False
+        GravelTextBox.Visible = False
+        PeatTextBox.Visible = False
+        ClayTextBox.Visible = False
+        LoamTextBox.Visible = False
         ' Hidden text boxes get tab indexes from 2001 up so that tabbing reaches the combos first;
-        ' SecondTextBox keeps index 10 in both views.
-        FifthTextBox.TabIndex = 2001
-        FourthTextBox.TabIndex = 2002
-        ThirdTextBox.TabIndex = 2003
-        SecondTextBox.TabIndex = 10
+        ' LoamTextBox keeps index 10 in both views.
+        GravelTextBox.TabIndex = 2001
+        PeatTextBox.TabIndex = 2002
+        ClayTextBox.TabIndex = 2003
+        LoamTextBox.TabIndex = 10
 
         'Make Normal Rows Visible
         DepthLabel.Visible = True
@@ -120,7 +120,7 @@ Partial Public Class frm3fast
 
         Dim arrValues(3) As String
         ' BuildTranslationRows replaces the declared array; only indexes 1 to 3 are read.
-        arrValues = DrillingHelpers.BuildTranslationRows(FifthTextBox.Text, FourthTextBox.Text, ThirdTextBox.Text, SecondTextBox.Text)
+        arrValues = DrillingHelpers.BuildTranslationRows(GravelTextBox.Text, PeatTextBox.Text, ClayTextBox.Text, LoamTextBox.Text)
         ' The mode must be set before FillComboItems, because FillComboItems picks the Level and
         ' Type lists from the first character of the mode text.
         ModeComboBox.Text = arrValues(1)
@@ -148,18 +148,18 @@ Partial Public Class frm3fast
 
     Private Sub ResetPanels()
         'Make Special rows Visible
-        SeventhLabel.Visible = True
-        SixthLabel.Visible = True
-        FifthLabel.Visible = True
-        FourthLabel.Visible = True
-        FifthTextBox.Visible = True
-        FourthTextBox.Visible = True
-        ThirdTextBox.Visible = True
-        SecondTextBox.Visible = True
-        FifthTextBox.TabIndex = 7
-        FourthTextBox.TabIndex = 8
-        ThirdTextBox.TabIndex = 9
-        SecondTextBox.TabIndex = 10
+        GravelLabel.Visible = True
+        PeatLabel.Visible = True
+        ClayLabel.Visible = True
+        LoamLabel.Visible = True
+        GravelTextBox.Visible = True
+        PeatTextBox.Visible = True
+        ClayTextBox.Visible = True
+        LoamTextBox.Visible = True
+        GravelTextBox.TabIndex = 7
+        PeatTextBox.TabIndex = 8
+        ClayTextBox.TabIndex = 9
+        LoamTextBox.TabIndex = 10
 
         'Make Normal Rows Invisible
         DepthLabel.Visible = False
@@ -182,16 +182,16 @@ Partial Public Class frm3fast
             'Change values:
 
             'Leg het van de Lists af:
-            FifthTextBox.Focus()
+            GravelTextBox.Focus()
             ' Each box gets focus before its text is written, so they are filled in the order
-            ' Fifth, Fourth, Third, Second; focus is moved again below.
-            FifthTextBox.Text = arrValues(1)
-            FourthTextBox.Focus()
-            FourthTextBox.Text = arrValues(2)
-            ThirdTextBox.Focus()
-            ThirdTextBox.Text = arrValues(3)
-            SecondTextBox.Focus()
-            SecondTextBox.Text = arrValues(4)
+            ' Gravel, Peat, Clay, Loam; focus is moved again below.
+            GravelTextBox.Text = arrValues(1)
+            PeatTextBox.Focus()
+            PeatTextBox.Text = arrValues(2)
+            ClayTextBox.Focus()
+            ClayTextBox.Text = arrValues(3)
+            LoamTextBox.Focus()
+            LoamTextBox.Text = arrValues(4)
         End If
 
         ' The mode is reset and both lists emptied, so the next switch to the combo view rebuilds
@@ -199,9 +199,9 @@ Partial Public Class frm3fast
         ModeComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
         LevelComboBox.Items.Clear()
         TypeComboBox.Items.Clear()
-        FifthTextBox.Focus()
+        GravelTextBox.Focus()
         ' Puts the caret after the last character with nothing selected.
-        FifthTextBox.Select(Len(FifthTextBox.Text), 0)
+        GravelTextBox.Select(Len(GravelTextBox.Text), 0)
         _isNameChecked = False
     End Sub
 
@@ -272,14 +272,14 @@ Partial Public Class frm3fast
 
             'change values
             'Leg het van de Lists af:
-            FifthTextBox.Focus()
-            FifthTextBox.Text = arrValues(1)
-            FourthTextBox.Focus()
-            FourthTextBox.Text = arrValues(2)
-            ThirdTextBox.Focus()
-            ThirdTextBox.Text = arrValues(3)
-            SecondTextBox.Focus()
-            SecondTextBox.Text = arrValues(4)
+            GravelTextBox.Focus()
+            GravelTextBox.Text = arrValues(1)
+            PeatTextBox.Focus()
+            PeatTextBox.Text = arrValues(2)
+            ClayTextBox.Focus()
+            ClayTextBox.Text = arrValues(3)
+            LoamTextBox.Focus()
+            LoamTextBox.Text = arrValues(4)
 
             ' Runs only after all four text boxes hold the new translation.
             ClearSoilLayers()
@@ -307,14 +307,14 @@ Partial Public Class frm3fast
 
             'change values
             'Leg het van de Lists af:
-            FifthTextBox.Focus()
-            FifthTextBox.Text = arrValues(1)
-            FourthTextBox.Focus()
-            FourthTextBox.Text = arrValues(2)
-            ThirdTextBox.Focus()
-            ThirdTextBox.Text = arrValues(3)
-            SecondTextBox.Focus()
-            SecondTextBox.Text = arrValues(4)
+            GravelTextBox.Focus()
+            GravelTextBox.Text = arrValues(1)
+            PeatTextBox.Focus()
+            PeatTextBox.Text = arrValues(2)
+            ClayTextBox.Focus()
+            ClayTextBox.Text = arrValues(3)
+            LoamTextBox.Focus()
+            LoamTextBox.Text = arrValues(4)
 
             ClearSoilLayers()
 
@@ -340,14 +340,14 @@ Partial Public Class frm3fast
 
             'change values
             'Leg het van de Lists af:
-            FifthTextBox.Focus()
-            FifthTextBox.Text = arrValues(1)
-            FourthTextBox.Focus()
-            FourthTextBox.Text = arrValues(2)
-            ThirdTextBox.Focus()
-            ThirdTextBox.Text = arrValues(3)
-            SecondTextBox.Focus()
-            SecondTextBox.Text = arrValues(4)
+            GravelTextBox.Focus()
+            GravelTextBox.Text = arrValues(1)
+            PeatTextBox.Focus()
+            PeatTextBox.Text = arrValues(2)
+            ClayTextBox.Focus()
+            ClayTextBox.Text = arrValues(3)
+            LoamTextBox.Focus()
+            LoamTextBox.Text = arrValues(4)
 
             ClearSoilLayers()
             TypeComboBox.Focus()
@@ -357,19 +357,19 @@ Partial Public Class frm3fast
         SharedState.blnTextBoxChanged = True
     End Sub
 
-    Private Sub UpdateNameLabels(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthTextBox.TextChanged
+    Private Sub UpdateNameLabels(ByVal sender As Object, ByVal e As System.EventArgs) Handles GravelTextBox.TextChanged
         ' Strictly greater than 30: 31 takes this branch and 30 takes the else branch. Both
         ' branches show the same three controls and differ only in the texts of SoilComboBox and
         ' SummaryLabel.
-        If DrillingHelpers.ParseIntegerSafe(FifthTextBox.Text) > 30 Then
+        If DrillingHelpers.ParseIntegerSafe(GravelTextBox.Text) > 30 Then
             SummaryLabel.Visible = True
-            EleventhLabel.Visible = True
+            MedianCaptionLabel.Visible = True
             SoilComboBox.Visible = True
             SoilComboBox.Text = [Shared].StringDecoder2.DecodeString(490695055)
             SummaryLabel.Text = [Shared].StringDecryptor.DecodeString(1261223221)
         Else
             SummaryLabel.Visible = True
-            EleventhLabel.Visible = True
+            MedianCaptionLabel.Visible = True
             SoilComboBox.Visible = True
             SoilComboBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
             SummaryLabel.Text = Global.Resources.StringDecoder2.Decode(1261223043)

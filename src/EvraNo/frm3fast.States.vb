@@ -20,7 +20,7 @@ Partial Public Class frm3fast
         End If
         If _drillingLevel.Oilpan <> Global.Resources.StringDecoder.GetString(1261222976) Then
             SecondaryButton.Text = Global.[Shared].StringDecoder.Decode(490694678)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
         End If
     End Sub
 
@@ -41,10 +41,10 @@ Partial Public Class frm3fast
             SecondaryButton.Text = Global.Resources.StringDecoder.GetString(1261223368)
         End If
         ' This is tested after the equality check above, so when PID matches neither value, this
-        ' caption replaces the earlier one and SecondButton is shown.
+        ' caption replaces the earlier one and DeleteItemButton is shown.
         If _drillingLevel.PID <> Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
             SecondaryButton.Text = Global.Resources.StringDecoder2.Decode(1261223372)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
         End If
     End Sub
 
@@ -55,11 +55,11 @@ Partial Public Class frm3fast
         SortBox.Visible = True
         SecondaryButton.Visible = True
         SecondaryButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
-        ' SecondButton is shown only when DescribeSolids, given the current level, returns
+        ' DeleteItemButton is shown only when DescribeSolids, given the current level, returns
         ' something other than the compared value. The caption here is fixed and does not depend
         ' on the level.
         If Global.[Shared].DrillingHelpers.DescribeSolids(_drillingLevel) <> Global.Resources.CharTable.Decrypt(1261222980) Then
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
         End If
     End Sub
 
@@ -78,7 +78,7 @@ Partial Public Class frm3fast
         ' this one value. This method never clears it.
         If _drillingLevel.Asbestos = Global.Resources.StringDecoder2.Decode(1261222982) Then
             SecondaryButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223224)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
             EnableCheckBox.Checked = True
         End If
     End Sub
@@ -98,13 +98,13 @@ Partial Public Class frm3fast
         EnableCheckBox.Visible = True
         SecondaryButton.Visible = True
         ' The Sealed state follows the same pattern as Asbestos. Two values share one caption, and
-        ' a third shows SecondButton and ticks the checkbox.
+        ' a third shows DeleteItemButton and ticks the checkbox.
         If _drillingLevel.Sealed = Global.[Shared].StringDecryptor.DecodeString(1261222979) Or _drillingLevel.Sealed = Global.Resources.StringDecoder3.GetString(1261223378) Then
             SecondaryButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223226)
         End If
         If _drillingLevel.Sealed = Global.[Shared].StringDecoder.Decode(490695049) Then
             SecondaryButton.Text = Global.Resources.StringDecoder.GetString(1261223268)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
             EnableCheckBox.Checked = True
         End If
 
@@ -112,7 +112,7 @@ Partial Public Class frm3fast
 
     ''' <summary>
     ''' Bounced follows the same pattern, reading the Bounced property. Only the final equality
-    ''' branch shows SecondButton and ticks EnableCheckBox.
+    ''' branch shows DeleteItemButton and ticks EnableCheckBox.
     ''' </summary>
     Private Sub UpdateBouncedState()
         ResetControlLayout()
@@ -125,7 +125,7 @@ Partial Public Class frm3fast
         End If
         If _drillingLevel.Bounced = Global.[Shared].StringDecoder2.DecodeString(490695054) Then
             SecondaryButton.Text = Global.Resources.CharTable.Decrypt(1261223255)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
             EnableCheckBox.Checked = True
         End If
     End Sub
@@ -133,7 +133,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' SecondaryButton is made visible only inside these branches. If neither condition holds, it
     ''' keeps whatever state ResetControlLayout gave it. The inequality branch runs second, so it
-    ''' overrides the first one's caption and its hidden SecondButton.
+    ''' overrides the first one's caption and its hidden DeleteItemButton.
     ''' </summary>
     Private Sub UpdateDrillingSystemState()
         ResetControlLayout()
@@ -142,12 +142,12 @@ Partial Public Class frm3fast
         If _drillingLevel.DrillingSystem = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
             SecondaryButton.Visible = True
             SecondaryButton.Text = Global.[Shared].StringDecoder.Decode(490694889)
-            SecondButton.Visible = False
+            DeleteItemButton.Visible = False
         End If
         If _drillingLevel.DrillingSystem <> Global.Resources.StringDecoder.GetString(1261222976) Then
             SecondaryButton.Visible = True
             SecondaryButton.Text = Global.Resources.CharTable.Decrypt(1261223255)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
         End If
     End Sub
 
@@ -159,12 +159,12 @@ Partial Public Class frm3fast
         If _drillingLevel.ShapeShingle = Global.[Shared].StringDecoder.Decode(490695054) Then
             SecondaryButton.Visible = True
             SecondaryButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694883)
-            SecondButton.Visible = False
+            DeleteItemButton.Visible = False
         End If
         If _drillingLevel.ShapeShingle <> Global.Resources.CharTable.Decrypt(1261222980) Then
             SecondaryButton.Visible = True
             SecondaryButton.Text = Global.Resources.StringDecoder2.Decode(1261223372)
-            SecondButton.Visible = True
+            DeleteItemButton.Visible = True
         End If
 
     End Sub

@@ -57,7 +57,7 @@ Partial Public Class frm3fast
 
         ' The particular material is considered only when all four text boxes hold their decoded
         ' values. And does not short-circuit, so every decoded string is computed.
-        If FifthTextBox.Text = Resources.StringDecoder.GetString(1261222976) And FourthTextBox.Text = Resources.CharTable.Decrypt(1261222980) And ThirdTextBox.Text = StringDecoder3.DecodeString(490695052) And SecondTextBox.Text = StringDecoder2.DecodeString(490695055) Then
+        If GravelTextBox.Text = Resources.StringDecoder.GetString(1261222976) And PeatTextBox.Text = Resources.CharTable.Decrypt(1261222980) And ClayTextBox.Text = StringDecoder3.DecodeString(490695052) And LoamTextBox.Text = StringDecoder2.DecodeString(490695055) Then
             If Not _drillingLevel.ParticularLayerMaterial = Resources.CharTable.Decrypt(1261222980) Or ActiveCheckBox.Checked Then
                 ItemList.Items.Add("Particular material: " & _drillingLevel.ParticularLayerMaterial)
             End If
@@ -65,7 +65,7 @@ Partial Public Class frm3fast
 
         ' Any one of the four conditions is enough to consider the layer material.
         ' DescribeSoilLayers is called twice, once for the test and once for the text.
-        If Not FifthTextBox.Text = StringDecoder3.DecodeString(490695052) Or Not FourthTextBox.Text = Resources.StringDecoder3.GetString(1261222982) Or Not ThirdTextBox.Text = StringDecoder.Decode(490695054) Or SecondTextBox.Text = Resources.CharTable.Decrypt(1261222980) Then
+        If Not GravelTextBox.Text = StringDecoder3.DecodeString(490695052) Or Not PeatTextBox.Text = Resources.StringDecoder3.GetString(1261222982) Or Not ClayTextBox.Text = StringDecoder.Decode(490695054) Or LoamTextBox.Text = Resources.CharTable.Decrypt(1261222980) Then
             If Not DrillingHelpers.DescribeSoilLayers(_drillingLevel) = StringDecoder2.DecodeString(490695055) Or ActiveCheckBox.Checked Then
                 ItemList.Items.Add("Layer material: " & DrillingHelpers.DescribeSoilLayers(_drillingLevel))
             End If

@@ -39,11 +39,11 @@ Partial Public Class frm3fast
         Dim GoOn As Boolean = True
         Dim newBottom As Integer
 
-        ' An empty SeventhTextBox fails at once and also skips the neighbour-level check below.
-        If SeventhTextBox.Text = "" Then
+        ' An empty DepthFromTextBox fails at once and also skips the neighbour-level check below.
+        If DepthFromTextBox.Text = "" Then
 
             MsgBox(Str7 & cDay, MsgBoxStyle.Exclamation, strDialogTitle)
-            SeventhTextBox.Focus()
+            DepthFromTextBox.Focus()
             GoOn = False
 
         End If
@@ -52,7 +52,7 @@ Partial Public Class frm3fast
 
             ' The neighbour check runs only when the bottom depth entered is a whole number that
             ' differs from the stored DepthBottom.
-            If SixthTextBox.Text <> _drillingLevel.DepthBottom AndAlso ReadIntegerBox(SixthTextBox, newBottom, False) Then
+            If DepthToTextBox.Text <> _drillingLevel.DepthBottom AndAlso ReadIntegerBox(DepthToTextBox, newBottom, False) Then
 
                 ' Looks up the next level by ID + 1; for example, editing level 3 fetches level 4.
                 _currentDrillingLevel = DrillingHelpers.FindDrillingLevel(_drillingLevel.ID + 1, _drilling)
@@ -68,25 +68,25 @@ Partial Public Class frm3fast
 
                         ' The next level is changed only when the prompt returns 6; any other
                         ' result fails validation.
-                        If DrillingHelpers.CloseMessagePanel(Me, "Depth bottom " & Str53 & _drillingLevel.ID & Str54 & _drillingLevel.DepthBottom & lb & "Depth bottom " & Str68 & SixthTextBox.Text & lb & lb & Str69 & _currentDrillingLevel.DepthTop & lb & Str72 & Str53 & _currentDrillingLevel.ID & Str54 & _currentDrillingLevel.DepthTop & Str71 & _currentDrillingLevel.ID & Str68 & SixthTextBox.Text & ".", [Shared].StringDecoder.Decode(490695156), strDialogTitle) = 6 Then
+                        If DrillingHelpers.CloseMessagePanel(Me, "Depth bottom " & Str53 & _drillingLevel.ID & Str54 & _drillingLevel.DepthBottom & lb & "Depth bottom " & Str68 & DepthToTextBox.Text & lb & lb & Str69 & _currentDrillingLevel.DepthTop & lb & Str72 & Str53 & _currentDrillingLevel.ID & Str54 & _currentDrillingLevel.DepthTop & Str71 & _currentDrillingLevel.ID & Str68 & DepthToTextBox.Text & ".", [Shared].StringDecoder.Decode(490695156), strDialogTitle) = 6 Then
 
                             ' Writes the text into the level object returned by the lookup before
                             ' the remaining checks run, and nothing below reverts it if a later
                             ' check fails.
-                            _currentDrillingLevel.DepthTop = SixthTextBox.Text
+                            _currentDrillingLevel.DepthTop = DepthToTextBox.Text
 
-                            MsgBox(Str66 & _currentDrillingLevel.ID & Str74 & SixthTextBox.Text & Str73 & _drillingLevel.ID & Str65, MsgBoxStyle.Information, strDialogTitle)
+                            MsgBox(Str66 & _currentDrillingLevel.ID & Str74 & DepthToTextBox.Text & Str73 & _drillingLevel.ID & Str65, MsgBoxStyle.Information, strDialogTitle)
                         Else
-                            SeventhTextBox.Focus()
-                            SixthTextBox.Focus()
+                            DepthFromTextBox.Focus()
+                            DepthToTextBox.Focus()
                             GoOn = False
                         End If
                     Else
                         ' The new bottom lies past the next level's bottom, so the bottom field is
                         ' reselected for re-entry.
-                        MsgBox([Shared].StringDecoder.Decode(490695006) & SixthTextBox.Text & [Shared].StringDecryptor.DecodeString(1261223362) & _drillingLevel.ID & [Shared].StringDecoder2.DecodeString(490694906) & _currentDrillingLevel.DepthBottom & Resources.StringDecoder3.GetString(1261223399) & _currentDrillingLevel.ID & [Shared].StringDecryptor.DecodeString(1261223373) & _currentDrillingLevel.DepthBottom & Resources.StringDecoder2.Decode(1261223376) & _currentDrillingLevel.ID & [Shared].StringDecoder3.DecodeString(490694686), MsgBoxStyle.Exclamation, strDialogTitle)
-                        SixthTextBox.Focus()
-                        SixthTextBox.SelectAll()
+                        MsgBox([Shared].StringDecoder.Decode(490695006) & DepthToTextBox.Text & [Shared].StringDecryptor.DecodeString(1261223362) & _drillingLevel.ID & [Shared].StringDecoder2.DecodeString(490694906) & _currentDrillingLevel.DepthBottom & Resources.StringDecoder3.GetString(1261223399) & _currentDrillingLevel.ID & [Shared].StringDecryptor.DecodeString(1261223373) & _currentDrillingLevel.DepthBottom & Resources.StringDecoder2.Decode(1261223376) & _currentDrillingLevel.ID & [Shared].StringDecoder3.DecodeString(490694686), MsgBoxStyle.Exclamation, strDialogTitle)
+                        DepthToTextBox.Focus()
+                        DepthToTextBox.SelectAll()
                         GoOn = False
                     End If
                 End If
@@ -97,50 +97,50 @@ Partial Public Class frm3fast
         ' parsing runs even when an earlier check has already failed.
         Dim T1, T2, G, S, L, W As Integer
 
-        If SeventhTextBox.Text = "" Then
+        If DepthFromTextBox.Text = "" Then
 
         Else
-            If Not ReadIntegerBox(SeventhTextBox, T1, GoOn) Then GoOn = False
+            If Not ReadIntegerBox(DepthFromTextBox, T1, GoOn) Then GoOn = False
         End If
 
-        If SixthTextBox.Text = "" Then
+        If DepthToTextBox.Text = "" Then
 
         Else
-            If Not ReadIntegerBox(SixthTextBox, T2, GoOn) Then GoOn = False
+            If Not ReadIntegerBox(DepthToTextBox, T2, GoOn) Then GoOn = False
         End If
 
-        If FifthTextBox.Text = "" Then
+        If GravelTextBox.Text = "" Then
 
         Else
-            If Not ReadIntegerBox(FifthTextBox, G, GoOn) Then GoOn = False
+            If Not ReadIntegerBox(GravelTextBox, G, GoOn) Then GoOn = False
         End If
 
-        If FourthTextBox.Text = "" Then
+        If PeatTextBox.Text = "" Then
 
         Else
-            If Not ReadIntegerBox(FourthTextBox, S, GoOn) Then GoOn = False
+            If Not ReadIntegerBox(PeatTextBox, S, GoOn) Then GoOn = False
         End If
 
-        If ThirdTextBox.Text = "" Then
+        If ClayTextBox.Text = "" Then
 
         Else
-            If Not ReadIntegerBox(ThirdTextBox, L, GoOn) Then GoOn = False
+            If Not ReadIntegerBox(ClayTextBox, L, GoOn) Then GoOn = False
         End If
 
-        If SecondTextBox.Text = "" Then
+        If LoamTextBox.Text = "" Then
 
         Else
-            If Not ReadIntegerBox(SecondTextBox, W, GoOn) Then GoOn = False
+            If Not ReadIntegerBox(LoamTextBox, W, GoOn) Then GoOn = False
         End If
 
         If GoOn = True Then
 
             ' An empty bottom was read as 0 above, so it is reported here before the
             ' top-versus-bottom comparison.
-            If SixthTextBox.Text = "" Then
+            If DepthToTextBox.Text = "" Then
 
                 MsgBox(Resources.StringDecoder2.Decode(1261223162), MsgBoxStyle.Exclamation, strDialogTitle)
-                SixthTextBox.Focus()
+                DepthToTextBox.Focus()
                 GoOn = False
 
             End If
@@ -153,9 +153,9 @@ Partial Public Class frm3fast
             ' bottom of 40 is rejected.
             If T2 < T1 Then
 
-                MsgBox(Str67 & FourteenthLabel.Text & lb & Str69 & T2 & Str3 & T1 & ".", MsgBoxStyle.Exclamation, strDialogTitle)
-                SixthTextBox.Focus()
-                SixthTextBox.SelectAll()
+                MsgBox(Str67 & LevelIdLabel.Text & lb & Str69 & T2 & Str3 & T1 & ".", MsgBoxStyle.Exclamation, strDialogTitle)
+                DepthToTextBox.Focus()
+                DepthToTextBox.SelectAll()
                 GoOn = False
 
             End If
@@ -167,28 +167,28 @@ Partial Public Class frm3fast
             ' The four percentages may total exactly 100; 40 + 30 + 20 + 15 = 105 is rejected.
             If G + S + L + W > 100 Then
 
-                MsgBox(Str67 & FourteenthLabel.Text & lb & Str70 & G + S + L + W & Str75, MsgBoxStyle.Exclamation, strDialogTitle)
+                MsgBox(Str67 & LevelIdLabel.Text & lb & Str70 & G + S + L + W & Str75, MsgBoxStyle.Exclamation, strDialogTitle)
 
                 ' Each box that passes its test takes focus in turn, so the last qualifying box
-                ' keeps the focus and selection; a filled FifthTextBox always ends up focused.
-                If SecondTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
-                    SecondTextBox.Focus()
-                    SecondTextBox.SelectAll()
+                ' keeps the focus and selection; a filled GravelTextBox always ends up focused.
+                If LoamTextBox.Text <> Resources.CharTable.Decrypt(1261222980) Then
+                    LoamTextBox.Focus()
+                    LoamTextBox.SelectAll()
                 End If
 
-                If ThirdTextBox.Text <> "" Then
-                    ThirdTextBox.Focus()
-                    ThirdTextBox.SelectAll()
+                If ClayTextBox.Text <> "" Then
+                    ClayTextBox.Focus()
+                    ClayTextBox.SelectAll()
                 End If
 
-                If FourthTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
-                    FourthTextBox.Focus()
-                    FourthTextBox.SelectAll()
+                If PeatTextBox.Text <> [Shared].StringDecoder3.DecodeString(490695052) Then
+                    PeatTextBox.Focus()
+                    PeatTextBox.SelectAll()
                 End If
 
-                If FifthTextBox.Text <> "" Then
-                    FifthTextBox.Focus()
-                    FifthTextBox.SelectAll()
+                If GravelTextBox.Text <> "" Then
+                    GravelTextBox.Focus()
+                    GravelTextBox.SelectAll()
                 End If
 
                 GoOn = False
@@ -298,7 +298,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' The layout helper runs first, and then the scroll check runs for this tab's controls.
     ''' </summary>
-    Private Sub Tab1Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstTextBox.GotFocus
+    Private Sub Tab1Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrillingNameTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, FirstPanel)
         PanelTab1PositionManagement()
     End Sub
@@ -379,7 +379,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; ValidateDrillingInputs is not called from this handler.
     ''' </summary>
-    Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstTextBox.LostFocus
+    Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrillingNameTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub

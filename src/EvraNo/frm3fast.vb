@@ -73,7 +73,7 @@ Partial Public Class frm3fast
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        AddHandler FirstTextBox.TextChanged, AddressOf OnComboBoxChanged
+        AddHandler DrillingNameTextBox.TextChanged, AddressOf OnComboBoxChanged
     End Sub
 
     ''' <summary>

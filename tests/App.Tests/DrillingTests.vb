@@ -595,7 +595,7 @@ Public Class DrillingTests
                          Dim loadErrors = Collecting(Sub()
                                                          Drive(Of frm3fast)(Sub(f)
                                                                                 StopEndlessTextChanges(f)
-                                                                                Dim drillingMenu = f.SecondMenuItem.MenuItems(0)
+                                                                                Dim drillingMenu = f.CommandsMenuItem.MenuItems(0)
                                                                                 TestHost.Answer(DialogResult.OK)
                                                                                 drillingMenu.MenuItems(0).PerformClick()
                                                                                 addRefused = Messages().Count = 1
@@ -661,12 +661,12 @@ Public Class DrillingTests
                          Dim level = drilling.DrillingLevels(0)
                          level.DepthBottom = bottom
                          Dim f = FastEntryFor(drilling, level)
-                         f.SeventhTextBox.Text = top
-                         f.SixthTextBox.Text = bottom
-                         f.FifthTextBox.Text = gravel
-                         f.FourthTextBox.Text = sand
-                         f.ThirdTextBox.Text = loam
-                         f.SecondTextBox.Text = clay
+                         f.DepthFromTextBox.Text = top
+                         f.DepthToTextBox.Text = bottom
+                         f.GravelTextBox.Text = gravel
+                         f.PeatTextBox.Text = sand
+                         f.ClayTextBox.Text = loam
+                         f.LoamTextBox.Text = clay
                          ' The level box must be filled unless the type box holds one hidden value.
                          f.LevelBox.Text = "1"
                          If Not valid Then TestHost.Answer(DialogResult.OK)
@@ -688,8 +688,8 @@ Public Class DrillingTests
                          Dim proj = NewProject(1, 2)
                          Dim drilling = proj.SIKB2000Drillings(0)
                          Dim f = FastEntryFor(drilling, drilling.DrillingLevels(0))
-                         f.SeventhTextBox.Text = "0"
-                         f.SixthTextBox.Text = bottom
+                         f.DepthFromTextBox.Text = "0"
+                         f.DepthToTextBox.Text = bottom
                          f.LevelBox.Text = "1"
                          TestHost.AnswerPanel(6)
                          TestHost.Answer(DialogResult.OK)
@@ -711,8 +711,8 @@ Public Class DrillingTests
                          Dim proj = NewProject(1, 2)
                          Dim drilling = proj.SIKB2000Drillings(0)
                          Dim f = FastEntryFor(drilling, drilling.DrillingLevels(0))
-                         f.SeventhTextBox.Text = "0"
-                         f.SixthTextBox.Text = ""
+                         f.DepthFromTextBox.Text = "0"
+                         f.DepthToTextBox.Text = ""
                          f.LevelBox.Text = "1"
                          TestHost.Answer(DialogResult.OK)
                          Assert.False(ValidateLayer(f))
