@@ -41,21 +41,21 @@ Partial Public Class EntryForm2
     ''' </summary>
     Private Sub WireTextChangedHandlers()
         AddHandler DescriptionTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler DistanceTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler pumpingTimeTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler ValueTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler CodeTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler DateTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler FractionTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler RoadTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler NotesTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler phTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler phDecimalTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler SearchTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler ReadingTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler FilterTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler TotalTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler SubDistrictCodeTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler SubDistrictCheckTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler DistrictCodeTextBox.TextChanged, AddressOf OnValueTextChanged
-        AddHandler DistrictCheckTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler temperatureTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler temperatureDecimalTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler oxygenTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler oxygenDecimalTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler redoxTextBox.TextChanged, AddressOf OnValueTextChanged
+        AddHandler redoxDecimalTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler DateTextBox.TextChanged, AddressOf OnValueTextChanged
         AddHandler FractionTextBox.TextChanged, AddressOf OnValueTextChanged
     End Sub
@@ -73,7 +73,7 @@ Partial Public Class EntryForm2
     ''' <summary>
     ''' Acts only while SharedState.blnComboBoxChanged is True, because ApplyColourEntry clears that
     ''' flag while it rewrites TypeComboBox.Text. When the chosen text equals the decoded sentinel
-    ''' entry, PriceTextBox replaces the combo for free-text entry. The text box takes over the
+    ''' entry, groundWaterColorTextBox replaces the combo for free-text entry. The text box takes over the
     ''' combo's tab slot, the combo is parked at tab index 1001, and focus and the on-screen
     ''' keyboard layout move to the text box. Any other choice is stored directly as the groundwater
     ''' colour.
@@ -83,10 +83,10 @@ Partial Public Class EntryForm2
 
             If TypeComboBox.Text = StringDecoder3.DecodeString(490695142) Then
                 TypeComboBox.Visible = False
-                PriceTextBox.Visible = True
-                PriceTextBox.TabIndex = TypeComboBox.TabIndex
+                groundWaterColorTextBox.Visible = True
+                groundWaterColorTextBox.TabIndex = TypeComboBox.TabIndex
                 TypeComboBox.TabIndex = 1001
-                PriceTextBox.Focus()
+                groundWaterColorTextBox.Focus()
                 DrillingHelpers.EnableSipLayout(Me, ContentPanel)
             Else
                 SharedState.strKleurGrondwater = TypeComboBox.Text
@@ -96,17 +96,17 @@ Partial Public Class EntryForm2
 
     ''' <summary>
     ''' Works like OnColourComboChanged, but for the deviation list. On the sentinel entry,
-    ''' CategoryComboBox is swapped for QuantityTextBox and the combo is parked at 1002. Otherwise
+    ''' CategoryComboBox is swapped for deviationTextBox and the combo is parked at 1002. Otherwise
     ''' the text is stored in SharedState.strAfwijkingGrondwater.
     ''' </summary>
     Private Sub OnDeviationComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             If CategoryComboBox.Text = StringDecoder.Decode(490695074) Then
                 CategoryComboBox.Visible = False
-                QuantityTextBox.Visible = True
-                QuantityTextBox.TabIndex = CategoryComboBox.TabIndex
+                deviationTextBox.Visible = True
+                deviationTextBox.TabIndex = CategoryComboBox.TabIndex
                 CategoryComboBox.TabIndex = 1002
-                QuantityTextBox.Focus()
+                deviationTextBox.Focus()
                 DrillingHelpers.EnableSipLayout(Me, ContentPanel)
             Else
                 SharedState.strAfwijkingGrondwater = CategoryComboBox.Text
@@ -119,28 +119,28 @@ Partial Public Class EntryForm2
     ''' TypeComboBox.Text below does not re-enter that handler. The flag is set back to True only as
     ''' the last step.
     ''' </summary>
-    Private Sub ApplyColourEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles PriceTextBox.LostFocus
+    Private Sub ApplyColourEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles groundWaterColorTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         ' Typed text that differs from the decoded value is inserted at list index 1, recorded as
         ' the colour and selected. The existing item at index 0 stays first.
-        If PriceTextBox.Text <> StringDecryptor.DecodeString(1261222979) Then
-            TypeComboBox.Items.Insert(1, PriceTextBox.Text)
-            SharedState.strKleurGrondwater = PriceTextBox.Text
-            TypeComboBox.Text = PriceTextBox.Text
+        If groundWaterColorTextBox.Text <> StringDecryptor.DecodeString(1261222979) Then
+            TypeComboBox.Items.Insert(1, groundWaterColorTextBox.Text)
+            SharedState.strKleurGrondwater = groundWaterColorTextBox.Text
+            TypeComboBox.Text = groundWaterColorTextBox.Text
         End If
         ' A combo text equal to this decoded value is replaced with another decoded value before
         ' the combo is shown again.
         If TypeComboBox.Text = StringDecoder.Decode(490695074) Then
             TypeComboBox.Text = Global.Resources.StringDecoder.GetString(1261222976)
         End If
-        PriceTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
-        PriceTextBox.Visible = False
+        groundWaterColorTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
+        groundWaterColorTextBox.Visible = False
         TypeComboBox.Visible = True
         ' The combo gets back the tab slot the text box had taken over, and the text box returns
         ' to the parking index 1001.
-        TypeComboBox.TabIndex = PriceTextBox.TabIndex
-        PriceTextBox.TabIndex = 1001
+        TypeComboBox.TabIndex = groundWaterColorTextBox.TabIndex
+        groundWaterColorTextBox.TabIndex = 1001
         SharedState.blnComboBoxChanged = True
     End Sub
 
@@ -149,66 +149,66 @@ Partial Public Class EntryForm2
     ''' same, but the parking index is 1002 and the typed text goes to
     ''' SharedState.strAfwijkingGrondwater.
     ''' </summary>
-    Private Sub ApplyDeviationEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuantityTextBox.LostFocus
+    Private Sub ApplyDeviationEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles deviationTextBox.LostFocus
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
-        If QuantityTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
-            CategoryComboBox.Items.Insert(1, QuantityTextBox.Text)
-            SharedState.strAfwijkingGrondwater = QuantityTextBox.Text
-            CategoryComboBox.Text = QuantityTextBox.Text
+        If deviationTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then
+            CategoryComboBox.Items.Insert(1, deviationTextBox.Text)
+            SharedState.strAfwijkingGrondwater = deviationTextBox.Text
+            CategoryComboBox.Text = deviationTextBox.Text
         End If
         If CategoryComboBox.Text = StringDecoder2.DecodeString(490694915) Then
             CategoryComboBox.Text = Global.Resources.CharTable.Decrypt(1261222980)
         End If
-        QuantityTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        QuantityTextBox.Visible = False
+        deviationTextBox.Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        deviationTextBox.Visible = False
         CategoryComboBox.Visible = True
-        CategoryComboBox.TabIndex = QuantityTextBox.TabIndex
-        QuantityTextBox.TabIndex = 1002
+        CategoryComboBox.TabIndex = deviationTextBox.TabIndex
+        deviationTextBox.TabIndex = 1002
         SharedState.blnComboBoxChanged = True
     End Sub
 
 
     ''' <summary>
-    ''' Flips the temperature sign button (OkButton) between two decoded captions. Any caption
+    ''' Flips the temperature sign button (temperaturePlusMinButton) between two decoded captions. Any caption
     ''' other than the first is replaced by the first.
     ''' </summary>
-    Private Sub ToggleSignText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        If OkButton.Text = StringDecoder2.DecodeString(490694844) Then
+    Private Sub ToggleSignText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles temperaturePlusMinButton.Click
+        If temperaturePlusMinButton.Text = StringDecoder2.DecodeString(490694844) Then
 
-            OkButton.Text = Global.Resources.CharTable.Decrypt(1261223283)
+            temperaturePlusMinButton.Text = Global.Resources.CharTable.Decrypt(1261223283)
         Else
-            OkButton.Text = StringDecoder2.DecodeString(490694844)
+            temperaturePlusMinButton.Text = StringDecoder2.DecodeString(490694844)
         End If
     End Sub
 
     ''' <summary>
-    ''' Flips the redox sign button (FindButton) between two decoded captions in the same way as
+    ''' Flips the redox sign button (redoxPlusMinButton) between two decoded captions in the same way as
     ''' ToggleSignText.
     ''' </summary>
-    Private Sub ToggleDefaultText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click
-        If FindButton.Text = StringDecryptor.DecodeString(1261223180) Then
-            FindButton.Text = Global.Resources.StringDecoder2.Decode(1261223170)
+    Private Sub ToggleDefaultText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles redoxPlusMinButton.Click
+        If redoxPlusMinButton.Text = StringDecryptor.DecodeString(1261223180) Then
+            redoxPlusMinButton.Text = Global.Resources.StringDecoder2.Decode(1261223170)
         Else
-            FindButton.Text = StringDecryptor.DecodeString(1261223180)
+            redoxPlusMinButton.Text = StringDecryptor.DecodeString(1261223180)
         End If
     End Sub
 
 
     ''' <summary>
     ''' Converts the entered depth between the two references using the tube's offset to surface
-    ''' level. Nothing runs when that offset equals the decoded value. SaveButton's caption selects
+    ''' level. Nothing runs when that offset equals the decoded value. mvpBpbButton's caption selects
     ''' the direction. The depth is typed as a whole part in DateTextBox and a fraction in
-    ''' FractionTextBox, and a sign prefix is chosen from PriceLabel. Each branch shows a notice.
+    ''' FractionTextBox, and a sign prefix is chosen from groundWaterUnitLabel. Each branch shows a notice.
     ''' </summary>
-    Private Sub Recalculate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub Recalculate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mvpBpbButton.Click
         If curGaugetube.GaugeTubeTopRelatedToSurfaceLevel <> Global.Resources.StringDecoder3.GetString(1261222982) Then
-            If SaveButton.Text = StringDecoder3.DecodeString(490694836) Then
+            If mvpBpbButton.Text = StringDecoder3.DecodeString(490694836) Then
                 ' The conversion is skipped when both parts still equal their decoded values. The
                 ' caption switch and the notice still happen.
                 If DateTextBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Or FractionTextBox.Text <> StringDecoder3.DecodeString(490695052) Then
                     Dim prefix As String
-                    If PriceLabel.Text = StringDecoder2.DecodeString(490694847) Then
+                    If groundWaterUnitLabel.Text = StringDecoder2.DecodeString(490694847) Then
                         prefix = Global.Resources.StringDecoder2.Decode(1261223156)
                     Else
                         prefix = StringDecoder3.DecodeString(490695052)
@@ -221,7 +221,7 @@ Partial Public Class EntryForm2
                     ' Gives entered minus tube top. Example: entered 2.5 and tube top 0.8 give
                     ' 1.7.
                     Dim depth As Double = -1 * (tubeTop - enteredDepth)
-                    PriceLabel.Text = Global.Resources.StringDecoder.GetString(1261223190)
+                    groundWaterUnitLabel.Text = Global.Resources.StringDecoder.GetString(1261223190)
                     ' Splits the result back into its whole part and the segment at index 1 (the
                     ' fraction), so both boxes again hold one half each.
                     DateTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(depth))
@@ -229,13 +229,13 @@ Partial Public Class EntryForm2
                 End If
                 ' This caption is shown only while the modal MsgBox is open. Once the notice is
                 ' dismissed, the next line replaces it.
-                SaveButton.Text = Global.Resources.CharTable.Decrypt(1261223282)
+                mvpBpbButton.Text = Global.Resources.CharTable.Decrypt(1261223282)
                 MsgBox(StringDecoder.Decode(490694874), MsgBoxStyle.Information, SharedState.strDialogTitle)
-                SaveButton.Text = StringDecoder.Decode(490694869)
+                mvpBpbButton.Text = StringDecoder.Decode(490694869)
             Else
                 If DateTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Or FractionTextBox.Text <> StringDecoder.Decode(490695054) Then
                     Dim prefix As String
-                    If PriceLabel.Text = StringDecryptor.DecodeString(1261223183) Then
+                    If groundWaterUnitLabel.Text = StringDecryptor.DecodeString(1261223183) Then
                         prefix = StringDecoder3.DecodeString(490694915)
                     Else
                         prefix = StringDecoder.Decode(490695054)
@@ -248,15 +248,15 @@ Partial Public Class EntryForm2
                     ' The sign label is chosen by comparing Str(depth), after
                     ' StripLeadingSeparator, with a decoded value. Str adds a leading space for
                     ' non-negative numbers.
-                    PriceLabel.Text = If(DrillingHelpers.StripLeadingSeparator(Str(depth)) = StringDecoder3.DecodeString(490694915), Global.Resources.StringDecoder.GetString(1261223190), Global.Resources.CharTable.Decrypt(1261223293))
+                    groundWaterUnitLabel.Text = If(DrillingHelpers.StripLeadingSeparator(Str(depth)) = StringDecoder3.DecodeString(490694915), Global.Resources.StringDecoder.GetString(1261223190), Global.Resources.CharTable.Decrypt(1261223293))
                     DateTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(depth))
                     FractionTextBox.Text = DrillingHelpers.ExtractSegment(CStr(depth), 1)
                 End If
                 ' As in the other branch, this caption lasts only while the notice is open. It is
                 ' then replaced with the branch's final caption.
-                SaveButton.Text = StringDecoder3.DecodeString(490694836)
+                mvpBpbButton.Text = StringDecoder3.DecodeString(490694836)
                 MsgBox(StringDecryptor.DecodeString(1261223182), MsgBoxStyle.Information, SharedState.strDialogTitle)
-                SaveButton.Text = StringDecryptor.DecodeString(1261223177)
+                mvpBpbButton.Text = StringDecryptor.DecodeString(1261223177)
             End If
         End If
     End Sub

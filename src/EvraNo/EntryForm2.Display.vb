@@ -14,7 +14,7 @@ Partial Public Class EntryForm2
                   & [Shared].StringDecoder2.DecodeString(490694823) & curGaugetube.DepthFilterTop _
                   & [Shared].StringDecoder2.DecodeString(490694948) & curGaugetube.DepthFilterBottom _
                   & Global.Resources.StringDecoder3.GetString(1261223177)
-        Me.StateComboBox.Text = _groundWaterSample.Pouring
+        Me.inflowComboBox.Text = _groundWaterSample.Pouring
         Me.TypeComboBox.Text = _groundWaterSample.Colour
         Me.clarityTextBox.Text = _groundWaterSample.Clarity
         Me.CategoryComboBox.Text = _groundWaterSample.Deviation
@@ -26,27 +26,27 @@ Partial Public Class EntryForm2
         ' unchanged with the other unit.
         If Len(_groundWaterSample.PumpedVolume) > 5 Then
             Me.DescriptionTextBox.Text = Mid(_groundWaterSample.PumpedVolume, 1, Len(_groundWaterSample.PumpedVolume) - 2)
-            Me.KmButton.Text = Global.Resources.StringDecoder.GetString(1261223188)
+            Me.pumpedVolumeUnitButton.Text = Global.Resources.StringDecoder.GetString(1261223188)
         Else
             Me.DescriptionTextBox.Text = _groundWaterSample.PumpedVolume
-            Me.KmButton.Text = [Shared].StringDecoder2.DecodeString(490694822)
+            Me.pumpedVolumeUnitButton.Text = [Shared].StringDecoder2.DecodeString(490694822)
         End If
 
-        Me.DistanceTextBox.Text = _groundWaterSample.PumpingDuration
+        Me.pumpingTimeTextBox.Text = _groundWaterSample.PumpingDuration
         Me.ValueTextBox.Text = _groundWaterSample.FlotingLayer
         Me.CodeTextBox.Text = _groundWaterSample.SinkLayer
         ' The stored water depth holds more than one value: ExtractIdentifier supplies the text
         ' box and segment 1 supplies the combo box.
         Me.DateTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.DepthGroundWaterLevel)
         Me.SuffixTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.DepthGroundWaterLevel, 1)
-        ' PriceLabel changes only when the normalized depth matches; otherwise it keeps whatever
+        ' groundWaterUnitLabel changes only when the normalized depth matches; otherwise it keeps whatever
         ' text it already had.
         If DrillingHelpers.NormalizeFileName(_groundWaterSample.DepthGroundWaterLevel) = Global.Resources.StringDecoder2.Decode(1261223156) Then
-            Me.PriceLabel.Text = [Shared].StringDecryptor.DecodeString(1261223170)
+            Me.groundWaterUnitLabel.Text = [Shared].StringDecryptor.DecodeString(1261223170)
         End If
 
-        Me.RoadTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.pH)
-        Me.NotesTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.pH, 1)
+        Me.phTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.pH)
+        Me.phDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.pH, 1)
 
         ' Each of the three EC unit checks sets the reading box's width, its length limit and the
         ' unit label. The width is scaled by intPixelFactor, so with a factor of 2 this case gives
@@ -55,22 +55,22 @@ Partial Public Class EntryForm2
         If _groundWaterSample.ECUnit = [Shared].StringDecoder2.DecodeString(490694801) Then
             Me.SearchTextBox.Width = 53 * SharedState.intPixelFactor
             Me.SearchTextBox.MaxLength = 6
-            Me.CancelButton.Text = Global.Resources.StringDecoder2.Decode(1261223267)
+            Me.ecUnitButton.Text = Global.Resources.StringDecoder2.Decode(1261223267)
         End If
         If _groundWaterSample.ECUnit = Global.Resources.CharTable.Decrypt(1261223277) Then
             Me.SearchTextBox.Width = 30 * SharedState.intPixelFactor
             Me.SearchTextBox.MaxLength = 3
-            Me.CancelButton.Text = [Shared].StringDecryptor.DecodeString(1261223276)
+            Me.ecUnitButton.Text = [Shared].StringDecryptor.DecodeString(1261223276)
         End If
         If _groundWaterSample.ECUnit = [Shared].StringDecoder2.DecodeString(490694817) Then
             Me.SearchTextBox.Width = 30 * SharedState.intPixelFactor
             Me.SearchTextBox.MaxLength = 3
-            Me.CancelButton.Text = Global.Resources.StringDecoder2.Decode(1261223266)
+            Me.ecUnitButton.Text = Global.Resources.StringDecoder2.Decode(1261223266)
         End If
 
-        ' The unit text shown on CancelButton is stored in shared state as the last-used EC unit,
+        ' The unit text shown on ecUnitButton is stored in shared state as the last-used EC unit,
         ' including when no branch above changed it.
-        SharedState.strECLastUsedUnit = Me.CancelButton.Text
+        SharedState.strECLastUsedUnit = Me.ecUnitButton.Text
         Me.SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.EC)
         Me.ReadingTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.EC, 1)
 
@@ -79,24 +79,24 @@ Partial Public Class EntryForm2
         ' The temperature unit label has two outcomes: one text when the normalized temperature
         ' matches, and the other for every other value, including empty.
         If DrillingHelpers.NormalizeFileName(_groundWaterSample.Temperature) = [Shared].StringDecoder.Decode(490694987) Then
-            Me.OkButton.Text = Global.Resources.StringDecoder.GetString(1261223191)
+            Me.temperaturePlusMinButton.Text = Global.Resources.StringDecoder.GetString(1261223191)
         Else
-            Me.OkButton.Text = [Shared].StringDecoder.Decode(490694873)
+            Me.temperaturePlusMinButton.Text = [Shared].StringDecoder.Decode(490694873)
         End If
 
-        Me.FilterTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Temperature)
-        Me.TotalTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Temperature, 1)
-        Me.SubDistrictCodeTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.O2)
-        Me.SubDistrictCheckTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.O2, 1)
+        Me.temperatureTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Temperature)
+        Me.temperatureDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Temperature, 1)
+        Me.oxygenTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.O2)
+        Me.oxygenDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.O2, 1)
         ' The redox unit label uses the same two-way choice, based on the normalized redox value.
         If DrillingHelpers.NormalizeFileName(_groundWaterSample.Redox) = Global.Resources.CharTable.Decrypt(1261223052) Then
-            Me.FindButton.Text = [Shared].StringDecoder2.DecodeString(490694816)
+            Me.redoxPlusMinButton.Text = [Shared].StringDecoder2.DecodeString(490694816)
         Else
-            Me.FindButton.Text = Global.Resources.CharTable.Decrypt(1261223286)
+            Me.redoxPlusMinButton.Text = Global.Resources.CharTable.Decrypt(1261223286)
         End If
 
-        Me.DistrictCodeTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Redox)
-        Me.DistrictCheckTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Redox, 1)
+        Me.redoxTextBox.Text = DrillingHelpers.ExtractIdentifier(_groundWaterSample.Redox)
+        Me.redoxDecimalTextBox.Text = DrillingHelpers.ExtractSegment(_groundWaterSample.Redox, 1)
         ' The creation time is assembled from the day, month, year, hour and minute of
         ' IdCreationDate, and ParseDateSafe is called again for each part. Only the minute is
         ' padded: minute 5 has length 1 and gets the decoded prefix in front of "5", while minute

@@ -7,11 +7,11 @@ Partial Public Class EntryForm2
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Steps the conductivity unit shown on CancelButton to the next one, rescales the stored EC
+    ''' Steps the conductivity unit shown on ecUnitButton to the next one, rescales the stored EC
     ''' value to match, and splits the result into SearchTextBox (whole part) and ReadingTextBox
     ''' (fractional part).
     ''' </summary>
-    Private Sub ApplyUnitPrefix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub ApplyUnitPrefix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ecUnitButton.Click
 
         Dim value As Double
 
@@ -30,7 +30,7 @@ Partial Public Class EntryForm2
         End If
 
         '/// Change unit 
-        If (CancelButton.Text = "S/m") Then
+        If (ecUnitButton.Text = "S/m") Then
 
             ' A trial division checks that the whole part would still fit the 3-character box. For
             ' example, 250 becomes 25, which has 2 digits, so this branch is taken.
@@ -42,7 +42,7 @@ Partial Public Class EntryForm2
                 _groundWaterSample.EC = CStr(value).Replace(",", Chr(46))
                 Me.SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
                 Me.ReadingTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                Me.CancelButton.Text = "mS/cm"
+                Me.ecUnitButton.Text = "mS/cm"
                 _groundWaterSample.ECUnit = "mS/cm"
                 ' Width is scaled by SharedState.intPixelFactor, and MaxLength is matched to the
                 ' digit count this unit allows.
@@ -56,13 +56,13 @@ Partial Public Class EntryForm2
                 _groundWaterSample.EC = CStr(value).Replace(",", ".")
                 Me.SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
                 Me.ReadingTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                Me.CancelButton.Text = "µS/cm"
+                Me.ecUnitButton.Text = "µS/cm"
                 _groundWaterSample.ECUnit = "S/m"
                 Me.SearchTextBox.Width = 30 * SharedState.intPixelFactor
                 Me.SearchTextBox.MaxLength = 3
             End If
 
-        ElseIf (CancelButton.Text = "mS/cm") Then
+        ElseIf (ecUnitButton.Text = "mS/cm") Then
 
             If value <> 0 Then
 
@@ -71,12 +71,12 @@ Partial Public Class EntryForm2
             _groundWaterSample.EC = CStr(value).Replace(",", ":")
             Me.SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
             Me.ReadingTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-            Me.CancelButton.Text = "nS/cm"
+            Me.ecUnitButton.Text = "nS/cm"
             _groundWaterSample.ECUnit = "pS/cm"
             Me.SearchTextBox.Width = 30 * SharedState.intPixelFactor
             Me.SearchTextBox.MaxLength = 3
 
-        ElseIf (CancelButton.Text = "nS/cm") Then
+        ElseIf (ecUnitButton.Text = "nS/cm") Then
 
             ' Multiplying by 1000 is tried first, into the wider 6-character box. For example, 2.5
             ' becomes 2500, which has 4 digits. Otherwise ×100 is tried into a 3-character box. If
@@ -89,7 +89,7 @@ Partial Public Class EntryForm2
                 _groundWaterSample.EC = CStr(value).Replace(",", ",")
                 Me.SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
                 Me.ReadingTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                Me.CancelButton.Text = "pS/cm"
+                Me.ecUnitButton.Text = "pS/cm"
                 _groundWaterSample.ECUnit = "nS/cm"
                 Me.SearchTextBox.Width = 53 * SharedState.intPixelFactor
                 Me.SearchTextBox.MaxLength = 6
@@ -102,7 +102,7 @@ Partial Public Class EntryForm2
                 _groundWaterSample.EC = CStr(value).Replace(".", ",")
                 Me.SearchTextBox.Text = DrillingHelpers.ExtractIdentifier(CStr(value))
                 Me.ReadingTextBox.Text = DrillingHelpers.ExtractSegment(CStr(value), 1)
-                Me.CancelButton.Text = "S/m"
+                Me.ecUnitButton.Text = "S/m"
                 _groundWaterSample.ECUnit = "mS/m"
                 Me.SearchTextBox.Width = 30 * SharedState.intPixelFactor
                 Me.SearchTextBox.MaxLength = 3
@@ -118,7 +118,7 @@ Partial Public Class EntryForm2
         End If
 
         ' Remembers the label now showing, so later entries can start from it.
-        SharedState.strECLastUsedUnit = CancelButton.Text
+        SharedState.strECLastUsedUnit = ecUnitButton.Text
         Finally
         SharedState.blnTextBoxChanged = True
         End Try
@@ -164,28 +164,28 @@ Partial Public Class EntryForm2
     End Sub
 
     ''' <summary>
-    ''' Toggles lbl1Ec between "Keyboard" and "123" and scales DescriptionTextBox by 100 in step
+    ''' Toggles pumpedVolumeUnitButton between "Keyboard" and "123" and scales DescriptionTextBox by 100 in step
     ''' with it, leaving "&lt; AK" untouched.
     ''' </summary>
-    Private Sub ShiftDecimalPoint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KmButton.Click
+    Private Sub ShiftDecimalPoint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pumpedVolumeUnitButton.Click
 
         Dim keyboard As String = "Keyboard"
-        If Me.lbl1Ec.Text = "Keyboard" Then
-            Me.lbl1Ec.Text = "123"
+        If Me.pumpedVolumeUnitButton.Text = "Keyboard" Then
+            Me.pumpedVolumeUnitButton.Text = "123"
             If Me.DescriptionTextBox.Text <> "< AK" Then
                 ' CInt needs integer text. For example, "1234" / 100 = 12.34, and only the part
                 ' returned by ExtractIdentifier, "12", is kept.
                 keyboard = DrillingHelpers.ExtractIdentifier(CStr(CInt(Me.DescriptionTextBox.Text) / 100))
                 Me.DescriptionTextBox.Text = keyboard
-                Me.lbl1Ec.Text = "123"
+                Me.pumpedVolumeUnitButton.Text = "123"
             End If
         ElseIf Len(Me.DescriptionTextBox.Text) <= 5 Then
-            Me.lbl1Ec.Text = "Keyboard"
+            Me.pumpedVolumeUnitButton.Text = "Keyboard"
             If Me.DescriptionTextBox.Text <> "< AK" Then
                 keyboard = CStr(100 * DrillingHelpers.ParseNumber(DrillingHelpers.JoinParts("", Me.DescriptionTextBox.Text, "", "< AK"), 2))
                 Me.DescriptionTextBox.Text = keyboard
             End If
-            Me.lbl1Ec.Text = "Keyboard"
+            Me.pumpedVolumeUnitButton.Text = "Keyboard"
         End If
 
     End Sub

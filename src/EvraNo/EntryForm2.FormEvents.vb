@@ -72,7 +72,7 @@ Partial Public Class EntryForm2
     ''' Edits are committed first so the sample-bottle form opens on the current values. It receives
     ''' the project, the drilling, the gauge tube and the ID of the loaded sample.
     ''' </summary>
-    Private Sub OnDetailClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondaryMenuItem.Click
+    Private Sub OnDetailClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles barcodesMenuItem.Click
         CommitSampleEdits()
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 
@@ -88,7 +88,7 @@ Partial Public Class EntryForm2
         Menu = _mainMenu
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
+    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles saveFileMenuItem.Click
         ' Commits the form's fields before handing the same sender and event args to
         ' MainForm2's cmdSave_Click, so the edits are in place before that call.
         CommitSampleEdits()
@@ -101,14 +101,14 @@ Partial Public Class EntryForm2
     ''' in a list is inserted at index 1, just after the first item.
     ''' </summary>
     Private Sub PopulateComboBoxes()
-        StateComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223172))
-        StateComboBox.Items.Add(Resources.StringDecoder.GetString(1261223182))
-        StateComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223168))
-        StateComboBox.Items.Add([Shared].StringDecoder.Decode(490694876))
-        StateComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223175))
-        StateComboBox.Items.Add(Resources.StringDecoder.GetString(1261222976))
+        inflowComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223172))
+        inflowComboBox.Items.Add(Resources.StringDecoder.GetString(1261223182))
+        inflowComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223168))
+        inflowComboBox.Items.Add([Shared].StringDecoder.Decode(490694876))
+        inflowComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223175))
+        inflowComboBox.Items.Add(Resources.StringDecoder.GetString(1261222976))
         ' Assigning to Text shows this initial value even when it matches no list item.
-        StateComboBox.Text = Resources.CharTable.Decrypt(1261222980)
+        inflowComboBox.Text = Resources.CharTable.Decrypt(1261222980)
 
         TypeComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223171))
         TypeComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490694825))

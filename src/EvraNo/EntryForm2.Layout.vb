@@ -10,53 +10,53 @@ Partial Public Class EntryForm2
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container
         Me._mainMenu = New System.Windows.Forms.MainMenu
-        Me.SecondaryMenuItem = New System.Windows.Forms.MenuItem
+        Me.barcodesMenuItem = New System.Windows.Forms.MenuItem
         Me.PrimaryMenuItem = New System.Windows.Forms.MenuItem
-        Me.SaveMenuItem = New System.Windows.Forms.MenuItem
-        Me.ExitMenuItem = New System.Windows.Forms.MenuItem
+        Me.subMenuItem = New System.Windows.Forms.MenuItem
+        Me.saveFileMenuItem = New System.Windows.Forms.MenuItem
         Me.ContentPanel = New System.Windows.Forms.Panel
         Me.NameTextBox = New System.Windows.Forms.TextBox
-        Me.QuantityTextBox = New System.Windows.Forms.TextBox
+        Me.deviationTextBox = New System.Windows.Forms.TextBox
         Me.UnitComboBox = New System.Windows.Forms.ComboBox
-        Me.PriceTextBox = New System.Windows.Forms.TextBox
-        Me.StateComboBox = New System.Windows.Forms.ComboBox
+        Me.groundWaterColorTextBox = New System.Windows.Forms.TextBox
+        Me.inflowComboBox = New System.Windows.Forms.ComboBox
         Me.CategoryComboBox = New System.Windows.Forms.ComboBox
-        Me.LocationTextBox = New System.Windows.Forms.TextBox
+        Me.clarityTextBox = New System.Windows.Forms.TextBox
         Me.CodeTextBox = New System.Windows.Forms.TextBox
-        Me.DistanceTextBox = New System.Windows.Forms.TextBox
+        Me.pumpingTimeTextBox = New System.Windows.Forms.TextBox
         Me.DistanceUnitLabel = New System.Windows.Forms.Label
         Me.DistanceLabel = New System.Windows.Forms.Label
         Me.ValueTextBox = New System.Windows.Forms.TextBox
         Me.DateTextBox = New System.Windows.Forms.TextBox
         Me.SuffixTextBox = New System.Windows.Forms.TextBox
         Me.SlashLabel = New System.Windows.Forms.Label
-        Me.KmButton = New System.Windows.Forms.Button
-        Me.NotesTextBox = New System.Windows.Forms.TextBox
-        Me.CancelButton = New System.Windows.Forms.Button
+        Me.pumpedVolumeUnitButton = New System.Windows.Forms.Button
+        Me.phDecimalTextBox = New System.Windows.Forms.TextBox
+        Me.ecUnitButton = New System.Windows.Forms.Button
         Me.SearchTextBox = New System.Windows.Forms.TextBox
-        Me.FilterTextBox = New System.Windows.Forms.TextBox
-        Me.TotalTextBox = New System.Windows.Forms.TextBox
+        Me.temperatureTextBox = New System.Windows.Forms.TextBox
+        Me.temperatureDecimalTextBox = New System.Windows.Forms.TextBox
         Me.TotalLabel = New System.Windows.Forms.Label
         Me.ReadingTextBox = New System.Windows.Forms.TextBox
         Me.LabelA = New System.Windows.Forms.Label
         Me.Road2Label = New System.Windows.Forms.Label
-        Me.DistrictCodeTextBox = New System.Windows.Forms.TextBox
-        Me.SubDistrictCodeTextBox = New System.Windows.Forms.TextBox
-        Me.RoadTextBox = New System.Windows.Forms.TextBox
+        Me.redoxTextBox = New System.Windows.Forms.TextBox
+        Me.oxygenTextBox = New System.Windows.Forms.TextBox
+        Me.phTextBox = New System.Windows.Forms.TextBox
         Me.RoadLabel = New System.Windows.Forms.Label
         Me.RoadHashLabel = New System.Windows.Forms.Label
-        Me.OkButton = New System.Windows.Forms.Button
+        Me.temperaturePlusMinButton = New System.Windows.Forms.Button
         Me.NumberLabel = New System.Windows.Forms.Label
-        Me.DistrictCheckTextBox = New System.Windows.Forms.TextBox
+        Me.redoxDecimalTextBox = New System.Windows.Forms.TextBox
         Me.DistrictHashLabel = New System.Windows.Forms.Label
-        Me.SubDistrictCheckTextBox = New System.Windows.Forms.TextBox
+        Me.oxygenDecimalTextBox = New System.Windows.Forms.TextBox
         Me.SubDistrictHashLabel = New System.Windows.Forms.Label
         Me.VillageLabel = New System.Windows.Forms.Label
         Me.DistrictLabel = New System.Windows.Forms.Label
-        Me.FindButton = New System.Windows.Forms.Button
+        Me.redoxPlusMinButton = New System.Windows.Forms.Button
         Me.SubDistrictLabel = New System.Windows.Forms.Label
-        Me.SaveButton = New System.Windows.Forms.Button
-        Me.PriceLabel = New System.Windows.Forms.Label
+        Me.mvpBpbButton = New System.Windows.Forms.Button
+        Me.groundWaterUnitLabel = New System.Windows.Forms.Label
         Me.DateLabel = New System.Windows.Forms.Label
         Me.StateLabel = New System.Windows.Forms.Label
         Me.UnitLabel = New System.Windows.Forms.Label
@@ -77,71 +77,71 @@ Partial Public Class EntryForm2
         '
         '_mainMenu
         '
-        Me._mainMenu.MenuItems.Add(Me.SecondaryMenuItem)
+        Me._mainMenu.MenuItems.Add(Me.barcodesMenuItem)
         Me._mainMenu.MenuItems.Add(Me.PrimaryMenuItem)
         '
-        'SecondaryMenuItem
+        'barcodesMenuItem
         '
-        Me.SecondaryMenuItem.Text = "Help"
+        Me.barcodesMenuItem.Text = "Help"
         '
         'PrimaryMenuItem
         '
-        Me.PrimaryMenuItem.MenuItems.Add(Me.SaveMenuItem)
+        Me.PrimaryMenuItem.MenuItems.Add(Me.subMenuItem)
         Me.PrimaryMenuItem.Text = "Translation"
         '
-        'SaveMenuItem
+        'subMenuItem
         '
-        Me.SaveMenuItem.MenuItems.Add(Me.ExitMenuItem)
-        Me.SaveMenuItem.Text = "Help"
+        Me.subMenuItem.MenuItems.Add(Me.saveFileMenuItem)
+        Me.subMenuItem.Text = "Help"
         '
-        'ExitMenuItem
+        'saveFileMenuItem
         '
-        Me.ExitMenuItem.Text = "Print Invoice"
+        Me.saveFileMenuItem.Text = "Print Invoice"
         '
         'ContentPanel
         '
         Me.ContentPanel.Controls.Add(Me.NameTextBox)
-        Me.ContentPanel.Controls.Add(Me.QuantityTextBox)
+        Me.ContentPanel.Controls.Add(Me.deviationTextBox)
         Me.ContentPanel.Controls.Add(Me.CategoryComboBox)
-        Me.ContentPanel.Controls.Add(Me.LocationTextBox)
+        Me.ContentPanel.Controls.Add(Me.clarityTextBox)
         Me.ContentPanel.Controls.Add(Me.UnitComboBox)
-        Me.ContentPanel.Controls.Add(Me.PriceTextBox)
-        Me.ContentPanel.Controls.Add(Me.StateComboBox)
+        Me.ContentPanel.Controls.Add(Me.groundWaterColorTextBox)
+        Me.ContentPanel.Controls.Add(Me.inflowComboBox)
         Me.ContentPanel.Controls.Add(Me.CodeTextBox)
-        Me.ContentPanel.Controls.Add(Me.DistanceTextBox)
+        Me.ContentPanel.Controls.Add(Me.pumpingTimeTextBox)
         Me.ContentPanel.Controls.Add(Me.DistanceUnitLabel)
         Me.ContentPanel.Controls.Add(Me.DistanceLabel)
         Me.ContentPanel.Controls.Add(Me.ValueTextBox)
         Me.ContentPanel.Controls.Add(Me.DateTextBox)
         Me.ContentPanel.Controls.Add(Me.SuffixTextBox)
         Me.ContentPanel.Controls.Add(Me.SlashLabel)
-        Me.ContentPanel.Controls.Add(Me.KmButton)
-        Me.ContentPanel.Controls.Add(Me.NotesTextBox)
-        Me.ContentPanel.Controls.Add(Me.CancelButton)
+        Me.ContentPanel.Controls.Add(Me.pumpedVolumeUnitButton)
+        Me.ContentPanel.Controls.Add(Me.phDecimalTextBox)
+        Me.ContentPanel.Controls.Add(Me.ecUnitButton)
         Me.ContentPanel.Controls.Add(Me.SearchTextBox)
-        Me.ContentPanel.Controls.Add(Me.FilterTextBox)
-        Me.ContentPanel.Controls.Add(Me.TotalTextBox)
+        Me.ContentPanel.Controls.Add(Me.temperatureTextBox)
+        Me.ContentPanel.Controls.Add(Me.temperatureDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.TotalLabel)
         Me.ContentPanel.Controls.Add(Me.ReadingTextBox)
         Me.ContentPanel.Controls.Add(Me.LabelA)
         Me.ContentPanel.Controls.Add(Me.Road2Label)
-        Me.ContentPanel.Controls.Add(Me.DistrictCodeTextBox)
-        Me.ContentPanel.Controls.Add(Me.SubDistrictCodeTextBox)
-        Me.ContentPanel.Controls.Add(Me.RoadTextBox)
+        Me.ContentPanel.Controls.Add(Me.redoxTextBox)
+        Me.ContentPanel.Controls.Add(Me.oxygenTextBox)
+        Me.ContentPanel.Controls.Add(Me.phTextBox)
         Me.ContentPanel.Controls.Add(Me.RoadLabel)
         Me.ContentPanel.Controls.Add(Me.RoadHashLabel)
-        Me.ContentPanel.Controls.Add(Me.OkButton)
+        Me.ContentPanel.Controls.Add(Me.temperaturePlusMinButton)
         Me.ContentPanel.Controls.Add(Me.NumberLabel)
-        Me.ContentPanel.Controls.Add(Me.DistrictCheckTextBox)
+        Me.ContentPanel.Controls.Add(Me.redoxDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.DistrictHashLabel)
-        Me.ContentPanel.Controls.Add(Me.SubDistrictCheckTextBox)
+        Me.ContentPanel.Controls.Add(Me.oxygenDecimalTextBox)
         Me.ContentPanel.Controls.Add(Me.SubDistrictHashLabel)
         Me.ContentPanel.Controls.Add(Me.VillageLabel)
         Me.ContentPanel.Controls.Add(Me.DistrictLabel)
-        Me.ContentPanel.Controls.Add(Me.FindButton)
+        Me.ContentPanel.Controls.Add(Me.redoxPlusMinButton)
         Me.ContentPanel.Controls.Add(Me.SubDistrictLabel)
-        Me.ContentPanel.Controls.Add(Me.SaveButton)
-        Me.ContentPanel.Controls.Add(Me.PriceLabel)
+        Me.ContentPanel.Controls.Add(Me.mvpBpbButton)
+        Me.ContentPanel.Controls.Add(Me.groundWaterUnitLabel)
         Me.ContentPanel.Controls.Add(Me.DateLabel)
         Me.ContentPanel.Controls.Add(Me.StateLabel)
         Me.ContentPanel.Controls.Add(Me.UnitLabel)
@@ -168,14 +168,14 @@ Partial Public Class EntryForm2
         Me.NameTextBox.Size = New System.Drawing.Size(114, 21)
         Me.NameTextBox.TabIndex = 6
         '
-        'QuantityTextBox
+        'deviationTextBox
         '
-        Me.QuantityTextBox.Location = New System.Drawing.Point(111, 78)
-        Me.QuantityTextBox.MaxLength = 100
-        Me.QuantityTextBox.Name = "TextBox14"
-        Me.QuantityTextBox.Size = New System.Drawing.Size(114, 21)
-        Me.QuantityTextBox.TabIndex = 1002
-        Me.QuantityTextBox.Visible = False
+        Me.deviationTextBox.Location = New System.Drawing.Point(111, 78)
+        Me.deviationTextBox.MaxLength = 100
+        Me.deviationTextBox.Name = "TextBox14"
+        Me.deviationTextBox.Size = New System.Drawing.Size(114, 21)
+        Me.deviationTextBox.TabIndex = 1002
+        Me.deviationTextBox.Visible = False
         '
         'UnitComboBox
         '
@@ -184,21 +184,21 @@ Partial Public Class EntryForm2
         Me.UnitComboBox.Size = New System.Drawing.Size(114, 22)
         Me.UnitComboBox.TabIndex = 3
         '
-        'PriceTextBox
+        'groundWaterColorTextBox
         '
-        Me.PriceTextBox.Location = New System.Drawing.Point(111, 40)
-        Me.PriceTextBox.MaxLength = 100
-        Me.PriceTextBox.Name = "cbparentcat"
-        Me.PriceTextBox.Size = New System.Drawing.Size(114, 21)
-        Me.PriceTextBox.TabIndex = 1001
-        Me.PriceTextBox.Visible = False
+        Me.groundWaterColorTextBox.Location = New System.Drawing.Point(111, 40)
+        Me.groundWaterColorTextBox.MaxLength = 100
+        Me.groundWaterColorTextBox.Name = "cbparentcat"
+        Me.groundWaterColorTextBox.Size = New System.Drawing.Size(114, 21)
+        Me.groundWaterColorTextBox.TabIndex = 1001
+        Me.groundWaterColorTextBox.Visible = False
         '
-        'StateComboBox
+        'inflowComboBox
         '
-        Me.StateComboBox.Location = New System.Drawing.Point(111, 21)
-        Me.StateComboBox.Name = "ComboBox1"
-        Me.StateComboBox.Size = New System.Drawing.Size(114, 22)
-        Me.StateComboBox.TabIndex = 1
+        Me.inflowComboBox.Location = New System.Drawing.Point(111, 21)
+        Me.inflowComboBox.Name = "ComboBox1"
+        Me.inflowComboBox.Size = New System.Drawing.Size(114, 22)
+        Me.inflowComboBox.TabIndex = 1
         '
         'CategoryComboBox
         '
@@ -207,13 +207,13 @@ Partial Public Class EntryForm2
         Me.CategoryComboBox.Size = New System.Drawing.Size(114, 22)
         Me.CategoryComboBox.TabIndex = 5
         '
-        'LocationTextBox
+        'clarityTextBox
         '
-        Me.LocationTextBox.Location = New System.Drawing.Point(111, 59)
-        Me.LocationTextBox.MaxLength = 100
-        Me.LocationTextBox.Name = "txtrootcat"
-        Me.LocationTextBox.Size = New System.Drawing.Size(99, 21)
-        Me.LocationTextBox.TabIndex = 4
+        Me.clarityTextBox.Location = New System.Drawing.Point(111, 59)
+        Me.clarityTextBox.MaxLength = 100
+        Me.clarityTextBox.Name = "txtrootcat"
+        Me.clarityTextBox.Size = New System.Drawing.Size(99, 21)
+        Me.clarityTextBox.TabIndex = 4
         '
         'CodeTextBox
         '
@@ -225,15 +225,15 @@ Partial Public Class EntryForm2
         Me.CodeTextBox.TabIndex = 11
         Me.CodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'DistanceTextBox
+        'pumpingTimeTextBox
         '
-        Me.DistanceTextBox.Location = New System.Drawing.Point(120, 141)
-        Me.DistanceTextBox.MaxLength = 5
-        Me.DistanceTextBox.Multiline = True
-        Me.DistanceTextBox.Name = "TextBox4"
-        Me.DistanceTextBox.Size = New System.Drawing.Size(44, 21)
-        Me.DistanceTextBox.TabIndex = 9
-        Me.DistanceTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.pumpingTimeTextBox.Location = New System.Drawing.Point(120, 141)
+        Me.pumpingTimeTextBox.MaxLength = 5
+        Me.pumpingTimeTextBox.Multiline = True
+        Me.pumpingTimeTextBox.Name = "TextBox4"
+        Me.pumpingTimeTextBox.Size = New System.Drawing.Size(44, 21)
+        Me.pumpingTimeTextBox.TabIndex = 9
+        Me.pumpingTimeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'DistanceUnitLabel
         '
@@ -285,32 +285,32 @@ Partial Public Class EntryForm2
         Me.SlashLabel.Size = New System.Drawing.Size(10, 20)
         Me.SlashLabel.Text = "/"
         '
-        'KmButton
+        'pumpedVolumeUnitButton
         '
-        Me.KmButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.KmButton.Location = New System.Drawing.Point(163, 121)
-        Me.KmButton.Name = "Button2"
-        Me.KmButton.Size = New System.Drawing.Size(27, 21)
-        Me.KmButton.TabIndex = 8
-        Me.KmButton.Text = "กม."
+        Me.pumpedVolumeUnitButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.pumpedVolumeUnitButton.Location = New System.Drawing.Point(163, 121)
+        Me.pumpedVolumeUnitButton.Name = "Button2"
+        Me.pumpedVolumeUnitButton.Size = New System.Drawing.Size(27, 21)
+        Me.pumpedVolumeUnitButton.TabIndex = 8
+        Me.pumpedVolumeUnitButton.Text = "กม."
         '
-        'NotesTextBox
+        'phDecimalTextBox
         '
-        Me.NotesTextBox.Location = New System.Drawing.Point(53, 206)
-        Me.NotesTextBox.MaxLength = 1
-        Me.NotesTextBox.Multiline = True
-        Me.NotesTextBox.Name = "TextBox26"
-        Me.NotesTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.NotesTextBox.TabIndex = 16
+        Me.phDecimalTextBox.Location = New System.Drawing.Point(53, 206)
+        Me.phDecimalTextBox.MaxLength = 1
+        Me.phDecimalTextBox.Multiline = True
+        Me.phDecimalTextBox.Name = "TextBox26"
+        Me.phDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.phDecimalTextBox.TabIndex = 16
         '
-        'CancelButton
+        'ecUnitButton
         '
-        Me.CancelButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.CancelButton.Location = New System.Drawing.Point(69, 226)
-        Me.CancelButton.Name = "Button3"
-        Me.CancelButton.Size = New System.Drawing.Size(44, 21)
-        Me.CancelButton.TabIndex = 21
-        Me.CancelButton.Text = "Button3"
+        Me.ecUnitButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.ecUnitButton.Location = New System.Drawing.Point(69, 226)
+        Me.ecUnitButton.Name = "Button3"
+        Me.ecUnitButton.Size = New System.Drawing.Size(44, 21)
+        Me.ecUnitButton.TabIndex = 21
+        Me.ecUnitButton.Text = "Button3"
         '
         'SearchTextBox
         '
@@ -322,25 +322,25 @@ Partial Public Class EntryForm2
         Me.SearchTextBox.TabIndex = 19
         Me.SearchTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'FilterTextBox
+        'temperatureTextBox
         '
-        Me.FilterTextBox.Location = New System.Drawing.Point(18, 246)
-        Me.FilterTextBox.MaxLength = 3
-        Me.FilterTextBox.Multiline = True
-        Me.FilterTextBox.Name = "TextBox31"
-        Me.FilterTextBox.Size = New System.Drawing.Size(30, 21)
-        Me.FilterTextBox.TabIndex = 26
-        Me.FilterTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.FilterTextBox.WordWrap = False
+        Me.temperatureTextBox.Location = New System.Drawing.Point(18, 246)
+        Me.temperatureTextBox.MaxLength = 3
+        Me.temperatureTextBox.Multiline = True
+        Me.temperatureTextBox.Name = "TextBox31"
+        Me.temperatureTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.temperatureTextBox.TabIndex = 26
+        Me.temperatureTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.temperatureTextBox.WordWrap = False
         '
-        'TotalTextBox
+        'temperatureDecimalTextBox
         '
-        Me.TotalTextBox.Location = New System.Drawing.Point(53, 246)
-        Me.TotalTextBox.MaxLength = 1
-        Me.TotalTextBox.Multiline = True
-        Me.TotalTextBox.Name = "TextBox10"
-        Me.TotalTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.TotalTextBox.TabIndex = 27
+        Me.temperatureDecimalTextBox.Location = New System.Drawing.Point(53, 246)
+        Me.temperatureDecimalTextBox.MaxLength = 1
+        Me.temperatureDecimalTextBox.Multiline = True
+        Me.temperatureDecimalTextBox.Name = "TextBox10"
+        Me.temperatureDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.temperatureDecimalTextBox.TabIndex = 27
         '
         'TotalLabel
         '
@@ -372,35 +372,35 @@ Partial Public Class EntryForm2
         Me.Road2Label.Size = New System.Drawing.Size(26, 20)
         Me.Road2Label.Text = "ถ.2"
         '
-        'DistrictCodeTextBox
+        'redoxTextBox
         '
-        Me.DistrictCodeTextBox.Location = New System.Drawing.Point(160, 226)
-        Me.DistrictCodeTextBox.MaxLength = 3
-        Me.DistrictCodeTextBox.Multiline = True
-        Me.DistrictCodeTextBox.Name = "TextBox3"
-        Me.DistrictCodeTextBox.Size = New System.Drawing.Size(30, 21)
-        Me.DistrictCodeTextBox.TabIndex = 23
-        Me.DistrictCodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.redoxTextBox.Location = New System.Drawing.Point(160, 226)
+        Me.redoxTextBox.MaxLength = 3
+        Me.redoxTextBox.Multiline = True
+        Me.redoxTextBox.Name = "TextBox3"
+        Me.redoxTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.redoxTextBox.TabIndex = 23
+        Me.redoxTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'SubDistrictCodeTextBox
+        'oxygenTextBox
         '
-        Me.SubDistrictCodeTextBox.Location = New System.Drawing.Point(160, 206)
-        Me.SubDistrictCodeTextBox.MaxLength = 3
-        Me.SubDistrictCodeTextBox.Multiline = True
-        Me.SubDistrictCodeTextBox.Name = "TextBox28"
-        Me.SubDistrictCodeTextBox.Size = New System.Drawing.Size(30, 21)
-        Me.SubDistrictCodeTextBox.TabIndex = 17
-        Me.SubDistrictCodeTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.oxygenTextBox.Location = New System.Drawing.Point(160, 206)
+        Me.oxygenTextBox.MaxLength = 3
+        Me.oxygenTextBox.Multiline = True
+        Me.oxygenTextBox.Name = "TextBox28"
+        Me.oxygenTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.oxygenTextBox.TabIndex = 17
+        Me.oxygenTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'RoadTextBox
+        'phTextBox
         '
-        Me.RoadTextBox.Location = New System.Drawing.Point(18, 206)
-        Me.RoadTextBox.MaxLength = 2
-        Me.RoadTextBox.Multiline = True
-        Me.RoadTextBox.Name = "TextBox29"
-        Me.RoadTextBox.Size = New System.Drawing.Size(30, 21)
-        Me.RoadTextBox.TabIndex = 15
-        Me.RoadTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.phTextBox.Location = New System.Drawing.Point(18, 206)
+        Me.phTextBox.MaxLength = 2
+        Me.phTextBox.Multiline = True
+        Me.phTextBox.Name = "TextBox29"
+        Me.phTextBox.Size = New System.Drawing.Size(30, 21)
+        Me.phTextBox.TabIndex = 15
+        Me.phTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'RoadLabel
         '
@@ -416,14 +416,14 @@ Partial Public Class EntryForm2
         Me.RoadHashLabel.Size = New System.Drawing.Size(10, 20)
         Me.RoadHashLabel.Text = "#"
         '
-        'OkButton
+        'temperaturePlusMinButton
         '
-        Me.OkButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.OkButton.Location = New System.Drawing.Point(0, 246)
-        Me.OkButton.Name = "Button5"
-        Me.OkButton.Size = New System.Drawing.Size(23, 21)
-        Me.OkButton.TabIndex = 25
-        Me.OkButton.Text = "..."
+        Me.temperaturePlusMinButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.temperaturePlusMinButton.Location = New System.Drawing.Point(0, 246)
+        Me.temperaturePlusMinButton.Name = "Button5"
+        Me.temperaturePlusMinButton.Size = New System.Drawing.Size(23, 21)
+        Me.temperaturePlusMinButton.TabIndex = 25
+        Me.temperaturePlusMinButton.Text = "..."
         '
         'NumberLabel
         '
@@ -432,14 +432,14 @@ Partial Public Class EntryForm2
         Me.NumberLabel.Size = New System.Drawing.Size(25, 21)
         Me.NumberLabel.Text = "เลขที่"
         '
-        'DistrictCheckTextBox
+        'redoxDecimalTextBox
         '
-        Me.DistrictCheckTextBox.Location = New System.Drawing.Point(194, 226)
-        Me.DistrictCheckTextBox.MaxLength = 1
-        Me.DistrictCheckTextBox.Multiline = True
-        Me.DistrictCheckTextBox.Name = "TextBox35"
-        Me.DistrictCheckTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.DistrictCheckTextBox.TabIndex = 24
+        Me.redoxDecimalTextBox.Location = New System.Drawing.Point(194, 226)
+        Me.redoxDecimalTextBox.MaxLength = 1
+        Me.redoxDecimalTextBox.Multiline = True
+        Me.redoxDecimalTextBox.Name = "TextBox35"
+        Me.redoxDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.redoxDecimalTextBox.TabIndex = 24
         '
         'DistrictHashLabel
         '
@@ -448,14 +448,14 @@ Partial Public Class EntryForm2
         Me.DistrictHashLabel.Size = New System.Drawing.Size(10, 20)
         Me.DistrictHashLabel.Text = "#"
         '
-        'SubDistrictCheckTextBox
+        'oxygenDecimalTextBox
         '
-        Me.SubDistrictCheckTextBox.Location = New System.Drawing.Point(194, 206)
-        Me.SubDistrictCheckTextBox.MaxLength = 1
-        Me.SubDistrictCheckTextBox.Multiline = True
-        Me.SubDistrictCheckTextBox.Name = "TextBox22"
-        Me.SubDistrictCheckTextBox.Size = New System.Drawing.Size(17, 21)
-        Me.SubDistrictCheckTextBox.TabIndex = 18
+        Me.oxygenDecimalTextBox.Location = New System.Drawing.Point(194, 206)
+        Me.oxygenDecimalTextBox.MaxLength = 1
+        Me.oxygenDecimalTextBox.Multiline = True
+        Me.oxygenDecimalTextBox.Name = "TextBox22"
+        Me.oxygenDecimalTextBox.Size = New System.Drawing.Size(17, 21)
+        Me.oxygenDecimalTextBox.TabIndex = 18
         '
         'SubDistrictHashLabel
         '
@@ -478,14 +478,14 @@ Partial Public Class EntryForm2
         Me.DistrictLabel.Size = New System.Drawing.Size(25, 21)
         Me.DistrictLabel.Text = "อำเภอ"
         '
-        'FindButton
+        'redoxPlusMinButton
         '
-        Me.FindButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.FindButton.Location = New System.Drawing.Point(114, 226)
-        Me.FindButton.Name = "Button1"
-        Me.FindButton.Size = New System.Drawing.Size(53, 21)
-        Me.FindButton.TabIndex = 22
-        Me.FindButton.Text = "ค้นหา"
+        Me.redoxPlusMinButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.redoxPlusMinButton.Location = New System.Drawing.Point(114, 226)
+        Me.redoxPlusMinButton.Name = "Button1"
+        Me.redoxPlusMinButton.Size = New System.Drawing.Size(53, 21)
+        Me.redoxPlusMinButton.TabIndex = 22
+        Me.redoxPlusMinButton.Text = "ค้นหา"
         '
         'SubDistrictLabel
         '
@@ -494,21 +494,21 @@ Partial Public Class EntryForm2
         Me.SubDistrictLabel.Size = New System.Drawing.Size(25, 21)
         Me.SubDistrictLabel.Text = "ตำบล"
         '
-        'SaveButton
+        'mvpBpbButton
         '
-        Me.SaveButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.SaveButton.Location = New System.Drawing.Point(190, 181)
-        Me.SaveButton.Name = "Label18"
-        Me.SaveButton.Size = New System.Drawing.Size(34, 19)
-        Me.SaveButton.TabIndex = 14
-        Me.SaveButton.Text = "ถนน"
+        Me.mvpBpbButton.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.mvpBpbButton.Location = New System.Drawing.Point(190, 181)
+        Me.mvpBpbButton.Name = "Label18"
+        Me.mvpBpbButton.Size = New System.Drawing.Size(34, 19)
+        Me.mvpBpbButton.TabIndex = 14
+        Me.mvpBpbButton.Text = "ถนน"
         '
-        'PriceLabel
+        'groundWaterUnitLabel
         '
-        Me.PriceLabel.Location = New System.Drawing.Point(166, 183)
-        Me.PriceLabel.Name = "Label9"
-        Me.PriceLabel.Size = New System.Drawing.Size(52, 21)
-        Me.PriceLabel.Text = "รหัสไปรษณีย์"
+        Me.groundWaterUnitLabel.Location = New System.Drawing.Point(166, 183)
+        Me.groundWaterUnitLabel.Name = "Label9"
+        Me.groundWaterUnitLabel.Size = New System.Drawing.Size(52, 21)
+        Me.groundWaterUnitLabel.Text = "รหัสไปรษณีย์"
         '
         'DateLabel
         '
@@ -635,15 +635,15 @@ Partial Public Class EntryForm2
     ''' Top-level menu entry with no child items, so a Click handler on it would fire directly when
     ''' tapped.
     ''' </summary>
-    Friend WithEvents SecondaryMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents barcodesMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents PrimaryMenuItem As System.Windows.Forms.MenuItem
     ''' <summary>
-    ''' Nested menu chain: PrimaryMenuItem holds this item, which in turn holds ExitMenuItem, giving
+    ''' Nested menu chain: PrimaryMenuItem holds this item, which in turn holds saveFileMenuItem, giving
     ''' three levels; handlers must go by these fields, not by the captions, which do not match the
     ''' names.
     ''' </summary>
-    Friend WithEvents SaveMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents subMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents saveFileMenuItem As System.Windows.Forms.MenuItem
     ''' <summary>
     ''' Every input control is added to this 240 by 268 panel, which fills the client area;
     ''' AutoScroll on the form lets the panel scroll when the keyboard covers part of the screen.
@@ -654,21 +654,21 @@ Partial Public Class EntryForm2
     ''' Starts hidden with TabIndex 1002 and sits at the same position as CategoryComboBox, so
     ''' showing it places it over that combo box.
     ''' </summary>
-    Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents deviationTextBox As System.Windows.Forms.TextBox
     Friend WithEvents UnitComboBox As System.Windows.Forms.ComboBox
     ''' <summary>
     ''' Also hidden at start (TabIndex 1001), placed at the same point as TypeComboBox.
     ''' </summary>
-    Friend WithEvents PriceTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents StateComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents groundWaterColorTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents inflowComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents LocationTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents clarityTextBox As System.Windows.Forms.TextBox
     ''' <summary>
     ''' The numeric-style boxes from here to DateTextBox allow at most 5 characters, are
     ''' right-aligned and set to Multiline.
     ''' </summary>
     Friend WithEvents CodeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents DistanceTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents pumpingTimeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents DistanceUnitLabel As System.Windows.Forms.Label
     Friend WithEvents DistanceLabel As System.Windows.Forms.Label
     Friend WithEvents ValueTextBox As System.Windows.Forms.TextBox
@@ -679,9 +679,9 @@ Partial Public Class EntryForm2
     ''' </summary>
     Friend WithEvents SuffixTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SlashLabel As System.Windows.Forms.Label
-    Friend WithEvents KmButton As System.Windows.Forms.Button
-    Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents pumpedVolumeUnitButton As System.Windows.Forms.Button
+    Friend WithEvents phDecimalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ecUnitButton As System.Windows.Forms.Button
     ''' <summary>
     ''' Longest of the small entry boxes, capped at 6 characters.
     ''' </summary>
@@ -689,33 +689,33 @@ Partial Public Class EntryForm2
     ''' <summary>
     ''' Capped at 3 characters with WordWrap off, so a short entry stays on one line.
     ''' </summary>
-    Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents TotalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents temperatureTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents temperatureDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
     Friend WithEvents ReadingTextBox As System.Windows.Forms.TextBox
     Friend WithEvents LabelA As System.Windows.Forms.Label
     Friend WithEvents Road2Label As System.Windows.Forms.Label
     ''' <summary>
-    ''' District and sub-district code boxes take 3 characters each, and each is followed by a
+    ''' Redox and oxygen boxes take 3 characters each, and each is followed by a
     ''' 1-character box after a "#" label.
     ''' </summary>
-    Friend WithEvents DistrictCodeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SubDistrictCodeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents RoadTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents redoxTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents oxygenTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents phTextBox As System.Windows.Forms.TextBox
     Friend WithEvents RoadLabel As System.Windows.Forms.Label
     Friend WithEvents RoadHashLabel As System.Windows.Forms.Label
-    Friend WithEvents OkButton As System.Windows.Forms.Button
+    Friend WithEvents temperaturePlusMinButton As System.Windows.Forms.Button
     Friend WithEvents NumberLabel As System.Windows.Forms.Label
-    Friend WithEvents DistrictCheckTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents redoxDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents DistrictHashLabel As System.Windows.Forms.Label
-    Friend WithEvents SubDistrictCheckTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents oxygenDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SubDistrictHashLabel As System.Windows.Forms.Label
     Friend WithEvents VillageLabel As System.Windows.Forms.Label
     Friend WithEvents DistrictLabel As System.Windows.Forms.Label
-    Friend WithEvents FindButton As System.Windows.Forms.Button
+    Friend WithEvents redoxPlusMinButton As System.Windows.Forms.Button
     Friend WithEvents SubDistrictLabel As System.Windows.Forms.Label
-    Friend WithEvents SaveButton As System.Windows.Forms.Button
-    Friend WithEvents PriceLabel As System.Windows.Forms.Label
+    Friend WithEvents mvpBpbButton As System.Windows.Forms.Button
+    Friend WithEvents groundWaterUnitLabel As System.Windows.Forms.Label
     Friend WithEvents DateLabel As System.Windows.Forms.Label
     Friend WithEvents StateLabel As System.Windows.Forms.Label
     Friend WithEvents UnitLabel As System.Windows.Forms.Label

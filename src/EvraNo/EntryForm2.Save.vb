@@ -12,9 +12,9 @@ Partial Public Class EntryForm2
     Private Sub CommitSampleEdits()
 
         'Pouring
-        StateComboBox.Focus()
-        If _groundWaterSample.Pouring <> StateComboBox.Text Then
-            _groundWaterSample.Pouring = StateComboBox.Text
+        inflowComboBox.Focus()
+        If _groundWaterSample.Pouring <> inflowComboBox.Text Then
+            _groundWaterSample.Pouring = inflowComboBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -43,7 +43,7 @@ Partial Public Class EntryForm2
         End If
 
         'Geleerte Wassermenge
-        If KmButton.Text = "UT" Then
+        If pumpedVolumeUnitButton.Text = "UT" Then
             ' The mode text picks the stored form: with "UT" the volume is stored as typed, and
             ' with an empty mode " l" is appended, so "12" becomes "12 l". Any other mode text
             ' leaves PumpedVolume untouched.
@@ -52,7 +52,7 @@ Partial Public Class EntryForm2
                 DrillingHelpers.MarkDataChanged()
             End If
         End If
-        If KmButton.Text = "" Then
+        If pumpedVolumeUnitButton.Text = "" Then
             If _groundWaterSample.PumpedVolume <> DescriptionTextBox.Text & " l" Then
                 _groundWaterSample.PumpedVolume = DescriptionTextBox.Text & " l"
                 DrillingHelpers.MarkDataChanged()
@@ -60,8 +60,8 @@ Partial Public Class EntryForm2
         End If
 
         'Entleerzeit
-        If _groundWaterSample.PumpingDuration <> DistanceTextBox.Text Then
-            _groundWaterSample.PumpingDuration = DistanceTextBox.Text
+        If _groundWaterSample.PumpingDuration <> pumpingTimeTextBox.Text Then
+            _groundWaterSample.PumpingDuration = pumpingTimeTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -78,25 +78,25 @@ Partial Public Class EntryForm2
         End If
 
         'Tiefe des Grundwasserspiegels
-        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "," & SuffixTextBox.Text, SaveButton.Text, PriceLabel.Text) Then
-            _groundWaterSample.DepthGroundWaterLevel = ComputeGroundWaterDepth(DateTextBox.Text & "." & SuffixTextBox.Text, SaveButton.Text, PriceLabel.Text)
+        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "," & SuffixTextBox.Text, mvpBpbButton.Text, groundWaterUnitLabel.Text) Then
+            _groundWaterSample.DepthGroundWaterLevel = ComputeGroundWaterDepth(DateTextBox.Text & "." & SuffixTextBox.Text, mvpBpbButton.Text, groundWaterUnitLabel.Text)
             DrillingHelpers.MarkDataChanged()
         End If
 
         'pH-Wert
-        If _groundWaterSample.pH <> RoadTextBox.Text & IIf(NotesTextBox.Text <> "", ",", "").ToString & NotesTextBox.Text Then
-            _groundWaterSample.pH = RoadTextBox.Text & IIf(NotesTextBox.Text <> "UT", ".", "").ToString & NotesTextBox.Text
+        If _groundWaterSample.pH <> phTextBox.Text & IIf(phDecimalTextBox.Text <> "", ",", "").ToString & phDecimalTextBox.Text Then
+            _groundWaterSample.pH = phTextBox.Text & IIf(phDecimalTextBox.Text <> "UT", ".", "").ToString & phDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
         'Einheit der Leitfähigkeit
-        If _groundWaterSample.ECUnit <> CancelButton.Text And (SearchTextBox.Text <> "" Or ReadingTextBox.Text <> "UT") Then
-            _groundWaterSample.ECUnit = CancelButton.Text
+        If _groundWaterSample.ECUnit <> ecUnitButton.Text And (SearchTextBox.Text <> "" Or ReadingTextBox.Text <> "UT") Then
+            _groundWaterSample.ECUnit = ecUnitButton.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
         'Leitfähigkeit
-        If CancelButton.Text = "UT" Then
+        If ecUnitButton.Text = "UT" Then
             ReadingTextBox.Text = ""
         End If
         ' EC is the JoinParts result of SearchTextBox and ReadingTextBox.
@@ -106,27 +106,27 @@ Partial Public Class EntryForm2
         End If
 
         'Temperatur
-        If _groundWaterSample.Temperature <> IIf(Mid(OkButton.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "", ".", "").ToString & TotalTextBox.Text).ToString Then
-            _groundWaterSample.Temperature = IIf(Mid(OkButton.Text, 2, 1) = ",", "UT" & FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ",", "").ToString & TotalTextBox.Text, FilterTextBox.Text & IIf(TotalTextBox.Text <> "UT", ".", "").ToString & TotalTextBox.Text).ToString
+        If _groundWaterSample.Temperature <> IIf(Mid(temperaturePlusMinButton.Text, 2, 1) = ",", "UT" & temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ",", "").ToString & temperatureDecimalTextBox.Text, temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "", ".", "").ToString & temperatureDecimalTextBox.Text).ToString Then
+            _groundWaterSample.Temperature = IIf(Mid(temperaturePlusMinButton.Text, 2, 1) = ",", "UT" & temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ",", "").ToString & temperatureDecimalTextBox.Text, temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ".", "").ToString & temperatureDecimalTextBox.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
 
         'O2-Gehalt
-        If _groundWaterSample.O2 <> SubDistrictCodeTextBox.Text & IIf(SubDistrictCheckTextBox.Text <> "UT", ",", "").ToString & SubDistrictCheckTextBox.Text Then
-            _groundWaterSample.O2 = SubDistrictCodeTextBox.Text & IIf(SubDistrictCheckTextBox.Text <> "UT", ",", "").ToString & SubDistrictCheckTextBox.Text
+        If _groundWaterSample.O2 <> oxygenTextBox.Text & IIf(oxygenDecimalTextBox.Text <> "UT", ",", "").ToString & oxygenDecimalTextBox.Text Then
+            _groundWaterSample.O2 = oxygenTextBox.Text & IIf(oxygenDecimalTextBox.Text <> "UT", ",", "").ToString & oxygenDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
         'Redoxpotential
-        If _groundWaterSample.Redox <> IIf(Mid(FindButton.Text, 6, 1) = ",", "UT" & DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "UT", ",", "").ToString & DistrictCheckTextBox.Text, DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "", ".", "").ToString & DistrictCheckTextBox.Text).ToString Then
-            _groundWaterSample.Redox = IIf(Mid(FindButton.Text, 6, 1) = ",", "UT" & DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "UT", ",", "").ToString & DistrictCheckTextBox.Text, DistrictCodeTextBox.Text & IIf(DistrictCheckTextBox.Text <> "UT", ".", "").ToString & DistrictCheckTextBox.Text).ToString
+        If _groundWaterSample.Redox <> IIf(Mid(redoxPlusMinButton.Text, 6, 1) = ",", "UT" & redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ",", "").ToString & redoxDecimalTextBox.Text, redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "", ".", "").ToString & redoxDecimalTextBox.Text).ToString Then
+            _groundWaterSample.Redox = IIf(Mid(redoxPlusMinButton.Text, 6, 1) = ",", "UT" & redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ",", "").ToString & redoxDecimalTextBox.Text, redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ".", "").ToString & redoxDecimalTextBox.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
 
     End Sub
 
     ''' <summary>
-    ''' The result starts as "UT". When EC is not "UT", SaveButton.Text decides: empty keeps EC as
+    ''' The result starts as "UT". When EC is not "UT", mvpBpbButton.Text decides: empty keeps EC as
     ''' is, and "UT" subtracts the tube top from the parsed EC, so "3.5" with a top of "0.5" gives
     ''' "3". Any other text keeps "UT". If EC1 is empty, "0." is then put in front of whatever was
     ''' built.
@@ -135,10 +135,10 @@ Partial Public Class EntryForm2
         Dim tmp As String = "UT"
 
         If EC <> "UT" Then
-            If SaveButton.Text = "" Then
+            If mvpBpbButton.Text = "" Then
                 tmp = EC
             End If
-            If SaveButton.Text = "UT" Then
+            If mvpBpbButton.Text = "UT" Then
                 tmp = CStr(DrillingHelpers.ParseNumber(EC, -1) - DrillingHelpers.ParseNumber(curGaugetube.GaugeTubeTopRelatedToSurfaceLevel, 0))
             End If
         End If
@@ -151,11 +151,11 @@ Partial Public Class EntryForm2
     End Function
 
     ''' <summary>
-    ''' Focus moves to NameTextBox only when PriceTextBox or CategoryComboBox holds it; otherwise
+    ''' Focus moves to NameTextBox only when groundWaterColorTextBox or CategoryComboBox holds it; otherwise
     ''' focus is left alone.
     ''' </summary>
     Private Sub RestoreFocus()
-        If PriceTextBox.Focused Or CategoryComboBox.Focused Then
+        If groundWaterColorTextBox.Focused Or CategoryComboBox.Focused Then
             NameTextBox.Focus()
         End If
     End Sub
@@ -215,13 +215,13 @@ Partial Public Class EntryForm2
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleLeaveField(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationTextBox.GotFocus
+    Private Sub HandleLeaveField(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityTextBox.GotFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationTextBox.LostFocus
+    Private Sub HandleGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityTextBox.LostFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True

@@ -17,11 +17,8 @@ Partial Public Class EntryForm2
     ''' clause, and Friend exposes each control to the rest of the assembly.
     ''' </summary>
     Friend WithEvents backMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents barcodesMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents backgroundPanel As System.Windows.Forms.Panel
     Friend WithEvents gwmRefLabel As System.Windows.Forms.Label
-    Friend WithEvents subMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents saveFileMenuItem As System.Windows.Forms.MenuItem
     Friend WithEvents label4 As System.Windows.Forms.Label
     Friend WithEvents label3 As System.Windows.Forms.Label
     Friend WithEvents odorTextBox As System.Windows.Forms.TextBox
@@ -37,51 +34,32 @@ Partial Public Class EntryForm2
     Friend WithEvents label8 As System.Windows.Forms.Label
     Friend WithEvents clarityComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents label33 As System.Windows.Forms.Label
-    Friend WithEvents inflowComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents label23 As System.Windows.Forms.Label
-    Friend WithEvents deviationTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents groundWaterColorTextBox As System.Windows.Forms.TextBox
     ''' <summary>
     ''' InputPanel is the Windows CE soft input panel; being WithEvents, its events can be handled
     ''' here.
     ''' </summary>
     Friend WithEvents sipPanel As Microsoft.WindowsCE.Forms.InputPanel
-    Friend WithEvents mvpBpbButton As System.Windows.Forms.Button
-    Friend WithEvents groundWaterUnitLabel As System.Windows.Forms.Label
     Friend WithEvents groundWaterLevelTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label22 As System.Windows.Forms.Label
-    Friend WithEvents phDecimalTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ecUnitButton As System.Windows.Forms.Button
     Friend WithEvents ecTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents temperatureTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents temperatureDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label17 As System.Windows.Forms.Label
     Friend WithEvents ecDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label7 As System.Windows.Forms.Label
     Friend WithEvents label10 As System.Windows.Forms.Label
-    Friend WithEvents redoxTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents oxygenTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents phTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label14 As System.Windows.Forms.Label
     Friend WithEvents label15 As System.Windows.Forms.Label
-    Friend WithEvents temperaturePlusMinButton As System.Windows.Forms.Button
     Friend WithEvents label24 As System.Windows.Forms.Label
-    Friend WithEvents redoxDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label26 As System.Windows.Forms.Label
-    Friend WithEvents oxygenDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label27 As System.Windows.Forms.Label
     Friend WithEvents label29 As System.Windows.Forms.Label
     Friend WithEvents label30 As System.Windows.Forms.Label
-    Friend WithEvents redoxPlusMinButton As System.Windows.Forms.Button
     Friend WithEvents label31 As System.Windows.Forms.Label
     Friend WithEvents idDateTimeLabel As System.Windows.Forms.Label
-    Friend WithEvents pumpedVolumeUnitButton As System.Windows.Forms.Button
     Friend WithEvents groundWaterLevelDecimalTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label12 As System.Windows.Forms.Label
-    Friend WithEvents pumpingTimeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label11 As System.Windows.Forms.Label
     Friend WithEvents label16 As System.Windows.Forms.Label
-    Friend WithEvents clarityTextBox As System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' Declared without New, so it stays Nothing until something outside assigns it; code reading
@@ -115,20 +93,13 @@ Partial Public Class EntryForm2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        ' The clarity text the code fills and saves is the text box InitializeComponent lays over
-        ' the clarity list.
-        clarityTextBox = LocationTextBox
     End Sub
 
     ''' <summary>
-    ''' The fraction of the groundwater depth and the pumped-volume unit button, under the names
-    ''' the code uses for them.
+    ''' The fraction of the groundwater depth, under the name the code uses for it.
     ''' </summary>
     Private Function FractionTextBox() As TextBox
         Return SuffixTextBox
-    End Function
-    Private Function lbl1Ec() As Button
-        Return KmButton
     End Function
 
     ''' <summary>
