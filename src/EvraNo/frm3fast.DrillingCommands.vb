@@ -345,11 +345,11 @@ Partial Public Class frm3fast
         End If
     End Sub
     ''' <summary>
-    ''' Despite its name, this inserts an empty level at the position of the selected one and pushes
+    ''' Inserts an empty level at the position of the selected one and pushes
     ''' the following levels down one place. A new max ID is passed to CreateDrillingLevel before
     ''' the array is shifted.
     ''' </summary>
-    Private Sub SaveDrillingLevels(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertDrillingLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim objDrillingLevel As B2B6DataProjectSIKB2000DrillingDrillingLevel
         Dim intCurrentDrillingLevelId As Integer
         Dim drillingLevelDepthTop As String

@@ -218,7 +218,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Each check runs only if the ones before it passed, so at most one message is shown.
     ''' </summary>
-    Private Function ValidateProjectName() As Boolean
+    Private Function ValidateDrillingName() As Boolean
 
         Dim isValid As Boolean
 
@@ -271,7 +271,7 @@ Partial Public Class frm3fast
     End Function
 
     ''' <summary>
-    ''' Returns the result of ValidateProjectName; ValidateEntries is not called here.
+    ''' Returns the result of ValidateDrillingName; ValidateEntries is not called here.
     ''' </summary>
     Private Function CheckEntries() As Boolean
         Dim OutputBoolean As Boolean
@@ -285,7 +285,7 @@ Partial Public Class frm3fast
 
         End If
 
-        If Not ValidateProjectName() Then
+        If Not ValidateDrillingName() Then
             OutputBoolean = False
 
         End If

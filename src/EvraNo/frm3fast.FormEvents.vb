@@ -56,11 +56,11 @@ Partial Public Class frm3fast
         ' text, so the working drilling matches the selection rather than the object created
         ' above.
         _drilling = DrillingHelpers.FindSIKB2000Drilling(DrillingHelpers.ParseLabCode(Me.MainComboBox.Text), curProject)
-        Call SaveProject()
+        Call LoadSpecialLayers()
         Call LoadSmellTexts()
         Call LoadDefaultDeviations()
         Call BuildDeviationLists()
-        Call ReloadDrillingProject()
+        Call LoadDrillingSystems()
         Call BuildSurfaceTypeList()
         Call PopulateFilterOptions()
         Call BindLabList()
@@ -134,7 +134,7 @@ Partial Public Class frm3fast
                 ' Leaving tab 0 requires a valid project name. The drilling name is then saved and
                 ' the level for the selected layer is looked up.
                 If _lastIndex = 0 Then
-                    If ValidateProjectName() Then
+                    If ValidateDrillingName() Then
                         Call SaveDrillingName()
                         _drillingLevel = DrillingHelpers.FindDrillingLevel(DrillingHelpers.ParseLabCode(Me.MainListBox.Text), _drilling)
                     Else

@@ -211,7 +211,7 @@ Partial Public Class frm3fast
   ''' Does no work itself; it passes curProject to DrillingHelpers.LoadSpecialLayers, which does the
   ''' work.
   ''' </summary>
-  Private Sub SaveProject()
+  Private Sub LoadSpecialLayers()
     Call DrillingHelpers.LoadSpecialLayers(curProject)
   End Sub
 

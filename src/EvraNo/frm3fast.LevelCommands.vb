@@ -261,7 +261,7 @@ Partial Public Class frm3fast
     ''' Removes the test trench from the selected layer after confirmation; the layer itself and its
     ''' depths stay unchanged.
     ''' </summary>
-    Private Sub SaveDrillingLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RemoveTestTrenchClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'remove the test trench of the selected layer
         Dim levelNumber As Integer
         Dim answer As Double
@@ -332,10 +332,10 @@ Partial Public Class frm3fast
     ''' Navigation runs only while blnComboBoxChanged is set; blnCheckBoxChanged is lowered around
     ''' the call and raised again afterwards.
     ''' </summary>
-    Private Sub CheckBoxCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModeBox.SelectedIndexChanged
+    Private Sub OnModeBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModeBox.SelectedIndexChanged
         If SharedState.blnComboBoxChanged Then
             SharedState.blnCheckBoxChanged = False
-            Call OnNavigationButtonClick()
+            Call FillItemsForMode()
             SharedState.blnCheckBoxChanged = True
         End If
     End Sub

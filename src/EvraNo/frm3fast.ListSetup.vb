@@ -96,7 +96,7 @@ Partial Public Class frm3fast
     ''' Hands the current project to DrillingHelpers.LoadDrillingSystems; whatever that helper
     ''' changes is not reflected in the two shared lists until they are rebuilt.
     ''' </summary>
-    Private Sub ReloadDrillingProject()
+    Private Sub LoadDrillingSystems()
         Call DrillingHelpers.LoadDrillingSystems(curProject)
     End Sub
     Private Sub BuildSurfaceTypeList()

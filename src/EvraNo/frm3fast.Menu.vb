@@ -234,7 +234,7 @@ Namespace EvraNo
                     Dim mnuSaveLevels As New MenuItem
                     mnuLevels.MenuItems.Add(mnuSaveLevels)
                     mnuSaveLevels.Text = Global.Resources.StringDecoder2.Decode(1261223201)
-                    AddHandler mnuSaveLevels.Click, AddressOf SaveDrillingLevels
+                    AddHandler mnuSaveLevels.Click, AddressOf InsertDrillingLevelClick
                     Dim mnuDeleteLevel As New MenuItem
                     mnuLevels.MenuItems.Add(mnuDeleteLevel)
                     mnuDeleteLevel.Text = Global.Resources.StringDecoder2.Decode(1261223200)
@@ -250,7 +250,7 @@ Namespace EvraNo
                     Dim mnuSaveLevel As New MenuItem
                     mnuLevels.MenuItems.Add(mnuSaveLevel)
                     mnuSaveLevel.Text = Global.Resources.StringDecoder2.Decode(1261223202)
-                    AddHandler mnuSaveLevel.Click, AddressOf SaveDrillingLevelClick
+                    AddHandler mnuSaveLevel.Click, AddressOf RemoveTestTrenchClick
                 End If
 
                 If MainTabControl.SelectedIndex = 1 Then
@@ -268,7 +268,7 @@ Namespace EvraNo
                     mnuOptions.MenuItems.Add(mnuOption)
                     ' The option item's text depends on which of two decoded values the shared NEN
                     ' 5104 setting holds. If it holds neither, the item is left without text.
-                    AddHandler mnuOption.Click, AddressOf OnFormLoad2
+                    AddHandler mnuOption.Click, AddressOf ToggleGroundCodeClick
                     If Global.[Shared].SharedState.strNen5104GrondCodeAanUit = Global.Resources.StringDecoder2.Decode(1261223167) Then
                         mnuOption.Text = Global.Resources.StringDecoder2.Decode(1261223213)
                     End If

@@ -75,7 +75,7 @@ Partial Public Class frm3fast
 
     End Sub
 
-    Private Sub OnFormLoad2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleGroundCodeClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Both flags are cleared while the panels are set up, so the translation handlers skip the
         ' text and combo changes made here; they are set again at the end.
         SharedState.blnComboBoxChanged = False
@@ -254,7 +254,7 @@ Partial Public Class frm3fast
         End If
     End Sub
 
-    Private Sub OnSampleTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeComboBox.SelectedIndexChanged
+    Private Sub OnModeComboChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeComboBox.SelectedIndexChanged
         ' Clearing blnComboBoxChanged while the work runs keeps the text changes made here from
         ' running the translation again; both flags end True.
         SharedState.blnTextBoxChanged = False
@@ -284,7 +284,7 @@ Partial Public Class frm3fast
             ' Runs only after all four text boxes hold the new translation.
             ClearSoilLayers()
 
-            ' Focus ends on ModeComboBox; the Leave and Validated handlers do the same work but
+            ' Focus ends on ModeComboBox; the Level and Type combo handlers do the same work but
             ' end on Level and Type.
             ModeComboBox.Focus()
             SharedState.blnComboBoxChanged = True
@@ -294,9 +294,9 @@ Partial Public Class frm3fast
     End Sub
 
     ''' <summary>
-    ''' Does the same translation as OnSampleTextChanged, but without rebuilding the item lists.
+    ''' Does the same translation as OnModeComboChanged, but without rebuilding the item lists.
     ''' </summary>
-    Private Sub OnTextBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LevelComboBox.SelectedIndexChanged
+    Private Sub OnLevelComboChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LevelComboBox.SelectedIndexChanged
         SharedState.blnTextBoxChanged = False
         'if bolComboBoxChanged then continue, anders Exit sub
         If SharedState.blnComboBoxChanged Then
@@ -327,9 +327,9 @@ Partial Public Class frm3fast
     End Sub
 
     ''' <summary>
-    ''' Does the same translation as OnTextBoxLeave, with focus ending on TypeComboBox.
+    ''' Does the same translation as OnLevelComboChanged, with focus ending on TypeComboBox.
     ''' </summary>
-    Private Sub OnTextBoxValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TypeComboBox.SelectedIndexChanged
+    Private Sub OnTypeComboChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TypeComboBox.SelectedIndexChanged
         SharedState.blnTextBoxChanged = False
         'if bolComboBoxChanged then continue, anders Exit sub
         If SharedState.blnComboBoxChanged Then
@@ -357,7 +357,7 @@ Partial Public Class frm3fast
         SharedState.blnTextBoxChanged = True
     End Sub
 
-    Private Sub UpdateNameLabels(ByVal sender As Object, ByVal e As System.EventArgs) Handles GravelTextBox.TextChanged
+    Private Sub ShowMedianControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles GravelTextBox.TextChanged
         ' Strictly greater than 30: 31 takes this branch and 30 takes the else branch. Both
         ' branches show the same three controls and differ only in the texts of SoilComboBox and
         ' SummaryLabel.

@@ -16,7 +16,7 @@ Partial Public Class frm3fast
     ''' evaluated on each click. If the text matches none of them, nothing is refreshed and the
     ''' controls keep their previous content.
     ''' </summary>
-    Private Sub OnNavigationButtonClick()
+    Private Sub FillItemsForMode()
         If ModeBox.Text = StringDecoder.Decode(490694665) Then PopulateSummaryList()
         If ModeBox.Text = StringDecoder.Decode(490694664) Then PopulateSpecialLayers()
         If ModeBox.Text = StringDecoder.Decode(490694667) Then PopulateSectionLists()

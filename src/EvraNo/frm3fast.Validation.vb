@@ -291,7 +291,7 @@ Partial Public Class frm3fast
     ''' Only hands the form and FirstPanel to the collapse helper; nothing is saved or validated
     ''' here.
     ''' </summary>
-    Private Sub ShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondPanel.Click
+    Private Sub OnDrillingPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
     End Sub
 
@@ -379,7 +379,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; ValidateDrillingInputs is not called from this handler.
     ''' </summary>
-    Private Sub SaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrillingNameTextBox.LostFocus
+    Private Sub OnDrillingNameLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrillingNameTextBox.LostFocus
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub
@@ -387,7 +387,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; no entered values are reset here.
     ''' </summary>
-    Private Sub CancelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdPanel.Click
+    Private Sub OnLayerPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub
@@ -395,7 +395,7 @@ Partial Public Class frm3fast
     ''' <summary>
     ''' Only collapses the input panel; no level lookup or validation happens here.
     ''' </summary>
-    Private Sub NextLevelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthPanel.Click
+    Private Sub OnSamplePanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, FirstPanel)
 
     End Sub
