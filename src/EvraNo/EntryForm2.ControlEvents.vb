@@ -173,7 +173,7 @@ Partial Public Class EntryForm2
     ''' Flips the temperature sign button (temperaturePlusMinButton) between two decoded captions. Any caption
     ''' other than the first is replaced by the first.
     ''' </summary>
-    Private Sub ToggleSignText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles temperaturePlusMinButton.Click
+    Private Sub ToggleTemperatureSign(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles temperaturePlusMinButton.Click
         If temperaturePlusMinButton.Text = StringDecoder2.DecodeString(490694844) Then
 
             temperaturePlusMinButton.Text = Global.Resources.CharTable.Decrypt(1261223283)
@@ -184,9 +184,9 @@ Partial Public Class EntryForm2
 
     ''' <summary>
     ''' Flips the redox sign button (redoxPlusMinButton) between two decoded captions in the same way as
-    ''' ToggleSignText.
+    ''' ToggleTemperatureSign.
     ''' </summary>
-    Private Sub ToggleDefaultText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles redoxPlusMinButton.Click
+    Private Sub ToggleRedoxSign(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles redoxPlusMinButton.Click
         If redoxPlusMinButton.Text = StringDecryptor.DecodeString(1261223180) Then
             redoxPlusMinButton.Text = Global.Resources.StringDecoder2.Decode(1261223170)
         Else

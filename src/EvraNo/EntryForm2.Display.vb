@@ -18,7 +18,7 @@ Partial Public Class EntryForm2
         Me.TypeComboBox.Text = _groundWaterSample.Colour
         Me.clarityTextBox.Text = _groundWaterSample.Clarity
         Me.CategoryComboBox.Text = _groundWaterSample.Deviation
-        Me.NameTextBox.Text = _groundWaterSample.Smell
+        Me.odorTextBox.Text = _groundWaterSample.Smell
 
         ' A pumped volume longer than five characters is shown without its last two characters and
         ' with the first unit choice; for example "123456" has length 6 and becomes Mid(...,1,4) =

@@ -17,7 +17,7 @@ Partial Public Class EntryForm2
         SharedState.blnComboBoxChanged = False
         WireTextChangedHandlers()
         ' Finds the sample by intcurGWMID and curGaugetube and keeps it in _groundWaterSample,
-        ' which CommitSampleEdits and OnDetailClick later rely on.
+        ' which CommitSampleEdits and OnBarcodesClick later rely on.
         _groundWaterSample = DrillingHelpers.FindGroundWaterSample(intcurGWMID, curGaugetube)
         PopulateComboBoxes()
         PopulateSampleFields(curDrilling.ID)
@@ -72,7 +72,7 @@ Partial Public Class EntryForm2
     ''' Edits are committed first so the sample-bottle form opens on the current values. It receives
     ''' the project, the drilling, the gauge tube and the ID of the loaded sample.
     ''' </summary>
-    Private Sub OnDetailClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles barcodesMenuItem.Click
+    Private Sub OnBarcodesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles barcodesMenuItem.Click
         CommitSampleEdits()
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 

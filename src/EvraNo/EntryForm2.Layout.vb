@@ -15,7 +15,7 @@ Partial Public Class EntryForm2
         Me.subMenuItem = New System.Windows.Forms.MenuItem
         Me.saveFileMenuItem = New System.Windows.Forms.MenuItem
         Me.ContentPanel = New System.Windows.Forms.Panel
-        Me.NameTextBox = New System.Windows.Forms.TextBox
+        Me.odorTextBox = New System.Windows.Forms.TextBox
         Me.deviationTextBox = New System.Windows.Forms.TextBox
         Me.UnitComboBox = New System.Windows.Forms.ComboBox
         Me.groundWaterColorTextBox = New System.Windows.Forms.TextBox
@@ -100,7 +100,7 @@ Partial Public Class EntryForm2
         '
         'ContentPanel
         '
-        Me.ContentPanel.Controls.Add(Me.NameTextBox)
+        Me.ContentPanel.Controls.Add(Me.odorTextBox)
         Me.ContentPanel.Controls.Add(Me.deviationTextBox)
         Me.ContentPanel.Controls.Add(Me.CategoryComboBox)
         Me.ContentPanel.Controls.Add(Me.clarityTextBox)
@@ -160,13 +160,13 @@ Partial Public Class EntryForm2
         Me.ContentPanel.Name = "Panel1"
         Me.ContentPanel.Size = New System.Drawing.Size(240, 268)
         '
-        'NameTextBox
+        'odorTextBox
         '
-        Me.NameTextBox.Location = New System.Drawing.Point(111, 97)
-        Me.NameTextBox.MaxLength = 100
-        Me.NameTextBox.Name = "TextBox6"
-        Me.NameTextBox.Size = New System.Drawing.Size(114, 21)
-        Me.NameTextBox.TabIndex = 6
+        Me.odorTextBox.Location = New System.Drawing.Point(111, 97)
+        Me.odorTextBox.MaxLength = 100
+        Me.odorTextBox.Name = "TextBox6"
+        Me.odorTextBox.Size = New System.Drawing.Size(114, 21)
+        Me.odorTextBox.TabIndex = 6
         '
         'deviationTextBox
         '
@@ -649,7 +649,7 @@ Partial Public Class EntryForm2
     ''' AutoScroll on the form lets the panel scroll when the keyboard covers part of the screen.
     ''' </summary>
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
-    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents odorTextBox As System.Windows.Forms.TextBox
     ''' <summary>
     ''' Starts hidden with TabIndex 1002 and sits at the same position as CategoryComboBox, so
     ''' showing it places it over that combo box.

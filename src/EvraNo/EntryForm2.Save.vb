@@ -37,8 +37,8 @@ Partial Public Class EntryForm2
         End If
 
         'Eigengeruch
-        If _groundWaterSample.Smell <> NameTextBox.Text Then
-            _groundWaterSample.Smell = NameTextBox.Text
+        If _groundWaterSample.Smell <> odorTextBox.Text Then
+            _groundWaterSample.Smell = odorTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -151,12 +151,12 @@ Partial Public Class EntryForm2
     End Function
 
     ''' <summary>
-    ''' Focus moves to NameTextBox only when groundWaterColorTextBox or CategoryComboBox holds it; otherwise
+    ''' Focus moves to odorTextBox only when groundWaterColorTextBox or CategoryComboBox holds it; otherwise
     ''' focus is left alone.
     ''' </summary>
     Private Sub RestoreFocus()
         If groundWaterColorTextBox.Focused Or CategoryComboBox.Focused Then
-            NameTextBox.Focus()
+            odorTextBox.Focus()
         End If
     End Sub
 
@@ -194,7 +194,7 @@ Partial Public Class EntryForm2
 
     End Function
 
-    Private Sub RefreshSampleView(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
+    Private Sub OnContentPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentPanel.Click
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
     End Sub
 
@@ -203,25 +203,25 @@ Partial Public Class EntryForm2
     ''' mirrors the panel state and does not disable the panel; the same pattern is used in the next
     ''' three handlers.
     ''' </summary>
-    Private Sub HandleFieldValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.GotFocus
+    Private Sub OnOdorGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles odorTextBox.GotFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleEnterPressed(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.LostFocus
+    Private Sub OnOdorLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles odorTextBox.LostFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleLeaveField(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityTextBox.GotFocus
+    Private Sub OnClarityGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityTextBox.GotFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.EnableSipLayout(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True
     End Sub
 
-    Private Sub HandleGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityTextBox.LostFocus
+    Private Sub OnClarityLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityTextBox.LostFocus
         SharedState.blnLocalSIPChanged = False
         DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
         SharedState.blnLocalSIPChanged = True

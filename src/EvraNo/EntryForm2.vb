@@ -21,7 +21,6 @@ Partial Public Class EntryForm2
     Friend WithEvents gwmRefLabel As System.Windows.Forms.Label
     Friend WithEvents label4 As System.Windows.Forms.Label
     Friend WithEvents label3 As System.Windows.Forms.Label
-    Friend WithEvents odorTextBox As System.Windows.Forms.TextBox
     Friend WithEvents deviationComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents groundWaterColorComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents label5 As System.Windows.Forms.Label
