@@ -215,7 +215,7 @@ Partial Public Class EntryForm2
                     End If
                     ' Joins prefix, whole part, SharedState.Rds and fraction into one numeric
                     ' string, which ParseDecimalSafe turns into the value.
-                    Dim enteredDepth As Double = Convert.ToDouble(DrillingHelpers.ParseDecimalSafe(prefix & DateTextBox.Text & SharedState.Rds & FractionTextBox.Text))
+                    Dim enteredDepth As Double = DrillingHelpers.ParseDecimalSafe(prefix & DateTextBox.Text & SharedState.Rds & FractionTextBox.Text)
                     ' The tube offset is parsed with -1 passed to ParseNumber as its fallback.
                     Dim tubeTop As Double = DrillingHelpers.ParseNumber(curGaugetube.GaugeTubeTopRelatedToSurfaceLevel, -1)
                     ' Gives entered minus tube top. Example: entered 2.5 and tube top 0.8 give
@@ -240,7 +240,7 @@ Partial Public Class EntryForm2
                     Else
                         prefix = StringDecoder.Decode(490695054)
                     End If
-                    Dim enteredDepth As Double = Convert.ToDouble(DrillingHelpers.ParseDecimalSafe(prefix & DateTextBox.Text & SharedState.Rds & FractionTextBox.Text))
+                    Dim enteredDepth As Double = DrillingHelpers.ParseDecimalSafe(prefix & DateTextBox.Text & SharedState.Rds & FractionTextBox.Text)
                     Dim tubeTop As Double = DrillingHelpers.ParseNumber(curGaugetube.GaugeTubeTopRelatedToSurfaceLevel, -1)
                     ' The inverse of the other branch, adding the offset back. Example: entered
                     ' 1.7 and tube top 0.8 give 2.5, undoing the earlier 2.5 to 1.7.
