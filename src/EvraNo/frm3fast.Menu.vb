@@ -53,7 +53,7 @@ Namespace EvraNo
                 ' 6 is the only answer that lets the deletion go ahead. It is preset so that a
                 ' barcode not found anywhere in curProject is removed without asking. A barcode
                 ' the project does contain is removed only if the prompt also returns 6.
-                dblAnswer = 6
+                dblAnswer = MsgBoxResult.Yes
                 If Global.[Shared].DrillingHelpers.ProjectContainsBarcode(strBarcode, curProject) Then
                     ' The normal cursor is shown while the user answers the prompt, then the wait
                     ' cursor comes back for the deletion.
@@ -63,7 +63,7 @@ Namespace EvraNo
                 End If
                 ' A level with no BarcodeSamples collection is skipped, so nothing is deleted and
                 ' no error is raised.
-                If dblAnswer = 6 AndAlso _drillingLevel.BarcodeSamples IsNot Nothing Then
+                If dblAnswer = MsgBoxResult.Yes AndAlso _drillingLevel.BarcodeSamples IsNot Nothing Then
                     For Each curDocumentSample As B2B6DataProjectSIKB2000DrillingDrillingLevelBarcodeSample In _drillingLevel.BarcodeSamples
                         If curDocumentSample.Barcode = strBarcode Then
                             ' Deletes only the first sample with a matching barcode and leaves the

@@ -68,7 +68,7 @@ Partial Public Class frm3fast
 
                         ' The next level is changed only when the prompt returns 6; any other
                         ' result fails validation.
-                        If DrillingHelpers.CloseMessagePanel(Me, "Depth bottom " & Str53 & _drillingLevel.ID & Str54 & _drillingLevel.DepthBottom & lb & "Depth bottom " & Str68 & DepthToTextBox.Text & lb & lb & Str69 & _currentDrillingLevel.DepthTop & lb & Str72 & Str53 & _currentDrillingLevel.ID & Str54 & _currentDrillingLevel.DepthTop & Str71 & _currentDrillingLevel.ID & Str68 & DepthToTextBox.Text & ".", [Shared].StringDecoder.Decode(490695156), strDialogTitle) = 6 Then
+                        If DrillingHelpers.CloseMessagePanel(Me, "Depth bottom " & Str53 & _drillingLevel.ID & Str54 & _drillingLevel.DepthBottom & lb & "Depth bottom " & Str68 & DepthToTextBox.Text & lb & lb & Str69 & _currentDrillingLevel.DepthTop & lb & Str72 & Str53 & _currentDrillingLevel.ID & Str54 & _currentDrillingLevel.DepthTop & Str71 & _currentDrillingLevel.ID & Str68 & DepthToTextBox.Text & ".", [Shared].StringDecoder.Decode(490695156), strDialogTitle) = MsgBoxResult.Yes Then
 
                             ' Writes the text into the level object returned by the lookup before
                             ' the remaining checks run, and nothing below reverts it if a later
