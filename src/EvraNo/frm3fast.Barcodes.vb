@@ -123,7 +123,7 @@ Partial Public Class frm3fast
         If _drilling.DrillingLevels Is Nothing Then Exit Sub
         For Each l As B2B6DataProjectSIKB2000DrillingDrillingLevel In _drilling.DrillingLevels
             Dim s As String = StringDecoder3.DecodeString(490695052) & l.ID.ToString & Global.Resources.CharTable.Decrypt(1261223368)
-            s &= CStr(l.DepthTop) & StringDecoder3.DecodeString(490694915) & l.DepthBottom
+            s &= l.DepthTop & StringDecoder3.DecodeString(490694915) & l.DepthBottom
             Dim m, t As Integer
             m = CountUnsentSamples(l)
             t = BoringLaagAantalBarcodesNaarBewaren(l)

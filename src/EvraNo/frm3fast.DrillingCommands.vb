@@ -124,7 +124,6 @@ Partial Public Class frm3fast
                 SaveDrillingName()
             End If
             If curProject.SIKB2000Drillings.Length > 0 Then
-                boorstaatObj = New B2B6DataProjectSIKB2000Drilling
                 boorstaatObj = CreateDrillingRecord(_drilling, curProject)
                 If boorstaatObj IsNot Nothing Then
                     ResetDrillingView()

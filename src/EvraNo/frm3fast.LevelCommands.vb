@@ -144,7 +144,6 @@ Partial Public Class frm3fast
                         _drillingLevel = DrillingHelpers.FindDrillingLevel(levelId - 1, _drilling)
 
                         'copy the last layer to the new layer
-                        newLevel = New B2B6DataProjectSIKB2000DrillingDrillingLevel
                         newLevel = DeepCloner.CloneAs(Of B2B6DataProjectSIKB2000DrillingDrillingLevel)(_drillingLevel)
                         newLevel.ID = levelId
                         newLevel.DepthTop = _drillingLevel.DepthBottom

@@ -140,12 +140,9 @@ Partial Public Class frm3fast
     Private Sub CreateDrillingLevel(id As Integer)
 
         Dim DrillingLevel As B2B6DataProjectSIKB2000DrillingDrillingLevel
-        Dim ID_1 As Integer
-
-        ID_1 = id
 
         DrillingLevel = New B2B6DataProjectSIKB2000DrillingDrillingLevel
-        DrillingLevel.ID = ID_1
+        DrillingLevel.ID = id
 
         If id = 1 Then
             DrillingLevel.DepthTop = ""
