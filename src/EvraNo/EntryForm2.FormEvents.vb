@@ -52,17 +52,17 @@ Partial Public Class EntryForm2
     ''' Copies the chosen unit into clarityTextBox. It does nothing while the flag is down, which
     ''' covers the whole of OnFormLoad.
     ''' </summary>
-    Private Sub OnComboBoxTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnitComboBox.TextChanged
+    Private Sub OnComboBoxTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clarityComboBox.TextChanged
         If SharedState.blnComboBoxChanged = False Then Exit Sub
-        clarityTextBox.Text = UnitComboBox.Text
+        clarityTextBox.Text = clarityComboBox.Text
         ' One particular unit entry is shown in the text box as a different fixed text rather than
         ' as itself.
-        If UnitComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then
+        If clarityComboBox.Text = Resources.StringDecoder.GetString(1261223135) Then
             clarityTextBox.Text = [Shared].StringDecoder.Decode(490695054)
         End If
         ' For one other unit entry, focus moves to clarityTextBox and the caret goes after its
         ' last character, so the user can type on from the copied text.
-        If SharedState.blnComboBoxChanged And UnitComboBox.Text = Resources.StringDecoder3.GetString(1261223005) Then
+        If SharedState.blnComboBoxChanged And clarityComboBox.Text = Resources.StringDecoder3.GetString(1261223005) Then
             clarityTextBox.Focus()
             clarityTextBox.SelectionStart = Len(clarityTextBox.Text)
         End If
@@ -160,18 +160,18 @@ Partial Public Class EntryForm2
             End If
         End If
 
-        UnitComboBox.Items.Add([Shared].StringDecoder.Decode(490694879))
-        UnitComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223174))
-        UnitComboBox.Items.Add(Resources.StringDecoder.GetString(1261223177))
-        UnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223171))
-        UnitComboBox.Items.Add([Shared].StringDecoder.Decode(490694878))
-        UnitComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223169))
-        UnitComboBox.Items.Add(Resources.StringDecoder.GetString(1261223176))
-        UnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223109))
-        UnitComboBox.Items.Add([Shared].StringDecoder.Decode(490695054))
+        clarityComboBox.Items.Add([Shared].StringDecoder.Decode(490694879))
+        clarityComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223174))
+        clarityComboBox.Items.Add(Resources.StringDecoder.GetString(1261223177))
+        clarityComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223171))
+        clarityComboBox.Items.Add([Shared].StringDecoder.Decode(490694878))
+        clarityComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223169))
+        clarityComboBox.Items.Add(Resources.StringDecoder.GetString(1261223176))
+        clarityComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223109))
+        clarityComboBox.Items.Add([Shared].StringDecoder.Decode(490695054))
         ' SelectedText replaces only the selected part of the edit box. The flag is still down, so
         ' any text change this causes does not reach clarityTextBox.
-        UnitComboBox.SelectedText = [Shared].StringDecoder2.DecodeString(490695055)
+        clarityComboBox.SelectedText = [Shared].StringDecoder2.DecodeString(490695055)
 
         'ComboBox afwijking
         CategoryComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490694843))

@@ -17,7 +17,7 @@ Partial Public Class EntryForm2
         Me.ContentPanel = New System.Windows.Forms.Panel
         Me.odorTextBox = New System.Windows.Forms.TextBox
         Me.deviationTextBox = New System.Windows.Forms.TextBox
-        Me.UnitComboBox = New System.Windows.Forms.ComboBox
+        Me.clarityComboBox = New System.Windows.Forms.ComboBox
         Me.groundWaterColorTextBox = New System.Windows.Forms.TextBox
         Me.inflowComboBox = New System.Windows.Forms.ComboBox
         Me.CategoryComboBox = New System.Windows.Forms.ComboBox
@@ -104,7 +104,7 @@ Partial Public Class EntryForm2
         Me.ContentPanel.Controls.Add(Me.deviationTextBox)
         Me.ContentPanel.Controls.Add(Me.CategoryComboBox)
         Me.ContentPanel.Controls.Add(Me.clarityTextBox)
-        Me.ContentPanel.Controls.Add(Me.UnitComboBox)
+        Me.ContentPanel.Controls.Add(Me.clarityComboBox)
         Me.ContentPanel.Controls.Add(Me.groundWaterColorTextBox)
         Me.ContentPanel.Controls.Add(Me.inflowComboBox)
         Me.ContentPanel.Controls.Add(Me.CodeTextBox)
@@ -177,12 +177,12 @@ Partial Public Class EntryForm2
         Me.deviationTextBox.TabIndex = 1002
         Me.deviationTextBox.Visible = False
         '
-        'UnitComboBox
+        'clarityComboBox
         '
-        Me.UnitComboBox.Location = New System.Drawing.Point(111, 59)
-        Me.UnitComboBox.Name = "ComboBox5"
-        Me.UnitComboBox.Size = New System.Drawing.Size(114, 22)
-        Me.UnitComboBox.TabIndex = 3
+        Me.clarityComboBox.Location = New System.Drawing.Point(111, 59)
+        Me.clarityComboBox.Name = "ComboBox5"
+        Me.clarityComboBox.Size = New System.Drawing.Size(114, 22)
+        Me.clarityComboBox.TabIndex = 3
         '
         'groundWaterColorTextBox
         '
@@ -655,7 +655,7 @@ Partial Public Class EntryForm2
     ''' showing it places it over that combo box.
     ''' </summary>
     Friend WithEvents deviationTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents UnitComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents clarityComboBox As System.Windows.Forms.ComboBox
     ''' <summary>
     ''' Also hidden at start (TabIndex 1001), placed at the same point as TypeComboBox.
     ''' </summary>

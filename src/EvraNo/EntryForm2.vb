@@ -31,7 +31,6 @@ Partial Public Class EntryForm2
     Friend WithEvents label2 As System.Windows.Forms.Label
     Friend WithEvents floatLayerTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label8 As System.Windows.Forms.Label
-    Friend WithEvents clarityComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents label33 As System.Windows.Forms.Label
     Friend WithEvents label23 As System.Windows.Forms.Label
     ''' <summary>
