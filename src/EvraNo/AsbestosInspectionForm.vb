@@ -58,40 +58,18 @@ Namespace EvraNo
         Friend WithEvents _label6 As System.Windows.Forms.Label
         Friend WithEvents _confirmationComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents _materialKindComboBox As System.Windows.Forms.ComboBox
-        Friend WithEvents _quantityUnitComboBox As System.Windows.Forms.ComboBox
-        Friend WithEvents _materialComboBox As System.Windows.Forms.ComboBox
-        Friend WithEvents _spaceDetailComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents _confirmationTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents _quantityUnitTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents _quantityTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents _materialTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents _spaceDetailTextBox As System.Windows.Forms.TextBox
-        Friend WithEvents _materialDetailsListBox As System.Windows.Forms.ListBox
-        Friend WithEvents _removeMiscItemButton As System.Windows.Forms.Button
-        Friend WithEvents _miscItemActionButton As System.Windows.Forms.Button
-        Friend WithEvents _tab2SpaceNameLabel As System.Windows.Forms.Label
-        Friend WithEvents _tab2InspectionIdLabel As System.Windows.Forms.Label
         Friend WithEvents _label29 As System.Windows.Forms.Label
         Friend WithEvents _label30 As System.Windows.Forms.Label
         Friend WithEvents _barcodeCountsListBox As System.Windows.Forms.ListBox
         Friend WithEvents _label7 As System.Windows.Forms.Label
-        Friend WithEvents _savedBarcodesListBox As System.Windows.Forms.ListBox
-        Friend WithEvents _labTextBox As System.Windows.Forms.TextBox
         Friend WithEvents _saveButton As System.Windows.Forms.Button
-        Friend WithEvents _sendToLabButton As System.Windows.Forms.Button
-        Friend WithEvents _labBarcodesListBox As System.Windows.Forms.ListBox
-        Friend WithEvents _barcodeTextBox As System.Windows.Forms.TextBox
         Friend WithEvents _label8 As System.Windows.Forms.Label
-        Friend WithEvents _labComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents _label9 As System.Windows.Forms.Label
         Friend WithEvents _tab3NameLabel As System.Windows.Forms.Label
         Friend WithEvents _label10 As System.Windows.Forms.Label
         Friend WithEvents _tab3BoreholeIdLabel As System.Windows.Forms.Label
         Friend WithEvents _label14 As System.Windows.Forms.Label
-        Friend WithEvents _conditieComboBox As System.Windows.Forms.ComboBox
-        Friend WithEvents _etagePlusMinButton As System.Windows.Forms.Button
-        Friend WithEvents _diversenComboBox As System.Windows.Forms.ComboBox
-        Friend WithEvents _diversenButton As System.Windows.Forms.Button
         Friend WithEvents _measureMethodComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents _afmetingPerStukTextBox As System.Windows.Forms.TextBox
         Friend WithEvents _afmetingPerStukEenheidTextBox As System.Windows.Forms.TextBox
@@ -99,10 +77,8 @@ Namespace EvraNo
         Friend WithEvents _explanationTextBox As System.Windows.Forms.TextBox
         Friend WithEvents _showMaterialDetailsCheckBox As System.Windows.Forms.CheckBox
         Friend WithEvents _label11 As System.Windows.Forms.Label
-        Friend WithEvents _tab2MateriaalNaamTextBox As System.Windows.Forms.TextBox
         Friend WithEvents _label51 As System.Windows.Forms.Label
         Friend WithEvents _label12 As System.Windows.Forms.Label
-        Friend WithEvents _materiaalIdComboBox As System.Windows.Forms.ComboBox
         Friend WithEvents _tab1TextLabel As System.Windows.Forms.Label
 
     #Region "1 Allround declarations & structures"
