@@ -483,24 +483,24 @@ ResetSelectedIndex:
     End Sub
 
     ''' <summary>
-    ''' Handles a selection in GetListBoxSlot1: skipped while the list flag is off, while details
+    ''' Handles a selection in MaterialDetailsListBox: skipped while the list flag is off, while details
     ''' are shown, with no selection, or when the entry starts with the decoded marker. Otherwise it
     ''' copies the parsed number into the material combo, loads that material and refreshes at the
     ''' selected row.
     ''' </summary>
-    Private Sub OnSpaceSelected(ByVal sender As Object, ByVal e As EventArgs) Handles GetListBoxSlot1.SelectedIndexChanged
+    Private Sub OnSpaceSelected(ByVal sender As Object, ByVal e As EventArgs) Handles MaterialDetailsListBox.SelectedIndexChanged
         ' Set False first so writing the combo text below does not run OnMaterialSelected's
         ' validation; EndHandler sets it True on every path.
         SharedState.blnComboBoxChanged = False
         If Not SharedState.blnListBoxChanged Then GoTo EndHandler
         If GetTab2ToonMateriaalDetailsCheckBox.Checked Then GoTo EndHandler
-        If GetListBoxSlot1.SelectedIndex <= -1 Then GoTo EndHandler
-        If Mid(GetListBoxSlot1.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223513) Then GoTo EndHandler
+        If MaterialDetailsListBox.SelectedIndex <= -1 Then GoTo EndHandler
+        If Mid(MaterialDetailsListBox.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223513) Then GoTo EndHandler
 
 SelectMaterial:
-        GetMateriaalIdComboBox.Text = CStr(DrillingHelpers.ParseLabCode(GetListBoxSlot1.Text))
+        GetMateriaalIdComboBox.Text = CStr(DrillingHelpers.ParseLabCode(MaterialDetailsListBox.Text))
         _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(GetMateriaalIdComboBox.Text), _currentSpace)
-        RefreshDisplay(GetListBoxSlot1.SelectedIndex)
+        RefreshDisplay(MaterialDetailsListBox.SelectedIndex)
 
 EndHandler:
         SharedState.blnComboBoxChanged = True

@@ -54,7 +54,7 @@ Partial Public Class AsbestosInspectionForm
 
         BindLabArray()
         ClearSampleDetails()
-        GetComboBoxSlot6.Text = SharedState.strLab
+        LabComboBox.Text = SharedState.strLab
 
         SelectInspectionItem()
         ' The first item is selected while the change flags are still False.

@@ -96,7 +96,7 @@ Partial Public Class AsbestosInspectionForm
                     ' throws if that text is not numeric.
                     _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(GetMateriaalIdComboBox.Text), _currentSpace)
                     ClearFieldLabels()
-                    GetListBoxSlot1.Items.Clear()
+                    MaterialDetailsListBox.Items.Clear()
                     GetTab2ToonMateriaalDetailsCheckBox.Checked = False
                     ApplyFieldVisibility(Global.Resources.CharTable.Decrypt(1261223626))
                     RefreshDisplay(-1)
@@ -109,13 +109,13 @@ Partial Public Class AsbestosInspectionForm
             If blnRet AndAlso intNewTabIndex = 2 Then
                 If DrillingHelpers.HasMatchingSpaceDetail(_currentInspection) Then
                     PopulateSpaceList(_currentInspection)
-                    If GetListBoxSlot2.Items.Count > 0 Then
-                        GetListBoxSlot2.SelectedIndex = 0
+                    If SpaceMaterialsListBox.Items.Count > 0 Then
+                        SpaceMaterialsListBox.SelectedIndex = 0
 
                         Dim i As Integer
-                        For i = 0 To GetListBoxSlot2.Items.Count - 1
-                            If DrillingHelpers.ParseLabCode(GetListBoxSlot2.Items.Item(i).ToString) = _currentSpace.ID Then
-                                GetListBoxSlot2.SelectedIndex = i
+                        For i = 0 To SpaceMaterialsListBox.Items.Count - 1
+                            If DrillingHelpers.ParseLabCode(SpaceMaterialsListBox.Items.Item(i).ToString) = _currentSpace.ID Then
+                                SpaceMaterialsListBox.SelectedIndex = i
                                 Exit For
                             End If
                         Next
@@ -133,7 +133,7 @@ Partial Public Class AsbestosInspectionForm
                     MsgBox(Global.Resources.CharTable.Decrypt(1261223637), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                     ApplyFieldVisibility(StringDecoder.Decode(490695443))
                     GetDiversenComboBox.Text = StringDecoder2.DecodeString(490695649)
-                    GetComboBoxSlot5.Focus()
+                    SpaceDetailComboBox.Focus()
                     blnRet = False
                 End If
             End If

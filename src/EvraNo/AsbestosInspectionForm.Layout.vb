@@ -41,8 +41,8 @@ Partial Public Class AsbestosInspectionForm
         Me.GetLabel11 = New System.Windows.Forms.Label
         Me.GetLabel12 = New System.Windows.Forms.Label
         Me.GetDiversenComboBox = New System.Windows.Forms.ComboBox
-        Me.GetButtonSlot1 = New System.Windows.Forms.Button
-        Me.GetButtonSlot2 = New System.Windows.Forms.Button
+        Me.RemoveMiscItemButton = New System.Windows.Forms.Button
+        Me.MiscItemActionButton = New System.Windows.Forms.Button
         Me.GetTab2ToonMateriaalDetailsCheckBox = New System.Windows.Forms.CheckBox
         Me.GetToelichtingTextBox = New System.Windows.Forms.TextBox
         Me.GetAfmetingPerStukEenheidTextBox = New System.Windows.Forms.TextBox
@@ -51,34 +51,34 @@ Partial Public Class AsbestosInspectionForm
         Me.GetMeetmethodeComboBox = New System.Windows.Forms.ComboBox
         Me.GetConditieComboBox = New System.Windows.Forms.ComboBox
         Me.TypeBox = New System.Windows.Forms.ComboBox
-        Me.GetComboBoxSlot2 = New System.Windows.Forms.ComboBox
-        Me.GetComboBoxSlot3 = New System.Windows.Forms.ComboBox
-        Me.GetTextBoxSlot3 = New System.Windows.Forms.TextBox
-        Me.GetTextBoxSlot1 = New System.Windows.Forms.TextBox
-        Me.GetTextBoxSlot2 = New System.Windows.Forms.TextBox
-        Me.GetComboBoxSlot4 = New System.Windows.Forms.ComboBox
-        Me.GetComboBoxSlot5 = New System.Windows.Forms.ComboBox
-        Me.GetListBoxSlot1 = New System.Windows.Forms.ListBox
-        Me.GetTextBoxSlot4 = New System.Windows.Forms.TextBox
-        Me.GetTextBoxSlot5 = New System.Windows.Forms.TextBox
-        Me.GetLabelSlot1 = New System.Windows.Forms.Label
-        Me.GetLabelSlot2 = New System.Windows.Forms.Label
+        Me.BindingComboBox = New System.Windows.Forms.ComboBox
+        Me.QuantityUnitComboBox = New System.Windows.Forms.ComboBox
+        Me.QuantityTextBox = New System.Windows.Forms.TextBox
+        Me.AttachedTextBox = New System.Windows.Forms.TextBox
+        Me.QuantityUnitTextBox = New System.Windows.Forms.TextBox
+        Me.MaterialComboBox = New System.Windows.Forms.ComboBox
+        Me.SpaceDetailComboBox = New System.Windows.Forms.ComboBox
+        Me.MaterialDetailsListBox = New System.Windows.Forms.ListBox
+        Me.MaterialTextBox = New System.Windows.Forms.TextBox
+        Me.SpaceDetailTextBox = New System.Windows.Forms.TextBox
+        Me.Tab2SpaceNameLabel = New System.Windows.Forms.Label
+        Me.Tab2InspectionIdLabel = New System.Windows.Forms.Label
         Me.GetLabelSlot3 = New System.Windows.Forms.Label
         Me.GetLabelSlot4 = New System.Windows.Forms.Label
         Me.GetLabel51 = New System.Windows.Forms.Label
         Me.GetTextFromTab1Label = New System.Windows.Forms.Label
         Me.ThirdTab = New System.Windows.Forms.TabPage
         Me.ButtonPanel = New System.Windows.Forms.Panel
-        Me.GetListBoxSlot2 = New System.Windows.Forms.ListBox
+        Me.SpaceMaterialsListBox = New System.Windows.Forms.ListBox
         Me.GetLabelSlot5 = New System.Windows.Forms.Label
-        Me.GetListBoxSlot3 = New System.Windows.Forms.ListBox
-        Me.GetTextBoxSlot6 = New System.Windows.Forms.TextBox
-        Me.GetButtonSlot3 = New System.Windows.Forms.Button
-        Me.GetButtonSlot4 = New System.Windows.Forms.Button
-        Me.GetListBoxSlot4 = New System.Windows.Forms.ListBox
-        Me.GetTextBoxSlot7 = New System.Windows.Forms.TextBox
+        Me.SavedBarcodesListBox = New System.Windows.Forms.ListBox
+        Me.LabTextBox = New System.Windows.Forms.TextBox
+        Me.SaveSampleButton = New System.Windows.Forms.Button
+        Me.SendToLabButton = New System.Windows.Forms.Button
+        Me.LabBarcodesListBox = New System.Windows.Forms.ListBox
+        Me.BarcodeTextBox = New System.Windows.Forms.TextBox
         Me.GetLabelSlot6 = New System.Windows.Forms.Label
-        Me.GetComboBoxSlot6 = New System.Windows.Forms.ComboBox
+        Me.LabComboBox = New System.Windows.Forms.ComboBox
         Me.GetLabelSlot7 = New System.Windows.Forms.Label
         Me.GetLabelSlot8 = New System.Windows.Forms.Label
         Me.GetLabelSlot9 = New System.Windows.Forms.Label
@@ -326,8 +326,8 @@ Partial Public Class AsbestosInspectionForm
         Me.DetailPanel.Controls.Add(Me.GetLabel11)
         Me.DetailPanel.Controls.Add(Me.GetLabel12)
         Me.DetailPanel.Controls.Add(Me.GetDiversenComboBox)
-        Me.DetailPanel.Controls.Add(Me.GetButtonSlot1)
-        Me.DetailPanel.Controls.Add(Me.GetButtonSlot2)
+        Me.DetailPanel.Controls.Add(Me.RemoveMiscItemButton)
+        Me.DetailPanel.Controls.Add(Me.MiscItemActionButton)
         Me.DetailPanel.Controls.Add(Me.GetTab2ToonMateriaalDetailsCheckBox)
         Me.DetailPanel.Controls.Add(Me.GetToelichtingTextBox)
         Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukEenheidTextBox)
@@ -336,18 +336,18 @@ Partial Public Class AsbestosInspectionForm
         Me.DetailPanel.Controls.Add(Me.GetMeetmethodeComboBox)
         Me.DetailPanel.Controls.Add(Me.GetConditieComboBox)
         Me.DetailPanel.Controls.Add(Me.TypeBox)
-        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot2)
-        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot3)
-        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot3)
-        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot1)
-        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot2)
-        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot4)
-        Me.DetailPanel.Controls.Add(Me.GetComboBoxSlot5)
-        Me.DetailPanel.Controls.Add(Me.GetListBoxSlot1)
-        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot4)
-        Me.DetailPanel.Controls.Add(Me.GetTextBoxSlot5)
-        Me.DetailPanel.Controls.Add(Me.GetLabelSlot1)
-        Me.DetailPanel.Controls.Add(Me.GetLabelSlot2)
+        Me.DetailPanel.Controls.Add(Me.BindingComboBox)
+        Me.DetailPanel.Controls.Add(Me.QuantityUnitComboBox)
+        Me.DetailPanel.Controls.Add(Me.QuantityTextBox)
+        Me.DetailPanel.Controls.Add(Me.AttachedTextBox)
+        Me.DetailPanel.Controls.Add(Me.QuantityUnitTextBox)
+        Me.DetailPanel.Controls.Add(Me.MaterialComboBox)
+        Me.DetailPanel.Controls.Add(Me.SpaceDetailComboBox)
+        Me.DetailPanel.Controls.Add(Me.MaterialDetailsListBox)
+        Me.DetailPanel.Controls.Add(Me.MaterialTextBox)
+        Me.DetailPanel.Controls.Add(Me.SpaceDetailTextBox)
+        Me.DetailPanel.Controls.Add(Me.Tab2SpaceNameLabel)
+        Me.DetailPanel.Controls.Add(Me.Tab2InspectionIdLabel)
         Me.DetailPanel.Controls.Add(Me.GetLabelSlot3)
         Me.DetailPanel.Controls.Add(Me.GetLabelSlot4)
         Me.DetailPanel.Controls.Add(Me.GetLabel51)
@@ -401,21 +401,21 @@ Partial Public Class AsbestosInspectionForm
         Me.GetDiversenComboBox.Size = New System.Drawing.Size(121, 22)
         Me.GetDiversenComboBox.TabIndex = 1081
         '
-        'GetButtonSlot1
+        'RemoveMiscItemButton
         '
-        Me.GetButtonSlot1.Location = New System.Drawing.Point(124, 223)
-        Me.GetButtonSlot1.Name = Global.Resources.StringDecoder2.Decode(1261223642)
-        Me.GetButtonSlot1.Size = New System.Drawing.Size(112, 19)
-        Me.GetButtonSlot1.TabIndex = 1056
-        Me.GetButtonSlot1.Text = Global.[Shared].StringDecoder2.DecodeString(490694904)
+        Me.RemoveMiscItemButton.Location = New System.Drawing.Point(124, 223)
+        Me.RemoveMiscItemButton.Name = Global.Resources.StringDecoder2.Decode(1261223642)
+        Me.RemoveMiscItemButton.Size = New System.Drawing.Size(112, 19)
+        Me.RemoveMiscItemButton.TabIndex = 1056
+        Me.RemoveMiscItemButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694904)
         '
-        'GetButtonSlot2
+        'MiscItemActionButton
         '
-        Me.GetButtonSlot2.Location = New System.Drawing.Point(2, 223)
-        Me.GetButtonSlot2.Name = Global.Resources.CharTable.Decrypt(1261223617)
-        Me.GetButtonSlot2.Size = New System.Drawing.Size(112, 19)
-        Me.GetButtonSlot2.TabIndex = 1055
-        Me.GetButtonSlot2.Text = Global.[Shared].StringDecoder.Decode(490694889)
+        Me.MiscItemActionButton.Location = New System.Drawing.Point(2, 223)
+        Me.MiscItemActionButton.Name = Global.Resources.CharTable.Decrypt(1261223617)
+        Me.MiscItemActionButton.Size = New System.Drawing.Size(112, 19)
+        Me.MiscItemActionButton.TabIndex = 1055
+        Me.MiscItemActionButton.Text = Global.[Shared].StringDecoder.Decode(490694889)
         '
         'GetTab2ToonMateriaalDetailsCheckBox
         '
@@ -486,103 +486,103 @@ Partial Public Class AsbestosInspectionForm
         Me.TypeBox.TabIndex = 1054
         Me.TypeBox.Visible = False
         '
-        'GetComboBoxSlot2
+        'BindingComboBox
         '
-        Me.GetComboBoxSlot2.Location = New System.Drawing.Point(111, 75)
-        Me.GetComboBoxSlot2.Name = Global.[Shared].StringDecoder.Decode(490695444)
-        Me.GetComboBoxSlot2.Size = New System.Drawing.Size(121, 22)
-        Me.GetComboBoxSlot2.TabIndex = 1053
-        Me.GetComboBoxSlot2.Visible = False
+        Me.BindingComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.BindingComboBox.Name = Global.[Shared].StringDecoder.Decode(490695444)
+        Me.BindingComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.BindingComboBox.TabIndex = 1053
+        Me.BindingComboBox.Visible = False
         '
-        'GetComboBoxSlot3
+        'QuantityUnitComboBox
         '
-        Me.GetComboBoxSlot3.Location = New System.Drawing.Point(176, 75)
-        Me.GetComboBoxSlot3.Name = Global.Resources.StringDecoder.GetString(1261223628)
-        Me.GetComboBoxSlot3.Size = New System.Drawing.Size(56, 22)
-        Me.GetComboBoxSlot3.TabIndex = 1051
-        Me.GetComboBoxSlot3.Visible = False
+        Me.QuantityUnitComboBox.Location = New System.Drawing.Point(176, 75)
+        Me.QuantityUnitComboBox.Name = Global.Resources.StringDecoder.GetString(1261223628)
+        Me.QuantityUnitComboBox.Size = New System.Drawing.Size(56, 22)
+        Me.QuantityUnitComboBox.TabIndex = 1051
+        Me.QuantityUnitComboBox.Visible = False
         '
-        'GetTextBoxSlot3
+        'QuantityTextBox
         '
-        Me.GetTextBoxSlot3.Location = New System.Drawing.Point(111, 75)
-        Me.GetTextBoxSlot3.Multiline = True
-        Me.GetTextBoxSlot3.Name = Global.[Shared].StringDecryptor.DecodeString(1261223465)
-        Me.GetTextBoxSlot3.Size = New System.Drawing.Size(61, 20)
-        Me.GetTextBoxSlot3.TabIndex = 1052
-        Me.GetTextBoxSlot3.Visible = False
+        Me.QuantityTextBox.Location = New System.Drawing.Point(111, 75)
+        Me.QuantityTextBox.Multiline = True
+        Me.QuantityTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223465)
+        Me.QuantityTextBox.Size = New System.Drawing.Size(61, 20)
+        Me.QuantityTextBox.TabIndex = 1052
+        Me.QuantityTextBox.Visible = False
         '
-        'GetTextBoxSlot1
+        'AttachedTextBox
         '
-        Me.GetTextBoxSlot1.Location = New System.Drawing.Point(111, 78)
-        Me.GetTextBoxSlot1.Multiline = True
-        Me.GetTextBoxSlot1.Name = Global.[Shared].StringDecoder.Decode(490695447)
-        Me.GetTextBoxSlot1.Size = New System.Drawing.Size(121, 20)
-        Me.GetTextBoxSlot1.TabIndex = 1061
-        Me.GetTextBoxSlot1.Visible = False
+        Me.AttachedTextBox.Location = New System.Drawing.Point(111, 78)
+        Me.AttachedTextBox.Multiline = True
+        Me.AttachedTextBox.Name = Global.[Shared].StringDecoder.Decode(490695447)
+        Me.AttachedTextBox.Size = New System.Drawing.Size(121, 20)
+        Me.AttachedTextBox.TabIndex = 1061
+        Me.AttachedTextBox.Visible = False
         '
-        'GetTextBoxSlot2
+        'QuantityUnitTextBox
         '
-        Me.GetTextBoxSlot2.Location = New System.Drawing.Point(176, 75)
-        Me.GetTextBoxSlot2.Multiline = True
-        Me.GetTextBoxSlot2.Name = Global.[Shared].StringDecoder2.DecodeString(490695653)
-        Me.GetTextBoxSlot2.Size = New System.Drawing.Size(56, 20)
-        Me.GetTextBoxSlot2.TabIndex = 1060
-        Me.GetTextBoxSlot2.Visible = False
+        Me.QuantityUnitTextBox.Location = New System.Drawing.Point(176, 75)
+        Me.QuantityUnitTextBox.Multiline = True
+        Me.QuantityUnitTextBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695653)
+        Me.QuantityUnitTextBox.Size = New System.Drawing.Size(56, 20)
+        Me.QuantityUnitTextBox.TabIndex = 1060
+        Me.QuantityUnitTextBox.Visible = False
         '
-        'GetComboBoxSlot4
+        'MaterialComboBox
         '
-        Me.GetComboBoxSlot4.Location = New System.Drawing.Point(111, 75)
-        Me.GetComboBoxSlot4.Name = Global.[Shared].StringDecryptor.DecodeString(1261223416)
-        Me.GetComboBoxSlot4.Size = New System.Drawing.Size(121, 22)
-        Me.GetComboBoxSlot4.TabIndex = 1050
-        Me.GetComboBoxSlot4.Visible = False
+        Me.MaterialComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.MaterialComboBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223416)
+        Me.MaterialComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.MaterialComboBox.TabIndex = 1050
+        Me.MaterialComboBox.Visible = False
         '
-        'GetComboBoxSlot5
+        'SpaceDetailComboBox
         '
-        Me.GetComboBoxSlot5.Location = New System.Drawing.Point(111, 75)
-        Me.GetComboBoxSlot5.Name = Global.Resources.StringDecoder3.GetString(1261223622)
-        Me.GetComboBoxSlot5.Size = New System.Drawing.Size(121, 22)
-        Me.GetComboBoxSlot5.TabIndex = 1049
-        Me.GetComboBoxSlot5.Visible = False
+        Me.SpaceDetailComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.SpaceDetailComboBox.Name = Global.Resources.StringDecoder3.GetString(1261223622)
+        Me.SpaceDetailComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.SpaceDetailComboBox.TabIndex = 1049
+        Me.SpaceDetailComboBox.Visible = False
         '
-        'GetListBoxSlot1
+        'MaterialDetailsListBox
         '
-        Me.GetListBoxSlot1.Location = New System.Drawing.Point(3, 105)
-        Me.GetListBoxSlot1.Name = Global.Resources.StringDecoder3.GetString(1261223617)
-        Me.GetListBoxSlot1.Size = New System.Drawing.Size(232, 114)
-        Me.GetListBoxSlot1.TabIndex = 1057
+        Me.MaterialDetailsListBox.Location = New System.Drawing.Point(3, 105)
+        Me.MaterialDetailsListBox.Name = Global.Resources.StringDecoder3.GetString(1261223617)
+        Me.MaterialDetailsListBox.Size = New System.Drawing.Size(232, 114)
+        Me.MaterialDetailsListBox.TabIndex = 1057
         '
-        'GetTextBoxSlot4
+        'MaterialTextBox
         '
-        Me.GetTextBoxSlot4.Location = New System.Drawing.Point(111, 77)
-        Me.GetTextBoxSlot4.Multiline = True
-        Me.GetTextBoxSlot4.Name = Global.[Shared].StringDecoder3.DecodeString(490694743)
-        Me.GetTextBoxSlot4.Size = New System.Drawing.Size(121, 20)
-        Me.GetTextBoxSlot4.TabIndex = 1059
-        Me.GetTextBoxSlot4.Visible = False
+        Me.MaterialTextBox.Location = New System.Drawing.Point(111, 77)
+        Me.MaterialTextBox.Multiline = True
+        Me.MaterialTextBox.Name = Global.[Shared].StringDecoder3.DecodeString(490694743)
+        Me.MaterialTextBox.Size = New System.Drawing.Size(121, 20)
+        Me.MaterialTextBox.TabIndex = 1059
+        Me.MaterialTextBox.Visible = False
         '
-        'GetTextBoxSlot5
+        'SpaceDetailTextBox
         '
-        Me.GetTextBoxSlot5.Location = New System.Drawing.Point(111, 59)
-        Me.GetTextBoxSlot5.Multiline = True
-        Me.GetTextBoxSlot5.Name = Global.Resources.CharTable.Decrypt(1261223619)
-        Me.GetTextBoxSlot5.Size = New System.Drawing.Size(121, 20)
-        Me.GetTextBoxSlot5.TabIndex = 1058
-        Me.GetTextBoxSlot5.Visible = False
+        Me.SpaceDetailTextBox.Location = New System.Drawing.Point(111, 59)
+        Me.SpaceDetailTextBox.Multiline = True
+        Me.SpaceDetailTextBox.Name = Global.Resources.CharTable.Decrypt(1261223619)
+        Me.SpaceDetailTextBox.Size = New System.Drawing.Size(121, 20)
+        Me.SpaceDetailTextBox.TabIndex = 1058
+        Me.SpaceDetailTextBox.Visible = False
         '
-        'GetLabelSlot1
+        'Tab2SpaceNameLabel
         '
-        Me.GetLabelSlot1.Location = New System.Drawing.Point(114, 2)
-        Me.GetLabelSlot1.Name = Global.Resources.CharTable.Decrypt(1261223618)
-        Me.GetLabelSlot1.Size = New System.Drawing.Size(122, 21)
-        Me.GetLabelSlot1.Text = Global.[Shared].StringDecoder3.DecodeString(490695451)
+        Me.Tab2SpaceNameLabel.Location = New System.Drawing.Point(114, 2)
+        Me.Tab2SpaceNameLabel.Name = Global.Resources.CharTable.Decrypt(1261223618)
+        Me.Tab2SpaceNameLabel.Size = New System.Drawing.Size(122, 21)
+        Me.Tab2SpaceNameLabel.Text = Global.[Shared].StringDecoder3.DecodeString(490695451)
         '
-        'GetLabelSlot2
+        'Tab2InspectionIdLabel
         '
-        Me.GetLabelSlot2.Location = New System.Drawing.Point(39, 2)
-        Me.GetLabelSlot2.Name = Global.[Shared].StringDecoder.Decode(490695446)
-        Me.GetLabelSlot2.Size = New System.Drawing.Size(23, 21)
-        Me.GetLabelSlot2.Text = Global.[Shared].StringDecryptor.DecodeString(1261223232)
+        Me.Tab2InspectionIdLabel.Location = New System.Drawing.Point(39, 2)
+        Me.Tab2InspectionIdLabel.Name = Global.[Shared].StringDecoder.Decode(490695446)
+        Me.Tab2InspectionIdLabel.Size = New System.Drawing.Size(23, 21)
+        Me.Tab2InspectionIdLabel.Text = Global.[Shared].StringDecryptor.DecodeString(1261223232)
         '
         'GetLabelSlot3
         '
@@ -623,16 +623,16 @@ Partial Public Class AsbestosInspectionForm
         '
         'ButtonPanel
         '
-        Me.ButtonPanel.Controls.Add(Me.GetListBoxSlot2)
+        Me.ButtonPanel.Controls.Add(Me.SpaceMaterialsListBox)
         Me.ButtonPanel.Controls.Add(Me.GetLabelSlot5)
-        Me.ButtonPanel.Controls.Add(Me.GetListBoxSlot3)
-        Me.ButtonPanel.Controls.Add(Me.GetTextBoxSlot6)
-        Me.ButtonPanel.Controls.Add(Me.GetButtonSlot3)
-        Me.ButtonPanel.Controls.Add(Me.GetButtonSlot4)
-        Me.ButtonPanel.Controls.Add(Me.GetListBoxSlot4)
-        Me.ButtonPanel.Controls.Add(Me.GetTextBoxSlot7)
+        Me.ButtonPanel.Controls.Add(Me.SavedBarcodesListBox)
+        Me.ButtonPanel.Controls.Add(Me.LabTextBox)
+        Me.ButtonPanel.Controls.Add(Me.SaveSampleButton)
+        Me.ButtonPanel.Controls.Add(Me.SendToLabButton)
+        Me.ButtonPanel.Controls.Add(Me.LabBarcodesListBox)
+        Me.ButtonPanel.Controls.Add(Me.BarcodeTextBox)
         Me.ButtonPanel.Controls.Add(Me.GetLabelSlot6)
-        Me.ButtonPanel.Controls.Add(Me.GetComboBoxSlot6)
+        Me.ButtonPanel.Controls.Add(Me.LabComboBox)
         Me.ButtonPanel.Controls.Add(Me.GetLabelSlot7)
         Me.ButtonPanel.Controls.Add(Me.GetLabelSlot8)
         Me.ButtonPanel.Controls.Add(Me.GetLabelSlot9)
@@ -642,13 +642,13 @@ Partial Public Class AsbestosInspectionForm
         Me.ButtonPanel.Name = Global.Resources.CharTable.Decrypt(1261223177)
         Me.ButtonPanel.Size = New System.Drawing.Size(240, 245)
         '
-        'GetListBoxSlot2
+        'SpaceMaterialsListBox
         '
-        Me.GetListBoxSlot2.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223464))
-        Me.GetListBoxSlot2.Location = New System.Drawing.Point(3, 32)
-        Me.GetListBoxSlot2.Name = Global.Resources.StringDecoder3.GetString(1261223616)
-        Me.GetListBoxSlot2.Size = New System.Drawing.Size(233, 72)
-        Me.GetListBoxSlot2.TabIndex = 2007
+        Me.SpaceMaterialsListBox.Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223464))
+        Me.SpaceMaterialsListBox.Location = New System.Drawing.Point(3, 32)
+        Me.SpaceMaterialsListBox.Name = Global.Resources.StringDecoder3.GetString(1261223616)
+        Me.SpaceMaterialsListBox.Size = New System.Drawing.Size(233, 72)
+        Me.SpaceMaterialsListBox.TabIndex = 2007
         '
         'GetLabelSlot5
         '
@@ -657,53 +657,53 @@ Partial Public Class AsbestosInspectionForm
         Me.GetLabelSlot5.Size = New System.Drawing.Size(144, 20)
         Me.GetLabelSlot5.Text = Global.Resources.StringDecoder2.Decode(1261223654)
         '
-        'GetListBoxSlot3
+        'SavedBarcodesListBox
         '
-        Me.GetListBoxSlot3.Location = New System.Drawing.Point(126, 175)
-        Me.GetListBoxSlot3.Name = Global.Resources.StringDecoder3.GetString(1261223619)
-        Me.GetListBoxSlot3.Size = New System.Drawing.Size(109, 44)
-        Me.GetListBoxSlot3.TabIndex = 2013
+        Me.SavedBarcodesListBox.Location = New System.Drawing.Point(126, 175)
+        Me.SavedBarcodesListBox.Name = Global.Resources.StringDecoder3.GetString(1261223619)
+        Me.SavedBarcodesListBox.Size = New System.Drawing.Size(109, 44)
+        Me.SavedBarcodesListBox.TabIndex = 2013
         '
-        'GetTextBoxSlot6
+        'LabTextBox
         '
-        Me.GetTextBoxSlot6.Location = New System.Drawing.Point(40, 222)
-        Me.GetTextBoxSlot6.MaxLength = 100
-        Me.GetTextBoxSlot6.Name = Global.[Shared].StringDecoder.Decode(490694885)
-        Me.GetTextBoxSlot6.Size = New System.Drawing.Size(180, 21)
-        Me.GetTextBoxSlot6.TabIndex = 2015
-        Me.GetTextBoxSlot6.Visible = False
+        Me.LabTextBox.Location = New System.Drawing.Point(40, 222)
+        Me.LabTextBox.MaxLength = 100
+        Me.LabTextBox.Name = Global.[Shared].StringDecoder.Decode(490694885)
+        Me.LabTextBox.Size = New System.Drawing.Size(180, 21)
+        Me.LabTextBox.TabIndex = 2015
+        Me.LabTextBox.Visible = False
         '
-        'GetButtonSlot3
+        'SaveSampleButton
         '
-        Me.GetButtonSlot3.Location = New System.Drawing.Point(126, 152)
-        Me.GetButtonSlot3.Name = Global.[Shared].StringDecoder3.DecodeString(490695012)
-        Me.GetButtonSlot3.Size = New System.Drawing.Size(109, 20)
-        Me.GetButtonSlot3.TabIndex = 2011
-        Me.GetButtonSlot3.Text = Global.[Shared].StringDecryptor.DecodeString(1261223537)
+        Me.SaveSampleButton.Location = New System.Drawing.Point(126, 152)
+        Me.SaveSampleButton.Name = Global.[Shared].StringDecoder3.DecodeString(490695012)
+        Me.SaveSampleButton.Size = New System.Drawing.Size(109, 20)
+        Me.SaveSampleButton.TabIndex = 2011
+        Me.SaveSampleButton.Text = Global.[Shared].StringDecryptor.DecodeString(1261223537)
         '
-        'GetButtonSlot4
+        'SendToLabButton
         '
-        Me.GetButtonSlot4.Location = New System.Drawing.Point(6, 152)
-        Me.GetButtonSlot4.Name = Global.Resources.StringDecoder2.Decode(1261223177)
-        Me.GetButtonSlot4.Size = New System.Drawing.Size(109, 20)
-        Me.GetButtonSlot4.TabIndex = 2010
-        Me.GetButtonSlot4.Text = Global.[Shared].StringDecoder2.DecodeString(490694834)
+        Me.SendToLabButton.Location = New System.Drawing.Point(6, 152)
+        Me.SendToLabButton.Name = Global.Resources.StringDecoder2.Decode(1261223177)
+        Me.SendToLabButton.Size = New System.Drawing.Size(109, 20)
+        Me.SendToLabButton.TabIndex = 2010
+        Me.SendToLabButton.Text = Global.[Shared].StringDecoder2.DecodeString(490694834)
         '
-        'GetListBoxSlot4
+        'LabBarcodesListBox
         '
-        Me.GetListBoxSlot4.Location = New System.Drawing.Point(6, 175)
-        Me.GetListBoxSlot4.Name = Global.Resources.CharTable.Decrypt(1261223631)
-        Me.GetListBoxSlot4.Size = New System.Drawing.Size(109, 44)
-        Me.GetListBoxSlot4.TabIndex = 2012
+        Me.LabBarcodesListBox.Location = New System.Drawing.Point(6, 175)
+        Me.LabBarcodesListBox.Name = Global.Resources.CharTable.Decrypt(1261223631)
+        Me.LabBarcodesListBox.Size = New System.Drawing.Size(109, 44)
+        Me.LabBarcodesListBox.TabIndex = 2012
         '
-        'GetTextBoxSlot7
+        'BarcodeTextBox
         '
-        Me.GetTextBoxSlot7.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490695658), 14.0!, System.Drawing.FontStyle.Bold)
-        Me.GetTextBoxSlot7.Location = New System.Drawing.Point(5, 121)
-        Me.GetTextBoxSlot7.MaxLength = 100
-        Me.GetTextBoxSlot7.Name = Global.[Shared].StringDecryptor.DecodeString(1261223467)
-        Me.GetTextBoxSlot7.Size = New System.Drawing.Size(229, 28)
-        Me.GetTextBoxSlot7.TabIndex = 2008
+        Me.BarcodeTextBox.Font = New System.Drawing.Font(Global.[Shared].StringDecoder.Decode(490695658), 14.0!, System.Drawing.FontStyle.Bold)
+        Me.BarcodeTextBox.Location = New System.Drawing.Point(5, 121)
+        Me.BarcodeTextBox.MaxLength = 100
+        Me.BarcodeTextBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223467)
+        Me.BarcodeTextBox.Size = New System.Drawing.Size(229, 28)
+        Me.BarcodeTextBox.TabIndex = 2008
         '
         'GetLabelSlot6
         '
@@ -712,12 +712,12 @@ Partial Public Class AsbestosInspectionForm
         Me.GetLabelSlot6.Size = New System.Drawing.Size(152, 21)
         Me.GetLabelSlot6.Text = Global.Resources.CharTable.Decrypt(1261223179)
         '
-        'GetComboBoxSlot6
+        'LabComboBox
         '
-        Me.GetComboBoxSlot6.Location = New System.Drawing.Point(40, 222)
-        Me.GetComboBoxSlot6.Name = Global.[Shared].StringDecryptor.DecodeString(1261223196)
-        Me.GetComboBoxSlot6.Size = New System.Drawing.Size(180, 22)
-        Me.GetComboBoxSlot6.TabIndex = 2014
+        Me.LabComboBox.Location = New System.Drawing.Point(40, 222)
+        Me.LabComboBox.Name = Global.[Shared].StringDecryptor.DecodeString(1261223196)
+        Me.LabComboBox.Size = New System.Drawing.Size(180, 22)
+        Me.LabComboBox.TabIndex = 2014
         '
         'GetLabelSlot7
         '
@@ -829,8 +829,8 @@ Partial Public Class AsbestosInspectionForm
     Friend WithEvents GetLabel11 As System.Windows.Forms.Label
     Friend WithEvents GetLabel12 As System.Windows.Forms.Label
     Friend WithEvents GetDiversenComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents GetButtonSlot1 As System.Windows.Forms.Button
-    Friend WithEvents GetButtonSlot2 As System.Windows.Forms.Button
+    Friend WithEvents RemoveMiscItemButton As System.Windows.Forms.Button
+    Friend WithEvents MiscItemActionButton As System.Windows.Forms.Button
     Friend WithEvents GetTab2ToonMateriaalDetailsCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents GetToelichtingTextBox As System.Windows.Forms.TextBox
     Friend WithEvents GetAfmetingPerStukEenheidTextBox As System.Windows.Forms.TextBox
@@ -839,34 +839,34 @@ Partial Public Class AsbestosInspectionForm
     Friend WithEvents GetMeetmethodeComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents GetConditieComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents TypeBox As System.Windows.Forms.ComboBox
-    Friend WithEvents GetComboBoxSlot2 As System.Windows.Forms.ComboBox
-    Friend WithEvents GetComboBoxSlot3 As System.Windows.Forms.ComboBox
-    Friend WithEvents GetTextBoxSlot3 As System.Windows.Forms.TextBox
-    Friend WithEvents GetTextBoxSlot1 As System.Windows.Forms.TextBox
-    Friend WithEvents GetTextBoxSlot2 As System.Windows.Forms.TextBox
-    Friend WithEvents GetComboBoxSlot4 As System.Windows.Forms.ComboBox
-    Friend WithEvents GetComboBoxSlot5 As System.Windows.Forms.ComboBox
-    Friend WithEvents GetListBoxSlot1 As System.Windows.Forms.ListBox
-    Friend WithEvents GetTextBoxSlot4 As System.Windows.Forms.TextBox
-    Friend WithEvents GetTextBoxSlot5 As System.Windows.Forms.TextBox
-    Friend WithEvents GetLabelSlot1 As System.Windows.Forms.Label
-    Friend WithEvents GetLabelSlot2 As System.Windows.Forms.Label
+    Friend WithEvents BindingComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents QuantityUnitComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents QuantityTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AttachedTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents QuantityUnitTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MaterialComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents SpaceDetailComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MaterialDetailsListBox As System.Windows.Forms.ListBox
+    Friend WithEvents MaterialTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SpaceDetailTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Tab2SpaceNameLabel As System.Windows.Forms.Label
+    Friend WithEvents Tab2InspectionIdLabel As System.Windows.Forms.Label
     Friend WithEvents GetLabelSlot3 As System.Windows.Forms.Label
     Friend WithEvents GetLabelSlot4 As System.Windows.Forms.Label
     Friend WithEvents GetLabel51 As System.Windows.Forms.Label
     Friend WithEvents GetTextFromTab1Label As System.Windows.Forms.Label
     Friend WithEvents ThirdTab As System.Windows.Forms.TabPage
     Friend WithEvents ButtonPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetListBoxSlot2 As System.Windows.Forms.ListBox
+    Friend WithEvents SpaceMaterialsListBox As System.Windows.Forms.ListBox
     Friend WithEvents GetLabelSlot5 As System.Windows.Forms.Label
-    Friend WithEvents GetListBoxSlot3 As System.Windows.Forms.ListBox
-    Friend WithEvents GetTextBoxSlot6 As System.Windows.Forms.TextBox
-    Friend WithEvents GetButtonSlot3 As System.Windows.Forms.Button
-    Friend WithEvents GetButtonSlot4 As System.Windows.Forms.Button
-    Friend WithEvents GetListBoxSlot4 As System.Windows.Forms.ListBox
-    Friend WithEvents GetTextBoxSlot7 As System.Windows.Forms.TextBox
+    Friend WithEvents SavedBarcodesListBox As System.Windows.Forms.ListBox
+    Friend WithEvents LabTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SaveSampleButton As System.Windows.Forms.Button
+    Friend WithEvents SendToLabButton As System.Windows.Forms.Button
+    Friend WithEvents LabBarcodesListBox As System.Windows.Forms.ListBox
+    Friend WithEvents BarcodeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents GetLabelSlot6 As System.Windows.Forms.Label
-    Friend WithEvents GetComboBoxSlot6 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents GetLabelSlot7 As System.Windows.Forms.Label
     Friend WithEvents GetLabelSlot8 As System.Windows.Forms.Label
     Friend WithEvents GetLabelSlot9 As System.Windows.Forms.Label

@@ -124,9 +124,9 @@ Partial Public Class AsbestosInspectionForm
     ''' </summary>
     Private Sub SetCaptions()
 3:
-        GetLabelSlot2.Text = [Shared].StringDecryptor.DecodeString(1261222979)
+        Tab2InspectionIdLabel.Text = [Shared].StringDecryptor.DecodeString(1261222979)
 2:
-        GetLabelSlot1.Text = Resources.StringDecoder3.GetString(1261222982)
+        Tab2SpaceNameLabel.Text = Resources.StringDecoder3.GetString(1261222982)
 1:
         GetTab2MateriaalNaamTextBox.Text = Resources.StringDecoder.GetString(1261222976)
         ' Runs after the three fixed texts are set, so anything it does to field labels comes
@@ -152,25 +152,25 @@ Partial Public Class AsbestosInspectionForm
         GetDiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223657))
         ' Category list; the entries added here are the texts that LoadTypeOptions compares
         ' against to choose the type entries.
-        GetComboBoxSlot5.Items.Add(Resources.StringDecoder.GetString(1261222976))
-        GetComboBoxSlot5.Items.Add([Shared].StringDecryptor.DecodeString(1261223480))
-        GetComboBoxSlot5.Items.Add([Shared].StringDecoder.Decode(490695456))
-        GetComboBoxSlot5.Items.Add(Resources.StringDecoder2.Decode(1261223565))
-        GetComboBoxSlot5.Items.Add(Resources.StringDecoder.GetString(1261223646))
-        GetComboBoxSlot5.Items.Add([Shared].StringDecryptor.DecodeString(1261223483))
-        GetComboBoxSlot5.Items.Add([Shared].StringDecoder.Decode(490695459))
-        GetComboBoxSlot5.Items.Add(Resources.StringDecoder2.Decode(1261223564))
-        GetComboBoxSlot5.Items.Add(Resources.StringDecoder.GetString(1261223641))
-        GetComboBoxSlot5.Items.Add([Shared].StringDecryptor.DecodeString(1261223482))
-        GetComboBoxSlot5.Items.Add([Shared].StringDecoder.Decode(490695458))
-        GetComboBoxSlot5.Items.Add(Resources.StringDecoder2.Decode(1261223113))
-        ' Must follow the category entries so the type list in GetComboBoxSlot4 is built for
+        SpaceDetailComboBox.Items.Add(Resources.StringDecoder.GetString(1261222976))
+        SpaceDetailComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223480))
+        SpaceDetailComboBox.Items.Add([Shared].StringDecoder.Decode(490695456))
+        SpaceDetailComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223565))
+        SpaceDetailComboBox.Items.Add(Resources.StringDecoder.GetString(1261223646))
+        SpaceDetailComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223483))
+        SpaceDetailComboBox.Items.Add([Shared].StringDecoder.Decode(490695459))
+        SpaceDetailComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223564))
+        SpaceDetailComboBox.Items.Add(Resources.StringDecoder.GetString(1261223641))
+        SpaceDetailComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223482))
+        SpaceDetailComboBox.Items.Add([Shared].StringDecoder.Decode(490695458))
+        SpaceDetailComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223113))
+        ' Must follow the category entries so the type list in MaterialComboBox is built for
         ' whatever text the category box shows at this point.
-        LoadTypeOptions(GetComboBoxSlot5.Text)
-        GetComboBoxSlot2.Items.Add(Resources.StringDecoder2.Decode(1261222983))
-        GetComboBoxSlot2.Items.Add(Resources.StringDecoder.GetString(1261223640))
-        GetComboBoxSlot2.Items.Add([Shared].StringDecryptor.DecodeString(1261223621))
-        GetComboBoxSlot2.Items.Add([Shared].StringDecoder.Decode(490695485))
+        LoadTypeOptions(SpaceDetailComboBox.Text)
+        BindingComboBox.Items.Add(Resources.StringDecoder2.Decode(1261222983))
+        BindingComboBox.Items.Add(Resources.StringDecoder.GetString(1261223640))
+        BindingComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223621))
+        BindingComboBox.Items.Add([Shared].StringDecoder.Decode(490695485))
         ' TypeBox receives its own fixed list, independent of the category chosen.
         TypeBox.Items.Add(Resources.StringDecoder2.Decode(1261222983))
         TypeBox.Items.Add(Resources.StringDecoder.GetString(1261223640))
@@ -200,12 +200,12 @@ Partial Public Class AsbestosInspectionForm
         GetConditieComboBox.Items.Add([Shared].StringDecoder.Decode(490695483))
         GetConditieComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223562))
         GetConditieComboBox.Items.Add(Resources.StringDecoder.GetString(1261223655))
-        GetComboBoxSlot3.Items.Add([Shared].StringDecryptor.DecodeString(1261222979))
-        GetComboBoxSlot3.Items.Add([Shared].StringDecoder.Decode(490695482))
-        GetComboBoxSlot3.Items.Add(Resources.StringDecoder2.Decode(1261223573))
-        GetComboBoxSlot3.Items.Add(Resources.StringDecoder.GetString(1261223654))
-        GetComboBoxSlot3.Items.Add([Shared].StringDecryptor.DecodeString(1261223619))
-        GetComboBoxSlot3.Items.Add([Shared].StringDecoder.Decode(490695074))
+        QuantityUnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261222979))
+        QuantityUnitComboBox.Items.Add([Shared].StringDecoder.Decode(490695482))
+        QuantityUnitComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223573))
+        QuantityUnitComboBox.Items.Add(Resources.StringDecoder.GetString(1261223654))
+        QuantityUnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223619))
+        QuantityUnitComboBox.Items.Add([Shared].StringDecoder.Decode(490695074))
         GetMeetmethodeComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223572))
         GetMeetmethodeComboBox.Items.Add(Resources.StringDecoder.GetString(1261223649))
         GetMeetmethodeComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223618))
@@ -238,142 +238,142 @@ Partial Public Class AsbestosInspectionForm
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the type list in GetComboBoxSlot4 for one category text: one fixed first entry, the
+    ''' Rebuilds the type list in MaterialComboBox for one category text: one fixed first entry, the
     ''' entries of each matching category block, and one fixed last entry.
     ''' </summary>
     Private Sub LoadTypeOptions(ByVal materiaalType As String)
 
         ' Clearing first keeps the list from gathering types of several categories when the
         ' category changes.
-        GetComboBoxSlot4.Items.Clear()
+        MaterialComboBox.Items.Clear()
         ' Resets the box text as well, so a type chosen under the former category is not left
         ' showing.
-        GetComboBoxSlot4.Text = Resources.StringDecoder2.Decode(1261222983)
+        MaterialComboBox.Text = Resources.StringDecoder2.Decode(1261222983)
         ' Added before any category block, so it is always the first entry whatever category is
         ' passed.
-        GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261222976))
+        MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261222976))
 
         ' Each block is an exact text match on the category; a category that matches no block
         ' leaves only the first and last entries, so an empty or unknown value yields a two-entry
         ' list.
         If (materiaalType = [Shared].StringDecoder.Decode(490695477)) Then
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223648))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223629))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695476))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223092))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223651))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223628))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695479))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223648))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223629))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695476))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223092))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223651))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223628))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695479))
         End If
 
         ' The checks are separate If statements rather than ElseIf, so every block is tested in
         ' turn and each one whose text equals the category adds its entries.
         If (materiaalType = Resources.CharTable.Decrypt(1261223632)) Then
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695433))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695467))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223635))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223639))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695432))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695466))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223634))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223638))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695435))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695433))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695467))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223635))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223639))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695432))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695466))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223634))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223638))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695435))
         End If
 
         If (materiaalType = Resources.StringDecoder2.Decode(1261223565)) Then
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695461))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223645))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223633))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695434))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695460))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695461))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223645))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223633))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695434))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695460))
         End If
 
         If (materiaalType = Resources.StringDecoder.GetString(1261223646)) Then
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223644))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223632))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695429))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695463))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223647))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223644))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223632))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695429))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695463))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223647))
         End If
 
         If (materiaalType = [Shared].StringDecryptor.DecodeString(1261223483)) Then
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223575))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223650))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223631))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695478))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223574))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223661))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223630))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695473))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223569))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223660))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223625))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695472))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223575))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223650))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223631))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695478))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223574))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223661))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223630))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695473))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223569))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223660))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223625))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695472))
         End If
 
         If (materiaalType = Resources.CharTable.Decrypt(1261223646)) Then
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223568))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223663))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223624))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695475))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223568))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223663))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223624))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695475))
         End If
 
         If (materiaalType = Resources.CharTable.Decrypt(1261223641)) Then
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695428))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695462))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223640))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223635))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695431))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695457))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223643))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223633))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695430))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695428))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695462))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223640))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223635))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695431))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695457))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223643))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223633))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695430))
         End If
 
         If (materiaalType = Resources.StringDecoder2.Decode(1261223571)) Then
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223627))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695474))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223092))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223662))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223626))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695501))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223570))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223657))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223637))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695500))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223627))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695474))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223092))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223662))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223626))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695501))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223570))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223657))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223637))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695500))
         End If
 
         If (materiaalType = Resources.CharTable.Decrypt(1261223642)) Then
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695425))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695456))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223653))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223634))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695424))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490694888))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223640))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223635))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695427))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695459))
-            GetComboBoxSlot4.Items.Add(Resources.CharTable.Decrypt(1261223652))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder3.GetString(1261223645))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder2.DecodeString(490695426))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695458))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695425))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695456))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223653))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223634))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695424))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490694888))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223640))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223635))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695427))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695459))
+            MaterialComboBox.Items.Add(Resources.CharTable.Decrypt(1261223652))
+            MaterialComboBox.Items.Add(Resources.StringDecoder3.GetString(1261223645))
+            MaterialComboBox.Items.Add([Shared].StringDecoder2.DecodeString(490695426))
+            MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695458))
         End If
 
         If (materiaalType = Resources.StringDecoder.GetString(1261223656)) Then
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695476))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223581))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223662))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223626))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695503))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder2.Decode(1261223580))
-            GetComboBoxSlot4.Items.Add(Resources.StringDecoder.GetString(1261223659))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecryptor.DecodeString(1261223637))
-            GetComboBoxSlot4.Items.Add([Shared].StringDecoder.Decode(490695502))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695476))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223581))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223662))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223626))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695503))
+            MaterialComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223580))
+            MaterialComboBox.Items.Add(Resources.StringDecoder.GetString(1261223659))
+            MaterialComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223637))
+            MaterialComboBox.Items.Add([Shared].StringDecoder.Decode(490695502))
         End If
 
         ' Added after all category blocks, so it always ends the list whatever the category.
-        GetComboBoxSlot4.Items.Add([Shared].StringDecoder3.DecodeString(490695142))
+        MaterialComboBox.Items.Add([Shared].StringDecoder3.DecodeString(490695142))
     End Sub
 
     ''' <summary>
@@ -383,11 +383,11 @@ Partial Public Class AsbestosInspectionForm
     Private Sub RefreshDisplay(Optional intMaterialId As Integer = -1)
 17:
         ' Shows only the inspection ID, replacing the start text SetCaptions put in this label.
-        GetLabelSlot2.Text = _currentInspection.ID.ToString
+        Tab2InspectionIdLabel.Text = _currentInspection.ID.ToString
 15:
         ' The room label is the room ID and name joined by fixed text, so two rooms with the same
         ' name stay distinguishable by ID.
-        GetLabelSlot1.Text = _currentSpace.ID & Resources.CharTable.Decrypt(1261223368) & _currentSpace.Name
+        Tab2SpaceNameLabel.Text = _currentSpace.ID & Resources.CharTable.Decrypt(1261223368) & _currentSpace.Name
 14:
         ' Shows the name of the selected material, replacing the start text set by SetCaptions.
         GetTab2MateriaalNaamTextBox.Text = _selectedMaterial.MaterialName

@@ -60,8 +60,8 @@ Partial Public Class AsbestosInspectionForm
                     RefreshDisplay(-1)
                     _barcodeCount = GetMateriaalIdComboBox.SelectedIndex
 
-                    If GetListBoxSlot1.Items.Count > 0 Then
-                        GetListBoxSlot1.SelectedIndex = 0
+                    If MaterialDetailsListBox.Items.Count > 0 Then
+                        MaterialDetailsListBox.SelectedIndex = 0
                     End If
 
                 End If
@@ -93,19 +93,19 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnSpaceSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot5.SelectedIndexChanged
+    Private Sub OnSpaceSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SpaceDetailComboBox.SelectedIndexChanged
 
         ' Only user changes reload the type options; handlers that repopulate combos clear
         ' blnComboBoxChanged first.
         If blnComboBoxChanged Then
 
-            LoadTypeOptions(GetComboBoxSlot5.Text)
+            LoadTypeOptions(SpaceDetailComboBox.Text)
 
         End If
 
     End Sub
 
-    Private Sub CommitMaterialFields(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot2.Click
+    Private Sub CommitMaterialFields(ByVal sender As Object, ByVal e As System.EventArgs) Handles MiscItemActionButton.Click
 
         Dim intCount As Integer
 
@@ -135,15 +135,15 @@ Partial Public Class AsbestosInspectionForm
             ' Each test compares the category chosen in GetDiversenComboBox, so one commit writes
             ' only the property for that category.
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695441) Then
-                _selectedMaterial.SpaceDetail = GetComboBoxSlot5.Text
+                _selectedMaterial.SpaceDetail = SpaceDetailComboBox.Text
             End If
 
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695440) Then
-                _selectedMaterial.Material = GetComboBoxSlot4.Text
+                _selectedMaterial.Material = MaterialComboBox.Text
             End If
 
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695443) Then
-                _selectedMaterial.Binding = GetComboBoxSlot2.Text
+                _selectedMaterial.Binding = BindingComboBox.Text
             End If
 
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695442) Then
@@ -155,13 +155,13 @@ Partial Public Class AsbestosInspectionForm
             End If
 
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695468) Then
-                _selectedMaterial.Quantity = GetTextBoxSlot3.Text
+                _selectedMaterial.Quantity = QuantityTextBox.Text
             End If
 
             ' Both Quantity and QuanityUnit are written for the same category, so one commit
             ' stores the amount and its unit together.
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695468) Then
-                _selectedMaterial.QuanityUnit = GetComboBoxSlot3.Text
+                _selectedMaterial.QuanityUnit = QuantityUnitComboBox.Text
             End If
 
             If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695471) Then
@@ -292,7 +292,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot1.Click
+    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveMiscItemButton.Click
 
         GetDiversenComboBox.Text = [Shared].StringDecoder2.DecodeString(490695648)
         ' The field labels are cleared after the category is reset, and focus is returned so the
@@ -302,38 +302,38 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnTransportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot4.Click
+    Private Sub OnTransportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SendToLabButton.Click
 
         blnComboBoxChanged = False
 
-        ' A material must be selected in GetListBoxSlot2 first; its entry text is later parsed
+        ' A material must be selected in SpaceMaterialsListBox first; its entry text is later parsed
         ' into the material ID.
-        If GetListBoxSlot2.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
+        If SpaceMaterialsListBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
 
             MsgBox("Bitte wählen Sie ein Material aus", MsgBoxStyle.Exclamation, strDialogTitle)
 
-        ElseIf GetTextBoxSlot7.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
+        ElseIf BarcodeTextBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then
 
             ' A sample number only counts if its control is Visible and not empty-equivalent;
             ' And/Or are not short-circuiting, so both sides are always evaluated.
-            If (GetComboBoxSlot6.Visible And Not (GetComboBoxSlot6.Text = Global.Resources.CharTable.Decrypt(1261222980))) Or _
-               (GetTextBoxSlot6.Visible And Not (GetTextBoxSlot6.Text = Global.Resources.CharTable.Decrypt(1261222980))) Then
+            If (LabComboBox.Visible And Not (LabComboBox.Text = Global.Resources.CharTable.Decrypt(1261222980))) Or _
+               (LabTextBox.Visible And Not (LabTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980))) Then
 
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
                 ' The material is looked up again from the list entry rather than trusted from
                 ' _selectedMaterial, so the sample is attached to the material actually shown in
                 ' the list.
-                _selectedMaterial = DrillingHelpers.FindMaterialById(ParseSampleNumber(GetListBoxSlot2.Text), _currentSpace)
+                _selectedMaterial = DrillingHelpers.FindMaterialById(ParseSampleNumber(SpaceMaterialsListBox.Text), _currentSpace)
 
-                SaveBarcodeSample(If(GetComboBoxSlot6.Visible And Not (GetComboBoxSlot6.Text = Global.Resources.CharTable.Decrypt(1261222980)), GetComboBoxSlot6.Text, GetTextBoxSlot6.Text), _selectedMaterial)
+                SaveBarcodeSample(If(LabComboBox.Visible And Not (LabComboBox.Text = Global.Resources.CharTable.Decrypt(1261222980)), LabComboBox.Text, LabTextBox.Text), _selectedMaterial)
                 ' The input box is cleared and the barcode lists refilled so the saved sample
                 ' shows up, and focus returns for the next entry.
-                GetTextBoxSlot7.Text = [Shared].StringDecoder.Decode(490695054)
+                BarcodeTextBox.Text = [Shared].StringDecoder.Decode(490695054)
 
                 FillBarcodeLists(_selectedMaterial, [Shared].StringDecryptor.DecodeString(1261223473))
 
-                GetTextBoxSlot7.Focus()
+                BarcodeTextBox.Focus()
                 System.Windows.Forms.Cursor.Current = Cursors.Default
 
             Else
@@ -341,7 +341,7 @@ Partial Public Class AsbestosInspectionForm
                 MsgBox("Es wurde keine Probennummer vergeben." & vbCrLf & _
                 "Bitte vergeben Sie eine Probennummer und klicken dann auf Speichern.", _
                 MsgBoxStyle.Exclamation, strDialogTitle)
-                GetComboBoxSlot6.Focus()
+                LabComboBox.Focus()
 
             End If
 
@@ -351,31 +351,31 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnSaveSampleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetButtonSlot3.Click
+    Private Sub OnSaveSampleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveSampleButton.Click
 
         blnComboBoxChanged = False
         blnListBoxChanged = False
 
-        If GetListBoxSlot2.Text = Global.Resources.StringDecoder.GetString(1261222976) Then
+        If SpaceMaterialsListBox.Text = Global.Resources.StringDecoder.GetString(1261222976) Then
 
             MsgBox("Bitte wählen Sie ein Material aus", MsgBoxStyle.Exclamation, strDialogTitle)
 
-        ElseIf GetTextBoxSlot7.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
+        ElseIf BarcodeTextBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then
 
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-            _selectedMaterial = DrillingHelpers.FindMaterialById(ParseSampleNumber(GetListBoxSlot2.Text), _currentSpace)
+            _selectedMaterial = DrillingHelpers.FindMaterialById(ParseSampleNumber(SpaceMaterialsListBox.Text), _currentSpace)
 
             ' Unlike OnTransportClick, a fixed value is passed instead of the combo text, and
             ' RefreshSpaceList runs so the space overview shows the new sample.
             SaveBarcodeSample(Global.Resources.StringDecoder.GetString(1261222976), _selectedMaterial)
-            GetTextBoxSlot7.Text = Global.Resources.StringDecoder3.GetString(1261222982)
+            BarcodeTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982)
 
             RefreshSpaceList()
 
             FillBarcodeLists(_selectedMaterial, Global.Resources.StringDecoder.GetString(1261223383))
 
-            GetTextBoxSlot7.Focus()
+            BarcodeTextBox.Focus()
             System.Windows.Forms.Cursor.Current = Cursors.Default
 
         End If
@@ -389,9 +389,9 @@ Partial Public Class AsbestosInspectionForm
 
         Dim strBarcode As String
 
-        ' A placeholder entry in GetListBoxSlot3 means no sample is chosen, so the handler stops
+        ' A placeholder entry in SavedBarcodesListBox means no sample is chosen, so the handler stops
         ' before any lookup.
-        If GetListBoxSlot3.Text = [Shared].StringDecoder2.DecodeString(490695055) Then
+        If SavedBarcodesListBox.Text = [Shared].StringDecoder2.DecodeString(490695055) Then
             MsgBox("Es wurde keine Probennummer vergeben." & vbCrLf & _
                    "Bitte vergeben Sie eine Probennummer und klicken dann auf Speichern.", _
                    MsgBoxStyle.Exclamation, strDialogTitle)
@@ -401,30 +401,30 @@ Partial Public Class AsbestosInspectionForm
 
         strBarcode = [Shared].StringDecoder3.DecodeString(490695052)
 
-        If GetListBoxSlot3.Text <> [Shared].StringDecoder.Decode(490695054) Then
-            strBarcode = GetListBoxSlot3.Text
+        If SavedBarcodesListBox.Text <> [Shared].StringDecoder.Decode(490695054) Then
+            strBarcode = SavedBarcodesListBox.Text
         End If
 
         ' The lookup uses _selectedMaterial as set by an earlier handler; the barcode is only
         ' searched within that material.
         _selectedSample = FindBarcodeSample(strBarcode, _selectedMaterial)
 
-        If GetComboBoxSlot6.Text = [Shared].StringDecoder.Decode(490695054) Then
+        If LabComboBox.Text = [Shared].StringDecoder.Decode(490695054) Then
 
             MsgBox([Shared].StringDecoder2.DecodeString(490695651), MsgBoxStyle.Exclamation, strDialogTitle)
-            GetComboBoxSlot6.Focus()
+            LabComboBox.Focus()
 
         Else
 
             ' The combo text is stored as the sample's TransportedToLab value. The lists are then
-            ' refilled and the sample reselected in GetListBoxSlot4 by its Barcode.
-            _selectedSample.TransportedToLab = GetComboBoxSlot6.Text
+            ' refilled and the sample reselected in LabBarcodesListBox by its Barcode.
+            _selectedSample.TransportedToLab = LabComboBox.Text
             FillBarcodeLists(_selectedMaterial, Global.Resources.StringDecoder.GetString(1261222976))
 
-            GetListBoxSlot3.SelectedIndex = -1
+            SavedBarcodesListBox.SelectedIndex = -1
 
-            GetListBoxSlot4.Focus()
-            GetListBoxSlot4.SelectedItem = _selectedSample.Barcode
+            LabBarcodesListBox.Focus()
+            LabBarcodesListBox.SelectedItem = _selectedSample.Barcode
             RefreshSpaceList()
 
         End If
@@ -435,7 +435,7 @@ Partial Public Class AsbestosInspectionForm
 
         Dim strBarcode As String
 
-        If GetListBoxSlot4.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
+        If LabBarcodesListBox.Text = [Shared].StringDecryptor.DecodeString(1261222979) Then
             MsgBox("Es wurde keine Probennummer vergeben." & vbCrLf & _
             "Bitte vergeben Sie eine Probennummer und klicken dann auf Speichern.", _
             MsgBoxStyle.Exclamation, strDialogTitle)
@@ -444,19 +444,19 @@ Partial Public Class AsbestosInspectionForm
 
         strBarcode = [Shared].StringDecoder.Decode(490695054)
 
-        If GetListBoxSlot4.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-            strBarcode = GetListBoxSlot4.Text
+        If LabBarcodesListBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+            strBarcode = LabBarcodesListBox.Text
         End If
 
         ' This reverses OnBarcodeEntered: TransportedToLab is cleared to Nothing, the lists are
-        ' refilled and the sample is reselected in GetListBoxSlot3.
+        ' refilled and the sample is reselected in SavedBarcodesListBox.
         _selectedSample = FindBarcodeSample(strBarcode, _selectedMaterial)
         _selectedSample.TransportedToLab = Nothing
         FillBarcodeLists(_selectedMaterial, [Shared].StringDecryptor.DecodeString(1261222979))
 
-        GetListBoxSlot4.SelectedIndex = -1
-        GetListBoxSlot3.Focus()
-        GetListBoxSlot3.SelectedItem = _selectedSample.Barcode
+        LabBarcodesListBox.SelectedIndex = -1
+        SavedBarcodesListBox.Focus()
+        SavedBarcodesListBox.SelectedItem = _selectedSample.Barcode
         ' RefreshSpaceList runs last so the space overview reflects the changed transport state.
         RefreshSpaceList()
 

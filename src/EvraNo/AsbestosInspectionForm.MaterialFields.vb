@@ -10,7 +10,7 @@ Partial Public Class AsbestosInspectionForm
     ''' check.
     ''' </summary>
     Private Sub LoadSpaceMaterials(ByVal x As B2B6DataProjectSC540AsbestosInspectionSpace, Optional ByVal index As Integer = -1)
-        GetListBoxSlot1().Items.Clear()
+        MaterialDetailsListBox().Items.Clear()
         ' Seeded with the same decoded value that resets it after each material, so every row is
         ' built from the same starting point.
         Dim strTemp As String = Global.[Shared].StringDecryptor.DecodeString(1261222979)
@@ -35,7 +35,7 @@ Partial Public Class AsbestosInspectionForm
                 ' Rows of three characters or fewer are dropped, so a material whose combined text
                 ' stays that short gets no list entry.
                 If Len(strTemp) > 3 Then
-                    GetListBoxSlot1().Items.Add(strTemp)
+                    MaterialDetailsListBox().Items.Add(strTemp)
                 Else
                 End If
                 ' Without this reset, each row would carry the text of every earlier material
@@ -53,14 +53,14 @@ Partial Public Class AsbestosInspectionForm
             ' index must be below Items.Count, or the ListBox throws ArgumentOutOfRangeException.
             ' The selection is set before the placeholder below is added, so when no rows were
             ' added, even an index of 0 is out of range.
-            GetListBoxSlot1().SelectedIndex = index
+            MaterialDetailsListBox().SelectedIndex = index
             Global.[Shared].SharedState.blnListBoxChanged = blnPrevious
         Else
         End If
         ' Adds a single placeholder entry when Materials is Nothing or every row was dropped for
         ' being too short.
-        If GetListBoxSlot1().Items.Count = 0 Then
-            GetListBoxSlot1().Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223636))
+        If MaterialDetailsListBox().Items.Count = 0 Then
+            MaterialDetailsListBox().Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223636))
         Else
         End If
     End Sub
@@ -70,45 +70,45 @@ Partial Public Class AsbestosInspectionForm
     ''' line.
     ''' </summary>
     Private Sub ListMaterialFields(ByVal x As B2B6DataProjectSC540AsbestosInspectionSpaceMaterial)
-        GetListBoxSlot1().Items.Clear()
+        MaterialDetailsListBox().Items.Clear()
         If x.SpaceDetail = Global.[Shared].StringDecoder2.DecodeString(490695055) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223639) & x.SpaceDetail)
+            MaterialDetailsListBox().Items.Add(Global.[Shared].StringDecryptor.DecodeString(1261223639) & x.SpaceDetail)
         End If
         If x.Material = Global.Resources.StringDecoder2.Decode(1261222983) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.[Shared].StringDecoder3.DecodeString(490695485) & x.Material)
+            MaterialDetailsListBox().Items.Add(Global.[Shared].StringDecoder3.DecodeString(490695485) & x.Material)
         End If
         If x.Binding = Global.Resources.StringDecoder3.GetString(1261222982) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.Resources.StringDecoder.GetString(1261223658) & x.Binding)
+            MaterialDetailsListBox().Items.Add(Global.Resources.StringDecoder.GetString(1261223658) & x.Binding)
         End If
         If x.Attached = Global.[Shared].StringDecoder.Decode(490695054) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.[Shared].StringDecoder2.DecodeString(490695453) & x.Attached)
+            MaterialDetailsListBox().Items.Add(Global.[Shared].StringDecoder2.DecodeString(490695453) & x.Attached)
         End If
         If x.Condition = Global.Resources.CharTable.Decrypt(1261222980) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.Resources.StringDecoder2.Decode(1261223582) & x.Condition)
+            MaterialDetailsListBox().Items.Add(Global.Resources.StringDecoder2.Decode(1261223582) & x.Condition)
         End If
         If x.Quantity = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
         Else
             ' Only Quantity is tested here; the unit is appended after a decoded separator
             ' whatever its value, so quantity and unit share one line.
-            GetListBoxSlot1().Items.Add(Global.Resources.StringDecoder3.GetString(1261223644) & x.Quantity & Global.Resources.StringDecoder2.Decode(1261222967) & x.QuanityUnit)
+            MaterialDetailsListBox().Items.Add(Global.Resources.StringDecoder3.GetString(1261223644) & x.Quantity & Global.Resources.StringDecoder2.Decode(1261222967) & x.QuanityUnit)
         End If
         If x.MeasurementMethod = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.Resources.StringDecoder3.GetString(1261223647) & x.MeasurementMethod)
+            MaterialDetailsListBox().Items.Add(Global.Resources.StringDecoder3.GetString(1261223647) & x.MeasurementMethod)
         End If
         If x.Remark = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
         Else
-            GetListBoxSlot1().Items.Add(Global.[Shared].StringDecoder.Decode(490695496) & x.Remark)
+            MaterialDetailsListBox().Items.Add(Global.[Shared].StringDecoder.Decode(490695496) & x.Remark)
         End If
         ' Adds a placeholder entry when every field matched its comparison value and nothing was
         ' listed.
-        If GetListBoxSlot1().Items.Count = 0 Then
-            GetListBoxSlot1().Items.Add(Global.Resources.StringDecoder.GetString(1261223669))
+        If MaterialDetailsListBox().Items.Count = 0 Then
+            MaterialDetailsListBox().Items.Add(Global.Resources.StringDecoder.GetString(1261223669))
         Else
         End If
     End Sub
@@ -126,60 +126,60 @@ Partial Public Class AsbestosInspectionForm
         ' This is the only case that never reads _selectedMaterial, so it is the one that works
         ' with no material selected; it hides both buttons and shows the details check box.
         If strItem = Global.Resources.StringDecoder3.GetString(1261223211) Then
-            GetButtonSlot2().Visible = False
-            GetButtonSlot1().Visible = False
+            MiscItemActionButton().Visible = False
+            RemoveMiscItemButton().Visible = False
             GetTab2ToonMateriaalDetailsCheckBox().Visible = True
         End If
         If strItem = Global.[Shared].StringDecryptor.DecodeString(1261223478) Then
-            GetComboBoxSlot5().Visible = True
+            SpaceDetailComboBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             ' The two tests run in sequence, and the second can override the first. Example: a
             ' value that equals the first comparison value but not the second first hides
-            ' ButtonSlot1 and sets a text. The Else branch then shows both buttons and replaces
+            ' RemoveMiscItemButton and sets a text. The Else branch then shows both buttons and replaces
             ' that text. The first branch's result stands only when the value also matches the
             ' second test.
             If _selectedMaterial.SpaceDetail = Global.[Shared].StringDecoder.Decode(490695054) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecoder2.DecodeString(490694883)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecoder2.DecodeString(490694883)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.SpaceDetail = Global.Resources.CharTable.Decrypt(1261222980) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.StringDecoder2.Decode(1261223372)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.StringDecoder2.Decode(1261223372)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         If strItem = Global.[Shared].StringDecoder2.DecodeString(490695452) Then
-            GetComboBoxSlot4().Visible = True
+            MaterialComboBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Material = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecoder.Decode(490694889)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecoder.Decode(490694889)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.Material = Global.Resources.StringDecoder.GetString(1261222976) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.CharTable.Decrypt(1261223255)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.CharTable.Decrypt(1261223255)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         ' Same two-step button logic as the cases above, applied to the Binding field with the
         ' second combo box as its editor.
         If strItem = Global.[Shared].StringDecoder.Decode(490695499) Then
-            GetComboBoxSlot2().Visible = True
+            BindingComboBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Binding = Global.Resources.StringDecoder2.Decode(1261222983) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.Binding = Global.Resources.StringDecoder3.GetString(1261222982) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.StringDecoder.GetString(1261223268)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.StringDecoder.GetString(1261223268)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         ' The Attached field is edited through TypeBox; the button logic follows the same two-step
@@ -188,63 +188,63 @@ Partial Public Class AsbestosInspectionForm
             TypeBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Attached = Global.Resources.CharTable.Decrypt(1261222980) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.StringDecoder2.Decode(1261223373)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.StringDecoder2.Decode(1261223373)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.Attached = Global.[Shared].StringDecryptor.DecodeString(1261222979) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.StringDecoder3.GetString(1261223376)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.StringDecoder3.GetString(1261223376)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         If strItem = Global.Resources.StringDecoder2.Decode(1261223554) Then
             GetConditieComboBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Condition = Global.Resources.StringDecoder.GetString(1261222976) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.CharTable.Decrypt(1261223369)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.CharTable.Decrypt(1261223369)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.Condition = Global.[Shared].StringDecoder2.DecodeString(490695055) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecryptor.DecodeString(1261223224)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecryptor.DecodeString(1261223224)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         ' Quantity is the only case that shows two editors at once, one text box and one combo
         ' box, matching the quantity and unit that ListMaterialFields shows on one line.
         If strItem = Global.Resources.CharTable.Decrypt(1261223655) Then
-            GetTextBoxSlot3().Visible = True
-            GetComboBoxSlot3().Visible = True
+            QuantityTextBox().Visible = True
+            QuantityUnitComboBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Quantity = Global.[Shared].StringDecoder.Decode(490695054) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecoder2.DecodeString(490694883)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecoder2.DecodeString(490694883)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.Quantity = Global.Resources.CharTable.Decrypt(1261222980) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.StringDecoder2.Decode(1261223372)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.StringDecoder2.Decode(1261223372)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         If strItem = Global.[Shared].StringDecoder2.DecodeString(490695455) Then
             GetMeetmethodeComboBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.MeasurementMethod = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecoder.Decode(490694889)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecoder.Decode(490694889)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.MeasurementMethod = Global.Resources.StringDecoder.GetString(1261222976) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.CharTable.Decrypt(1261223255)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.CharTable.Decrypt(1261223255)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
         ' Remark is edited through a free-text box rather than a combo box; the button logic
@@ -253,15 +253,15 @@ Partial Public Class AsbestosInspectionForm
             GetToelichtingTextBox().Visible = True
             GetTab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Remark = Global.Resources.StringDecoder2.Decode(1261222983) Then
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
-                GetButtonSlot1().Visible = False
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
+                RemoveMiscItemButton().Visible = False
             End If
             If _selectedMaterial.Remark = Global.Resources.StringDecoder3.GetString(1261222982) Then
             Else
-                GetButtonSlot2().Visible = True
-                GetButtonSlot2().Text = Global.Resources.StringDecoder.GetString(1261223268)
-                GetButtonSlot1().Visible = True
+                MiscItemActionButton().Visible = True
+                MiscItemActionButton().Text = Global.Resources.StringDecoder.GetString(1261223268)
+                RemoveMiscItemButton().Visible = True
             End If
         End If
 
@@ -272,24 +272,24 @@ Partial Public Class AsbestosInspectionForm
     ''' call here. The action buttons and the details check box are not touched.
     ''' </summary>
     Private Sub ClearFieldLabels()
-        GetComboBoxSlot5().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        GetComboBoxSlot5().Visible = False
-        GetComboBoxSlot4().Text = Global.[Shared].StringDecoder.Decode(490695054)
-        GetComboBoxSlot4().Visible = False
-        GetComboBoxSlot2().Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        GetComboBoxSlot2().Visible = False
+        SpaceDetailComboBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        SpaceDetailComboBox().Visible = False
+        MaterialComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
+        MaterialComboBox().Visible = False
+        BindingComboBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        BindingComboBox().Visible = False
         TypeBox().Text = Global.Resources.StringDecoder.GetString(1261222976)
         TypeBox().Visible = False
-        GetTextBoxSlot1().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        GetTextBoxSlot1().Visible = False
+        AttachedTextBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        AttachedTextBox().Visible = False
         GetConditieComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
         GetConditieComboBox().Visible = False
-        GetTextBoxSlot3().Text = Global.Resources.StringDecoder2.Decode(1261222983)
-        GetTextBoxSlot3().Visible = False
-        GetComboBoxSlot3().Text = Global.Resources.StringDecoder.GetString(1261222976)
-        GetComboBoxSlot3().Visible = False
-        GetTextBoxSlot2().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        GetTextBoxSlot2().Visible = False
+        QuantityTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
+        QuantityTextBox().Visible = False
+        QuantityUnitComboBox().Text = Global.Resources.StringDecoder.GetString(1261222976)
+        QuantityUnitComboBox().Visible = False
+        QuantityUnitTextBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        QuantityUnitTextBox().Visible = False
         GetMeetmethodeComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
         GetMeetmethodeComboBox().Visible = False
         GetAfmetingPerStukTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
@@ -305,19 +305,19 @@ Partial Public Class AsbestosInspectionForm
     ''' be made.
     ''' </summary>
     Private Sub ResetMaterialList()
-        GetListBoxSlot2().Items.Clear()
-        GetTextBoxSlot7().Text = Global.Resources.StringDecoder.GetString(1261222976)
-        GetListBoxSlot4().Items.Clear()
-        GetListBoxSlot3().Items.Clear()
-        GetComboBoxSlot6().Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
-        GetComboBoxSlot6().Visible = True
+        SpaceMaterialsListBox().Items.Clear()
+        BarcodeTextBox().Text = Global.Resources.StringDecoder.GetString(1261222976)
+        LabBarcodesListBox().Items.Clear()
+        SavedBarcodesListBox().Items.Clear()
+        LabComboBox().Text = Global.[Shared].StringDecoder3.DecodeString(490695052)
+        LabComboBox().Visible = True
     End Sub
     ''' <summary>
     ''' Binds the lab combo box to the shared strLabArray, so its items come from that array rather
     ''' than from Items.Add. It is the same combo box whose text ResetMaterialList resets.
     ''' </summary>
     Private Sub BindLabArray()
-        GetComboBoxSlot6().DataSource = Global.[Shared].SharedState.strLabArray
+        LabComboBox().DataSource = Global.[Shared].SharedState.strLabArray
     End Sub
 
 End Class

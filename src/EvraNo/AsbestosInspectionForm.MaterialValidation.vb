@@ -8,33 +8,6 @@ Partial Public Class AsbestosInspectionForm
     ''' The checks and swaps below reach the controls InitializeComponent creates under their
     ''' names without the Get prefix.
     ''' </summary>
-    Friend Function ComboBoxSlot2() As ComboBox
-        Return GetComboBoxSlot2
-    End Function
-    Friend Function ComboBoxSlot3() As ComboBox
-        Return GetComboBoxSlot3
-    End Function
-    Friend Function ComboBoxSlot4() As ComboBox
-        Return GetComboBoxSlot4
-    End Function
-    Friend Function ComboBoxSlot5() As ComboBox
-        Return GetComboBoxSlot5
-    End Function
-    Friend Function TextBoxSlot1() As TextBox
-        Return GetTextBoxSlot1
-    End Function
-    Friend Function TextBoxSlot2() As TextBox
-        Return GetTextBoxSlot2
-    End Function
-    Friend Function TextBoxSlot3() As TextBox
-        Return GetTextBoxSlot3
-    End Function
-    Friend Function TextBoxSlot4() As TextBox
-        Return GetTextBoxSlot4
-    End Function
-    Friend Function TextBoxSlot5() As TextBox
-        Return GetTextBoxSlot5
-    End Function
     Friend Function ConditieComboBox() As ComboBox
         Return GetConditieComboBox
     End Function
@@ -49,34 +22,34 @@ Partial Public Class AsbestosInspectionForm
         ''' Compares the Text of each visible control against a fixed decoded value, and any visible
         ''' control whose text differs marks the form invalid; hidden controls are skipped, so a
         ''' combo hidden by a SwapToPanel handler no longer counts. The text boxes those handlers
-        ''' reveal (TextBoxSlot1, 2, 4 and 5) are not among the controls checked here. VB's And does
+        ''' reveal (AttachedTextBox, 2, 4 and 5) are not among the controls checked here. VB's And does
         ''' not short-circuit, so Text is read even for hidden controls.
         ''' </summary>
         Private Function ValidateInputs() As Boolean
             Dim blnValid As Boolean = True
             ' blnValid was just set to True, so this block always runs.
             If blnValid Then
-                If ComboBoxSlot5.Visible And Not ComboBoxSlot5.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
-                If ComboBoxSlot4.Visible And Not ComboBoxSlot4.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then blnValid = False
-                If ComboBoxSlot2.Visible And Not ComboBoxSlot2.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
+                If SpaceDetailComboBox.Visible And Not SpaceDetailComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
+                If MaterialComboBox.Visible And Not MaterialComboBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then blnValid = False
+                If BindingComboBox.Visible And Not BindingComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
                 If TypeBox.Visible And Not TypeBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then blnValid = False
                 If ConditieComboBox.Visible And Not ConditieComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
-                If TextBoxSlot3.Visible And Not TextBoxSlot3.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then blnValid = False
-                If ComboBoxSlot3.Visible And Not ComboBoxSlot3.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
+                If QuantityTextBox.Visible And Not QuantityTextBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then blnValid = False
+                If QuantityUnitComboBox.Visible And Not QuantityUnitComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then blnValid = False
                 ' All failures share one message box, then a focus pass that runs in the reverse
                 ' of the check order and ignores Visible.
                 If Not blnValid Then
                     MsgBox(Global.[Shared].StringDecoder3.DecodeString(490695482), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                     ' Each control whose text differs from its value gets Focus in turn, so the
-                    ' last call wins: if TextBoxSlot3 and ComboBoxSlot4 both qualify, focus ends
-                    ' on ComboBoxSlot4.
-                    If TextBoxSlot3.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then TextBoxSlot3.Focus()
-                    If ComboBoxSlot3.Text <> Global.[Shared].StringDecoder2.DecodeString(490695055) Then ComboBoxSlot3.Focus()
+                    ' last call wins: if QuantityTextBox and MaterialComboBox both qualify, focus ends
+                    ' on MaterialComboBox.
+                    If QuantityTextBox.Text <> Global.Resources.StringDecoder.GetString(1261222976) Then QuantityTextBox.Focus()
+                    If QuantityUnitComboBox.Text <> Global.[Shared].StringDecoder2.DecodeString(490695055) Then QuantityUnitComboBox.Focus()
                     If ConditieComboBox.Text <> Global.Resources.StringDecoder2.Decode(1261222983) Then ConditieComboBox.Focus()
                     If TypeBox.Text <> Global.Resources.StringDecoder3.GetString(1261222982) Then TypeBox.Focus()
-                    If ComboBoxSlot2.Text <> Global.[Shared].StringDecoder.Decode(490695054) Then ComboBoxSlot2.Focus()
-                    If ComboBoxSlot4.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then ComboBoxSlot4.Focus()
-                    If ComboBoxSlot5.Text <> Global.[Shared].StringDecryptor.DecodeString(1261222979) Then ComboBoxSlot5.Focus()
+                    If BindingComboBox.Text <> Global.[Shared].StringDecoder.Decode(490695054) Then BindingComboBox.Focus()
+                    If MaterialComboBox.Text <> Global.Resources.CharTable.Decrypt(1261222980) Then MaterialComboBox.Focus()
+                    If SpaceDetailComboBox.Text <> Global.[Shared].StringDecryptor.DecodeString(1261222979) Then SpaceDetailComboBox.Focus()
                 End If
             End If
             Return blnValid
@@ -130,27 +103,27 @@ Partial Public Class AsbestosInspectionForm
             Dim blnValid As Boolean = True
             If blnValid Then
                 If strChoice = Global.Resources.StringDecoder2.Decode(1261223555) Then
-                    If ComboBoxSlot5.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
+                    If SpaceDetailComboBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
                         MsgBox(Global.Resources.CharTable.Decrypt(1261223651), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        ComboBoxSlot5.Focus()
+                        SpaceDetailComboBox.Focus()
                         blnValid = False
                     End If
                 End If
             End If
             If blnValid Then
                 If strChoice = Global.Resources.StringDecoder.GetString(1261223644) Then
-                    If ComboBoxSlot4.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
+                    If MaterialComboBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
                         MsgBox(Global.Resources.StringDecoder3.GetString(1261223653), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        ComboBoxSlot4.Focus()
+                        MaterialComboBox.Focus()
                         blnValid = False
                     End If
                 End If
             End If
             If blnValid Then
                 If strChoice = Global.[Shared].StringDecryptor.DecodeString(1261223486) Then
-                    If ComboBoxSlot2.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then
+                    If BindingComboBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) Then
                         MsgBox(Global.[Shared].StringDecoder2.DecodeString(490695451), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        ComboBoxSlot2.Focus()
+                        BindingComboBox.Focus()
                         blnValid = False
                     End If
                 End If
@@ -175,21 +148,21 @@ Partial Public Class AsbestosInspectionForm
             End If
             If blnValid Then
                 If strChoice = Global.Resources.StringDecoder.GetString(1261223647) Then
-                    If TextBoxSlot3.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
+                    If QuantityTextBox.Text = Global.Resources.CharTable.Decrypt(1261222980) Then
                         MsgBox(Global.Resources.StringDecoder3.GetString(1261223652), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        TextBoxSlot3.Focus()
+                        QuantityTextBox.Focus()
                         blnValid = False
                     End If
                 End If
             End If
             If blnValid Then
                 If strChoice = Global.[Shared].StringDecryptor.DecodeString(1261223638) Then
-                    ' This block needs both tests: TextBoxSlot3 text differing from one value and
-                    ' ComboBoxSlot3 text equal to another; Not binds before And here, and focus
-                    ' goes to TextBoxSlot3 even though ComboBoxSlot3 decides the second half.
-                    If Not TextBoxSlot3.Text = Global.Resources.StringDecoder3.GetString(1261222982) And ComboBoxSlot3.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
+                    ' This block needs both tests: QuantityTextBox text differing from one value and
+                    ' QuantityUnitComboBox text equal to another; Not binds before And here, and focus
+                    ' goes to QuantityTextBox even though QuantityUnitComboBox decides the second half.
+                    If Not QuantityTextBox.Text = Global.Resources.StringDecoder3.GetString(1261222982) And QuantityUnitComboBox.Text = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
                         MsgBox(Global.[Shared].StringDecoder.Decode(490695495), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
-                        TextBoxSlot3.Focus()
+                        QuantityTextBox.Focus()
                         blnValid = False
                     End If
                 End If
@@ -247,67 +220,67 @@ Partial Public Class AsbestosInspectionForm
         End Sub
 
         ''' <summary>
-        ''' Runs only while SharedState.blnComboBoxChanged is True, then swaps ComboBoxSlot5 for
-        ''' TextBoxSlot5 when "Closed" is picked. The text box takes the combo's tab position and
+        ''' Runs only while SharedState.blnComboBoxChanged is True, then swaps SpaceDetailComboBox for
+        ''' SpaceDetailTextBox when "Closed" is picked. The text box takes the combo's tab position and
         ''' the combo moves to 1001, which places it after the form's other controls: a combo at tab
-        ''' 4 leaves TextBoxSlot5 at 4 and itself at 1001. EnableSipLayout then receives the form
+        ''' 4 leaves SpaceDetailTextBox at 4 and itself at 1001. EnableSipLayout then receives the form
         ''' and HeaderPanel.
         ''' </summary>
-        Private Sub SwapToPanelC(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot5.SelectedIndexChanged
+        Private Sub SwapToPanelC(ByVal sender As Object, ByVal e As System.EventArgs) Handles SpaceDetailComboBox.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
-            If ComboBoxSlot5.Text = "Closed" Then
-                ComboBoxSlot5.Visible = False
-                TextBoxSlot5.Visible = True
-                TextBoxSlot5.TabIndex = ComboBoxSlot5.TabIndex
-                ComboBoxSlot5.TabIndex = 1001
-                TextBoxSlot5.Focus()
+            If SpaceDetailComboBox.Text = "Closed" Then
+                SpaceDetailComboBox.Visible = False
+                SpaceDetailTextBox.Visible = True
+                SpaceDetailTextBox.TabIndex = SpaceDetailComboBox.TabIndex
+                SpaceDetailComboBox.TabIndex = 1001
+                SpaceDetailTextBox.Focus()
                 DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
             End If
         End Sub
 
         ''' <summary>
-        ''' Same swap as SwapToPanelC, for ComboBoxSlot4 with "OpenedAt", revealing TextBoxSlot4.
+        ''' Same swap as SwapToPanelC, for MaterialComboBox with "OpenedAt", revealing MaterialTextBox.
         ''' </summary>
-        Private Sub SwapToPanelB(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot4.SelectedIndexChanged
+        Private Sub SwapToPanelB(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialComboBox.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
-            If ComboBoxSlot4.Text = "OpenedAt" Then
-                ComboBoxSlot4.Visible = False
-                TextBoxSlot4.Visible = True
-                TextBoxSlot4.TabIndex = ComboBoxSlot4.TabIndex
-                ComboBoxSlot4.TabIndex = 1001
-                TextBoxSlot4.Focus()
+            If MaterialComboBox.Text = "OpenedAt" Then
+                MaterialComboBox.Visible = False
+                MaterialTextBox.Visible = True
+                MaterialTextBox.TabIndex = MaterialComboBox.TabIndex
+                MaterialComboBox.TabIndex = 1001
+                MaterialTextBox.Focus()
                 DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
             End If
         End Sub
 
         ''' <summary>
-        ''' Same swap for TypeBox with "Keys", revealing TextBoxSlot1, so TypeBox drops out of the
+        ''' Same swap for TypeBox with "Keys", revealing AttachedTextBox, so TypeBox drops out of the
         ''' Visible checks in ValidateInputs.
         ''' </summary>
         Private Sub SwapToPanelD(ByVal sender As Object, ByVal e As System.EventArgs) Handles TypeBox.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
             If TypeBox.Text = "Keys" Then
                 TypeBox.Visible = False
-                TextBoxSlot1.Visible = True
-                TextBoxSlot1.TabIndex = TypeBox.TabIndex
+                AttachedTextBox.Visible = True
+                AttachedTextBox.TabIndex = TypeBox.TabIndex
                 TypeBox.TabIndex = 1001
-                TextBoxSlot1.Focus()
+                AttachedTextBox.Focus()
                 DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
             End If
         End Sub
 
         ''' <summary>
-        ''' Same swap for ComboBoxSlot3 with "Smoke", revealing TextBoxSlot2; the literal must match
+        ''' Same swap for QuantityUnitComboBox with "Smoke", revealing QuantityUnitTextBox; the literal must match
         ''' the combo text exactly for the swap to happen.
         ''' </summary>
-        Private Sub SwapToPanelE(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetComboBoxSlot3.SelectedIndexChanged
+        Private Sub SwapToPanelE(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuantityUnitComboBox.SelectedIndexChanged
             If Not SharedState.blnComboBoxChanged Then Exit Sub
-            If ComboBoxSlot3.Text = "Smoke" Then
-                ComboBoxSlot3.Visible = False
-                TextBoxSlot2.Visible = True
-                TextBoxSlot2.TabIndex = ComboBoxSlot3.TabIndex
-                ComboBoxSlot3.TabIndex = 1001
-                TextBoxSlot2.Focus()
+            If QuantityUnitComboBox.Text = "Smoke" Then
+                QuantityUnitComboBox.Visible = False
+                QuantityUnitTextBox.Visible = True
+                QuantityUnitTextBox.TabIndex = QuantityUnitComboBox.TabIndex
+                QuantityUnitComboBox.TabIndex = 1001
+                QuantityUnitTextBox.Focus()
                 DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
             End If
         End Sub

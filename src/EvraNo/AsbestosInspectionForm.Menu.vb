@@ -5,7 +5,7 @@ Partial Public Class AsbestosInspectionForm
 
     ''' <summary>
     ''' Removes at most one barcode sample from the selected material. The barcode is chosen from
-    ''' the two slot texts, confirmation is asked only when the project already holds that barcode,
+    ''' the two barcode lists, confirmation is asked only when the project already holds that barcode,
     ''' and the lists are then redrawn. A wait cursor is shown throughout, except while the prompt
     ''' is open.
     ''' </summary>
@@ -19,21 +19,21 @@ Partial Public Class AsbestosInspectionForm
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        ' When both slots hold their marker values there is nothing to delete, so a warning is
+        ' When both lists hold their marker values there is nothing to delete, so a warning is
         ' shown and the deletion branch is skipped. The refresh at the end still runs.
-        If GetListBoxSlot4.Text = Resources.StringDecoder2.Decode(1261222983) And GetListBoxSlot3.Text = [Shared].StringDecoder3.DecodeString(490695052) Then
+        If LabBarcodesListBox.Text = Resources.StringDecoder2.Decode(1261222983) And SavedBarcodesListBox.Text = [Shared].StringDecoder3.DecodeString(490695052) Then
             MsgBox([Shared].StringDecoder.Decode(490695471), MsgBoxStyle.Exclamation, [Shared].SharedState.strDialogTitle)
         Else
 
-            ' Starts from a default barcode, then lets each slot override it. Slot 3 is checked
-            ' after slot 4, so if both hold real text, the slot 3 text wins.
+            ' Starts from a default barcode, then lets each list override it. SavedBarcodesListBox is
+            ' checked after LabBarcodesListBox, so if both hold real text, its text wins.
             strBarcode = [Shared].StringDecoder.Decode(490695054)
-            If GetListBoxSlot4.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
-                strBarcode = GetListBoxSlot4.Text
+            If LabBarcodesListBox.Text <> [Shared].StringDecoder2.DecodeString(490695055) Then
+                strBarcode = LabBarcodesListBox.Text
             End If
 
-            If GetListBoxSlot3.Text <> Resources.StringDecoder2.Decode(1261222983) Then
-                strBarcode = GetListBoxSlot3.Text
+            If SavedBarcodesListBox.Text <> Resources.StringDecoder2.Decode(1261222983) Then
+                strBarcode = SavedBarcodesListBox.Text
             End If
 
             ' Preset to the value the deletion test accepts. When the barcode is not found in the

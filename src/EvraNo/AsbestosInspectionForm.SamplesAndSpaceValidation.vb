@@ -10,7 +10,7 @@ Partial Public Class AsbestosInspectionForm
     ''' material name and detail through CombineWithSeparator, each with its own decoded separator.
     ''' </summary>
     Private Sub PopulateSpaceList(ByVal Insp As B2B6DataProjectSC540AsbestosInspection)
-        GetListBoxSlot2.Items.Clear()
+        SpaceMaterialsListBox.Items.Clear()
         Dim strLine As String = StringDecoder.Decode(490695054)
         If Insp.Spaces Is Nothing Then Exit Sub
         For Each space As B2B6DataProjectSC540AsbestosInspectionSpace In _currentInspection.Spaces
@@ -21,7 +21,7 @@ Partial Public Class AsbestosInspectionForm
                     strLine = DrillingHelpers.CombineWithSeparator(strLine, StringDecoder3.DecodeString(490694674), material.ID & StringDecoder3.DecodeString(490694832))
                     strLine = DrillingHelpers.CombineWithSeparator(strLine, StringDecoder.Decode(490695497), material.MaterialName)
                     strLine = DrillingHelpers.CombineWithSeparator(strLine, StringDecryptor.DecodeString(1261223192), material.SpaceDetail)
-                    GetListBoxSlot2.Items.Add(strLine)
+                    SpaceMaterialsListBox.Items.Add(strLine)
                     ' Resets the accumulator to its starting value so the next material's line
                     ' does not carry this one's fields.
                     strLine = Resources.CharTable.Decrypt(1261222980)
@@ -32,45 +32,45 @@ Partial Public Class AsbestosInspectionForm
 
     ''' <summary>
     ''' Sorts the material's samples into two lists by TransportedToLab: samples matching the
-    ''' decoded value go to GetListBoxSlot3, all others to GetListBoxSlot4, then strCaller picks
+    ''' decoded value go to SavedBarcodesListBox, all others to LabBarcodesListBox, then strCaller picks
     ''' which list gets a selection and the lab combo is filled.
     ''' </summary>
     Private Sub FillBarcodeLists(ByVal sa As B2B6DataProjectSC540AsbestosInspectionSpaceMaterial, Optional ByVal strCaller As String = "")
-        GetListBoxSlot4.Items.Clear()
-        GetListBoxSlot3.Items.Clear()
+        LabBarcodesListBox.Items.Clear()
+        SavedBarcodesListBox.Items.Clear()
         If sa.BarcodeSamples Is Nothing Then Exit Sub
         For Each sample As B2B6DataProjectSC540AsbestosInspectionSpaceMaterialBarcodeSample In sa.BarcodeSamples
             If sample.TransportedToLab = StringDecryptor.DecodeString(1261222979) Then
-                GetListBoxSlot3.Items.Add(sample.Barcode)
+                SavedBarcodesListBox.Items.Add(sample.Barcode)
             Else
-                GetListBoxSlot4.Items.Add(sample.Barcode)
+                LabBarcodesListBox.Items.Add(sample.Barcode)
                 ' Overwritten on every lab sample, so after the loop strLab holds the lab of the
                 ' last such sample in list order.
                 SharedState.strLab = sample.TransportedToLab
             End If
         Next
         If strCaller = StringDecoder2.DecodeString(490695603) Then
-            GetListBoxSlot4.SelectedIndex = GetListBoxSlot4.Items.Count - 1
+            LabBarcodesListBox.SelectedIndex = LabBarcodesListBox.Items.Count - 1
         End If
         If strCaller = Resources.StringDecoder2.Decode(1261223090) Then
-            GetListBoxSlot3.SelectedIndex = GetListBoxSlot3.Items.Count - 1
+            SavedBarcodesListBox.SelectedIndex = SavedBarcodesListBox.Items.Count - 1
         End If
         ' For this caller value the first lab sample is preferred, and the other list is used only
         ' when the lab list is empty.
         If strCaller = Resources.StringDecoder3.GetString(1261222982) Then
-            If GetListBoxSlot4.Items.Count > 0 Then
-                GetListBoxSlot4.SelectedIndex = 0
-            ElseIf GetListBoxSlot3.Items.Count > 0 Then
-                GetListBoxSlot3.SelectedIndex = 0
+            If LabBarcodesListBox.Items.Count > 0 Then
+                LabBarcodesListBox.SelectedIndex = 0
+            ElseIf SavedBarcodesListBox.Items.Count > 0 Then
+                SavedBarcodesListBox.SelectedIndex = 0
             End If
         End If
         ' Any selection in the lab list reads the lab from the sample itself (index 0 looks up the
         ' first barcode); otherwise the combo shows the lab remembered in the loop.
-        If GetListBoxSlot4.SelectedIndex >= 0 Then
-            _selectedSample = FindBarcodeSample(GetListBoxSlot4.SelectedItem.ToString, sa)
-            GetComboBoxSlot6.Text = _selectedSample.TransportedToLab
+        If LabBarcodesListBox.SelectedIndex >= 0 Then
+            _selectedSample = FindBarcodeSample(LabBarcodesListBox.SelectedItem.ToString, sa)
+            LabComboBox.Text = _selectedSample.TransportedToLab
         Else
-            GetComboBoxSlot6.Text = SharedState.strLab
+            LabComboBox.Text = SharedState.strLab
         End If
     End Sub
 
@@ -120,7 +120,7 @@ Partial Public Class AsbestosInspectionForm
     ''' sample, makes it the selected one, and fills its matrix, barcode and lab.
     ''' </summary>
     Private Sub SaveBarcodeSample(ByVal strLabName As String, ByVal sa As B2B6DataProjectSC540AsbestosInspectionSpaceMaterial)
-        If DrillingHelpers.IsValidPointCode(GetTextBoxSlot7.Text) Then
+        If DrillingHelpers.IsValidPointCode(BarcodeTextBox.Text) Then
             If sa.BarcodeSamples Is Nothing Then
                 Dim newSample As New B2B6DataProjectSC540AsbestosInspectionSpaceMaterialBarcodeSample
                 newSample.ID = 1
@@ -140,8 +140,8 @@ Partial Public Class AsbestosInspectionForm
                 _selectedSample.Matrix = Resources.StringDecoder3.GetString(1261223646)
                 DrillingHelpers.MarkDataChanged()
             End If
-            If _selectedSample.Barcode <> GetTextBoxSlot7.Text Then
-                _selectedSample.Barcode = GetTextBoxSlot7.Text
+            If _selectedSample.Barcode <> BarcodeTextBox.Text Then
+                _selectedSample.Barcode = BarcodeTextBox.Text
                 DrillingHelpers.MarkDataChanged()
             End If
             ' The lab is set only when a lab name other than the decoded value is passed in, and
@@ -159,13 +159,13 @@ Partial Public Class AsbestosInspectionForm
     ''' restored by index, so the rebuild must yield at least as many lines as before.
     ''' </summary>
     Private Sub RefreshSpaceList()
-        Dim Index As Integer = GetListBoxSlot2.SelectedIndex
+        Dim Index As Integer = SpaceMaterialsListBox.SelectedIndex
 
-        GetListBoxSlot2.Items.Clear()
+        SpaceMaterialsListBox.Items.Clear()
         PopulateSpaceList(_currentInspection)
 
-        DrillingHelpers.ClearListBoxSelection(GetListBoxSlot2)
-        GetListBoxSlot2.SelectedIndex = Index
+        DrillingHelpers.ClearListBoxSelection(SpaceMaterialsListBox)
+        SpaceMaterialsListBox.SelectedIndex = Index
     End Sub
 
     Private Sub ClearSpaceDetails()
@@ -180,7 +180,7 @@ Partial Public Class AsbestosInspectionForm
     ''' </summary>
     Private Sub WireTextChangedHandlers()
         AddHandler AddressBox.TextChanged, AddressOf OnTextBoxChanged
-        AddHandler GetTextBoxSlot3.TextChanged, AddressOf OnTextBoxChanged
+        AddHandler QuantityTextBox.TextChanged, AddressOf OnTextBoxChanged
     End Sub
 
     Private Sub OnTextBoxChanged(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -14,70 +14,70 @@ Partial Public Class AsbestosInspectionForm
 
     ''' <summary>
     ''' Switches back from the free-text box to its dropdown and keeps what was typed:
-    ''' GetTextBoxSlot5 text other than the placeholder "Altra compagnia" becomes a new list entry,
+    ''' SpaceDetailTextBox text other than the placeholder "Altra compagnia" becomes a new list entry,
     ''' then the box is cleared and hidden and the combo takes its tab slot.
     ''' </summary>
-    Private Sub ShowComboBoxOnTab1(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot5.LostFocus
+    Private Sub ShowComboBoxOnTab1(sender As System.Object, e As System.EventArgs) Handles SpaceDetailTextBox.LostFocus
 
         ' The flag is held False for the whole swap and set back to True at the end, so the item
         ' insert and selection changes below all happen while it is down.
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
 
-        If GetTextBoxSlot5.Text <> "Altra compagnia" Then
+        If SpaceDetailTextBox.Text <> "Altra compagnia" Then
             ' Insert at index 1 leaves index 0 at the top; that entry is the one chosen when the
             ' placeholder is left. The list must already hold at least one item, or this index is
             ' out of range. For example, typing "Rossi" puts "Rossi" at 1 and shifts the old item
             ' 1 to 2.
-            GetComboBoxSlot5.Items.Insert(1, GetTextBoxSlot5.Text)
-            GetComboBoxSlot5.Text = GetTextBoxSlot5.Text
+            SpaceDetailComboBox.Items.Insert(1, SpaceDetailTextBox.Text)
+            SpaceDetailComboBox.Text = SpaceDetailTextBox.Text
         End If
 
         ' This is reached when the box still held the placeholder, so the combo falls back to its
         ' first entry.
-        If GetComboBoxSlot5.Text = "Altra compagnia" Then
-            GetComboBoxSlot5.SelectedIndex = 0
+        If SpaceDetailComboBox.Text = "Altra compagnia" Then
+            SpaceDetailComboBox.SelectedIndex = 0
         End If
 
-        GetTextBoxSlot5.Text = ""
-        GetTextBoxSlot5.Visible = False
+        SpaceDetailTextBox.Text = ""
+        SpaceDetailTextBox.Visible = False
 
-        GetComboBoxSlot5.Visible = True
+        SpaceDetailComboBox.Visible = True
         ' The combo takes the hidden box's tab position, and the box is moved to 1001, away from
         ' that slot.
-        GetComboBoxSlot5.TabIndex = GetTextBoxSlot5.TabIndex
+        SpaceDetailComboBox.TabIndex = SpaceDetailTextBox.TabIndex
 
-        GetTextBoxSlot5.TabIndex = 1001
+        SpaceDetailTextBox.TabIndex = 1001
 
         SharedState.blnComboBoxChanged = True
 
     End Sub
 
     ''' <summary>
-    ''' Same swap as ShowComboBoxOnTab1, for GetTextBoxSlot4 and GetComboBoxSlot4, but the
+    ''' Same swap as ShowComboBoxOnTab1, for MaterialTextBox and MaterialComboBox, but the
     ''' placeholder here is "Altro".
     ''' </summary>
-    Private Sub ShowComboBoxOnTab2(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot4.LostFocus
+    Private Sub ShowComboBoxOnTab2(sender As System.Object, e As System.EventArgs) Handles MaterialTextBox.LostFocus
 
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
 
-        If GetTextBoxSlot4.Text <> "Altro" Then
-            GetComboBoxSlot4.Items.Insert(1, GetTextBoxSlot4.Text)
-            GetComboBoxSlot4.Text = GetTextBoxSlot4.Text
+        If MaterialTextBox.Text <> "Altro" Then
+            MaterialComboBox.Items.Insert(1, MaterialTextBox.Text)
+            MaterialComboBox.Text = MaterialTextBox.Text
         End If
 
-        If GetComboBoxSlot4.Text = "Altro" Then
-            GetComboBoxSlot4.SelectedIndex = 0
+        If MaterialComboBox.Text = "Altro" Then
+            MaterialComboBox.SelectedIndex = 0
         End If
 
-        GetTextBoxSlot4.Text = ""
-        GetTextBoxSlot4.Visible = False
+        MaterialTextBox.Text = ""
+        MaterialTextBox.Visible = False
 
-        GetComboBoxSlot4.Visible = True
-        GetComboBoxSlot4.TabIndex = GetTextBoxSlot4.TabIndex
+        MaterialComboBox.Visible = True
+        MaterialComboBox.TabIndex = MaterialTextBox.TabIndex
 
-        GetTextBoxSlot4.TabIndex = 1001
+        MaterialTextBox.TabIndex = 1001
 
         SharedState.blnComboBoxChanged = True
 
@@ -85,58 +85,58 @@ Partial Public Class AsbestosInspectionForm
 
 
     ''' <summary>
-    ''' Same swap, pairing GetTextBoxSlot1 with TypeBox and using "Altra compagnia" as the
+    ''' Same swap, pairing AttachedTextBox with TypeBox and using "Altra compagnia" as the
     ''' placeholder.
     ''' </summary>
-    Private Sub ShowComboBoxOnTab3(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot1.LostFocus
+    Private Sub ShowComboBoxOnTab3(sender As System.Object, e As System.EventArgs) Handles AttachedTextBox.LostFocus
 
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
 
-        If GetTextBoxSlot1.Text <> "Altra compagnia" Then
-            TypeBox.Items.Insert(1, GetTextBoxSlot1.Text)
-            TypeBox.Text = GetTextBoxSlot1.Text
+        If AttachedTextBox.Text <> "Altra compagnia" Then
+            TypeBox.Items.Insert(1, AttachedTextBox.Text)
+            TypeBox.Text = AttachedTextBox.Text
         End If
 
         If TypeBox.Text = "Altra compagnia" Then
             TypeBox.SelectedIndex = 0
         End If
 
-        GetTextBoxSlot1.Text = ""
-        GetTextBoxSlot1.Visible = False
+        AttachedTextBox.Text = ""
+        AttachedTextBox.Visible = False
 
         TypeBox.Visible = True
-        TypeBox.TabIndex = GetTextBoxSlot1.TabIndex
+        TypeBox.TabIndex = AttachedTextBox.TabIndex
 
-        GetTextBoxSlot1.TabIndex = 1001
+        AttachedTextBox.TabIndex = 1001
 
         SharedState.blnComboBoxChanged = True
     End Sub
 
     ''' <summary>
-    ''' Same swap, pairing GetTextBoxSlot2 with GetComboBoxSlot3.
+    ''' Same swap, pairing QuantityUnitTextBox with QuantityUnitComboBox.
     ''' </summary>
-    Private Sub ShowComboBoxOnTab4(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot2.LostFocus
+    Private Sub ShowComboBoxOnTab4(sender As System.Object, e As System.EventArgs) Handles QuantityUnitTextBox.LostFocus
 
         SharedState.blnComboBoxChanged = False
         DrillingHelpers.CollapseSipPanel(Me, HeaderPanel)
 
-        If GetTextBoxSlot2.Text <> "Altra compagnia" Then
-            GetComboBoxSlot3.Items.Insert(1, GetTextBoxSlot2.Text)
-            GetComboBoxSlot3.Text = GetTextBoxSlot2.Text
+        If QuantityUnitTextBox.Text <> "Altra compagnia" Then
+            QuantityUnitComboBox.Items.Insert(1, QuantityUnitTextBox.Text)
+            QuantityUnitComboBox.Text = QuantityUnitTextBox.Text
         End If
 
-        If GetComboBoxSlot3.Text = "Altra compagnia" Then
-            GetComboBoxSlot3.SelectedIndex = 0
+        If QuantityUnitComboBox.Text = "Altra compagnia" Then
+            QuantityUnitComboBox.SelectedIndex = 0
         End If
 
-        GetTextBoxSlot2.Text = ""
-        GetTextBoxSlot2.Visible = False
+        QuantityUnitTextBox.Text = ""
+        QuantityUnitTextBox.Visible = False
 
-        GetComboBoxSlot3.Visible = True
-        GetComboBoxSlot3.TabIndex = GetTextBoxSlot2.TabIndex
+        QuantityUnitComboBox.Visible = True
+        QuantityUnitComboBox.TabIndex = QuantityUnitTextBox.TabIndex
 
-        GetTextBoxSlot2.TabIndex = 1001
+        QuantityUnitTextBox.TabIndex = 1001
 
         SharedState.blnComboBoxChanged = True
     End Sub
@@ -155,13 +155,13 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnTab2Activated(sender As System.Object, e As System.EventArgs) Handles GetTab2MateriaalNaamTextBox.GotFocus, GetToelichtingTextBox.GotFocus, GetAfmetingPerStukTextBox.GotFocus, GetAfmetingPerStukEenheidTextBox.GotFocus, GetTextBoxSlot1.GotFocus, GetTextBoxSlot2.GotFocus, GetTextBoxSlot3.GotFocus, GetTextBoxSlot4.GotFocus, GetTextBoxSlot5.GotFocus
+    Private Sub OnTab2Activated(sender As System.Object, e As System.EventArgs) Handles GetTab2MateriaalNaamTextBox.GotFocus, GetToelichtingTextBox.GotFocus, GetAfmetingPerStukTextBox.GotFocus, GetAfmetingPerStukEenheidTextBox.GotFocus, AttachedTextBox.GotFocus, QuantityUnitTextBox.GotFocus, QuantityTextBox.GotFocus, MaterialTextBox.GotFocus, SpaceDetailTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
         PanelTab2PositionManagement()
 
     End Sub
 
-    Private Sub OnTab3Activated(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot6.GotFocus, GetTextBoxSlot7.GotFocus
+    Private Sub OnTab3Activated(sender As System.Object, e As System.EventArgs) Handles LabTextBox.GotFocus, BarcodeTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
         PanelTab3PositionManagement()
 
@@ -289,23 +289,23 @@ Partial Public Class AsbestosInspectionForm
 
         If GetBarcodeScanCompletedTimer.Enabled = True Then
 
-            If GetTextBoxSlot7.Focused = True Then
+            If BarcodeTextBox.Focused = True Then
 
                 ' The key goes to the checksum handler before the Enter test below.
-                DrillingHelpers.HandleChecksumKeyPress(GetTextBoxSlot7, e)
+                DrillingHelpers.HandleChecksumKeyPress(BarcodeTextBox, e)
 
-                ' Enter (character 13) in a non-empty box moves focus to GetButtonSlot4. Enter in
+                ' Enter (character 13) in a non-empty box moves focus to SendToLabButton. Enter in
                 ' an empty box leaves focus where it is.
-                If Asc(e.KeyChar) = 13 And Not GetTextBoxSlot7.Text = "" Then
+                If Asc(e.KeyChar) = 13 And Not BarcodeTextBox.Text = "" Then
 
-                    GetButtonSlot4.Focus()
+                    SendToLabButton.Focus()
 
                 End If
 
-            ElseIf Asc(e.KeyChar) = 13 And GetButtonSlot4.Focused = True Then
+            ElseIf Asc(e.KeyChar) = 13 And SendToLabButton.Focused = True Then
 
-                ' Enter on GetButtonSlot4 sends focus back to GetTextBoxSlot7.
-                GetTextBoxSlot7.Focus()
+                ' Enter on SendToLabButton sends focus back to BarcodeTextBox.
+                BarcodeTextBox.Focus()
 
             End If
 
@@ -315,13 +315,13 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Starts the timer that gates the Enter handling in HandleKeyPressFocus.
     ''' </summary>
-    Private Sub EnableSipInput(sender As System.Object, e As System.EventArgs) Handles GetTextBoxSlot7.TextChanged
+    Private Sub EnableSipInput(sender As System.Object, e As System.EventArgs) Handles BarcodeTextBox.TextChanged
         GetBarcodeScanCompletedTimer.Enabled = True
     End Sub
 
 
     ''' <summary>
-    ''' Stops that timer, so Enter no longer moves focus between GetTextBoxSlot7 and GetButtonSlot4.
+    ''' Stops that timer, so Enter no longer moves focus between BarcodeTextBox and SendToLabButton.
     ''' </summary>
     Private Sub DisableSipInput(sender As System.Object, e As System.EventArgs) Handles BarcodeScanCompletedTimer.Tick
         GetBarcodeScanCompletedTimer.Enabled = False
