@@ -22,8 +22,9 @@ Partial Public Class AsbestosInspectionForm
         ''' Compares the Text of each visible control against a fixed decoded value, and any visible
         ''' control whose text differs marks the form invalid; hidden controls are skipped, so a
         ''' combo hidden by a SwapToPanel handler no longer counts. The text boxes those handlers
-        ''' reveal (AttachedTextBox, 2, 4 and 5) are not among the controls checked here. VB's And does
-        ''' not short-circuit, so Text is read even for hidden controls.
+        ''' reveal (AttachedTextBox, QuantityUnitTextBox, MaterialTextBox and SpaceDetailTextBox) are
+        ''' not among the controls checked here. VB's And does not short-circuit, so Text is read even
+        ''' for hidden controls.
         ''' </summary>
         Private Function ValidateInputs() As Boolean
             Dim blnValid As Boolean = True
