@@ -218,10 +218,10 @@ SetSpaceValues:
             objNewSpace.Name = PhoneBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
-        ' The story prefix depends on the caption of GetEtagePlusMinButton, and the floor text
+        ' The story prefix depends on the caption of EtagePlusMinButton, and the floor text
         ' from AddressBox follows it.
-        If objNewSpace.Story <> (If(GetEtagePlusMinButton.Text = Resources.StringDecoder.GetString(1261223266), [Shared].StringDecoder2.DecodeString(490695055), [Shared].StringDecryptor.DecodeString(1261223247)) & AddressBox.Text) Then
-            objNewSpace.Story = If(GetEtagePlusMinButton.Text = Resources.StringDecoder3.GetString(1261223294), [Shared].StringDecoder.Decode(490695054), [Shared].StringDecoder2.DecodeString(490694948)) & AddressBox.Text
+        If objNewSpace.Story <> (If(EtagePlusMinButton.Text = Resources.StringDecoder.GetString(1261223266), [Shared].StringDecoder2.DecodeString(490695055), [Shared].StringDecryptor.DecodeString(1261223247)) & AddressBox.Text) Then
+            objNewSpace.Story = If(EtagePlusMinButton.Text = Resources.StringDecoder3.GetString(1261223294), [Shared].StringDecoder.Decode(490695054), [Shared].StringDecoder2.DecodeString(490694948)) & AddressBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -446,7 +446,7 @@ EndProcess:
 
     End Sub
 
-    Private Sub OnShowHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles GetDiversenButton.Click
+    Private Sub OnShowHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles DiversenButton.Click
         MsgBox([Shared].StringDecoder3.DecodeString(490695446), MsgBoxStyle.OkOnly, Nothing)
     End Sub
 
@@ -456,7 +456,7 @@ EndProcess:
     ''' the combo is set back to _barcodeCount, with the flag off so that change does not re-enter
     ''' this handler. Example: accepted index 2, user picks 4, validation fails, combo returns to 2.
     ''' </summary>
-    Private Sub OnMaterialSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMateriaalIdComboBox.SelectedIndexChanged
+    Private Sub OnMaterialSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles MateriaalIdComboBox.SelectedIndexChanged
         Dim blnComboBoxTemp As Boolean
         If Not SharedState.blnComboBoxChanged Then GoTo EndHandler
 VerifyData:
@@ -465,9 +465,9 @@ VerifyData:
 SelectMaterial:
         Cursor.Current = Cursors.WaitCursor
         ApplyMaterialName()
-        _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(GetMateriaalIdComboBox.Text), _currentSpace)
+        _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(MateriaalIdComboBox.Text), _currentSpace)
         RefreshDisplay(-1)
-        _barcodeCount = GetMateriaalIdComboBox.SelectedIndex
+        _barcodeCount = MateriaalIdComboBox.SelectedIndex
         Cursor.Current = Cursors.Default
 
 EndHandler:
@@ -476,7 +476,7 @@ EndHandler:
 ResetSelectedIndex:
         blnComboBoxTemp = SharedState.blnComboBoxChanged
         SharedState.blnComboBoxChanged = False
-        GetMateriaalIdComboBox.SelectedIndex = _barcodeCount
+        MateriaalIdComboBox.SelectedIndex = _barcodeCount
         SharedState.blnComboBoxChanged = blnComboBoxTemp
         GoTo EndHandler
 
@@ -493,13 +493,13 @@ ResetSelectedIndex:
         ' validation; EndHandler sets it True on every path.
         SharedState.blnComboBoxChanged = False
         If Not SharedState.blnListBoxChanged Then GoTo EndHandler
-        If GetTab2ToonMateriaalDetailsCheckBox.Checked Then GoTo EndHandler
+        If Tab2ToonMateriaalDetailsCheckBox.Checked Then GoTo EndHandler
         If MaterialDetailsListBox.SelectedIndex <= -1 Then GoTo EndHandler
         If Mid(MaterialDetailsListBox.Text, 1, 1) = [Shared].StringDecryptor.DecodeString(1261223513) Then GoTo EndHandler
 
 SelectMaterial:
-        GetMateriaalIdComboBox.Text = CStr(DrillingHelpers.ParseLabCode(MaterialDetailsListBox.Text))
-        _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(GetMateriaalIdComboBox.Text), _currentSpace)
+        MateriaalIdComboBox.Text = CStr(DrillingHelpers.ParseLabCode(MaterialDetailsListBox.Text))
+        _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(MateriaalIdComboBox.Text), _currentSpace)
         RefreshDisplay(MaterialDetailsListBox.SelectedIndex)
 
 EndHandler:
@@ -510,10 +510,10 @@ EndHandler:
     ''' Writes the name box straight into the selected material; refills done while
     ''' blnTextBoxChanged is False are skipped.
     ''' </summary>
-    Private Sub OnMaterialNameChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GetTab2MateriaalNaamTextBox.TextChanged
+    Private Sub OnMaterialNameChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Tab2MateriaalNaamTextBox.TextChanged
         If Not SharedState.blnTextBoxChanged Then GoTo EndHandler
 SaveRecord:
-        _selectedMaterial.MaterialName = GetTab2MateriaalNaamTextBox.Text
+        _selectedMaterial.MaterialName = Tab2MateriaalNaamTextBox.Text
 EndHandler:
         Menu = _mainMenu
     End Sub
@@ -569,9 +569,9 @@ SetMaterialControls:
         RefreshDisplay(-1)
 RecoverFromNoMaterial:
         ' Records the new selection as the point OnMaterialSelected rolls back to.
-        _barcodeCount = GetMateriaalIdComboBox.SelectedIndex
+        _barcodeCount = MateriaalIdComboBox.SelectedIndex
 ResetDetailsCheckBox:
-        GetTab2ToonMateriaalDetailsCheckBox.Checked = False
+        Tab2ToonMateriaalDetailsCheckBox.Checked = False
 EndHandler:
         SharedState.blnCheckBoxChanged = True
         SharedState.blnComboBoxChanged = True

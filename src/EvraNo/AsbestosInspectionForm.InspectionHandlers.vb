@@ -71,8 +71,8 @@ Partial Public Class AsbestosInspectionForm
                     blnRet = False
                 Else
                     If _currentSpace.Materials Is Nothing Then
-                        GetMateriaalIdComboBox.Items.Add(Global.Resources.StringDecoder3.GetString(1261222997))
-                        GetMateriaalIdComboBox.Text = Global.Resources.StringDecoder.GetString(1261223000)
+                        MateriaalIdComboBox.Items.Add(Global.Resources.StringDecoder3.GetString(1261222997))
+                        MateriaalIdComboBox.Text = Global.Resources.StringDecoder.GetString(1261223000)
 
                         _selectedMaterial = New B2B6DataProjectSC540AsbestosInspectionSpaceMaterial
                         _selectedMaterial.ID = 1
@@ -87,17 +87,17 @@ Partial Public Class AsbestosInspectionForm
                     ' stored in the inspection rather than the earlier reference.
                     _currentSpace = DrillingHelpers.FindSpace(DrillingHelpers.ParseLabCode(ItemList.Text), _currentInspection)
 
-                    If GetTab2MateriaalNaamTextBox.Text = StringDecoder3.DecodeString(490695052) Then
-                        GetTab2MateriaalNaamTextBox.Text = Global.Resources.StringDecoder3.GetString(1261223629)
+                    If Tab2MateriaalNaamTextBox.Text = StringDecoder3.DecodeString(490695052) Then
+                        Tab2MateriaalNaamTextBox.Text = Global.Resources.StringDecoder3.GetString(1261223629)
                     End If
 
                     LoadMaterials(0)
                     ' The combo text filled by LoadMaterials is read back as a material ID. CInt
                     ' throws if that text is not numeric.
-                    _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(GetMateriaalIdComboBox.Text), _currentSpace)
+                    _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(MateriaalIdComboBox.Text), _currentSpace)
                     ClearFieldLabels()
                     MaterialDetailsListBox.Items.Clear()
-                    GetTab2ToonMateriaalDetailsCheckBox.Checked = False
+                    Tab2ToonMateriaalDetailsCheckBox.Checked = False
                     ApplyFieldVisibility(Global.Resources.CharTable.Decrypt(1261223626))
                     RefreshDisplay(-1)
                 End If
@@ -132,7 +132,7 @@ Partial Public Class AsbestosInspectionForm
                     ' keeps the old tab.
                     MsgBox(Global.Resources.CharTable.Decrypt(1261223637), MsgBoxStyle.Exclamation, SharedState.strDialogTitle)
                     ApplyFieldVisibility(StringDecoder.Decode(490695443))
-                    GetDiversenComboBox.Text = StringDecoder2.DecodeString(490695649)
+                    DiversenComboBox.Text = StringDecoder2.DecodeString(490695649)
                     SpaceDetailComboBox.Focus()
                     blnRet = False
                 End If
@@ -286,11 +286,11 @@ Partial Public Class AsbestosInspectionForm
     ''' <summary>
     ''' Flips the button caption between two fixed texts on each click.
     ''' </summary>
-    Private Sub ToggleEditButtonText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetEtagePlusMinButton.Click
-        If GetEtagePlusMinButton.Text = "Inspection Name" Then
-            GetEtagePlusMinButton.Text = "test"
+    Private Sub ToggleEditButtonText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EtagePlusMinButton.Click
+        If EtagePlusMinButton.Text = "Inspection Name" Then
+            EtagePlusMinButton.Text = "test"
         Else
-            GetEtagePlusMinButton.Text = "Inspection Name"
+            EtagePlusMinButton.Text = "Inspection Name"
         End If
     End Sub
 

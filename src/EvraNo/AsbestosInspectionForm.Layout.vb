@@ -16,7 +16,7 @@ Partial Public Class AsbestosInspectionForm
         Me.FooterPanel = New System.Windows.Forms.Panel
         Me.SidePanel = New System.Windows.Forms.Panel
         Me.ContentPanel = New System.Windows.Forms.Panel
-        Me.GetEtagePlusMinButton = New System.Windows.Forms.Button
+        Me.EtagePlusMinButton = New System.Windows.Forms.Button
         Me.AddressBox = New System.Windows.Forms.TextBox
         Me.PhoneBox = New System.Windows.Forms.TextBox
         Me.PhoneLabel = New System.Windows.Forms.Label
@@ -35,21 +35,21 @@ Partial Public Class AsbestosInspectionForm
         Me.StatusLabel = New System.Windows.Forms.Label
         Me.SecondTab = New System.Windows.Forms.TabPage
         Me.DetailPanel = New System.Windows.Forms.Panel
-        Me.GetDiversenButton = New System.Windows.Forms.Button
-        Me.GetMateriaalIdComboBox = New System.Windows.Forms.ComboBox
-        Me.GetTab2MateriaalNaamTextBox = New System.Windows.Forms.TextBox
+        Me.DiversenButton = New System.Windows.Forms.Button
+        Me.MateriaalIdComboBox = New System.Windows.Forms.ComboBox
+        Me.Tab2MateriaalNaamTextBox = New System.Windows.Forms.TextBox
         Me.GetLabel11 = New System.Windows.Forms.Label
         Me.GetLabel12 = New System.Windows.Forms.Label
-        Me.GetDiversenComboBox = New System.Windows.Forms.ComboBox
+        Me.DiversenComboBox = New System.Windows.Forms.ComboBox
         Me.RemoveMiscItemButton = New System.Windows.Forms.Button
         Me.MiscItemActionButton = New System.Windows.Forms.Button
-        Me.GetTab2ToonMateriaalDetailsCheckBox = New System.Windows.Forms.CheckBox
-        Me.GetToelichtingTextBox = New System.Windows.Forms.TextBox
+        Me.Tab2ToonMateriaalDetailsCheckBox = New System.Windows.Forms.CheckBox
+        Me.ToelichtingTextBox = New System.Windows.Forms.TextBox
         Me.GetAfmetingPerStukEenheidTextBox = New System.Windows.Forms.TextBox
         Me.GetAfmetingPerStukEenheidComboBox = New System.Windows.Forms.ComboBox
         Me.GetAfmetingPerStukTextBox = New System.Windows.Forms.TextBox
-        Me.GetMeetmethodeComboBox = New System.Windows.Forms.ComboBox
-        Me.GetConditieComboBox = New System.Windows.Forms.ComboBox
+        Me.MeetmethodeComboBox = New System.Windows.Forms.ComboBox
+        Me.ConditieComboBox = New System.Windows.Forms.ComboBox
         Me.TypeBox = New System.Windows.Forms.ComboBox
         Me.BindingComboBox = New System.Windows.Forms.ComboBox
         Me.QuantityUnitComboBox = New System.Windows.Forms.ComboBox
@@ -159,7 +159,7 @@ Partial Public Class AsbestosInspectionForm
         '
         'ContentPanel
         '
-        Me.ContentPanel.Controls.Add(Me.GetEtagePlusMinButton)
+        Me.ContentPanel.Controls.Add(Me.EtagePlusMinButton)
         Me.ContentPanel.Controls.Add(Me.AddressBox)
         Me.ContentPanel.Controls.Add(Me.PhoneBox)
         Me.ContentPanel.Controls.Add(Me.PhoneLabel)
@@ -180,14 +180,14 @@ Partial Public Class AsbestosInspectionForm
         Me.ContentPanel.Name = Global.[Shared].StringDecoder3.DecodeString(490694749)
         Me.ContentPanel.Size = New System.Drawing.Size(240, 245)
         '
-        'GetEtagePlusMinButton
+        'EtagePlusMinButton
         '
-        Me.GetEtagePlusMinButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Regular)
-        Me.GetEtagePlusMinButton.Location = New System.Drawing.Point(100, 85)
-        Me.GetEtagePlusMinButton.Name = Global.Resources.StringDecoder.GetString(1261223621)
-        Me.GetEtagePlusMinButton.Size = New System.Drawing.Size(15, 21)
-        Me.GetEtagePlusMinButton.TabIndex = 1022
-        Me.GetEtagePlusMinButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694700)
+        Me.EtagePlusMinButton.Font = New System.Drawing.Font(Global.[Shared].StringDecoder3.DecodeString(490695080), 9.0!, System.Drawing.FontStyle.Regular)
+        Me.EtagePlusMinButton.Location = New System.Drawing.Point(100, 85)
+        Me.EtagePlusMinButton.Name = Global.Resources.StringDecoder.GetString(1261223621)
+        Me.EtagePlusMinButton.Size = New System.Drawing.Size(15, 21)
+        Me.EtagePlusMinButton.TabIndex = 1022
+        Me.EtagePlusMinButton.Text = Global.[Shared].StringDecoder3.DecodeString(490694700)
         '
         'AddressBox
         '
@@ -320,21 +320,21 @@ Partial Public Class AsbestosInspectionForm
         '
         'DetailPanel
         '
-        Me.DetailPanel.Controls.Add(Me.GetDiversenButton)
-        Me.DetailPanel.Controls.Add(Me.GetMateriaalIdComboBox)
-        Me.DetailPanel.Controls.Add(Me.GetTab2MateriaalNaamTextBox)
+        Me.DetailPanel.Controls.Add(Me.DiversenButton)
+        Me.DetailPanel.Controls.Add(Me.MateriaalIdComboBox)
+        Me.DetailPanel.Controls.Add(Me.Tab2MateriaalNaamTextBox)
         Me.DetailPanel.Controls.Add(Me.GetLabel11)
         Me.DetailPanel.Controls.Add(Me.GetLabel12)
-        Me.DetailPanel.Controls.Add(Me.GetDiversenComboBox)
+        Me.DetailPanel.Controls.Add(Me.DiversenComboBox)
         Me.DetailPanel.Controls.Add(Me.RemoveMiscItemButton)
         Me.DetailPanel.Controls.Add(Me.MiscItemActionButton)
-        Me.DetailPanel.Controls.Add(Me.GetTab2ToonMateriaalDetailsCheckBox)
-        Me.DetailPanel.Controls.Add(Me.GetToelichtingTextBox)
+        Me.DetailPanel.Controls.Add(Me.Tab2ToonMateriaalDetailsCheckBox)
+        Me.DetailPanel.Controls.Add(Me.ToelichtingTextBox)
         Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukEenheidTextBox)
         Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukEenheidComboBox)
         Me.DetailPanel.Controls.Add(Me.GetAfmetingPerStukTextBox)
-        Me.DetailPanel.Controls.Add(Me.GetMeetmethodeComboBox)
-        Me.DetailPanel.Controls.Add(Me.GetConditieComboBox)
+        Me.DetailPanel.Controls.Add(Me.MeetmethodeComboBox)
+        Me.DetailPanel.Controls.Add(Me.ConditieComboBox)
         Me.DetailPanel.Controls.Add(Me.TypeBox)
         Me.DetailPanel.Controls.Add(Me.BindingComboBox)
         Me.DetailPanel.Controls.Add(Me.QuantityUnitComboBox)
@@ -356,28 +356,28 @@ Partial Public Class AsbestosInspectionForm
         Me.DetailPanel.Name = Global.Resources.StringDecoder.GetString(1261223616)
         Me.DetailPanel.Size = New System.Drawing.Size(240, 245)
         '
-        'GetDiversenButton
+        'DiversenButton
         '
-        Me.GetDiversenButton.Location = New System.Drawing.Point(7, 59)
-        Me.GetDiversenButton.Name = Global.Resources.StringDecoder.GetString(1261223619)
-        Me.GetDiversenButton.Size = New System.Drawing.Size(75, 17)
-        Me.GetDiversenButton.TabIndex = 1080
-        Me.GetDiversenButton.Text = Global.[Shared].StringDecoder3.DecodeString(490695454)
+        Me.DiversenButton.Location = New System.Drawing.Point(7, 59)
+        Me.DiversenButton.Name = Global.Resources.StringDecoder.GetString(1261223619)
+        Me.DiversenButton.Size = New System.Drawing.Size(75, 17)
+        Me.DiversenButton.TabIndex = 1080
+        Me.DiversenButton.Text = Global.[Shared].StringDecoder3.DecodeString(490695454)
         '
-        'GetMateriaalIdComboBox
+        'MateriaalIdComboBox
         '
-        Me.GetMateriaalIdComboBox.Location = New System.Drawing.Point(64, 36)
-        Me.GetMateriaalIdComboBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695658)
-        Me.GetMateriaalIdComboBox.Size = New System.Drawing.Size(46, 22)
-        Me.GetMateriaalIdComboBox.TabIndex = 1114
+        Me.MateriaalIdComboBox.Location = New System.Drawing.Point(64, 36)
+        Me.MateriaalIdComboBox.Name = Global.[Shared].StringDecoder2.DecodeString(490695658)
+        Me.MateriaalIdComboBox.Size = New System.Drawing.Size(46, 22)
+        Me.MateriaalIdComboBox.TabIndex = 1114
         '
-        'GetTab2MateriaalNaamTextBox
+        'Tab2MateriaalNaamTextBox
         '
-        Me.GetTab2MateriaalNaamTextBox.Location = New System.Drawing.Point(160, 36)
-        Me.GetTab2MateriaalNaamTextBox.MaxLength = 100
-        Me.GetTab2MateriaalNaamTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223643)
-        Me.GetTab2MateriaalNaamTextBox.Size = New System.Drawing.Size(72, 21)
-        Me.GetTab2MateriaalNaamTextBox.TabIndex = 1105
+        Me.Tab2MateriaalNaamTextBox.Location = New System.Drawing.Point(160, 36)
+        Me.Tab2MateriaalNaamTextBox.MaxLength = 100
+        Me.Tab2MateriaalNaamTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223643)
+        Me.Tab2MateriaalNaamTextBox.Size = New System.Drawing.Size(72, 21)
+        Me.Tab2MateriaalNaamTextBox.TabIndex = 1105
         '
         'GetLabel11
         '
@@ -394,12 +394,12 @@ Partial Public Class AsbestosInspectionForm
         Me.GetLabel12.Size = New System.Drawing.Size(204, 21)
         Me.GetLabel12.Text = Global.Resources.CharTable.Decrypt(1261223622)
         '
-        'GetDiversenComboBox
+        'DiversenComboBox
         '
-        Me.GetDiversenComboBox.Location = New System.Drawing.Point(111, 56)
-        Me.GetDiversenComboBox.Name = Global.[Shared].StringDecoder3.DecodeString(490695449)
-        Me.GetDiversenComboBox.Size = New System.Drawing.Size(121, 22)
-        Me.GetDiversenComboBox.TabIndex = 1081
+        Me.DiversenComboBox.Location = New System.Drawing.Point(111, 56)
+        Me.DiversenComboBox.Name = Global.[Shared].StringDecoder3.DecodeString(490695449)
+        Me.DiversenComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.DiversenComboBox.TabIndex = 1081
         '
         'RemoveMiscItemButton
         '
@@ -417,24 +417,24 @@ Partial Public Class AsbestosInspectionForm
         Me.MiscItemActionButton.TabIndex = 1055
         Me.MiscItemActionButton.Text = Global.[Shared].StringDecoder.Decode(490694889)
         '
-        'GetTab2ToonMateriaalDetailsCheckBox
+        'Tab2ToonMateriaalDetailsCheckBox
         '
-        Me.GetTab2ToonMateriaalDetailsCheckBox.Location = New System.Drawing.Point(8, 223)
-        Me.GetTab2ToonMateriaalDetailsCheckBox.Name = Global.Resources.StringDecoder.GetString(1261223618)
-        Me.GetTab2ToonMateriaalDetailsCheckBox.Size = New System.Drawing.Size(225, 20)
-        Me.GetTab2ToonMateriaalDetailsCheckBox.TabIndex = 1100
-        Me.GetTab2ToonMateriaalDetailsCheckBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261223471)
-        Me.GetTab2ToonMateriaalDetailsCheckBox.Visible = False
+        Me.Tab2ToonMateriaalDetailsCheckBox.Location = New System.Drawing.Point(8, 223)
+        Me.Tab2ToonMateriaalDetailsCheckBox.Name = Global.Resources.StringDecoder.GetString(1261223618)
+        Me.Tab2ToonMateriaalDetailsCheckBox.Size = New System.Drawing.Size(225, 20)
+        Me.Tab2ToonMateriaalDetailsCheckBox.TabIndex = 1100
+        Me.Tab2ToonMateriaalDetailsCheckBox.Text = Global.[Shared].StringDecryptor.DecodeString(1261223471)
+        Me.Tab2ToonMateriaalDetailsCheckBox.Visible = False
         '
-        'GetToelichtingTextBox
+        'ToelichtingTextBox
         '
-        Me.GetToelichtingTextBox.Location = New System.Drawing.Point(3, 107)
-        Me.GetToelichtingTextBox.MaxLength = 1000
-        Me.GetToelichtingTextBox.Multiline = True
-        Me.GetToelichtingTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223653)
-        Me.GetToelichtingTextBox.Size = New System.Drawing.Size(233, 114)
-        Me.GetToelichtingTextBox.TabIndex = 1099
-        Me.GetToelichtingTextBox.Visible = False
+        Me.ToelichtingTextBox.Location = New System.Drawing.Point(3, 107)
+        Me.ToelichtingTextBox.MaxLength = 1000
+        Me.ToelichtingTextBox.Multiline = True
+        Me.ToelichtingTextBox.Name = Global.Resources.StringDecoder2.Decode(1261223653)
+        Me.ToelichtingTextBox.Size = New System.Drawing.Size(233, 114)
+        Me.ToelichtingTextBox.TabIndex = 1099
+        Me.ToelichtingTextBox.Visible = False
         '
         'GetAfmetingPerStukEenheidTextBox
         '
@@ -462,21 +462,21 @@ Partial Public Class AsbestosInspectionForm
         Me.GetAfmetingPerStukTextBox.TabIndex = 1090
         Me.GetAfmetingPerStukTextBox.Visible = False
         '
-        'GetMeetmethodeComboBox
+        'MeetmethodeComboBox
         '
-        Me.GetMeetmethodeComboBox.Location = New System.Drawing.Point(111, 75)
-        Me.GetMeetmethodeComboBox.Name = Global.Resources.CharTable.Decrypt(1261223616)
-        Me.GetMeetmethodeComboBox.Size = New System.Drawing.Size(121, 22)
-        Me.GetMeetmethodeComboBox.TabIndex = 1089
-        Me.GetMeetmethodeComboBox.Visible = False
+        Me.MeetmethodeComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.MeetmethodeComboBox.Name = Global.Resources.CharTable.Decrypt(1261223616)
+        Me.MeetmethodeComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.MeetmethodeComboBox.TabIndex = 1089
+        Me.MeetmethodeComboBox.Visible = False
         '
-        'GetConditieComboBox
+        'ConditieComboBox
         '
-        Me.GetConditieComboBox.Location = New System.Drawing.Point(111, 75)
-        Me.GetConditieComboBox.Name = Global.Resources.StringDecoder2.Decode(1261223655)
-        Me.GetConditieComboBox.Size = New System.Drawing.Size(121, 22)
-        Me.GetConditieComboBox.TabIndex = 1073
-        Me.GetConditieComboBox.Visible = False
+        Me.ConditieComboBox.Location = New System.Drawing.Point(111, 75)
+        Me.ConditieComboBox.Name = Global.Resources.StringDecoder2.Decode(1261223655)
+        Me.ConditieComboBox.Size = New System.Drawing.Size(121, 22)
+        Me.ConditieComboBox.TabIndex = 1073
+        Me.ConditieComboBox.Visible = False
         '
         'TypeBox
         '
@@ -804,7 +804,7 @@ Partial Public Class AsbestosInspectionForm
     Friend WithEvents FooterPanel As System.Windows.Forms.Panel
     Friend WithEvents SidePanel As System.Windows.Forms.Panel
     Friend WithEvents ContentPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetEtagePlusMinButton As System.Windows.Forms.Button
+    Friend WithEvents EtagePlusMinButton As System.Windows.Forms.Button
     Friend WithEvents AddressBox As System.Windows.Forms.TextBox
     Friend WithEvents PhoneBox As System.Windows.Forms.TextBox
     Friend WithEvents PhoneLabel As System.Windows.Forms.Label
@@ -823,21 +823,21 @@ Partial Public Class AsbestosInspectionForm
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents SecondTab As System.Windows.Forms.TabPage
     Friend WithEvents DetailPanel As System.Windows.Forms.Panel
-    Friend WithEvents GetDiversenButton As System.Windows.Forms.Button
-    Friend WithEvents GetMateriaalIdComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents GetTab2MateriaalNaamTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DiversenButton As System.Windows.Forms.Button
+    Friend WithEvents MateriaalIdComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Tab2MateriaalNaamTextBox As System.Windows.Forms.TextBox
     Friend WithEvents GetLabel11 As System.Windows.Forms.Label
     Friend WithEvents GetLabel12 As System.Windows.Forms.Label
-    Friend WithEvents GetDiversenComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents DiversenComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents RemoveMiscItemButton As System.Windows.Forms.Button
     Friend WithEvents MiscItemActionButton As System.Windows.Forms.Button
-    Friend WithEvents GetTab2ToonMateriaalDetailsCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents GetToelichtingTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Tab2ToonMateriaalDetailsCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ToelichtingTextBox As System.Windows.Forms.TextBox
     Friend WithEvents GetAfmetingPerStukEenheidTextBox As System.Windows.Forms.TextBox
     Friend WithEvents GetAfmetingPerStukEenheidComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents GetAfmetingPerStukTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents GetMeetmethodeComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents GetConditieComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MeetmethodeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents ConditieComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents TypeBox As System.Windows.Forms.ComboBox
     Friend WithEvents BindingComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents QuantityUnitComboBox As System.Windows.Forms.ComboBox

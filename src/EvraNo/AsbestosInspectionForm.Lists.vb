@@ -128,7 +128,7 @@ Partial Public Class AsbestosInspectionForm
 2:
         Tab2SpaceNameLabel.Text = Resources.StringDecoder3.GetString(1261222982)
 1:
-        GetTab2MateriaalNaamTextBox.Text = Resources.StringDecoder.GetString(1261222976)
+        Tab2MateriaalNaamTextBox.Text = Resources.StringDecoder.GetString(1261222976)
         ' Runs after the three fixed texts are set, so anything it does to field labels comes
         ' last.
         ClearFieldLabels()
@@ -140,16 +140,16 @@ Partial Public Class AsbestosInspectionForm
     ''' </summary>
     Private Sub FillLookupItems()
 
-        GetDiversenComboBox.Items.Add([Shared].StringDecoder.Decode(490694665))
-        GetDiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223555))
-        GetDiversenComboBox.Items.Add(Resources.StringDecoder.GetString(1261223644))
-        GetDiversenComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223486))
-        GetDiversenComboBox.Items.Add([Shared].StringDecoder.Decode(490695462))
-        GetDiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223554))
-        GetDiversenComboBox.Items.Add(Resources.StringDecoder.GetString(1261223647))
-        GetDiversenComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223481))
-        GetDiversenComboBox.Items.Add([Shared].StringDecoder.Decode(490695457))
-        GetDiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223657))
+        DiversenComboBox.Items.Add([Shared].StringDecoder.Decode(490694665))
+        DiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223555))
+        DiversenComboBox.Items.Add(Resources.StringDecoder.GetString(1261223644))
+        DiversenComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223486))
+        DiversenComboBox.Items.Add([Shared].StringDecoder.Decode(490695462))
+        DiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223554))
+        DiversenComboBox.Items.Add(Resources.StringDecoder.GetString(1261223647))
+        DiversenComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223481))
+        DiversenComboBox.Items.Add([Shared].StringDecoder.Decode(490695457))
+        DiversenComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223657))
         ' Category list; the entries added here are the texts that LoadTypeOptions compares
         ' against to choose the type entries.
         SpaceDetailComboBox.Items.Add(Resources.StringDecoder.GetString(1261222976))
@@ -196,19 +196,19 @@ Partial Public Class AsbestosInspectionForm
         TypeBox.Items.Add(Resources.StringDecoder.GetString(1261223135))
         ' Condition list; its first entry uses the same text as the inspection label start text
         ' set in SetCaptions.
-        GetConditieComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261222979))
-        GetConditieComboBox.Items.Add([Shared].StringDecoder.Decode(490695483))
-        GetConditieComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223562))
-        GetConditieComboBox.Items.Add(Resources.StringDecoder.GetString(1261223655))
+        ConditieComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261222979))
+        ConditieComboBox.Items.Add([Shared].StringDecoder.Decode(490695483))
+        ConditieComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223562))
+        ConditieComboBox.Items.Add(Resources.StringDecoder.GetString(1261223655))
         QuantityUnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261222979))
         QuantityUnitComboBox.Items.Add([Shared].StringDecoder.Decode(490695482))
         QuantityUnitComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223573))
         QuantityUnitComboBox.Items.Add(Resources.StringDecoder.GetString(1261223654))
         QuantityUnitComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223619))
         QuantityUnitComboBox.Items.Add([Shared].StringDecoder.Decode(490695074))
-        GetMeetmethodeComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223572))
-        GetMeetmethodeComboBox.Items.Add(Resources.StringDecoder.GetString(1261223649))
-        GetMeetmethodeComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223618))
+        MeetmethodeComboBox.Items.Add(Resources.StringDecoder2.Decode(1261223572))
+        MeetmethodeComboBox.Items.Add(Resources.StringDecoder.GetString(1261223649))
+        MeetmethodeComboBox.Items.Add([Shared].StringDecryptor.DecodeString(1261223618))
 
     End Sub
 
@@ -219,7 +219,7 @@ Partial Public Class AsbestosInspectionForm
     ''' </summary>
     Private Sub LoadMaterials(ByVal intIdx As Integer)
         ' Cleared on every call so IDs from a previously shown room do not remain.
-        GetMateriaalIdComboBox.Items.Clear()
+        MateriaalIdComboBox.Items.Clear()
         ' A room without a material collection leaves the list empty, and then only -1 is a valid
         ' index.
         If _currentSpace.Materials IsNot Nothing Then
@@ -228,13 +228,13 @@ Partial Public Class AsbestosInspectionForm
 29:
                 ' Only the ID is stored, so the list position is the link back to the material in
                 ' the room's collection.
-                GetMateriaalIdComboBox.Items.Add(ru.ID)
+                MateriaalIdComboBox.Items.Add(ru.ID)
 1:
             Next
         End If
         ' Setting the index after the list is filled means the selection refers to the new
         ' entries; for example, with three materials intIdx 2 selects the last one.
-        GetMateriaalIdComboBox.SelectedIndex = intIdx
+        MateriaalIdComboBox.SelectedIndex = intIdx
     End Sub
 
     ''' <summary>
@@ -390,11 +390,11 @@ Partial Public Class AsbestosInspectionForm
         Tab2SpaceNameLabel.Text = _currentSpace.ID & Resources.CharTable.Decrypt(1261223368) & _currentSpace.Name
 14:
         ' Shows the name of the selected material, replacing the start text set by SetCaptions.
-        GetTab2MateriaalNaamTextBox.Text = _selectedMaterial.MaterialName
+        Tab2MateriaalNaamTextBox.Text = _selectedMaterial.MaterialName
 8:
-        ' Sets the text of GetDiversenComboBox directly, independent of which of its list entries
+        ' Sets the text of DiversenComboBox directly, independent of which of its list entries
         ' is selected.
-        GetDiversenComboBox.Text = Resources.CharTable.Decrypt(1261223626)
+        DiversenComboBox.Text = Resources.CharTable.Decrypt(1261223626)
 7:
         ' Any value of -1 or below is passed on as -1, larger values unchanged; for example -5
         ' becomes -1 and 3 stays 3, so leaving out the argument passes -1.

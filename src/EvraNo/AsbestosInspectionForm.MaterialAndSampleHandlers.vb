@@ -56,9 +56,9 @@ Partial Public Class AsbestosInspectionForm
 
                     ' CInt needs the combo to show a numeric ID once LoadMaterials(0) has run;
                     ' non-numeric text raises InvalidCastException.
-                    _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(GetMateriaalIdComboBox.Text), _currentSpace)
+                    _selectedMaterial = DrillingHelpers.FindMaterialById(CInt(MateriaalIdComboBox.Text), _currentSpace)
                     RefreshDisplay(-1)
-                    _barcodeCount = GetMateriaalIdComboBox.SelectedIndex
+                    _barcodeCount = MateriaalIdComboBox.SelectedIndex
 
                     If MaterialDetailsListBox.Items.Count > 0 Then
                         MaterialDetailsListBox.SelectedIndex = 0
@@ -83,9 +83,9 @@ Partial Public Class AsbestosInspectionForm
 
         ' DrillingHelpers.MarkDataChanged is only called when the text really differs, so leaving
         ' a name unchanged does not flag the data as modified.
-        If _selectedMaterial.MaterialName <> GetTab2MateriaalNaamTextBox.Text Then
+        If _selectedMaterial.MaterialName <> Tab2MateriaalNaamTextBox.Text Then
 
-            _selectedMaterial.MaterialName = GetTab2MateriaalNaamTextBox.Text
+            _selectedMaterial.MaterialName = Tab2MateriaalNaamTextBox.Text
 
             DrillingHelpers.MarkDataChanged()
 
@@ -110,11 +110,11 @@ Partial Public Class AsbestosInspectionForm
         Dim intCount As Integer
 
         ' Both flags are lowered for the whole commit, because the code below rewrites
-        ' GetDiversenComboBox.Text and repopulates lists.
+        ' DiversenComboBox.Text and repopulates lists.
         blnListBoxChanged = False
         blnComboBoxChanged = False
 
-        If ValidateChoice(GetDiversenComboBox.Text) Then
+        If ValidateChoice(DiversenComboBox.Text) Then
 
             ' A space without materials gets a fresh material before any field is written. If
             ' GetMaxMaterialId returns 3, the new ID is 4 and Material reads "Material 4". When
@@ -132,44 +132,44 @@ Partial Public Class AsbestosInspectionForm
 
             End If
 
-            ' Each test compares the category chosen in GetDiversenComboBox, so one commit writes
+            ' Each test compares the category chosen in DiversenComboBox, so one commit writes
             ' only the property for that category.
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695441) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695441) Then
                 _selectedMaterial.SpaceDetail = SpaceDetailComboBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695440) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695440) Then
                 _selectedMaterial.Material = MaterialComboBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695443) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695443) Then
                 _selectedMaterial.Binding = BindingComboBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695442) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695442) Then
                 _selectedMaterial.Attached = TypeBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695469) Then
-                _selectedMaterial.Condition = GetConditieComboBox.Text
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695469) Then
+                _selectedMaterial.Condition = ConditieComboBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695468) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695468) Then
                 _selectedMaterial.Quantity = QuantityTextBox.Text
             End If
 
             ' Both Quantity and QuanityUnit are written for the same category, so one commit
             ' stores the amount and its unit together.
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695468) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695468) Then
                 _selectedMaterial.QuanityUnit = QuantityUnitComboBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695471) Then
-                _selectedMaterial.MeasurementMethod = GetMeetmethodeComboBox.Text
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695471) Then
+                _selectedMaterial.MeasurementMethod = MeetmethodeComboBox.Text
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695470) Then
-                _selectedMaterial.Remark = GetToelichtingTextBox.Text
+            If DiversenComboBox.Text = [Shared].StringDecoder3.DecodeString(490695470) Then
+                _selectedMaterial.Remark = ToelichtingTextBox.Text
             End If
 
             ' The field list is rebuilt from the updated material before the category advances, so
@@ -178,36 +178,36 @@ Partial Public Class AsbestosInspectionForm
 
             ' These replacements run in sequence, not as ElseIf. If one assignment yields text
             ' that a later test matches, that later replacement also fires in the same pass.
-            If GetDiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223627) Then
-                GetDiversenComboBox.Text = [Shared].StringDecoder.Decode(490694665)
+            If DiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223627) Then
+                DiversenComboBox.Text = [Shared].StringDecoder.Decode(490694665)
             End If
 
-            If GetDiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223661) Then
-                GetDiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223477)
+            If DiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223661) Then
+                DiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223477)
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder.Decode(490695442) Then
-                GetDiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223626)
+            If DiversenComboBox.Text = [Shared].StringDecoder.Decode(490695442) Then
+                DiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223626)
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223476) Then
-                GetDiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223660)
+            If DiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223476) Then
+                DiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223660)
             End If
 
-            If GetDiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223637) Then
-                GetDiversenComboBox.Text = [Shared].StringDecoder.Decode(490695469)
+            If DiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223637) Then
+                DiversenComboBox.Text = [Shared].StringDecoder.Decode(490695469)
             End If
 
-            If GetDiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223663) Then
-                GetDiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223479)
+            If DiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223663) Then
+                DiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223479)
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecoder.Decode(490695468) Then
-                GetDiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223636)
+            If DiversenComboBox.Text = [Shared].StringDecoder.Decode(490695468) Then
+                DiversenComboBox.Text = Global.Resources.StringDecoder.GetString(1261223636)
             End If
 
-            If GetDiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223478) Then
-                GetDiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223662)
+            If DiversenComboBox.Text = [Shared].StringDecryptor.DecodeString(1261223478) Then
+                DiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223662)
             End If
 
             ' The fields are loaded again for whatever category text the replacements left behind.
@@ -220,7 +220,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetDiversenComboBox.SelectedIndexChanged
+    Private Sub OnCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiversenComboBox.SelectedIndexChanged
 
         ' The blnComboBoxChanged guard makes the handler ignore changes made while another handler
         ' is rebuilding the controls.
@@ -230,7 +230,7 @@ Partial Public Class AsbestosInspectionForm
 
             ' For one category the visibility is fixed to a constant layout instead of reloading
             ' the material fields.
-            If GetDiversenComboBox.Text = [Shared].StringDecoder.Decode(490694665) Then
+            If DiversenComboBox.Text = [Shared].StringDecoder.Decode(490694665) Then
 
                 ApplyFieldVisibility([Shared].StringDecoder3.DecodeString(490694876))
 
@@ -251,10 +251,10 @@ Partial Public Class AsbestosInspectionForm
         ListMaterialFields(_selectedMaterial)
 
         ' ApplyFieldVisibility is driven by the category text, so the input controls shown always
-        ' match the current GetDiversenComboBox selection.
-        ApplyFieldVisibility(GetDiversenComboBox.Text)
+        ' match the current DiversenComboBox selection.
+        ApplyFieldVisibility(DiversenComboBox.Text)
 
-        If GetDiversenComboBox.Text = Global.Resources.StringDecoder3.GetString(1261223624) Then
+        If DiversenComboBox.Text = Global.Resources.StringDecoder3.GetString(1261223624) Then
 
             ' For this category the type options are taken from the material's stored SpaceDetail,
             ' not from the combo as in OnSpaceSelectionChanged.
@@ -262,31 +262,31 @@ Partial Public Class AsbestosInspectionForm
 
         End If
 
-        If GetDiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223657) Then
+        If DiversenComboBox.Text = Global.Resources.StringDecoder2.Decode(1261223657) Then
 
             ' For this category focus goes to the remark box and it is filled from the stored
             ' Remark, so the user edits the saved text.
-            GetToelichtingTextBox.Focus()
-            GetToelichtingTextBox.Text = _selectedMaterial.Remark
+            ToelichtingTextBox.Focus()
+            ToelichtingTextBox.Text = _selectedMaterial.Remark
 
         End If
 
     End Sub
 
-    Private Sub OnNewRecordToggled(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetTab2ToonMateriaalDetailsCheckBox.CheckStateChanged
+    Private Sub OnNewRecordToggled(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab2ToonMateriaalDetailsCheckBox.CheckStateChanged
 
         ' When checked, the selected material's fields are listed. When unchecked, all materials
         ' of the space are listed again, passing -1 to LoadSpaceMaterials, and the caption is
         ' switched to match the state.
-        If GetTab2ToonMateriaalDetailsCheckBox.Checked Then
+        If Tab2ToonMateriaalDetailsCheckBox.Checked Then
 
-            GetTab2ToonMateriaalDetailsCheckBox.Text = Global.Resources.CharTable.Decrypt(1261223639)
+            Tab2ToonMateriaalDetailsCheckBox.Text = Global.Resources.CharTable.Decrypt(1261223639)
             ListMaterialFields(_selectedMaterial)
 
         Else
 
             LoadSpaceMaterials(_currentSpace, -1)
-            GetTab2ToonMateriaalDetailsCheckBox.Text = Global.Resources.StringDecoder.GetString(1261223639)
+            Tab2ToonMateriaalDetailsCheckBox.Text = Global.Resources.StringDecoder.GetString(1261223639)
 
         End If
 
@@ -294,11 +294,11 @@ Partial Public Class AsbestosInspectionForm
 
     Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveMiscItemButton.Click
 
-        GetDiversenComboBox.Text = [Shared].StringDecoder2.DecodeString(490695648)
+        DiversenComboBox.Text = [Shared].StringDecoder2.DecodeString(490695648)
         ' The field labels are cleared after the category is reset, and focus is returned so the
         ' user can pick a category again.
         ClearFieldLabels()
-        GetDiversenComboBox.Focus()
+        DiversenComboBox.Focus()
 
     End Sub
 

@@ -128,11 +128,11 @@ Partial Public Class AsbestosInspectionForm
         If strItem = Global.Resources.StringDecoder3.GetString(1261223211) Then
             MiscItemActionButton().Visible = False
             RemoveMiscItemButton().Visible = False
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = True
+            Tab2ToonMateriaalDetailsCheckBox().Visible = True
         End If
         If strItem = Global.[Shared].StringDecryptor.DecodeString(1261223478) Then
             SpaceDetailComboBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             ' The two tests run in sequence, and the second can override the first. Example: a
             ' value that equals the first comparison value but not the second first hides
             ' RemoveMiscItemButton and sets a text. The Else branch then shows both buttons and replaces
@@ -152,7 +152,7 @@ Partial Public Class AsbestosInspectionForm
         End If
         If strItem = Global.[Shared].StringDecoder2.DecodeString(490695452) Then
             MaterialComboBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Material = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.[Shared].StringDecoder.Decode(490694889)
@@ -169,7 +169,7 @@ Partial Public Class AsbestosInspectionForm
         ' second combo box as its editor.
         If strItem = Global.[Shared].StringDecoder.Decode(490695499) Then
             BindingComboBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Binding = Global.Resources.StringDecoder2.Decode(1261222983) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
@@ -186,7 +186,7 @@ Partial Public Class AsbestosInspectionForm
         ' pattern.
         If strItem = Global.[Shared].StringDecoder3.DecodeString(490695442) Then
             TypeBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Attached = Global.Resources.CharTable.Decrypt(1261222980) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.Resources.StringDecoder2.Decode(1261223373)
@@ -200,8 +200,8 @@ Partial Public Class AsbestosInspectionForm
             End If
         End If
         If strItem = Global.Resources.StringDecoder2.Decode(1261223554) Then
-            GetConditieComboBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            ConditieComboBox().Visible = True
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Condition = Global.Resources.StringDecoder.GetString(1261222976) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.Resources.CharTable.Decrypt(1261223369)
@@ -219,7 +219,7 @@ Partial Public Class AsbestosInspectionForm
         If strItem = Global.Resources.CharTable.Decrypt(1261223655) Then
             QuantityTextBox().Visible = True
             QuantityUnitComboBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Quantity = Global.[Shared].StringDecoder.Decode(490695054) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.[Shared].StringDecoder2.DecodeString(490694883)
@@ -233,8 +233,8 @@ Partial Public Class AsbestosInspectionForm
             End If
         End If
         If strItem = Global.[Shared].StringDecoder2.DecodeString(490695455) Then
-            GetMeetmethodeComboBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            MeetmethodeComboBox().Visible = True
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.MeasurementMethod = Global.[Shared].StringDecoder3.DecodeString(490695052) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.[Shared].StringDecoder.Decode(490694889)
@@ -250,8 +250,8 @@ Partial Public Class AsbestosInspectionForm
         ' Remark is edited through a free-text box rather than a combo box; the button logic
         ' follows the same two-step pattern.
         If strItem = Global.[Shared].StringDecoder.Decode(490695498) Then
-            GetToelichtingTextBox().Visible = True
-            GetTab2ToonMateriaalDetailsCheckBox().Visible = False
+            ToelichtingTextBox().Visible = True
+            Tab2ToonMateriaalDetailsCheckBox().Visible = False
             If _selectedMaterial.Remark = Global.Resources.StringDecoder2.Decode(1261222983) Then
                 MiscItemActionButton().Visible = True
                 MiscItemActionButton().Text = Global.[Shared].StringDecoder3.DecodeString(490694670)
@@ -282,22 +282,22 @@ Partial Public Class AsbestosInspectionForm
         TypeBox().Visible = False
         AttachedTextBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
         AttachedTextBox().Visible = False
-        GetConditieComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
-        GetConditieComboBox().Visible = False
+        ConditieComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
+        ConditieComboBox().Visible = False
         QuantityTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
         QuantityTextBox().Visible = False
         QuantityUnitComboBox().Text = Global.Resources.StringDecoder.GetString(1261222976)
         QuantityUnitComboBox().Visible = False
         QuantityUnitTextBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
         QuantityUnitTextBox().Visible = False
-        GetMeetmethodeComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
-        GetMeetmethodeComboBox().Visible = False
+        MeetmethodeComboBox().Text = Global.[Shared].StringDecoder.Decode(490695054)
+        MeetmethodeComboBox().Visible = False
         GetAfmetingPerStukTextBox().Text = Global.Resources.StringDecoder2.Decode(1261222983)
         GetAfmetingPerStukTextBox().Visible = False
         GetAfmetingPerStukEenheidComboBox().Text = Global.Resources.StringDecoder.GetString(1261222976)
         GetAfmetingPerStukEenheidComboBox().Visible = False
-        GetToelichtingTextBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
-        GetToelichtingTextBox().Visible = False
+        ToelichtingTextBox().Text = Global.[Shared].StringDecryptor.DecodeString(1261222979)
+        ToelichtingTextBox().Visible = False
     End Sub
     ''' <summary>
     ''' Empties the second, third and fourth list boxes and resets the text box's text. It also

@@ -4,20 +4,6 @@ Namespace EvraNo
 Partial Public Class AsbestosInspectionForm
     Inherits Form
 
-    ''' <summary>
-    ''' The checks and swaps below reach the controls InitializeComponent creates under their
-    ''' names without the Get prefix.
-    ''' </summary>
-    Friend Function ConditieComboBox() As ComboBox
-        Return GetConditieComboBox
-    End Function
-    Friend Function MeetmethodeComboBox() As ComboBox
-        Return GetMeetmethodeComboBox
-    End Function
-    Friend Function Tab2MateriaalNaamTextBox() As TextBox
-        Return GetTab2MateriaalNaamTextBox
-    End Function
-
         ''' <summary>
         ''' Compares the Text of each visible control against a fixed decoded value, and any visible
         ''' control whose text differs marks the form invalid; hidden controls are skipped, so a

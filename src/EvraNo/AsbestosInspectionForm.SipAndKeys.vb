@@ -155,7 +155,7 @@ Partial Public Class AsbestosInspectionForm
 
     End Sub
 
-    Private Sub OnTab2Activated(sender As System.Object, e As System.EventArgs) Handles GetTab2MateriaalNaamTextBox.GotFocus, GetToelichtingTextBox.GotFocus, GetAfmetingPerStukTextBox.GotFocus, GetAfmetingPerStukEenheidTextBox.GotFocus, AttachedTextBox.GotFocus, QuantityUnitTextBox.GotFocus, QuantityTextBox.GotFocus, MaterialTextBox.GotFocus, SpaceDetailTextBox.GotFocus
+    Private Sub OnTab2Activated(sender As System.Object, e As System.EventArgs) Handles Tab2MateriaalNaamTextBox.GotFocus, ToelichtingTextBox.GotFocus, GetAfmetingPerStukTextBox.GotFocus, GetAfmetingPerStukEenheidTextBox.GotFocus, AttachedTextBox.GotFocus, QuantityUnitTextBox.GotFocus, QuantityTextBox.GotFocus, MaterialTextBox.GotFocus, SpaceDetailTextBox.GotFocus
         DrillingHelpers.EnableSipLayout(Me, HeaderPanel)
         PanelTab2PositionManagement()
 
