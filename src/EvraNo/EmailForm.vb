@@ -157,7 +157,7 @@ Public Class EmailForm
         ToComboBox.Items.Add(strEmailDB(ii, 0))
       End If
     Next ii
-    ' This text must match the one cboCboComboBoxProcessTextField compares against, or choosing it
+    ' This text must match the one cboToComboBoxProcessTextField compares against, or choosing it
     ' will not open the To text box.
     ToComboBox.Items.Add(My.Resources.Translations.strTxtC_Text_A)
 
@@ -540,7 +540,7 @@ Public Class EmailForm
   Private Sub TextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
       Handles BodyTextBox.GotFocus, ToTextBox.GotFocus, CcTextBox.GotFocus, SubjectTextBox.GotFocus
     ' ToTextBox and CcTextBox are visible only while an address is being typed; when focus leaves
-    ' ToTextBox, this and cboComboBoxProcessTextBox both run.
+    ' ToTextBox, this and txtTo_LostFocus both run.
     DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
   End Sub
 
@@ -609,7 +609,7 @@ Public Class EmailForm
     End If
   End Sub
 
-  Private Sub cboCboComboBoxProcessTextField(ByVal sender As Object, ByVal e As System.EventArgs) _
+  Private Sub cboToComboBoxProcessTextField(ByVal sender As Object, ByVal e As System.EventArgs) _
    Handles ToComboBox.SelectedIndexChanged
     '
     Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -686,7 +686,7 @@ Public Class EmailForm
     Menu = MainMenu1
   End Sub
 
-  Private Sub cboComboBoxProcessTextBox(ByVal sender As Object, ByVal e As System.EventArgs) _
+  Private Sub txtTo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
       Handles ToTextBox.LostFocus
     ' The flag is cleared because Items.Clear, Items.Add and SelectedItem below raise
     ' SelectedIndexChanged, and that handler must not swap controls in the middle of this one. The
