@@ -116,7 +116,7 @@ Public Class frmA11
     ''' Saves into the in-memory record first and then asks MainForm2 to write the project. It does
     ''' not convert empty fields to Nothing, unlike closing.
     ''' </summary>
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
+    Private Sub cmdBestandOpslaan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBestandOpslaan.Click
         If FormValidationA11() = True Then
             SaveActiveRecord()
             ''formopslaan
