@@ -264,7 +264,7 @@ Public Class EmailForm
       If SubjectTextBox.Text = "" Then
         answer = DrillingHelpers.CloseMessagePanel(Me, My.Resources.Translations.Email_weer_ingevuld, _
                                                    My.Resources.Translations.Aanverzoek_klaar_te_verzenden, SharedState.strDialogTitle)
-        If answer = 2 Or answer = 7 Then
+        If answer = MsgBoxResult.Cancel Or answer = MsgBoxResult.No Then
           SubjectTextBox.Focus()
           bCommandResult = False
         End If
@@ -294,11 +294,11 @@ Public Class EmailForm
                                                  My.Resources.Translations.Uw_email_ingevuld, SharedState.strDialogTitle)
       ' 2 and 7 are MsgBoxResult Cancel and No, which keep the form open; 6 (Yes) allows closing.
       ' Any other value keeps the default of True.
-      If answer = 2 Or answer = 7 Then
+      If answer = MsgBoxResult.Cancel Or answer = MsgBoxResult.No Then
         BackgroundPanel.Focus()
         bCommandResult = False
       End If
-      If answer = 6 Then
+      If answer = MsgBoxResult.Yes Then
         bCommandResult = True
       End If
     End If
