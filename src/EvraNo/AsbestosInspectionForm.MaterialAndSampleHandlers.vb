@@ -21,9 +21,9 @@ Partial Public Class AsbestosInspectionForm
 
             ' Results 2 and 7 leave the data untouched. Only 6 goes on to remove the material. Any
             ' other value skips both branches, but blnTextBoxChanged is still restored.
-            If Not (dblResult = 2 Or dblResult = 7) Then
+            If Not (dblResult = DialogResult.Cancel Or dblResult = DialogResult.No) Then
 
-                If dblResult = 6 Then
+                If dblResult = DialogResult.Yes Then
 
                     System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 

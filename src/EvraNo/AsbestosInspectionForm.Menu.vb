@@ -38,7 +38,7 @@ Partial Public Class AsbestosInspectionForm
 
             ' Preset to the value the deletion test accepts. When the barcode is not found in the
             ' project, no prompt is shown and the deletion attempt goes ahead.
-            intAnswer = 6
+            intAnswer = DialogResult.Yes
 
             If [Shared].DrillingHelpers.ProjectContainsBarcode(strBarcode, curProject) Then
                 ' Confirm to delete
@@ -49,7 +49,7 @@ Partial Public Class AsbestosInspectionForm
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             End If
 
-            If intAnswer = 6 Then
+            If intAnswer = DialogResult.Yes Then
                 bcsBarcodeSamples = _selectedMaterial.BarcodeSamples
                 ' Linear scan by barcode text. Exit For stops at the first match, so if two
                 ' samples share a barcode only the earlier one is removed per click. An empty
