@@ -65,7 +65,7 @@ Partial Public Class AsbestosInspectionForm
                 If Not _isEditing Then
                     ' A True result keeps blnValid True and records _duplicateWarned; a False
                     ' result is the failing branch below.
-                    If DrillingHelpers.MaterialExistsInSpace(Tab2MateriaalNaamTextBox.Text, _selectedMaterial, _currentSpace) Then
+                    If DrillingHelpers.IsMaterialNameFreeInSpace(Tab2MateriaalNaamTextBox.Text, _selectedMaterial, _currentSpace) Then
                         _duplicateWarned = True
                     Else
                         ' The message is the typed name placed between two decoded pieces, e.g.

@@ -819,10 +819,10 @@ Public Class LevelingVolumeForm
             Next
         End If
 
-        ' When IsLabAllowed returns False for the creation date and first sample taker, a template
+        ' When IsRecordLocked returns False for the creation date and first sample taker, a template
         ' is built. It holds only the identity, sample-taker and unit fields and the default name
         ' for this ID.
-        If Not DrillingHelpers.IsLabAllowed(DrillingHelpers.ParseDateSafe(curGroundworkVolumeMeasurement.IdCreationDate), curGroundworkVolumeMeasurement.Sampletaker1) Then
+        If Not DrillingHelpers.IsRecordLocked(DrillingHelpers.ParseDateSafe(curGroundworkVolumeMeasurement.IdCreationDate), curGroundworkVolumeMeasurement.Sampletaker1) Then
             grVolumeMeting = New B2B6DataProjectGroundworkVolumeMeasurement
             grVolumeMeting.ID = curGroundworkVolumeMeasurement.ID
             grVolumeMeting.IdCreationDate = curGroundworkVolumeMeasurement.IdCreationDate

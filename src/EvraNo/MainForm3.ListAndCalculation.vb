@@ -39,7 +39,7 @@ Partial Public Class MainForm3
     End Sub
 
     ''' <summary>
-    ''' Makes the highest-ID level list current, then removes it from the project when IsLabAllowed
+    ''' Makes the highest-ID level list current, then removes it from the project when IsRecordLocked
     ''' is false and its XML checksum equals that of a new list holding only its header fields and
     ''' generated name; otherwise the list is kept. Returns without changes when the project has no
     ''' LevelLists array.
@@ -62,7 +62,7 @@ Partial Public Class MainForm3
                 End If
             Next
         End If
-        If IsLabAllowed(ParseDateSafe(_levelList.IdCreationDate), _levelList.Sampletaker1) Then
+        If IsRecordLocked(ParseDateSafe(_levelList.IdCreationDate), _levelList.Sampletaker1) Then
             Exit Sub
         End If
         newLevelList = New B2B6DataProjectLevelList

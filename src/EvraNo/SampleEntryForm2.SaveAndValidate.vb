@@ -34,7 +34,7 @@ Partial Public Class SampleEntryForm2
             With _currentSample
                 ' If the helper returns True for the parsed creation date and the first sample
                 ' taker, the sample is left exactly as it is and nothing is cleared or deleted.
-                If DrillingHelpers.IsLabAllowed(DrillingHelpers.ParseDateSafe(.IdCreationDate), .Sampletaker1) Then GoTo EndTest
+                If DrillingHelpers.IsRecordLocked(DrillingHelpers.ParseDateSafe(.IdCreationDate), .Sampletaker1) Then GoTo EndTest
 
                 'delete this sample if it holds no more than its creation data
                 Dim SampleDelete As New B2B6DataProjectIndividualSample()

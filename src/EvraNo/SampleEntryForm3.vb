@@ -946,7 +946,7 @@ Public Class SampleEntryForm3
 
         If blnMonsterDubbeleNaamControle Then
 
-            If Not DrillingHelpers.ContainsSample(SampleNameTextBox.Text, curSIKB1000Form) Then
+            If Not DrillingHelpers.IsSampleNameFree(SampleNameTextBox.Text, curSIKB1000Form) Then
 
                 MsgBox([Shared].StringDecryptor.DecodeString(1261223543) & _
                         SampleNameTextBox.Text & _

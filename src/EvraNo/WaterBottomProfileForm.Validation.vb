@@ -196,7 +196,7 @@ Namespace EvraNo
 
 
         ''' <summary>
-        ''' Makes the profile with the highest ID current, and when IsLabAllowed returns False,
+        ''' Makes the profile with the highest ID current, and when IsRecordLocked returns False,
         ''' builds a new profile holding its ID, creation date and sampletaker data with a generated
         ''' name; if CompareXmlChecksums reports the two as different, the current profile is
         ''' deleted through DeleteDwarsProfiel with False. The new profile is used only for that
@@ -219,7 +219,7 @@ Namespace EvraNo
                 Next
             End If
 
-            If Not DrillingHelpers.IsLabAllowed(DrillingHelpers.ParseDateSafe(_currentProfile.IdCreationDate), _currentProfile.Sampletaker1) Then
+            If Not DrillingHelpers.IsRecordLocked(DrillingHelpers.ParseDateSafe(_currentProfile.IdCreationDate), _currentProfile.Sampletaker1) Then
 
                 MeasurementsNewTraverse = New B2B6DataProjectWaterBottomTraverseProfile()
 

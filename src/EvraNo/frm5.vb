@@ -828,10 +828,10 @@ Public Class frm5
                 End If
             Next
         End If
-        ' When IsLabAllowed is False, a copy is rebuilt from only the ID, creation date, sample
+        ' When IsRecordLocked is False, a copy is rebuilt from only the ID, creation date, sample
         ' takers and default name; if CompareXmlChecksums of that copy and the batch returns
         ' False, the batch is deleted.
-        If Not DrillingHelpers.IsLabAllowed(DrillingHelpers.ParseDateSafe(curPartijkeuring.IdCreationDate), curPartijkeuring.Sampletaker1) Then
+        If Not DrillingHelpers.IsRecordLocked(DrillingHelpers.ParseDateSafe(curPartijkeuring.IdCreationDate), curPartijkeuring.Sampletaker1) Then
             newPartijkeuringBatch = New B2B6DataProjectSIKB1000Batch
             newPartijkeuringBatch.ID = curPartijkeuring.ID
             newPartijkeuringBatch.IdCreationDate = curPartijkeuring.IdCreationDate

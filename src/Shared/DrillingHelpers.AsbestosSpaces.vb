@@ -59,7 +59,7 @@ Partial Friend Module DrillingHelpers
         End If
         Return result
     End Function
-    Public Function MaterialExistsInSpace(ByVal materialName As String, ByVal currentMaterial As EvraNo.B2B6DataProjectSC540AsbestosInspectionSpaceMaterial, ByVal space As EvraNo.B2B6DataProjectSC540AsbestosInspectionSpace) As Boolean
+    Public Function IsMaterialNameFreeInSpace(ByVal materialName As String, ByVal currentMaterial As EvraNo.B2B6DataProjectSC540AsbestosInspectionSpaceMaterial, ByVal space As EvraNo.B2B6DataProjectSC540AsbestosInspectionSpace) As Boolean
         ' Returns True when no other material in the space has the given name and False when one
         ' does. The result starts True and is only ever set to False.
         Dim result As Boolean = True

@@ -29,9 +29,9 @@ Partial Module DrillingHelpers
         End If
 
         ' In Visual Basic "/" is floating-point division. Fraction 16 gives 48 / 10 = 4.8 before
-        ' TruncateDouble, and 10 gives exactly 3.0. CInt then turns the result into the integer
+        ' RoundUpToWhole, and 10 gives exactly 3.0. CInt then turns the result into the integer
         ' label.
-        roundedValue = CInt(TruncateDouble(3 * fraction / 10))
+        roundedValue = CInt(RoundUpToWhole(3 * fraction / 10))
         result = CStr(roundedValue)
         If result = StringDecoder.Decode(490695067) Then
             result = Resources.StringDecoder2.Decode(1261222983)

@@ -226,7 +226,7 @@ Partial Module DrillingHelpers
     ''' Returns False when a sample with this name already exists and True otherwise, including when
     ''' Samples is Nothing, so True means the name is still free.
     ''' </summary>
-    Function ContainsSample(ByVal SampleName As String, ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As Boolean
+    Function IsSampleNameFree(ByVal SampleName As String, ByVal BatchForm As B2B6DataProjectSIKB1000BatchForm) As Boolean
         Dim f As Boolean = True
 
         If Not BatchForm.Samples Is Nothing Then

@@ -23,7 +23,7 @@ Namespace [Shared]
                     If 3 * number / 10 < 10 Then
                         result = Resources.StringDecoder2.Decode(1261223403)
                     Else
-                        result = CStr(TruncateDouble(3 * number / 10))
+                        result = CStr(RoundUpToWhole(3 * number / 10))
                     End If
                 End If
             End If
@@ -31,10 +31,10 @@ Namespace [Shared]
                 result = StringDecoder2.DecodeString(490695033)
             End If
             ' Unlike the group above, no lower limit applies here, so input 20 gives
-            ' TruncateDouble(6) as text.
+            ' RoundUpToWhole(6) as text.
             If code = StringDecoder2.DecodeString(490695237) Or code = StringDecoder.Decode(490695070) Or code = StringDecoder.Decode(490695082) Then
                 If input <> StringDecryptor.DecodeString(1261222979) Then
-                    result = CStr(TruncateDouble(3 * number / 10))
+                    result = CStr(RoundUpToWhole(3 * number / 10))
                 End If
             End If
             Return result

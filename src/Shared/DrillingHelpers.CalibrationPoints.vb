@@ -116,7 +116,7 @@ Partial Module DrillingHelpers
 
     ''' <summary>
     ''' Removes a calibration point from the shared data set when three things hold: nothing
-    ''' references it, IsLabAllowed returns False for its creation date and first sampletaker, and
+    ''' references it, IsRecordLocked returns False for its creation date and first sampletaker, and
     ''' it differs from a rebuilt copy.
     ''' </summary>
     Public Sub UpdateCalibrationPoint(ByVal calibrationPointId As Integer, ByVal data As EvraNo.B2B6Data)
@@ -126,7 +126,7 @@ Partial Module DrillingHelpers
             ' FindCalibrationPoint never returns Nothing. For an unknown ID this is a blank point,
             ' and ParseDateSafe then receives that point's default creation date.
             Dim point As EvraNo.B2B6DataGPSCalibrationPoint = FindCalibrationPoint(calibrationPointId, data)
-            If Not IsLabAllowed(ParseDateSafe(point.IdCreationDate), point.Sampletaker1) Then
+            If Not IsRecordLocked(ParseDateSafe(point.IdCreationDate), point.Sampletaker1) Then
                 ' The copy keeps the ID, the creation date and both sampletakers with their
                 ' companies and certificates. Every other field stays at the default of a new
                 ' object.

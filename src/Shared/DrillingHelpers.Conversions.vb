@@ -40,7 +40,7 @@ Namespace [Shared]
         ''' one whenever it differs from value. For example, if that gives 3 for 3.2, then 3
         ''' &lt;&gt; 3.2 and the result is 4. For exactly 3.0 the result stays 3.
         ''' </summary>
-        Function TruncateDouble(ByVal value As Double) As Double
+        Function RoundUpToWhole(ByVal value As Double) As Double
             Dim whole As Integer
             whole = Fix(CInt(ExtractIdentifier(CStr(value))))
             If ((whole + 1) <> (value + 1)) Then whole += 1

@@ -8,8 +8,8 @@ Partial Friend Module DrillingHelpers
     ''' argument. It returns True when nothing matches or there are no projects, so a True result
     ''' means the barcode is not yet used by any asbestos sample.
     ''' </summary>
-    Public Function ContainsBarcodeSample(ByVal barcode As String) As Boolean
-        ContainsBarcodeSample = True
+    Public Function IsBarcodeFreeInAsbestosSamples(ByVal barcode As String) As Boolean
+        IsBarcodeFreeInAsbestosSamples = True
         If (SharedState.myB2B6Data.Projects IsNot Nothing) Then
             For Each project As B2B6DataProject In SharedState.myB2B6Data.Projects
                 If (project.SC540AsbestosInspections IsNot Nothing) Then
@@ -176,7 +176,7 @@ Partial Friend Module DrillingHelpers
 
     ''' <summary>
     ''' Deletes a height reference point only after three checks in order: the level-list label
-    ''' test, the IsLabAllowed test and the checksum comparison. Any one of them can stop the
+    ''' test, the IsRecordLocked test and the checksum comparison. Any one of them can stop the
     ''' deletion.
     ''' </summary>
     Public Sub PurgeHeightReferencePoint(ByVal referencePointId As Integer, ByVal data As B2B6Data)
@@ -185,9 +185,9 @@ Partial Friend Module DrillingHelpers
             Return
         End If
         Dim referencePointOriginal As B2B6DataHeightReferencePoint = FindHeightReferencePoint(referencePointId, data)
-        ' The creation date string goes through ParseDateSafe first. If IsLabAllowed returns True
+        ' The creation date string goes through ParseDateSafe first. If IsRecordLocked returns True
         ' for that date and the first sampletaker, the point is kept.
-        If IsLabAllowed(ParseDateSafe(referencePointOriginal.IdCreationDate), referencePointOriginal.Sampletaker1) Then
+        If IsRecordLocked(ParseDateSafe(referencePointOriginal.IdCreationDate), referencePointOriginal.Sampletaker1) Then
             Return
         End If
         ' The copy carries only the id, the creation date and the sampletaker fields. Every other

@@ -97,7 +97,7 @@ Partial Module DrillingHelpers
             ' The skeleton copies only the ID, creation date, generated name and the two
             ' sampletakers with their companies and certificates. The drilling is deleted when
             ' CompareXmlChecksums returns False for the skeleton against the stored drilling.
-            If IsLabAllowed(ParseDateSafe(drilling.IdCreationDate), drilling.Sampletaker1) = False Then
+            If IsRecordLocked(ParseDateSafe(drilling.IdCreationDate), drilling.Sampletaker1) = False Then
                 Dim emptyDrilling As New EvraNo.B2B6DataProjectSIKB2000Drilling
                 emptyDrilling.ID = drilling.ID
                 emptyDrilling.IdCreationDate = drilling.IdCreationDate
@@ -137,7 +137,7 @@ Partial Module DrillingHelpers
                 level = candidate
             Next
         End If
-        If IsLabAllowed(ParseDateSafe(level.IdCreationDate), level.Sampletaker1) = False Then
+        If IsRecordLocked(ParseDateSafe(level.IdCreationDate), level.Sampletaker1) = False Then
             emptyLevel = New EvraNo.B2B6DataProjectSIKB2000DrillingDrillingLevel
             emptyLevel.ID = level.ID
             emptyLevel.IdCreationDate = level.IdCreationDate
@@ -171,7 +171,7 @@ Partial Module DrillingHelpers
                     For Each level In drilling.DrillingLevels
                         If level.TestTrench IsNot Nothing Then
                             testTrench = level.TestTrench
-                            If IsLabAllowed(ParseDateSafe(testTrench.CreationDate), testTrench.Sampletaker1) = False Then
+                            If IsRecordLocked(ParseDateSafe(testTrench.CreationDate), testTrench.Sampletaker1) = False Then
                                 ' Trenches have no ID, so the skeleton holds only the creation
                                 ' date and the sampletaker fields.
                                 emptyTrench = New EvraNo.B2B6DataProjectSIKB2000DrillingDrillingLevelTestTrench

@@ -15,12 +15,12 @@ Partial Module DrillingHelpers
         If project.SIKB2000Drillings IsNot Nothing Then
             For Each drilling As EvraNo.B2B6DataProjectSIKB2000Drilling In project.SIKB2000Drillings
                 ' Each drilling appends one segment: the reordered stamp from
-                ' GetLatestCreationStamp, then the drilling name. A depth part is added only when
+                ' GetOldestCreationStamp, then the drilling name. A depth part is added only when
                 ' GetEffectiveDepth is above 0; GetEffectiveDepth is called twice, once to test
                 ' and once to print. A gauge-tube part with the highest tube ID from
                 ' GetMaxGaugeTubeId is added only when HasGaugeTubes is true. Otherwise a fixed
                 ' text is added for each part.
-                strData &= StringDecoder2.DecodeString(490695292) & ReorderDateParts(GetLatestCreationStamp(drilling), StringDecoder2.DecodeString(490694675)) & StringDecoder.Decode(490694904) & drilling.DrillingName & If(GetEffectiveDepth(drilling) > 0, StringDecoder3.DecodeString(490694879) & CStr(GetEffectiveDepth(drilling)) & StringDecoder3.DecodeString(490696072), StringDecoder.Decode(490695054)) & If(HasGaugeTubes(drilling), Resources.CharTable.Decrypt(1261221953) & CStr(GetMaxGaugeTubeId(drilling)) & Resources.CharTable.Decrypt(1261223259), Resources.StringDecoder2.Decode(1261222983))
+                strData &= StringDecoder2.DecodeString(490695292) & ReorderDateParts(GetOldestCreationStamp(drilling), StringDecoder2.DecodeString(490694675)) & StringDecoder.Decode(490694904) & drilling.DrillingName & If(GetEffectiveDepth(drilling) > 0, StringDecoder3.DecodeString(490694879) & CStr(GetEffectiveDepth(drilling)) & StringDecoder3.DecodeString(490696072), StringDecoder.Decode(490695054)) & If(HasGaugeTubes(drilling), Resources.CharTable.Decrypt(1261221953) & CStr(GetMaxGaugeTubeId(drilling)) & Resources.CharTable.Decrypt(1261223259), Resources.StringDecoder2.Decode(1261222983))
             Next
         End If
         ' The wait cursor is set before the form is created. It is put back to the default only

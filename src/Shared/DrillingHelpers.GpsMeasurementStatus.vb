@@ -352,7 +352,7 @@ Namespace [Shared]
                 IsValidPointCode = False
             ElseIf Not IsBarcodeAvailableInBatchForms(strBarcode) Then
                 IsValidPointCode = False
-            ElseIf Not ContainsBarcodeSample(strBarcode) Then
+            ElseIf Not IsBarcodeFreeInAsbestosSamples(strBarcode) Then
                 IsValidPointCode = False
             End If
         End Function

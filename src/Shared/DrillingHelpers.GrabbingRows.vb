@@ -25,8 +25,8 @@ Namespace [Shared]
                     If rowValue > 0 And rowFactor > 0 Then
                         If HasMatchingEntry(row, textBoxes) = True And HasMissingValue(row, textBoxes) = True Then
                             ' For example, a rowValue of 7 and a rowFactor of 2 give 3.5, which is
-                            ' passed through TruncateDouble before display.
-                            labels(row * 4 - 1).Text = CStr(TruncateDouble(rowValue / rowFactor))
+                            ' passed through RoundUpToWhole before display.
+                            labels(row * 4 - 1).Text = CStr(RoundUpToWhole(rowValue / rowFactor))
                         Else
                             labels(row * 4 - 1).Text = Resources.StringDecoder2.Decode(1261222983)
                         End If

@@ -19,7 +19,7 @@ Partial Module DrillingHelpers
     ''' sampler, while a difference of exactly 10 allows every sampler except the one stored at (1,
     ''' 1).
     ''' </summary>
-    Public Function IsLabAllowed(ByVal lastDate As DateTime, ByVal samplerName As String) As Boolean
+    Public Function IsRecordLocked(ByVal lastDate As DateTime, ByVal samplerName As String) As Boolean
         Dim isAllowed As Boolean
         isAllowed = False
 

@@ -4,7 +4,7 @@ Partial Module DrillingHelpers
     ''' <summary>
     '''  Ermitteln des Datums der ältesten Probe
     ''' </summary>
-    Public Function GetLatestCreationStamp(ByVal mydrilling As EvraNo.B2B6DataProjectSIKB2000Drilling) As String
+    Public Function GetOldestCreationStamp(ByVal mydrilling As EvraNo.B2B6DataProjectSIKB2000Drilling) As String
 
         ' --- Variablendeklaration ---
         Dim oldestDate As DateTime

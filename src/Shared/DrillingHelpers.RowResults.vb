@@ -164,9 +164,9 @@ Partial Module DrillingHelpers
             percentage = ParseNumber(CalculatePercentage(labels(row * 4 - 3).Text, labels(25).Text), -1)
 
             If percentage > 0 Then
-                ' Halving, passing through TruncateDouble and doubling again gives an even number
-                ' when TruncateDouble drops the fraction: 7.3 becomes 3.65, then 3, then 6.
-                rounded = TruncateDouble(percentage / 2) * 2
+                ' Halving, rounding up with RoundUpToWhole and doubling again gives the next even
+                ' number: 7.3 becomes 3.65, then 4, then 8.
+                rounded = RoundUpToWhole(percentage / 2) * 2
                 result = CInt(rounded)
             Else
                 result = 0
@@ -212,9 +212,9 @@ Partial Module DrillingHelpers
         quantity = ParseNumber(JoinParts(Resources.CharTable.Decrypt(1261222980), textBoxes(row * 3 - 2).Text, textBoxes(row * 3 - 1).Text, StringDecryptor.DecodeString(1261222979)), -1)
 
         If code = Resources.StringDecoder.GetString(1261223326) Or code = Resources.StringDecoder3.GetString(1261223811) Or code = Resources.StringDecoder3.GetString(1261223810) Or code = Resources.StringDecoder3.GetString(1261223933) Or code = Resources.StringDecoder3.GetString(1261223821) Then
-            ' Counts how many 0.5 steps fit in the quantity, so 2.5 gives 5 when TruncateDouble
-            ' drops the fraction.
-            result = CInt(TruncateDouble(quantity / 0.5))
+            ' Counts the 0.5 steps in the quantity, rounded up by RoundUpToWhole: 2.5 gives 5 and
+            ' 2.6 gives 6.
+            result = CInt(RoundUpToWhole(quantity / 0.5))
         End If
 
         If code = Resources.CharTable.Decrypt(1261223838) Then

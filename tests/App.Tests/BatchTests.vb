@@ -154,7 +154,7 @@ Public Class BatchTests
     ''' shows it; its name is edited; Delete (answered Yes) removes the shown batch. The start time
     ''' label shows "-" (no time) until Now shows the time; the time is not stored
     ''' (ParseCompactDate reads it back only for a hidden format). Closing the screen stops in the
-    ''' unchanged-batch cleanup (IsLabAllowed).
+    ''' unchanged-batch cleanup (IsRecordLocked).
     ''' </summary>
     <Fact>
     Public Sub BatchesNewRenameDeleteAndTimes()
@@ -186,10 +186,10 @@ Public Class BatchTests
                      Assert.Single(TestHost.Panels)
                      Assert.Empty(Thrown)
 
-                     ' Closing stops in IsLabAllowed: DateDiff gets its interval as a hidden text.
+                     ' Closing stops in IsRecordLocked: DateDiff gets its interval as a hidden text.
                      f.Close()
                      Assert.True(f.Visible)
-                     Assert.Contains(Thrown, Function(x) TypeOf x Is ArgumentException AndAlso x.StackTrace.Contains("IsLabAllowed"))
+                     Assert.Contains(Thrown, Function(x) TypeOf x Is ArgumentException AndAlso x.StackTrace.Contains("IsRecordLocked"))
                  End Sub)
     End Sub
 

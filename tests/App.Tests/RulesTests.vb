@@ -300,8 +300,8 @@ Public Class RulesTests
 
                          Dim form As New B2B6DataProjectSIKB1000BatchForm
                          form.AddSample(New B2B6DataProjectSIKB1000BatchFormSample With {.ID = 1, .SampleName = "MM1"}, False)
-                         Assert.False(DrillingHelpers.ContainsSample("MM1", form))
-                         Assert.True(DrillingHelpers.ContainsSample("MM2", form))
+                         Assert.False(DrillingHelpers.IsSampleNameFree("MM1", form))
+                         Assert.True(DrillingHelpers.IsSampleNameFree("MM2", form))
                      End Sub)
     End Sub
 
