@@ -48,7 +48,8 @@ Friend NotInheritable Class DeepCloner
             Dim last As Integer = source.Length - 1
             Dim index As Integer = first
             Do While index <= last
-                copy.SetValue(DeepCopy(source.GetValue(IndicesOf(source, index)), copies), IndicesOf(source, index))
+                Dim at As Integer() = IndicesOf(source, index)
+                copy.SetValue(DeepCopy(source.GetValue(at), copies), at)
                 index += 1
             Loop
             result = copy
@@ -96,7 +97,8 @@ Friend NotInheritable Class DeepCloner
             Dim last As Integer = source.Length - 1
             Dim index As Integer = first
             Do While index <= last
-                copy.SetValue(CloneRecursive(source.GetValue(IndicesOf(source, index)), visited), IndicesOf(source, index))
+                Dim at As Integer() = IndicesOf(source, index)
+                copy.SetValue(CloneRecursive(source.GetValue(at), visited), at)
                 index += 1
             Loop
             Return copy
