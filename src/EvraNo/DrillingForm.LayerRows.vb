@@ -28,23 +28,23 @@ Partial Public Class DrillingForm
         ' A depth longer than 3 characters switches that box to a 6 pt bold font, and a material
         ' value longer than 2 characters switches to 6 pt regular. Shorter values keep whatever
         ' font the box already had.
-        If Len(_textBoxes(intLevel * 6 - 5).Text) > 3 AndAlso Not (_textBoxes(intLevel * 6 - 5).Font.Size = 6 AndAlso _textBoxes(intLevel * 6 - 5).Font.Style = System.Drawing.FontStyle.Bold) Then
-            _textBoxes(intLevel * 6 - 5).Font = New System.Drawing.Font(_textBoxes(intLevel * 6 - 5).Font.Name, 6, System.Drawing.FontStyle.Bold)
+        If Len(_textBoxes(intLevel * 6 - 5).Text) > 3 Then
+            UseSmallFont(_textBoxes(intLevel * 6 - 5), System.Drawing.FontStyle.Bold)
         End If
-        If Len(_textBoxes(intLevel * 6 - 4).Text) > 3 AndAlso Not (_textBoxes(intLevel * 6 - 4).Font.Size = 6 AndAlso _textBoxes(intLevel * 6 - 4).Font.Style = System.Drawing.FontStyle.Bold) Then
-            _textBoxes(intLevel * 6 - 4).Font = New System.Drawing.Font(_textBoxes(intLevel * 6 - 4).Font.Name, 6, System.Drawing.FontStyle.Bold)
+        If Len(_textBoxes(intLevel * 6 - 4).Text) > 3 Then
+            UseSmallFont(_textBoxes(intLevel * 6 - 4), System.Drawing.FontStyle.Bold)
         End If
-        If Len(_textBoxes(intLevel * 6 - 3).Text) > 2 AndAlso Not (_textBoxes(intLevel * 6 - 3).Font.Size = 6 AndAlso _textBoxes(intLevel * 6 - 3).Font.Style = System.Drawing.FontStyle.Regular) Then
-            _textBoxes(intLevel * 6 - 3).Font = New System.Drawing.Font(_textBoxes(intLevel * 6 - 3).Font.Name, 6, System.Drawing.FontStyle.Regular)
+        If Len(_textBoxes(intLevel * 6 - 3).Text) > 2 Then
+            UseSmallFont(_textBoxes(intLevel * 6 - 3), System.Drawing.FontStyle.Regular)
         End If
-        If Len(_textBoxes(intLevel * 6 - 2).Text) > 2 AndAlso Not (_textBoxes(intLevel * 6 - 2).Font.Size = 6 AndAlso _textBoxes(intLevel * 6 - 2).Font.Style = System.Drawing.FontStyle.Regular) Then
-            _textBoxes(intLevel * 6 - 2).Font = New System.Drawing.Font(_textBoxes(intLevel * 6 - 2).Font.Name, 6, System.Drawing.FontStyle.Regular)
+        If Len(_textBoxes(intLevel * 6 - 2).Text) > 2 Then
+            UseSmallFont(_textBoxes(intLevel * 6 - 2), System.Drawing.FontStyle.Regular)
         End If
-        If Len(_textBoxes(intLevel * 6 - 1).Text) > 2 AndAlso Not (_textBoxes(intLevel * 6 - 1).Font.Size = 6 AndAlso _textBoxes(intLevel * 6 - 1).Font.Style = System.Drawing.FontStyle.Regular) Then
-            _textBoxes(intLevel * 6 - 1).Font = New System.Drawing.Font(_textBoxes(intLevel * 6 - 1).Font.Name, 6, System.Drawing.FontStyle.Regular)
+        If Len(_textBoxes(intLevel * 6 - 1).Text) > 2 Then
+            UseSmallFont(_textBoxes(intLevel * 6 - 1), System.Drawing.FontStyle.Regular)
         End If
-        If Len(_textBoxes(intLevel * 6 - 0).Text) > 2 AndAlso Not (_textBoxes(intLevel * 6 - 0).Font.Size = 6 AndAlso _textBoxes(intLevel * 6 - 0).Font.Style = System.Drawing.FontStyle.Regular) Then
-            _textBoxes(intLevel * 6 - 0).Font = New System.Drawing.Font(_textBoxes(intLevel * 6 - 0).Font.Name, 6, System.Drawing.FontStyle.Regular)
+        If Len(_textBoxes(intLevel * 6 - 0).Text) > 2 Then
+            UseSmallFont(_textBoxes(intLevel * 6 - 0), System.Drawing.FontStyle.Regular)
         End If
         ' Checked only when Bounced differs from the CharTable value and converts to True. AndAlso
         ' skips CBool for that value, but any other text that is not a Boolean makes CBool throw.
@@ -82,6 +82,16 @@ Partial Public Class DrillingForm
         CommandsMenuItem().Enabled = True
         NextMenuItem().Enabled = True
         ChoiceBox().Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Gives box a 6 pt font of style, unless it already has one, so no new font is made for a box
+    ''' that shows it already.
+    ''' </summary>
+    Private Sub UseSmallFont(ByVal box As TextBox, ByVal style As System.Drawing.FontStyle)
+        If Not (box.Font.Size = 6 AndAlso box.Font.Style = style) Then
+            box.Font = New System.Drawing.Font(box.Font.Name, 6, style)
+        End If
     End Sub
 
     ''' <summary>
