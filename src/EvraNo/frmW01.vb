@@ -533,8 +533,10 @@ Public Class frmW01
             myB2B6DataHeightReferencepoint.FixedPointHeight = IIf(Mid(Me.cmdHoogteVastPuntPlusMin.Text, 1, 1) = "-", "-" & Me.txtHoogteReferentiePunt.Text & IIf(Me.txtHoogteReferentiePuntDec.Text <> "", ".", "").ToString & Me.txtHoogteReferentiePuntDec.Text, Me.txtHoogteReferentiePunt.Text & IIf(Me.txtHoogteReferentiePuntDec.Text <> "", ".", "").ToString & Me.txtHoogteReferentiePuntDec.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
-        If myB2B6DataHeightReferencepoint.Description <> Me.txtBeschrijvingVastPunt.Text Then
-            myB2B6DataHeightReferencepoint.Description = Me.txtBeschrijvingVastPunt.Text
+        ' The placeholder that ControleerInvoer puts back in an empty description is stored as an
+        ' empty description.
+        If myB2B6DataHeightReferencepoint.Description <> If(Me.txtBeschrijvingVastPunt.Text = strEmptyFieldContent, "", Me.txtBeschrijvingVastPunt.Text) Then
+            myB2B6DataHeightReferencepoint.Description = If(Me.txtBeschrijvingVastPunt.Text = strEmptyFieldContent, "", Me.txtBeschrijvingVastPunt.Text)
             DrillingHelpers.MarkDataChanged()
         End If
 

@@ -289,7 +289,9 @@ Public Class LevellingTests
     ''' <summary>
     ''' Job 3, copy: the copy gets the next ID, the same height and level, and the first free name:
     ''' " - kopie", then " - kopie (2)". The height boxes are typed again each time the form shows a
-    ''' stored height, which it splits at a hidden separator.
+    ''' stored height, which it splits at a hidden separator. A description is typed as well: an
+    ''' empty description box (a copy of a point without one) makes the next check stop in
+    ''' IsBracketedText, whose test for an empty text is a hidden text.
     ''' </summary>
     <Fact>
     Public Sub ReferencePoint_CopyTakesTheFirstFreeName()
@@ -301,6 +303,7 @@ Public Class LevellingTests
                                               Enter(form.txtHoogteReferentiePunt, "12")
                                               Enter(form.txtHoogteReferentiePuntDec, "5")
                                               form.cboReferentieNiveau.Text = "NAP"
+                                              form.txtBeschrijvingVastPunt.Text = "Paal"
                                           End Sub
                          typeHeight()
                          TestHost.AnswerPanel(6)
@@ -393,6 +396,52 @@ Public Class LevellingTests
                          Assert.Equal(2, form.IntIDHoogteReferentiePunt)
                          Assert.Equal("Peilmerk", SharedState.strReferentieNiveau)
                          Assert.Equal(0, TestHost.Unexpected)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Job 3, save with no description: the box shows the placeholder "(...)", and the save item
+    ''' stores an empty description, not the placeholder.
+    ''' </summary>
+    <Fact>
+    Public Sub ReferencePoint_SaveKeepsAnEmptyDescriptionEmpty()
+        TestHost.Run(Sub()
+                         NewProject()
+                         Dim point = AddPoint(1, "")
+                         Dim form As New frmW01
+                         form.Show()
+                         Assert.Equal("(...)", form.txtBeschrijvingVastPunt.Text)
+                         form.cboReferentieNiveau.SelectedItem = "NAP"
+                         Enter(form.txtHoogteReferentiePunt, "3")
+                         Enter(form.txtHoogteReferentiePuntDec, "4")
+                         TestHost.AnswerPanel(6)
+                         TestHost.Answer(DialogResult.OK)
+                         form.cmdBestandOpslaan.PerformClick()
+                         Assert.Equal("1=Punt 1/3.4/NAP", Points())
+                         Assert.Equal("", If(point.Description, ""))
+                     End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Job 3, choosing another point while the shown one has no description: the point left keeps
+    ''' an empty description, not the placeholder "(...)".
+    ''' </summary>
+    <Fact>
+    Public Sub ReferencePoint_ChoosingAnotherKeepsAnEmptyDescriptionEmpty()
+        TestHost.Run(Sub()
+                         NewProject()
+                         Dim point = AddPoint(1, "")
+                         AddPoint(2, "")
+                         Dim form As New frmW01
+                         form.Show()
+                         form.cboReferentieNiveau.SelectedItem = "NAP"
+                         Enter(form.txtHoogteReferentiePunt, "3")
+                         Enter(form.txtHoogteReferentiePuntDec, "4")
+                         TestHost.AnswerPanel(6)
+                         form.cboHoogteReferentiePuntID.SelectedIndex = 1
+                         Assert.Equal("Punt 2", form.txtNaam.Text)
+                         Assert.Equal("1=Punt 1/3.4/NAP;2=Punt 2//", Points())
+                         Assert.Equal("", If(point.Description, ""))
                      End Sub)
     End Sub
 #End Region
