@@ -80,8 +80,8 @@ Partial Public Class DrillingForm
             End If
 
             If _checkBoxes(index * 1 - 0).Checked Then
-                If dl.Bounced <> "" Then
-                    dl.Bounced = ""
+                If dl.Bounced <> "True" Then
+                    dl.Bounced = "True"
                     DrillingHelpers.MarkDataChanged()
                 End If
             Else
