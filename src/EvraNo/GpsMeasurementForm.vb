@@ -926,8 +926,8 @@ Public Class GpsMeasurementForm
 
         'Dim objects
         Dim dblResult As Double
-        ' Deletes the current series after confirmation. Its batch links are removed first, and at
-        ' least one series always stays in the project.
+        ' Deletes the current series after confirmation, unless a batch uses it. At least one
+        ' series always stays in the project.
         Dim strPartijNaam As String
 
         ' Combobox events caused by the rebuild below do not trigger the series-switch logic.
@@ -937,14 +937,15 @@ Public Class GpsMeasurementForm
         ' When the series belongs to a batch, the batch name is reported.
         strPartijNaam = DrillingHelpers.GetBatchNameForSeries(myGpsSerieMeting, curProject)
 
-        ' Any result other than "(blanco)" shows the message, but the delete confirmation still
-        ' follows.
-        If strPartijNaam <> "(blanco)" Then
+        ' Any result other than the helper's empty value (no batch) shows the message and keeps
+        ' the series; only an unused series gets the delete confirmation.
+        If strPartijNaam <> Global.Resources.StringDecoder2.Decode(1261222983) Then
             MsgBox("Serie meting kan niet worden verwijderd!" & vbCrLf & strPartijNaam & "", MsgBoxStyle.OkOnly, Nothing)
+        Else
+            ' The shared message panel returns the button the user pressed, compared below with
+            ' vbYes.
+            dblResult = DrillingHelpers.CloseMessagePanel(Me, "Laatste serie meting verwijderen?", "", SharedState.strDialogTitle)
         End If
-
-        ' The shared message panel returns the button the user pressed, compared here with vbYes.
-        dblResult = DrillingHelpers.CloseMessagePanel(Me, "Laatste serie meting verwijderen?", "", SharedState.strDialogTitle)
 
         If dblResult = vbYes Then
 
