@@ -1115,10 +1115,7 @@ Public Class BatchMeasurementForm
                 LocalSipPanel.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            ' This is a separate If, not an ElseIf. After the first block has set Enabled to
-            ' False, this block runs in the same call as well.
-            If Not LocalSipPanel.Enabled Then
+            ElseIf Not LocalSipPanel.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 LocalSipPanel.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)

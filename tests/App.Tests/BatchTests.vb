@@ -710,6 +710,40 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The groundwater readings' smell box (EntryForm2) leaves the shared SIP flag set when it
+    ''' gets focus. The keyboard opened afterwards on the measurements screen then stays open: its
+    ''' handler lays the screen out for it and does not close it again in the same call.
+    ''' </summary>
+    <Fact>
+    Public Sub MeasurementsKeyboardStaysOpenAfterTheSmellBox()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     Dim drilling As New B2B6DataProjectSIKB2000Drilling With {.ID = 1, .DrillingName = "B1", .HandheldEditLock = "False"}
+                     proj.AddSIKB2000Drilling(drilling, False)
+                     Dim tube As New B2B6DataProjectSIKB2000DrillingGaugeTube With {.ID = 1}
+                     drilling.AddGaugeTube(tube, False)
+                     tube.AddGroundWaterSample(New B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample With {.ID = 1}, False)
+                     SharedState.strKleurGrondwater = "bruin"
+                     Dim readings As New EntryForm2 With {.curProject = proj, .curDrilling = drilling, .curGaugetube = tube, .intcurGWMID = 1}
+                     readings.Show()
+                     readings.odorTextBox.Focus()
+                     readings.Hide()
+                     Assert.True(SharedState.blnLocalSIPChanged)
+                     Dim f = OpenBatchScreen(proj)
+                     PassMeasurementGate()
+                     Dim keyboard As Boolean = False
+                     Drive(Of BatchMeasurementForm)(Sub(m)
+                                                        m.LocalSipPanel.Enabled = True
+                                                        keyboard = My.Forms.MainForm.SIP.Enabled
+                                                        m.Close()
+                                                    End Sub)
+                     f.PositionMeasuresButton.PerformClick()
+                     Assert.True(keyboard)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 13.6: the measurements screen's save item calls MainForm2's save, which FileSave
     ''' refuses (hidden path separator).
     ''' </summary>
