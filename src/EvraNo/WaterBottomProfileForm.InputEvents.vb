@@ -18,8 +18,7 @@ Partial Public Class WaterBottomProfileForm
                 Me.SipInputPanel.Enabled = False
                 [Shared].DrillingHelpers.EnableSipLayout(Me, Me.ContentPanel)
                 [Shared].SharedState.blnLocalSIPChanged = True
-            End If
-            If Not Me.SipInputPanel.Enabled Then
+            ElseIf Not Me.SipInputPanel.Enabled Then
                 [Shared].SharedState.blnLocalSIPChanged = False
                 Me.SipInputPanel.Enabled = False
                 [Shared].DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)

@@ -167,4 +167,34 @@ Public Class SurveyTests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The groundwater readings' smell box (EntryForm2) leaves the shared SIP flag set when it
+    ''' gets focus. The keyboard opened afterwards on the profile screen then stays open: its
+    ''' handler lays the screen out for it and does not close it again in the same call.
+    ''' </summary>
+    <Fact>
+    Public Sub ProfileKeyboardStaysOpenAfterTheSmellBox()
+        L.RunTest(Sub(caught)
+                         Dim proj = ProjectWithProfiles()
+                         Dim drilling As New B2B6DataProjectSIKB2000Drilling With {.ID = 1, .DrillingName = "B1", .HandheldEditLock = "False"}
+                         proj.AddSIKB2000Drilling(drilling, False)
+                         Dim tube As New B2B6DataProjectSIKB2000DrillingGaugeTube With {.ID = 1}
+                         drilling.AddGaugeTube(tube, False)
+                         tube.AddGroundWaterSample(New B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample With {.ID = 1}, False)
+                         SharedState.strKleurGrondwater = "bruin"
+                         Dim readings As New EntryForm2 With {.curProject = proj, .curDrilling = drilling, .curGaugetube = tube, .intcurGWMID = 1}
+                         readings.Show()
+                         readings.odorTextBox.Focus()
+                         readings.Hide()
+                         Assert.True(SharedState.blnLocalSIPChanged)
+                         Dim keyboard As Boolean = False
+                         OpenProfiles(proj, Sub(f)
+                                                f.SipInputPanel.Enabled = True
+                                                keyboard = My.Forms.MainForm.SIP.Enabled
+                                                L.CloseScreen(f)
+                                            End Sub)
+                         Assert.True(keyboard)
+                     End Sub)
+    End Sub
+
 End Class
