@@ -268,12 +268,7 @@ Partial Public Class BatchPlanForm
                 DrillingHelpers.EnableSipLayout(Me, FooterPanel)
                 DrillingHelpers.EnableSipLayout(Me, FirstPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-
-            ' The first branch leaves EntryInputPanel.Enabled False, so when that branch runs,
-            ' this block also runs in the same call and its collapse calls follow the enable
-            ' calls.
-            If EntryInputPanel.Enabled = False Then
+            ElseIf EntryInputPanel.Enabled = False Then
                 SharedState.blnLocalSIPChanged = False
                 EntryInputPanel.Enabled = False
 
