@@ -189,7 +189,7 @@ Partial Public Class BatchPlanForm
                 blnTab = True
             ElseIf MainTabs.SelectedIndex = 2 And NotesText.Focused Then
                 MainTabs.SelectedIndex = 3
-                PlanCombo.Focus()
+                GrabCountText.Focus()
                 blnTab = True
             ElseIf MainTabs.SelectedIndex = 3 And LabCombo.Focused Then
                 MainTabs.SelectedIndex = 4
