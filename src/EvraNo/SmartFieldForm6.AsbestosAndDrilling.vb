@@ -75,9 +75,9 @@ Partial Public Class SmartFieldForm6
 
         GetFifthTextBox.Text = _asbestosInfo.DiameterBiggestPieceAsbestos
 
-        ' The text box shows the complement of the stored level, so a stored "30" appears as 70. A
-        ' stored "0" leaves the text box as it was instead of showing 100.
-        If _asbestosInfo.LevelDryMaterial = "0" Then Exit Sub Else ThirdTextBox.Text = CStr(100 - DrillingHelpers.ParseIntegerSafe(_asbestosInfo.LevelDryMaterial))
+        ' The text box shows the complement of the stored level, so a stored "30" appears as 70 and
+        ' a stored "0" as 100, which SaveAsbestosInformation stores back as "0".
+        If _asbestosInfo.LevelDryMaterial = "0" Then ThirdTextBox.Text = "100" Else ThirdTextBox.Text = CStr(100 - DrillingHelpers.ParseIntegerSafe(_asbestosInfo.LevelDryMaterial))
     End Sub
 
     Private Sub SaveAsbestosInformation()

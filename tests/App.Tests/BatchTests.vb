@@ -500,6 +500,30 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The admixtures screen shows the complement of the stored dry-material level: a stored "0"
+    ''' shows as 100 (a blank box would be saved back as 100 minus nothing, "100").
+    ''' </summary>
+    <Fact>
+    Public Sub AdmixturesScreenShowsAStoredDryLevelOfZeroAs100()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     Dim form As New B2B6DataProjectSIKB1000BatchForm
+                     form.AsbestosInformation = New B2B6DataProjectSIKB1000BatchFormAsbestosInformation With {.LevelDryMaterial = "0"}
+                     batch.Form = form
+                     Dim f = OpenBatchScreen(proj)
+                     PassMeasurementGate()
+                     Dim shown As String = Nothing
+                     Drive(Of SmartFieldForm6)(Sub(s)
+                                                   shown = s.ThirdTextBox.Text
+                                                   s.Close()
+                                               End Sub)
+                     f.AdditivesButton.PerformClick()
+                     Assert.Equal("100", shown)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 12.3: the definition's Next stores the definition and opens the admixtures screen on
     ''' the batch; its save item goes to MainForm2's save, which FileSave refuses (hidden path
     ''' separator).
