@@ -78,14 +78,14 @@ Partial Public Class EntryForm2
         End If
 
         'Tiefe des Grundwasserspiegels
-        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "," & SuffixTextBox.Text, mvpBpbButton.Text, groundWaterUnitLabel.Text) Then
+        If _groundWaterSample.DepthGroundWaterLevel <> ComputeGroundWaterDepth(DateTextBox.Text & "." & SuffixTextBox.Text, mvpBpbButton.Text, groundWaterUnitLabel.Text) Then
             _groundWaterSample.DepthGroundWaterLevel = ComputeGroundWaterDepth(DateTextBox.Text & "." & SuffixTextBox.Text, mvpBpbButton.Text, groundWaterUnitLabel.Text)
             DrillingHelpers.MarkDataChanged()
         End If
 
         'pH-Wert
-        If _groundWaterSample.pH <> phTextBox.Text & IIf(phDecimalTextBox.Text <> "", ",", "").ToString & phDecimalTextBox.Text Then
-            _groundWaterSample.pH = phTextBox.Text & IIf(phDecimalTextBox.Text <> "UT", ".", "").ToString & phDecimalTextBox.Text
+        If _groundWaterSample.pH <> phTextBox.Text & IIf(phDecimalTextBox.Text <> "", ".", "").ToString & phDecimalTextBox.Text Then
+            _groundWaterSample.pH = phTextBox.Text & IIf(phDecimalTextBox.Text <> "", ".", "").ToString & phDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
@@ -107,19 +107,19 @@ Partial Public Class EntryForm2
 
         'Temperatur
         If _groundWaterSample.Temperature <> IIf(Mid(temperaturePlusMinButton.Text, 2, 1) = ",", "UT" & temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ",", "").ToString & temperatureDecimalTextBox.Text, temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "", ".", "").ToString & temperatureDecimalTextBox.Text).ToString Then
-            _groundWaterSample.Temperature = IIf(Mid(temperaturePlusMinButton.Text, 2, 1) = ",", "UT" & temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ",", "").ToString & temperatureDecimalTextBox.Text, temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ".", "").ToString & temperatureDecimalTextBox.Text).ToString
+            _groundWaterSample.Temperature = IIf(Mid(temperaturePlusMinButton.Text, 2, 1) = ",", "UT" & temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "UT", ",", "").ToString & temperatureDecimalTextBox.Text, temperatureTextBox.Text & IIf(temperatureDecimalTextBox.Text <> "", ".", "").ToString & temperatureDecimalTextBox.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
 
         'O2-Gehalt
-        If _groundWaterSample.O2 <> oxygenTextBox.Text & IIf(oxygenDecimalTextBox.Text <> "UT", ",", "").ToString & oxygenDecimalTextBox.Text Then
-            _groundWaterSample.O2 = oxygenTextBox.Text & IIf(oxygenDecimalTextBox.Text <> "UT", ",", "").ToString & oxygenDecimalTextBox.Text
+        If _groundWaterSample.O2 <> oxygenTextBox.Text & IIf(oxygenDecimalTextBox.Text <> "", ",", "").ToString & oxygenDecimalTextBox.Text Then
+            _groundWaterSample.O2 = oxygenTextBox.Text & IIf(oxygenDecimalTextBox.Text <> "", ",", "").ToString & oxygenDecimalTextBox.Text
             DrillingHelpers.MarkDataChanged()
         End If
 
         'Redoxpotential
         If _groundWaterSample.Redox <> IIf(Mid(redoxPlusMinButton.Text, 6, 1) = ",", "UT" & redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ",", "").ToString & redoxDecimalTextBox.Text, redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "", ".", "").ToString & redoxDecimalTextBox.Text).ToString Then
-            _groundWaterSample.Redox = IIf(Mid(redoxPlusMinButton.Text, 6, 1) = ",", "UT" & redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ",", "").ToString & redoxDecimalTextBox.Text, redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ".", "").ToString & redoxDecimalTextBox.Text).ToString
+            _groundWaterSample.Redox = IIf(Mid(redoxPlusMinButton.Text, 6, 1) = ",", "UT" & redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "UT", ",", "").ToString & redoxDecimalTextBox.Text, redoxTextBox.Text & IIf(redoxDecimalTextBox.Text <> "", ".", "").ToString & redoxDecimalTextBox.Text).ToString
             DrillingHelpers.MarkDataChanged()
         End If
 

@@ -340,6 +340,53 @@ Public Class DrillingTests
     End Sub
 
     ''' <summary>
+    ''' The groundwater readings with whole numbers typed and the decimal boxes left empty (pH 7,
+    ''' temperature 12, O2 5, redox 150): the barcodes item commits them as typed, with no
+    ''' trailing separator.
+    ''' </summary>
+    <Fact>
+    Public Sub GroundwaterReadingsWithoutDecimalsAreStoredWithoutSeparator()
+        TestHost.Run(Sub()
+                         SharedState.strLabArray = New String() {"Lab A", "Nieuwe invoeren"}
+                         Dim proj = NewProject(1)
+                         Dim drilling = proj.SIKB2000Drillings(0)
+                         Dim tube As New B2B6DataProjectSIKB2000DrillingGaugeTube With {.ID = 1}
+                         drilling.AddGaugeTube(tube, False)
+                         Dim water As New B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample With {.ID = 1}
+                         tube.AddGroundWaterSample(water, False)
+                         SharedState.strKleurGrondwater = "bruin"
+                         SharedState.strAfwijkingGrondwater = "geen"
+                         Dim f As New EntryForm2
+                         f.curProject = proj
+                         f.curDrilling = drilling
+                         f.curGaugetube = tube
+                         f.intcurGWMID = 1
+                         StopEndlessTextChanges(f)
+                         Drive(Of GroundWaterSampleForm)(Sub(b) b.Close())
+                         Dim errors = Collecting(Sub()
+                                                     f.Show()
+                                                     f.phTextBox.Text = "7"
+                                                     f.phDecimalTextBox.Text = ""
+                                                     f.temperatureTextBox.Text = "12"
+                                                     f.temperatureDecimalTextBox.Text = ""
+                                                     f.oxygenTextBox.Text = "5"
+                                                     f.oxygenDecimalTextBox.Text = ""
+                                                     f.redoxTextBox.Text = "150"
+                                                     f.redoxDecimalTextBox.Text = ""
+                                                     f.barcodesMenuItem.PerformClick()
+                                                     f.Hide()
+                                                 End Sub)
+                         SharedState.strKleurGrondwater = Nothing
+                         SharedState.strAfwijkingGrondwater = Nothing
+                         Assert.Empty(errors)
+                         Assert.Equal("7", water.pH)
+                         Assert.Equal("12", water.Temperature)
+                         Assert.Equal("5", water.O2)
+                         Assert.Equal("150", water.Redox)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The groundwater sample's barcodes (GroundWaterSampleForm), opened as the groundwater
     ''' readings screen opens it for the gauge tube's sample: a scanned barcode goes to the lab
     ''' with the groundwater matrix, and the screen closes.
