@@ -255,13 +255,8 @@ Partial Public Class AsbestosInspectionForm
                 DrillingHelpers.EnableSipLayout(Me, StatusPanel)
 
                 SharedState.blnLocalSIPChanged = True
-            End If
 
-            ' This is tested after the block above has set Enabled to False, so whenever that
-            ' block ran, this one runs in the same call. The collapse calls here are then the last
-            ' ones applied to ContentPanel, DetailPanel and ButtonPanel, while StatusPanel gets
-            ' EnableSipLayout in both blocks.
-            If Not SoftInput.Enabled Then
+            ElseIf Not SoftInput.Enabled Then
 
                 SharedState.blnLocalSIPChanged = False
 
