@@ -288,8 +288,7 @@ Namespace EvraNo
                     SoftInputPanel.Enabled = False
                     DrillingHelpers.ExpandSipPanel(Me, MainPanel, _panelHeight)
                     SharedState.blnLocalSIPChanged = True
-                End If
-                If Not SoftInputPanel.Enabled Then
+                ElseIf Not SoftInputPanel.Enabled Then
                     SharedState.blnLocalSIPChanged = False
                     SoftInputPanel.Enabled = False
                     DrillingHelpers.CollapsePanelToHeight(Me, MainPanel, _panelHeight)
