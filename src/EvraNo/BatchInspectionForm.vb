@@ -553,9 +553,7 @@ Public Class BatchInspectionForm
 
                 SharedState.blnLocalSIPChanged = True
 
-            End If
-
-            If LocalSIP.Enabled = False Then
+            ElseIf LocalSIP.Enabled = False Then
 
                 ' Set property to disabled
                 SharedState.blnLocalSIPChanged = False
