@@ -75,10 +75,7 @@ Partial Public Class CalibrationForm
                 GetSoftKeyboard.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            ' This test runs after the block above, so it reads GetSoftKeyboard.Enabled as that
-            ' block left it.
-            If Not GetSoftKeyboard.Enabled Then
+            ElseIf Not GetSoftKeyboard.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 GetSoftKeyboard.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)
