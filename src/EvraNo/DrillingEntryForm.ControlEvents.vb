@@ -178,11 +178,7 @@ Partial Public Class DrillingEntryForm
                     InputPanel.Enabled = False
                     DrillingHelpers.EnableSipLayout(Me, ContentPanel)
                     SharedState.blnLocalSIPChanged = True
-                End If
-                ' This check runs after the one above. When the panel started enabled, it was just
-                ' set to False, so CollapseSipPanel runs as well. Either way the panel ends
-                ' disabled and the flag ends True.
-                If InputPanel.Enabled = False Then
+                ElseIf InputPanel.Enabled = False Then
                     SharedState.blnLocalSIPChanged = False
                     InputPanel.Enabled = False
                     DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
