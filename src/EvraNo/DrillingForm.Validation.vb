@@ -268,8 +268,6 @@ Partial Public Class DrillingForm
         If Global.[Shared].SharedState.blnLocalSIPChanged = True Then
             If SoftInputPanel.Enabled = True Then
                 Global.[Shared].SharedState.blnLocalSIPChanged = False
-                ' This leaves Enabled False, so the block below also runs in the same call and
-                ' collapses the layout again.
                 SoftInputPanel.Enabled = False
                 Global.[Shared].DrillingHelpers.EnableSipLayout(Me, MainPanel)
                 selectedControl = Global.[Shared].DrillingHelpers.FindFocusedChild(FooterPanel)
@@ -281,9 +279,7 @@ Partial Public Class DrillingForm
                     End If
                 End If
                 Global.[Shared].SharedState.blnLocalSIPChanged = True
-            End If
-
-            If SoftInputPanel.Enabled = False Then
+            ElseIf SoftInputPanel.Enabled = False Then
                 Global.[Shared].SharedState.blnLocalSIPChanged = False
                 SoftInputPanel.Enabled = False
                 Global.[Shared].DrillingHelpers.CollapseSipPanel(Me, MainPanel)
