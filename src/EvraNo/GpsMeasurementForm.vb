@@ -2207,11 +2207,7 @@ Public Class GpsMeasurementForm
                 Me.LocalSIP.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, Me.PnlAchtergrond)
                 SharedState.blnLocalSIPChanged = True
-            End If
-
-            ' Checked after the block above, so after it has disabled the panel this part also
-            ' collapses the layout.
-            If Not Me.LocalSIP.Enabled Then
+            ElseIf Not Me.LocalSIP.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 Me.LocalSIP.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, Me.PnlAchtergrond)
