@@ -768,6 +768,22 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The batch screen (frm5) after the groundwater readings' smell box has left the shared SIP
+    ''' flag set: the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub BatchScreenKeyboardStaysOpenAfterTheSmellBox()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     TestHost.TapTheSmellBox()
+                     Dim f = OpenBatchScreen(proj)
+                     f.LocalSipPanel.Enabled = True
+                     Assert.True(My.Forms.MainForm.SIP.Enabled)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 13.6: the measurements screen's save item calls MainForm2's save, which FileSave
     ''' refuses (hidden path separator).
     ''' </summary>

@@ -182,4 +182,26 @@ Public Module TestHost
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(button, New Object() {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Taps the smell box of the groundwater readings (EntryForm2), on a gauge tube of its own, the
+    ''' way a user does: its GotFocus leaves the shared SIP flag (blnLocalSIPChanged) set, and
+    ''' nothing clears it again, so every screen opened afterwards sees it set.
+    ''' </summary>
+    Public Sub TapTheSmellBox()
+        Dim proj As New EvraNo.B2B6DataProject With {.ID = 99}
+        Dim drilling As New EvraNo.B2B6DataProjectSIKB2000Drilling With {.ID = 1, .DrillingName = "B1", .HandheldEditLock = "False"}
+        proj.AddSIKB2000Drilling(drilling, False)
+        Dim tube As New EvraNo.B2B6DataProjectSIKB2000DrillingGaugeTube With {.ID = 1}
+        drilling.AddGaugeTube(tube, False)
+        tube.AddGroundWaterSample(New EvraNo.B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample With {.ID = 1}, False)
+        ' The colour and deviation the readings remember from an earlier sample.
+        SharedState.strKleurGrondwater = "bruin"
+        SharedState.strAfwijkingGrondwater = "olie"
+        Dim readings As New EvraNo.EntryForm2 With {.curProject = proj, .curDrilling = drilling, .curGaugetube = tube, .intcurGWMID = 1}
+        readings.Show()
+        readings.odorTextBox.Focus()
+        readings.Hide()
+        Assert.True(SharedState.blnLocalSIPChanged)
+    End Sub
+
 End Module
