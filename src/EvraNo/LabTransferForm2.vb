@@ -819,17 +819,14 @@ Public Class LabTransferForm2
     Private Sub LocalSip_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalSip.EnabledChanged
         ' Keeps the layout in step with the input panel. When blnLocalSIPChanged is on, the flag
         ' is cleared around each assignment to Enabled, because that assignment raises this event
-        ' again; the nested call then takes the Else branch. Both checks run one after the other,
-        ' so this branch always ends with the input panel disabled.
+        ' again; the nested call then takes the Else branch.
         If SharedState.blnLocalSIPChanged = True Then
             If LocalSip.Enabled = True Then
                 SharedState.blnLocalSIPChanged = False
                 LocalSip.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-
-            If LocalSip.Enabled = False Then
+            ElseIf LocalSip.Enabled = False Then
                 SharedState.blnLocalSIPChanged = False
                 LocalSip.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)

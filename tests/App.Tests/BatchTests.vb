@@ -784,6 +784,31 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The lab transfer (LabTransferForm2) after the smell box has left the shared SIP flag set:
+    ''' the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub LabTransferKeyboardStaysOpenAfterTheSmellBox()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     TestHost.TapTheSmellBox()
+                     Dim keyboard As Boolean = False
+                     Drive(Of LabTransferForm2)(Sub(l)
+                                                    l.LocalSip.Enabled = True
+                                                    keyboard = My.Forms.MainForm.SIP.Enabled
+                                                    l.Close()
+                                                End Sub)
+                     Using l As New LabTransferForm2
+                         l.curProject = proj
+                         l.curPartijkeuring = batch
+                         l.ShowDialog()
+                     End Using
+                     Assert.True(keyboard)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 13.6: the measurements screen's save item calls MainForm2's save, which FileSave
     ''' refuses (hidden path separator).
     ''' </summary>
