@@ -147,10 +147,7 @@ Public Class LevelingVolumeForm
                 Me.LocalSIP.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, pnlAchtergrond)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            ' This also runs after the block above, because that block leaves Enabled set to
-            ' False.
-            If Not Me.LocalSIP.Enabled Then
+            ElseIf Not Me.LocalSIP.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 Me.LocalSIP.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, pnlAchtergrond)
