@@ -25,8 +25,7 @@ Partial Public Class MainForm3
                 GetKeyboardPanel().Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, GetMainPanel())
                 SharedState.blnLocalSIPChanged = True
-            End If
-            If GetKeyboardPanel().Enabled = False Then
+            ElseIf GetKeyboardPanel().Enabled = False Then
                 SharedState.blnLocalSIPChanged = False
                 GetKeyboardPanel().Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, GetMainPanel())
