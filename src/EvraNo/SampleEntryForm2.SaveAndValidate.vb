@@ -291,9 +291,9 @@ EndTest:
 
     ''' <summary>
     ''' With the shared flag True and LocalSip enabled, LocalSip is disabled and EnableSipLayout
-    ''' runs. The second test then sees it disabled and CollapseSipPanel also runs in the same
-    ''' event. The flag is held False around each change of LocalSip.Enabled. With the flag False,
-    ''' only the layout call matching LocalSip.Enabled runs.
+    ''' runs; with it disabled, CollapseSipPanel runs. The flag is held False around each change
+    ''' of LocalSip.Enabled. With the flag False, only the layout call matching LocalSip.Enabled
+    ''' runs.
     ''' </summary>
     Private Sub OnLocalSipToggled(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalSip.EnabledChanged
         If SharedState.blnLocalSIPChanged = True Then
@@ -304,8 +304,7 @@ EndTest:
                 DrillingHelpers.EnableSipLayout(Me, PnlAchtergrond)
                 'turn on event
                 SharedState.blnLocalSIPChanged = True
-            End If
-            If LocalSip.Enabled = False Then
+            ElseIf LocalSip.Enabled = False Then
                 'turn off event
                 SharedState.blnLocalSIPChanged = False
                 LocalSip.Enabled = False
