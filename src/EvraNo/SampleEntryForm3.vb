@@ -1146,9 +1146,7 @@ Public Class SampleEntryForm3
                 DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
                 SharedState.blnLocalSIPChanged = True
 
-            End If
-
-            If Not LocalInputPanel.Enabled Then
+            ElseIf Not LocalInputPanel.Enabled Then
 
                 SharedState.blnLocalSIPChanged = False
                 LocalInputPanel.Enabled = False

@@ -784,6 +784,29 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The sample list (SampleEntryForm3) after the smell box has left the shared SIP flag set: the
+    ''' keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub SampleListKeyboardStaysOpenAfterTheSmellBox()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     TestHost.TapTheSmellBox()
+                     Dim f = OpenBatchScreen(proj)
+                     PassMeasurementGate()
+                     Dim keyboard As Boolean = False
+                     Drive(Of SampleEntryForm3)(Sub(s)
+                                                    s.LocalInputPanel.Enabled = True
+                                                    keyboard = My.Forms.MainForm.SIP.Enabled
+                                                    s.Close()
+                                                End Sub)
+                     f.SampleListButton.PerformClick()
+                     Assert.True(keyboard)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The lab transfer (LabTransferForm2) after the smell box has left the shared SIP flag set:
     ''' the keyboard it opens stays open.
     ''' </summary>
