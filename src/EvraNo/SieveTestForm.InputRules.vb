@@ -150,11 +150,7 @@ Partial Public Class SieveTestForm
                 KeyboardPanel.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, ContentPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            ' The block above leaves Enabled False, so this block always runs in the flagged
-            ' branch. The flagged path therefore always ends with KeyboardPanel disabled and
-            ' CollapseSipPanel as the last layout call.
-            If KeyboardPanel.Enabled = False Then
+            ElseIf KeyboardPanel.Enabled = False Then
                 SharedState.blnLocalSIPChanged = False
                 KeyboardPanel.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, ContentPanel)
