@@ -194,11 +194,7 @@ Partial Public Class SmartFieldForm5
                 Me.LocalSipPanel.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, Me.ContentPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            ' This test runs after the block above. If that block already disabled the input panel,
-            ' this block also runs, so with the flag set the path always ends with the input panel
-            ' disabled, the panel collapsed and the flag true.
-            If Not Me.LocalSipPanel.Enabled Then
+            ElseIf Not Me.LocalSipPanel.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 Me.LocalSipPanel.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, Me.ContentPanel)

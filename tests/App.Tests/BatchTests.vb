@@ -784,6 +784,30 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The compartments screen (SmartFieldForm5) after the smell box has left the shared SIP flag
+    ''' set: the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub CompartmentsKeyboardStaysOpenAfterTheSmellBox()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     TestHost.TapTheSmellBox()
+                     Dim f = OpenBatchScreen(proj)
+                     PassMeasurementGate()
+                     Dim keyboard As Boolean = False
+                     Drive(Of SmartFieldForm5)(Sub(s)
+                                                   s.InputPanel1.Enabled = True
+                                                   keyboard = My.Forms.MainForm.SIP.Enabled
+                                                   TestHost.Answer(DialogResult.OK)
+                                                   s.Close()
+                                               End Sub)
+                     f.MeasureCompartmentsButton.PerformClick()
+                     Assert.True(keyboard)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' The sample list (SampleEntryForm3) after the smell box has left the shared SIP flag set: the
     ''' keyboard it opens stays open.
     ''' </summary>
