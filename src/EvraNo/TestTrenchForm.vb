@@ -460,9 +460,8 @@ herHaal:
 
     ''' <summary>
     ''' When blnLocalSIPChanged is set, it is cleared around each change so that nested
-    ''' EnabledChanged events take the plain branch below. Because the first block leaves Enabled
-    ''' False, the second block then runs as well, so the panel always ends disabled with the layout
-    ''' collapsed. When the flag is clear, the layout simply follows the panel's state.
+    ''' EnabledChanged events take the plain branch below. When the flag is clear, the layout
+    ''' simply follows the panel's state.
     ''' </summary>
     Private Sub InputPanel_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles InputPanel.EnabledChanged
         If blnLocalSIPChanged Then
@@ -471,8 +470,7 @@ herHaal:
                 InputPanel.Enabled = False
                 EnableSipLayout(Me, PnlBackground)
                 blnLocalSIPChanged = True
-            End If
-            If Not InputPanel.Enabled Then
+            ElseIf Not InputPanel.Enabled Then
                 blnLocalSIPChanged = False
                 InputPanel.Enabled = False
                 CollapseSipPanel(Me, PnlBackground)

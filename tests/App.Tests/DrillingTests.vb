@@ -512,6 +512,31 @@ Public Class DrillingTests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The test trench after the groundwater readings' smell box has left the shared SIP flag set:
+    ''' the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub TestTrenchKeyboardStaysOpenAfterTheSmellBox()
+        TestHost.Run(Sub()
+                         Dim proj = NewProject(1)
+                         Dim drilling = proj.SIKB2000Drillings(0)
+                         Dim level = drilling.DrillingLevels(0)
+                         TestHost.TapTheSmellBox()
+                         ' Edit tracking on, as every screen opened earlier leaves it.
+                         SharedState.blnTextBoxChanged = True
+                         Dim menu = OpenLayerMenu(proj, drilling, level)
+                         Dim keyboard As Boolean = False
+                         Drive(Of TestTrenchForm)(Sub(f)
+                                                      f.InputPanel.Enabled = True
+                                                      keyboard = My.Forms.MainForm.SIP.Enabled
+                                                      f.Close()
+                                                  End Sub)
+                         menu.TrenchDetailsButton.PerformClick()
+                         Assert.True(keyboard)
+                     End Sub)
+    End Sub
+
     ' ------------------------------------------------------------ issue 7, job 6: drilling-log settings
 
     ''' <summary>The registry key WriteRegistryValue stores the drilling-log settings under (hidden names, as the program builds them).</summary>
