@@ -20,10 +20,7 @@ Namespace EvraNo
                     DrillingHelpers.EnableSipLayout(Me, Me.ThirdPanel)
                     DrillingHelpers.EnableSipLayout(Me, Me.FourthPanel)
                     SharedState.blnLocalSIPChanged = True
-                End If
-                ' Checked after the block above has run, so it reads InputPanel.Enabled as that
-                ' block left it.
-                If Not Me.InputPanel.Enabled Then
+                ElseIf Not Me.InputPanel.Enabled Then
                     SharedState.blnLocalSIPChanged = False
                     Me.InputPanel.Enabled = False
                     DrillingHelpers.CollapseSipPanel(Me, Me.SecondPanel)
