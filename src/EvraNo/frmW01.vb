@@ -788,8 +788,7 @@ Public Class frmW01
                 Me.LocalSip.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, Me.pnlAchtergrond)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            If Not Me.LocalSip.Enabled Then
+            ElseIf Not Me.LocalSip.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 Me.LocalSip.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, Me.pnlAchtergrond)

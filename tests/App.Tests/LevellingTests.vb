@@ -287,6 +287,22 @@ Public Class LevellingTests
     End Sub
 
     ''' <summary>
+    ''' The reference points (frmW01) after the groundwater readings' smell box has left the shared
+    ''' SIP flag set: the keyboard they open stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub ReferencePoint_KeyboardStaysOpenAfterTheSmellBox()
+        TestHost.Run(Sub()
+                         NewProject()
+                         TestHost.TapTheSmellBox()
+                         Dim form As New frmW01
+                         form.Show()
+                         form.LocalSip.Enabled = True
+                         Assert.True(My.Forms.MainForm.SIP.Enabled)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 3, copy: the copy gets the next ID, the same height and level, and the first free name:
     ''' " - kopie", then " - kopie (2)". The height boxes are typed again each time the form shows a
     ''' stored height, which it splits at a hidden separator. A description is typed as well: an
