@@ -286,9 +286,7 @@ Public Class SettingsForm
                 LocalSipPanel.Enabled = False
                 DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
                 SharedState.blnLocalSIPChanged = True
-            End If
-            ' Also runs right after the block above, since that block leaves Enabled False.
-            If Not LocalSipPanel.Enabled Then
+            ElseIf Not LocalSipPanel.Enabled Then
                 SharedState.blnLocalSIPChanged = False
                 LocalSipPanel.Enabled = False
                 DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)

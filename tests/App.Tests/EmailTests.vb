@@ -175,6 +175,29 @@ Public Class EmailTests
                         End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The settings screen after the groundwater readings' smell box has left the shared SIP flag
+    ''' set: the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub Settings_KeyboardStaysOpenAfterTheSmellBox()
+        MainTests.RunBehindChecks(Sub()
+                            SetEmailSettings(2525)
+                            TestHost.TapTheSmellBox()
+                            ' Edit tracking on, as every screen opened earlier leaves it.
+                            SharedState.blnTextBoxChanged = True
+                            Dim keyboard As Boolean
+                            TestHost.Answer(Sub(frm)
+                                                Dim sf = CType(frm, SettingsForm)
+                                                sf.LocalSipPanel.Enabled = True
+                                                keyboard = My.Forms.MainForm.SIP.Enabled
+                                                sf.CancelMenuItem.PerformClick()
+                                            End Sub)
+                            My.Forms.MainForm.cmdEmailSettings.PerformClick()
+                            Assert.True(keyboard)
+                        End Sub)
+    End Sub
+
     ' ---- Job 2: sending the data file ----
 
     <Fact>
