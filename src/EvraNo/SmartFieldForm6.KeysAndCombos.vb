@@ -54,9 +54,8 @@ Partial Public Class SmartFieldForm6
 
     ''' <summary>
     ''' When blnLocalSIPChanged is True, the flag is dropped to False around each change, so a
-    ''' nested call of this handler takes the Else branch and only re-applies layout. The first
-    ''' block sets Enabled to False, so the second block then also runs. Whichever state the panel
-    ''' starts in, the True branch ends with the panel disabled and the collapsed layout applied.
+    ''' nested call of this handler takes the Else branch and only re-applies layout. An enabled
+    ''' panel gets the input-panel layout, a disabled one the collapsed layout.
     ''' </summary>
     Private Sub ToggleLocalSip(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetInputPanel.EnabledChanged
         If [Shared].SharedState.blnLocalSIPChanged Then
@@ -65,8 +64,7 @@ Partial Public Class SmartFieldForm6
                 GetInputPanel().Enabled = False
                 [Shared].DrillingHelpers.EnableSipLayout(Me, GetPanel())
                 [Shared].SharedState.blnLocalSIPChanged = True
-            End If
-            If Not GetInputPanel().Enabled Then
+            ElseIf Not GetInputPanel().Enabled Then
                 [Shared].SharedState.blnLocalSIPChanged = False
                 GetInputPanel().Enabled = False
                 [Shared].DrillingHelpers.CollapseSipPanel(Me, GetPanel())

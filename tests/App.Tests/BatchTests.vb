@@ -524,6 +524,29 @@ Public Class BatchTests
     End Sub
 
     ''' <summary>
+    ''' The admixtures screen (SmartFieldForm6) after the smell box has left the shared SIP flag
+    ''' set: the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub AdmixturesKeyboardStaysOpenAfterTheSmellBox()
+        RunBatch(Sub()
+                     Dim batch As B2B6DataProjectSIKB1000Batch = Nothing
+                     Dim proj = NewProjectWithBatch(batch)
+                     TestHost.TapTheSmellBox()
+                     Dim f = OpenBatchScreen(proj)
+                     PassMeasurementGate()
+                     Dim keyboard As Boolean
+                     Drive(Of SmartFieldForm6)(Sub(s)
+                                                   s.GetInputPanel.Enabled = True
+                                                   keyboard = My.Forms.MainForm.SIP.Enabled
+                                                   s.Close()
+                                               End Sub)
+                     f.AdditivesButton.PerformClick()
+                     Assert.True(keyboard)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 12.3: the definition's Next stores the definition and opens the admixtures screen on
     ''' the batch; its save item goes to MainForm2's save, which FileSave refuses (hidden path
     ''' separator).
