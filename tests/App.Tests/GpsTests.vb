@@ -499,6 +499,25 @@ Public Class GpsTests
     End Sub
 
     ''' <summary>
+    ''' The calibration screen after the groundwater readings' smell box has left the shared SIP
+    ''' flag set: the keyboard it opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub CalibrationKeyboardStaysOpenAfterTheSmellBox()
+        TestHost.Run(Sub()
+                         AsAfterStart()
+                         AddCalibrationPoint()
+                         TestHost.TapTheSmellBox()
+                         ' Edit tracking on, as every screen opened earlier leaves it.
+                         SharedState.blnTextBoxChanged = True
+                         Dim screen As New CalibrationForm
+                         screen.Show()
+                         screen.LocalSip.Enabled = True
+                         Assert.True(My.Forms.MainForm.SIP.Enabled)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 5, delete, as far as it runs: the usage check's "not used" answer is a hidden text that
     ''' the screen compares with another hidden text, so every point counts as used: the screen
     ''' reports it and keeps the point.
