@@ -78,6 +78,9 @@ Public Class EmailForm
     ' The steps run in order: validate, stamp the To and Cc rows with the current time so they
     ' count as recently used, and send. The form closes only after a successful send; Closing then
     ' sees blnEmailSend set, skips the prompt and saves the table with the new timestamps.
+    ' A menu choice leaves focus where it is, so an address still in the To or Cc text box is
+    ' first put into its combo box, as Closing does, before the combo texts are read.
+    LeaveAddressTextBoxes()
     If ControleerVerplichteVelden() Then
       StrEmailDB_UpdateDate(ToComboBox.Text)
       StrEmailDB_UpdateDate(CcComboBox.Text)
