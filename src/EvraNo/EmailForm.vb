@@ -562,8 +562,7 @@ Public Class EmailForm
         LocalSipPanel.Enabled = False
         DrillingHelpers.EnableSipLayout(Me, BackgroundPanel)
         SharedState.blnLocalSIPChanged = True
-      End If
-      If Not LocalSipPanel.Enabled Then
+      ElseIf Not LocalSipPanel.Enabled Then
         SharedState.blnLocalSIPChanged = False
         LocalSipPanel.Enabled = False
         DrillingHelpers.CollapseSipPanel(Me, BackgroundPanel)

@@ -200,6 +200,23 @@ Public Class EmailTests
 
     ' ---- Job 2: sending the data file ----
 
+    ''' <summary>
+    ''' The e-mail screen after the smell box has left the shared SIP flag set: the keyboard it
+    ''' opens stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub Send_KeyboardStaysOpenAfterTheSmellBox()
+        MainTests.RunBehindChecks(Sub()
+                            SetEmailSettings(2525)
+                            TestHost.TapTheSmellBox()
+                            ' Edit tracking on, as every screen opened earlier leaves it.
+                            SharedState.blnTextBoxChanged = True
+                            Dim ef = ShowEmailForm()
+                            ef.LocalSipPanel.Enabled = True
+                            Assert.True(My.Forms.MainForm.SIP.Enabled)
+                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub Send_DeliversTheDataFileToToAndCc_AndKeepsTheChoice()
         MainTests.RunBehindChecks(Sub()
