@@ -70,14 +70,15 @@ Partial Module DrillingHelpers
             End If
         End If
 
-        ' With no level or sample date, the drilling's own creation date is formatted instead,
-        ' through the same seconds format, so callers always get the same kind of string.
+        ' With no level or sample date, the drilling's own creation date is formatted instead
+        ' (with no drilling, the empty date), through the same seconds format, so callers always
+        ' get the same kind of string.
         If found Then
             Return FormatDateTimeWithSeconds(oldestDate)
 
         Else
             ' keine Probe entnommen
-            Return FormatDateTimeWithSeconds(ParseDateSafe(mydrilling.IdCreationDate))
+            Return FormatDateTimeWithSeconds(ParseDateSafe(If(mydrilling Is Nothing, Nothing, mydrilling.IdCreationDate)))
         End If
     End Function
 
