@@ -176,17 +176,7 @@ Public Class SurveyTests
     Public Sub ProfileKeyboardStaysOpenAfterTheSmellBox()
         L.RunTest(Sub(caught)
                          Dim proj = ProjectWithProfiles()
-                         Dim drilling As New B2B6DataProjectSIKB2000Drilling With {.ID = 1, .DrillingName = "B1", .HandheldEditLock = "False"}
-                         proj.AddSIKB2000Drilling(drilling, False)
-                         Dim tube As New B2B6DataProjectSIKB2000DrillingGaugeTube With {.ID = 1}
-                         drilling.AddGaugeTube(tube, False)
-                         tube.AddGroundWaterSample(New B2B6DataProjectSIKB2000DrillingGaugeTubeGroundWaterSample With {.ID = 1}, False)
-                         SharedState.strKleurGrondwater = "bruin"
-                         Dim readings As New EntryForm2 With {.curProject = proj, .curDrilling = drilling, .curGaugetube = tube, .intcurGWMID = 1}
-                         readings.Show()
-                         readings.odorTextBox.Focus()
-                         readings.Hide()
-                         Assert.True(SharedState.blnLocalSIPChanged)
+                         TestHost.TapTheSmellBox()
                          Dim keyboard As Boolean = False
                          OpenProfiles(proj, Sub(f)
                                                 f.SipInputPanel.Enabled = True
