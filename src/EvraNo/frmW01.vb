@@ -78,6 +78,7 @@ Public Class frmW01
         If Me.IntIDHoogteReferentiePunt > 0 Then
             Me.cboHoogteReferentiePuntID.Text = CStr(Me.IntIDHoogteReferentiePunt)
         End If
+        iCurrentReferencePoint = Me.cboHoogteReferentiePuntID.SelectedIndex
         ' The combo text, not IntIDHoogteReferentiePunt, decides the loaded point.
         ' FillReferentieNiveauList right after reads ReferenceSurface from this object, so the
         ' order of these two calls matters.

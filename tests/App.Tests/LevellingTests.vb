@@ -460,6 +460,28 @@ Public Class LevellingTests
                          Assert.Equal("", If(point.Description, ""))
                      End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Job 3, a refused switch on a point opened by its ID: the form opened for point 2 with its
+    ''' name cleared refuses the choice of point 1 and goes back to point 2, the point it shows.
+    ''' </summary>
+    <Fact>
+    Public Sub ReferencePoint_RefusedSwitchGoesBackToTheOpenedPoint()
+        TestHost.Run(Sub()
+                         NewProject()
+                         AddPoint(1, "")
+                         AddPoint(2, "")
+                         Dim form As New frmW01
+                         form.IntIDHoogteReferentiePunt = 2
+                         form.Show()
+                         form.txtNaam.Text = ""
+                         TestHost.Answer(DialogResult.OK)
+                         form.cboHoogteReferentiePuntID.SelectedIndex = 0
+                         Assert.Contains("naam", TestHost.Dialogs.Single())
+                         Assert.Equal("2", form.cboHoogteReferentiePuntID.Text)
+                         Assert.Equal(0, TestHost.Unexpected)
+                     End Sub)
+    End Sub
 #End Region
 
 #Region "Drawing"
