@@ -220,8 +220,7 @@ Namespace [Shared]
                     For row As Integer = 1 To rowCount
                         sum = sum + shares(row)
                     Next
-                    ' Only one unit is ever corrected, so a rounding gap of two or more stays in
-                    ' the result.
+                    ' The whole rounding gap goes to one row, so the shares sum to target.
                     If rowCount > 1 Then
                         If sum <> target Then
                             selected = 1
@@ -232,11 +231,7 @@ Namespace [Shared]
                                 ' the sum becomes 10.
                                 If ParseNumber(labels((row + 1) * 4 - 3).Text, -1) < ParseNumber(labels(row * 4 - 3).Text, -1) Then selected = row + 1
                             Next
-                            If sum >= target Then
-                                shares(selected) = shares(selected) - 1
-                            Else
-                                shares(selected) = shares(selected) + 1
-                            End If
+                            shares(selected) = shares(selected) + target - sum
                         End If
                     End If
                     For row As Integer = 1 To rowCount
