@@ -128,13 +128,13 @@ Partial Public Class SmartFieldForm6
 
     Private Function IsAsbestosInformationEmpty() As Boolean
         ' The result starts as False, and each Exit Function returns False at the first field that
-        ' is not empty. Empty means the flag is "0", the diameter is an empty string and the level
-        ' equals SimpleBooleanNo.
+        ' is not empty. Empty means what SaveAsbestosInformation writes for an untouched section:
+        ' the flag is SimpleBooleanNo, the diameter is an empty string and the level is "0".
         IsAsbestosInformationEmpty = False
 
-        If Not _asbestosInfo.AstbestosSuspectedMaterialFound = "0" Then Exit Function
+        If Not _asbestosInfo.AstbestosSuspectedMaterialFound = SimpleBooleanNo Then Exit Function
         If _asbestosInfo.DiameterBiggestPieceAsbestos <> String.Empty Then Exit Function
-        If Not _asbestosInfo.LevelDryMaterial = SimpleBooleanNo Then Exit Function
+        If Not _asbestosInfo.LevelDryMaterial = "0" Then Exit Function
 
         Return True
     End Function
