@@ -49,13 +49,12 @@ Partial Public Class WaterBottomProfileForm
                     _currentProfile.Bank1Longitude = IIf(Mid(Bank1LongitudeEwButton.Text, 1, 1) = "E", "E" & Bank1LongitudeTextBox.Text & IIf(Bank1LongitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & Bank1LongitudeDecimalTextBox.Text, Bank1LongitudeTextBox.Text & IIf(Bank1LongitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & Bank1LongitudeDecimalTextBox.Text).ToString
                     DrillingHelpers.MarkDataChanged()
                 End If
-                ' The literal strings written to Grid, Norhting and Easting differ from block to
-                ' block. When both bank 1 flags are set, this block runs last and its strings are
-                ' the ones kept.
+                ' Grid, Norhting and Easting get the same strings as in the latitude block. When
+                ' both bank 1 flags are set, this block runs last.
                 _currentProfile.Bank1GPSMeasuringTime = DrillingHelpers.FormatDateTimeWithSeconds(_bank1MeasuringTime)
-                _currentProfile.Bank1Grid = "Northing"
-                _currentProfile.Bank1Norhting = "Easting"
-                _currentProfile.Bank1Easting = "Lambert 1972"
+                _currentProfile.Bank1Grid = "Lambert 1972"
+                _currentProfile.Bank1Norhting = "Northing"
+                _currentProfile.Bank1Easting = "Easting"
             End If
             'Save bank 2 latitude
             If _bank2LatitudeChanged = True Then
@@ -65,12 +64,12 @@ Partial Public Class WaterBottomProfileForm
                     _currentProfile.Bank2Lattitude = IIf(Mid(LatitudeNsButton.Text, 1, 1) = "N", "N" & LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Minuten", "_", "Minutes").ToString & LatitudeDecimalTextBox.Text, LatitudeTextBox.Text & IIf(LatitudeDecimalTextBox.Text <> "Secondes", "_", "Seconds").ToString & LatitudeDecimalTextBox.Text).ToString
                     DrillingHelpers.MarkDataChanged()
                 End If
-                ' Uses _bank2MeasuringTime. The bank 2 longitude block below overwrites these grid
-                ' strings when its flag is also set.
+                ' Uses _bank2MeasuringTime. The bank 2 longitude block below writes the same grid
+                ' strings again when its flag is also set.
                 _currentProfile.Bank2GPSMeasuringTime = DrillingHelpers.FormatDateTimeWithSeconds(_bank2MeasuringTime)
-                _currentProfile.Bank2Grid = "Northing"
-                _currentProfile.Bank2Norhting = "Easting"
-                _currentProfile.Bank2Easting = "Lambert 1972"
+                _currentProfile.Bank2Grid = "Lambert 1972"
+                _currentProfile.Bank2Norhting = "Northing"
+                _currentProfile.Bank2Easting = "Easting"
             End If
             'Save bank 2 longitude
             If _bank2LongitudeChanged = True Then
@@ -82,8 +81,8 @@ Partial Public Class WaterBottomProfileForm
                 ' These are the final bank 2 grid strings whenever this flag is set.
                 _currentProfile.Bank2GPSMeasuringTime = DrillingHelpers.FormatDateTimeWithSeconds(_bank2MeasuringTime)
                 _currentProfile.Bank2Grid = "Lambert 1972"
-                _currentProfile.Bank2Norhting = "Easting"
-                _currentProfile.Bank2Easting = "Northing"
+                _currentProfile.Bank2Norhting = "Northing"
+                _currentProfile.Bank2Easting = "Easting"
             End If
             ' Sample takers are copied only while the profile has no soundings yet, so an already
             ' sounded profile keeps its stored names. Row 1 supplies name, company and

@@ -143,6 +143,43 @@ Public Class SurveyTests
     End Sub
 
     ''' <summary>
+    ''' Job 2: typing a bank's coordinates marks them changed, and choosing another profile stores
+    ''' them with the grid labels: Grid the grid's name, Norhting "Northing", Easting "Easting".
+    ''' Only the "not applicable" texts get past the coordinate check (the loaded ones are built
+    ''' from hidden values), so all four boxes of both banks get them; the longitude blocks run
+    ''' last, and used to store the labels rotated (bank 1) or swapped (bank 2).
+    ''' </summary>
+    <Fact>
+    Public Sub ChangedLongitudesAreSavedWithTheGridLabelsInTheirOwnFields()
+        L.RunTest(Sub(caught)
+                         Dim proj = ProjectWithProfiles()
+                         Dim shown As String = Nothing
+                         Dim refusals As Integer
+                         Dim thrown As Integer
+                         OpenProfiles(proj, Sub(f)
+                                                For Each box In {f.Bank1LatitudeTextBox, f.LatitudeTextBox}
+                                                    box.Text = "N/A_LANNEVAN"
+                                                Next
+                                                For Each box In {f.Bank1LatitudeDecimalTextBox, f.Bank1LongitudeTextBox, f.Bank1LongitudeDecimalTextBox, f.LatitudeDecimalTextBox, f.LongitudeTextBox, f.LongitudeDecimalTextBox}
+                                                    box.Text = "N/A_B4B6"
+                                                Next
+                                                Dim before = L.Messages().Count
+                                                f.ComboBox1.SelectedIndex = 1
+                                                refusals = L.Messages().Count - before
+                                                thrown = caught.Count
+                                                shown = f.ComboBox1.Text
+                                                L.CloseScreen(f)
+                                            End Sub)
+                         Dim saved = proj.WaterBottomTraverseProfiles.First(Function(p) p.ID = 1)
+                         Assert.Equal(0, refusals)
+                         Assert.Equal(0, thrown)
+                         Assert.Equal("5", shown)
+                         Assert.Equal({"Lambert 1972", "Northing", "Easting"}, {saved.Bank1Grid, saved.Bank1Norhting, saved.Bank1Easting})
+                         Assert.Equal({"Lambert 1972", "Northing", "Easting"}, {saved.Bank2Grid, saved.Bank2Norhting, saved.Bank2Easting})
+                     End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Job 2, delete (it asks for confirmation but validates nothing): the profile on screen is
     ''' removed and the next one shown; deleting the last one leaves a fresh default profile 1.
     ''' The delete fills the depth boxes with "&lt;Selectie&gt;", which the closing validation then
