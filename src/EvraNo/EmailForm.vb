@@ -640,7 +640,7 @@ Public Class EmailForm
       ' the swap.
       BackgroundPanel.Focus()
 
-      If ToComboBox.Text = "array betreft email naar" Then
+      If ToComboBox.Text = My.Resources.Translations.strTxtC_Text_A Then
         ToTextBox.Focus()
       Else
         ToComboBox.Focus()
@@ -677,7 +677,7 @@ Public Class EmailForm
 
       BackgroundPanel.Focus()
 
-      If CcComboBox.Text = My.Resources.Translations.strTxtC_Text_C Then
+      If CcComboBox.Text = My.Resources.Translations.blank Then
         CcTextBox.Focus()
       Else
         CcComboBox.Focus()

@@ -332,4 +332,20 @@ Public Class EmailTests
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NewAddressEntry_PutsTheFocusInTheShownTextBox()
+        MainTests.RunBehindChecks(Sub()
+                            SetEmailSettings(25)
+                            SetAddressBook("a@example.org")
+                            Dim ef = ShowEmailForm()
+                            ef.ToComboBox.SelectedIndex = ef.ToComboBox.Items.Count - 1
+                            TestHost.Pump(20)
+                            Assert.True(ef.ToTextBox.Focused)
+                            ef.CcComboBox.SelectedIndex = ef.CcComboBox.Items.Count - 1
+                            TestHost.Pump(20)
+                            Assert.True(ef.CcTextBox.Visible)
+                            Assert.True(ef.CcTextBox.Focused)
+                        End Sub)
+    End Sub
+
 End Class
