@@ -790,7 +790,7 @@ Public Class EmailForm
         End If
       Next ii
       ToComboBox.Items.Add(My.Resources.Translations.strTxtC_Text_A)
-      CcComboBox.Items.Add(My.Resources.Translations.Me_strA_Text)
+      CcComboBox.Items.Add(My.Resources.Translations.blank)
       ' The new address becomes the To selection. This raises SelectedIndexChanged, which is
       ' ignored while the flag is cleared.
       ToComboBox.SelectedItem = ToTextBox.Text
