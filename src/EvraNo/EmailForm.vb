@@ -800,7 +800,7 @@ Public Class EmailForm
     ToComboBox.TabIndex = ToTextBox.TabIndex
     ToTextBox.TabIndex = 1001
     ToTextBox.Text = ""
-    If ToComboBox.Text = My.Resources.Translations.strTxtC_Text_C Then
+    If ToComboBox.Text = My.Resources.Translations.strTxtC_Text_A Then
       ToComboBox.Text = ""
     End If
     ToComboBox.Focus()

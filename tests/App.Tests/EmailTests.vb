@@ -348,4 +348,25 @@ Public Class EmailTests
                         End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NewAddressEntry_LeftEmpty_SendsNothing()
+        MainTests.RunBehindChecks(Sub()
+                            Using smtp As New SmtpSink
+                                SetEmailSettings(smtp.Port)
+                                SetAddressBook("a@example.org")
+                                SharedState.strFilespec = Path.Combine(TestHost.Folder, "job.txt")
+                                SharedState.strFilename = "job.txt"
+                                File.WriteAllText(SharedState.strFilespec, "field data")
+                                Dim ef = ShowEmailForm()
+                                ef.ToComboBox.SelectedItem = My.Resources.Translations.strTxtC_Text_A
+                                TestHost.Pump(20)
+                                ' Send leaves the text box empty; the entry's own text is no address.
+                                TestHost.Answer(DialogResult.OK)
+                                ef.SendMenuItem.PerformClick()
+                                Assert.EndsWith(": U bent verplicht om een 'Aan' geldig E-mail adres in te vullen.", Assert.Single(TestHost.Dialogs))
+                                Assert.Empty(smtp.Envelope)
+                            End Using
+                        End Sub)
+    End Sub
+
 End Class
